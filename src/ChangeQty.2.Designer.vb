@@ -1,0 +1,53 @@
+Partial Class ChangeQty
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents PanelAdSearch As System.Windows.Forms.Panel
+    Friend WithEvents txtBin As System.Windows.Forms.TextBox
+    Friend WithEvents txtBinNo As System.Windows.Forms.TextBox
+    Friend WithEvents ckBxBin As System.Windows.Forms.CheckBox
+    Friend WithEvents btnBin As System.Windows.Forms.Button
+    Friend WithEvents txtZone As System.Windows.Forms.TextBox
+    Friend WithEvents txtZoneNo As System.Windows.Forms.TextBox
+    Friend WithEvents ckBxZone As System.Windows.Forms.CheckBox
+    Friend WithEvents btnZone As System.Windows.Forms.Button
+    Friend WithEvents txtWarehouse As System.Windows.Forms.TextBox
+    Friend WithEvents txtFamily As System.Windows.Forms.TextBox
+    Friend WithEvents txtWarehouseNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtFamilyNo As System.Windows.Forms.TextBox
+    Friend WithEvents ckBxWarehouse As System.Windows.Forms.CheckBox
+    Friend WithEvents btnWarehouse As System.Windows.Forms.Button
+    Friend WithEvents ckBxFamily As System.Windows.Forms.CheckBox
+    Friend WithEvents btnFamily As System.Windows.Forms.Button
+    Friend WithEvents txtGeneric As System.Windows.Forms.TextBox
+    Friend WithEvents txtWtVol As System.Windows.Forms.TextBox
+    Friend WithEvents txtForm As System.Windows.Forms.TextBox
+    Friend WithEvents txtGenericNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtWtVolNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtFormNo As System.Windows.Forms.TextBox
+    Friend WithEvents ckBxGeneric As System.Windows.Forms.CheckBox
+    Friend WithEvents btnGeneric As System.Windows.Forms.Button
+    Friend WithEvents ckBxWtVol As System.Windows.Forms.CheckBox
+    Friend WithEvents btnWtVol As System.Windows.Forms.Button
+    Friend WithEvents ckBxForm As System.Windows.Forms.CheckBox
+    Friend WithEvents btnForm As System.Windows.Forms.Button
+    Friend WithEvents txtTyp As System.Windows.Forms.TextBox
+    Friend WithEvents txtBrand As System.Windows.Forms.TextBox
+    Friend WithEvents txtCount As System.Windows.Forms.TextBox
+    Friend WithEvents txtSup As System.Windows.Forms.TextBox
+    Friend WithEvents txtTypNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtBrandNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtCountNo As System.Windows.Forms.TextBox
+    Friend WithEvents ckBxTyp As System.Windows.Forms.CheckBox
+    Friend WithEvents txtSupNo As System.Windows.Forms.TextBox
+    Friend WithEvents btnTyp As System.Windows.Forms.Button
+    Friend WithEvents ckBxBrand As System.Windows.Forms.CheckBox
+    Friend WithEvents btnBrand As System.Windows.Forms.Button
+    Friend WithEvents ckBxCount As System.Windows.Forms.CheckBox
+    Friend WithEvents btnCount As System.Windows.Forms.Button
+    Friend WithEvents ckBxSup As System.Windows.Forms.CheckBox
+    Friend WithEvents btnSup As System.Windows.Forms.Button
+    Friend WithEvents grdListStock As System.Windows.Forms.DataGridView
+    Friend WithEvents txtItemName As System.Windows.Forms.TextBox
+End Class

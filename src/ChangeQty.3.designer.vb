@@ -1,0 +1,56 @@
+Partial Class ChangeQty
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnItem As System.Windows.Forms.Button
+    Friend WithEvents ckBxItem As System.Windows.Forms.CheckBox
+    Friend WithEvents txtItemNo As System.Windows.Forms.TextBox
+    Friend WithEvents btnViewDetails As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnModify As System.Windows.Forms.Button
+    Friend WithEvents btnAddItem As System.Windows.Forms.Button
+    Friend WithEvents btnDelItem As System.Windows.Forms.Button
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents txtTotItems As System.Windows.Forms.TextBox
+    Friend WithEvents txtTotQty As System.Windows.Forms.TextBox
+    Friend WithEvents btnTransfer As System.Windows.Forms.Button
+    Friend WithEvents cboWarehouse As System.Windows.Forms.ComboBox
+    Friend WithEvents dtpAddExpiryDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents PanelModify As System.Windows.Forms.Panel
+    Friend WithEvents GroupBoxMain As System.Windows.Forms.GroupBox
+    Friend WithEvents rbtnStockAdjustment As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnTransfer As System.Windows.Forms.RadioButton
+    Friend WithEvents ckBxAllZones As System.Windows.Forms.CheckBox
+    Friend WithEvents ckBxAllWarehouses As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBoxDetails As System.Windows.Forms.GroupBox
+    Friend WithEvents cboAllowDisc As System.Windows.Forms.ComboBox
+    Friend WithEvents cboProductions As System.Windows.Forms.ComboBox
+    Friend WithEvents cboVat As System.Windows.Forms.ComboBox
+    Friend WithEvents ckBxVAT As System.Windows.Forms.CheckBox
+    Friend WithEvents txtPrice2 As System.Windows.Forms.TextBox
+    Friend WithEvents cboPrice2 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtPrice1 As System.Windows.Forms.TextBox
+    Friend WithEvents cboQty1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboPrice1 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtQty1 As System.Windows.Forms.TextBox
+    Friend WithEvents ckBxPrice As System.Windows.Forms.CheckBox
+    Friend WithEvents cboQty2 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtQty2 As System.Windows.Forms.TextBox
+    Friend WithEvents ckBxQty As System.Windows.Forms.CheckBox
+    Friend WithEvents ckBxDisc As System.Windows.Forms.CheckBox
+    Friend WithEvents txtSearch As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents btnColor As Button
+    Friend WithEvents ckBxColor As CheckBox
+    Friend WithEvents btnSize As Button
+    Friend WithEvents ckBxSize As CheckBox
+    Friend WithEvents txtSize As TextBox
+    Friend WithEvents txtSizeNo As TextBox
+    Friend WithEvents txtColor As TextBox
+    Friend WithEvents txtColorNo As TextBox
+    Friend WithEvents cboCategory As ComboBox
+    Friend WithEvents ckBxCateg As CheckBox
+    Friend WithEvents rbtnOffers As RadioButton
+    Friend WithEvents btnAddToOffer As Button
+    Friend WithEvents cboOffersToAdd As ComboBox
+    Friend WithEvents btnViewOffersList As Button
+End Class

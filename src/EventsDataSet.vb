@@ -1,0 +1,3 @@
+Partial Class EventsDataSet
+
+End Class

@@ -1,0 +1,65 @@
+Partial Class ListofSale
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblDate As System.Windows.Forms.Label
+    Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents grdListSale As System.Windows.Forms.DataGridView
+    Friend WithEvents grdSettl As System.Windows.Forms.DataGridView
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents DateTimePicker2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblSettlement As System.Windows.Forms.Label
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents lblTotItems As System.Windows.Forms.Label
+    Friend WithEvents txtTotItems As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotQty As System.Windows.Forms.Label
+    Friend WithEvents txtTotQty As System.Windows.Forms.TextBox
+    Friend WithEvents ckBxEmp As System.Windows.Forms.CheckBox
+    Friend WithEvents txtEmp As System.Windows.Forms.TextBox
+    Friend WithEvents btnEmp As System.Windows.Forms.Button
+    Friend WithEvents ckBxBrand As System.Windows.Forms.CheckBox
+    Friend WithEvents txtBrand As System.Windows.Forms.TextBox
+    Friend WithEvents btnBrand As System.Windows.Forms.Button
+    Friend WithEvents ckBxCount As System.Windows.Forms.CheckBox
+    Friend WithEvents txtCount As System.Windows.Forms.TextBox
+    Friend WithEvents btnCount As System.Windows.Forms.Button
+    Friend WithEvents ckBxSup As System.Windows.Forms.CheckBox
+    Friend WithEvents txtSup As System.Windows.Forms.TextBox
+    Friend WithEvents btnSup As System.Windows.Forms.Button
+    Friend WithEvents ckBxCli As System.Windows.Forms.CheckBox
+    Friend WithEvents txtCli As System.Windows.Forms.TextBox
+    Friend WithEvents btnCli As System.Windows.Forms.Button
+    Friend WithEvents ckBxTyp As System.Windows.Forms.CheckBox
+    Friend WithEvents txtTyp As System.Windows.Forms.TextBox
+    Friend WithEvents btnTyp As System.Windows.Forms.Button
+    Friend WithEvents ckBxStation As System.Windows.Forms.CheckBox
+    Friend WithEvents txtSearch As System.Windows.Forms.TextBox
+    Friend WithEvents txtTypNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtBrandNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtCountNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtSupNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtCliNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtEmpNo As System.Windows.Forms.TextBox
+    Friend WithEvents cboStation As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents RbtnSummary As System.Windows.Forms.RadioButton
+    Friend WithEvents RbtnDetails As System.Windows.Forms.RadioButton
+    Friend WithEvents lblTotSalesTTC As System.Windows.Forms.Label
+    Friend WithEvents btnViewDetails As System.Windows.Forms.Button
+    Friend WithEvents ckBxCreditors As System.Windows.Forms.CheckBox
+    Friend WithEvents Time1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Time2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents ckBxReqTime As System.Windows.Forms.CheckBox
+    Friend WithEvents PanelDate As System.Windows.Forms.Panel
+    Friend WithEvents PanelTime As System.Windows.Forms.Panel
+    Friend WithEvents txtWarehouse As System.Windows.Forms.TextBox
+    Friend WithEvents txtWarehouseNo As System.Windows.Forms.TextBox
+    Friend WithEvents ckBxWarehouse As System.Windows.Forms.CheckBox
+    Friend WithEvents btnWarehouse As System.Windows.Forms.Button
+    Friend WithEvents ckBxDivisionBy As System.Windows.Forms.CheckBox
+
+End Class

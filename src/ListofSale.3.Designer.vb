@@ -1,0 +1,57 @@
+Partial Class ListofSale
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents RBtnType As System.Windows.Forms.RadioButton
+    Friend WithEvents RBtnSup As System.Windows.Forms.RadioButton
+    Friend WithEvents RBtnStock As System.Windows.Forms.RadioButton
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents DateTimePicker0 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents ckBxReqDate As System.Windows.Forms.CheckBox
+    Friend WithEvents ckBxReqDateTime As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents RbtnYear As System.Windows.Forms.RadioButton
+    Friend WithEvents RbtnMonth As System.Windows.Forms.RadioButton
+    Friend WithEvents RbtnAll As System.Windows.Forms.RadioButton
+    Friend WithEvents RbtnDate As System.Windows.Forms.RadioButton
+    Friend WithEvents PanelGroup As System.Windows.Forms.Panel
+    Friend WithEvents btnGraph As System.Windows.Forms.Button
+    Friend WithEvents lblTotCollections As System.Windows.Forms.Label
+    Friend WithEvents lblTopItems As System.Windows.Forms.Label
+    Friend WithEvents txtTopItems As System.Windows.Forms.TextBox
+    Friend WithEvents nupTopPercent As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblPercentOfReport As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxSaleReturn As System.Windows.Forms.GroupBox
+    Friend WithEvents rBtnSales As System.Windows.Forms.RadioButton
+    Friend WithEvents rBtnSumSalesReturns As System.Windows.Forms.RadioButton
+    Friend WithEvents rBtnReturns As System.Windows.Forms.RadioButton
+    Friend WithEvents rBtnSaleReturn As System.Windows.Forms.RadioButton
+    Friend WithEvents lblTotCost As System.Windows.Forms.Label
+    Friend WithEvents ckAvgMonth As System.Windows.Forms.CheckBox
+    Friend WithEvents ckQtyMin As System.Windows.Forms.CheckBox
+    Friend WithEvents ckProfit As System.Windows.Forms.CheckBox
+    Friend WithEvents ckSalesPer As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCumulativePer As System.Windows.Forms.CheckBox
+    Friend WithEvents cKQtyStock As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCost As System.Windows.Forms.CheckBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents rBtnFilter As System.Windows.Forms.RadioButton
+    Friend WithEvents RbtnSearch As System.Windows.Forms.RadioButton
+    Friend WithEvents nupCumulativePer As System.Windows.Forms.NumericUpDown
+    Friend WithEvents PanelForDetails As System.Windows.Forms.Panel
+    Friend WithEvents ckItemsNotSold As System.Windows.Forms.CheckBox
+    Friend WithEvents txtSalesman As System.Windows.Forms.TextBox
+    Friend WithEvents txtSalesmanNo As System.Windows.Forms.TextBox
+    Friend WithEvents ckBxSalesman As System.Windows.Forms.CheckBox
+    Friend WithEvents btnSalesman As System.Windows.Forms.Button
+    Friend WithEvents lblTotProfit As System.Windows.Forms.Label
+    Friend WithEvents lblTotSalesTHT As System.Windows.Forms.Label
+    Friend WithEvents lblTotVAT As System.Windows.Forms.Label
+    Friend WithEvents ckBxPrintSettl As System.Windows.Forms.CheckBox
+    Friend WithEvents ckInvoicesCostsSales As System.Windows.Forms.CheckBox
+    Friend WithEvents nupCostSalePercent As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cboCurr As System.Windows.Forms.ComboBox
+    Friend WithEvents txtRate As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,50 @@
+Partial Class MainMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PatientProfileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BottomToolStripPanel As System.Windows.Forms.ToolStripPanel
+    Friend WithEvents TopToolStripPanel As System.Windows.Forms.ToolStripPanel
+    Friend WithEvents RightToolStripPanel As System.Windows.Forms.ToolStripPanel
+    Friend WithEvents LeftToolStripPanel As System.Windows.Forms.ToolStripPanel
+    Friend WithEvents ContentPanel As System.Windows.Forms.ToolStripContentPanel
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents WghtVolToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchaseLimitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchaseTypeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SizesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColorsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CompanyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents InvertoryAtADateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripTxtEmpName As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripTxtYear As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents StatementofDebtorsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCalculator As System.Windows.Forms.ToolStripButton
+    Friend WithEvents AccountsTypeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DiseasesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WarehouseTransferToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LoyaltiCardsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GiftCardsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConsignmentToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportQBooksToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OrderTakingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DisplayToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BannersTimer As System.Windows.Forms.Timer
+    Friend WithEvents AttendanceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnterTimeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimeReportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TitlesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SynchronizeDataToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZonesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BinsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaleOrderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FormulasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProformaInvoiceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckForUpdateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

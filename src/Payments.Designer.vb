@@ -1,0 +1,61 @@
+Partial Class Payments
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents grdPayment As System.Windows.Forms.DataGridView
+    Friend WithEvents txtTotalRest As System.Windows.Forms.TextBox
+    Friend WithEvents lblPaidAvgLL As System.Windows.Forms.Label
+    Friend WithEvents lblRestLL As System.Windows.Forms.Label
+    Friend WithEvents lblTotalRest As System.Windows.Forms.Label
+    Friend WithEvents txtPaidAvg As System.Windows.Forms.TextBox
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents txtPayDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblPaidAvg As System.Windows.Forms.Label
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents txtTotal As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotal As System.Windows.Forms.Label
+    Friend WithEvents lblLL1 As System.Windows.Forms.Label
+    Friend WithEvents lblUnpaidInvoices As System.Windows.Forms.Label
+    Friend WithEvents btnUnpaidINV As System.Windows.Forms.Button
+    Friend WithEvents lblPaidInvoices As System.Windows.Forms.Label
+    Friend WithEvents btnPaidAll As System.Windows.Forms.Button
+    Friend WithEvents grdDetailsUnpaid As System.Windows.Forms.DataGridView
+    Friend WithEvents btnPaidNothing As System.Windows.Forms.Button
+    Friend WithEvents grdDate As System.Windows.Forms.DataGridView
+    Friend WithEvents txtCompName As System.Windows.Forms.TextBox
+    Friend WithEvents txtPayNo As System.Windows.Forms.TextBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents lblTotItems As System.Windows.Forms.Label
+    Friend WithEvents txtTotItems As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cboPayCurrency As System.Windows.Forms.ComboBox
+    Friend WithEvents lblDate As System.Windows.Forms.Label
+    Friend WithEvents btnMoveLast As System.Windows.Forms.Button
+    Friend WithEvents txtRecordPosition As System.Windows.Forms.TextBox
+    Friend WithEvents txtRate As System.Windows.Forms.TextBox
+    Friend WithEvents btnMoveNext As System.Windows.Forms.Button
+    Friend WithEvents btnMovePrevious As System.Windows.Forms.Button
+    Friend WithEvents btnMoveFirst As System.Windows.Forms.Button
+    Friend WithEvents btnPayTo As System.Windows.Forms.Button
+    Friend WithEvents lblCurrency As System.Windows.Forms.Label
+    Friend WithEvents lblSlash As System.Windows.Forms.Label
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents btnModify As System.Windows.Forms.Button
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents txtReference As System.Windows.Forms.TextBox
+    Friend WithEvents btnNew As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents lblRate As System.Windows.Forms.Label
+    Friend WithEvents txtCompNo As System.Windows.Forms.TextBox
+    Friend WithEvents btnViewList As System.Windows.Forms.Button
+    Friend WithEvents txtPayYear As System.Windows.Forms.TextBox
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtPayNote As System.Windows.Forms.TextBox
+    Friend WithEvents txtAmount As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cboVatCurr As System.Windows.Forms.ComboBox
+    Friend WithEvents txtVat As System.Windows.Forms.TextBox
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class ProfitLoss
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents rBtnAllCurr As System.Windows.Forms.RadioButton
+    Friend WithEvents rBtnCurrency As System.Windows.Forms.RadioButton
+    Friend WithEvents ckWithoutSubAcc As System.Windows.Forms.CheckBox
+    Friend WithEvents btnExport As System.Windows.Forms.Button
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents lblAccountsCount As System.Windows.Forms.Label
+    Friend WithEvents txtAccMap As System.Windows.Forms.TextBox
+    Friend WithEvents btnAccounts As System.Windows.Forms.Button
+    Friend WithEvents lblAccountName As System.Windows.Forms.Label
+    Friend WithEvents cboCurr As System.Windows.Forms.ComboBox
+    Friend WithEvents PanelTitle As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents nupAccDigitNo As System.Windows.Forms.NumericUpDown
+    Friend WithEvents rbtnNumberOfDigits As System.Windows.Forms.RadioButton
+    Friend WithEvents txtFromAcc As System.Windows.Forms.TextBox
+    Friend WithEvents ckSum As System.Windows.Forms.CheckBox
+    Friend WithEvents ckAccFromTo As System.Windows.Forms.CheckBox
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents grd As System.Windows.Forms.DataGridView
+    Friend WithEvents txtToAcc As System.Windows.Forms.TextBox
+    Friend WithEvents btnView As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents rbtnDetails As System.Windows.Forms.RadioButton
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents lblTotalDebit As System.Windows.Forms.Label
+    Friend WithEvents lblTotalCredit As System.Windows.Forms.Label
+    Friend WithEvents lblTotalBalance As System.Windows.Forms.Label
+    Friend WithEvents rbtnSummary As System.Windows.Forms.RadioButton
+    Friend WithEvents DateTimePicker2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents rBtnCredit As System.Windows.Forms.RadioButton
+    Friend WithEvents rBtnDebit As System.Windows.Forms.RadioButton
+    Friend WithEvents rBtnAllDC As System.Windows.Forms.RadioButton
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents nupYear As System.Windows.Forms.NumericUpDown
+    Friend WithEvents rbtnYear As System.Windows.Forms.RadioButton
+    Friend WithEvents ckBxWithOldBalance As System.Windows.Forms.CheckBox
+    Friend WithEvents btnNextMonth As System.Windows.Forms.Button
+    Friend WithEvents btnPreviousMonth As System.Windows.Forms.Button
+    Friend WithEvents ckDivisionByMonth As System.Windows.Forms.CheckBox
+    Friend WithEvents rBtnAllDates As System.Windows.Forms.RadioButton
+    Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents rBtnFromDates As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboCurrency As System.Windows.Forms.ComboBox
+    Friend WithEvents txtRate As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents grpSumDetails As System.Windows.Forms.GroupBox
+    Friend WithEvents grBxAccFromTo As System.Windows.Forms.GroupBox
+    Friend WithEvents txtAccId As System.Windows.Forms.TextBox
+    Friend WithEvents btnGraph As System.Windows.Forms.Button
+    Friend WithEvents txtStockAmount As System.Windows.Forms.TextBox
+End Class

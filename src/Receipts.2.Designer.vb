@@ -1,0 +1,61 @@
+Partial Class Receipts
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtRecordPosition As System.Windows.Forms.TextBox
+    Friend WithEvents btnMoveLast As System.Windows.Forms.Button
+    Friend WithEvents btnMoveNext As System.Windows.Forms.Button
+    Friend WithEvents btnMovePrevious As System.Windows.Forms.Button
+    Friend WithEvents btnMoveFirst As System.Windows.Forms.Button
+    Friend WithEvents lblTotItems As System.Windows.Forms.Label
+    Friend WithEvents txtTotItems As System.Windows.Forms.TextBox
+    Friend WithEvents btnClientsList As System.Windows.Forms.Button
+    Friend WithEvents lblSlash As System.Windows.Forms.Label
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents btnNew As System.Windows.Forms.Button
+    Friend WithEvents btnModify As System.Windows.Forms.Button
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnViewList As System.Windows.Forms.Button
+    Friend WithEvents txtInvYear As System.Windows.Forms.TextBox
+    Friend WithEvents txtClientNo As System.Windows.Forms.TextBox
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents cboCurrency As System.Windows.Forms.ComboBox
+    Friend WithEvents lblDate As System.Windows.Forms.Label
+    Friend WithEvents lblCurrency As System.Windows.Forms.Label
+    Friend WithEvents txtRate As System.Windows.Forms.TextBox
+    Friend WithEvents lblRate As System.Windows.Forms.Label
+    Friend WithEvents txtRecDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents nupGlobalDisc As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtTotalRest As System.Windows.Forms.TextBox
+    Friend WithEvents txtAmountCloseto As System.Windows.Forms.TextBox
+    Friend WithEvents txtTotal As System.Windows.Forms.TextBox
+    Friend WithEvents lblPayAmountClose As System.Windows.Forms.Label
+    Friend WithEvents lblTotalRest As System.Windows.Forms.Label
+    Friend WithEvents lblTotal As System.Windows.Forms.Label
+    Friend WithEvents lblGlobalDisc As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lblLL1 As System.Windows.Forms.Label
+    Friend WithEvents lblRestLL As System.Windows.Forms.Label
+    Friend WithEvents lblLL0 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents txtClientName As System.Windows.Forms.TextBox
+    Friend WithEvents txtInvNo As System.Windows.Forms.TextBox
+    Friend WithEvents grdDate As System.Windows.Forms.DataGridView
+    Friend WithEvents btnPaidNothing As System.Windows.Forms.Button
+    Friend WithEvents btnPaidAll As System.Windows.Forms.Button
+    Friend WithEvents grdRecDetails As System.Windows.Forms.DataGridView
+    Friend WithEvents lblPaidInvoices As System.Windows.Forms.Label
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents grdSettlment As System.Windows.Forms.DataGridView
+    Friend WithEvents txtReference As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents btnUnpaidINV As System.Windows.Forms.Button
+    Friend WithEvents btnViewSale As System.Windows.Forms.Button
+    Friend WithEvents btnSettlement As System.Windows.Forms.Button
+    Friend WithEvents lblUnpaidInvoices As System.Windows.Forms.Label
+    Friend WithEvents txtTotalNet As System.Windows.Forms.TextBox
+
+End Class

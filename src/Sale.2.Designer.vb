@@ -1,0 +1,55 @@
+Partial Class Sale
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblTotItems As System.Windows.Forms.Label
+    Friend WithEvents txtTotItems As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotQty As System.Windows.Forms.Label
+    Friend WithEvents txtTotQty As System.Windows.Forms.TextBox
+    Friend WithEvents lblGlobalDisc As System.Windows.Forms.Label
+    Friend WithEvents txtInvYear As System.Windows.Forms.TextBox
+    Friend WithEvents txtDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblLL1 As System.Windows.Forms.Label
+    Friend WithEvents txtTotal As System.Windows.Forms.TextBox
+    Friend WithEvents lblLL2 As System.Windows.Forms.Label
+    Friend WithEvents txtTotalVAT As System.Windows.Forms.TextBox
+    Friend WithEvents lblLL3 As System.Windows.Forms.Label
+    Friend WithEvents txtTotalTTC As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotal As System.Windows.Forms.Label
+    Friend WithEvents lblTotalVAT As System.Windows.Forms.Label
+    Friend WithEvents lblTotalTTC As System.Windows.Forms.Label
+    Friend WithEvents lblCurrency As System.Windows.Forms.Label
+    Friend WithEvents cboCurrency As System.Windows.Forms.ComboBox
+    Friend WithEvents btnClientsList As System.Windows.Forms.Button
+    Friend WithEvents lblDate As System.Windows.Forms.Label
+    Friend WithEvents txtClientName As System.Windows.Forms.TextBox
+    Friend WithEvents lblSlash As System.Windows.Forms.Label
+    Friend WithEvents lblGlobalDiscPer As System.Windows.Forms.Label
+    Friend WithEvents lblProfit As System.Windows.Forms.Label
+    Friend WithEvents txtProfit As System.Windows.Forms.TextBox
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents txtInvNo As System.Windows.Forms.TextBox
+    Friend WithEvents nupGlobalDisc As System.Windows.Forms.NumericUpDown
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents btnNew As System.Windows.Forms.Button
+    Friend WithEvents btnModify As System.Windows.Forms.Button
+    Friend WithEvents txtRecordPosition As System.Windows.Forms.TextBox
+    Friend WithEvents btnMoveLast As System.Windows.Forms.Button
+    Friend WithEvents btnMoveNext As System.Windows.Forms.Button
+    Friend WithEvents btnMovePrevious As System.Windows.Forms.Button
+    Friend WithEvents btnMoveFirst As System.Windows.Forms.Button
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnViewList As System.Windows.Forms.Button
+    Friend WithEvents GroupBoxSaleReturn As System.Windows.Forms.GroupBox
+    Friend WithEvents RbtnReturn As System.Windows.Forms.RadioButton
+    Friend WithEvents RbtnSale As System.Windows.Forms.RadioButton
+    Friend WithEvents PanelSettl As System.Windows.Forms.Panel
+    Friend WithEvents PanelTotals As System.Windows.Forms.Panel
+    Friend WithEvents btnAlternative As System.Windows.Forms.Button
+    Friend WithEvents btnTreatment As System.Windows.Forms.Button
+    Friend WithEvents btnHold As System.Windows.Forms.Button
+    Friend WithEvents btnSettlement As System.Windows.Forms.Button
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents txtClientNo As System.Windows.Forms.TextBox
+    Friend WithEvents grdDetails As System.Windows.Forms.DataGridView
+End Class

@@ -1,0 +1,55 @@
+Partial Class Stock
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnSupplier As System.Windows.Forms.Button
+    Friend WithEvents txtSupName As System.Windows.Forms.TextBox
+    Friend WithEvents txtSupNo As System.Windows.Forms.TextBox
+    Friend WithEvents lblSupplier As System.Windows.Forms.Label
+    Friend WithEvents txtAverageCost As System.Windows.Forms.TextBox
+    Friend WithEvents txtLastCost As System.Windows.Forms.TextBox
+    Friend WithEvents txtVAT As System.Windows.Forms.TextBox
+    Friend WithEvents txtDiscount As System.Windows.Forms.TextBox
+    Friend WithEvents GrpBxSort As System.Windows.Forms.GroupBox
+    Friend WithEvents RbtnCode As System.Windows.Forms.RadioButton
+    Friend WithEvents RbtnDesc As System.Windows.Forms.RadioButton
+    Friend WithEvents grdAltenative As System.Windows.Forms.DataGridView
+    Friend WithEvents lblDrugAltern As System.Windows.Forms.Label
+    Friend WithEvents grdInteract As System.Windows.Forms.DataGridView
+    Friend WithEvents btnSearch As System.Windows.Forms.Button
+    Friend WithEvents lblWSale As System.Windows.Forms.Label
+    Friend WithEvents cboWSaleCurr As System.Windows.Forms.ComboBox
+    Friend WithEvents txtWSale As System.Windows.Forms.TextBox
+    Friend WithEvents grdBarcode As System.Windows.Forms.DataGridView
+    Friend WithEvents lblBarcode2 As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents btnContra As System.Windows.Forms.Button
+    Friend WithEvents txtLocation As System.Windows.Forms.TextBox
+    Friend WithEvents lblLocation As System.Windows.Forms.Label
+    Friend WithEvents btnMouvement As System.Windows.Forms.Button
+    Friend WithEvents grBxAltern1 As System.Windows.Forms.GroupBox
+    Friend WithEvents RbtnGenAltrn As System.Windows.Forms.RadioButton
+    Friend WithEvents RbtnFamAltrn As System.Windows.Forms.RadioButton
+    Friend WithEvents TabControlMovements As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageSales As System.Windows.Forms.TabPage
+    Friend WithEvents grdMovSaleD As System.Windows.Forms.DataGridView
+    Friend WithEvents grdMovSales As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPagePurchase As System.Windows.Forms.TabPage
+    Friend WithEvents grdMovPurchaseD As System.Windows.Forms.DataGridView
+    Friend WithEvents grdMovPurchase As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPageReturn As System.Windows.Forms.TabPage
+    Friend WithEvents grdMovReturn As System.Windows.Forms.DataGridView
+    Friend WithEvents grdMovReturnD As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPageDes As System.Windows.Forms.TabPage
+    Friend WithEvents grdMovDes As System.Windows.Forms.DataGridView
+    Friend WithEvents grdMovDesD As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPageTrans As System.Windows.Forms.TabPage
+    Friend WithEvents grdMovTransfer As System.Windows.Forms.DataGridView
+    Friend WithEvents grdMovTransferD As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPageCons As System.Windows.Forms.TabPage
+    Friend WithEvents grdMovCons As System.Windows.Forms.DataGridView
+    Friend WithEvents grdMovConsD As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPageWare As System.Windows.Forms.TabPage
+    Friend WithEvents grdMovWare As System.Windows.Forms.DataGridView
+    Friend WithEvents grdMovWareD As System.Windows.Forms.DataGridView
+    Friend WithEvents btnAddIns As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,65 @@
+Partial Class WTransfer
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnMoveFirst As System.Windows.Forms.Button
+    Friend WithEvents btnMovePrevious As System.Windows.Forms.Button
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents lblSlash As System.Windows.Forms.Label
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents cboCurrency As System.Windows.Forms.ComboBox
+    Friend WithEvents lblDate As System.Windows.Forms.Label
+    Friend WithEvents lblCurrency As System.Windows.Forms.Label
+    Friend WithEvents txtRate As System.Windows.Forms.TextBox
+    Friend WithEvents lblRate As System.Windows.Forms.Label
+    Friend WithEvents txtTrsDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents btnViewList As System.Windows.Forms.Button
+    Friend WithEvents btnMoveNext As System.Windows.Forms.Button
+    Friend WithEvents lblLL1 As System.Windows.Forms.Label
+    Friend WithEvents btnMoveLast As System.Windows.Forms.Button
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents lblTotItems As System.Windows.Forms.Label
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents txtTotal As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotal As System.Windows.Forms.Label
+    Friend WithEvents txtTotItems As System.Windows.Forms.TextBox
+    Friend WithEvents txtTotQty As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotQty As System.Windows.Forms.Label
+    Friend WithEvents txtRecordPosition As System.Windows.Forms.TextBox
+    Friend WithEvents btnModify As System.Windows.Forms.Button
+    Friend WithEvents grdDetails As System.Windows.Forms.DataGridView
+    Friend WithEvents btnNew As System.Windows.Forms.Button
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents lblTo As System.Windows.Forms.Label
+    Friend WithEvents lblFrom As System.Windows.Forms.Label
+    Friend WithEvents cboWare2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboWare1 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtInvNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtInvYear As System.Windows.Forms.TextBox
+    Friend WithEvents lblSent As System.Windows.Forms.Label
+    Friend WithEvents btnConfirm As System.Windows.Forms.Button
+    Friend WithEvents btnDelOrder As System.Windows.Forms.Button
+    Friend WithEvents cboOrder As System.Windows.Forms.ComboBox
+    Friend WithEvents btnImportOrder As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtNote As System.Windows.Forms.TextBox
+    Friend WithEvents txtTrsRef As System.Windows.Forms.TextBox
+    Friend WithEvents btnImportPurchase As System.Windows.Forms.Button
+    Friend WithEvents txtTotalTtc As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotalTtc As System.Windows.Forms.Label
+    Friend WithEvents txtTotalVat As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotalVat As System.Windows.Forms.Label
+    Friend WithEvents lblLL2 As System.Windows.Forms.Label
+    Friend WithEvents lblLL3 As System.Windows.Forms.Label
+    Friend WithEvents txtTotalWithVat As System.Windows.Forms.TextBox
+    Friend WithEvents btnRemarks As System.Windows.Forms.Button
+    Friend WithEvents lblEmpName As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cboEmp As System.Windows.Forms.ComboBox
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents btnCompareWithOrder As System.Windows.Forms.Button
+    Friend WithEvents cboOrderNo As System.Windows.Forms.ComboBox
+    Friend WithEvents lblOrderNo As System.Windows.Forms.Label
+
+End Class
