@@ -282,7 +282,7 @@ Public Class Accounts
                         objConn.Close()
                     End With
 
-                    AlvetraClass.SaveSupCliEmpAsAccount("BankAcc", "AccNo", "AccNumber", 5, 18, _
+                    ModuleConfigure.SaveSupCliEmpAsAccount("BankAcc", "AccNo", "AccNumber", 5, 18, _
                                             "DebitAccId", txtAccNo.Text, "", False, Currency.txtCurrNo.Text)
 
                     AlvetraClass.InsertLog(Me.Name, "New Bank Account: " & txtAccNo.Text & " Date: " & _
@@ -372,7 +372,7 @@ Public Class Accounts
                         objConn.Close()
                     End With
 
-                    AlvetraClass.SaveSupCliEmpAsAccount("BankAcc", "AccNo", "AccNumber", 5, 18, _
+                    ModuleConfigure.SaveSupCliEmpAsAccount("BankAcc", "AccNo", "AccNumber", 5, 18, _
                                             "DebitAccId", txtAccNo.Text, "", False, Currency.txtCurrNo.Text)
 
                     AlvetraClass.InsertLog(Me.Name, "Edit Bank Account: " & txtAccNo.Text & " Date: " & _
@@ -410,7 +410,7 @@ Public Class Accounts
 
             ' On delete, the ledger mirror is called with the flag True, and before the BankAcc
             ' row is removed. Insert and modify call it with False after their own write.
-            AlvetraClass.SaveSupCliEmpAsAccount("BankAcc", "AccNo", "AccNumber", 5, 18, _
+            ModuleConfigure.SaveSupCliEmpAsAccount("BankAcc", "AccNo", "AccNumber", 5, 18, _
                                             "DebitAccId", txtAccNo.Text, "", True, Currency.txtCurrNo.Text)
 
             Dim DeleteCommand As New SqlClient.SqlCommand

@@ -42,7 +42,5 @@ Partial Public Class ChangeQty
     Dim DAChangeQtysPrices As SqlDataAdapter
     Dim DSChangeQtysPrices As DataSet
 
-    Public strWhereWarehouse As String
-    Public strWhereZoneBin As String
 
 End Class

@@ -726,7 +726,7 @@ Public Class CustomReport
         With da
             .SelectCommand = New SqlClient.SqlCommand
             With .SelectCommand
-                .Connection = MultiLibrary.AlvetraClass.objConn
+                .Connection = AlvetraClass.objConn
                 ' TOP 0 returns no rows, only the AccId and AccName columns, which gives an empty
                 ' typed table to hold the picks.
                 .CommandText = "SELECT TOP 0 0 AS AccId, N'' AS AccName "

@@ -583,7 +583,7 @@ Partial Public Class Form1
 
 
     Private Sub btnExportExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExportExcel.Click
-        MultiLibrary.AlvetraClass.ExportDatagridToExcel(Me.grdResult)
+        AlvetraClass.ExportDatagridToExcel(Me.grdResult)
     End Sub
 
 

@@ -40,11 +40,11 @@ Partial Public Class ImportExport
         Dim SqlComImport As New SqlClient.SqlCommand
 
         OleDbComExport.Connection = AccessConnImport
-        SqlComImport.Connection = MultiLibrary.AlvetraClass.objConn
+        SqlComImport.Connection = AlvetraClass.objConn
 
         ' Both connections stay open for all the table blocks below and are closed at the end of
         ' the method.
-        MultiLibrary.AlvetraClass.objConn.Open()
+        AlvetraClass.objConn.Open()
         AccessConnImport.Open()
 
         'BRANDS
@@ -340,7 +340,7 @@ Partial Public Class ImportExport
         '----------------------------------------------------------------------
 
         AccessConnImport.Close()
-        MultiLibrary.AlvetraClass.objConn.Close()
+        AlvetraClass.objConn.Close()
     End Sub
 
     ''' <summary>

@@ -79,7 +79,7 @@ Partial Public Class ImportExport
     ''' and database names on the following lines are read once then. Changes made later are not
     ''' picked up by an open form.
     ''' </summary>
-    Dim Sname As String = My.Computer.Registry.GetValue(MultiLibrary.AlvetraClass.strWindowsRegistryKey, "LocationKey", "Default Value")
+    Dim Sname As String = My.Computer.Registry.GetValue(AlvetraClass.strWindowsRegistryKey, "LocationKey", "Default Value")
     ''' <summary>
     ''' The registry value becomes the host name in this UNC path, so it must name a machine sharing
     ''' its C drive as "C". The Jet 4.0 provider exists only for 32-bit processes.
@@ -94,7 +94,7 @@ Partial Public Class ImportExport
     ''' The bracketed form is the way Jet names an ODBC source inside an Access SQL statement.
     ''' Trusted_Connection means SQL Server sees the Windows account of whoever runs the program.
     ''' </summary>
-    Dim SQlConn As String = "[ODBC;Driver=SQL Server;Server=" & MultiLibrary.AlvetraClass.pServerName & ";Database=" & MultiLibrary.AlvetraClass.pDatabaseName & ";Trusted_Connection=yes]"
+    Dim SQlConn As String = "[ODBC;Driver=SQL Server;Server=" & AlvetraClass.pServerName & ";Database=" & AlvetraClass.pDatabaseName & ";Trusted_Connection=yes]"
     Dim DA As New SqlDataAdapter
     Dim DT As New DataTable
     Dim DA1 As New SqlDataAdapter

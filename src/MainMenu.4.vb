@@ -107,7 +107,7 @@ Partial Public Class MainMenu
         AddHandler Activated, AddressOf Form_FinishLoading
     End Sub
 
-    Private Sub Form_FinishLoading()
+    Private Sub Form_FinishLoading(sender As Object, e As EventArgs)
         FormFinishLoading = True
     End Sub
 

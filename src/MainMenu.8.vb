@@ -196,7 +196,7 @@ Partial Public Class MainMenu
     Private Sub FileToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileToolStripMenuItem.Click
         ' Closing disposes the default instance, so the next access creates a new Currency form
         ' after pFormName is set.
-        MultiLibrary.AlvetraClass.pFormName = "Bank"
+        AlvetraClass.pFormName = "Bank"
         My.Forms.Currency.Close()
         With My.Forms.Currency
             .MdiParent = Me
@@ -449,7 +449,7 @@ Partial Public Class MainMenu
     End Sub
 
     Private Sub TitlesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TitlesToolStripMenuItem.Click
-        MultiLibrary.AlvetraClass.pFormName = "CTitle"
+        AlvetraClass.pFormName = "CTitle"
         ' One Warehouse form serves Titles, Zones and Bins. Closing disposes the default instance,
         ' so the next My.Forms access builds a new one after pFormName has been set.
         My.Forms.Warehouse.Close()
@@ -469,7 +469,7 @@ Partial Public Class MainMenu
     End Sub
 
     Private Sub ZonesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ZonesToolStripMenuItem.Click
-        MultiLibrary.AlvetraClass.pFormName = "Zones"
+        AlvetraClass.pFormName = "Zones"
         My.Forms.Warehouse.Close()
         With My.Forms.Warehouse
             .MdiParent = Me
@@ -479,7 +479,7 @@ Partial Public Class MainMenu
     End Sub
 
     Private Sub BinsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BinsToolStripMenuItem.Click
-        MultiLibrary.AlvetraClass.pFormName = "Bins"
+        AlvetraClass.pFormName = "Bins"
         My.Forms.Warehouse.Close()
         With My.Forms.Warehouse
             .MdiParent = Me

@@ -105,9 +105,9 @@ Partial Public Class MainMenu
         End Try
     End Sub
     Private Sub UpdateDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateDataToolStripMenuItem.Click
-        MultiLibrary.AlvetraClass.UpdateSuppliers()
-        MultiLibrary.AlvetraClass.UpdateStock()
-        MultiLibrary.AlvetraClass.UpdateSales()
+        AlvetraClass.UpdateSuppliers()
+        AlvetraClass.UpdateStock()
+        AlvetraClass.UpdateSales()
     End Sub
     Private Sub CustomReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomReportToolStripMenuItem.Click
         CustomReport.MdiParent = Me

@@ -101,7 +101,7 @@ Module ModuleEmail
     End Sub
 
     Public Sub FillEmailConfig()
-        Dim sAdapter As New SqlDataAdapter("SELECT * FROM EmailConfig ", MultiLibrary.AlvetraClass.objConn) 'global connection
+        Dim sAdapter As New SqlDataAdapter("SELECT * FROM EmailConfig ", AlvetraClass.objConn) 'global connection
         Dim getEmailConfig As New DataTable
         Try
             ' After a SQL error the table stays empty, so the Else branch blanks the settings.

@@ -160,7 +160,7 @@ Partial Public Class ProjectsOld
             ' assigned again.
             .DataSource = Nothing
             .DataSource = DTPartner
-            MultiLibrary.AlvetraClass.CalculateBalance(True, DTPartner, txtTotDebit, txtTotCredit, txtTotBalance)
+            AlvetraClass.CalculateBalance(True, DTPartner, txtTotDebit, txtTotCredit, txtTotBalance)
             ' Column lookups use the SQL aliases from v2 and v4. Renaming an alias, or a fill that
             ' returned no schema, makes these lookups return Nothing and throw.
             .Columns("PartNo").Visible = False

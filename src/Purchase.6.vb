@@ -4,10 +4,6 @@ Imports MultiLibrary
 Partial Public Class Purchase
     Inherits System.Windows.Forms.Form
 
-    Dim DA20, DA21 As SqlDataAdapter
-
-    Dim DT20 As DataTable
-    Dim DT21 As DataTable
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         ' Every guard exits before the confirmation prompt, so a blocked delete changes nothing.

@@ -12,7 +12,7 @@ Partial Public Class Sale
         Dim intEscape As Decimal = 0
 
         If intEscape = 0 Then
-            objConn = MultiLibrary.AlvetraClass.objConn
+            objConn = AlvetraClass.objConn
 
             ' Client 1 never earns or spends points. The text must convert to a number for this
             ' comparison.
@@ -214,7 +214,7 @@ Partial Public Class Sale
         Dim intEscape As Decimal = 0
 
         If intEscape = 0 Then
-            objConn = MultiLibrary.AlvetraClass.objConn
+            objConn = AlvetraClass.objConn
 
             For I As Integer = 0 To grdSettlment.RowCount - 1
                 If grdSettlment.Rows(I).Cells("Type").Value = 8 Then
@@ -247,11 +247,11 @@ Partial Public Class Sale
         CardSwipe.Dispose()
 
         ' An empty card number after the dialog ends the handler without any message.
-        If MultiLibrary.AlvetraClass.pStrLCard <> "" Then
+        If AlvetraClass.pStrLCard <> "" Then
 
             If intEscape = 0 Then
 
-                objConn = MultiLibrary.AlvetraClass.objConn
+                objConn = AlvetraClass.objConn
 
                 Dim objDA_Client As New SqlClient.SqlDataAdapter
                 Dim objDT_Client As New DataTable
@@ -263,7 +263,7 @@ Partial Public Class Sale
                         .Connection = objConn
                         .CommandText = "SELECT ClientNo, CLientName, COALESCE(Points,0) AS Points " & _
                                        "FROM Clients WHERE LCard = @Lcard"
-                        .Parameters.AddWithValue("@LCard", MultiLibrary.AlvetraClass.pStrLCard)
+                        .Parameters.AddWithValue("@LCard", AlvetraClass.pStrLCard)
                     End With
                     .Fill(objDT_Client)
                 End With
@@ -314,7 +314,7 @@ Partial Public Class Sale
                             ' This counts only points rows for this same card already on the
                             ' unsaved sale, so swiping twice cannot spend the same points twice.
                             For I As Integer = 0 To grdSettlment.RowCount - 1
-                                If grdSettlment.Rows(I).Cells("Type").Value = 7 AndAlso grdSettlment.Rows(I).Cells("CardNo").Value = MultiLibrary.AlvetraClass.pStrLCard Then
+                                If grdSettlment.Rows(I).Cells("Type").Value = 7 AndAlso grdSettlment.Rows(I).Cells("CardNo").Value = AlvetraClass.pStrLCard Then
                                     PointsUsed = PointsUsed + (grdSettlment.Rows(I).Cells("Amount").Value)
                                 End If
                             Next
@@ -337,7 +337,7 @@ Partial Public Class Sale
                             Else
                                 ' The card number is stored on the row, so the per-card sums above
                                 ' can find it again. AddPoint later deducts type-7 rows.
-                                SettlAddRow("Points", 7, CDec(txtSettLL.Text).ToString("n2"), "L.L.", "1", "1", "0", MultiLibrary.AlvetraClass.pStrLCard, Nothing, Date.MinValue, Nothing, Nothing)
+                                SettlAddRow("Points", 7, CDec(txtSettLL.Text).ToString("n2"), "L.L.", "1", "1", "0", AlvetraClass.pStrLCard, Nothing, Date.MinValue, Nothing, Nothing)
                                 txtSettLL.Text = "0.00"
                                 txtSettUS.Text = "0.00"
                                 txtRetLL.Text = "0.00"
@@ -372,11 +372,11 @@ Partial Public Class Sale
         CardSwipe.ShowDialog(Me)
         CardSwipe.Dispose()
 
-        If MultiLibrary.AlvetraClass.pStrLCard <> "" Then
+        If AlvetraClass.pStrLCard <> "" Then
 
             If intEscape = 0 Then
 
-                objConn = MultiLibrary.AlvetraClass.objConn
+                objConn = AlvetraClass.objConn
 
                 Dim objDaGiftCard As New SqlClient.SqlDataAdapter
                 Dim objDtGiftCard As New DataTable
@@ -388,7 +388,7 @@ Partial Public Class Sale
                         ' Rest is the part of the card not yet spent.
                         .CommandText = "SELECT (Amount - PayAmount) AS Rest " & _
                                        "FROM GCard WHERE CardNo = @CardNo"
-                        .Parameters.AddWithValue("@CardNo", MultiLibrary.AlvetraClass.pStrLCard)
+                        .Parameters.AddWithValue("@CardNo", AlvetraClass.pStrLCard)
                     End With
                     .Fill(objDtGiftCard)
                 End With
@@ -401,7 +401,7 @@ Partial Public Class Sale
                         For I As Integer = 0 To grdSettlment.RowCount - 1
                             ' Amounts already added for this card on the sale are subtracted from
                             ' Rest, because GCard.PayAmount is only raised by GiftCard.
-                            If grdSettlment.Rows(I).Cells("Type").Value = 8 AndAlso grdSettlment.Rows(I).Cells("CardNo").Value = MultiLibrary.AlvetraClass.pStrLCard Then
+                            If grdSettlment.Rows(I).Cells("Type").Value = 8 AndAlso grdSettlment.Rows(I).Cells("CardNo").Value = AlvetraClass.pStrLCard Then
                                 PointsUsed = PointsUsed + (grdSettlment.Rows(I).Cells("Amount").Value)
                             End If
                         Next
@@ -413,7 +413,7 @@ Partial Public Class Sale
                             txtSettLL.Focus()
                             txtSettLL.SelectAll()
                         Else
-                            SettlAddRow("Gift Card", 8, CDec(txtSettLL.Text).ToString("n2"), "L.L.", "1", "1", "0", MultiLibrary.AlvetraClass.pStrLCard, Nothing, Date.MinValue, Nothing, Nothing)
+                            SettlAddRow("Gift Card", 8, CDec(txtSettLL.Text).ToString("n2"), "L.L.", "1", "1", "0", AlvetraClass.pStrLCard, Nothing, Date.MinValue, Nothing, Nothing)
                             txtSettLL.Text = "0.00"
                             txtSettUS.Text = "0.00"
                             txtRetLL.Text = "0.00"

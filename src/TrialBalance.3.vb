@@ -194,7 +194,7 @@ Partial Public Class TrialBalance
             ' The timeout is 500 seconds, because the query rebuilds rates and sums over all
             ' journal lines each time.
             .CommandTimeout = 500
-            .Connection = MultiLibrary.AlvetraClass.objConn
+            .Connection = AlvetraClass.objConn
             ' The Account label begins with the tree map and the currency number, and ORDER BY
             ' sorts on this label.
             .CommandText = sqlSelect & _

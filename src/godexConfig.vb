@@ -16,11 +16,11 @@ Public Class GodexConfig
     Private Sub GodexConfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Step1: Load EZNT.dll
         Dim pathDll As String = My.Application.Info.DirectoryPath + "\Application Files\EZNT.dll"
-        MultiLibrary.AlvetraClass.LoadLibrary(pathDll)
+        AlvetraClass.LoadLibrary(pathDll)
 
         ' Step2: Load EZ2.dll
         pathDll = My.Application.Info.DirectoryPath + "\Application Files\EZ2.dll"
-        MultiLibrary.AlvetraClass.LoadLibrary(pathDll)
+        AlvetraClass.LoadLibrary(pathDll)
 
 
     End Sub
