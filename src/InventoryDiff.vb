@@ -617,7 +617,7 @@ Public Class InventoryDiff
     ' the filter or zone.
     Dim TransferMsg As String = "Are you sure you want to transfer all unprocessed products and consider " & txtTotQty.Text & " Quantity in Warehouse "
 
-    If MessageBox.Show(TransferMsg & cboWarehouse.SelectedItem("WareName") & " as Missing?", "Transfer", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
+    If MessageBox.Show(TransferMsg & cboWarehouse.SelectedItem("WareName") & " as Missing?", "Transfer", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.Yes Then
       ' The three statements below share these parameters. Each shows its own error and the next
       ' still runs. The result is a title, its detail lines with Quantity 0, and InvItems rows
       ' with IteQty 0 and IteQtyOld set to the system quantity, so every such product counts as

@@ -813,14 +813,14 @@ Public Class SalesMen
             'Years
             y = Year(d1)
             m = Month(d1)
-            d = Day(d1)
+            d = DateAndTime.Day(d1)
             y = Year(d2) - y
 
             'Months
             m = Month(d2) - m
 
             'Days
-            d = Day(d2) - d
+            d = DateAndTime.Day(d2) - d
             ' A negative day difference borrows a fixed 30-day month. The same dates as in
             ' Y_M_D_Diff give 3 years, 1 month and 25 days here instead of 23 days.
             If Math.Sign(d) = -1 Then

@@ -3,9 +3,9 @@ Imports MultiLibrary
 
 Public Class SynchData
 
-    Private objConnOnline As New SqlConnection
+    Friend objConnOnline As New SqlConnection
     Private objConnOnlineConnectionString As String
-    Private objConnLocal As New SqlConnection
+    Friend objConnLocal As New SqlConnection
     Private objConnLocalConnectionString As String
     Private strLocalServerName As String = "(local)\SQLEXPRESS"
     Private strLocalDbName As String = "SampleDb"
@@ -215,7 +215,8 @@ Public Class SynchData
     ''' unchanged, load the other side's keys into the local SynchTsTemp, remove rows whose
     ''' counterpart is gone, then copy the missing rows.
     ''' </summary>
-    Private Sub SynchTable(ByVal strTableName As String)
+    Friend Sub SynchTable(ByVal strTableName As String, Optional ByVal blnImport As Boolean = False, Optional ByVal pbRows As ProgressBar = Nothing)
+        If blnImport Then isExport = False : isImport = True
 
         Dim bResult As Boolean
 
@@ -306,6 +307,7 @@ Public Class SynchData
                     InsertDataTableToSQLTable(objConnLocal, Dt2, strTableName)
 
                     SetProgressBarValue(ProgressBarSQLRows, 0, Dt1.Rows.Count, i + 1)
+                    If pbRows IsNot Nothing Then SetProgressBarValue(pbRows, 0, Dt1.Rows.Count, i + 1)
                     AppendTextLabel(lblCountingRows, i + 1 & "/" & Dt1.Rows.Count)
 
                     intCounter = 0
