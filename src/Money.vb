@@ -81,7 +81,7 @@ Public Class Money
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        If pFormName = "CloseShift" Then
+        If pFormName = "Close Shift" Then
             ' Only the L.L. total gates the save and is stored. The U.S. total is only shown.
             If txtTotLL.Text <> 0 Then
                 UserPassword.ShowDialog(Me)
@@ -120,7 +120,7 @@ Public Class Money
             Else
                 MsgBox("You Have To Add Amount First")
             End If
-        ElseIf pFormName = "CloseCash" Then
+        ElseIf pFormName = "Close Cash" Then
             If txtTotLL.Text <> 0 Then
                 UserPassword.ShowDialog(Me)
                 UserPassword.Dispose()
