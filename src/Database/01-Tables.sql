@@ -1,9 +1,17 @@
+-- The application tables of the program, as its statements use them (columns, types, the
+-- No+Year keys FillInvAutoNbr numbers, IDENTITY where the code never gives the value, defaults
+-- where its inserts leave a flag out). Plain T-SQL, run inside the target database, batches
+-- separated by GO; 02-Views.sql, 03-Functions.sql and 04-Rows.sql follow in name order.
+-- Not here: the tables the code creates itself (Soft*, the *Temp import tables, SynchTsTemp,
+-- RowsCount1/2, StockMOPHTemp) and the columns it adds at run time (TsPrimary/TsForeign,
+-- ProdBarcode during an import).
+
 CREATE TABLE dbo.AccConfig (
     TrsNo int NOT NULL,
+    TrsName nvarchar(250) NULL,
     AccDetails bit NULL DEFAULT 0,
     CreditAccId int NULL,
     DebitAccId int NULL,
-    TrsName nvarchar(250) NULL,
     CONSTRAINT PK_AccConfig PRIMARY KEY (TrsNo)
 );
 GO
@@ -307,11 +315,11 @@ GO
 
 CREATE TABLE dbo.Clients (
     ClientNo int NOT NULL,
+    ClientName nvarchar(250) NULL,
     Address nvarchar(500) NULL,
     Birth datetime NULL,
     BldGrp nvarchar(100) NULL,
     ClientLName nvarchar(250) NULL,
-    ClientName nvarchar(250) NULL,
     ClientTypeNo int NULL,
     Days int NULL,
     Discount decimal(18,2) NULL,
@@ -657,13 +665,13 @@ GO
 
 CREATE TABLE dbo.Employees (
     EmpNo int NOT NULL,
+    EmpName nvarchar(250) NULL,
     Address nvarchar(500) NULL,
     Birth datetime NULL,
     CardNo int NULL,
     Commission decimal(18,2) NULL,
     CurrNo int NULL,
     Email nvarchar(100) NULL,
-    EmpName nvarchar(250) NULL,
     EmpPicture varbinary(max) NULL,
     EmpTypeNo int NULL,
     HiredDate datetime NULL,
@@ -842,8 +850,8 @@ GO
 
 CREATE TABLE dbo.Generic (
     PhgNo int NOT NULL,
-    PhfNo int NULL,
     PhgName nvarchar(250) NULL,
+    PhfNo int NULL,
     CONSTRAINT PK_Generic PRIMARY KEY (PhgNo)
 );
 GO
@@ -996,9 +1004,9 @@ GO
 
 CREATE TABLE dbo.Inventory (
     InvNo int NOT NULL,
+    InvName nvarchar(250) NULL,
     InvDetailsType int NULL,
     InvLocked bit NULL DEFAULT 0,
-    InvName nvarchar(250) NULL,
     InvTypeNo int NULL,
     CONSTRAINT PK_Inventory PRIMARY KEY (InvNo)
 );
@@ -1203,6 +1211,7 @@ GO
 
 CREATE TABLE dbo.Organizations (
     OrgNo int NOT NULL,
+    OrgName nvarchar(250) NULL,
     Address nvarchar(500) NULL,
     Contact nvarchar(250) NULL,
     Coverage decimal(18,2) NULL,
@@ -1212,7 +1221,6 @@ CREATE TABLE dbo.Organizations (
     Fax2 nvarchar(100) NULL,
     MaxLimit decimal(18,2) NULL,
     Occupation nvarchar(250) NULL,
-    OrgName nvarchar(250) NULL,
     Phone1 nvarchar(100) NULL,
     Phone2 nvarchar(100) NULL,
     Phone3 nvarchar(100) NULL,
@@ -1618,6 +1626,7 @@ GO
 
 CREATE TABLE dbo.RecurServices (
     ServiceNo int NOT NULL,
+    ServiceName nvarchar(250) NULL,
     ClientNo int NULL,
     Cost decimal(18,2) NULL,
     CostCurrNo int NULL,
@@ -1634,7 +1643,6 @@ CREATE TABLE dbo.RecurServices (
     Recurrence bit NULL DEFAULT 0,
     SentDate datetime NULL,
     ServiceCategoryNo int NULL,
-    ServiceName nvarchar(250) NULL,
     ServiceTypeNo int NULL,
     StatusId int NULL,
     CONSTRAINT PK_RecurServices PRIMARY KEY (ServiceNo)
@@ -1757,6 +1765,7 @@ GO
 
 CREATE TABLE dbo.SalesMen (
     ManNo int NOT NULL,
+    ManName nvarchar(250) NULL,
     Address nvarchar(500) NULL,
     Birth datetime NULL,
     CardNo int NULL,
@@ -1764,7 +1773,6 @@ CREATE TABLE dbo.SalesMen (
     CurrNo int NULL,
     FinancialNo nvarchar(100) NULL,
     HiredDate datetime NULL,
-    ManName nvarchar(250) NULL,
     ManPicture varbinary(max) NULL,
     ManTypeNo int NULL,
     Notes nvarchar(500) NULL,
@@ -1817,9 +1825,9 @@ GO
 
 CREATE TABLE dbo.[Security] (
     EmpNo int NOT NULL,
+    UserName nvarchar(250) NULL,
     [Password] nvarchar(100) NULL,
     PasswordDate datetime NULL,
-    UserName nvarchar(250) NULL,
     Discount decimal(18,2) NULL,
     [Limit] bit NULL DEFAULT 0,
     [Security] nvarchar(500) NULL,
@@ -1836,11 +1844,11 @@ GO
 
 CREATE TABLE dbo.SettlType (
     TypeNo int NOT NULL,
+    TypeName nvarchar(250) NULL,
     AccId int NULL,
     AccIdPay int NULL,
     AccName nvarchar(250) NULL,
     AccNo nvarchar(100) NULL,
-    TypeName nvarchar(250) NULL,
     CONSTRAINT PK_SettlType PRIMARY KEY (TypeNo)
 );
 GO
@@ -1924,6 +1932,7 @@ GO
 
 CREATE TABLE dbo.Suppliers (
     SupNo int NOT NULL,
+    SupName nvarchar(250) NULL,
     Address nvarchar(500) NULL,
     Contact nvarchar(250) NULL,
     Days int NULL,
@@ -1939,7 +1948,6 @@ CREATE TABLE dbo.Suppliers (
     Phone2 nvarchar(100) NULL,
     Phone3 nvarchar(100) NULL,
     Remarks nvarchar(500) NULL,
-    SupName nvarchar(250) NULL,
     TypeNo int NULL,
     CONSTRAINT PK_Suppliers PRIMARY KEY (SupNo)
 );
@@ -1993,8 +2001,8 @@ GO
 
 CREATE TABLE dbo.tbPartners (
     PartNo int NOT NULL,
-    AccId int NULL,
     PartName nvarchar(250) NULL,
+    AccId int NULL,
     PartShare decimal(18,2) NULL,
     CONSTRAINT PK_tbPartners PRIMARY KEY (PartNo)
 );
@@ -2009,6 +2017,7 @@ GO
 
 CREATE TABLE dbo.tbProjects (
     ProjNo int NOT NULL,
+    ProjName nvarchar(250) NULL,
     Address nvarchar(500) NULL,
     ClassNo int NULL,
     ClientNo int NULL,
@@ -2029,7 +2038,6 @@ CREATE TABLE dbo.tbProjects (
     PriorityNo int NULL,
     ProjectDetails nvarchar(max) NULL,
     ProjectNotes nvarchar(max) NULL,
-    ProjName nvarchar(250) NULL,
     SpaceM2 decimal(18,2) NULL,
     StartDate datetime NULL,
     TypeNo int NULL,
@@ -2159,6 +2167,7 @@ GO
 
 CREATE TABLE dbo.[Type] (
     TypeNo int NOT NULL,
+    TypeName nvarchar(250) NULL,
     CostAccId int NULL,
     CostAccName nvarchar(250) NULL,
     CostAccNo nvarchar(100) NULL,
@@ -2171,7 +2180,6 @@ CREATE TABLE dbo.[Type] (
     StockAccId int NULL,
     TaxInAccId int NULL,
     TaxOutAccId int NULL,
-    TypeName nvarchar(250) NULL,
     TypeProfit decimal(18,2) NULL,
     CONSTRAINT PK_Type PRIMARY KEY (TypeNo)
 );
@@ -2185,19 +2193,19 @@ GO
 
 CREATE TABLE dbo.Warehouse (
     WareNo int NOT NULL,
+    WareName nvarchar(250) NULL,
     Connected bit NULL DEFAULT 0,
     DatabaseName nvarchar(250) NULL,
     Region nvarchar(100) NULL,
     ServerName nvarchar(250) NULL,
-    WareName nvarchar(250) NULL,
     CONSTRAINT PK_Warehouse PRIMARY KEY (WareNo)
 );
 GO
 
 CREATE TABLE dbo.WeightVol (
     VolNo int NOT NULL,
-    VolCat int NULL,
     VolName nvarchar(250) NULL,
+    VolCat int NULL,
     VolValue decimal(18,2) NULL,
     CONSTRAINT PK_WeightVol PRIMARY KEY (VolNo)
 );
@@ -2214,8 +2222,8 @@ GO
 
 CREATE TABLE dbo.Zones (
     ZoneNo int NOT NULL,
-    WareNo int NULL,
     ZoneName nvarchar(250) NULL,
+    WareNo int NULL,
     CONSTRAINT PK_Zones PRIMARY KEY (ZoneNo)
 );
 GO
