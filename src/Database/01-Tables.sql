@@ -17,13 +17,12 @@ CREATE TABLE dbo.AccConfig (
 GO
 
 CREATE TABLE dbo.AccTrs (
-    TrsId int NOT NULL,
+    TrsId int NULL,
     AccIdNew int NULL,
     AccIdOld int NULL,
     EmpNo int NULL,
     JnvId bigint NULL,
-    TrsDate datetime NULL,
-    CONSTRAINT PK_AccTrs PRIMARY KEY (TrsId)
+    TrsDate datetime NULL
 );
 GO
 
@@ -35,7 +34,8 @@ CREATE TABLE dbo.AccType (
 GO
 
 CREATE TABLE dbo.ApplicationFile (
-
+    Id int IDENTITY(1,1) NOT NULL,
+    CONSTRAINT PK_ApplicationFile PRIMARY KEY (Id)
 );
 GO
 
@@ -345,12 +345,14 @@ GO
 
 CREATE TABLE dbo.ClientType (
     ClientTypeNo int NOT NULL,
+    ClientTypeName nvarchar(250) NULL,
     CONSTRAINT PK_ClientType PRIMARY KEY (ClientTypeNo)
 );
 GO
 
 CREATE TABLE dbo.Coeff (
-
+    Id int IDENTITY(1,1) NOT NULL,
+    CONSTRAINT PK_Coeff PRIMARY KEY (Id)
 );
 GO
 
@@ -638,9 +640,8 @@ CREATE TABLE dbo.DesTitle (
 GO
 
 CREATE TABLE dbo.DisCli (
-    ClientNo int NOT NULL,
-    DiseaseNo int NOT NULL,
-    CONSTRAINT PK_DisCli PRIMARY KEY (ClientNo, DiseaseNo)
+    ClientNo int NULL,
+    DiseaseNo int NULL
 );
 GO
 
@@ -936,9 +937,8 @@ CREATE TABLE dbo.ImportTrsTemp (
 GO
 
 CREATE TABLE dbo.InterDisGen (
-    DiseaseNo int NOT NULL,
-    GenerNo int NOT NULL,
-    CONSTRAINT PK_InterDisGen PRIMARY KEY (DiseaseNo, GenerNo)
+    DiseaseNo int NULL,
+    GenerNo int NULL
 );
 GO
 
@@ -951,10 +951,9 @@ CREATE TABLE dbo.Interface (
 GO
 
 CREATE TABLE dbo.InterGen (
-    GenerNo int NOT NULL,
-    InterNo int NOT NULL,
-    LevelNo int NULL,
-    CONSTRAINT PK_InterGen PRIMARY KEY (InterNo, GenerNo)
+    GenerNo int NULL,
+    InterNo int NULL,
+    LevelNo int NULL
 );
 GO
 
@@ -1154,7 +1153,7 @@ GO
 
 CREATE TABLE dbo.Manufact (
     ManufNo int NOT NULL,
-    ManufName nvarchar(150) NULL,
+    ManufName nvarchar(250) NULL,
     CONSTRAINT PK_Manufact PRIMARY KEY (ManufNo)
 );
 GO
@@ -1173,8 +1172,8 @@ CREATE TABLE dbo.OfferDiscount (
 GO
 
 CREATE TABLE dbo.OfferDiscountStock (
-    OfferDiscountNo int NOT NULL,
-    ProdNumber int NOT NULL,
+    OfferDiscountNo int NULL,
+    ProdNumber int NULL,
     Discount decimal(18,2) NULL,
     OldDiscount decimal(18,2) NULL,
     OldSale decimal(18,2) NULL,
@@ -1182,8 +1181,7 @@ CREATE TABLE dbo.OfferDiscountStock (
     OldVAT decimal(18,2) NULL,
     Sale decimal(18,2) NULL,
     SaleCurr int NULL,
-    VAT decimal(18,2) NULL,
-    CONSTRAINT PK_OfferDiscountStock PRIMARY KEY (OfferDiscountNo, ProdNumber)
+    VAT decimal(18,2) NULL
 );
 GO
 
@@ -1231,15 +1229,15 @@ CREATE TABLE dbo.Organizations (
 GO
 
 CREATE TABLE dbo.OrgStock (
-    OrgNo int NOT NULL,
-    ProdNumber int NOT NULL,
-    Qty decimal(18,2) NULL,
-    CONSTRAINT PK_OrgStock PRIMARY KEY (ProdNumber, OrgNo)
+    OrgNo int NULL,
+    ProdNumber int NULL,
+    Qty decimal(18,2) NULL
 );
 GO
 
 CREATE TABLE dbo.[Password] (
-
+    Id int IDENTITY(1,1) NOT NULL,
+    CONSTRAINT PK_Password PRIMARY KEY (Id)
 );
 GO
 
@@ -1383,18 +1381,16 @@ CREATE TABLE dbo.ProdDetails (
 GO
 
 CREATE TABLE dbo.ProdFam (
-    FamNo int NOT NULL,
-    ProdNumber int NOT NULL,
-    Barcode nvarchar(100) NULL,
-    CONSTRAINT PK_ProdFam PRIMARY KEY (ProdNumber, FamNo)
+    FamNo int NULL,
+    ProdNumber int NULL,
+    Barcode nvarchar(100) NULL
 );
 GO
 
 CREATE TABLE dbo.ProdGen (
-    GenerNo int NOT NULL,
-    ProdNumber int NOT NULL,
-    Barcode nvarchar(100) NULL,
-    CONSTRAINT PK_ProdGen PRIMARY KEY (ProdNumber, GenerNo)
+    GenerNo int NULL,
+    ProdNumber int NULL,
+    Barcode nvarchar(100) NULL
 );
 GO
 
@@ -1457,11 +1453,10 @@ CREATE TABLE dbo.ProductionConfig (
 GO
 
 CREATE TABLE dbo.ProdZone (
-    ProdNumber int NOT NULL,
-    WareNo int NOT NULL,
+    ProdNumber int NULL,
+    WareNo int NULL,
     BinNo int NULL,
-    ZoneNo int NULL,
-    CONSTRAINT PK_ProdZone PRIMARY KEY (ProdNumber, WareNo)
+    ZoneNo int NULL
 );
 GO
 
@@ -1492,11 +1487,10 @@ CREATE TABLE dbo.ProformaDetails (
 GO
 
 CREATE TABLE dbo.ProformaSkip (
-    ProfNo int NOT NULL,
+    ProfNo int NULL,
     ProfDate datetime NULL,
     ProfUsed bit NULL DEFAULT 0,
-    ProfYear int NULL,
-    CONSTRAINT PK_ProformaSkip PRIMARY KEY (ProfNo)
+    ProfYear int NULL
 );
 GO
 
@@ -1541,17 +1535,17 @@ CREATE TABLE dbo.ProjectStatus (
 GO
 
 CREATE TABLE dbo.QtyMinMax (
-    ProdNumber int NOT NULL,
-    WareNo int NOT NULL,
+    ProdNumber int NULL,
+    WareNo int NULL,
     QtyAvg decimal(18,2) NULL,
     QtyMax decimal(18,2) NULL,
-    QtyMin decimal(18,2) NULL,
-    CONSTRAINT PK_QtyMinMax PRIMARY KEY (ProdNumber, WareNo)
+    QtyMin decimal(18,2) NULL
 );
 GO
 
 CREATE TABLE dbo.QtyOutTemp (
-
+    Id int IDENTITY(1,1) NOT NULL,
+    CONSTRAINT PK_QtyOutTemp PRIMARY KEY (Id)
 );
 GO
 
@@ -1669,7 +1663,8 @@ CREATE TABLE dbo.Remarks (
 GO
 
 CREATE TABLE dbo.RepBasket (
-
+    Id int IDENTITY(1,1) NOT NULL,
+    CONSTRAINT PK_RepBasket PRIMARY KEY (Id)
 );
 GO
 
@@ -1759,7 +1754,8 @@ CREATE TABLE dbo.RetTitle (
 GO
 
 CREATE TABLE dbo.SaleOrders (
-
+    Id int IDENTITY(1,1) NOT NULL,
+    CONSTRAINT PK_SaleOrders PRIMARY KEY (Id)
 );
 GO
 
@@ -2047,11 +2043,10 @@ CREATE TABLE dbo.tbProjects (
 GO
 
 CREATE TABLE dbo.tbProjPic (
-    PicMainId int NOT NULL,
-    PicSubId int NOT NULL,
-    ProjNo int NOT NULL,
-    PicSizeMode int NULL,
-    CONSTRAINT PK_tbProjPic PRIMARY KEY (ProjNo, PicMainId, PicSubId)
+    PicMainId int NULL,
+    PicSubId int NULL,
+    ProjNo int NULL,
+    PicSizeMode int NULL
 );
 GO
 
@@ -2098,8 +2093,8 @@ CREATE TABLE dbo.TestTitle (
 GO
 
 CREATE TABLE dbo.TFormulas (
-    FormulaNo int NOT NULL,
-    CONSTRAINT PK_TFormulas PRIMARY KEY (FormulaNo)
+    FormulaNo int NULL,
+    ProdNumber int NULL
 );
 GO
 
