@@ -102,15 +102,16 @@ RETURNS nvarchar(max)
 AS
 BEGIN
     DECLARE @Res nvarchar(max);
-    SELECT @Res = COALESCE(@Res + ', ', '') + LTRIM(STR(Qty, 18, 2)) + ' ('
-                  + COALESCE(REPLACE(STR(MONTH(IteExpdate), 2), ' ', '0') + '/' + LTRIM(STR(YEAR(IteExpdate))), '-') + ')'
-    FROM (SELECT IteExpdate, SUM(IteQty) AS Qty,
-                 SUM(SUM(IteQty)) OVER (ORDER BY COALESCE(IteExpdate, '9999-12-31') ROWS UNBOUNDED PRECEDING) AS CumQty
+    SELECT @Res = COALESCE(@Res + ', ', '') + LTRIM(STR(a.Qty, 18, 2)) + ' ('
+                  + COALESCE(REPLACE(STR(MONTH(a.IteExpdate), 2), ' ', '0') + '/' + LTRIM(STR(YEAR(a.IteExpdate))), '-') + ')'
+    FROM (SELECT IteExpdate, SUM(IteQty) AS Qty
           FROM Items
           WHERE IteNo = @ProdNumber AND IteWare = @WareNo2 AND IteWare <> COALESCE(@WareNo, -1) AND IteQty > 0
           GROUP BY IteExpdate) a
-    WHERE CumQty - Qty < COALESCE(@Qty, 0)
-    ORDER BY COALESCE(IteExpdate, '9999-12-31');
+    WHERE (SELECT COALESCE(SUM(b.IteQty), 0) FROM Items b
+           WHERE b.IteNo = @ProdNumber AND b.IteWare = @WareNo2 AND b.IteQty > 0
+             AND COALESCE(b.IteExpdate, '9999-12-31') < COALESCE(a.IteExpdate, '9999-12-31')) < COALESCE(@Qty, 0)
+    ORDER BY COALESCE(a.IteExpdate, '9999-12-31');
     RETURN COALESCE(@Res, '');
 END
 GO
