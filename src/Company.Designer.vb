@@ -25,13 +25,8 @@ Partial Class Company
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.lblTitle = New System.Windows.Forms.Label()
         Me.lblName = New System.Windows.Forms.Label()
+        Me.lblLogo = New System.Windows.Forms.Label()
         Me.txtName = New System.Windows.Forms.TextBox()
-        Me.lblAddress = New System.Windows.Forms.Label()
-        Me.txtAddress = New System.Windows.Forms.TextBox()
-        Me.lblPhone = New System.Windows.Forms.Label()
-        Me.txtPhone = New System.Windows.Forms.TextBox()
-        Me.lblFinancialNo = New System.Windows.Forms.Label()
-        Me.txtFinancialNo = New System.Windows.Forms.TextBox()
         Me.PicLogo = New System.Windows.Forms.PictureBox()
         Me.btnAddPicture = New System.Windows.Forms.Button()
         Me.btnDelPicture = New System.Windows.Forms.Button()
@@ -47,7 +42,7 @@ Partial Class Company
         Me.Panel1.Controls.Add(Me.lblTitle)
         Me.Panel1.Location = New System.Drawing.Point(1, 1)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(599, 36)
+        Me.Panel1.Size = New System.Drawing.Size(459, 36)
         Me.Panel1.TabIndex = 0
         '
         'lblTitle
@@ -55,7 +50,7 @@ Partial Class Company
         Me.lblTitle.AutoSize = True
         Me.lblTitle.Font = New System.Drawing.Font("Times New Roman", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitle.Text = "Company"
-        Me.lblTitle.Location = New System.Drawing.Point(230, 0)
+        Me.lblTitle.Location = New System.Drawing.Point(160, 0)
         Me.lblTitle.Name = "lblTitle"
         Me.lblTitle.Size = New System.Drawing.Size(140, 31)
         Me.lblTitle.TabIndex = 1
@@ -70,79 +65,33 @@ Partial Class Company
         Me.lblName.Size = New System.Drawing.Size(90, 16)
         Me.lblName.TabIndex = 2
         '
+        'lblLogo
+        '
+        Me.lblLogo.AutoSize = False
+        Me.lblLogo.Text = "Logo:"
+        Me.lblLogo.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblLogo.Location = New System.Drawing.Point(5, 82)
+        Me.lblLogo.Name = "lblLogo"
+        Me.lblLogo.Size = New System.Drawing.Size(90, 16)
+        Me.lblLogo.TabIndex = 3
+        '
         'txtName
         '
         Me.txtName.ReadOnly = True
         Me.txtName.Location = New System.Drawing.Point(100, 50)
         Me.txtName.Name = "txtName"
         Me.txtName.Size = New System.Drawing.Size(340, 20)
-        Me.txtName.TabIndex = 3
-        '
-        'lblAddress
-        '
-        Me.lblAddress.AutoSize = False
-        Me.lblAddress.Text = "Address:"
-        Me.lblAddress.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.lblAddress.Location = New System.Drawing.Point(5, 78)
-        Me.lblAddress.Name = "lblAddress"
-        Me.lblAddress.Size = New System.Drawing.Size(90, 16)
-        Me.lblAddress.TabIndex = 4
-        '
-        'txtAddress
-        '
-        Me.txtAddress.ReadOnly = True
-        Me.txtAddress.Multiline = True
-        Me.txtAddress.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.txtAddress.Location = New System.Drawing.Point(100, 76)
-        Me.txtAddress.Name = "txtAddress"
-        Me.txtAddress.Size = New System.Drawing.Size(340, 60)
-        Me.txtAddress.TabIndex = 5
-        '
-        'lblPhone
-        '
-        Me.lblPhone.AutoSize = False
-        Me.lblPhone.Text = "Phone:"
-        Me.lblPhone.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.lblPhone.Location = New System.Drawing.Point(5, 144)
-        Me.lblPhone.Name = "lblPhone"
-        Me.lblPhone.Size = New System.Drawing.Size(90, 16)
-        Me.lblPhone.TabIndex = 6
-        '
-        'txtPhone
-        '
-        Me.txtPhone.ReadOnly = True
-        Me.txtPhone.Location = New System.Drawing.Point(100, 142)
-        Me.txtPhone.Name = "txtPhone"
-        Me.txtPhone.Size = New System.Drawing.Size(200, 20)
-        Me.txtPhone.TabIndex = 7
-        '
-        'lblFinancialNo
-        '
-        Me.lblFinancialNo.AutoSize = False
-        Me.lblFinancialNo.Text = "VAT No.:"
-        Me.lblFinancialNo.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.lblFinancialNo.Location = New System.Drawing.Point(5, 170)
-        Me.lblFinancialNo.Name = "lblFinancialNo"
-        Me.lblFinancialNo.Size = New System.Drawing.Size(90, 16)
-        Me.lblFinancialNo.TabIndex = 8
-        '
-        'txtFinancialNo
-        '
-        Me.txtFinancialNo.ReadOnly = True
-        Me.txtFinancialNo.Location = New System.Drawing.Point(100, 168)
-        Me.txtFinancialNo.Name = "txtFinancialNo"
-        Me.txtFinancialNo.Size = New System.Drawing.Size(200, 20)
-        Me.txtFinancialNo.TabIndex = 9
+        Me.txtName.TabIndex = 4
         '
         'PicLogo
         '
         Me.PicLogo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.PicLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.PicLogo.TabStop = False
-        Me.PicLogo.Location = New System.Drawing.Point(466, 50)
+        Me.PicLogo.Location = New System.Drawing.Point(100, 80)
         Me.PicLogo.Name = "PicLogo"
         Me.PicLogo.Size = New System.Drawing.Size(126, 126)
-        Me.PicLogo.TabIndex = 10
+        Me.PicLogo.TabIndex = 5
         '
         'btnAddPicture
         '
@@ -150,10 +99,10 @@ Partial Class Company
         Me.btnAddPicture.UseVisualStyleBackColor = True
         Me.btnAddPicture.ForeColor = System.Drawing.Color.Blue
         Me.btnAddPicture.Visible = False
-        Me.btnAddPicture.Location = New System.Drawing.Point(444, 132)
+        Me.btnAddPicture.Location = New System.Drawing.Point(230, 162)
         Me.btnAddPicture.Name = "btnAddPicture"
         Me.btnAddPicture.Size = New System.Drawing.Size(21, 22)
-        Me.btnAddPicture.TabIndex = 11
+        Me.btnAddPicture.TabIndex = 6
         '
         'btnDelPicture
         '
@@ -161,10 +110,10 @@ Partial Class Company
         Me.btnDelPicture.UseVisualStyleBackColor = True
         Me.btnDelPicture.ForeColor = System.Drawing.Color.Red
         Me.btnDelPicture.Visible = False
-        Me.btnDelPicture.Location = New System.Drawing.Point(444, 154)
+        Me.btnDelPicture.Location = New System.Drawing.Point(230, 184)
         Me.btnDelPicture.Name = "btnDelPicture"
         Me.btnDelPicture.Size = New System.Drawing.Size(21, 22)
-        Me.btnDelPicture.TabIndex = 12
+        Me.btnDelPicture.TabIndex = 7
         '
         'btnModify
         '
@@ -172,10 +121,10 @@ Partial Class Company
         Me.btnModify.Text = "&Modify"
         Me.btnModify.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnModify.UseVisualStyleBackColor = True
-        Me.btnModify.Location = New System.Drawing.Point(4, 200)
+        Me.btnModify.Location = New System.Drawing.Point(4, 215)
         Me.btnModify.Name = "btnModify"
         Me.btnModify.Size = New System.Drawing.Size(57, 57)
-        Me.btnModify.TabIndex = 13
+        Me.btnModify.TabIndex = 8
         '
         'btnClose
         '
@@ -184,29 +133,24 @@ Partial Class Company
         Me.btnClose.Text = "&Close"
         Me.btnClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnClose.UseVisualStyleBackColor = True
-        Me.btnClose.Location = New System.Drawing.Point(542, 200)
+        Me.btnClose.Location = New System.Drawing.Point(402, 215)
         Me.btnClose.Name = "btnClose"
         Me.btnClose.Size = New System.Drawing.Size(57, 57)
-        Me.btnClose.TabIndex = 14
+        Me.btnClose.TabIndex = 9
         '
         'Company
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(600, 258)
+        Me.ClientSize = New System.Drawing.Size(460, 273)
         Me.ControlBox = False
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Company"
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.lblName)
+        Me.Controls.Add(Me.lblLogo)
         Me.Controls.Add(Me.txtName)
-        Me.Controls.Add(Me.lblAddress)
-        Me.Controls.Add(Me.txtAddress)
-        Me.Controls.Add(Me.lblPhone)
-        Me.Controls.Add(Me.txtPhone)
-        Me.Controls.Add(Me.lblFinancialNo)
-        Me.Controls.Add(Me.txtFinancialNo)
         Me.Controls.Add(Me.PicLogo)
         Me.Controls.Add(Me.btnAddPicture)
         Me.Controls.Add(Me.btnDelPicture)
@@ -223,13 +167,8 @@ Partial Class Company
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents lblTitle As System.Windows.Forms.Label
     Friend WithEvents lblName As System.Windows.Forms.Label
+    Friend WithEvents lblLogo As System.Windows.Forms.Label
     Friend WithEvents txtName As System.Windows.Forms.TextBox
-    Friend WithEvents lblAddress As System.Windows.Forms.Label
-    Friend WithEvents txtAddress As System.Windows.Forms.TextBox
-    Friend WithEvents lblPhone As System.Windows.Forms.Label
-    Friend WithEvents txtPhone As System.Windows.Forms.TextBox
-    Friend WithEvents lblFinancialNo As System.Windows.Forms.Label
-    Friend WithEvents txtFinancialNo As System.Windows.Forms.TextBox
     Friend WithEvents PicLogo As System.Windows.Forms.PictureBox
     Friend WithEvents btnAddPicture As System.Windows.Forms.Button
     Friend WithEvents btnDelPicture As System.Windows.Forms.Button

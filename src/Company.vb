@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' The company's own data: the single Company row that the main menu, the labels, the proforma
-''' logo and the report headers read through pDTCompany.
+''' The company's own data: the single Company row (name and logo) that the main menu, the labels
+''' and the proforma logo read through pDTCompany.
 ''' </summary>
 Public Class Company
     ''' <summary>
@@ -36,9 +36,6 @@ Public Class Company
         If pDTCompany.Rows.Count <> 0 Then
             With pDTCompany.Rows(0)
                 txtName.Text = .Item("Name").ToString
-                txtAddress.Text = .Item("Address").ToString
-                txtPhone.Text = .Item("Phone").ToString
-                txtFinancialNo.Text = .Item("FinancialNo").ToString
                 FillPicture(PicLogo, .Item("Logo"))
             End With
         End If
@@ -46,9 +43,6 @@ Public Class Company
 
     Private Sub EnableItems(ByVal blnEnable As Boolean)
         txtName.ReadOnly = Not blnEnable
-        txtAddress.ReadOnly = Not blnEnable
-        txtPhone.ReadOnly = Not blnEnable
-        txtFinancialNo.ReadOnly = Not blnEnable
         btnAddPicture.Visible = blnEnable
         btnDelPicture.Visible = blnEnable
     End Sub
@@ -72,14 +66,11 @@ Public Class Company
             With cmd
                 .Connection = objConn
                 If pDTCompany.Rows.Count = 0 Then
-                    .CommandText = "INSERT INTO Company (Name, Address, Phone, FinancialNo, Logo) VALUES (@Name, @Address, @Phone, @FinancialNo, @Logo) "
+                    .CommandText = "INSERT INTO Company (Name, Logo) VALUES (@Name, @Logo) "
                 Else
-                    .CommandText = "UPDATE Company SET Name = @Name, Address = @Address, Phone = @Phone, FinancialNo = @FinancialNo, Logo = @Logo "
+                    .CommandText = "UPDATE Company SET Name = @Name, Logo = @Logo "
                 End If
                 .Parameters.AddWithValue("@Name", txtName.Text.Trim)
-                .Parameters.AddWithValue("@Address", txtAddress.Text)
-                .Parameters.AddWithValue("@Phone", txtPhone.Text)
-                .Parameters.AddWithValue("@FinancialNo", txtFinancialNo.Text)
                 Dim pSqlBytes As New SqlTypes.SqlBytes
                 .Parameters.AddWithValue("@Logo", IIf(ImageByte Is Nothing, pSqlBytes, ImageByte))
             End With

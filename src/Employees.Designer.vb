@@ -31,7 +31,7 @@ Partial Class Employees
         Me.cboTitle = New System.Windows.Forms.ComboBox()
         Me.txtName = New System.Windows.Forms.TextBox()
         Me.lblDateOfBirth = New System.Windows.Forms.Label()
-        Me.txtDateOfBirth = New System.Windows.Forms.TextBox()
+        Me.dtpBirth = New System.Windows.Forms.DateTimePicker()
         Me.lblOccupation = New System.Windows.Forms.Label()
         Me.cboTypeNo = New System.Windows.Forms.ComboBox()
         Me.lblSalary = New System.Windows.Forms.Label()
@@ -158,13 +158,16 @@ Partial Class Employees
         Me.lblDateOfBirth.Size = New System.Drawing.Size(90, 16)
         Me.lblDateOfBirth.TabIndex = 7
         '
-        'txtDateOfBirth
+        'dtpBirth
         '
-        Me.txtDateOfBirth.ReadOnly = True
-        Me.txtDateOfBirth.Location = New System.Drawing.Point(93, 77)
-        Me.txtDateOfBirth.Name = "txtDateOfBirth"
-        Me.txtDateOfBirth.Size = New System.Drawing.Size(76, 20)
-        Me.txtDateOfBirth.TabIndex = 8
+        Me.dtpBirth.CustomFormat = "dd/MMM/yyyy"
+        Me.dtpBirth.Enabled = False
+        Me.dtpBirth.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpBirth.ShowCheckBox = True
+        Me.dtpBirth.Location = New System.Drawing.Point(93, 77)
+        Me.dtpBirth.Name = "dtpBirth"
+        Me.dtpBirth.Size = New System.Drawing.Size(106, 20)
+        Me.dtpBirth.TabIndex = 8
         '
         'lblOccupation
         '
@@ -606,7 +609,7 @@ Partial Class Employees
         Me.Controls.Add(Me.cboTitle)
         Me.Controls.Add(Me.txtName)
         Me.Controls.Add(Me.lblDateOfBirth)
-        Me.Controls.Add(Me.txtDateOfBirth)
+        Me.Controls.Add(Me.dtpBirth)
         Me.Controls.Add(Me.lblOccupation)
         Me.Controls.Add(Me.cboTypeNo)
         Me.Controls.Add(Me.lblSalary)
@@ -668,7 +671,7 @@ Partial Class Employees
     Friend WithEvents cboTitle As System.Windows.Forms.ComboBox
     Friend WithEvents txtName As System.Windows.Forms.TextBox
     Friend WithEvents lblDateOfBirth As System.Windows.Forms.Label
-    Friend WithEvents txtDateOfBirth As System.Windows.Forms.TextBox
+    Friend WithEvents dtpBirth As System.Windows.Forms.DateTimePicker
     Friend WithEvents lblOccupation As System.Windows.Forms.Label
     Friend WithEvents cboTypeNo As System.Windows.Forms.ComboBox
     Friend WithEvents lblSalary As System.Windows.Forms.Label

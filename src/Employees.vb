@@ -164,7 +164,8 @@ Public Class Employees
             With DT.Rows(objCurrencyManager.Position)
                 txtNo.Text = .Item("EmpNo")
                 txtName.Text = .Item("EmpName").ToString
-                txtDateOfBirth.Text = .Item("Birth").ToString
+                dtpBirth.Checked = Not IsDBNull(.Item("Birth"))
+                If dtpBirth.Checked Then dtpBirth.Value = .Item("Birth")
                 nupCommission.Value = .Item("Commission")
                 txtSalary.Text = CDec(.Item("Salary")).ToString("n2")
                 txtAddress.Text = .Item("Address").ToString
@@ -221,7 +222,7 @@ Public Class Employees
         ckTerminationDate.Enabled = blnEdit
         dtpTermDate.Enabled = blnEdit
         txtName.ReadOnly = Not blnEdit
-        txtDateOfBirth.ReadOnly = Not blnEdit
+        dtpBirth.Enabled = blnEdit
         txtSalary.ReadOnly = Not blnEdit
         txtAddress.ReadOnly = Not blnEdit
         txtPhone1.ReadOnly = Not blnEdit
@@ -242,13 +243,13 @@ Public Class Employees
             .AddWithValue("@No", txtNo.Text)
             .AddWithValue("@Name", txtName.Text)
             .AddWithValue("@TitNo", IIf(cboTitle.SelectedValue Is Nothing, 0, cboTitle.SelectedValue))
-            .AddWithValue("@Birth", txtDateOfBirth.Text)
+            .AddWithValue("@Birth", IIf(dtpBirth.Checked, dtpBirth.Value.Date, DBNull.Value))
             .AddWithValue("@Address", txtAddress.Text)
             .AddWithValue("@Ph1", txtPhone1.Text)
             .AddWithValue("@Ph2", txtPhone2.Text)
             .AddWithValue("@Email", txtEmail.Text)
             .AddWithValue("@Notes", txtNotes.Text)
-            .AddWithValue("@CardNo", txtCardNo.Text)
+            .AddWithValue("@CardNo", IIf(txtCardNo.Text = "", DBNull.Value, txtCardNo.Text))
             .AddWithValue("@Salary", Convert.ToDecimal(txtSalary.Text))
             .AddWithValue("@CurrNo", IIf(cboCurrency.SelectedValue Is Nothing, 1, cboCurrency.SelectedValue))
             .AddWithValue("@Commission", nupCommission.Value)
@@ -299,7 +300,8 @@ Public Class Employees
         If btnNew.Text = "&New" Then
             txtNo.Text = FillInvAutoNbr("Employees", "EmpNo", "0", 0, objConn, "")
             txtName.Text = ""
-            txtDateOfBirth.Text = ""
+            dtpBirth.Value = Now.Date
+            dtpBirth.Checked = False
             txtSalary.Text = "0.00"
             txtAddress.Text = ""
             txtPhone1.Text = ""
@@ -503,7 +505,7 @@ Public Class Employees
 
 #Region "Text Box"
     Private Sub AllTxt_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtName.KeyDown, txtCardNo.KeyDown, _
-        txtPhone1.KeyDown, txtPhone2.KeyDown, txtEmail.KeyDown, txtDateOfBirth.KeyDown, txtSalary.KeyDown
+        txtPhone1.KeyDown, txtPhone2.KeyDown, txtEmail.KeyDown, txtSalary.KeyDown
         If e.KeyCode = Keys.Return Then
             e.Handled = True
             SendKeys.Send("{TAB}")
