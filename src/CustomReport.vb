@@ -630,52 +630,6 @@ Public Class CustomReport
         End If
     End Sub
 
-    ''' <summary>
-    ''' Shows the chart-of-accounts picker modally, then looks up pStrCode and returns the id,
-    ''' '*AccNo:AccName' and SubAccMap through the ByRef arguments. When pStrCode is empty the
-    ''' arguments keep what was passed in. A code with no matching row sets them all to empty
-    ''' strings. The return value is always an empty string.
-    ''' </summary>
-    Private Function SelectAccountList(ByRef pAccId As String, ByRef pAccName As String, ByRef pAccMap As String)
-        Dim pChartOfAcc As ChartOfAccList = ChartOfAccList
-        pChartOfAcc.grd.Focus()
-        pChartOfAcc.ShowDialog(Me)
-        pChartOfAcc.Dispose()
-
-        If Not pStrCode = "" Then
-            Dim DA As New SqlClient.SqlDataAdapter
-            Dim DT As New DataTable
-            With DA
-                .SelectCommand = New SqlClient.SqlCommand
-                With .SelectCommand
-                    .Connection = objConn
-                    .CommandText = "SELECT AccId, '*'+AccNo+':'+AccName AS AccName, SubAccMap " _
-                                 & "FROM ChartAcc WHERE AccId = @AccId "
-                    .Parameters.AddWithValue("@AccId", pStrCode)
-                End With
-            End With
-            Try
-                DA.Fill(DT)
-            Catch ex As SqlClient.SqlException
-                MsgBox(ex.Message)
-            End Try
-            DA = Nothing
-
-            If Not DT.Rows.Count = 0 Then
-                pAccName = DT.Rows(0)("AccName")
-                pAccMap = DT.Rows(0)("SubAccMap")
-                pAccId = DT.Rows(0)("AccId")
-            Else
-                pAccName = ""
-                pAccMap = ""
-                pAccId = ""
-            End If
-        End If
-        pChartOfAcc = Nothing
-
-        Return ""
-    End Function
-
     Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport.Click
         ExportDatagridToExcel(grd)
     End Sub

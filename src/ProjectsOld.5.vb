@@ -252,26 +252,6 @@ Partial Public Class ProjectsOld
         objConn.Close()
     End Function
 
-    Function ChangeTextToUpperLowerCase(ByVal txtString As String)
-
-        ' Splitting on single spaces and skipping empty pieces collapses runs of spaces, e.g. "
-        ' jOHN   smith " becomes "John Smith". A one-letter word works because Substring(1, 0) is
-        ' empty.
-        Dim strS() As String = txtString.Split(" ")
-        Dim strTrim As String = ""
-        For Each s As String In strS
-            If s.Trim = "" Then Continue For
-
-            s = s.Substring(0, 1).ToUpper & s.Substring(1, s.Length - 1).ToLower
-            strTrim += (s + " ")
-        Next
-
-        If strTrim.EndsWith(" ") Then strTrim = strTrim.Substring(0, strTrim.Length - 1)
-
-        Return strTrim
-
-    End Function
-
     Private Function CheckForDelete() As Boolean
 
     End Function

@@ -888,20 +888,6 @@ Public Class SynchData
 
     End Sub
 
-    ''' <summary>
-    ''' Writes two uppercase hex digits per byte with no separator: {0x0A, 0xFF} gives "0AFF".
-    ''' </summary>
-    Private Function FormatBytes(ByVal bytes As Byte()) As String
-
-        Dim strRes As String = ""
-        For Each Item As Byte In bytes
-            strRes += String.Format("{0:X2}", Item)
-        Next
-
-        Return strRes
-
-    End Function
-
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         StartSynch()
     End Sub
