@@ -422,10 +422,14 @@ Partial Module Module1
     Public Sub UpdateQtyInModifyMode(ByVal strPrefix As String, ByVal objNo As Object, ByVal objYear As Object, ByVal strType As String, ByVal blnEmptyFirst As Boolean, ByVal blnCopyLines As Boolean, ByVal blnCopySaved As Boolean, ByVal blnShowErrors As Boolean)
         Dim strIsReturn As String = ""
         Dim strIsReturnWhere As String = ""
+        Dim blnIsReturn As Boolean = False
         If strPrefix = "Bill" Then
-            ' Invoices and credit notes are numbered apart, so the kind being modified decides.
+            ' Invoices and credit notes are numbered apart, so the kind open in Sale decides.
             strIsReturn = ", IsReturn"
             strIsReturnWhere = " AND COALESCE(IsReturn,0) = @IsReturn "
+            For Each frm As Sale In Application.OpenForms.OfType(Of Sale)()
+                blnIsReturn = frm.blnIsCreditNote
+            Next
         End If
         Dim strColumns As String = "BillNo, BillYear, BillType, ProdNumber, Quantity, ExpDate, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col, Treatment, PriceId" & strIsReturn
         Dim strSelect As String = "SELECT " & strPrefix & "No, " & strPrefix & "Year, " & strPrefix & "Type, ProdNumber, {0}, ExpDate, Discount, Cost, Sale, Vat, WareNo, Id, {1}, Siz, Col, Treatment, PriceId" & strIsReturn & _
@@ -443,7 +447,7 @@ Partial Module Module1
             .Parameters.AddWithValue("@Year", objYear)
             .Parameters.AddWithValue("@StationId", PcName & strType)
             .Parameters.AddWithValue("@StationIdTemp", PcName & strType & "Temp")
-            .Parameters.AddWithValue("@IsReturn", IIf(strPrefix = "Bill", My.Forms.Sale.blnIsCreditNote, False))
+            .Parameters.AddWithValue("@IsReturn", blnIsReturn)
             objConn.Open()
             For Each strCommand As String In lsCommands
                 .CommandText = strCommand
