@@ -1267,7 +1267,7 @@ CREATE TABLE dbo.PayDetails (
     InvPaid bit NULL DEFAULT 0,
     InvRef nvarchar(100) NULL,
     InvTotal decimal(18,2) NULL,
-    InvType int NULL,
+    InvType nvarchar(10) NULL,
     LowRate decimal(18,6) NULL
 );
 GO
@@ -1738,6 +1738,7 @@ CREATE TABLE dbo.RetTitle (
     ComRef nvarchar(100) NULL,
     ComYear int NULL,
     EmpNo int NULL,
+    ExprtAcc bit NULL DEFAULT 0,
     Note nvarchar(500) NULL,
     RetCurrency int NULL,
     RetDate datetime NULL,
