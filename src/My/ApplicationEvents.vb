@@ -33,7 +33,13 @@ Namespace My
             If pStrHardwareSerialNbrs <> "" AndAlso IsNumeric(pStrHardwareSerialNbrs) Then
                 dtExpiry = CDate(RegistrationKeyToDate(RegistrationKeyValue, CDbl(pStrHardwareSerialNbrs)))
             End If
-            If pStrHardwareSerialNbrs = "" OrElse ActivationkeyValue <> SerialNoToActivateKey(pStrHardwareSerialNbrs) OrElse dtExpiry < Now.Date Then
+            Dim strActivationKey As String = ""
+            Try
+                If pStrHardwareSerialNbrs <> "" Then strActivationKey = SerialNoToActivateKey(pStrHardwareSerialNbrs)
+            Catch ex As Exception
+                strActivationKey = ""
+            End Try
+            If strActivationKey = "" OrElse ActivationkeyValue <> strActivationKey OrElse dtExpiry < Now.Date Then
                 MsgBox("This copy of Alvetra is not registered on this computer." & vbLf & "Computer code: " & pStrHardwareSerialNbrs & vbLf & "Please contact your supplier for an activation and a registration key.", MsgBoxStyle.Critical, "Registration")
                 Return False
             End If
