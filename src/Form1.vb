@@ -114,9 +114,10 @@ Partial Public Class Form1
     ''' A Shell.Application COM object is created for every Form1 instance, even if no handler uses
     ''' it. If that ProgID is not registered, GetTypeFromProgID returns Nothing and CreateInstance
     ''' throws, so the form cannot be constructed. The field is Object, so all calls on it are late
-    ''' bound.
+    ''' bound. Mono has no COM (GetTypeFromProgID throws there), so under Mono it stays Nothing and
+    ''' Zip and UnZip fail at their first call on it.
     ''' </summary>
-    Dim shObj = Activator.CreateInstance(Type.GetTypeFromProgID("Shell.Application"))
+    Dim shObj = If(Type.GetType("Mono.Runtime") Is Nothing, Activator.CreateInstance(Type.GetTypeFromProgID("Shell.Application")), Nothing)
 
     ''' <summary>
     ''' Field initializers, including the COM and report objects above, run before

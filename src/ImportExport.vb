@@ -82,13 +82,15 @@ Partial Public Class ImportExport
     Dim Sname As String = My.Computer.Registry.GetValue(AlvetraClass.strWindowsRegistryKey, "LocationKey", "Default Value")
     ''' <summary>
     ''' The registry value becomes the host name in this UNC path, so it must name a machine sharing
-    ''' its C drive as "C". The Jet 4.0 provider exists only for 32-bit processes.
+    ''' its C drive as "C". The Jet 4.0 provider exists only for 32-bit processes. Mono has no OleDb
+    ''' (building one there ends the process from its finalizer), so under Mono both connections
+    ''' stay Nothing.
     ''' </summary>
-    Dim AccessConnExport As OleDb.OleDbConnection = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=\\" + Sname + "\C\Export\Data.mdb")
+    Dim AccessConnExport As OleDb.OleDbConnection = If(Type.GetType("Mono.Runtime") Is Nothing, New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=\\" + Sname + "\C\Export\Data.mdb"), Nothing)
     ''' <summary>
     ''' Imports always read this fixed local path, while exports go to the share named above.
     ''' </summary>
-    Dim AccessConnImport As OleDb.OleDbConnection = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\Import\Data.mdb")
+    Dim AccessConnImport As OleDb.OleDbConnection = If(Type.GetType("Mono.Runtime") Is Nothing, New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\Import\Data.mdb"), Nothing)
 
     ''' <summary>
     ''' The bracketed form is the way Jet names an ODBC source inside an Access SQL statement.

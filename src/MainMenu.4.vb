@@ -24,7 +24,9 @@ Partial Public Class MainMenu
         AlvetraClass.pBelbeNor = True
         SetColorAndBackground()
         Dim CDrive As IO.DriveInfo
-        CDrive = My.Computer.FileSystem.GetDriveInfo("C:\")
+        ' The drive the program runs from: "C:\" on a usual Windows install, "/" where there are no
+        ' drive letters.
+        CDrive = My.Computer.FileSystem.GetDriveInfo(IO.Path.GetPathRoot(Application.StartupPath))
         Dim intFreeC As Long, intUsedPercC As Integer, tSizeC As Long
         intFreeC = CDrive.AvailableFreeSpace
         tSizeC = CDrive.TotalSize

@@ -10,7 +10,7 @@ Imports Microsoft.Office.Interop
 Imports System.IO.Ports
 
 Module Module1
-    Public strWindowsRegistryKey As String = "HKEY_Local_Machine\Software\Velvolix\Alvetra\Key"
+    Public strWindowsRegistryKey As String = "HKEY_LOCAL_MACHINE\Software\Velvolix\Alvetra\Key"
 
     Public pEncryptPassPhrase = "<ENCRYPTION_PASSPHRASE>"
     Public pServerDomainName As String = "appserver.example"

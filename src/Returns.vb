@@ -40,9 +40,10 @@ Partial Public Class Returns
     ''' <summary>
     ''' Only the connection string is set here; nothing is opened at construction. With Sname "SRV1"
     ''' the file path becomes \\SRV1\C\Export\Data.mdb. The Jet 4.0 provider loads only into a
-    ''' 32-bit process, so the application must not run as 64-bit.
+    ''' 32-bit process, so the application must not run as 64-bit. Mono has no OleDb (building one
+    ''' there ends the process from its finalizer), so under Mono the field stays Nothing.
     ''' </summary>
-    Dim AccessConnExport As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=\\" & Sname & "\C\Export\Data.mdb")
+    Dim AccessConnExport As OleDb.OleDbConnection = If(Type.GetType("Mono.Runtime") Is Nothing, New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=\\" & Sname & "\C\Export\Data.mdb"), Nothing)
     Dim DA As New SqlDataAdapter
     Dim DA1 As New SqlDataAdapter
     Dim DA2 As New SqlDataAdapter

@@ -93,9 +93,10 @@ Partial Public Class Sale
     ''' <summary>
     ''' Only constructed here, not opened. The Jet 4.0 provider is 32-bit only, so the process must
     ''' run as x86 for this connection to open. The path points at a share on the machine named by
-    ''' Sname.
+    ''' Sname. Mono has no OleDb: building one there throws and its finalizer then ends the
+    ''' process, so under Mono the field stays Nothing and the Access jobs fail where they open it.
     ''' </summary>
-    Dim AccessConnExport As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=\\" + Sname + "\C\Export\Data.mdb")
+    Dim AccessConnExport As OleDbConnection = If(Type.GetType("Mono.Runtime") Is Nothing, New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=\\" + Sname + "\C\Export\Data.mdb"), Nothing)
 
     Dim DA As New SqlDataAdapter
     Dim DA1 As New SqlDataAdapter
