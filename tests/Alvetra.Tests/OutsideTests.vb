@@ -1,0 +1,166 @@
+Imports System.Data.SqlClient
+Imports System.Data.SqlServerCe
+Imports System.IO
+Imports Alvetra
+
+''' <summary>
+''' The jobs that go outside the program, each through the program's own code: the data collector
+''' files (SQL Server Compact stand-in), the Export buttons' workbook (Excel stand-in), the label
+''' printer and beep calls (dllmap in Alvetra.exe.config), the FTP, HTTP and SMTP servers and the
+''' ODBC data sources that stubs/Servers/start.sh starts and sets up, and the forms Mono could not
+''' build before. Message boxes are answered with OK and their texts kept. Needs a display.
+''' </summary>
+Public Module OutsideRun
+    Public ReadOnly ServersDir As String = "/tmp/alvetra-servers"
+
+    ''' <summary>
+    ''' Runs act, closing every message box it shows with OK and accepting every file dialog with
+    ''' the name the code gave it; returns the message texts.
+    ''' </summary>
+    Public Function Answering(act As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                                     If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                                         texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                         f.Close()
+                                     ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
+                                         CType(f.AcceptButton, Button).PerformClick()
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+        Try
+            act()
+        Finally
+            tmr.Stop()
+            tmr.Dispose()
+        End Try
+        Return texts
+    End Function
+
+    ''' <summary>Runs act on the first open form of type T as soon as a caller shows it.</summary>
+    Public Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                 If f IsNot Nothing AndAlso f.Visible Then
+                                     tmr.Stop()
+                                     tmr.Dispose()
+                                     act(f)
+                                 End If
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    Public Sub Execute(sql As String, ParamArray values() As Object)
+        Using cmd As New SqlCommand(sql, Module1.objConn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Module1.objConn.Open()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                Module1.objConn.Close()
+            End Try
+        End Using
+    End Sub
+
+    Public Function Table(sql As String, ParamArray values() As Object) As DataTable
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter(sql, Module1.objConn)
+            For i As Integer = 0 To values.Length - 1
+                da.SelectCommand.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+End Module
+
+<Collection("Database")>
+Public Class OutsideDatabaseTests
+
+    Public Sub New(fixture As SqlServerFixture)
+        Module1.pCurrentSecurity = New String("1"c, 200)
+        Module1.pCurrentConfig = New String("0"c, 120)
+        Module1.pUserAdmin = True
+        ' The program runs from its own folder, where it keeps "Data Collector" and the files
+        ' its relative paths name.
+        Environment.CurrentDirectory = Application.StartupPath
+    End Sub
+
+    ''' <summary>
+    ''' File > Data Collector > Export writes the database's items to Stock.sdf and an empty
+    ''' Inventory.sdf; a collector's counted Inventory.sdf put back under Import\PDA1 is read by
+    ''' File > Data Collector > Import into an inventory and then deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub DataCollectorExportWritesTheItemsAndImportReadsACountBack()
+        Execute("INSERT INTO Stock (ProdNumber, ProdName, ProdBarcode, Sale, SaleCurr, Vat) VALUES (901, @p0, '5000901', 2.5, 1, 11)", "Tea O'Brien")
+        Execute("INSERT INTO Items (IteNo, IteExpdate, IteWare, IteQty) VALUES (901, @p0, 1, 7)", New Date(2027, 3, 15))
+        Dim dc = Path.Combine(Application.StartupPath, "Data Collector")
+        If Directory.Exists(dc) Then Directory.Delete(dc, True)
+        Dim menu = Alvetra.My.MyProject.Forms.MainMenu
+
+        Dim msgs = Answering(Sub() menu.ExportToolStripMenuItem.PerformClick())
+        Assert.Equal({"Export Data Complete!"}, msgs)
+        Dim stock As New DataTable, items As New DataTable
+        Dim sdf As New SqlCeConnection("Data Source='" & Path.Combine(dc, "Export", "Stock.sdf") & "';")
+        Dim da As New SqlCeDataAdapter With {.SelectCommand = New SqlCeCommand With {.Connection = sdf, .CommandText = "SELECT Code, Description, Barcode FROM Stock WHERE Code = 901"}}
+        da.Fill(stock)
+        da.SelectCommand.CommandText = "SELECT Code, Quantity, WareNo FROM Items WHERE Code = 901"
+        da.Fill(items)
+        Assert.Equal({901L, "Tea O'Brien", "5000901"}, stock.Rows(0).ItemArray)
+        Assert.Equal(7, CInt(items.Rows(0)("Quantity")))
+
+        Dim collector = Path.Combine(dc, "Import", "PDA1", "Inventory.sdf")
+        Directory.CreateDirectory(Path.GetDirectoryName(collector))
+        File.Copy(Path.Combine(dc, "Export", "Inventory.sdf"), collector)
+        Dim inv As New SqlCeConnection("Data Source='" & collector & "';")
+        inv.Open()
+        Dim cmd As New SqlCeCommand With {.Connection = inv, .CommandText =
+            "INSERT INTO InvDetails (Code, Description, Quantity, ExpDate, Discount, Cost, Sale, Vat, WareNo, ZoneNo, InventoryNo, StationId) " &
+            "VALUES (901, 'Tea', 5, '2027-03-15', 0, 1.25, 2.5, 11, 1, 0, 1, 'PDA1')"}
+        cmd.ExecuteNonQuery()
+        inv.Close()
+
+        WhenShown(Of SelectDataCollector)(Sub(f) f.btnOk.PerformClick())
+        msgs = Answering(Sub() menu.ImportToolStripMenuItem.PerformClick())
+        Assert.Equal({"Import Data Complete!"}, msgs)
+        Dim counted = Table("SELECT Quantity, WareNo, ExpDate FROM InvDetails WHERE ProdNumber = 901")
+        Assert.Equal(5D, CDec(counted.Rows(0)("Quantity")))
+        Assert.Equal(New Date(2027, 3, 1), CDate(counted.Rows(0)("ExpDate")))
+        Assert.False(File.Exists(collector))
+    End Sub
+
+End Class
+
+Public Class OutsideTests
+
+    ''' <summary>
+    ''' What an Export button hands to Module1.ExportDatagridToExcel reaches the file chosen in
+    ''' the save dialog: the title, the visible column headers and every row's cells.
+    ''' </summary>
+    <Fact>
+    Public Sub ExportToExcelWritesTheGridToTheChosenFile()
+        Dim target = Path.Combine(Path.GetTempPath(), "alvetra-export-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Using f As New Form, grd As New DataGridView
+            f.Controls.Add(grd)
+            grd.AllowUserToAddRows = False
+            grd.Columns.Add("Code", "Code")
+            grd.Columns.Add("Name", "Name")
+            grd.Columns.Add("Hidden", "Hidden")
+            grd.Columns("Hidden").Visible = False
+            grd.Rows.Add("901", "Tea, green", "x")
+            grd.Rows.Add("902", "Coffee", "y")
+            f.Show()
+            Answering(Sub() Module1.ExportDatagridToExcel(grd, 0, target, "Items"))
+        End Using
+        Assert.Equal({"Items,", ",", "Code,Name", "901,""Tea, green""", "902,Coffee"}, File.ReadAllLines(target))
+        File.Delete(target)
+    End Sub
+
+End Class
