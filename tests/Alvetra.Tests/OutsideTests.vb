@@ -136,6 +136,45 @@ Public Class OutsideDatabaseTests
         Assert.False(File.Exists(collector))
     End Sub
 
+    ''' <summary>
+    ''' Export to the accounting package writes the period's purchases through the "Excel Files"
+    ''' ODBC data source (odbc.ini from stubs/Servers) and reads them back into its grid.
+    ''' </summary>
+    <Fact>
+    Public Sub ExportAccWritesThePurchasesThroughOdbc()
+        File.Delete("C:\SoftoACC\Import\expmv001.xls")
+        Execute("INSERT INTO Suppliers (SupNo, SupName) VALUES (37, 'Acme')")
+        Execute("INSERT INTO ComTitle (ComNo, ComYear, ComDate, SupNo, ComCurrency, ComRef, ComTotal, ComTotalTtc, ComTotalVat, ComTotalWithVat, ComLowRate) " &
+                "VALUES (5, 2026, @p0, 37, 1, 'INV-5', 100, 111, 11, 100, 1)", New Date(2026, 5, 4, 15, 30, 0))
+        Using f As New ExportAcc
+            f.Show()
+            f.DateTimePicker1.Value = New Date(2026, 5, 1)
+            f.DateTimePicker2.Value = New Date(2026, 5, 31)
+            f.ckBxPurchase.Checked = True
+            Dim msgs = Answering(Sub() f.btnExport.PerformClick())
+            Assert.Equal({"Finish"}, msgs)
+            Assert.Equal("1 Was Found and 1 Records Exported", f.lblRecord.Text)
+            Dim row = CType(f.DataGridView1.DataSource, DataTable).Rows(0)
+            Assert.Equal({"40100037", "Acme", "INV-5", "PU"}, {row("ACCT_NO"), row("ACCT_NAME"), row("INV_NO"), row("TYPE")})
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The forms whose fields Mono could not build (Access connections, the Shell object) are
+    ''' built and finalized without ending the process, and the main menu's Load runs past the
+    ''' disk check to the administrator's menus.
+    ''' </summary>
+    <Fact>
+    Public Sub FormsMonoCouldNotBuildOpen()
+        Using s As New Sale, r As New Returns, ie As New ImportExport, f1 As New Form1
+        End Using
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Dim menu = Alvetra.My.MyProject.Forms.MainMenu
+        Answering(Sub() menu.Show())
+        Assert.True(menu.PasswordVaultToolStripMenuItem.Available)
+    End Sub
+
 End Class
 
 Public Class OutsideTests
@@ -161,6 +200,49 @@ Public Class OutsideTests
         End Using
         Assert.Equal({"Items,", ",", "Code,Name", "901,""Tea, green""", "902,Coffee"}, File.ReadAllLines(target))
         File.Delete(target)
+    End Sub
+
+    ''' <summary>
+    ''' The Godex label printer's test buttons and the warning beep reach their libraries through
+    ''' the dllmap of Alvetra.exe.config and return.
+    ''' </summary>
+    <Fact>
+    Public Sub LabelPrinterTestAndBeepRun()
+        Using f As New GodexConfig
+            f.Show()
+            Assert.Equal({"Done"}, Answering(Sub() f.Button1.PerformClick()))
+            f.Button4.PerformClick()
+        End Using
+        Module1.callBeepDll()
+    End Sub
+
+    ''' <summary>
+    ''' The FTP Server form lists the server's folder (stubs/Servers/start.sh) read by its fixed
+    ''' columns: folders by name, files with their size.
+    ''' </summary>
+    <Fact>
+    Public Sub FtpServerFormListsTheServerFolder()
+        Dim folder = Path.Combine(ServersDir, "www", "Software_Updates")
+        Directory.CreateDirectory(Path.Combine(folder, "Alvetra"))
+        File.WriteAllText(Path.Combine(folder, "notes.txt"), "twelve bytes")
+        Using f As New FtpServer
+            f.Show()
+            f.btnView.PerformClick()
+            Dim nodes = f.WebsiteTree.Nodes.Cast(Of TreeNode)().ToDictionary(Function(n) n.Name, Function(n) n.Text)
+            Assert.Equal("Alvetra", nodes("Alvetra"))
+            Assert.StartsWith("notes.txt          12 Bytes", nodes("notes.txt"))
+        End Using
+    End Sub
+
+    ''' <summary>An announcement sent with the program's mail settings reaches the SMTP server.</summary>
+    <Fact>
+    Public Sub SendEmailReachesTheMailServer()
+        Dim subject = "Announcement " & Guid.NewGuid().ToString("N")
+        Dim sent As Boolean, err As String = ""
+        ModuleEmail.SendEmail("client@example.com", "", subject, "<b>Open on Sunday</b>", New List(Of String), sent, err, False)
+        Assert.True(sent, err)
+        Dim mail = Directory.GetFiles(Path.Combine(ServersDir, "mail", "new")).Select(AddressOf File.ReadAllText).Single(Function(m) m.Contains(subject))
+        Assert.Contains("<b>Open on Sunday</b>", mail)
     End Sub
 
 End Class
