@@ -150,7 +150,9 @@ Public Class OutsideDatabaseTests
             f.Show()
             f.DateTimePicker1.Value = New Date(2026, 5, 1)
             f.DateTimePicker2.Value = New Date(2026, 5, 31)
-            f.ckBxPurchase.Checked = True
+            f.ckBxSales.Checked = False
+            f.ckBxReceipt.Checked = False
+            f.ckBxPayments.Checked = False
             Dim msgs = Answering(Sub() f.btnExport.PerformClick())
             Assert.Equal({"Finish"}, msgs)
             Assert.Equal("1 Was Found and 1 Records Exported", f.lblRecord.Text)
