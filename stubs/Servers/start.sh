@@ -13,7 +13,7 @@ HERE=$(cd "$(dirname "$0")" && pwd)
 FTP=$HERE/../FtpServer/bin/Debug/net48/FtpServer.exe
 mkdir -p "$DIR/www/Software_Updates" "$DIR/mail/new" "$DIR/mail/cur" "$DIR/mail/tmp"
 grep -q " appserver.example" /etc/hosts ||
-  echo "127.0.0.1 appserver.example www.appserver.example updates.example www.updates.example mail.mailer.example" >> /etc/hosts
+  echo "127.0.0.1 appserver.example www.appserver.example updates.example mail.mailer.example" >> /etc/hosts
 odbcinst -i -s -l -f "$HERE/odbc.ini"
 [ -f "$FTP" ] || dotnet build -nologo -v q "$HERE/../FtpServer/FtpServer.vbproj" > /dev/null
 nohup mono "$FTP" "$DIR/www" alvetra '<FTP_PASSWORD>' > "$DIR/ftp.log" 2>&1 &
