@@ -1,0 +1,98 @@
+' Shared fixture of every database test (xunit collection "Database"): starts the SQL Server
+' replacement (stubs/SqlServer, built through the ProjectReference of this project) with mono on a
+' free port and a temporary data folder with one SQL login, creates a fresh database MyDB from every
+' *.sql file under src/Database in name order (an empty database while that folder does not exist),
+' and points the program at it through Module1.ChangeConnection with SQL login. Stops it on dispose.
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+
+Public Class SqlServerFixture
+    Implements IDisposable
+
+    Public ReadOnly Port As Integer
+    Public ReadOnly DataDir As String = Path.Combine(Path.GetTempPath(), "alvetra-sql-" & Guid.NewGuid().ToString("N"))
+    Public ReadOnly Login As String = "alvetra_test"
+    Public ReadOnly Password As String = "Test#" & Guid.NewGuid().ToString("N").Substring(0, 8)
+    Public Const DatabaseName As String = "MyDB"
+    Private ReadOnly Server As Process
+
+    Public Sub New()
+        Dim root = RepoRoot()
+        Dim exe = {"Debug", "Release"}.Select(Function(c) Path.Combine(root, "stubs", "SqlServer", "bin", c, "net48", "SqlServer.exe")) _
+            .Where(AddressOf File.Exists).OrderByDescending(Function(f) File.GetLastWriteTimeUtc(f)).FirstOrDefault()
+        If exe Is Nothing Then Throw New FileNotFoundException("stubs/SqlServer is not built (SqlServer.exe not found)")
+        Directory.CreateDirectory(DataDir)
+        Port = FreePort()
+        Server = Process.Start(New ProcessStartInfo("mono", Quote(exe) & " --port " & Port & " --data " & Quote(DataDir) & " --login " & Login & "=" & Password) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = False})
+        Dim ready = Server.StandardOutput.ReadLineAsync()
+        If Not ready.Wait(60000) OrElse ready.Result Is Nothing OrElse Not ready.Result.StartsWith("listening") Then
+            Dispose()
+            Throw New InvalidOperationException("stubs/SqlServer did not start")
+        End If
+
+        Dim dbDir = Path.Combine(root, "src", "Database")
+        Dim scripts = If(Directory.Exists(dbDir), Directory.GetFiles(dbDir, "*.sql", SearchOption.AllDirectories), New String() {}) _
+            .OrderBy(Function(f) f.Substring(dbDir.Length).Replace("\", "/"), StringComparer.Ordinal).ToList()
+        Dim runner As New ProcessStartInfo("mono", Quote(exe) & " --script " & String.Join(" ", scripts.Select(AddressOf Quote)) &
+            " --server 127.0.0.1," & Port & " --user " & Login & " --password " & Password & " --database " & DatabaseName & " --create") With {
+            .UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True}
+        Using p = Process.Start(runner)
+            Dim errors = p.StandardError.ReadToEndAsync()
+            p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            If p.ExitCode <> 0 Then
+                Dispose()
+                Throw New InvalidOperationException("Creating " & DatabaseName & " from src/Database failed:" & vbLf & errors.Result)
+            End If
+        End Using
+
+        Module1.pConnWithPassword = True
+        Module1.OriginalServerInstance = ""
+        Module1.ChangeConnection("127.0.0.1," & Port, DatabaseName, Login, Password)
+    End Sub
+
+    ''' <summary>A connection string to the test server, as Module1.ChangeConnection builds them.</summary>
+    Public Function ConnectionString(Optional db As String = DatabaseName) As String
+        Return "Data Source=127.0.0.1," & Port & ";Initial Catalog='" & db & "';User ID=" & Login & "; Password=" & Password & ";"
+    End Function
+
+    Private Shared Function Quote(s As String) As String
+        Return """" & s & """"
+    End Function
+
+    Private Shared Function FreePort() As Integer
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim p = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Return p
+    End Function
+
+    Private Shared Function RepoRoot() As String
+        Dim d = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While d IsNot Nothing AndAlso Not Directory.Exists(Path.Combine(d.FullName, "stubs", "SqlServer"))
+            d = d.Parent
+        End While
+        If d Is Nothing Then Throw New DirectoryNotFoundException("repository root (with stubs/SqlServer) not found")
+        Return d.FullName
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        SqlClient.SqlConnection.ClearAllPools()
+        If Server IsNot Nothing AndAlso Not Server.HasExited Then
+            Server.Kill()
+            Server.WaitForExit(5000)
+        End If
+        Try
+            Directory.Delete(DataDir, True)
+        Catch ex As IOException
+        End Try
+    End Sub
+End Class
+
+<CollectionDefinition("Database")>
+Public Class DatabaseCollection
+    Implements ICollectionFixture(Of SqlServerFixture)
+End Class
