@@ -60,9 +60,11 @@ Partial Class Session
     End Sub
 
     Sub Raw(sql As String)
-        Using cmd As New SqliteCommand(sql, Db)
-            cmd.ExecuteNonQuery()
-        End Using
+        Wrap(Sub()
+                 Using cmd As New SqliteCommand(sql, Db)
+                     cmd.ExecuteNonQuery()
+                 End Using
+             End Sub)
     End Sub
 
     Function Scalar(sql As String, ParamArray args As Object()) As Object

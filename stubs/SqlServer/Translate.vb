@@ -217,6 +217,10 @@ Class Tr
             rs = "tf('d'," & rs & ")"
         ElseIf IsDt(r.Type) AndAlso Not IsDt(l.Type) AndAlso Not l.IsNull Then
             ls = "tf('d'," & ls & ")"
+        ElseIf l.Type IsNot Nothing AndAlso l.Type.Name = "bit" AndAlso IsStr(r.Type) Then
+            rs = "tf('cv','bit'," & rs & ")"
+        ElseIf r.Type IsNot Nothing AndAlso r.Type.Name = "bit" AndAlso IsStr(l.Type) Then
+            ls = "tf('cv','bit'," & ls & ")"
         ElseIf IsNum(l.Type) AndAlso IsStr(r.Type) Then
             rs = "CAST(" & rs & " AS NUMERIC)"
         ElseIf IsStr(l.Type) AndAlso IsNum(r.Type) Then

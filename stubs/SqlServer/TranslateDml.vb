@@ -101,7 +101,7 @@ Partial Class Tr
     Function FindTarget(scope As List(Of Source), tgtName As List(Of String)) As Source
         Dim last = tgtName(tgtName.Count - 1)
         Return If(scope.FirstOrDefault(Function(s1) String.Equals(s1.Alias, last, StringComparison.OrdinalIgnoreCase)),
-                  scope.FirstOrDefault(Function(s1) s1.IsTable AndAlso s1.Names.Contains(last.ToLowerInvariant())))
+                  scope.FirstOrDefault(Function(s1) s1.IsTable AndAlso String.Equals(s1.Table, last, StringComparison.OrdinalIgnoreCase)))
     End Function
 
     Function Update() As String

@@ -18,7 +18,7 @@ Class SqlType
     Shared Function Parse(text As String) As SqlType
         If String.IsNullOrEmpty(text) Then Return Nothing
         Dim s = text.Trim()
-        If s.StartsWith("T_", StringComparison.OrdinalIgnoreCase) Then s = s.Substring(2)
+        If s.StartsWith("T_", StringComparison.OrdinalIgnoreCase) Then s = s.Substring(2).Replace("_max", "(max)")
         Dim i = s.IndexOf("("c), t As New SqlType(If(i < 0, s, s.Substring(0, i)).Trim().Split(" "c)(0))
         If t.Name = "sysname" Then t.Name = "nvarchar" : t.Length = 128
         If i >= 0 Then
@@ -92,7 +92,7 @@ Class SqlType
     ''' <summary>The declared type as it is written into SQLite: T_ keeps the SQLite affinity right and
     ''' keeps Mono.Data.Sqlite from converting values by the name.</summary>
     Function Storage() As String
-        Return "T_" & ToString().Replace(" ", "")
+        Return "T_" & ToString().Replace(" ", "").Replace("(max)", "_max")
     End Function
 End Class
 
