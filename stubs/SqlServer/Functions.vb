@@ -89,7 +89,7 @@ Module Fn
                 If ToDbl(y) = 0 Then Throw New SqlError(8134, "Divide by zero error encountered.")
                 If TypeOf x Is Long AndAlso TypeOf y Is Long Then Return CLng(x) \ CLng(y)
                 Return ToDbl(x) / ToDbl(y)
-            Case "cv" : Return Convert(y, SqlType.Parse(CStr(x)), z, SqlType.Parse(CStr(Arg(a, 4))))
+            Case "cv" : Return ConvertTo(y, SqlType.Parse(CStr(x)), z, SqlType.Parse(CStr(Arg(a, 4))))
             Case "str"
                 Dim len = If(y Is Nothing, 10, CInt(ToLng(y))), dec = If(z Is Nothing, 0, CInt(ToLng(z)))
                 Dim s = Math.Round(ToDec(x), Math.Min(dec, 16), MidpointRounding.AwayFromZero).ToString("F" & dec, Conv.Inv)
@@ -225,7 +225,7 @@ Module Fn
     End Function
 
     ''' <summary>CONVERT(t, x, style) / CAST(x AS t); src is the static type of x when known.</summary>
-    Function Convert(x As Object, t As SqlType, style As Object, src As SqlType) As Object
+    Function ConvertTo(x As Object, t As SqlType, style As Object, src As SqlType) As Object
         If IsNull(x) Then Return Nothing
         Dim d As Date
         If t.IsDate Then

@@ -8,7 +8,7 @@
 '       Serves until killed. --port: TCP port on 127.0.0.1 (1433 when not given). --data: folder of the
 '       database files (./data when not given; master is created there). --login: a SQL login (any
 '       number; sa=sa when none is given). --linked: a name listed in sys.servers as a linked server.
-'       Prints "listening on 127.0.0.1,PORT" when ready.
+'       Prints "listening on 127.0.0.1,PORT" when ready. SQLSERVER_TRACE=1 logs each request to stderr.
 '   mono SqlServer.exe --script FILE [FILE...] --server 127.0.0.1,PORT --user NAME --password X
 '                      [--database DB] [--create]
 '       Runs each FILE as sqlcmd -i would: batches split on lines that hold only GO, sent over TDS.
@@ -24,7 +24,7 @@ Class Server
     Public Name As String = Environment.MachineName, Port As Integer = 1433, DataDir As String
     Public Logins As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
     Public Linked As New List(Of String), Offline As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
-    Public SchemaVersion As Integer
+    Public SchemaVersion As Integer, Trace As Boolean = Environment.GetEnvironmentVariable("SQLSERVER_TRACE") = "1"
     Private ReadOnly Gens As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
 
     Function DbFile(name As String) As String

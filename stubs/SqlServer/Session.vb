@@ -116,6 +116,7 @@ Partial Class Session
         Dim v As VarSlot = Nothing
         If Not Frame().TryGetValue(name, v) Then Throw New SqlError(137, "Must declare the scalar variable """ & name & """.")
         v.Value = If(v.Type Is Nothing OrElse v.Type.Name = "table", ToSqlite(value), ForColumn(value, v.Type))
+        If v.Type IsNot Nothing AndAlso v.Type.IsString AndAlso v.Type.Length > 0 AndAlso TypeOf v.Value Is String AndAlso CStr(v.Value).Length > v.Type.Length Then v.Value = CStr(v.Value).Substring(0, v.Type.Length)
     End Sub
     Function NextTimestamp() As Long
         Raw("INSERT OR IGNORE INTO __meta VALUES ('ts', 2000); UPDATE __meta SET v = v + 1 WHERE k = 'ts'")
@@ -322,7 +323,7 @@ Partial Class Session
 
     ''' <summary>Runs a query and returns its result set with SQL Server types.</summary>
     Function ResultOf(q As Q, tr As Tr) As ResultSet
-        Dim rs As New ResultSet With {.MetaOnly = FmtOnly}
+        Dim rs As New ResultSet With {.MetaOnly = FmtOnly, .KeyInfo = KeyInfo}
         Dim decl As New List(Of String), names As New List(Of String)
         Wrap(Sub()
                  Using cmd = Command(q.Sql, tr), rdr = cmd.ExecuteReader()

@@ -292,6 +292,7 @@ Partial Class Session
             Return
         End If
         If tr.Cur().Kind = TK.Var AndAlso tr.Peek(1).Is("=") Then tr.P += 2
+        While tr.Acc(".") : End While
         Dim parts = tr.QName(), proc = parts(parts.Count - 1).ToLowerInvariant()
         Dim args As New List(Of KeyValuePair(Of String, Ex))
         If Not tr.StmtEnd() Then

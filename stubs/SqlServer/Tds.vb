@@ -459,6 +459,7 @@ Class TdsConnection
     ''' <summary>Runs T-SQL and writes every result, row count and error; one message per request.</summary>
     Private Sub Execute(sql As String, ps As List(Of Param), isRpc As Boolean)
         Dim results As New List(Of Object), failed As SqlError = Nothing
+        If Srv.Trace Then Console.Error.WriteLine("[" & If(isRpc, "rpc", "batch") & "] " & sql & If(ps Is Nothing, "", " {" & String.Join(", ", ps.Select(Function(p) p.Name & "=" & Convert.ToString(p.Value))) & "}"))
         Try
             Sess.Run(sql, ps, results)
         Catch e As SqlError
@@ -467,11 +468,12 @@ Class TdsConnection
             failed = New SqlError(50000, e.Message)
             Console.Error.WriteLine(e.ToString())
         End Try
+        If Srv.Trace AndAlso failed IsNot Nothing Then Console.Error.WriteLine("  -> error " & failed.Number & ": " & failed.Message)
         Dim doneTok = If(isRpc, &HFF, &HFD)
         For Each o In results
             If TypeOf o Is ResultSet Then
                 Dim rs = CType(o, ResultSet)
-                W.Metadata(rs, Sess.KeyInfo)
+                W.Metadata(rs, rs.KeyInfo)
                 If Not rs.MetaOnly Then
                     For Each row In rs.Rows : W.Row(rs, row) : Next
                 End If

@@ -110,7 +110,7 @@ Class OutCol
 End Class
 
 Class ResultSet
-    Public Cols As New List(Of OutCol), Rows As New List(Of Object()), MetaOnly As Boolean
+    Public Cols As New List(Of OutCol), Rows As New List(Of Object()), MetaOnly As Boolean, KeyInfo As Boolean
 End Class
 
 Class RowCount
@@ -205,7 +205,7 @@ Module Conv
         If TypeOf v Is Double Then Return CDbl(v).ToString("0.##############", Inv)
         If TypeOf v Is Byte() Then Return Text.Encoding.UTF8.GetString(CType(v, Byte()))
         If TypeOf v Is Boolean Then Return If(CBool(v), "1", "0")
-        Return System.Convert.ToString(v, Inv)
+        Return Convert.ToString(v, Inv)
     End Function
 
     ''' <summary>The .NET value SqlClient returns for a column of type t (Nothing for NULL).</summary>
