@@ -168,7 +168,7 @@ Module Fn
                     Case Else : Return CLng((d2.Date - d1.Date).TotalDays)
                 End Select
             Case "encrypt" : Return Crypt(ToStr(x), y, True)
-            Case "decrypt" : Return Crypt(ToStr(x), y, False)
+            Case "decrypt" : Return Crypt(ToStr(x), y, False, CStr(z))
         End Select
         Throw New SqlError(195, "'" & name & "' is not a recognized built-in function name.")
     End Function
@@ -308,23 +308,26 @@ Module Fn
         Return x
     End Function
 
-    ''' <summary>EncryptByPassPhrase/DecryptByPassPhrase: AES with a key from the passphrase; a wrong
-    ''' passphrase decrypts to NULL.</summary>
-    Function Crypt(pass As String, v As Object, enc As Boolean) As Object
+    ''' <summary>EncryptByPassPhrase/DecryptByPassPhrase: AES with a key from the passphrase, the
+    ''' cipher bytes kept as base64 text bytes so they survive a trip through an nvarchar column; a
+    ''' wrong passphrase decrypts to NULL.</summary>
+    Function Crypt(pass As String, v As Object, enc As Boolean, Optional src As String = Nothing) As Object
         Using cipher = Aes.Create(), sha = SHA256.Create()
             cipher.Key = sha.ComputeHash(Encoding.UTF8.GetBytes(pass))
             If enc Then
                 cipher.GenerateIV()
                 Dim data = Encoding.UTF8.GetBytes(ToStr(v))
                 Dim body = cipher.CreateEncryptor().TransformFinalBlock(data, 0, data.Length)
-                Return cipher.IV.Concat(body).ToArray()
+                Return Encoding.ASCII.GetBytes(System.Convert.ToBase64String(cipher.IV.Concat(body).ToArray()))
             End If
             Dim b = TryCast(v, Byte())
-            If b Is Nothing OrElse b.Length < 32 Then Return Nothing
-            cipher.IV = b.Take(16).ToArray()
+            If b Is Nothing Then b = If(src IsNot Nothing AndAlso src.StartsWith("n"), Encoding.Unicode, Encoding.GetEncoding(28591)).GetBytes(ToStr(v))
             Try
+                b = System.Convert.FromBase64String(Encoding.ASCII.GetString(b))
+                If b.Length < 32 Then Return Nothing
+                cipher.IV = b.Take(16).ToArray()
                 Return cipher.CreateDecryptor().TransformFinalBlock(b, 16, b.Length - 16)
-            Catch ex As CryptographicException
+            Catch ex As Exception When TypeOf ex Is CryptographicException OrElse TypeOf ex Is FormatException
                 Return Nothing
             End Try
         End Using

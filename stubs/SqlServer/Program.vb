@@ -41,7 +41,7 @@ Class Server
     Sub CreateDatabase(name As String)
         Using c As New SqliteConnection("Data Source=" & Path.Combine(DataDir, name & ".mdf") & ";Version=3;")
             c.Open()
-            Using cmd As New SqliteCommand("CREATE TABLE IF NOT EXISTS __meta(k TEXT PRIMARY KEY, v INTEGER)", c) : cmd.ExecuteNonQuery() : End Using
+            Session.CreateMeta(c)
         End Using
         Bump(name)
     End Sub

@@ -37,10 +37,17 @@ Partial Class Session
         Generation = Srv.Generation(Database)
         Attached.Clear()
         Raw("PRAGMA busy_timeout=30000; PRAGMA journal_mode=WAL; PRAGMA synchronous=OFF")
-        Raw("CREATE TABLE IF NOT EXISTS __ident(tbl TEXT PRIMARY KEY COLLATE NOCASE, col TEXT, seed INTEGER, inc INTEGER, cur INTEGER);" &
+        CreateMeta(Db)
+    End Sub
+
+    ''' <summary>The bookkeeping tables of a database file (identity counters, views/functions, schemas).</summary>
+    Shared Sub CreateMeta(c As SqliteConnection)
+        Using cmd As New SqliteCommand("CREATE TABLE IF NOT EXISTS __ident(tbl TEXT PRIMARY KEY COLLATE NOCASE, col TEXT, seed INTEGER, inc INTEGER, cur INTEGER);" &
             "CREATE TABLE IF NOT EXISTS __objects(name TEXT PRIMARY KEY COLLATE NOCASE, type TEXT, def TEXT, rettype TEXT, cols TEXT);" &
             "CREATE TABLE IF NOT EXISTS __schemas(name TEXT PRIMARY KEY COLLATE NOCASE);" &
-            "CREATE TABLE IF NOT EXISTS __meta(k TEXT PRIMARY KEY, v INTEGER)")
+            "CREATE TABLE IF NOT EXISTS __meta(k TEXT PRIMARY KEY, v)", c)
+            cmd.ExecuteNonQuery()
+        End Using
     End Sub
 
     Sub Close()

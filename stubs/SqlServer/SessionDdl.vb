@@ -124,8 +124,10 @@ Partial Class Session
                 Dim names As New List(Of String) From {tr.Name()}
                 While verb = "DROP" AndAlso tr.Acc(",") : names.Add(tr.Name()) : End While
                 Dim opts As New List(Of String)
-                While Not tr.StmtEnd() OrElse tr.Kw("SET")
+                tr.Acc("SET")
+                While Not tr.StmtEnd()
                     If tr.Cur().Is("(") Then tr.P += 1 : tr.SkipParens() Else opts.Add(tr.Cur().Text.ToUpperInvariant()) : tr.P += 1
+                    If tr.Kw("ROLLBACK") AndAlso opts.LastOrDefault() = "WITH" Then tr.P += 1
                 End While
                 If Not run Then Return
                 Select Case verb
@@ -280,7 +282,7 @@ Partial Class Session
             End Using
             Dim rs As ResultSet
             If kind = "FILELISTONLY" Then
-                rs = ListResult("LogicalName nvarchar(128), PhysicalName nvarchar(260), Type char(1), FileGroupName nvarchar(128), Size decimal(20,0), MaxSize decimal(20,0), FileId bigint")
+                rs = ListResult("LogicalName nvarchar(128), PhysicalName nvarchar(260), Type char(1), FileGroupName nvarchar(128), Size decimal(20), MaxSize decimal(20), FileId bigint")
                 rs.Rows.Add({origin, Path.Combine(Srv.DataDir, origin & ".mdf"), "D", "PRIMARY", New FileInfo(bak).Length, 35184372080640L, 1L})
                 rs.Rows.Add({origin & "_log", Path.Combine(Srv.DataDir, origin & "_log.ldf"), "L", Nothing, 0L, 2199023255552L, 2L})
             Else

@@ -327,11 +327,13 @@ Class TdsConnection
     End Sub
 
     ''' <summary>Reads one message (all packets up to end-of-message); Nothing when the client left.</summary>
-    Private Function ReadMessage(ByRef type As Byte) As Byte()
+    Private Function ReadMessage(ByRef type As Byte, ByRef reset As Boolean) As Byte()
         Dim ms As New MemoryStream, hdr(7) As Byte
+        reset = False
         Do
             If Not ReadFull(hdr, 8) Then Return Nothing
             type = hdr(0)
+            reset = reset OrElse (hdr(1) And &H18) <> 0
             Dim n = (CInt(hdr(2)) << 8 Or hdr(3)) - 8, body(n - 1) As Byte
             If n > 0 AndAlso Not ReadFull(body, n) Then Return Nothing
             ms.Write(body, 0, n)
@@ -351,10 +353,11 @@ Class TdsConnection
 
     Sub Run()
         Try
-            Dim type As Byte, msg As Byte()
+            Dim type As Byte, msg As Byte(), reset As Boolean
             Do
-                msg = ReadMessage(type)
+                msg = ReadMessage(type, reset)
                 If msg Is Nothing Then Exit Do
+                If reset AndAlso Sess IsNot Nothing Then Sess.Reset()
                 Select Case type
                     Case &H12 : PreLogin()
                     Case &H10 : If Not Login(New TdsReader(msg)) Then Exit Do

@@ -531,7 +531,9 @@ Class Tr
             Case "newid" : Return New Ex("tf('newid')", New SqlType("uniqueidentifier"))
             Case "scope_identity", "ident_current" : Return New Ex("tf('identity')", SqlType.Dec(38, 0))
             Case "encryptbypassphrase" : Return TF("encrypt", a, New SqlType("varbinary", 8000))
-            Case "decryptbypassphrase" : Return TF("decrypt", a, New SqlType("varbinary", 8000))
+            Case "decryptbypassphrase"
+                a.Add(New Ex(If(a(1).Type Is Nothing, "NULL", Lit(a(1).Type.Name)), Nothing))
+                Return TF("decrypt", a, New SqlType("varbinary", 8000))
             Case "serverproperty" : Return TF("serverproperty", a, New SqlType("nvarchar", 128))
             Case "db_name" : Return New Ex(Lit(S.Database), New SqlType("nvarchar", 128))
             Case "host_name", "suser_sname", "user_name", "suser_name", "app_name" : Return New Ex(Lit(If(fname = "host_name", Environment.MachineName, S.User)), New SqlType("nvarchar", 128))

@@ -262,6 +262,7 @@ Module Conv
             Return ToSqlite(Math.Round(ToDec(v), t.Scale, MidpointRounding.AwayFromZero))
         End If
         If t.Name = "float" OrElse t.Name = "real" Then Return ToDbl(v)
+        If t.IsString AndAlso TypeOf v Is Byte() Then Return If(t.Name.StartsWith("n"), Text.Encoding.Unicode, Text.Encoding.GetEncoding(28591)).GetString(CType(v, Byte()))
         If t.IsString Then
             Dim s = If(TypeOf v Is Date OrElse TypeOf v Is String, ToStr(v), ToStr(ToSqlite(v)))
             If (t.Name = "char" OrElse t.Name = "nchar") AndAlso t.Length > 0 Then s = s.PadRight(t.Length)
