@@ -36,7 +36,7 @@ Partial Class Session
         Database = Path.GetFileNameWithoutExtension(file)
         Generation = Srv.Generation(Database)
         Attached.Clear()
-        Raw("PRAGMA busy_timeout=30000; PRAGMA journal_mode=WAL; PRAGMA synchronous=OFF")
+        Raw("PRAGMA busy_timeout=30000; PRAGMA synchronous=OFF")
         CreateMeta(Db)
     End Sub
 
@@ -159,7 +159,8 @@ Partial Class Session
     Sub RefreshCatalog()
         For Each kv In CatalogCols
             Raw("DROP TABLE IF EXISTS temp." & Tr.Q(kv.Key) & "; CREATE TEMP TABLE " & Tr.Q(kv.Key) & " (" &
-                String.Join(", ", CatalogDefCols(kv.Key).Select(Function(c) Tr.Q(c.Name) & " " & c.Type.Storage() & If(c.Type.IsString, " COLLATE TSQL", ""))) & ")")
+                String.Join(", ", CatalogDefCols(kv.Key).Select(Function(c) Tr.Q(c.Name) & " " & c.Type.Storage() & If(c.Type.IsString, " COLLATE TSQL", ""))) &
+                If(kv.Key = "sys.columns", ", PRIMARY KEY (object_id, column_id)) WITHOUT ROWID", ")"))
         Next
         Dim schemas As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase) From {{"dbo", 1}, {"sys", 4}}
         Using tx = Db.BeginTransaction()
@@ -235,8 +236,9 @@ Partial Class Session
         Dim viewCols As String = Nothing
         If prefix <> "temp." Then viewCols = CStr(Scalar("SELECT cols FROM " & prefix & "__objects WHERE name = @p0 AND type = 'V'", table))
         For Each r In Query("PRAGMA " & prefix & "table_xinfo(" & Tr.Q(table) & ")")
-            Dim c As New OutCol With {.Name = CStr(r(1)), .Type = SqlType.Parse(CStr(If(r(2), ""))), .NotNull = ToLng(r(3)) <> 0, .IsKey = ToLng(r(5)) <> 0}
+            Dim c As New OutCol With {.Name = CStr(r(1)), .Type = SqlType.Parse(CStr(If(r(2), ""))), .NotNull = ToLng(r(3)) <> 0 OrElse ToLng(r(5)) <> 0, .IsKey = ToLng(r(5)) <> 0}
             c.IsIdentity = String.Equals(c.Name, identity, StringComparison.OrdinalIgnoreCase)
+            c.NotNull = c.NotNull OrElse c.IsIdentity
             c.BaseColumn = If(ToLng(r(6)) = 0, c.Name, Nothing)
             cols.Add(c)
         Next

@@ -297,10 +297,8 @@ Partial Class Session
         Dim mine = String.Equals(dbn, Database, StringComparison.OrdinalIgnoreCase)
         If mine Then Close() Else DetachAll()
         SyncLock Srv
-            For Each ext In {"-wal", "-shm"}
-                If File.Exists(target & ext) Then File.Delete(target & ext)
-            Next
-            File.Copy(bak, target, True)
+            If File.Exists(target) Then File.Delete(target)
+            File.Copy(bak, target)
             Srv.Bump(dbn)
         End SyncLock
         If mine Then Open(dbn)

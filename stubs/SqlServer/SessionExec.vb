@@ -327,7 +327,7 @@ Partial Class Session
                 Dim rs = ListResult("name nvarchar(128), fileid smallint, filename nvarchar(260), filegroup nvarchar(128), size nvarchar(18), maxsize nvarchar(18), growth nvarchar(18), usage varchar(9)")
                 Dim f = Srv.DbFile(Database)
                 rs.Rows.Add({Database, 1L, f, "PRIMARY", "4096 KB", "Unlimited", "1024 KB", "data only"})
-                rs.Rows.Add({Database & "_log", 2L, f & "-wal", Nothing, "1024 KB", "Unlimited", "10%", "log only"})
+                rs.Rows.Add({Database & "_log", 2L, f & "-journal", Nothing, "1024 KB", "Unlimited", "10%", "log only"})
                 results.Add(rs)
             Case "sp_tablecollations_100", "sp_tablecollations_90", "sp_tablecollations"
                 Dim rs = ListResult("colid int, name nvarchar(128), tds_collation_100 binary(5), collation_name nvarchar(128)")

@@ -219,27 +219,33 @@ Class TdsWriter
     ''' <summary>COLMETADATA, and TABNAME/COLINFO when the client asked for key information.</summary>
     Sub Metadata(rs As ResultSet, keyInfo As Boolean)
         U8(&H81) : U16(rs.Cols.Count)
-        For Each c In rs.Cols
-            Dim t = c.Type
-            I32(0) : U16(If(c.IsIdentity, &H10, 0) Or If(c.BaseTable IsNot Nothing, &H8, 0) Or 1)
-            Select Case t.Name
-                Case "tinyint" : U8(&H26) : U8(1)
-                Case "smallint" : U8(&H26) : U8(2)
-                Case "int" : U8(&H26) : U8(4)
-                Case "bigint" : U8(&H26) : U8(8)
-                Case "bit" : U8(&H68) : U8(1)
-                Case "float" : U8(&H6D) : U8(8)
-                Case "real" : U8(&H6D) : U8(4)
-                Case "money", "smallmoney" : U8(&H6E) : U8(8)
-                Case "datetime", "smalldatetime", "datetime2" : U8(&H6F) : U8(8)
-                Case "date" : U8(&H28)
-                Case "decimal", "numeric" : U8(&H6A) : U8(17) : U8(t.Prec) : U8(t.Scale)
-                Case "uniqueidentifier" : U8(&H24) : U8(16)
-                Case "varbinary", "binary", "image", "timestamp", "rowversion"
-                    U8(&HA5) : U16(If(t.Length > 0 AndAlso t.Length <= 8000, t.Length, &HFFFF))
-                Case Else
-                    U8(&HE7) : U16(If(t.Length > 0 AndAlso t.Length <= 4000, t.Length * 2, &HFFFF)) : Raw(Collation)
-            End Select
+        For i = 0 To rs.Cols.Count - 1
+            Dim c = rs.Cols(i), t = c.Type, colIdx = i
+            Dim fixedCode = Array.IndexOf({"tinyint", "smallint", "int", "bigint", "bit", "real", "float", "smallmoney", "money", "datetime"}, t.Name)
+            c.Fixed = fixedCode >= 0 AndAlso c.NotNull AndAlso c.BaseTable IsNot Nothing AndAlso rs.Rows.All(Function(r) r(colIdx) IsNot Nothing)
+            I32(0) : U16(If(c.IsIdentity, &H10, 0) Or If(c.BaseTable IsNot Nothing AndAlso Not c.IsIdentity, &H8, 0) Or If(c.Fixed, 0, 1))
+            If c.Fixed Then
+                U8({&H30, &H34, &H38, &H7F, &H32, &H3B, &H3E, &H7A, &H3C, &H3D}(fixedCode))
+            Else
+                Select Case t.Name
+                    Case "tinyint" : U8(&H26) : U8(1)
+                    Case "smallint" : U8(&H26) : U8(2)
+                    Case "int" : U8(&H26) : U8(4)
+                    Case "bigint" : U8(&H26) : U8(8)
+                    Case "bit" : U8(&H68) : U8(1)
+                    Case "float" : U8(&H6D) : U8(8)
+                    Case "real" : U8(&H6D) : U8(4)
+                    Case "money", "smallmoney" : U8(&H6E) : U8(8)
+                    Case "datetime", "smalldatetime", "datetime2" : U8(&H6F) : U8(8)
+                    Case "date" : U8(&H28)
+                    Case "decimal", "numeric" : U8(&H6A) : U8(17) : U8(t.Prec) : U8(t.Scale)
+                    Case "uniqueidentifier" : U8(&H24) : U8(16)
+                    Case "varbinary", "binary", "image", "timestamp", "rowversion"
+                        U8(&HA5) : U16(If(t.Length > 0 AndAlso t.Length <= 8000, t.Length, &HFFFF))
+                    Case Else
+                        U8(&HE7) : U16(If(t.Length > 0 AndAlso t.Length <= 4000, t.Length * 2, &HFFFF)) : Raw(Collation)
+                End Select
+            End If
             BVarChar(c.Name)
         Next
         If Not keyInfo Then Return
@@ -265,30 +271,35 @@ Class TdsWriter
         U8(&HA5) : U16(CInt(ci.Ms.Length)) : Raw(ci.Ms.ToArray())
     End Sub
 
+    Private Sub Len1(fixedLen As Boolean, n As Integer)
+        If Not fixedLen Then U8(n)
+    End Sub
+
     ''' <summary>A ROW token: every value already converted to its column's .NET type.</summary>
     Sub Row(rs As ResultSet, vals As Object())
         U8(&HD1)
         For i = 0 To rs.Cols.Count - 1
-            Dim t = rs.Cols(i).Type, v = Conv.ToType(vals(i), t)
+            Dim t = rs.Cols(i).Type, v = Conv.ToType(vals(i), t), fx = rs.Cols(i).Fixed
             Select Case t.Name
                 Case "tinyint", "smallint", "int", "bigint"
                     Dim n = {1, 2, 4, 8}(Array.IndexOf({"tinyint", "smallint", "int", "bigint"}, t.Name))
-                    If v Is Nothing Then U8(0) Else U8(n) : Raw(BitConverter.GetBytes(CLng(v)).Take(n).ToArray())
-                Case "bit" : If v Is Nothing Then U8(0) Else U8(1) : U8(If(CBool(v), 1, 0))
-                Case "float" : If v Is Nothing Then U8(0) Else U8(8) : Raw(BitConverter.GetBytes(CDbl(v)))
-                Case "real" : If v Is Nothing Then U8(0) Else U8(4) : Raw(BitConverter.GetBytes(CSng(v)))
+                    If v Is Nothing Then U8(0) Else Len1(fx, n) : Raw(BitConverter.GetBytes(CLng(v)).Take(n).ToArray())
+                Case "bit" : If v Is Nothing Then U8(0) Else Len1(fx, 1) : U8(If(CBool(v), 1, 0))
+                Case "float" : If v Is Nothing Then U8(0) Else Len1(fx, 8) : Raw(BitConverter.GetBytes(CDbl(v)))
+                Case "real" : If v Is Nothing Then U8(0) Else Len1(fx, 4) : Raw(BitConverter.GetBytes(CSng(v)))
                 Case "money", "smallmoney"
                     If v Is Nothing Then
                         U8(0)
                     Else
-                        Dim m = CLng(Decimal.Round(CDec(v) * 10000D)) : U8(8) : I32(CInt(m >> 32)) : I32(CInt(m And &HFFFFFFFFL))
+                        Dim m = CLng(Decimal.Round(CDec(v) * 10000D))
+                        If fx AndAlso t.Name = "smallmoney" Then I32(CInt(m)) Else Len1(fx, 8) : I32(CInt(m >> 32)) : I32(CInt(m And &HFFFFFFFFL))
                     End If
                 Case "datetime", "smalldatetime", "datetime2"
                     If v Is Nothing Then
                         U8(0)
                     Else
                         Dim d = CDate(v), days = CInt((d.Date - New Date(1900, 1, 1)).TotalDays)
-                        U8(8) : I32(days) : I32(CInt(Math.Round(d.TimeOfDay.TotalMilliseconds * 0.3)))
+                        Len1(fx, 8) : I32(days) : I32(CInt(Math.Round(d.TimeOfDay.TotalMilliseconds * 0.3)))
                     End If
                 Case "date"
                     If v Is Nothing Then U8(0) Else Dim dd = CInt((CDate(v).Date - New Date(1, 1, 1)).TotalDays) : U8(3) : U8(dd) : U8(dd >> 8) : U8(dd >> 16)
@@ -371,6 +382,8 @@ Class TdsConnection
         Catch ex As IOException
         Catch ex As SocketException
         Catch ex As ObjectDisposedException
+        Catch ex As Exception
+            Console.Error.WriteLine("connection ended: " & ex.ToString())
         Finally
             If Sess IsNot Nothing Then Sess.Close()
             Client.Close()

@@ -103,7 +103,7 @@ End Class
 ''' <summary>A column of a result (or of a table): name, type, and where it comes from.</summary>
 Class OutCol
     Public Name As String, Type As SqlType, BaseTable As String, BaseColumn As String
-    Public IsIdentity As Boolean, IsKey As Boolean, NotNull As Boolean
+    Public IsIdentity As Boolean, IsKey As Boolean, NotNull As Boolean, Fixed As Boolean  ' Fixed: sent as a NOT NULL fixed-length type
     Function Clone() As OutCol
         Return CType(MemberwiseClone(), OutCol)
     End Function
