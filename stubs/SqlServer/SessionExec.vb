@@ -59,7 +59,18 @@ Partial Class Session
         If t.Is("(") Then DoSelect(tr, results, run) : Return
         If t.Kind <> TK.Word Then Throw tr.Syntax()
         Select Case t.Text.ToUpperInvariant()
-            Case "SELECT", "WITH" : DoSelect(tr, results, run)
+            Case "SELECT" : DoSelect(tr, results, run)
+            Case "WITH"
+                Dim save = tr.P
+                Dim withSql = tr.WithClause()
+                Dim cmdCode = Array.IndexOf({"INSERT", "DELETE", "UPDATE"}, tr.Cur().Text.ToUpperInvariant())
+                If cmdCode < 0 Then
+                    tr.P = save : DoSelect(tr, results, run)
+                Else
+                    Dim stmtSql = If(cmdCode = 0, tr.Insert(), If(cmdCode = 1, tr.Delete(), tr.Update()))
+                    If stmtSql.StartsWith("WITH ") Then stmtSql = withSql.TrimEnd() & ", " & stmtSql.Substring(5) Else stmtSql = withSql & stmtSql
+                    Dml(stmtSql, &HC3 + cmdCode, tr, results, run)
+                End If
             Case "INSERT"
                 If tr.Kw("BULK", 1) Then
                     tr.P += 2 : BulkTarget = tr.QName()

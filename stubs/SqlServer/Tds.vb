@@ -89,15 +89,19 @@ Class TdsReader
     End Function
 
     ''' <summary>A value of the given TYPE_INFO, as a .NET value (Nothing for NULL).</summary>
-    Function Value(t As SqlType) As Object
+    Function Value(t As SqlType, Optional rpc As Boolean = False) As Object
         Dim n As Integer
         If t.Fixed > 0 Then
             n = t.Fixed
         ElseIf t.Length = -1 Then
             Return Plp(t)
         ElseIf t.Length = -2 Then
-            n = U8() : If n = 0 Then Return Nothing
-            Bytes(n) : Bytes(8) : n = I32()
+            If rpc Then
+                n = I32() : If n = -1 Then Return Nothing
+            Else
+                n = U8() : If n = 0 Then Return Nothing
+                Bytes(n) : Bytes(8) : n = I32()
+            End If
             Dim raw = Bytes(n)
             Return If(t.Name = "image", raw, If(t.Name = "ntext", Encoding.Unicode.GetString(raw), CObj(Encoding.Default.GetString(raw))))
         ElseIf t.Tds >= &HA0 Then
@@ -459,7 +463,7 @@ Class TdsConnection
             Do While Not r.AtEnd()
                 If r.Buf(r.Pos) = &H80 OrElse r.Buf(r.Pos) = &HFF OrElse r.Buf(r.Pos) = &HFE Then r.Pos += 1 : Exit Do
                 Dim p As New Param With {.Name = r.BVarChar()}
-                r.U8() : p.Type = r.TypeInfo() : p.Value = r.Value(p.Type)
+                r.U8() : p.Type = r.TypeInfo() : p.Value = r.Value(p.Type, True)
                 ps.Add(p)
             Loop
             If name = "#10" OrElse name.ToLowerInvariant().EndsWith("sp_executesql") Then

@@ -596,32 +596,35 @@ Class Tr
 
     ' ---- queries ----
     ''' <summary>[WITH ctes] select {UNION|EXCEPT|INTERSECT select} [ORDER BY] [OPTION (...)].</summary>
-    Function Query() As Q
-        Dim withSql = ""
-        If Acc("WITH") Then
-            Dim l As New List(Of String)
-            Do
-                Dim cname = Name(), colNames As List(Of String) = Nothing
-                If Acc("(") Then
-                    colNames = New List(Of String)
-                    Do : colNames.Add(Name()) : Loop While Acc(",")
-                    Need(")")
-                End If
-                Need("AS") : Need("(")
-                Dim src As New Source With {.Alias = cname, .Sql = Q(cname)}
-                Ctes(cname) = src
-                Dim saved = PendingCte : PendingCte = src
-                Dim body = Query()
-                PendingCte = saved
+    ''' <summary>WITH cte [(cols)] AS (query), ... : registers the CTEs, returns their SQLite text.</summary>
+    Function WithClause() As String
+        If Not Acc("WITH") Then Return ""
+        Dim l As New List(Of String)
+        Do
+            Dim cname = Name(), colNames As List(Of String) = Nothing
+            If Acc("(") Then
+                colNames = New List(Of String)
+                Do : colNames.Add(Name()) : Loop While Acc(",")
                 Need(")")
-                src.Cols = body.Cols.Select(Function(c) c.Clone()).ToList()
-                If colNames IsNot Nothing Then
-                    For i = 0 To Math.Min(colNames.Count, src.Cols.Count) - 1 : src.Cols(i).Name = colNames(i) : Next
-                End If
-                l.Add(Q(cname) & If(colNames Is Nothing, "", "(" & String.Join(", ", colNames.Select(AddressOf Q)) & ")") & " AS (" & body.Sql & ")")
-            Loop While Acc(",")
-            withSql = "WITH RECURSIVE " & String.Join(", ", l) & " "
-        End If
+            End If
+            Need("AS") : Need("(")
+            Dim src As New Source With {.Alias = cname, .Sql = Q(cname)}
+            Ctes(cname) = src
+            Dim saved = PendingCte : PendingCte = src
+            Dim body = Query()
+            PendingCte = saved
+            Need(")")
+            src.Cols = body.Cols.Select(Function(c) c.Clone()).ToList()
+            If colNames IsNot Nothing Then
+                For i = 0 To Math.Min(colNames.Count, src.Cols.Count) - 1 : src.Cols(i).Name = colNames(i) : Next
+            End If
+            l.Add(Q(cname) & If(colNames Is Nothing, "", "(" & String.Join(", ", colNames.Select(AddressOf Q)) & ")") & " AS (" & body.Sql & ")")
+        Loop While Acc(",")
+        Return "WITH RECURSIVE " & String.Join(", ", l) & " "
+    End Function
+
+    Function Query() As Q
+        Dim withSql = WithClause()
         Dim scope As List(Of Source) = Nothing
         Dim res = SelectCore(scope)
         Dim sb As New StringBuilder(res.Sql)
@@ -651,6 +654,13 @@ Class Tr
         End If
         If res.Top IsNot Nothing Then sb.Append(" LIMIT " & res.Top)
         res.Sql = withSql & sb.ToString()
+        If Kw("FOR") AndAlso Kw("XML", 1) Then
+            ' FOR XML PATH(''): the rows' single column concatenated, XML-escaped.
+            P += 2 : Need("PATH")
+            If Acc("(") Then SkipParens()
+            res.Sql = "WITH `_x`(`v`) AS (" & res.Sql & ") SELECT group_concat(replace(replace(replace(`v`, '&', '&amp;'), '<', '&lt;'), '>', '&gt;'), '') FROM `_x`"
+            res.Cols = New List(Of OutCol) From {New OutCol With {.Name = "", .Type = New SqlType("nvarchar", -1)}}
+        End If
         Return res
     End Function
 
@@ -759,24 +769,42 @@ Class Tr
         Dim sb As New StringBuilder
         Do
             If sb.Length > 0 Then sb.Append(", ")
-            sb.Append(TableSource(scope))
-            Do
-                Dim j As String = Nothing
-                If Acc("JOIN") Then
-                    j = "JOIN"
-                ElseIf Kw("INNER") Then
-                    P += 1 : Need("JOIN") : j = "JOIN"
-                ElseIf Kw("LEFT") OrElse Kw("RIGHT") OrElse Kw("FULL") Then
-                    j = Cur().Text.ToUpperInvariant() & " JOIN" : P += 1 : Acc("OUTER") : Need("JOIN")
-                ElseIf Kw("CROSS") AndAlso Kw("JOIN", 1) Then
-                    P += 2 : j = "CROSS JOIN"
-                End If
-                If j Is Nothing Then Exit Do
-                sb.Append(" " & j & " " & TableSource(scope))
-                If Acc("ON") Then sb.Append(" ON " & Expr().Sql)
-            Loop
+            sb.Append(JoinChain(scope, False))
         Loop While Acc(",")
         Return sb.ToString()
+    End Function
+
+    Function JoinKeyword() As String
+        If Acc("JOIN") Then Return "JOIN"
+        If Kw("INNER") Then P += 1 : Need("JOIN") : Return "JOIN"
+        If Kw("LEFT") OrElse Kw("RIGHT") OrElse Kw("FULL") Then
+            Dim j = Cur().Text.ToUpperInvariant() & " JOIN" : P += 1 : Acc("OUTER") : Need("JOIN")
+            Return j
+        End If
+        If Kw("CROSS") AndAlso Kw("JOIN", 1) Then P += 2 : Return "CROSS JOIN"
+        Return Nothing
+    End Function
+
+    ''' <summary>A table source and its joins; T-SQL's nested form "A JOIN B JOIN C ON c1 ON c2" joins
+    ''' A to (B JOIN C ON c1).</summary>
+    Function JoinChain(scope As List(Of Source), nested As Boolean) As String
+        Dim s = TableSource(scope), joined = False
+        Do
+            Dim save = P
+            Dim j = JoinKeyword()
+            If j Is Nothing Then Exit Do
+            Dim r = JoinChain(scope, True)
+            If Acc("ON") Then
+                s &= " " & j & " " & r & " ON " & Expr().Sql
+            ElseIf j = "CROSS JOIN" OrElse Not nested Then
+                s &= " " & j & " " & r
+            Else
+                P = save : Exit Do
+            End If
+            joined = True
+            If nested AndAlso Kw("ON") Then Exit Do
+        Loop
+        Return If(nested AndAlso joined, "(" & s & ")", s)
     End Function
 
     Function TableSource(scope As List(Of Source)) As String
