@@ -65,6 +65,7 @@ Module Fn
             Case "udf" : Return Session.Current.CallFunction(CStr(x), a.Skip(2).Select(Function(v) If(TypeOf v Is DBNull, Nothing, v)).ToArray())
             Case "serverproperty" : Return If(CStr(x).ToLowerInvariant() = "machinename" OrElse CStr(x).ToLowerInvariant() = "servername", Session.Current.Srv.Name, Nothing)
             Case "objname"
+                If x Is Nothing Then Return Nothing
                 Dim parts = CStr(x).Split("."c)
                 Return parts(parts.Length - 1).Trim("["c, "]"c)
         End Select

@@ -539,7 +539,19 @@ Class Tr
             Case "host_name", "suser_sname", "user_name", "suser_name", "app_name" : Return New Ex(Lit(If(fname = "host_name", Environment.MachineName, S.User)), New SqlType("nvarchar", 128))
             Case "object_id"
                 NeedCatalog = True
+                Dim arg0 = Toks(P - 2)
+                If arg0.Kind = TK.Str Then
+                    Dim nameParts = arg0.Text.Replace("[", "").Replace("]", "").Split("."c)
+                    If nameParts.Length >= 3 AndAlso nameParts(nameParts.Length - 3) <> "" AndAlso Not nameParts(nameParts.Length - 3).Equals(S.Database, StringComparison.OrdinalIgnoreCase) Then
+                        If S.Srv.DbFile(nameParts(nameParts.Length - 3)) Is Nothing Then Return New Ex("NULL", int)
+                        Dim pre = S.DbPrefix(nameParts(nameParts.Length - 3))
+                        Return New Ex("(SELECT 1000 + rowid FROM " & pre & "sqlite_master WHERE type IN ('table','view') AND name = " & Lit(nameParts(nameParts.Length - 1)) & " COLLATE NOCASE)", int)
+                    End If
+                End If
                 Return New Ex("(SELECT object_id FROM temp.`sys.objects` WHERE name = tf('objname'," & a(0).Sql & ") COLLATE TSQL)", int)
+            Case "object_schema_name"
+                NeedCatalog = True
+                Return New Ex("(SELECT s.name FROM temp.`sys.objects` o INNER JOIN temp.`sys.schemas` s ON o.schema_id = s.schema_id WHERE o.object_id = " & a(0).Sql & ")", New SqlType("nvarchar", 128))
             Case "object_name"
                 NeedCatalog = True
                 Return New Ex("(SELECT name FROM temp.`sys.objects` WHERE object_id = " & a(0).Sql & ")", New SqlType("nvarchar", 128))
