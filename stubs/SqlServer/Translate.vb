@@ -405,14 +405,16 @@ Class Tr
     Function ColRef(parts As List(Of String)) As Ex
         Dim col = parts(parts.Count - 1), oc As OutCol = Nothing, sql As String
         If parts.Count = 1 Then
+            Dim found As Source = Nothing
             For i = Scopes.Count - 1 To 0 Step -1
                 For Each src In Scopes(i)
                     oc = FindCol(src, col)
-                    If oc IsNot Nothing Then Exit For
+                    If oc IsNot Nothing Then found = src : Exit For
                 Next
                 If oc IsNot Nothing Then Exit For
             Next
-            sql = Q(col)
+            ' Qualified, so that an ON clause sees only the tables joined so far (as in T-SQL).
+            sql = If(found Is Nothing OrElse found.Alias Is Nothing, Q(col), Q(found.Alias) & "." & Q(col))
         Else
             Dim qual = parts.Take(parts.Count - 1).Where(Function(x) x <> "").ToList()
             Dim src = FindSource(qual)
@@ -590,8 +592,13 @@ Class Tr
         Dim l As New List(Of String)
         Do
             Dim item As String, t As SqlType = Nothing
-            If Cur().Kind = TK.Str Then
-                item = Q(Cur().Text) : P += 1
+            Dim asAlias = cols IsNot Nothing AndAlso Cur().IsName() AndAlso Not Peek(1).Is(".") AndAlso Not Peek(1).Is("(") AndAlso
+                cols.Any(Function(c) String.Equals(c.Name, Cur().Text, StringComparison.OrdinalIgnoreCase))
+            If Cur().Kind = TK.Str OrElse asAlias Then
+                Dim nm = Cur().Text
+                item = Q(nm) : P += 1
+                Dim oc = cols?.FirstOrDefault(Function(c) String.Equals(c.Name, nm, StringComparison.OrdinalIgnoreCase))
+                If oc IsNot Nothing Then t = oc.Type
             Else
                 Dim e = Expr() : item = e.Sql : t = e.Type
                 If cols IsNot Nothing AndAlso e.Col Is Nothing AndAlso e.Name IsNot Nothing Then
