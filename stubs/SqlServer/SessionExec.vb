@@ -20,7 +20,14 @@ Partial Class Session
         Try
             Dim tr As New Tr(Lexer.Tokenize(sql), sql, Me)
             While Not tr.AtEnd() AndAlso Not Returning
-                Stmt(tr, results, True)
+                FailDepth = 0
+                Try
+                    Stmt(tr, results, True)
+                Catch e As SqlError When StatementLevel.Contains(e.Number) AndAlso Frames.Count = 1 AndAlso FailDepth = 1
+                    ' As SQL Server: these end the statement only; the batch goes on.
+                    results.Add(e)
+                    tr.Acc(";")
+                End Try
             End While
         Finally
             Frames.RemoveAt(Frames.Count - 1)
@@ -33,15 +40,24 @@ Partial Class Session
         End Try
     End Sub
 
+    Shared ReadOnly StatementLevel As New HashSet(Of Integer) From {2627, 2601, 515, 547, 8152, 3902, 3903}
+
+    Private StmtDepth, FailDepth As Integer
+
     Sub Stmt(tr As Tr, results As List(Of Object), run As Boolean)
         Dim saveSkip = tr.Skip
         tr.Skip = Not run
         tr.Vars.Clear() : tr.Ctes.Clear() : tr.NeedCatalog = False : tr.AssignMode = False
+        StmtDepth += 1
         Try
             StmtCore(tr, results, run)
             tr.Acc(";")
+        Catch e As SqlError When FailDepth = 0
+            FailDepth = StmtDepth
+            Throw
         Finally
             tr.Skip = saveSkip
+            StmtDepth -= 1
         End Try
     End Sub
 
@@ -113,7 +129,12 @@ Partial Class Session
                 End If
                 While Not tr.Kw("END")
                     If tr.AtEnd() Then Throw tr.Syntax()
-                    Stmt(tr, results, run AndAlso Not Returning AndAlso Not Breaking)
+                    Dim myDepth = StmtDepth
+                    Try
+                        Stmt(tr, results, run AndAlso Not Returning AndAlso Not Breaking)
+                    Catch e As SqlError When StatementLevel.Contains(e.Number) AndAlso Frames.Count = 1 AndAlso FailDepth = myDepth + 1
+                        results.Add(e) : FailDepth = 0 : tr.Acc(";")
+                    End Try
                 End While
                 tr.P += 1
             Case "COMMIT", "ROLLBACK"

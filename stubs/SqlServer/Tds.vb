@@ -498,6 +498,8 @@ Class TdsConnection
                     For Each row In rs.Rows : W.Row(rs, row) : Next
                 End If
                 W.Done(doneTok, &H11, &HC1, rs.Rows.Count)
+            ElseIf TypeOf o Is SqlError Then
+                W.Error(CType(o, SqlError), Srv.Name) : W.Done(doneTok, 2 Or 1, 0, 0)
             ElseIf TypeOf o Is String Then
                 Dim parts = CStr(o).Split("|"c)
                 W.EnvChange(CInt(parts(0)), parts(1), parts(2))
