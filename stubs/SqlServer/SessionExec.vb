@@ -12,7 +12,22 @@ Partial Class Session
             For Each p In ps : frame(p.Name) = New VarSlot With {.Type = p.Type, .Value = ToSqlite(p.Value)} : Next
         End If
         Returning = False : Breaking = False
+        CheckSyntax(sql, frame)
         RunFrame(sql, frame, results)
+    End Sub
+
+    ''' <summary>As SQL Server compiles a batch before running it: a syntax error anywhere stops all of it.</summary>
+    Private Sub CheckSyntax(sql As String, frame As Dictionary(Of String, VarSlot))
+        Frames.Add(New Dictionary(Of String, VarSlot)(frame, StringComparer.OrdinalIgnoreCase))
+        Try
+            Dim tr As New Tr(Lexer.Tokenize(sql), sql, Me)
+            While Not tr.AtEnd()
+                Stmt(tr, New List(Of Object), False)
+            End While
+        Catch e As SqlError When e.Number <> 102
+        Finally
+            Frames.RemoveAt(Frames.Count - 1)
+        End Try
     End Sub
 
     Sub RunFrame(sql As String, frame As Dictionary(Of String, VarSlot), results As List(Of Object))

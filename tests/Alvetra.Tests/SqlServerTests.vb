@@ -370,15 +370,20 @@ Public Class SqlServerTests
         Assert.Equal(125, CInt(Scalar("SELECT COUNT(*) FROM InvNoYear WHERE Export = 1")))
     End Sub
 
-    ' Transactions in SQL text, and Sale's stray COMMIT (error 3902 after the UPDATE took place).
+    ' Transactions in SQL text; COMMIT without BEGIN (3902, the batch goes on); Sale's export text
+    ' ending in "billyear=--" (a syntax error: nothing of the batch runs).
     <Fact>
     Public Sub TransactionsAndStrayCommit()
         Exec("CREATE TABLE BillTitle (BillNo int, BillYear int, Remark nvarchar(50)) INSERT INTO BillTitle VALUES (1, 2024, 'a')")
         Exec("BEGIN TRAN INSERT INTO BillTitle VALUES (2, 2024, 'b') ROLLBACK TRAN")
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM BillTitle")))
-        Dim ex = Assert.Throws(Of SqlException)(Function() Exec("UPDATE BillTitle SET Remark = 'x' WHERE BillNo = @BillNo AND BillYear = @BillYear;  Commit Transaction select Max(billno) from billtitle where billyear=--",
+        Dim ex = Assert.Throws(Of SqlException)(Function() Exec("UPDATE BillTitle SET Remark = 'x' WHERE BillNo = @BillNo AND BillYear = @BillYear;  Commit Transaction UPDATE BillTitle SET BillYear = 2025",
                                                                 P("@BillNo", 1), P("@BillYear", 2024)))
         Assert.Equal(3902, ex.Number)
+        Assert.Equal("x/2025", Scalar("SELECT Remark + '/' + LTRIM(STR(BillYear)) FROM BillTitle"))
+        ex = Assert.Throws(Of SqlException)(Function() Exec("UPDATE BillTitle SET Remark = 'y' WHERE BillNo = @BillNo AND BillYear = @BillYear;  Commit Transaction select Max(billno) from billtitle where billyear=--",
+                                                            P("@BillNo", 1), P("@BillYear", 2025)))
+        Assert.Equal(102, ex.Number)
         Assert.Equal("x", Scalar("SELECT Remark FROM BillTitle"))
     End Sub
 
