@@ -9,6 +9,7 @@
 '       database files (./data when not given; master is created there). --login: a SQL login (any
 '       number; sa=sa when none is given). --linked: a name listed in sys.servers as a linked server.
 '       Prints "listening on 127.0.0.1,PORT" when ready. SQLSERVER_TRACE=1 logs each request to stderr.
+'       --parent PID: stops when that process has ended (the test fixture passes its own).
 '   mono SqlServer.exe --script FILE [FILE...] --server 127.0.0.1,PORT --user NAME --password X
 '                      [--database DB] [--create]
 '       Runs each FILE as sqlcmd -i would: batches split on lines that hold only GO, sent over TDS.
@@ -112,6 +113,14 @@ Module Program
         End If
         If opt.ContainsKey("--linked") Then srv.Linked.AddRange(opt("--linked"))
         If srv.DbFile("master") Is Nothing Then srv.CreateDatabase("master")
+        If opt.ContainsKey("--parent") Then
+            Dim parent = "/proc/" & CInt(opt("--parent")(0))
+            Dim watch As New Thread(Sub()
+                                        While Directory.Exists(parent) : Thread.Sleep(1000) : End While
+                                        Environment.Exit(0)
+                                    End Sub) With {.IsBackground = True}
+            watch.Start()
+        End If
         srv.Listen()
         Return 0
     End Function

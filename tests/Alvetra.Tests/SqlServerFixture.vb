@@ -24,7 +24,7 @@ Public Class SqlServerFixture
         If exe Is Nothing Then Throw New FileNotFoundException("stubs/SqlServer is not built (SqlServer.exe not found)")
         Directory.CreateDirectory(DataDir)
         Port = FreePort()
-        Server = Process.Start(New ProcessStartInfo("mono", Quote(exe) & " --port " & Port & " --data " & Quote(DataDir) & " --login " & Login & "=" & Password) With {
+        Server = Process.Start(New ProcessStartInfo("mono", Quote(exe) & " --port " & Port & " --data " & Quote(DataDir) & " --login " & Login & "=" & Password & " --parent " & Process.GetCurrentProcess().Id) With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = False})
         Dim ready = Server.StandardOutput.ReadLineAsync()
         If Not ready.Wait(60000) OrElse ready.Result Is Nothing OrElse Not ready.Result.StartsWith("listening") Then
