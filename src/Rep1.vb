@@ -1,0 +1,3 @@
+Public Class Rep1
+
+End Class
