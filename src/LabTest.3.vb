@@ -481,7 +481,11 @@ Partial Public Class LabTest
 
                 Else
                     ' Total is the price after the line discount: a Sale of 50 at 10% gives 45.
+                    ' UpdateGrid is cleared while it is written, so the write does not run this
+                    ' handler again.
+                    UpdateGrid = False
                     .CurrentRow.Cells("Total").Value = .CurrentRow.Cells("Sale").Value * (100 - .CurrentRow.Cells("Disc%").Value) / 100
+                    UpdateGrid = True
                 End If
             End With
 

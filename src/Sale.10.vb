@@ -172,6 +172,9 @@ Partial Public Class Sale
                         End With
                     End If
 
+                    ' Cleared while Net Total is written, so the write does not run this handler
+                    ' again for the current column.
+                    UpdateDataGridView = False
                     With grdDetails.CurrentRow
                         ' Net total is price times quantity, less the discount percent. For
                         ' example, 110 × 3 = 330, and with 10% off that is 297.
@@ -184,6 +187,7 @@ Partial Public Class Sale
                             End If
                         End If
                     End With
+                    UpdateDataGridView = True
 
                 End If
                 ' Totals are recalculated after every edit in edit mode, even when nothing was

@@ -162,7 +162,7 @@ Partial Public Class Sale
             ' On a zero-quantity row, when other rows exist, the Qty cell of the row above is
             ' selected.
             If Me.grdDetails.CurrentRow.Cells("Qty").Value = 0 AndAlso Me.grdDetails.RowCount > 1 Then
-                Me.grdDetails.Rows(Me.grdDetails.CurrentRow.Index - 1).Cells("Qty").Selected = True
+                Me.grdDetails.CurrentCell = Me.grdDetails.Rows(Me.grdDetails.CurrentRow.Index - 1).Cells("Qty")
             End If
             intRow = Me.grdDetails.CurrentRow.Index
             Treatment.ShowDialog(Me)
@@ -172,13 +172,13 @@ Partial Public Class Sale
                 ' The treatment is written only when the dialog returned a quantity, and
                 ' strTreatment is cleared so it is not carried into the next item.
                 If Not strTreatment = "" Then
-                    Me.grdDetails.Rows(intRow).Cells("Treatment").Selected = True
+                    Me.grdDetails.CurrentCell = Me.grdDetails.Rows(intRow).Cells("Treatment")
                     Me.grdDetails.Rows(intRow).Cells("Treatment").Value = strTreatment
                     strTreatment = ""
                 End If
             End If
             Me.grdDetails.Focus()
-            Me.grdDetails.Rows(intRow).Cells("Qty").Selected = True
+            Me.grdDetails.CurrentCell = Me.grdDetails.Rows(intRow).Cells("Qty")
             ' SendKeys types into the focused cell, so focus and the Qty selection must come
             ' first; Enter commits the value as if typed. SaleNewQty is reset so the next call
             ' starts clean.

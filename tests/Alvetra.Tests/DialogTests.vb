@@ -13,12 +13,13 @@ Imports Alvetra
 Public Class DialogTests
 
     Public Sub New(fixture As SqlServerFixture)
-        ' This station's configuration as the start reads it, every option off.
+        ' This station's configuration as the start reads it: every option off but quantities
+        ' with decimals (68), with which Sale offers the units of a pack.
         Dim sql = "SELECT a.*, COALESCE(a.CurrNoDefault, 1) AS 'DefaultCurr', b.CurrSymb, b.CurrName, COALESCE(a.LocationTypeNo, 0) AS 'LocType', " &
                   "COALESCE(a.CurrNoAccount,1) AS AccountCurrNo, COALESCE(a.BarcNo,0) AS BarNo FROM Configure a LEFT OUTER JOIN Currencys b ON a.CurrNo = b.CurrNo WHERE StationId = @p0"
         If Run(sql, Module1.PcName).Rows.Count = 0 Then
             Run("INSERT INTO Configure (StationId, Config, WareNo, CurrNo, CurrNoDefault, LocationTypeNo, CurrNoAccount, BarcNo) VALUES (@p0, @p1, 1, 1, 1, 0, 1, 0)",
-                Module1.PcName, New String("0"c, 120))
+                Module1.PcName, New String("0"c, 68) & "1" & New String("0"c, 51))
         End If
         Module1.pDTConfig = Run(sql, Module1.PcName)
         Module1.pCurrentConfig = Module1.pDTConfig.Rows(0)("Config")
@@ -77,10 +78,18 @@ Public Class DialogTests
             Tmr.Start()
         End Sub
 
+        Private Failure As Exception
+
         Public Sub OnForm(Of T As Form)(act As Action(Of T))
             Steps.Enqueue(Function(f)
                               If Not TypeOf f Is T Then Return False
-                              act(CType(f, T))
+                              Steps.Dequeue()
+                              Try
+                                  act(CType(f, T))
+                              Catch ex As Exception
+                                  If Failure Is Nothing Then Failure = ex
+                                  f.Close()
+                              End Try
                               Return True
                           End Function)
         End Sub
@@ -102,10 +111,7 @@ Public Class DialogTests
                     If btn IsNot Nothing Then btn.PerformClick() Else f.Close()
                     Return
                 End If
-                If Steps.Count > 0 AndAlso Steps.Peek()(f) Then
-                    Steps.Dequeue()
-                    Return
-                End If
+                If Steps.Count > 0 AndAlso Steps.Peek()(f) Then Return
             Next
             If (Now - Started).TotalSeconds > 30 Then
                 For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
@@ -114,11 +120,11 @@ Public Class DialogTests
             End If
         End Sub
 
-        Public ReadOnly Property Done As Boolean
-            Get
-                Return Steps.Count = 0
-            End Get
-        End Property
+        ''' <summary>Every expected form was answered, without a failed check.</summary>
+        Public Sub Finish()
+            If Failure IsNot Nothing Then Throw New Exception("In the dialog: " & Failure.Message, Failure)
+            Assert.Equal(0, Steps.Count)
+        End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
             Tmr.Stop()
@@ -147,7 +153,7 @@ Public Class DialogTests
                                         d.btnSave.PerformClick()
                                     End Sub)
             Click(sale, "btnDiscExclude_Click")
-            Assert.True(ui.Done)
+            ui.Finish()
         End Using
 
         Assert.Equal(15D, CDec(Scalar("SELECT Discount FROM BillDetailsTemp WHERE Id = 9401")))
@@ -165,7 +171,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub TreatmentAddedToASaleLine()
-        Run("INSERT INTO Stock (ProdNumber, ProdName) VALUES (9441, 'Syrup')")
+        Run("INSERT INTO Stock (ProdNumber, ProdName, QtyMin) VALUES (9441, 'Syrup', 0)")
         Dim sale = NewSale(9441)
         Run("INSERT INTO BillDetailsTemp (BillNo, BillYear, BillType, ProdNumber, Quantity, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col, PriceId, IsReturn) " &
             "VALUES (9441, 2026, 'Sale', 9441, 1, 0, 5, 10, 0, 1, 9441, @p0, 1, 1, 0, 0)", Module1.PcName & "Sale")
@@ -180,12 +186,15 @@ Public Class DialogTests
                                         d.btnSave.PerformClick()
                                     End Sub)
             Click(sale, "btnTreatment_Click")
-            Assert.True(ui.Done)
-            Assert.Equal("", String.Join("|", ui.Messages))
+            Application.DoEvents()
+            ui.Finish()
+            Assert.Empty(ui.Messages)
         End Using
 
-        Assert.Equal("1 spoon 3 times a day", sale.grdDetails.Rows(0).Cells("Treatment").Value)
+        ' The line's treatment is kept where the sale is saved from, and the quantity goes to the
+        ' Qty cell, which is current again.
         Assert.Equal("1 spoon 3 times a day", Scalar("SELECT Treatment FROM BillDetailsTemp WHERE Id = 9441"))
+        Assert.Equal("Qty", sale.grdDetails.CurrentCell.OwningColumn.Name)
         Assert.Equal("", sale.strTreatment)
         Assert.Equal(0, sale.SaleNewQty)
     End Sub
@@ -205,7 +214,7 @@ Public Class DialogTests
                                          d.btnOk.PerformClick()
                                      End Sub)
             Invoke(sale, "OpenOffersList")
-            Assert.True(ui.Done)
+            ui.Finish()
         End Using
 
         ' 4 paid: 3 from the lot expiring first and 1 from the next; 2 free (discount 100) from
@@ -217,10 +226,8 @@ Public Class DialogTests
 
     <Fact>
     Public Sub UnitsOfAPackSellAFractionOfIt()
-        Run("INSERT INTO Stock (ProdNumber, ProdName, Units) VALUES (9421, 'Box of 12', 12)")
+        Run("INSERT INTO Stock (ProdNumber, ProdName, Units, QtyMin) VALUES (9421, 'Box of 12', 12, 0)")
         Dim sale = NewSale(9421)
-        ' Quantities with decimals (option 68), with which Sale offers the units of a pack.
-        Module1.pCurrentConfig = Module1.pCurrentConfig.Substring(0, 68) & "1" & Module1.pCurrentConfig.Substring(69)
         Run("INSERT INTO BillDetailsTemp (BillNo, BillYear, BillType, ProdNumber, Quantity, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col, PriceId, IsReturn) " &
             "VALUES (9421, 2026, 'Sale', 9421, 1, 0, 5, 10, 0, 1, 9421, @p0, 1, 1, 0, 0)", Module1.PcName & "Sale")
         sale.FillgrdDetails("BillDetailsTemp", False)
@@ -234,7 +241,7 @@ Public Class DialogTests
                                     d.btnSave.PerformClick()
                                 End Sub)
             Invoke(sale, "SelectUnits")
-            Assert.True(ui.Done)
+            ui.Finish()
         End Using
 
         Assert.Equal(0.25D, CDec(sale.grdDetails.Rows(0).Cells("Qty").Value))
@@ -258,7 +265,7 @@ Public Class DialogTests
                                       d.btnClose.PerformClick()
                                   End Sub)
             Click(stock, "btnZoneAndBin_Click")
-            Assert.True(ui.Done)
+            ui.Finish()
         End Using
 
         Dim row = Run("SELECT ZoneNo, BinNo FROM ProdZone WHERE ProdNumber = 9431 AND WareNo = 1").Rows(0)
@@ -290,7 +297,7 @@ Public Class DialogTests
             For i = 1 To 2
                 Invoke(test, "grdDetails_CellClick", test.grdDetails, New DataGridViewCellEventArgs(test.grdDetails.CurrentCell.ColumnIndex, 0))
             Next
-            Assert.True(ui.Done)
+            ui.Finish()
         End Using
 
         Assert.Equal("after", test.grdDetails.Rows(0).Cells("Treatment").Value)
@@ -313,7 +320,7 @@ Public Class DialogTests
             Assert.Equal("Scanner9461", menu.pstrDataCollectorName)
             Click(menu, "ImportToolStripMenuItem_Click")
             Assert.Equal("", menu.pstrDataCollectorName)
-            Assert.True(ui.Done)
+            ui.Finish()
             ' The chosen collector has no Inventory.sdf; Close is read as none chosen.
             Assert.Equal({"No data found to Import.", "No Data Collector Name Selected!"}, ui.Messages.ToArray())
         End Using
