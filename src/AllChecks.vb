@@ -102,7 +102,9 @@ Public Class AllChecks
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+        ' The ticks typed last are committed to the table before it is read.
         grd.EndEdit()
+        Me.BindingContext(DT).EndCurrentEdit()
         Dim strOperation As String = "Deposit", strInOut As String = "In", intCheckReturn As Integer = 0
         Dim strFrom As String = "Undeposited Checks"
         If pFormName = "RetChecks" Then

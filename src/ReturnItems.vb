@@ -76,7 +76,9 @@ Public Class ReturnItems
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+        ' The ticks typed last are committed to the table before it is read.
         grd.EndEdit()
+        Me.BindingContext(DT).EndCurrentEdit()
         Dim drSelected() As DataRow = DT.Select("[Select] = True")
         If drSelected.Length = 0 Then
             MsgBox("Please select the items to return", MsgBoxStyle.Information, "Attention")

@@ -85,14 +85,17 @@ Public Class UpdateSale
             objConn.Open()
             Try
                 .ExecuteNonQuery()
-                InsertLog(Name, "Change Sale Number: " & intOldNo & "/" & intYear & " To: " & intNewNo & "/" & intYear, False)
-                MsgBox("Sale number changed", MsgBoxStyle.Information, "Complete!")
-                txtOldNo.Text = "" : txtNewNo.Text = ""
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                objConn.Close()
+                Exit Sub
             End Try
             objConn.Close()
         End With
+
+        InsertLog(Name, "Change Sale Number: " & intOldNo & "/" & intYear & " To: " & intNewNo & "/" & intYear, False)
+        MsgBox("Sale number changed", MsgBoxStyle.Information, "Complete!")
+        txtOldNo.Text = "" : txtNewNo.Text = ""
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

@@ -24,6 +24,7 @@ Public Class DialogTests
         Module1.pDTConfig = Run(sql, Module1.PcName)
         Module1.pCurrentConfig = Module1.pDTConfig.Rows(0)("Config")
         Module1.pCurrentUser = "1"
+        Module1.pCurrentSecurity = New String("1"c, 200)
     End Sub
 
 #Region "Helpers"
@@ -53,7 +54,7 @@ Public Class DialogTests
         Try
             m.Invoke(target, args)
         Catch ex As TargetInvocationException
-            Throw ex.InnerException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
         End Try
     End Sub
 
@@ -84,12 +85,16 @@ Public Class DialogTests
             Steps.Enqueue(Function(f)
                               If Not TypeOf f Is T Then Return False
                               Steps.Dequeue()
-                              Try
-                                  act(CType(f, T))
-                              Catch ex As Exception
-                                  If Failure Is Nothing Then Failure = ex
-                                  f.Close()
-                              End Try
+                              ' Run from the form's own message loop, not inside Tick: a dialog the
+                              ' action opens then gets its ticks too.
+                              f.BeginInvoke(New MethodInvoker(Sub()
+                                                                  Try
+                                                                      act(CType(f, T))
+                                                                  Catch ex As Exception
+                                                                      If Failure Is Nothing Then Failure = ex
+                                                                      f.Close()
+                                                                  End Try
+                                                              End Sub))
                               Return True
                           End Function)
         End Sub
@@ -324,6 +329,245 @@ Public Class DialogTests
             ' The chosen collector has no Inventory.sdf; Close is read as none chosen.
             Assert.Equal({"No data found to Import.", "No Data Collector Name Selected!"}, ui.Messages.ToArray())
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' The documents each caller lists, as "INSERT INTO table (its No, Year, ...)" of one document
+    ''' with @p0 as its number.
+    ''' </summary>
+    Private Shared ReadOnly Documents As New Dictionary(Of String, String) From {
+        {"Sale", "INSERT INTO BillTitle (BillNo, BillYear, IsReturn, BillDate, ClientName) VALUES (@p0, 2026, 0, '2026-03-01', 'Client')"},
+        {"CreditNote", "INSERT INTO BillTitle (BillNo, BillYear, IsReturn, BillDate, ClientName) VALUES (@p0, 2026, 1, '2026-03-01', 'Client')"},
+        {"Purchase", "INSERT INTO ComTitle (ComNo, ComYear, ComDate, ComRef) VALUES (@p0, 2026, '2026-03-01', 'INV-1')"},
+        {"Return", "INSERT INTO RetTitle (RetNo, RetYear, RetDate) VALUES (@p0, 2026, '2026-03-01')"},
+        {"Receipt", "INSERT INTO RecTitle (RecNo, RecYear, RecDate, ClientName) VALUES (@p0, 2026, '2026-03-01', 'Client')"},
+        {"Payment", "INSERT INTO PayTitle (PayNo, PayYear, PayDate, PayTo) VALUES (@p0, 2026, '2026-03-01', 'Landlord')"},
+        {"Expenses", "INSERT INTO ExpTitle (ExpNo, ExpYear, ExpDate, SelectName) VALUES (@p0, 2026, '2026-03-01', 'Power')"},
+        {"BankInOut", "IF NOT EXISTS (SELECT BankNo FROM Banks WHERE BankNo = 9600) INSERT INTO Banks (BankNo, BankName, Branch) VALUES (9600, 'Doc Bank', 'Main'); " &
+                      "IF NOT EXISTS (SELECT AccNo FROM BankAcc WHERE AccNo = 9600) INSERT INTO BankAcc (BankNo, AccNo, AccCurrency) VALUES (9600, 9600, 1); " &
+                      "INSERT INTO Checks (CheckId, InOut, TrsNo, TrsYear, TrsRef, CheckDateSent, CheckDateValue, TrsAmount, BankNo, AccNo) VALUES (0, 'In', @p0, 2026, 'R', '2026-03-01', '2026-03-01', 100, 9600, 9600)"},
+        {"Consignment", "INSERT INTO ConsTitle (ConsNo, ConsYear, ConsDate, WareNo1, WareNo2) VALUES (@p0, 2026, '2026-03-01', 1, 1)"},
+        {"Delivery", "INSERT INTO DelTitle (DelNo, DelYear, DelDate, ClientName1) VALUES (@p0, 2026, '2026-03-01', 'Client')"},
+        {"DeliveryNote", "INSERT INTO DeliveryNoteTitle (DeliveryNoteNo, DeliveryNoteYear, DeliveryNoteDate, ClientName) VALUES (@p0, 2026, '2026-03-01', 'Client')"},
+        {"Inventory", "INSERT INTO InvTitle (InvNo, InvYear, InvDate, InvWareNo) VALUES (@p0, 2026, '2026-03-01', 1)"},
+        {"Journal", "INSERT INTO JnvTitle (JnvNo, JnvYear, JnvRef, JnvDate, JnvMonth, JnvReference, JnvRemark, JnvRate, JnvCurrNo, JnvType, Posted) VALUES (@p0, 2026, 7, '2026-03-01', 3, 'R', '', 1, 1, 1, 0)"},
+        {"Test", "INSERT INTO TestTitle (TestNo, TestYear, TestDate, ClientName) VALUES (@p0, 2026, '2026-03-01', 'Patient')"}}
+
+    ''' <summary>
+    ''' SaleList as each caller opens it: pFormName names the documents and pProdNumber the caller's
+    ''' own ("No/Year", or "No" alone from DeliveryNote, Journal and LabTest), which is selected;
+    ''' the document picked comes back in pInvNo/pInvYear, and Close gives Nothing.
+    ''' </summary>
+    <Theory>
+    <InlineData("Sale", 9501, True)>
+    <InlineData("CreditNote", 9503, True)>
+    <InlineData("Purchase", 9505, True)>
+    <InlineData("Return", 9507, True)>
+    <InlineData("Receipt", 9509, True)>
+    <InlineData("Payment", 9511, True)>
+    <InlineData("Expenses", 9513, True)>
+    <InlineData("BankInOut", 9515, True)>
+    <InlineData("Consignment", 9517, True)>
+    <InlineData("Delivery", 9519, True)>
+    <InlineData("DeliveryNote", 9521, False)>
+    <InlineData("Inventory", 9523, True)>
+    <InlineData("Journal", 9525, False)>
+    <InlineData("Test", 9527, False)>
+    Public Sub SaleListReturnsThePickedDocumentToEachCallerType(mode As String, no As Integer, withYear As Boolean)
+        Run(Documents(mode), no)
+        Run(Documents(mode), no + 1)
+        Module1.pFormName = mode
+        Module1.pProdNumber = no & If(withYear, "/2026", "")
+
+        Using ui As New UiDriver
+            ui.OnForm(Of SaleList)(Sub(d)
+                                       Assert.Equal(no, CInt(d.grd.CurrentRow.Cells("No").Value))
+                                       d.grd.CurrentCell = d.grd.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("No").Value) = no + 1).Cells("No")
+                                       d.btnOk.PerformClick()
+                                   End Sub)
+            ui.OnForm(Of SaleList)(Sub(d) d.btnClose.PerformClick())
+            Forms.SaleList.ShowDialog()
+            Forms.SaleList.Dispose()
+            Assert.Equal(no + 1, CInt(Module1.pInvNo))
+            Assert.Equal(2026, CInt(Module1.pInvYear))
+            If mode = "Journal" Then Assert.Equal(7, Forms.Journal.JournalRef)
+
+            Forms.SaleList.ShowDialog()
+            Forms.SaleList.Dispose()
+            Assert.Null(Module1.pInvNo)
+            Assert.Null(Module1.pInvYear)
+            ui.Finish()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SaleListClosedImportsNoPurchaseIntoATransfer()
+        Dim transfer = Forms.WTransfer
+        Using ui As New UiDriver
+            ui.OnForm(Of SaleList)(Sub(d) d.btnClose.PerformClick())
+            Click(transfer, "btnImportPurchase_Click")
+            ui.Finish()
+            Assert.Empty(ui.Messages)
+        End Using
+        Assert.Null(Module1.pInvNo)
+    End Sub
+
+    <Fact>
+    Public Sub ReturnItemsTurnsTheTickedPurchaseLinesIntoANewReturn()
+        Run("INSERT INTO Stock (ProdNumber, ProdName) VALUES (9561, 'Returned item'), (9562, 'Kept item'); " &
+            "INSERT INTO ComTitle (ComNo, ComYear, ComDate) VALUES (9561, 2026, '2026-03-01'); " &
+            "INSERT INTO ComDetails (ComNo, ComYear, Id, ProdNumber, Quantity, Cost, Discount, Vat, Sale, WareNo, Siz, Col, ExpDate) VALUES " &
+            "(9561, 2026, 1, 9561, 5, 3, 0, 0, 4, 1, 1, 1, '2030-01-01'), (9561, 2026, 2, 9562, 2, 7, 0, 0, 9, 1, 1, 1, NULL)")
+        Dim retNo = CInt(Scalar("SELECT COALESCE(MAX(RetNo),0)+1 FROM RetTitle WHERE RetYear = @p0", Now.Year))
+        Dim purchase = Forms.Purchase
+        purchase.txtComNo.Text = "9561" : purchase.txtComYear.Text = "2026"
+        purchase.txtSupNoHiden.Text = "1" : purchase.txtSupName.Text = "Supplier"
+        Module1.pFormName = ""
+
+        Using ui As New UiDriver
+            ui.OnForm(Of ReturnItems)(Sub(d)
+                                          Assert.Equal(2, d.grd.RowCount)
+                                          d.grd.Rows(0).Cells("Return Qty").Value = 2D
+                                          d.btnOk.PerformClick()
+                                      End Sub)
+            Click(purchase, "btnReturn_Click")
+            ui.Finish()
+        End Using
+
+        Dim lines = Run("SELECT BillNo, BillYear, BillType, ProdNumber, Quantity, Cost FROM BillDetailsTemp WHERE StationId = @p0", Module1.PcName & "Return")
+        Assert.Equal(1, lines.Rows.Count)
+        Assert.Equal({CObj(retNo), Now.Year, "Out", 9561, 2D, 3D}, lines.Rows(0).ItemArray.Select(Function(v) If(TypeOf v Is Decimal, v, If(TypeOf v Is String, v, CObj(CInt(v))))).ToArray())
+        ' Purchase then hands the purchase to Returns for a new return on these lines (its New,
+        ' which loads them, needs the main window shown).
+        Assert.Equal("OpenNewReturn", Module1.pFormName)
+        Dim returns = Forms.Returns
+        Assert.Equal({9561, 2026, 1}, {returns.intComNo, returns.intComYear, returns.intSupNo})
+    End Sub
+
+    <Fact>
+    Public Sub CompareOrderShowsWhatATransferMissesAndAddsToItsOrder()
+        Run("INSERT INTO Stock (ProdNumber, ProdName) VALUES (9571, 'A'), (9572, 'B'), (9573, 'C'); " &
+            "INSERT INTO Orders (OrderNo, ProdNumber, Qty) VALUES (9571, 9571, 5), (9571, 9572, 3); " &
+            "INSERT INTO TrsDetails (TrsNo, TrsYear, Id, ProdNumber, Quantity) VALUES (9571, 2026, 1, 9571, 4), (9571, 2026, 2, 9573, 1)")
+        Dim transfer = Forms.WTransfer
+        transfer.txtInvNo.Text = "9571" : transfer.txtInvYear.Text = "2026" : transfer.txtOrderNo.Text = "9571"
+        Dim shown As String = ""
+
+        Using ui As New UiDriver
+            ui.OnForm(Of CompareOrder)(Sub(d)
+                                           shown = String.Join(" ", d.grd.Rows.Cast(Of DataGridViewRow)().Select(Function(r) _
+                                               r.Cells("ProdNumber").Value & ":" & r.Cells("OrderQty").Value & "/" & r.Cells("TransferQty").Value & "/" & r.Cells("MissingQty").Value & "/" & r.Cells("ExtraQty").Value))
+                                           d.btnClose.PerformClick()
+                                       End Sub)
+            Click(transfer, "btnCompareWithOrder_Click")
+            ui.Finish()
+        End Using
+
+        ' Code:ordered/transferred/missing/extra
+        Assert.Equal("9571:5/4/1/0 9572:3/0/3/0 9573:0/1/0/1", shown)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateSaleRenumbersASaleWithItsLinesSettlementsAndJournal()
+        Run("INSERT INTO BillTitle (BillNo, BillYear, IsReturn, BillDate, BillRef) VALUES (9581, 2026, 0, '2026-03-01', '1-9581-2026'), (9581, 2026, 1, '2026-03-01', 'credit note'); " &
+            "INSERT INTO BillDetails (BillNo, BillYear, IsReturn, Id, ProdNumber, Quantity) VALUES (9581, 2026, 0, 1, 1, 1); " &
+            "INSERT INTO BillSettl (BillNo, BillYear, IsReturn, Type, Amount) VALUES (9581, 2026, 0, 1, 10); " &
+            "INSERT INTO JnvTitle (JnvNo, JnvYear, JnvRef, JnvReference) VALUES (9581, 2026, 202269581, '1-9581-2026'); " &
+            "INSERT INTO JnvDetails (JnvNo, JnvYear, JnvRef, Id, AccId, Amount) VALUES (9581, 2026, 202269581, 1, 1, 10)")
+        Module1.pUserAdmin = True
+        Dim configure = Forms.Configure
+
+        Using ui As New UiDriver
+            ui.OnForm(Of UpdateSale)(Sub(d)
+                                         d.txtInvYear.Text = "2026" : d.txtOldNo.Text = "9581" : d.txtNewNo.Text = "9589"
+                                         d.btnSave.PerformClick()
+                                         d.btnClose.PerformClick()
+                                     End Sub)
+            ui.Answer("Yes")
+            Click(configure, "btnChangeSaleNumber_Click")
+            ui.Finish()
+            Assert.Equal("Sale number changed", ui.Messages.Last())
+        End Using
+
+        Assert.Equal("1-9589-2026", Scalar("SELECT BillRef FROM BillTitle WHERE BillNo = 9589 AND BillYear = 2026 AND IsReturn = 0"))
+        Assert.Equal("credit note", Scalar("SELECT BillRef FROM BillTitle WHERE BillNo = 9581 AND BillYear = 2026 AND IsReturn = 1"))
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM BillDetails WHERE BillNo = 9589 AND BillYear = 2026")))
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM BillSettl WHERE BillNo = 9589 AND BillYear = 2026")))
+        Assert.Equal(202269589L, CLng(Scalar("SELECT JnvRef FROM JnvTitle WHERE JnvNo = 9589 AND JnvYear = 2026")))
+        Assert.Equal(202269589L, CLng(Scalar("SELECT JnvRef FROM JnvDetails WHERE JnvNo = 9589 AND JnvYear = 2026")))
+    End Sub
+
+    <Fact>
+    Public Sub CloseShiftCountsTheCashAndRecordsItWithTheConfirmingUser()
+        Run("INSERT INTO Employees (EmpNo, EmpName) VALUES (9591, 'Supervisor'); " &
+            "INSERT INTO Security (EmpNo, UserName, Password) VALUES (9591, 'super9591', @p0); " &
+            "INSERT INTO Money (Amount1, Amount2) VALUES (1000, 10), (500, 5); " &
+            "INSERT INTO CashMov (Type, Date, Amount, CurrNo, WareNo, Description) VALUES ('Cash Deposit', @p1, 2500, 1, 1, 'float')",
+            Module1.ConvertStringToMD5("pw9591"), Now)
+        Dim cash = Forms.Cash
+        cash.Show()
+        ' The day's cash total, as the start-of-day count leaves it in Cash.
+        cash.txtGrTotal.Text = "2,300.00"
+
+        Using ui As New UiDriver
+            ui.OnForm(Of CloseCashShift)(Sub(d)
+                                             Assert.Equal("Close Shift", d.Text)
+                                             Dim row = d.grdMoney.Rows.Cast(Of DataGridViewRow)().First(Function(r) CDec(r.Cells(0).Value) = 1000D)
+                                             row.Cells(1).Value = 2
+                                             Assert.Equal("2,000.00", d.txtTotLL.Text)
+                                             d.btnSave.PerformClick()
+                                         End Sub)
+            ui.OnForm(Of UserPassword)(Sub(d)
+                                           d.txtUserName.Text = "super9591" : d.txtPassword.Text = "pw9591"
+                                           d.btnOK.PerformClick()
+                                       End Sub)
+            Click(cash, "btnCloseShift_Click")
+            ui.Finish()
+        End Using
+        cash.Close()
+
+        Dim mov = Run("SELECT Amount, Differences, EmpNo2 FROM CashMov WHERE Type = 'Shift'").Rows(0)
+        Assert.Equal(2000D, CDec(mov("Amount")))
+        Assert.Equal(-300D, CDec(mov("Differences")))
+        Assert.Equal(9591, CInt(mov("EmpNo2")))
+    End Sub
+
+    <Fact>
+    Public Sub AllChecksDepositsUndepositedChequesThenReturnsThem()
+        Run("INSERT INTO Banks (BankNo, BankName, Branch) VALUES (9601, 'Test Bank', 'Main'); " &
+            "INSERT INTO BankAcc (BankNo, AccNo, AccCurrency) VALUES (9601, 9601, 1); " &
+            "INSERT INTO Checks (CheckId, InOut, ToOrder, BankName, CheckNo, CheckDate, Amount, Currency, CheckReturn, WareNo) VALUES " &
+            "(9601, 'In', 'Client A', 'Other Bank', 111, '2026-03-01', 250, 1, 0, 1), (9602, 'In', 'Client B', 'Other Bank', 222, '2026-03-02', 80, 1, 0, 1)")
+        Dim bank = Forms.BankInOut
+        bank.Show()
+        bank.cboBank.SelectedValue = 9601
+
+        Using ui As New UiDriver
+            ui.OnForm(Of AllChecks)(Sub(d)
+                                        Assert.Equal("Undeposited Checks", d.lblTitle.Text)
+                                        d.grd.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("CheckId").Value) = 9601).Cells("Select").Value = True
+                                        d.btnOk.PerformClick()
+                                    End Sub)
+            Click(bank, "btnNew_Click")
+            Click(bank, "btnUndepChecks_Click")
+            ui.Finish()
+        End Using
+        Dim row = bank.grdDetails.Rows(0)
+        Assert.Equal({"Deposit", "Check", "In", "250.00", "9601"}, {row.Cells("Operation").Value, row.Cells("Type").Value, row.Cells("InOut").Value, CDec(row.Cells("Amount").Value).ToString("0.00"), CStr(row.Cells("CheckId").Value)})
+
+        ' Saved, the cheque is in the bank; it is then offered to be recorded as returned.
+        Using ui As New UiDriver
+            ui.OnForm(Of AllChecks)(Sub(d)
+                                        Assert.Equal({9601}, d.grd.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("CheckId").Value)).ToArray())
+                                        d.btnClose.PerformClick()
+                                    End Sub)
+            Click(bank, "btnNew_Click")
+            bank.RbtnAllDate.Checked = True
+            Click(bank, "btnNew_Click")
+            Click(bank, "btnRetCheck_Click")
+            ui.Finish()
+        End Using
+        bank.Close()
     End Sub
 
 End Class
