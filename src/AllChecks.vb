@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports MultiLibrary.AlvetraClass
 
 ''' <summary>
 ''' Cheque picker of BankInOut, by pFormName: "AllChecks" lists received cheques not yet in a

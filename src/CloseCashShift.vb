@@ -1,5 +1,3 @@
-Imports MultiLibrary.AlvetraClass
-
 ''' <summary>
 ''' Close Shift / Close Cash for Cash: the note count, the user confirmation and the saving are
 ''' Money's, which acts on pFormName "Close Shift" and "Close Cash" as Cash sets them. Only the

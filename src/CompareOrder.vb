@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports MultiLibrary.AlvetraClass
 
 ''' <summary>
 ''' A warehouse transfer against the order it serves: per product the ordered and the

@@ -1,5 +1,3 @@
-Imports MultiLibrary.AlvetraClass
-
 ''' <summary>
 ''' Discount percentage for the discountable lines of a sale, handed back in pStrDiscount. The
 ''' caller applies pStrDiscount after the dialog whichever button closed it, so the box opens on

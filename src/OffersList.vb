@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports MultiLibrary.AlvetraClass
 
 ''' <summary>
 ''' "Buy X get Y" offers of the Offers table (kept per product in Stock). The chosen offer goes

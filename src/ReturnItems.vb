@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports MultiLibrary.AlvetraClass
 
 ''' <summary>
 ''' Lines of a purchase (pIntComNo/pIntComYear) to send back to the supplier. The ticked lines

@@ -1,5 +1,3 @@
-Imports MultiLibrary.AlvetraClass
-
 ''' <summary>
 ''' Treatment of one sale line: the quantity to sell and the dosage text. Both go back to the
 ''' calling form named by pFormName through its SaleNewQty and strTreatment; a Close leaves

@@ -1,5 +1,3 @@
-Imports MultiLibrary.AlvetraClass
-
 ''' <summary>
 ''' Units of a pack to sell. The caller sets NumericUpDown1's range to the pack's unit count
 ''' before ShowDialog and reads the choice from pStrUnits, where 0 means Close.

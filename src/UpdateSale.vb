@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports MultiLibrary.AlvetraClass
 
 ''' <summary>
 ''' Gives one sale of a year a new number. The same rows Sale's renumbering moves (details,

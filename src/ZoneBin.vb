@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports MultiLibrary.AlvetraClass
 
 ''' <summary>
 ''' Zone and bin of the current Stock item in each warehouse (ProdZone, one row per item and
