@@ -1534,6 +1534,16 @@ CREATE TABLE dbo.ProjectStatus (
 );
 GO
 
+CREATE TABLE dbo.PVault (
+    [No] int NOT NULL,
+    [Name] nvarchar(250) NULL,
+    UserName nvarchar(250) NULL,
+    [Password] nvarchar(500) NULL,
+    Notes nvarchar(max) NULL,
+    CONSTRAINT PK_PVault PRIMARY KEY ([No])
+);
+GO
+
 CREATE TABLE dbo.QtyMinMax (
     ProdNumber int NULL,
     WareNo int NULL,
@@ -1958,6 +1968,14 @@ CREATE TABLE dbo.SuppliersContacts (
     Phone nvarchar(100) NULL,
     SuppNo int NULL,
     CONSTRAINT PK_SuppliersContacts PRIMARY KEY (Id)
+);
+GO
+
+CREATE TABLE dbo.SynchConfig (
+    TableName nvarchar(128) NOT NULL,
+    ImportData bit NULL DEFAULT 0,
+    ExportData bit NULL DEFAULT 0,
+    CONSTRAINT PK_SynchConfig PRIMARY KEY (TableName)
 );
 GO
 
