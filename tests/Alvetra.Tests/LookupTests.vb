@@ -1,0 +1,271 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+
+''' <summary>
+''' The lookup and settings forms, each doing its job through its own buttons on the database of
+''' the shared fixture. Forms need a display (Xvfb). Rows made here use names no other test uses.
+''' </summary>
+<Collection("Database")>
+Public Class LookupTests
+
+    Public Sub New(fixture As SqlServerFixture)
+    End Sub
+
+    Private Shared Function Scalar(sql As String, ParamArray values() As Object) As Object
+        Using cmd As New SqlCommand(sql, Module1.objConn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Module1.objConn.Open()
+            Try
+                Dim o = cmd.ExecuteScalar()
+                Return If(IsDBNull(o), Nothing, o)
+            Finally
+                Module1.objConn.Close()
+            End Try
+        End Using
+    End Function
+
+    ''' <summary>A brand entered in Warehouse's Brands mode is in the brand list Stock fills.</summary>
+    <Fact>
+    Public Sub WarehouseBrandReachesTheBrandList()
+        Module1.pFormName = "Brands"
+        Using f As New Warehouse
+            f.Show()
+            f.btnNew.PerformClick()
+            f.txtName.Text = "Lookup Brand Test"
+            f.btnNew.PerformClick()
+            Assert.Equal("&New", f.btnNew.Text)
+            Assert.Equal("Lookup Brand Test", f.txtName.Text)
+        End Using
+        ' The list Stock's brand combo is filled from (LabTest.FillStockCboBrand, the same query).
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter("SELECT BrandNo, BrandName FROM Brands ORDER BY BrandName ", Module1.objConn)
+            da.Fill(dt)
+        End Using
+        Assert.Contains(dt.Rows.Cast(Of DataRow), Function(r) r("BrandName").ToString = "Lookup Brand Test")
+    End Sub
+
+    ''' <summary>A rate added to a new currency is what SelectLastRate returns for it.</summary>
+    <Fact>
+    Public Sub CurrencyRateIsTheLastRate()
+        Module1.pFormName = "Currency"
+        Using f As New Currency
+            f.Show()
+            f.btnNew.PerformClick()
+            f.txtCurrName.Text = "Lookup Test Currency"
+            f.txtCurrSymb.Text = "LT$"
+            f.btnNew.PerformClick()
+            Dim intCurrNo As Integer = CInt(f.txtCurrNo.Text)
+            Assert.Equal("Lookup Test Currency", Scalar("SELECT CurrName FROM Currencys WHERE CurrNo = @p0", intCurrNo))
+
+            f.dtpDateRate.Value = New Date(2020, 1, 1)
+            f.txtLowRate.Text = "1400"
+            f.btnAddRate.PerformClick()
+            f.dtpDateRate.Value = New Date(2021, 6, 1)
+            f.txtLowRate.Text = "1507.5"
+            f.btnAddRate.PerformClick()
+            Assert.Equal(2, f.grdRates.RowCount)
+            Assert.Equal(1507.5D, Module1.SelectLastRate(intCurrNo))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' In Bank mode the shown bank is the one Accounts opens (which needs an account type, made
+    ''' in Warehouse's AccType mode).
+    ''' </summary>
+    <Fact>
+    Public Sub BankOpensItsAccounts()
+        Module1.pFormName = "AccType"
+        Using w As New Warehouse
+            w.Show()
+            w.btnNew.PerformClick()
+            w.txtName.Text = "Lookup Current Accounts"
+            w.btnNew.PerformClick()
+        End Using
+        Module1.pFormName = "Bank"
+        Dim f = Global.Alvetra.My.MyProject.Forms.Currency
+        Try
+            f.Show()
+            f.btnNew.PerformClick()
+            f.txtCurrName.Text = "Lookup Test Bank"
+            f.txtCurrSymb.Text = "Main Street"
+            f.btnNew.PerformClick()
+            Assert.Equal("Main Street", Scalar("SELECT Branch FROM Banks WHERE BankName = 'Lookup Test Bank'"))
+            f.btnAccounts.PerformClick()
+            Dim a = Global.Alvetra.My.MyProject.Forms.Accounts
+            Assert.Equal("Accounts of Bank Lookup Test Bank", a.lblTitle.Text)
+            a.Close()
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ''' <summary>A colour saved in FormColor is what the main window takes at its next load.</summary>
+    <Fact>
+    Public Sub FormColorIsAppliedAtTheNextLoad()
+        Dim main = Global.Alvetra.My.MyProject.Forms.MainMenu
+        main.SetColorAndBackground()
+        Using f As New FormColor
+            f.Show()
+            f.pnlColor.BackColor = Color.FromArgb(10, 120, 230)
+            f.ckColorGrid.Checked = True
+            f.btnSave.PerformClick()
+        End Using
+        Module1.mycolor2 = Color.White
+        main.SetColorAndBackground()
+        Assert.Equal(Color.FromArgb(10, 120, 230).ToArgb, Module1.mycolor2.ToArgb)
+        Assert.Equal(Color.FromArgb(10, 120, 230).ToArgb, main.BackColor.ToArgb)
+        Assert.True(Module1.colorGrid)
+    End Sub
+
+    ''' <summary>
+    ''' A file sent compressed through SoftwareConfig reaches the FTP folder as name.zip, and
+    ''' downloaded back over HTTP it is expanded to the same bytes. The FTP stand-in
+    ''' (stubs/FtpServer) and Python's HTTP server serve one folder on 127.0.0.1.
+    ''' </summary>
+    <Fact>
+    Public Sub SoftwareConfigUploadsAndDownloads()
+        Dim root = Path.Combine(Path.GetTempPath(), "alvetra-ftp-" & Guid.NewGuid().ToString("N"))
+        Dim work = Path.Combine(Path.GetTempPath(), "alvetra-files-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(root, "other"))
+        Directory.CreateDirectory(work)
+        Dim ftpPort = FreePort(), httpPort = FreePort()
+        Dim ftp = Process.Start(New ProcessStartInfo("mono", """" & StubExe("FtpServer") & """ """ & root & """ alvetra secret " & ftpPort) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim http = Process.Start(New ProcessStartInfo("python3", "-m http.server " & httpPort & " --bind 127.0.0.1 --directory """ & root & """") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        Try
+            Assert.StartsWith("listening", ftp.StandardOutput.ReadLine())
+            WaitForPort(httpPort)
+            Dim source = Path.Combine(work, "backup.bak")
+            Dim bytes = Enumerable.Range(0, 50000).Select(Function(i) CByte(i Mod 251)).ToArray()
+            File.WriteAllBytes(source, bytes)
+
+            Dim blnFailed As Boolean = True
+            Dim s As New SoftwareConfig
+            s.UploadFileToServer("127.0.0.1:" & ftpPort & "/other", "alvetra", "secret", source, True, False, blnFailed)
+            Assert.False(blnFailed)
+            Assert.True(File.Exists(Path.Combine(root, "other", "backup.bak.zip")))
+
+            Dim down = Path.Combine(work, "down")
+            Directory.CreateDirectory(down)
+            s.DownloadFileFromServer(True, "http://127.0.0.1:" & httpPort & "/other/backup.bak.zip", "backup.bak.zip", down)
+            Assert.Equal(bytes, File.ReadAllBytes(Path.Combine(down, "backup.bak")))
+            s.Dispose()
+        Finally
+            If Not ftp.HasExited Then ftp.Kill()
+            If Not http.HasExited Then http.Kill()
+            Directory.Delete(root, True)
+            Directory.Delete(work, True)
+        End Try
+    End Sub
+
+    ''' <summary>A vault entry keeps its password encrypted and shows it again.</summary>
+    <Fact>
+    Public Sub PasswordVaultKeepsThePasswordEncrypted()
+        Using f As New PVault
+            f.Show()
+            f.btnNew.PerformClick()
+            f.txtName.Text = "Lookup Test Router"
+            f.txtUserName.Text = "root"
+            f.txtPassword.Text = "S3cret!"
+            f.btnNew.PerformClick()
+        End Using
+        Dim stored = Scalar("SELECT Password FROM PVault WHERE Name = 'Lookup Test Router'").ToString
+        Assert.NotEqual("S3cret!", stored)
+        Using f As New PVault
+            f.Show()
+            f.btnMoveLast.PerformClick()
+            Assert.Equal("Lookup Test Router", f.txtName.Text)
+            Assert.Equal("S3cret!", f.txtPassword.Text)
+        End Using
+    End Sub
+
+    ''' <summary>A number the caller-ID box sends is shown with the client whose phone it is.</summary>
+    <Fact>
+    Public Sub CallerIdFindsTheClient()
+        Scalar("INSERT INTO Clients (ClientNo, ClientName, ClientLName, Ph1, Ph2, Ph3, IsInactive) " &
+               "VALUES (9301, 'Lookup', 'Caller', '', '70123456', '', 0)")
+        Using f As New CallerID
+            f.Show()
+            f.AddCall("DATE = 0321")
+            f.AddCall("NMBR = 70123456")
+            f.AddCall("NMBR = 70999999")
+            Assert.Equal(2, f.grdCalls.RowCount)
+            Assert.Equal("70999999", f.grdCalls.Rows(0).Cells("Phone").Value)
+            Assert.Equal("", f.grdCalls.Rows(0).Cells("Client").Value)
+            Assert.Equal("Lookup Caller", f.grdCalls.Rows(1).Cells("Client").Value.ToString.Trim)
+        End Using
+    End Sub
+
+    ''' <summary>The TCP server shows what a peer sends.</summary>
+    <Fact>
+    Public Sub TcpServerShowsWhatIsSent()
+        Using f As New TcpServer
+            f.Show()
+            Dim port = FreePort()
+            f.nupPort.Value = port
+            f.btnStart.PerformClick()
+            Using c As New TcpClient("127.0.0.1", port)
+                Dim data = Text.Encoding.UTF8.GetBytes("hello server" & vbCrLf)
+                c.GetStream().Write(data, 0, data.Length)
+                Dim until = Now.AddSeconds(10)
+                While Not f.txtLog.Text.Contains("hello server") AndAlso Now < until
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(50)
+                End While
+            End Using
+            Assert.Contains("hello server", f.txtLog.Text)
+            f.btnStart.PerformClick()
+        End Using
+    End Sub
+
+    ''' <summary>The tables ticked in SynchConfig are its rows.</summary>
+    <Fact>
+    Public Sub SynchConfigKeepsTheTickedTables()
+        Using f As New SynchConfig
+            f.Show()
+            Dim dt = CType(f.grdTables.DataSource, DataTable)
+            Dim row = dt.Rows.Cast(Of DataRow).First(Function(r) r("TableName").ToString = "Brands")
+            row("ImportData") = True
+            f.btnSave.PerformClick()
+        End Using
+        Assert.Equal(True, CBool(Scalar("SELECT ImportData FROM SynchConfig WHERE TableName = 'Brands'")))
+        Assert.Equal(False, CBool(Scalar("SELECT ExportData FROM SynchConfig WHERE TableName = 'Brands'")))
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM SynchConfig")))
+    End Sub
+
+    Private Shared Function FreePort() As Integer
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim p = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Return p
+    End Function
+
+    Private Shared Sub WaitForPort(port As Integer)
+        Dim until = Now.AddSeconds(20)
+        Do
+            Try
+                Using c As New TcpClient("127.0.0.1", port)
+                    Return
+                End Using
+            Catch ex As SocketException
+                If Now > until Then Throw
+                Threading.Thread.Sleep(100)
+            End Try
+        Loop
+    End Sub
+
+    Private Shared Function StubExe(name As String) As String
+        Dim d = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While d IsNot Nothing AndAlso Not Directory.Exists(Path.Combine(d.FullName, "stubs", name))
+            d = d.Parent
+        End While
+        Return {"Debug", "Release"}.Select(Function(c) Path.Combine(d.FullName, "stubs", name, "bin", c, "net48", name & ".exe")) _
+            .Where(AddressOf File.Exists).First()
+    End Function
+End Class
