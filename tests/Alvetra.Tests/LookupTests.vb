@@ -122,43 +122,33 @@ Public Class LookupTests
     End Sub
 
     ''' <summary>
-    ''' A file sent compressed through SoftwareConfig reaches the FTP folder as name.zip, and
-    ''' downloaded back over HTTP it is expanded to the same bytes. The FTP stand-in
-    ''' (stubs/FtpServer) and Python's HTTP server serve one folder on 127.0.0.1.
+    ''' Backup's online copy and Update Data through SoftwareConfig: a file sent compressed reaches
+    ''' the update server's backup folder as name.zip, and downloaded back over HTTP it is expanded
+    ''' to the same bytes. The servers are the ones stubs/Servers/start.sh starts.
     ''' </summary>
     <Fact>
     Public Sub SoftwareConfigUploadsAndDownloads()
-        Dim root = Path.Combine(Path.GetTempPath(), "alvetra-ftp-" & Guid.NewGuid().ToString("N"))
+        Dim folder = Module1.pFtpDefaultAddress & "/Software_Updates/Alvetra/backup/lookuptest"
+        Dim served = Path.Combine(OutsideRun.ServersDir, "www", "Software_Updates", "Alvetra", "backup", "lookuptest")
         Dim work = Path.Combine(Path.GetTempPath(), "alvetra-files-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Path.Combine(root, "other"))
-        Directory.CreateDirectory(work)
-        Dim ftpPort = FreePort(), httpPort = FreePort()
-        Dim ftp = Process.Start(New ProcessStartInfo("mono", """" & StubExe("FtpServer") & """ """ & root & """ alvetra secret " & ftpPort) With {
-            .UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim http = Process.Start(New ProcessStartInfo("python3", "-m http.server " & httpPort & " --bind 127.0.0.1 --directory """ & root & """") With {
-            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        Directory.CreateDirectory(served)
+        Directory.CreateDirectory(Path.Combine(work, "down"))
         Try
-            Assert.StartsWith("listening", ftp.StandardOutput.ReadLine())
-            WaitForPort(httpPort)
-            Dim source = Path.Combine(work, "backup.bak")
+            Dim source = Path.Combine(work, "lookuptest1.bak")
             Dim bytes = Enumerable.Range(0, 50000).Select(Function(i) CByte(i Mod 251)).ToArray()
             File.WriteAllBytes(source, bytes)
 
             Dim blnFailed As Boolean = True
-            Dim s As New SoftwareConfig
-            s.UploadFileToServer("127.0.0.1:" & ftpPort & "/other", "alvetra", "secret", source, True, False, blnFailed)
-            Assert.False(blnFailed)
-            Assert.True(File.Exists(Path.Combine(root, "other", "backup.bak.zip")))
+            Using s As New SoftwareConfig
+                OutsideRun.Answering(Sub() s.UploadFileToServer(folder, Module1.pFtpDefaultLogin, Module1.pFtpDefaultPassword, source, True, False, blnFailed))
+                Assert.False(blnFailed)
+                Assert.True(File.Exists(Path.Combine(served, "lookuptest1.bak.zip")))
 
-            Dim down = Path.Combine(work, "down")
-            Directory.CreateDirectory(down)
-            s.DownloadFileFromServer(True, "http://127.0.0.1:" & httpPort & "/other/backup.bak.zip", "backup.bak.zip", down)
-            Assert.Equal(bytes, File.ReadAllBytes(Path.Combine(down, "backup.bak")))
-            s.Dispose()
+                OutsideRun.Answering(Sub() s.DownloadFileFromServer(True, "http://www." & folder & "/lookuptest1.bak.zip", "lookuptest1.bak.zip", Path.Combine(work, "down")))
+            End Using
+            Assert.Equal(bytes, File.ReadAllBytes(Path.Combine(work, "down", "lookuptest1.bak")))
         Finally
-            If Not ftp.HasExited Then ftp.Kill()
-            If Not http.HasExited Then http.Kill()
-            Directory.Delete(root, True)
+            Directory.Delete(served, True)
             Directory.Delete(work, True)
         End Try
     End Sub
@@ -244,28 +234,5 @@ Public Class LookupTests
         Dim p = CType(l.LocalEndpoint, IPEndPoint).Port
         l.Stop()
         Return p
-    End Function
-
-    Private Shared Sub WaitForPort(port As Integer)
-        Dim until = Now.AddSeconds(20)
-        Do
-            Try
-                Using c As New TcpClient("127.0.0.1", port)
-                    Return
-                End Using
-            Catch ex As SocketException
-                If Now > until Then Throw
-                Threading.Thread.Sleep(100)
-            End Try
-        Loop
-    End Sub
-
-    Private Shared Function StubExe(name As String) As String
-        Dim d = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        While d IsNot Nothing AndAlso Not Directory.Exists(Path.Combine(d.FullName, "stubs", name))
-            d = d.Parent
-        End While
-        Return {"Debug", "Release"}.Select(Function(c) Path.Combine(d.FullName, "stubs", name, "bin", c, "net48", name & ".exe")) _
-            .Where(AddressOf File.Exists).First()
     End Function
 End Class
