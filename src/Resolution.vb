@@ -42,7 +42,7 @@ Public Class Resolution
             Public dmPanningHeight As Integer
         End Structure
 
-        Private Declare Ansi Function EnumDisplaySettings Lib "User32" Alias "EnumDisplaySettingsA" (ByVal lpszDeviceName As String, ByVal iModeNum As Integer, ByRef lpDevMode As DEVMODE) As Integer
+        Private Declare Ansi Function EnumDisplaySettings Lib "User32" Alias "EnumDisplaySettingsA" (ByVal lpszDeviceName As IntPtr, ByVal iModeNum As Integer, ByRef lpDevMode As DEVMODE) As Integer
         Private Declare Ansi Function ChangeDisplaySettings Lib "User32" Alias "ChangeDisplaySettingsA" (ByRef lpDevMode As DEVMODE, ByVal dwFlags As Integer) As Integer
 
         Private Const ENUM_CURRENT_SETTINGS As Integer = -1
@@ -58,7 +58,7 @@ Public Class Resolution
             dm.dmDeviceName = New String(ChrW(0), 32)
             dm.dmFormName = New String(ChrW(0), 32)
             dm.dmSize = CShort(Marshal.SizeOf(GetType(DEVMODE)))
-            If EnumDisplaySettings(Nothing, ENUM_CURRENT_SETTINGS, dm) <> 0 Then
+            If EnumDisplaySettings(IntPtr.Zero, ENUM_CURRENT_SETTINGS, dm) <> 0 Then
                 dm.dmPelsWidth = intWidth
                 dm.dmPelsHeight = intHeight
                 dm.dmDisplayFrequency = intFrequency
