@@ -7,7 +7,7 @@ Partial Public Class Sale
     ''' This recalculates the client's net spending for the current year, sets the discount tier,
     ''' and then either adds the points earned on this sale or deducts the points used on it.
     ''' </summary>
-    Private Sub AddPoint()
+    Friend Shared Sub AddPoint(ByVal txtClientNo As TextBox, ByVal txtTotalTTC As TextBox, ByVal grdSettlment As DataGridView)
         Dim objConn As New SqlClient.SqlConnection
         Dim intEscape As Decimal = 0
 
@@ -209,7 +209,7 @@ Partial Public Class Sale
     ''' This adds every type-8 row's amount to its card's PayAmount. Each row runs its own update,
     ''' so two rows for the same card both add up.
     ''' </summary>
-    Private Sub GiftCard()
+    Friend Shared Sub GiftCard(ByVal grdSettlment As DataGridView)
         Dim objConn As New SqlClient.SqlConnection
         Dim intEscape As Decimal = 0
 
