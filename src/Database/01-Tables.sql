@@ -1482,6 +1482,7 @@ CREATE TABLE dbo.ProformaDetails (
     ProformaYear int NULL,
     Quantity decimal(18,2) NULL,
     Sale decimal(18,2) NULL,
+    Treatment nvarchar(max) NULL,
     VAT decimal(18,2) NULL
 );
 GO
@@ -1578,7 +1579,7 @@ CREATE TABLE dbo.RecDetails (
     RecYear int NULL,
     BillCurrency int NULL,
     BillDate datetime NULL,
-    BillPaid bit NULL DEFAULT 0,
+    BillPaid decimal(18,2) NULL,
     BillTotal decimal(18,2) NULL,
     BillType int NULL,
     LowRate decimal(18,6) NULL
