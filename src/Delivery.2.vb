@@ -4,7 +4,7 @@ Imports MultiLibrary.AlvetraClass
 Partial Public Class Delivery
     Inherits System.Windows.Forms.Form
 
-    Private Sub txtDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDate.ValueChanged
 
         ' Numbers run per year, so a new order takes a fresh number whenever the date moves. An
         ' order being modified keeps its number.
@@ -130,7 +130,7 @@ Partial Public Class Delivery
 
     End Sub
 
-    Private Sub txtTTC_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtTTC_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTTC.Leave
 
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
             Try
@@ -278,7 +278,7 @@ Partial Public Class Delivery
     ''' Tag holds the gross price. Without VAT, price and total both take it and txtVat is left as
     ''' it is.
     ''' </summary>
-    Private Sub rbtn5000_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub rbtn5000_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtn5000.CheckedChanged, rbtn10000.CheckedChanged, rbtn15000.CheckedChanged, rbtn20000.CheckedChanged, rbtn25000.CheckedChanged, rbtn30000.CheckedChanged, rbtn35000.CheckedChanged, rbtn40000.CheckedChanged, rbtn45000.CheckedChanged, rbtn50000.CheckedChanged
 
         If grpPrices.Visible = True Then
 
@@ -311,7 +311,7 @@ Partial Public Class Delivery
 
 #Region " Remarks' Setup "
 
-    Private Sub btnRemarks_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnRemarks_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRemarks.Click
 
         With Remarks
             .intSelectTypeNo = 5

@@ -323,7 +323,7 @@ Partial Public Class Delivery
             ShowPosition()
         End If
     End Sub
-    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         Dim DAP As New SqlDataAdapter
         Dim DTP As New DataTable
         With DAP
