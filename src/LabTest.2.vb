@@ -177,7 +177,7 @@ Partial Public Class LabTest
         txtInvNo.DataBindings.Add("TEXT", DVTestTitle, "InvNo")
         txtInvYear.DataBindings.Add("TEXT", DVTestTitle, "InvYear")
         txtTestYear.DataBindings.Add("TEXT", DVTestTitle, "TestYear")
-        txtDate.DataBindings.Add("TEXT", DVTestTitle, "TestDate")
+        txtDate.DataBindings.Add("Value", DVTestTitle, "TestDate")
         txtRate.DataBindings.Add("TEXT", DVTestTitle, "TestLowRate")
         txtClientNo.DataBindings.Add("TEXT", DVTestTitle, "ClientNo")
         txtClientName.DataBindings.Add("TEXT", DVTestTitle, "ClientName")
@@ -459,7 +459,7 @@ Partial Public Class LabTest
             ' used.
             cboCurrency.SelectedValue = pDTConfig.Rows(0)("DefaultCurr")
             txtRate.Text = SelectLastRate(cboCurrency.SelectedValue)
-            txtDate.Text = Now
+            txtDate.Value = Now
             nupGlobalDisc.Text = "0.00"
             txtTotal.Text = "0.00"
             txtTotalVAT.Text = "0.00"

@@ -168,7 +168,7 @@ Partial Public Class Proforma
             lblEmpName.Text = "User: " & DTProformaTitle.Rows(objCurrencyManager.Position)("EmpName")
             txtProformaNo.Text = DTProformaTitle.Rows(objCurrencyManager.Position)("ProformaNo")
             txtProformaYear.Text = DTProformaTitle.Rows(objCurrencyManager.Position)("ProformaYear")
-            txtProformaDate.Text = DTProformaTitle.Rows(objCurrencyManager.Position)("ProformaDate")
+            txtProformaDate.Value = DTProformaTitle.Rows(objCurrencyManager.Position)("ProformaDate")
             txtRate.Text = DTProformaTitle.Rows(objCurrencyManager.Position)("ProformaLowRate")
             txtClientNo.Text = DTProformaTitle.Rows(objCurrencyManager.Position)("ClientNo")
             txtClientName.Text = DTProformaTitle.Rows(objCurrencyManager.Position)("ClientName")
@@ -323,7 +323,7 @@ Partial Public Class Proforma
 
             cboCurrency.SelectedValue = pDTConfig.Rows(0)("DefaultCurr")
             txtRate.Text = SelectLastRate(CInt(cboCurrency.SelectedValue))
-            txtProformaDate.Text = Now
+            txtProformaDate.Value = Now
 
             nupGlobalDisc.Text = "0.00"
 

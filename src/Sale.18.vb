@@ -464,6 +464,8 @@ Partial Public Class Sale
             End If
         Next
         DT1.Rows.Add(dr)
+        ' A grid that had no rows has no current row yet.
+        If grdDetails.CurrentRow Is Nothing Then grdDetails.CurrentCell = grdDetails.Rows(grdDetails.RowCount - 1).Cells("Description")
         grdDetails.CurrentRow.Cells("Description").Selected = True
         UpdateDataGridView = True
     End Sub
