@@ -293,7 +293,7 @@ CREATE TABLE dbo.Checks (
     CheckDate datetime NULL,
     CheckDateSent datetime NULL,
     CheckDateValue datetime NULL,
-    CheckNo int NULL,
+    CheckNo nvarchar(100) NULL,
     CheckReturn bit NULL DEFAULT 0,
     Currency int NULL,
     EmpNo int NULL,
