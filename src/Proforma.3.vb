@@ -307,7 +307,15 @@ Partial Public Class Proforma
         drnNewRow("VAT") = 0
         drnNewRow("Total") = 0
         DTProformaDetails.Rows.Add(drnNewRow)
-        grdDetails.CurrentRow.Cells("Description").Selected = True
+        ' A grid that has no current line yet (Mono leaves it so until the user clicks) gets the
+        ' new line as its current one.
+        With grdDetails
+            If .CurrentRow Is Nothing Then
+                .CurrentCell = .Rows(.RowCount - 1).Cells("Description")
+            Else
+                .CurrentRow.Cells("Description").Selected = True
+            End If
+        End With
     End Sub
 
     Private Sub ArrangeColumns()

@@ -1,0 +1,336 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports Alvetra
+
+''' <summary>
+''' The sale side on the fresh database of the shared fixture, each form shown and driven through
+''' its own buttons and grid as a cashier would, with the rows checked in the database: a cash sale
+''' recorded and found again, a sale settled in two currencies, a credit invoice paid by a receipt,
+''' a proforma numbered, saved and deleted, and a lab test recorded with its invoice. Dialogs the
+''' program opens (client list, message boxes, proforma numbering) are answered by a timer as the
+''' user would answer them. Needs a display.
+''' </summary>
+<Collection("Database")>
+Public Class SaleTests
+    Implements IDisposable
+
+    ' Local currency 1 (L.L., rate 1) and currency 2 ($) at 1500.
+    Private Const DollarRate As Decimal = 1500D
+
+    ' Message boxes seen while a test ran (caption: text) and the answers to give them in turn.
+    Private ReadOnly Seen As New List(Of String)
+    Private ReadOnly Answers As New Queue(Of DialogResult)
+    Private ReadOnly Watch As New Windows.Forms.Timer With {.Interval = 50}
+    Private ReadOnly Shown As New List(Of Form)
+
+    Public Sub New(fixture As SqlServerFixture)
+        ' Logged in with every permission, the second-currency settlement fields and the cash
+        ' button switched on (configuration flags 0 and 22), everything else off.
+        Dim config As Char() = New String("0"c, 200).ToCharArray()
+        config(0) = "1"c
+        config(22) = "1"c
+        Module1.pCurrentConfig = New String(config)
+        Module1.pCurrentSecurity = New String("1"c, 200)
+        Module1.pCurrentUser = "1"
+        Module1.pLockDate = #1/1/2000#
+
+        If Scalar("SELECT COUNT(*) FROM Configure WHERE StationId = @p0", Module1.PcName) = 0 Then
+            Exec("INSERT INTO Configure (StationId, Config, WareNo, CurrNo, CurrNoDefault, LocationTypeNo, CurrNoAccount, BarcNo, DisplayMsg1, DisplayMsg2) " &
+                 "VALUES (@p0, @p1, 1, 1, 1, 0, 1, 0, '', '')", Module1.PcName, Module1.pCurrentConfig)
+        End If
+        Module1.pDTConfig = Table("SELECT a.*, COALESCE(a.CurrNoDefault, 1) AS 'DefaultCurr', b.CurrSymb, b.CurrName, COALESCE(a.LocationTypeNo, 0) AS 'LocType', " &
+                                  "COALESCE(a.CurrNoAccount,1) AS AccountCurrNo, COALESCE(a.BarcNo,0) AS BarNo " &
+                                  "FROM Configure a LEFT OUTER JOIN Currencys b ON a.CurrNo = b.CurrNo WHERE StationId = @p0", Module1.PcName)
+
+        If Scalar("SELECT COUNT(*) FROM Currencys WHERE CurrNo = 2") = 0 Then
+            Exec("INSERT INTO Currencys (CurrNo, CurrName, CurrSymb, CurrActive, LowRate, HighRate, CurrRate, UpdateRate) VALUES (2, N'US Dollar', N'$', 1, @p0, @p0, @p0, 0)", DollarRate)
+            Exec("INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate, CurrRate) VALUES (2, '2000-01-01', @p0, @p0, @p0)", DollarRate)
+        End If
+        If Scalar("SELECT COUNT(*) FROM Clients WHERE ClientNo = 2") = 0 Then
+            Exec("INSERT INTO Clients (ClientNo, ClientName, OrgNo, Discount, MaxLimit, Days, Points, IsInactive) VALUES (2, N'Rana Haddad', 0, 0, 0, 0, 0, 0)")
+        End If
+
+        AddHandler Watch.Tick, AddressOf AnswerMessageBoxes
+        Watch.Start()
+        ' Mono hands an exception of a Load handler to this event (with none, it ends the
+        ' application and disposes every form); the test sees it in Seen.
+        AddHandler Application.ThreadException, AddressOf Thrown
+    End Sub
+
+    Private Sub Thrown(sender As Object, e As Threading.ThreadExceptionEventArgs)
+        Seen.Add("Exception: " & e.Exception.ToString())
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ' Anything left in Save mode asks before it closes; the watch says yes.
+        For i As Integer = 1 To 5
+            Answers.Enqueue(DialogResult.Yes)
+        Next
+        For Each f In Shown
+            If Not f.IsDisposed Then f.Close()
+            If Not f.IsDisposed Then f.Dispose()
+        Next
+        Watch.Stop()
+        Watch.Dispose()
+        RemoveHandler Application.ThreadException, AddressOf Thrown
+    End Sub
+
+#Region " Helpers "
+
+    Private Shared Function Command(sql As String, values() As Object) As SqlCommand
+        Dim cmd As New SqlCommand(sql, Module1.objConn)
+        For i As Integer = 0 To values.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, values(i))
+        Next
+        Return cmd
+    End Function
+
+    Private Shared Function Table(sql As String, ParamArray values() As Object) As DataTable
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter(Command(sql, values))
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    Private Shared Function Scalar(sql As String, ParamArray values() As Object) As Object
+        Dim dt = Table(sql, values)
+        Return If(dt.Rows.Count = 0, Nothing, dt.Rows(0)(0))
+    End Function
+
+    Private Shared Sub Exec(sql As String, ParamArray values() As Object)
+        Table(sql, values)
+    End Sub
+
+    ''' <summary>A product with its price in L.L. and ten in warehouse 1.</summary>
+    Private Shared Sub Product(no As Integer, name As String, price As Decimal, cost As Decimal)
+        If Scalar("SELECT COUNT(*) FROM Stock WHERE ProdNumber = @p0", no) <> 0 Then Return
+        Exec("INSERT INTO Stock (ProdNumber, ProdName, Sale, SaleCurr, WSale, WSaleCurr, Vat, AvgCost, AvgCostCurr, LastCost, LastCostCurr, Discount, CDiscount, ProdIsDisc, QtyMin, Production) " &
+             "VALUES (@p0, @p1, @p2, 1, @p2, 1, 0, @p3, 1, @p3, 1, 0, 0, 0, 0, 1)", no, name, price, cost)
+        Exec("INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol, PriceId) VALUES (@p0, 10, 1, 1, 1, 0)", no)
+    End Sub
+
+    Private Function Open(Of T As Form)(f As T) As T
+        Shown.Add(f)
+        f.StartPosition = FormStartPosition.Manual
+        f.Location = New Point(0, 0)
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>Types a product number into the blank line of a grid, as the cashier does.</summary>
+    Private Shared Sub TypeCode(grd As DataGridView, code As Integer)
+        Dim row = grd.Rows(grd.RowCount - 1)
+        grd.CurrentCell = row.Cells("Description")
+        row.Cells("Description").Value = code.ToString()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Every message box the program opens is recorded and answered with the next queued answer
+    ''' (OK/Cancel when none is queued), as the user would click it.
+    ''' </summary>
+    Private Sub AnswerMessageBoxes(sender As Object, e As EventArgs)
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.Modal AndAlso Not Loading() AndAlso f.DialogResult = DialogResult.None Then
+                Dim text = f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic) _
+                    .Where(Function(fi) fi.FieldType Is GetType(String) AndAlso fi.Name.ToLower().Contains("text")) _
+                    .Select(Function(fi) CStr(fi.GetValue(f))).FirstOrDefault()
+                Seen.Add(f.Text & ": " & text)
+                f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.Cancel)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' True while a form is being shown: Mono maps the window (and runs these timers) from inside
+    ''' Visible = True, before the modal loop starts, and a dialog closed then is disposed under
+    ''' its ShowDialog.
+    ''' </summary>
+    Private Shared Function Loading() As Boolean
+        ' Only the frames above the innermost modal loop count: a dialog may run inside another
+        ' form's Load.
+        For Each fr In New StackTrace().GetFrames()
+            Select Case fr.GetMethod().Name
+                Case "RunLoop" : Return False
+                Case "SetVisibleCore", "OnLoad" : Return True
+            End Select
+        Next
+        Return False
+    End Function
+
+    ''' <summary>Runs act on the dialog of type T as soon as a caller's ShowDialog shows it.</summary>
+    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                 If f IsNot Nothing AndAlso f.Visible AndAlso f.Modal AndAlso Not Loading() Then
+                                     tmr.Stop()
+                                     tmr.Dispose()
+                                     act(f)
+                                 End If
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    ''' <summary>Picks the line numbered no in the client list the caller opens next.</summary>
+    Private Shared Sub PickClient(no As Integer)
+        WhenShown(Of SuppliersList)(Sub(f)
+                                        Dim row = f.grdSupList.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("No").Value) = no)
+                                        f.grdSupList.CurrentCell = row.Cells("Name")
+                                        f.grdSupList.Refresh()
+                                        Module1.pStrCode = CStr(row.Cells("No").Value)
+                                        Module1.pStrName = CStr(row.Cells("Name").Value)
+                                        f.btnOk.PerformClick()
+                                    End Sub)
+    End Sub
+
+    Private Shared Function Settlement(no As Integer, year As Integer) As String()
+        Return Table("SELECT Type, Amount, CurrNo, Rate FROM BillSettl WHERE BillNo = @p0 AND BillYear = @p1 ORDER BY Type, CurrNo", no, year).Rows.Cast(Of DataRow)() _
+            .Select(Function(r) String.Format("{0} {1:0.00} {2} {3:0.##}", r("Type"), r("Amount"), r("CurrNo"), r("Rate"))).ToArray()
+    End Function
+
+#End Region
+
+    <Fact>
+    Public Sub CashSaleIsRecordedAndFoundAgain()
+        Product(101, "Aspirin 500", 1000D, 600D)
+        Dim s = Open(New Sale)
+        s.btnNew.PerformClick()
+        TypeCode(s.grdDetails, 101)
+        Assert.Equal("1,000.00", s.txtTotalTTC.Text)
+        s.btnNew.PerformClick()
+        Assert.Equal("&New", s.btnNew.Text)
+        Dim no = CInt(s.txtInvNo.Text), year = CInt(s.txtInvYear.Text)
+
+        Dim title = Table("SELECT ClientNo, BillTotalTtc, BillProfit FROM BillTitle WHERE BillNo = @p0 AND BillYear = @p1", no, year).Rows(0)
+        Assert.Equal(1, CInt(title("ClientNo")))
+        Assert.Equal(1000D, CDec(title("BillTotalTtc")))
+        Assert.Equal(400D, CDec(title("BillProfit")))
+        Assert.Equal(101, CInt(Scalar("SELECT ProdNumber FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1", no, year)))
+        ' The cash client with nothing settled pays the total in cash.
+        Assert.Equal({"1 1000.00 1 1", "2 1000.00 1 1"}, Settlement(no, year))
+        Assert.Equal(9D, CDec(Scalar("SELECT IteQty FROM Items WHERE IteNo = 101 AND IteWare = 1")))
+
+        ' A second sale, then back to the first by its number.
+        s.btnNew.PerformClick()
+        TypeCode(s.grdDetails, 101)
+        s.btnNew.PerformClick()
+        Assert.NotEqual(no.ToString(), s.txtInvNo.Text)
+        s.FindSale(Date.Today, no, year)
+        Assert.Equal(no.ToString(), s.txtInvNo.Text)
+        Assert.Equal("1,000.00", s.txtTotalTTC.Text)
+        Assert.Equal(101, CInt(s.grdDetails.Rows(0).Cells("Code").Value))
+        Assert.Empty(Seen)
+    End Sub
+
+    <Fact>
+    Public Sub SaleSettledInPoundsAndDollars()
+        Product(102, "Vitamin C", 3000D, 2000D)
+        Dim s = Open(New Sale)
+        s.btnNew.PerformClick()
+        TypeCode(s.grdDetails, 102)
+        If Not s.PanelSett.Visible Then s.btnSettlement.PerformClick()
+        s.cboSettCurr.SelectedValue = 2
+        Assert.Equal(DollarRate, CDec(s.txtSettRate.Text))
+        s.txtSettLL.Text = "1500"
+        s.txtSettUS.Text = "1"
+        s.btnCash.PerformClick()
+        s.btnNew.PerformClick()
+        Assert.Equal("&New", s.btnNew.Text)
+
+        ' 1,500 L.L. and $1 at 1,500 paid, 3,000 L.L. in the drawer.
+        Assert.Equal({"1 3000.00 1 1", "2 1500.00 1 1", "2 1.00 2 1500"}, Settlement(CInt(s.txtInvNo.Text), CInt(s.txtInvYear.Text)))
+        Assert.Empty(Seen)
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptPaysACreditInvoice()
+        Product(103, "Insulin pen", 2000D, 1500D)
+        Dim s = Open(New Sale)
+        s.btnNew.PerformClick()
+        PickClient(2)
+        s.btnClientsList.PerformClick()
+        Assert.Equal("2", s.txtClientNo.Text)
+        TypeCode(s.grdDetails, 103)
+        s.btnNew.PerformClick()
+        Dim billNo = CInt(s.txtInvNo.Text), billYear = CInt(s.txtInvYear.Text)
+        ' A client's unsettled sale is on credit.
+        Assert.Equal({"9 2000.00 1 1"}, Settlement(billNo, billYear))
+        s.Close()
+
+        Dim r = Open(New Receipts)
+        PickClient(2)
+        r.btnNew.PerformClick()
+        Assert.Equal("2", r.txtClientNo.Text)
+        Dim line = r.grdRecDetails.Rows.Cast(Of DataGridViewRow)().Single(Function(x) CInt(x.Cells("BillNo").Value) = billNo)
+        r.btnPaidAll.PerformClick()
+        Assert.Equal(2000D, CDec(r.txtTotal.Text))
+        r.btnNew.PerformClick()
+        Assert.Equal("&New", r.btnNew.Text)
+
+        Dim recNo = CInt(r.txtInvNo.Text), recYear = CInt(r.txtInvYear.Text)
+        Assert.Equal(2000D, CDec(Scalar("SELECT RecTotal FROM RecTitle WHERE RecNo = @p0 AND RecYear = @p1 AND ClientNo = 2", recNo, recYear)))
+        Assert.Equal(2000D, CDec(Scalar("SELECT BillPaid FROM RecDetails WHERE RecNo = @p0 AND RecYear = @p1 AND BillNo = @p2 AND BillYear = @p3", recNo, recYear, billNo, billYear)))
+        Assert.Contains(2000D, Table("SELECT Amount FROM RecSettl WHERE RecNo = @p0 AND RecYear = @p1 AND Type = 1", recNo, recYear).Rows.Cast(Of DataRow)().Select(Function(x) CDec(x(0))))
+        Assert.Empty(Seen)
+    End Sub
+
+    <Fact>
+    Public Sub ProformaNumberedSavedAndDeleted()
+        Product(104, "Bandage", 500D, 200D)
+        ' The first proforma asks for the numbering: from 100, five numbers at a time.
+        If Scalar("SELECT COUNT(*) FROM ProformaConfig WHERE FieldName = 'txtStart' AND ISNUMERIC(FieldText) = 1") = 0 Then
+            WhenShown(Of ProformaConfig)(Sub(f)
+                                             f.txtStart.Text = "100"
+                                             f.txtSkip.Text = "5"
+                                             f.btnSave.PerformClick()
+                                         End Sub)
+        End If
+        Dim p = Open(New Proforma)
+        p.btnNew.PerformClick()
+        Assert.Equal("100", p.txtProformaNo.Text)
+        Assert.Equal(5, CInt(Scalar("SELECT COUNT(*) FROM ProformaSkip WHERE ProfYear = @p0 AND COALESCE(ProfUsed,0) = 0", Date.Today.Year)))
+        p.txtClientName.Text = "Walk-in patient"
+        TypeCode(p.grdDetails, 104)
+        Answers.Enqueue(DialogResult.No) ' print it?
+        p.btnNew.PerformClick()
+        Assert.Equal("&New", p.btnNew.Text)
+        Assert.Equal(500D, CDec(Scalar("SELECT ProformaTotalTtc FROM ProformaTitle WHERE ProformaNo = 100 AND ProformaYear = @p0", Date.Today.Year)))
+        Assert.Equal(104, CInt(Scalar("SELECT ProdNumber FROM ProformaDetails WHERE ProformaNo = 100 AND ProformaYear = @p0", Date.Today.Year)))
+        Assert.True(CBool(Scalar("SELECT ProfUsed FROM ProformaSkip WHERE ProfNo = 100 AND ProfYear = @p0", Date.Today.Year)))
+
+        ' Deleted, its number is the next one offered.
+        Answers.Enqueue(DialogResult.Yes)
+        p.btnDelete.PerformClick()
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM ProformaTitle WHERE ProformaNo = 100 AND ProformaYear = @p0", Date.Today.Year)))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM ProformaDetails WHERE ProformaNo = 100 AND ProformaYear = @p0", Date.Today.Year)))
+        p.btnNew.PerformClick()
+        Assert.Equal("100", p.txtProformaNo.Text)
+        Assert.Equal(2, Seen.Count)
+    End Sub
+
+    <Fact>
+    Public Sub LabTestRecordedWithItsInvoice()
+        Product(201, "Blood count", 25000D, 0D)
+        Dim t = Open(New LabTest)
+        t.btnNew.PerformClick()
+        PickClient(2)
+        t.btnClientsList.PerformClick()
+        TypeCode(t.grdDetails, 201)
+        Assert.Equal(25000D, CDec(t.txtTotalTTC.Text))
+        t.btnNew.PerformClick()
+        Assert.Equal("&New", t.btnNew.Text)
+
+        Dim testNo = CInt(t.txtTestNo.Text), testYear = CInt(t.txtTestYear.Text)
+        Assert.Equal(2, CInt(Scalar("SELECT ClientNo FROM TestTitle WHERE TestNo = @p0 AND TestYear = @p1", testNo, testYear)))
+        Assert.Equal(201, CInt(Scalar("SELECT ProdNumber FROM TestDetails WHERE TestNo = @p0 AND TestYear = @p1", testNo, testYear)))
+        Dim invRef = CStr(Scalar("SELECT InvRef FROM TestTitle WHERE TestNo = @p0 AND TestYear = @p1", testNo, testYear))
+        Dim bill = Table("SELECT BillNo, BillYear, BillTotalTtc FROM BillTitle WHERE LTRIM(STR(BillYear)) + LTRIM(STR(BillNo)) = @p0", invRef).Rows(0)
+        Assert.Equal(25000D, CDec(bill("BillTotalTtc")))
+        Assert.Equal({"1 25000.00 1 1"}, Settlement(CInt(bill("BillNo")), CInt(bill("BillYear"))))
+        Assert.Empty(Seen)
+    End Sub
+
+End Class
