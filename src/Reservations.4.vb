@@ -384,7 +384,7 @@ Partial Public Class Reservations
 
     End Sub
 
-    Private Sub btnMoveLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMoveLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMoveLeft.Click
         Dim btn As Button
         For Each btn In SelectedButtonToMove
 
@@ -397,7 +397,7 @@ Partial Public Class Reservations
         Next
     End Sub
 
-    Private Sub btnMoveRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMoveRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMoveRight.Click
         Dim btn As Button
         For Each btn In SelectedButtonToMove
 
@@ -408,7 +408,7 @@ Partial Public Class Reservations
     End Sub
 
 
-    Private Sub btnMoveUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMoveUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMoveUp.Click
         Dim btn As Button
         For Each btn In SelectedButtonToMove
 
@@ -418,7 +418,7 @@ Partial Public Class Reservations
         Next
     End Sub
 
-    Private Sub btnMoveDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMoveDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMoveDown.Click
         Dim btn As Button
         For Each btn In SelectedButtonToMove
 
@@ -432,7 +432,7 @@ Partial Public Class Reservations
     ''' Switches between the seat layout and the venue map. The button text shows which view
     ''' clicking it will open.
     ''' </summary>
-    Private Sub btnFullMap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFullMap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFullMap.Click
         If PanelMapImage.Visible = False Then
             PanelMapImage.Visible = True
             PanelAllMap.Visible = False
@@ -474,7 +474,7 @@ Partial Public Class Reservations
         btnHide.Enabled = False
     End Sub
 
-    Private Sub btnUnsoldSeats_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUnsoldSeats_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUnsoldSeats.Click
         SeatsNotSold(PanelAllMap, cboEvents.SelectedValue, cboCategory.SelectedValue, cboSector.SelectedValue, True)
     End Sub
 

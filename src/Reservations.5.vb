@@ -66,11 +66,11 @@ Partial Public Class Reservations
         Next
     End Sub
 
-    Private Sub btnSoldSeats_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSoldSeats_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSoldSeats.Click
         SeatsNotSold(PanelAllMap, cboEvents.SelectedValue, cboCategory.SelectedValue, cboSector.SelectedValue, False)
     End Sub
 
-    Private Sub btnHide_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnHide_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnHide.Click
         ' The button text doubles as the mode flag. The first click enters edit mode and the next
         ' click saves, so the "&Hide" and "&Save" captions must stay as written.
         If btnHide.Text = "&Hide" Then
@@ -98,7 +98,7 @@ Partial Public Class Reservations
         End If
     End Sub
 
-    Private Sub AddImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddImage.Click
         pFormName = "Pictures" : SuppliersList.ShowDialog(Me) : SuppliersList.Dispose()
         ' An empty code means nothing was picked. The code is converted to the Integer PicId on
         ' the call.
@@ -177,7 +177,7 @@ Partial Public Class Reservations
         PanelAllMap.Controls.Remove(sender)
     End Sub
 
-    Private Sub btnAddSeats_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAddSeats_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddSeats.Click
         If txtSeatCateg.TextLength = 0 Then MsgBox("Enter Seat Name") : Exit Sub
         Dim IntTop As Integer = 0 : Dim IntLeft As Integer = 0
         Dim iRow As Integer = 0 : Dim CountDistance As Integer = 0
@@ -207,7 +207,7 @@ Partial Public Class Reservations
         Next
     End Sub
 
-    Private Sub txtSeatNbr_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtSeatNbr_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtSeatNbr.Leave
         Try
             ' CInt rounds halves to even, so "2.5" becomes 2. Text that is not a number becomes 1.
             txtSeatNbr.Text = CInt(txtSeatNbr.Text)
@@ -218,14 +218,14 @@ Partial Public Class Reservations
         If txtSeatNbr.Text = "0" Then txtSeatNbr.Text = "1"
     End Sub
 
-    Private Sub btnPrevious_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnPrevious_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrevious.Click
         If cboEvents.Items.Count = 0 OrElse cboEvents.SelectedIndex = 0 Then Exit Sub
         cboEvents.SelectedIndex -= 1
         ' Stepping to another event reloads the map through btnView.
         btnView.PerformClick()
     End Sub
 
-    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNext.Click
         If cboEvents.Items.Count = 0 OrElse cboEvents.SelectedIndex = cboEvents.Items.Count - 1 Then Exit Sub
         cboEvents.SelectedIndex += 1
         btnView.PerformClick()
@@ -235,7 +235,7 @@ Partial Public Class Reservations
     ''' These handlers run on mouse events and act only while their drag flag is set. e.X and e.Y
     ''' are relative to the handle, so the handle follows the cursor.
     ''' </summary>
-    Private Sub H_Top_Left_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub H_Top_Left_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles H_Top_Left.MouseMove
         If Drag1 = False Then Exit Sub
         H_Top_Left.Left += e.X : H_Top_Left.Top += e.Y
         ' Width and height shrink by the same amount the corner moves, which keeps the
@@ -245,7 +245,7 @@ Partial Public Class Reservations
         SetActive(SelControl)
     End Sub
 
-    Private Sub H_Top_Right_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub H_Top_Right_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles H_Top_Right.MouseMove
         If Drag2 = False Then Exit Sub
         H_Top_Right.Left += e.X : H_Top_Right.Top += e.Y
         ' Only the top edge moves here; the left edge stays put.
@@ -254,7 +254,7 @@ Partial Public Class Reservations
         SetActive(SelControl)
     End Sub
 
-    Private Sub H_Bottom_Right_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub H_Bottom_Right_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles H_Bottom_Right.MouseMove
         If Drag3 = False Then Exit Sub
         H_Bottom_Right.Left += e.X : H_Bottom_Right.Top += e.Y
         ' Only the size changes, so the top-left corner stays fixed.
@@ -262,7 +262,7 @@ Partial Public Class Reservations
         SetActive(SelControl)
     End Sub
 
-    Private Sub H_Bottom_Left_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub H_Bottom_Left_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles H_Bottom_Left.MouseMove
         If Drag4 = False Then Exit Sub
         H_Bottom_Left.Left += e.X : H_Bottom_Left.Top += e.Y
         SelControl.Width += -e.X : SelControl.Height += e.Y
@@ -271,7 +271,7 @@ Partial Public Class Reservations
         SetActive(SelControl)
     End Sub
 
-    Private Sub Mover_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Mover_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Mover.MouseMove
         If isMoving = False Then Exit Sub
         Mover.Left += e.X : Mover.Top += e.Y
         ' This centres the control on Mover plus 4. With Mover.Top 100 and height 50, Top becomes
@@ -281,44 +281,44 @@ Partial Public Class Reservations
         SetActive(SelControl)
     End Sub
 
-    Private Sub H_Top_Left_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub H_Top_Left_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles H_Top_Left.MouseDown
         ' The handles are hidden for the length of the drag, and MouseUp shows them again.
         Drag1 = True : SetVisible(False)
     End Sub
 
-    Private Sub H_Top_Right_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub H_Top_Right_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles H_Top_Right.MouseDown
         Drag2 = True : SetVisible(False)
     End Sub
 
-    Private Sub H_Bottom_Right_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub H_Bottom_Right_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles H_Bottom_Right.MouseDown
         Drag3 = True : SetVisible(False)
     End Sub
 
-    Private Sub H_Bottom_Left_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub H_Bottom_Left_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles H_Bottom_Left.MouseDown
         Drag4 = True : SetVisible(False)
     End Sub
 
-    Private Sub Mover_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Mover_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Mover.MouseDown
         isMoving = True : SetVisible(False)
     End Sub
 
-    Private Sub H_Top_Left_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub H_Top_Left_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles H_Top_Left.MouseUp
         Drag1 = False : SetVisible(True)
     End Sub
 
-    Private Sub H_Top_Right_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub H_Top_Right_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles H_Top_Right.MouseUp
         Drag2 = False : SetVisible(True)
     End Sub
 
-    Private Sub H_Bottom_Right_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub H_Bottom_Right_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles H_Bottom_Right.MouseUp
         Drag3 = False : SetVisible(True)
     End Sub
 
-    Private Sub H_Bottom_Left_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub H_Bottom_Left_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles H_Bottom_Left.MouseUp
         Drag4 = False : SetVisible(True)
     End Sub
 
-    Private Sub Mover_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Mover_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Mover.MouseUp
         isMoving = False : SetVisible(True)
     End Sub
 

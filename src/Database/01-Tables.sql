@@ -1334,12 +1334,16 @@ GO
 
 CREATE TABLE dbo.PicLocation (
     Id int IDENTITY(1,1) NOT NULL,
+    CategNo int NULL,
+    EventId int NULL,
     PicHeight int NULL,
     PicId int NULL,
     PicLeft int NULL,
     PicSizeMode int NULL,
     PicTop int NULL,
     PicWidth int NULL,
+    SectorNo int NULL,
+    WareNo int NULL,
     CONSTRAINT PK_PicLocation PRIMARY KEY (Id)
 );
 GO
@@ -2104,7 +2108,8 @@ CREATE TABLE dbo.TicketInfo (
     CategNo int NULL,
     EventId int NULL,
     ProdNumber int NULL,
-    SectorNo int NULL
+    SectorNo int NULL,
+    TextInfo nvarchar(max) NULL
 );
 GO
 

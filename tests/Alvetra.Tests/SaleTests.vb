@@ -6,7 +6,8 @@ Imports Alvetra
 ''' The sale side on the fresh database of the shared fixture, each form shown and driven through
 ''' its own buttons and grid as a cashier would, with the rows checked in the database: a cash sale
 ''' recorded and found again, a sale settled in two currencies, a credit invoice paid by a receipt,
-''' a proforma numbered, saved and deleted, and a lab test recorded with its invoice. Dialogs the
+''' a proforma numbered, saved and deleted, a lab test recorded with its invoice, and the seats of
+''' an event laid out, reserved, confirmed and cancelled. Dialogs the
 ''' program opens (client list, message boxes, proforma numbering) are answered by a timer as the
 ''' user would answer them. Needs a display.
 ''' </summary>
@@ -23,7 +24,10 @@ Public Class SaleTests
     Private ReadOnly Watch As New Windows.Forms.Timer With {.Interval = 50}
     Private ReadOnly Shown As New List(Of Form)
 
+    Private ReadOnly Fx As SqlServerFixture
+
     Public Sub New(fixture As SqlServerFixture)
+        Fx = fixture
         ' Logged in with every permission, the second-currency settlement fields and the cash
         ' button switched on (configuration flags 0 and 22), everything else off.
         Dim config As Char() = New String("0"c, 200).ToCharArray()
@@ -310,6 +314,60 @@ Public Class SaleTests
         Assert.Equal("100", p.txtProformaNo.Text)
         Assert.Equal(2, Seen.Count)
     End Sub
+
+    <Fact>
+    Public Sub SeatsLaidOutReservedConfirmedAndCancelled()
+        ' An event next week with one row of three seats in category 1, no sectors.
+        If Scalar("SELECT COUNT(*) FROM EventsSetup WHERE EventId = 1") = 0 Then
+            Exec("INSERT INTO [Type] (TypeNo, TypeName) VALUES (50, N'Concert')")
+            Exec("INSERT INTO EventsSetup (EventId, EventDateTime, EventNo) VALUES (1, @p0, 50)", Date.Today.AddDays(7).AddHours(20))
+            Exec("INSERT INTO Brands (BrandNo, BrandName) VALUES (1, N'Regular')")
+            Exec("INSERT INTO Seats (CategNo, EventId, [Row], SeatCount, SectorNo, WareNo) VALUES (1, 1, N'A', 3, 0, 1)")
+        End If
+        ' The seat map is read where MainMenu points it: here, this database.
+        Module1.pServerConn.ConnectionString = Fx.ConnectionString()
+
+        Dim r = Open(New Reservations)
+        Assert.Empty(Seen)
+        Assert.Equal(1, CInt(r.cboEvents.SelectedValue))
+        Assert.Equal(1, CInt(r.cboCategory.SelectedValue))
+        r.btnView.PerformClick()
+        Assert.Empty(Seats(r))
+
+        ' Laid out from the event's rows, then saved: every seat gets its place.
+        r.btnModify.PerformClick()
+        Answers.Enqueue(DialogResult.Yes) ' draw the seats again?
+        r.btnCreateSeats.PerformClick()
+        Assert.Equal({"A1", "A2", "A3"}, Seats(r).Keys.OrderBy(Function(k) k))
+        r.btnModify.PerformClick()
+        Assert.Equal("&Modify", r.btnModify.Text)
+        Assert.Equal(4, CInt(Scalar("SELECT COUNT(*) FROM SeatLocation WHERE EventId = 1 AND CategNo = 1"))) ' the stage too
+
+        r.btnView.PerformClick()
+        Seats(r)("A1").PerformClick()
+        r.btnReserve.PerformClick()
+        Seats(r)("A2").PerformClick()
+        Seats(r)("A2").PerformClick()
+        r.btnConfirm.PerformClick()
+        Assert.Equal(2, CInt(Scalar("SELECT Status FROM Reserved WHERE Seat = 'A1' AND EventId = 1 AND CategNo = 1")))
+        Assert.Equal(1, CInt(Scalar("SELECT Status FROM Reserved WHERE Seat = 'A2' AND EventId = 1 AND CategNo = 1")))
+        Assert.Equal(Color.Blue, Seats(r)("A1").BackColor)
+        Assert.Equal(Color.Red, Seats(r)("A2").BackColor)
+        Assert.Equal("1 Reserved", r.lblReserverdAll.Text)
+        Assert.Equal("1 Available", r.lblAvailableAll.Text)
+
+        ' The reservation of A1 cancelled: reserved, marked "confirm", then "cancel".
+        Seats(r)("A1").PerformClick()
+        Seats(r)("A1").PerformClick()
+        r.btnCancel.PerformClick()
+        Assert.Equal(0, CInt(Scalar("SELECT Status FROM Reserved WHERE Seat = 'A1' AND EventId = 1 AND CategNo = 1")))
+        Assert.Equal("2 Available", r.lblAvailableAll.Text)
+        Assert.Equal(1, Seen.Count)
+    End Sub
+
+    Private Shared Function Seats(r As Reservations) As Dictionary(Of String, Button)
+        Return r.PanelAllMap.Controls.OfType(Of Button)().Where(Function(b) b.Name <> "STAGE").ToDictionary(Function(b) b.Text)
+    End Function
 
     <Fact>
     Public Sub LabTestRecordedWithItsInvoice()
