@@ -492,7 +492,7 @@ CREATE TABLE dbo.ConsDetails (
     ConsYear int NULL,
     Id int NULL,
     Col int NULL,
-    ConsType int NULL,
+    ConsType nvarchar(100) NULL,
     Cost decimal(18,2) NULL,
     Discount decimal(18,2) NULL,
     ExpDate datetime NULL,
