@@ -4,7 +4,7 @@ Imports MultiLibrary
 Partial Public Class EventSetup
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnViewClientInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnViewClientInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewClientInfo.Click
         Dim sCriteria As String = ""
         If ckBxType.Checked = True And Not (txtType.Text = "") And txtTypeNo IsNot Nothing Then
             ' Only fixed text goes into the SQL. The selected codes travel as parameters.
@@ -59,7 +59,7 @@ Partial Public Class EventSetup
     End Sub
 
 
-    Private Sub ckBxType_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ckBxType_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckBxType.CheckedChanged
         If Not ckBxType.Checked Then
             btnType.Enabled = False
             txtTypeNo.Text = ""
@@ -72,7 +72,7 @@ Partial Public Class EventSetup
         End If
     End Sub
 
-    Private Sub btnType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnType.Click
         pFormName = "Type"
         pProdNumber = txtTypeNo.Text
         SuppliersList.ShowDialog(Me)
@@ -84,7 +84,7 @@ Partial Public Class EventSetup
         End If
     End Sub
 
-    Private Sub ckBxItem_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ckBxItem_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckBxItem.CheckedChanged
         If Not ckBxItem.Checked Then
             btnItem.Enabled = False
             txtItemNo.Text = ""
@@ -95,7 +95,7 @@ Partial Public Class EventSetup
         End If
     End Sub
 
-    Private Sub btnItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnItem.Click
         pProdNumber = txtItemNo.Text
         pWareNo = CStr(pDTConfig.Rows(0)("WareNo"))
         With StockList
@@ -110,7 +110,7 @@ Partial Public Class EventSetup
         End If
     End Sub
 
-    Private Sub btnCreateLayout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCreateLayout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreateLayout.Click
         If cboEventLayout.Items.Count = 0 Then
             Exit Sub
         End If
