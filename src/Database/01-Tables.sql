@@ -352,6 +352,10 @@ GO
 
 CREATE TABLE dbo.Coeff (
     Id int IDENTITY(1,1) NOT NULL,
+    Coeff decimal(18,6) NULL,
+    CoeffDate datetime NULL,
+    EmpNo int NULL,
+    TypeNo int NULL,
     CONSTRAINT PK_Coeff PRIMARY KEY (Id)
 );
 GO
@@ -621,10 +625,13 @@ CREATE TABLE dbo.DesDetails (
     Cost decimal(18,2) NULL,
     DesNo int NULL,
     DesYear int NULL,
+    ExpDate datetime NULL,
+    PriceId int NULL,
     ProdNumber int NULL,
     Quantity decimal(18,2) NULL,
     Siz int NULL,
-    StationId nvarchar(100) NULL
+    StationId nvarchar(100) NULL,
+    WareNo int NULL
 );
 GO
 
@@ -721,6 +728,7 @@ CREATE TABLE dbo.EstProjTitle (
     CostPerHour decimal(18,2) NULL,
     CurrNo int NULL,
     EmpNo int NULL,
+    InvDate datetime NULL,
     InvNote nvarchar(500) NULL,
     InvRef nvarchar(100) NULL,
     LowRate decimal(18,6) NULL,
@@ -1367,14 +1375,17 @@ CREATE TABLE dbo.PriceHistory (
 GO
 
 CREATE TABLE dbo.ProdDetails (
+    Col int NULL,
     Cost decimal(18,2) NULL,
     CostCurr int NULL,
     ExpDate datetime NULL,
     InvNo int NULL,
     InvYear int NULL,
+    PriceId int NULL,
     ProdNumber int NULL,
     Quantity decimal(18,2) NULL,
     Sale decimal(18,2) NULL,
+    Siz int NULL,
     VolNo int NULL,
     WareNo int NULL
 );
@@ -1691,6 +1702,7 @@ CREATE TABLE dbo.RequestQuotes (
     DueDate datetime NULL,
     EmpNo int NULL,
     [Name] nvarchar(250) NULL,
+    Phone nvarchar(100) NULL,
     Price decimal(18,2) NULL,
     ProjectDetails nvarchar(max) NULL,
     ProjectTypeNo int NULL,
@@ -1792,6 +1804,34 @@ CREATE TABLE dbo.SalesProfitDiscount (
     Taxable bit NULL DEFAULT 0,
     ToDate datetime NULL,
     CONSTRAINT PK_SalesProfitDiscount PRIMARY KEY (Id)
+);
+GO
+
+CREATE TABLE dbo.SaOrdersDetails (
+    Discount decimal(18,2) NULL,
+    OrdNo int NULL,
+    OrdYear int NULL,
+    ProdNumber int NULL,
+    Quantity decimal(18,2) NULL,
+    Sale decimal(18,2) NULL,
+    Vat decimal(18,2) NULL
+);
+GO
+
+CREATE TABLE dbo.SaOrdersTitle (
+    OrdNo int NOT NULL,
+    OrdYear int NOT NULL,
+    ClientName nvarchar(250) NULL,
+    ClientNo int NULL,
+    EmpNo int NULL,
+    OrdCurrency int NULL,
+    OrdDate datetime NULL,
+    OrdLowRate decimal(18,6) NULL,
+    OrdNote nvarchar(500) NULL,
+    OrdTotal decimal(18,2) NULL,
+    OrdTotalTtc decimal(18,2) NULL,
+    OrdTotalVat decimal(18,2) NULL,
+    CONSTRAINT PK_SaOrdersTitle PRIMARY KEY (OrdNo, OrdYear)
 );
 GO
 
@@ -2095,7 +2135,8 @@ GO
 
 CREATE TABLE dbo.TFormulas (
     FormulaNo int NULL,
-    ProdNumber int NULL
+    ProdNumber int NULL,
+    Quantity decimal(18,2) NULL
 );
 GO
 
