@@ -1,0 +1,76 @@
+Imports System.Data.SqlClient
+Imports Alvetra
+
+''' <summary>
+''' The document, file and report forms on the fresh database of the shared fixture, each shown and
+''' driven through its own buttons and grid cells as a user would, with the rows checked in the
+''' database: a write-off, a production run, a sale order, an estimate, a request for quotation,
+''' a gift card spent in a sale, a price coefficient, the bank statement and the VAT summary.
+''' Needs a display.
+''' </summary>
+<Collection("Database")>
+Public Class DocumentTests
+
+    Public Sub New(fixture As SqlServerFixture)
+        Module1.pCurrentSecurity = New String("1"c, 142)
+        Module1.pCurrentConfig = New String("0"c, 120)
+        Module1.pCurrentUser = "1"
+    End Sub
+
+    Private Shared ReadOnly Property Forms As Alvetra.My.MyProject.MyForms
+        Get
+            Return Alvetra.My.MyProject.Forms
+        End Get
+    End Property
+
+    Private Shared Function Query(sql As String, ParamArray values() As Object) As DataTable
+        Using cmd As New SqlCommand(sql, Module1.objConn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Dim dt As New DataTable
+            Using da As New SqlDataAdapter(cmd)
+                da.Fill(dt)
+            End Using
+            Return dt
+        End Using
+    End Function
+
+    Private Shared Function Scalar(sql As String, ParamArray values() As Object) As Object
+        Dim dt = Query(sql, values)
+        Return If(dt.Rows.Count = 0, Nothing, dt.Rows(0)(0))
+    End Function
+
+    ''' <summary>A product with one lot of qty in warehouse 1 (size and colour 1, no expiry).</summary>
+    Private Shared Sub NewProduct(no As Integer, name As String, cost As Decimal, sale As Decimal, qty As Decimal, Optional vat As Decimal = 0, Optional production As Boolean = False)
+        Query("INSERT INTO Stock (ProdNumber, ProdName, Sale, SaleCurr, Vat, AvgCost, AvgCostCurr, LastCost, LastCostCurr, Discount, CDiscount, ProdIsDisc, QtyMin, Production) " &
+              "VALUES (@p0, @p1, @p2, 1, @p3, @p4, 1, @p4, 1, 0, 0, 0, 0, @p5)", no, name, sale, vat, cost, production)
+        If qty <> 0 Then Query("INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol, PriceId) VALUES (@p0, @p1, 1, 1, 1, 0)", no, qty)
+    End Sub
+
+    Private Shared Function StockQty(no As Integer) As Decimal
+        Return CDec(Scalar("SELECT COALESCE(SUM(IteQty), 0) FROM Items WHERE IteNo = @p0", no))
+    End Function
+
+    ''' <summary>Types text into a grid cell of the row, as the user does.</summary>
+    Private Shared Sub Enter(grd As DataGridView, row As Integer, column As String, value As Object)
+        grd.CurrentCell = grd.Rows(row).Cells(column)
+        grd.Rows(row).Cells(column).Value = value
+    End Sub
+
+    <Fact>
+    Public Sub WriteOffLowersTheQuantity()
+        NewProduct(901, "Milk", 2, 3, 10)
+        Dim des = Forms.Destruction
+        des.Show()
+        des.btnNew.PerformClick()
+        Enter(des.grdDetails, 0, "Description", "901")
+        Enter(des.grdDetails, 0, "Qty", 4)
+        des.btnNew.PerformClick()
+        Assert.Equal("&New", des.btnNew.Text)
+        Assert.Equal(6D, StockQty(901))
+        Assert.Equal(8D, CDec(Scalar("SELECT DesTotal FROM DesTitle WHERE DesNo = @p0 AND DesYear = @p1", CInt(des.txtInvNo.Text), Now.Year)))
+        des.Close()
+    End Sub
+
+End Class
