@@ -73,4 +73,36 @@ Public Class DocumentTests
         des.Close()
     End Sub
 
+    <Fact>
+    Public Sub ProductionConsumesItsFormulaAndAddsTheProduct()
+        NewProduct(911, "Flour", 1, 2, 50)
+        NewProduct(912, "Sugar", 2, 3, 20)
+        NewProduct(913, "Cake", 0, 10, 0, production:=True)
+        Dim frm = Forms.Formulas
+        frm.Show()
+        frm.cboFormula.SelectedValue = 913
+        frm.btnModify.PerformClick()
+        Enter(frm.grdDetails, 0, "Description", "911")
+        Enter(frm.grdDetails, 0, "Qty", 2)
+        Enter(frm.grdDetails, 1, "Description", "912")
+        frm.btnModify.PerformClick()
+        Assert.Equal("4.00", frm.txtTotal.Text)
+        frm.Close()
+
+        Dim prod = Forms.Productions
+        prod.Show()
+        prod.btnNew.PerformClick()
+        prod.cboFormula.SelectedValue = 913
+        prod.cboWare.SelectedValue = 1
+        prod.txtQty.Text = "5"
+        Assert.Equal(2, prod.grdDetails.RowCount)
+        prod.btnNew.PerformClick()
+        Assert.Equal("&New", prod.btnNew.Text)
+        Assert.Equal(40D, StockQty(911))
+        Assert.Equal(15D, StockQty(912))
+        Assert.Equal(5D, StockQty(913))
+        Assert.Equal(4D, CDec(Scalar("SELECT Cost FROM ProdTitle WHERE InvNo = @p0 AND InvYear = @p1", CInt(prod.txtInvNo.Text), Now.Year)))
+        prod.Close()
+    End Sub
+
 End Class
