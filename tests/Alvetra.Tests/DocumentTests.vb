@@ -105,4 +105,78 @@ Public Class DocumentTests
         prod.Close()
     End Sub
 
+    <Fact>
+    Public Sub SaleOrderSavedAndFound()
+        NewProduct(921, "Chair", 30, 50, 0, vat:=10)
+        Dim ord = Forms.SaleOrders
+        ord.Show()
+        ord.btnNew.PerformClick()
+        ord.cboClient.SelectedValue = 1
+        Enter(ord.grdDetails, 0, "Description", "921")
+        Enter(ord.grdDetails, 0, "Qty", 4)
+        ord.btnNew.PerformClick()
+        Dim no = CInt(ord.txtInvNo.Text)
+        ord.Close()
+        Assert.Equal(220D, CDec(Scalar("SELECT OrdTotalTtc FROM SaOrdersTitle WHERE OrdNo = @p0 AND OrdYear = @p1", no, Now.Year)))
+
+        ord = Forms.SaleOrders
+        ord.Show()
+        Assert.Equal(no.ToString, ord.txtInvNo.Text)
+        Assert.Equal("Cash", ord.cboClient.Text)
+        Assert.Equal("Chair", ord.grdDetails.Rows(0).Cells("Description").Value)
+        Assert.Equal("200.00", ord.txtTotal.Text)
+        ord.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EstimateSavedAndFound()
+        NewProduct(931, "Cable", 5, 8, 0)
+        Query("INSERT INTO tbProjects (ProjNo, ProjName) VALUES (1, 'Tower')")
+        Dim est = Forms.Estimations
+        est.Show()
+        est.btnNew.PerformClick()
+        est.cboProject.SelectedValue = 1
+        est.txtRef.Text = "Phase 1"
+        Enter(est.grdDetails, 0, "Description", "931")
+        Enter(est.grdDetails, 0, "Qty", 12)
+        est.btnNew.PerformClick()
+        Dim no = CInt(est.txtInvNo.Text)
+        est.btnNew.PerformClick()
+        Enter(est.grdDetails, 0, "Description", "931")
+        est.btnNew.PerformClick()
+        Assert.NotEqual(no.ToString, est.txtInvNo.Text)
+
+        est.FindEstimate(no, Now.Year)
+        Assert.Equal("Phase 1", est.txtRef.Text)
+        Assert.Equal("60.00", est.txtTotal.Text)
+        Assert.Equal(60D, CDec(Scalar("SELECT Total FROM EstProjTitle WHERE ProjNo = 1 AND InvNo = @p0", no)))
+        est.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RequestForQuotationSavedAndFound()
+        Dim rfq = Forms.RequestQuotes
+        rfq.Show()
+        rfq.btnNew.PerformClick()
+        rfq.txtName.Text = "Mona"
+        rfq.txtCompany.Text = "Cedar Build"
+        rfq.txtPhone.Text = "555-0142"
+        rfq.txtPrice.Text = "1500"
+        rfq.btnNew.PerformClick()
+        Dim id = CInt(rfq.txtId.Text)
+        rfq.btnNew.PerformClick()
+        rfq.txtName.Text = "Other"
+        rfq.btnNew.PerformClick()
+        rfq.Close()
+
+        rfq = Forms.RequestQuotes
+        rfq.Show()
+        Assert.Equal("&New", rfq.btnNew.Text)
+        rfq.FillDetails(id)
+        Assert.Equal("Cedar Build", rfq.txtCompany.Text)
+        Assert.Equal("555-0142", rfq.txtPhone.Text)
+        Assert.Equal("New", rfq.cboStatus.Text)
+        rfq.Close()
+    End Sub
+
 End Class
