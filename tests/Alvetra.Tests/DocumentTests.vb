@@ -58,6 +58,19 @@ Public Class DocumentTests
         grd.Rows(row).Cells(column).Value = value
     End Sub
 
+    ''' <summary>Answers the next message box with the button of that caption.</summary>
+    Private Shared Sub Answer(caption As String)
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm")
+                                 If f Is Nothing Then Return
+                                 tmr.Stop()
+                                 tmr.Dispose()
+                                 f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = caption).PerformClick()
+                             End Sub
+        tmr.Start()
+    End Sub
+
     <Fact>
     Public Sub WriteOffLowersTheQuantity()
         NewProduct(901, "Milk", 2, 3, 10)
@@ -177,6 +190,70 @@ Public Class DocumentTests
         Assert.Equal("555-0142", rfq.txtPhone.Text)
         Assert.Equal("New", rfq.cboStatus.Text)
         rfq.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CoefficientChangesThePricesOfOneType()
+        Query("INSERT INTO [Type] (TypeNo, TypeName) VALUES (7, 'Paint')")
+        NewProduct(941, "White Paint", 20, 40, 0)
+        NewProduct(942, "Brush", 2, 5, 0)
+        Query("UPDATE Stock SET ProdType = 7 WHERE ProdNumber = 941")
+        Dim frm = Forms.Coeff
+        frm.Show()
+        frm.btnNew.PerformClick()
+        frm.txtCoeff.Text = "1.25"
+        frm.cboType.SelectedValue = 7
+        Answer("Yes")
+        frm.btnNew.PerformClick()
+        Assert.Equal(50D, CDec(Scalar("SELECT Sale FROM Stock WHERE ProdNumber = 941")))
+        Assert.Equal(5D, CDec(Scalar("SELECT Sale FROM Stock WHERE ProdNumber = 942")))
+        Assert.Equal("Paint", frm.grdCoeff.Rows(0).Cells("Type").Value)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BankStatementRunsTheBalance()
+        Query("INSERT INTO Banks (BankNo, BankName, Branch) VALUES (5, 'Harbour Bank', 'Port')")
+        Query("INSERT INTO BankAcc (AccNo, BankNo, AccCurrency, AccNumber) VALUES (1, 5, 1, '5501')")
+        Dim rows = {New Object() {1, "In", 100D, #1/15/2002#}, New Object() {2, "In", 50D, #3/1/2003#}, New Object() {3, "Out", 30D, #3/20/2003#}}
+        For Each r In rows
+            Query("INSERT INTO Checks (CheckId, InOut, AccNo, BankNo, CheckDateSent, Amount, AmountRate, Currency, CheckReturn, TrsNo, TrsYear, TrsAmount, TrsRate, TrsCurrency) " &
+                  "VALUES (0, @p1, 1, 5, @p3, @p2, 1, 1, 0, @p0, 2003, @p2, 1, 1)", r)
+        Next
+        Dim frm = Forms.BankStat
+        frm.Show()
+        frm.cboBank.SelectedValue = 5
+        frm.cboAccount.SelectedValue = 1
+        frm.DateTimePicker1.Value = #1/1/2003#
+        frm.DateTimePicker2.Value = #12/31/2003#
+        frm.btnView.PerformClick()
+        Dim balances = frm.grdStatement.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CDec(r.Cells("Balance").Value)).ToArray()
+        Assert.Equal({100D, 150D, 120D}, balances)
+        Assert.Equal("Withdrawal", frm.grdStatement.Rows(2).Cells("Type").Value)
+        Assert.Equal("120.00", frm.txtTotBalance.Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub VatSummaryOfAFewSales()
+        ' Two sales and a credit note in March 2004, one sale after it; VAT at 10 %.
+        Dim sales = {New Object() {1, #3/2/2004#, 100D, 100D, 10D, 0}, New Object() {2, #3/9/2004#, 250D, 200D, 20D, 0},
+                     New Object() {1, #3/20/2004#, -50D, -50D, -5D, 1}, New Object() {3, #4/2/2004#, 80D, 80D, 8D, 0}}
+        For Each s In sales
+            Query("INSERT INTO BillTitle (BillNo, BillYear, BillDate, BillCurrency, BillLowRate, BillTotal, BillTotalWithVat, BillTotalVat, BillTotalTtc, IsReturn, ClientNo) " &
+                  "VALUES (@p0, 2004, @p1, 1, 1, @p2, @p3, @p4, @p2 + @p4, @p5, 1)", s)
+        Next
+        Dim frm = Forms.VAT
+        frm.Show()
+        frm.DateTimePicker1.Value = #3/1/2004#
+        frm.DateTimePicker2.Value = #3/31/2004#
+        frm.btnView.PerformClick()
+        Assert.Equal(3, frm.grdVat.RowCount)
+        Assert.Equal("Credit Note", frm.grdVat.Rows(2).Cells("Type").Value)
+        Assert.Equal(50D, CDec(frm.grdVat.Rows(1).Cells("Total without Vat").Value))
+        Assert.Equal("25.00", frm.txtSalesVat.Text)
+        Assert.Equal("25.00", frm.txtVatDue.Text)
+        frm.Close()
     End Sub
 
 End Class
