@@ -52,10 +52,14 @@ Public Class DocumentTests
         Return CDec(Scalar("SELECT COALESCE(SUM(IteQty), 0) FROM Items WHERE IteNo = @p0", no))
     End Function
 
-    ''' <summary>Types text into a grid cell of the row, as the user does.</summary>
+    ''' <summary>
+    ''' Types text into a grid cell of the row, as the user does; the keys a form sends itself
+    ''' afterwards (Sale's Enter to the next line) are handled before the test goes on.
+    ''' </summary>
     Private Shared Sub Enter(grd As DataGridView, row As Integer, column As String, value As Object)
         grd.CurrentCell = grd.Rows(row).Cells(column)
         grd.Rows(row).Cells(column).Value = value
+        Application.DoEvents()
     End Sub
 
     ''' <summary>Answers the next message box with the button of that caption.</summary>
@@ -67,6 +71,34 @@ Public Class DocumentTests
                                  tmr.Stop()
                                  tmr.Dispose()
                                  f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = caption).PerformClick()
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    ''' <summary>
+    ''' True while a form is being shown: Mono runs the timers from inside Visible = True, before the
+    ''' dialog's Load and its modal loop.
+    ''' </summary>
+    Private Shared Function Loading() As Boolean
+        For Each fr In New StackTrace().GetFrames()
+            Select Case fr.GetMethod().Name
+                Case "RunLoop" : Return False
+                Case "SetVisibleCore", "OnLoad" : Return True
+            End Select
+        Next
+        Return False
+    End Function
+
+    ''' <summary>Runs act on the dialog of type T as soon as a caller's ShowDialog shows it.</summary>
+    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                 If f IsNot Nothing AndAlso f.Visible AndAlso f.Modal AndAlso Not Loading() Then
+                                     tmr.Stop()
+                                     tmr.Dispose()
+                                     act(f)
+                                 End If
                              End Sub
         tmr.Start()
     End Sub
@@ -254,6 +286,50 @@ Public Class DocumentTests
         Assert.Equal("25.00", frm.txtSalesVat.Text)
         Assert.Equal("25.00", frm.txtVatDue.Text)
         frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GiftCardSpentInASale()
+        Dim gc = Forms.GCard
+        gc.Show()
+        gc.btnNew.PerformClick()
+        gc.txtCardNo.Text = "7701"
+        gc.txtAmount.Text = "5000"
+        gc.btnNew.PerformClick()
+        Assert.Equal("5,000.00", gc.txtRest.Text)
+        gc.Close()
+
+        ' The gift-card button (configuration flag 21) pays the sale with the card read; the sale
+        ' reads this station's configuration row.
+        NewProduct(951, "Perfume", 1500, 3000, 5)
+        Dim config = Module1.pCurrentConfig.ToCharArray()
+        config(21) = "1"c
+        Module1.pCurrentConfig = New String(config)
+        If CInt(Scalar("SELECT COUNT(*) FROM Configure WHERE StationId = @p0", Module1.PcName)) = 0 Then
+            Query("INSERT INTO Configure (StationId, Config, WareNo, CurrNo, CurrNoDefault, LocationTypeNo, CurrNoAccount, BarcNo, DisplayMsg1, DisplayMsg2) " &
+                  "VALUES (@p0, @p1, 1, 1, 1, 0, 1, 0, '', '')", Module1.PcName, Module1.pCurrentConfig)
+        End If
+        Module1.pDTConfig = Query("SELECT a.*, COALESCE(a.CurrNoDefault, 1) AS 'DefaultCurr', b.CurrSymb, COALESCE(a.LocationTypeNo, 0) AS 'LocType' " &
+                                  "FROM Configure a LEFT OUTER JOIN Currencys b ON a.CurrNo = b.CurrNo WHERE StationId = @p0", Module1.PcName)
+        Dim s = New Sale
+        s.Show()
+        s.btnNew.PerformClick()
+        Enter(s.grdDetails, 0, "Description", "951")
+        If Not s.PanelSett.Visible Then s.btnSettlement.PerformClick()
+        WhenShown(Of CardSwipe)(Sub(f)
+                                    f.txtCode.Text = "7701"
+                                    f.btnOk.PerformClick()
+                                End Sub)
+        s.btnPayGift.PerformClick()
+        s.btnNew.PerformClick()
+        Assert.Equal("&New", s.btnNew.Text)
+        s.Close()
+        Assert.Equal(3000D, CDec(Scalar("SELECT PayAmount FROM GCard WHERE CardNo = 7701")))
+
+        gc = Forms.GCard
+        gc.Show()
+        Assert.Equal("2,000.00", gc.txtRest.Text)
+        gc.Close()
     End Sub
 
 End Class
