@@ -416,6 +416,7 @@ GO
 CREATE TABLE dbo.ComLimit (
     LimitNo int NOT NULL,
     LimitName nvarchar(250) NULL,
+    LimitDays int NULL,
     CONSTRAINT PK_ComLimit PRIMARY KEY (LimitNo)
 );
 GO
@@ -621,6 +622,7 @@ CREATE TABLE dbo.DesDetails (
     Cost decimal(18,2) NULL,
     DesNo int NULL,
     DesYear int NULL,
+    ExpDate datetime NULL,
     ProdNumber int NULL,
     Quantity decimal(18,2) NULL,
     Siz int NULL,
@@ -1253,6 +1255,7 @@ GO
 CREATE TABLE dbo.PayCat (
     CatNo int NOT NULL,
     CatName nvarchar(250) NULL,
+    AccNo nvarchar(100) NULL,
     CONSTRAINT PK_PayCat PRIMARY KEY (CatNo)
 );
 GO
@@ -1334,12 +1337,15 @@ GO
 
 CREATE TABLE dbo.PicLocation (
     Id int IDENTITY(1,1) NOT NULL,
+    CategNo int NULL,
+    EventId int NULL,
     PicHeight int NULL,
     PicId int NULL,
     PicLeft int NULL,
     PicSizeMode int NULL,
     PicTop int NULL,
     PicWidth int NULL,
+    SectorNo int NULL,
     CONSTRAINT PK_PicLocation PRIMARY KEY (Id)
 );
 GO
@@ -1482,6 +1488,7 @@ CREATE TABLE dbo.ProformaDetails (
     ProformaYear int NULL,
     Quantity decimal(18,2) NULL,
     Sale decimal(18,2) NULL,
+    Treatment nvarchar(max) NULL,
     VAT decimal(18,2) NULL
 );
 GO
@@ -1560,13 +1567,15 @@ CREATE TABLE dbo.QuickAccConfig (
 );
 GO
 
+-- The program writes CurrNo, DateRate, LowRate, HighRate (ImportExport inserts these four
+-- without a column list) and reads CurrRate, the rate amounts are counted at: the low rate.
 CREATE TABLE dbo.Rates (
     Id int IDENTITY(1,1) NOT NULL,
     CurrNo int NULL,
     DateRate datetime NULL,
     LowRate decimal(18,6) NULL,
     HighRate decimal(18,6) NULL,
-    CurrRate decimal(18,6) NULL,
+    CurrRate AS (LowRate),
     CONSTRAINT PK_Rates PRIMARY KEY (Id)
 );
 GO
@@ -2190,6 +2199,7 @@ GO
 CREATE TABLE dbo.Warehouse (
     WareNo int NOT NULL,
     WareName nvarchar(250) NULL,
+    Address nvarchar(500) NULL,
     Connected bit NULL DEFAULT 0,
     DatabaseName nvarchar(250) NULL,
     Region nvarchar(100) NULL,

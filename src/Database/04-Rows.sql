@@ -5,7 +5,7 @@
 -- (Settlment: currency "1" is "L.L.") take it, and its rate is 1.
 INSERT INTO Currencys (CurrNo, CurrName, CurrSymb, CurrActive, LowRate, HighRate, CurrRate, UpdateRate)
 VALUES (1, N'Lebanese Pound', N'L.L.', 1, 1, 1, 1, 0);
-INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate, CurrRate) VALUES (1, '2000-01-01', 1, 1, 1);
+INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (1, '2000-01-01', 1, 1);
 GO
 
 -- Warehouse 1 is the one Configure's first row of a workstation gives it.

@@ -23,6 +23,7 @@ End Class
 ''' <summary>A translated query.</summary>
 Class Q
     Public Sql As String, Cols As New List(Of OutCol), Into As List(Of String), Assigns As Boolean, Top As String
+    Public ItemsEnd As Integer   ' where the select list ends in Sql
 End Class
 
 Class Tr
@@ -346,6 +347,14 @@ Class Tr
                     Return r
                 End If
                 If t.Is("*") Then P += 1 : Return New Ex("*", Nothing)
+                If t.Is("{") AndAlso Kw("fn", 1) Then
+                    ' ODBC escape { fn LENGTH(x) }: LENGTH is LEN.
+                    P += 2
+                    Dim fn = Name()
+                    Dim e = Func(New List(Of String) From {If(fn.Equals("LENGTH", StringComparison.OrdinalIgnoreCase), "len", fn)})
+                    Need("}")
+                    Return e
+                End If
                 Throw Syntax()
         End Select
         If t.Is("NULL") Then P += 1 : Return New Ex("NULL", Nothing) With {.IsNull = True}
@@ -664,7 +673,9 @@ Class Tr
         If Kw("ORDER") Then
             P += 1 : Need("BY")
             Scopes.Add(scope)
-            sb.Append(" ORDER BY " & OrderList(res.Cols))
+            ' SELECT @v = @v + x ... ORDER BY: SQLite would assign in scan order; a window over
+            ' the same order makes it evaluate the select list row by row in that order.
+            If res.Assigns Then sb.Insert(res.ItemsEnd, ", row_number() OVER (ORDER BY " & OrderList(res.Cols) & ")") Else sb.Append(" ORDER BY " & OrderList(res.Cols))
             PopScope()
         End If
         If Acc("OPTION") Then
@@ -765,6 +776,7 @@ Class Tr
             items.Add(e.Sql & If(alias1 IsNot Nothing, " AS " & Q(alias1), ""))
         Loop While Acc(",")
         sb.Append(String.Join(", ", items))
+        res.ItemsEnd = sb.Length
         If Acc("INTO") Then res.Into = QName()
         If PendingCte IsNot Nothing AndAlso PendingCte.Cols Is Nothing Then PendingCte.Cols = res.Cols
         If afterFrom >= 0 Then P = afterFrom

@@ -190,15 +190,18 @@ Partial Class Tr
     Class TableDef
         Public Cols As New List(Of String), Constraints As New List(Of String), Identity As String, Seed As Long = 1, Inc As Long = 1
         Public Timestamp As String
+        Public Defined As New List(Of OutCol)   ' columns so far, for computed columns' types
     End Class
 
     Function ColumnDef(d As TableDef, scope As List(Of Source)) As String
         Dim cn = Name()
         If Acc("AS") Then
             Dim e = Expr() : Acc("PERSISTED")
+            d.Defined.Add(New OutCol With {.Name = cn, .Type = e.Type})
             Return Q(cn) & " " & If(e.Type, New SqlType("sql_variant")).Storage() & " GENERATED ALWAYS AS (" & e.Sql & ") VIRTUAL"
         End If
         Dim t = TypeSpec()
+        d.Defined.Add(New OutCol With {.Name = cn, .Type = t})
         If t.Name = "rowversion" Then t = New SqlType("timestamp")
         Dim sb As New StringBuilder(Q(cn) & " " & t.Storage())
         If t.IsString Then sb.Append(" COLLATE TSQL")
@@ -261,6 +264,7 @@ Partial Class Tr
     Function TableBody() As TableDef
         Dim d As New TableDef
         Need("(")
+        PushScope().Add(New Source With {.Cols = d.Defined})
         Do
             If Cur().Is(")") Then Exit Do
             If Acc("CONSTRAINT") Then Name()
@@ -284,6 +288,7 @@ Partial Class Tr
                 d.Cols.Add(ColumnDef(d, Nothing))
             End If
         Loop While Acc(",")
+        PopScope()
         Need(")")
         If Acc("ON") Then QName()
         If Acc("TEXTIMAGE_ON") Then QName()

@@ -53,7 +53,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub ViewCurrToCurrRateConvertsBothWays()
         Run("INSERT INTO Currencys (CurrNo, CurrName, CurrSymb, CurrActive) VALUES (91, 'Test', 'T$', 1); " &
-            "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate, CurrRate) VALUES (91, '2020-01-01', 1500, 1500, 1500)")
+            "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (91, '2020-01-01', 1500, 1500)")
         ' Shown in currency 1: an amount in 91 is multiplied by 1500. Shown in 91: an amount in
         ' currency 1 is divided by 1500.
         Assert.Equal(1500D, CDec(Scalar("SELECT CurrRate2 FROM ViewCurrToCurrRate WHERE CurrNo = 1 AND CurrNo2 = 91")))
@@ -63,8 +63,8 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub ViewLastDateRateTakesTheNewestRate()
-        Run("INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate, CurrRate) VALUES (92, '2021-06-01', 12, 12, 12); " &
-            "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate, CurrRate) VALUES (92, '2020-01-01', 10, 10, 10)")
+        Run("INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (92, '2021-06-01', 12, 12); " &
+            "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (92, '2020-01-01', 10, 10)")
         Assert.Equal(12D, CDec(Scalar("SELECT LowRate FROM ViewLastDateRate WHERE CurrNo = 92")))
     End Sub
 

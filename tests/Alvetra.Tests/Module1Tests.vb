@@ -75,8 +75,8 @@ Public Class Module1Tests
     <Fact>
     Public Sub RateIsTheLatestOneElseOne()
         Exec("INSERT INTO Currencys (CurrNo, CurrName, CurrSymb, CurrActive) VALUES (9061, 'Test Dollar', 'T$', 1); " &
-             "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate, CurrRate) VALUES (9061, '2021-06-01', 1500, 1500, 1500); " &
-             "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate, CurrRate) VALUES (9061, '2020-01-01', 1400, 1400, 1400)")
+             "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (9061, '2021-06-01', 1500, 1500); " &
+             "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (9061, '2020-01-01', 1400, 1400)")
         Assert.Equal(1500D, Module1.SelectLastRate(9061))
         Assert.Equal(1D, Module1.SelectLastRate(9062))
     End Sub
