@@ -404,7 +404,7 @@ Partial Class Session
         Dim m = msg.Replace(vbCr, " ").Replace(vbLf, " ")
         Dim after = Function(key As String) m.Substring(m.IndexOf(key) + key.Length).Trim()
         If m.ContaIns("no such table:") Then Return New SqlError(208, "Invalid object name '" & after("no such table:").Replace("main.", "") & "'.")
-        If m.ContaIns("no such column:") Then Return New SqlError(207, "Invalid column name '" & after("no such column:").Split("."c).Last() & "'.")
+        If m.ContaIns("no such column:") Then Return New SqlError(207, "Invalid column name '" & after("no such column:").Split("."c).Last().Trim(""""c, "`"c) & "'.")
         If m.ContaIns("UNIQUE constraint failed") Then Return New SqlError(2627, "Violation of PRIMARY KEY constraint. Cannot insert duplicate key in object '" & after("UNIQUE constraint failed:").Split("."c)(0) & "'.")
         If m.ContaIns("NOT NULL constraint failed") Then
             Dim tc = after("NOT NULL constraint failed:").Split("."c)

@@ -161,6 +161,8 @@ Public Class DatabaseTests
             "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, PriceId) VALUES (9503, 4, NULL, 2, 1, 1, 0); " &
             "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, PriceId) VALUES (9503, 9, '2025-01-01', 1, 1, 1, 0)")
         Assert.Equal("3.00 (03/2025), 5.00 (06/2025)", Scalar("SELECT dbo.fnGetQtyExpdateWare(9503, 6, 1, 2)"))
+        ' The lot without an expiry date comes last.
+        Assert.Equal("3.00 (03/2025), 5.00 (06/2025), 4.00 (-)", Scalar("SELECT dbo.fnGetQtyExpdateWare(9503, 10, 1, 2)"))
     End Sub
 
     <Fact>

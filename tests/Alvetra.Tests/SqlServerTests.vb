@@ -152,6 +152,52 @@ Public Class SqlServerTests
         Assert.True(IsDBNull(r("Note")))
     End Sub
 
+    ' ExportAcc: the sales query (one settlement CTE per type and currency, each joined to the bill)
+    ' is longer than 4000 characters, so SqlClient sends the text of sp_executesql as ntext.
+    <Fact>
+    Public Sub LongStatementThroughSpExecutesql()
+        Exec("CREATE TABLE BillTitle (BillNo int NOT NULL, BillYear int NOT NULL, BillDate datetime NULL) " &
+             "CREATE TABLE BillSettl (BillNo int NULL, BillYear int NULL, Type int NULL, CurrNo int NULL, Amount decimal(18,2) NULL, CheckId int NULL)")
+        Exec("INSERT INTO BillTitle VALUES (125, 2024, '2024-03-04 17:20'); INSERT INTO BillSettl VALUES (125, 2024, 1, 1, 10.25, NULL); " &
+             "INSERT INTO BillSettl VALUES (125, 2024, 4, 2, 1.5, NULL)")
+        Dim ctes As New List(Of String), cols As New List(Of String), joins As New List(Of String)
+        For Each kind In {"Cash", "Disc", "Cheq"}
+            For curr = 1 To 4
+                Dim view = "View" & kind & curr, col = kind & {"LL", "US", "LS", "EU"}(curr - 1)
+                ctes.Add(view & " AS (SELECT   BillNo, BillYear, SUM(COALESCE (Amount, 0)) AS " & col & " FROM     dbo.BillSettl AS BillSettl_" & curr & " " &
+                         "GROUP BY BillNo, BillYear, Type, CurrNo, CheckId HAVING   (Type = " & {1, 4, 5}(Array.IndexOf({"Cash", "Disc", "Cheq"}, kind)) & ") AND (CurrNo = " & curr & "))")
+                cols.Add("COALESCE (" & view & "_1." & col & ", 0) AS " & col)
+                joins.Add(" LEFT OUTER JOIN        " & view & " AS " & view & "_1 ON dbo.BillTitle.BillNo = " & view & "_1.BillNo AND dbo.BillTitle.BillYear = " & view & "_1.BillYear")
+            Next
+        Next
+        Dim sql = "WITH " & String.Join(", ", ctes) & " SELECT LTRIM(STR(dbo.BillTitle.BillNo))        + '/' + LTRIM(STR(dbo.BillTitle.BillYear)) AS INV_NO, " &
+                  String.Join(", ", cols) & " FROM   dbo.BillTitle" & String.Concat(joins) &
+                  " WHERE  CAST(CONVERT(char(8), BillTitle.BillDate, 112) AS DateTime) >= @Date1 AND    CAST(CONVERT(char(8), BillTitle.BillDate, 112) AS DateTime) <= @Date2 "
+        Assert.True(sql.Length > 4000)
+        Dim r = Table(sql, P("@Date1", New Date(2024, 3, 4)), P("@Date2", New Date(2024, 3, 4))).Rows(0)
+        Assert.Equal("125/2024", r("INV_NO"))
+        Assert.Equal(10.25D, Assert.IsType(Of Decimal)(r("CashLL")))
+        Assert.Equal(1.5D, Assert.IsType(Of Decimal)(r("DiscUS")))
+        Assert.Equal(0D, Assert.IsType(Of Decimal)(r("CheqEU")))
+    End Sub
+
+    ' Pictures and long texts in (max) columns (Company.Logo, Logs.SQLQuery), varbinary(max) added by
+    ' ALTER TABLE as Form1 does, varchar(max) in a table variable as Backup declares it.
+    <Fact>
+    Public Sub MaxColumnsKeepLongValues()
+        Exec("CREATE TABLE Logs (LogId int IDENTITY(1,1) NOT NULL PRIMARY KEY, SQLQuery nvarchar(max) NULL, Logo varbinary(max) NULL)")
+        Exec("ALTER TABLE Logs ADD TsForeign varbinary(max) NULL")
+        Dim text = New String("x"c, 9000) & "é", pic(20000) As Byte
+        pic(20000) = 7
+        Exec("INSERT INTO Logs (SQLQuery, Logo) VALUES (@SQLQuery, @Logo)", P("@SQLQuery", text), P("@Logo", pic))
+        Dim r = Table("SELECT SQLQuery, Logo, TsForeign FROM Logs").Rows(0)
+        Assert.Equal(text, r("SQLQuery"))
+        Assert.Equal(pic, r("Logo"))
+        Assert.True(IsDBNull(r("TsForeign")))
+        Assert.Equal(9001, CInt(Scalar("DECLARE @BackupNames TABLE (BackName varchar(max), BackDate datetime) " &
+                                       "INSERT INTO @BackupNames SELECT SQLQuery, GETDATE() FROM Logs SELECT LEN(BackName) FROM @BackupNames")))
+    End Sub
+
     ' Text compares without case and trailing spaces, + on strings and numbers, NULL rules, exact sums,
     ' STR/LTRIM, the CONVERT(char(8), d, 112) date idiom, string-literal aliases and ORDER BY 'alias'.
     <Fact>
