@@ -68,6 +68,16 @@ Public Class DatabaseTests
         Assert.Equal(12D, CDec(Scalar("SELECT LowRate FROM ViewLastDateRate WHERE CurrNo = 92")))
     End Sub
 
+    ' ImportExport writes a base rate with four values and no column list; CurrRate follows LowRate.
+    <Fact>
+    Public Sub RatesTakesTheFourValuesOfTheImport()
+        Run("INSERT INTO Rates VALUES(93,'" & New Date(2022, 5, 1) & "',7,8)")
+        Dim row = Run("SELECT DateRate, LowRate, HighRate, CurrRate FROM Rates WHERE CurrNo = 93").Rows(0)
+        Assert.Equal(New Date(2022, 5, 1), row("DateRate"))
+        Assert.Equal(8D, CDec(row("HighRate")))
+        Assert.Equal(7D, CDec(row("CurrRate")))
+    End Sub
+
     <Fact>
     Public Sub ViewSumQtyItemsIsStockOnHand()
         Run("INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (9301, 3, NULL, 1, 1, 1, 5, 0, 5); " &

@@ -221,6 +221,14 @@ Public Class SqlServerTests
         Assert.Equal(New Date(2024, 3, 4), Scalar("SELECT DATEADD(dd, -1, CAST(CONVERT(char(8), MAX(SettlDate), 112) AS DateTime)) FROM BillSettl"))
     End Sub
 
+    ' ListofSale and Barcode: the ODBC escape { fn LENGTH(x) }.
+    <Fact>
+    Public Sub OdbcFunctionEscape()
+        Exec("CREATE TABLE BillDetails (BillNo int, StationId nvarchar(100))")
+        Exec("INSERT INTO BillDetails VALUES (1, 'PC01Sale')")
+        Assert.Equal("PC01", Scalar("SELECT DISTINCT SUBSTRING(StationId, 1, { fn LENGTH(StationId) } - 4) AS StationName, StationId FROM BillDetails; "))
+    End Sub
+
     ' AccStatement: recursive CTE without RECURSIVE, OPTION (MAXRECURSION), DATEADD on @Date1-1, DATENAME.
     <Fact>
     Public Sub RecursiveCteOfMonths()
