@@ -420,6 +420,7 @@ GO
 CREATE TABLE dbo.ComLimit (
     LimitNo int NOT NULL,
     LimitName nvarchar(250) NULL,
+    LimitDays int NULL,
     CONSTRAINT PK_ComLimit PRIMARY KEY (LimitNo)
 );
 GO
@@ -1261,6 +1262,7 @@ GO
 CREATE TABLE dbo.PayCat (
     CatNo int NOT NULL,
     CatName nvarchar(250) NULL,
+    AccNo nvarchar(100) NULL,
     CONSTRAINT PK_PayCat PRIMARY KEY (CatNo)
 );
 GO
@@ -1342,12 +1344,15 @@ GO
 
 CREATE TABLE dbo.PicLocation (
     Id int IDENTITY(1,1) NOT NULL,
+    CategNo int NULL,
+    EventId int NULL,
     PicHeight int NULL,
     PicId int NULL,
     PicLeft int NULL,
     PicSizeMode int NULL,
     PicTop int NULL,
     PicWidth int NULL,
+    SectorNo int NULL,
     CONSTRAINT PK_PicLocation PRIMARY KEY (Id)
 );
 GO
@@ -1493,6 +1498,7 @@ CREATE TABLE dbo.ProformaDetails (
     ProformaYear int NULL,
     Quantity decimal(18,2) NULL,
     Sale decimal(18,2) NULL,
+    Treatment nvarchar(max) NULL,
     VAT decimal(18,2) NULL
 );
 GO
@@ -1571,13 +1577,15 @@ CREATE TABLE dbo.QuickAccConfig (
 );
 GO
 
+-- The program writes CurrNo, DateRate, LowRate, HighRate (ImportExport inserts these four
+-- without a column list) and reads CurrRate, the rate amounts are counted at: the low rate.
 CREATE TABLE dbo.Rates (
     Id int IDENTITY(1,1) NOT NULL,
     CurrNo int NULL,
     DateRate datetime NULL,
     LowRate decimal(18,6) NULL,
     HighRate decimal(18,6) NULL,
-    CurrRate decimal(18,6) NULL,
+    CurrRate AS (LowRate),
     CONSTRAINT PK_Rates PRIMARY KEY (Id)
 );
 GO
@@ -2231,6 +2239,7 @@ GO
 CREATE TABLE dbo.Warehouse (
     WareNo int NOT NULL,
     WareName nvarchar(250) NULL,
+    Address nvarchar(500) NULL,
     Connected bit NULL DEFAULT 0,
     DatabaseName nvarchar(250) NULL,
     Region nvarchar(100) NULL,
