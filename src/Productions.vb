@@ -141,7 +141,7 @@ Public Class Productions
             decTotal += IIf(IsDBNull(row("Net Total")), 0, row("Net Total"))
         Next
         txtTotal.Text = decTotal.ToString("n2")
-        Dim decCost As Decimal = IIf(Val(txtQty.Text) = 0, 0, decTotal / CDec(Val(txtQty.Text)))
+        Dim decCost As Decimal = If(Val(txtQty.Text) = 0, 0, decTotal / CDec(Val(txtQty.Text)))
         txtCost.Text = decCost.ToString("n2")
         txtSale.Text = (decCost * (1 + decProfitPercent / 100)).ToString("n2")
     End Sub
