@@ -53,7 +53,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub ViewCurrToCurrRateConvertsBothWays()
         Run("INSERT INTO Currencys (CurrNo, CurrName, CurrSymb, CurrActive) VALUES (91, 'Test', 'T$', 1); " &
-            "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate, CurrRate) VALUES (91, '2020-01-01', 1500, 1500, 1500)")
+            "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (91, '2020-01-01', 1500, 1500)")
         ' Shown in currency 1: an amount in 91 is multiplied by 1500. Shown in 91: an amount in
         ' currency 1 is divided by 1500.
         Assert.Equal(1500D, CDec(Scalar("SELECT CurrRate2 FROM ViewCurrToCurrRate WHERE CurrNo = 1 AND CurrNo2 = 91")))
@@ -63,9 +63,19 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub ViewLastDateRateTakesTheNewestRate()
-        Run("INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate, CurrRate) VALUES (92, '2021-06-01', 12, 12, 12); " &
-            "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate, CurrRate) VALUES (92, '2020-01-01', 10, 10, 10)")
+        Run("INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (92, '2021-06-01', 12, 12); " &
+            "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (92, '2020-01-01', 10, 10)")
         Assert.Equal(12D, CDec(Scalar("SELECT LowRate FROM ViewLastDateRate WHERE CurrNo = 92")))
+    End Sub
+
+    ' ImportExport writes a base rate with four values and no column list; CurrRate follows LowRate.
+    <Fact>
+    Public Sub RatesTakesTheFourValuesOfTheImport()
+        Run("INSERT INTO Rates VALUES(93,'" & New Date(2022, 5, 1) & "',7,8)")
+        Dim row = Run("SELECT DateRate, LowRate, HighRate, CurrRate FROM Rates WHERE CurrNo = 93").Rows(0)
+        Assert.Equal(New Date(2022, 5, 1), row("DateRate"))
+        Assert.Equal(8D, CDec(row("HighRate")))
+        Assert.Equal(7D, CDec(row("CurrRate")))
     End Sub
 
     <Fact>
@@ -161,6 +171,8 @@ Public Class DatabaseTests
             "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, PriceId) VALUES (9503, 4, NULL, 2, 1, 1, 0); " &
             "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, PriceId) VALUES (9503, 9, '2025-01-01', 1, 1, 1, 0)")
         Assert.Equal("3.00 (03/2025), 5.00 (06/2025)", Scalar("SELECT dbo.fnGetQtyExpdateWare(9503, 6, 1, 2)"))
+        ' The lot without an expiry date comes last.
+        Assert.Equal("3.00 (03/2025), 5.00 (06/2025), 4.00 (-)", Scalar("SELECT dbo.fnGetQtyExpdateWare(9503, 10, 1, 2)"))
     End Sub
 
     <Fact>
