@@ -48,7 +48,7 @@ Public Class SaleTests
 
         If Scalar("SELECT COUNT(*) FROM Currencys WHERE CurrNo = 2") = 0 Then
             Exec("INSERT INTO Currencys (CurrNo, CurrName, CurrSymb, CurrActive, LowRate, HighRate, CurrRate, UpdateRate) VALUES (2, N'US Dollar', N'$', 1, @p0, @p0, @p0, 0)", DollarRate)
-            Exec("INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate, CurrRate) VALUES (2, '2000-01-01', @p0, @p0, @p0)", DollarRate)
+            Exec("INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (2, '2000-01-01', @p0, @p0)", DollarRate)
         End If
         If Scalar("SELECT COUNT(*) FROM Clients WHERE ClientNo = 2") = 0 Then
             Exec("INSERT INTO Clients (ClientNo, ClientName, OrgNo, Discount, MaxLimit, Days, Points, IsInactive) VALUES (2, N'Rana Haddad', 0, 0, 0, 0, 0, 0)")
