@@ -293,7 +293,7 @@ CREATE TABLE dbo.Checks (
     CheckDate datetime NULL,
     CheckDateSent datetime NULL,
     CheckDateValue datetime NULL,
-    CheckNo int NULL,
+    CheckNo nvarchar(100) NULL,
     CheckReturn bit NULL DEFAULT 0,
     Currency int NULL,
     EmpNo int NULL,
@@ -352,6 +352,10 @@ GO
 
 CREATE TABLE dbo.Coeff (
     Id int IDENTITY(1,1) NOT NULL,
+    Coeff decimal(18,6) NULL,
+    CoeffDate datetime NULL,
+    EmpNo int NULL,
+    TypeNo int NULL,
     CONSTRAINT PK_Coeff PRIMARY KEY (Id)
 );
 GO
@@ -416,6 +420,7 @@ GO
 CREATE TABLE dbo.ComLimit (
     LimitNo int NOT NULL,
     LimitName nvarchar(250) NULL,
+    LimitDays int NULL,
     CONSTRAINT PK_ComLimit PRIMARY KEY (LimitNo)
 );
 GO
@@ -492,7 +497,7 @@ CREATE TABLE dbo.ConsDetails (
     ConsYear int NULL,
     Id int NULL,
     Col int NULL,
-    ConsType int NULL,
+    ConsType nvarchar(100) NULL,
     Cost decimal(18,2) NULL,
     Discount decimal(18,2) NULL,
     ExpDate datetime NULL,
@@ -621,10 +626,13 @@ CREATE TABLE dbo.DesDetails (
     Cost decimal(18,2) NULL,
     DesNo int NULL,
     DesYear int NULL,
+    ExpDate datetime NULL,
+    PriceId int NULL,
     ProdNumber int NULL,
     Quantity decimal(18,2) NULL,
     Siz int NULL,
-    StationId nvarchar(100) NULL
+    StationId nvarchar(100) NULL,
+    WareNo int NULL
 );
 GO
 
@@ -721,6 +729,7 @@ CREATE TABLE dbo.EstProjTitle (
     CostPerHour decimal(18,2) NULL,
     CurrNo int NULL,
     EmpNo int NULL,
+    InvDate datetime NULL,
     InvNote nvarchar(500) NULL,
     InvRef nvarchar(100) NULL,
     LowRate decimal(18,6) NULL,
@@ -1253,6 +1262,7 @@ GO
 CREATE TABLE dbo.PayCat (
     CatNo int NOT NULL,
     CatName nvarchar(250) NULL,
+    AccNo nvarchar(100) NULL,
     CONSTRAINT PK_PayCat PRIMARY KEY (CatNo)
 );
 GO
@@ -1334,12 +1344,16 @@ GO
 
 CREATE TABLE dbo.PicLocation (
     Id int IDENTITY(1,1) NOT NULL,
+    CategNo int NULL,
+    EventId int NULL,
     PicHeight int NULL,
     PicId int NULL,
     PicLeft int NULL,
     PicSizeMode int NULL,
     PicTop int NULL,
     PicWidth int NULL,
+    SectorNo int NULL,
+    WareNo int NULL,
     CONSTRAINT PK_PicLocation PRIMARY KEY (Id)
 );
 GO
@@ -1367,14 +1381,17 @@ CREATE TABLE dbo.PriceHistory (
 GO
 
 CREATE TABLE dbo.ProdDetails (
+    Col int NULL,
     Cost decimal(18,2) NULL,
     CostCurr int NULL,
     ExpDate datetime NULL,
     InvNo int NULL,
     InvYear int NULL,
+    PriceId int NULL,
     ProdNumber int NULL,
     Quantity decimal(18,2) NULL,
     Sale decimal(18,2) NULL,
+    Siz int NULL,
     VolNo int NULL,
     WareNo int NULL
 );
@@ -1482,6 +1499,7 @@ CREATE TABLE dbo.ProformaDetails (
     ProformaYear int NULL,
     Quantity decimal(18,2) NULL,
     Sale decimal(18,2) NULL,
+    Treatment nvarchar(max) NULL,
     VAT decimal(18,2) NULL
 );
 GO
@@ -1570,13 +1588,15 @@ CREATE TABLE dbo.QuickAccConfig (
 );
 GO
 
+-- The program writes CurrNo, DateRate, LowRate, HighRate (ImportExport inserts these four
+-- without a column list) and reads CurrRate, the rate amounts are counted at: the low rate.
 CREATE TABLE dbo.Rates (
     Id int IDENTITY(1,1) NOT NULL,
     CurrNo int NULL,
     DateRate datetime NULL,
     LowRate decimal(18,6) NULL,
     HighRate decimal(18,6) NULL,
-    CurrRate decimal(18,6) NULL,
+    CurrRate AS (LowRate),
     CONSTRAINT PK_Rates PRIMARY KEY (Id)
 );
 GO
@@ -1588,7 +1608,7 @@ CREATE TABLE dbo.RecDetails (
     RecYear int NULL,
     BillCurrency int NULL,
     BillDate datetime NULL,
-    BillPaid bit NULL DEFAULT 0,
+    BillPaid decimal(18,2) NULL,
     BillTotal decimal(18,2) NULL,
     BillType int NULL,
     LowRate decimal(18,6) NULL
@@ -1701,6 +1721,7 @@ CREATE TABLE dbo.RequestQuotes (
     DueDate datetime NULL,
     EmpNo int NULL,
     [Name] nvarchar(250) NULL,
+    Phone nvarchar(100) NULL,
     Price decimal(18,2) NULL,
     ProjectDetails nvarchar(max) NULL,
     ProjectTypeNo int NULL,
@@ -1802,6 +1823,34 @@ CREATE TABLE dbo.SalesProfitDiscount (
     Taxable bit NULL DEFAULT 0,
     ToDate datetime NULL,
     CONSTRAINT PK_SalesProfitDiscount PRIMARY KEY (Id)
+);
+GO
+
+CREATE TABLE dbo.SaOrdersDetails (
+    Discount decimal(18,2) NULL,
+    OrdNo int NULL,
+    OrdYear int NULL,
+    ProdNumber int NULL,
+    Quantity decimal(18,2) NULL,
+    Sale decimal(18,2) NULL,
+    Vat decimal(18,2) NULL
+);
+GO
+
+CREATE TABLE dbo.SaOrdersTitle (
+    OrdNo int NOT NULL,
+    OrdYear int NOT NULL,
+    ClientName nvarchar(250) NULL,
+    ClientNo int NULL,
+    EmpNo int NULL,
+    OrdCurrency int NULL,
+    OrdDate datetime NULL,
+    OrdLowRate decimal(18,6) NULL,
+    OrdNote nvarchar(500) NULL,
+    OrdTotal decimal(18,2) NULL,
+    OrdTotalTtc decimal(18,2) NULL,
+    OrdTotalVat decimal(18,2) NULL,
+    CONSTRAINT PK_SaOrdersTitle PRIMARY KEY (OrdNo, OrdYear)
 );
 GO
 
@@ -2113,7 +2162,8 @@ GO
 
 CREATE TABLE dbo.TFormulas (
     FormulaNo int NULL,
-    ProdNumber int NULL
+    ProdNumber int NULL,
+    Quantity decimal(18,2) NULL
 );
 GO
 
@@ -2121,7 +2171,8 @@ CREATE TABLE dbo.TicketInfo (
     CategNo int NULL,
     EventId int NULL,
     ProdNumber int NULL,
-    SectorNo int NULL
+    SectorNo int NULL,
+    TextInfo nvarchar(max) NULL
 );
 GO
 
@@ -2208,6 +2259,7 @@ GO
 CREATE TABLE dbo.Warehouse (
     WareNo int NOT NULL,
     WareName nvarchar(250) NULL,
+    Address nvarchar(500) NULL,
     Connected bit NULL DEFAULT 0,
     DatabaseName nvarchar(250) NULL,
     Region nvarchar(100) NULL,

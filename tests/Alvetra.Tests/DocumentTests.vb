@@ -1,0 +1,335 @@
+Imports System.Data.SqlClient
+Imports Alvetra
+
+''' <summary>
+''' The document, file and report forms on the fresh database of the shared fixture, each shown and
+''' driven through its own buttons and grid cells as a user would, with the rows checked in the
+''' database: a write-off, a production run, a sale order, an estimate, a request for quotation,
+''' a gift card spent in a sale, a price coefficient, the bank statement and the VAT summary.
+''' Needs a display.
+''' </summary>
+<Collection("Database")>
+Public Class DocumentTests
+
+    Public Sub New(fixture As SqlServerFixture)
+        Module1.pCurrentSecurity = New String("1"c, 142)
+        Module1.pCurrentConfig = New String("0"c, 120)
+        Module1.pCurrentUser = "1"
+    End Sub
+
+    Private Shared ReadOnly Property Forms As Alvetra.My.MyProject.MyForms
+        Get
+            Return Alvetra.My.MyProject.Forms
+        End Get
+    End Property
+
+    Private Shared Function Query(sql As String, ParamArray values() As Object) As DataTable
+        Using cmd As New SqlCommand(sql, Module1.objConn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Dim dt As New DataTable
+            Using da As New SqlDataAdapter(cmd)
+                da.Fill(dt)
+            End Using
+            Return dt
+        End Using
+    End Function
+
+    Private Shared Function Scalar(sql As String, ParamArray values() As Object) As Object
+        Dim dt = Query(sql, values)
+        Return If(dt.Rows.Count = 0, Nothing, dt.Rows(0)(0))
+    End Function
+
+    ''' <summary>A product with one lot of qty in warehouse 1 (size and colour 1, no expiry).</summary>
+    Private Shared Sub NewProduct(no As Integer, name As String, cost As Decimal, sale As Decimal, qty As Decimal, Optional vat As Decimal = 0, Optional production As Boolean = False)
+        Query("INSERT INTO Stock (ProdNumber, ProdName, Sale, SaleCurr, Vat, AvgCost, AvgCostCurr, LastCost, LastCostCurr, Discount, CDiscount, ProdIsDisc, QtyMin, Production) " &
+              "VALUES (@p0, @p1, @p2, 1, @p3, @p4, 1, @p4, 1, 0, 0, 0, 0, @p5)", no, name, sale, vat, cost, production)
+        If qty <> 0 Then Query("INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol, PriceId) VALUES (@p0, @p1, 1, 1, 1, 0)", no, qty)
+    End Sub
+
+    Private Shared Function StockQty(no As Integer) As Decimal
+        Return CDec(Scalar("SELECT COALESCE(SUM(IteQty), 0) FROM Items WHERE IteNo = @p0", no))
+    End Function
+
+    ''' <summary>
+    ''' Types text into a grid cell of the row, as the user does; the keys a form sends itself
+    ''' afterwards (Sale's Enter to the next line) are handled before the test goes on.
+    ''' </summary>
+    Private Shared Sub Enter(grd As DataGridView, row As Integer, column As String, value As Object)
+        grd.CurrentCell = grd.Rows(row).Cells(column)
+        grd.Rows(row).Cells(column).Value = value
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Answers the next message box with the button of that caption.</summary>
+    Private Shared Sub Answer(caption As String)
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm")
+                                 If f Is Nothing Then Return
+                                 tmr.Stop()
+                                 tmr.Dispose()
+                                 f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = caption).PerformClick()
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    ''' <summary>
+    ''' True while a form is being shown: Mono runs the timers from inside Visible = True, before the
+    ''' dialog's Load and its modal loop.
+    ''' </summary>
+    Private Shared Function Loading() As Boolean
+        For Each fr In New StackTrace().GetFrames()
+            Select Case fr.GetMethod().Name
+                Case "RunLoop" : Return False
+                Case "SetVisibleCore", "OnLoad" : Return True
+            End Select
+        Next
+        Return False
+    End Function
+
+    ''' <summary>Runs act on the dialog of type T as soon as a caller's ShowDialog shows it.</summary>
+    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                 If f IsNot Nothing AndAlso f.Visible AndAlso f.Modal AndAlso Not Loading() Then
+                                     tmr.Stop()
+                                     tmr.Dispose()
+                                     act(f)
+                                 End If
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    <Fact>
+    Public Sub WriteOffLowersTheQuantity()
+        NewProduct(901, "Milk", 2, 3, 10)
+        Dim des = Forms.Destruction
+        des.Show()
+        des.btnNew.PerformClick()
+        Enter(des.grdDetails, 0, "Description", "901")
+        Enter(des.grdDetails, 0, "Qty", 4)
+        des.btnNew.PerformClick()
+        Assert.Equal("&New", des.btnNew.Text)
+        Assert.Equal(6D, StockQty(901))
+        Assert.Equal(8D, CDec(Scalar("SELECT DesTotal FROM DesTitle WHERE DesNo = @p0 AND DesYear = @p1", CInt(des.txtInvNo.Text), Now.Year)))
+        des.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ProductionConsumesItsFormulaAndAddsTheProduct()
+        NewProduct(911, "Flour", 1, 2, 50)
+        NewProduct(912, "Sugar", 2, 3, 20)
+        NewProduct(913, "Cake", 0, 10, 0, production:=True)
+        Dim frm = Forms.Formulas
+        frm.Show()
+        frm.cboFormula.SelectedValue = 913
+        frm.btnModify.PerformClick()
+        Enter(frm.grdDetails, 0, "Description", "911")
+        Enter(frm.grdDetails, 0, "Qty", 2)
+        Enter(frm.grdDetails, 1, "Description", "912")
+        frm.btnModify.PerformClick()
+        Assert.Equal("4.00", frm.txtTotal.Text)
+        frm.Close()
+
+        Dim prod = Forms.Productions
+        prod.Show()
+        prod.btnNew.PerformClick()
+        prod.cboFormula.SelectedValue = 913
+        prod.cboWare.SelectedValue = 1
+        prod.txtQty.Text = "5"
+        Assert.Equal(2, prod.grdDetails.RowCount)
+        prod.btnNew.PerformClick()
+        Assert.Equal("&New", prod.btnNew.Text)
+        Assert.Equal(40D, StockQty(911))
+        Assert.Equal(15D, StockQty(912))
+        Assert.Equal(5D, StockQty(913))
+        Assert.Equal(4D, CDec(Scalar("SELECT Cost FROM ProdTitle WHERE InvNo = @p0 AND InvYear = @p1", CInt(prod.txtInvNo.Text), Now.Year)))
+        prod.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SaleOrderSavedAndFound()
+        NewProduct(921, "Chair", 30, 50, 0, vat:=10)
+        Dim ord = Forms.SaleOrders
+        ord.Show()
+        ord.btnNew.PerformClick()
+        ord.cboClient.SelectedValue = 1
+        Enter(ord.grdDetails, 0, "Description", "921")
+        Enter(ord.grdDetails, 0, "Qty", 4)
+        ord.btnNew.PerformClick()
+        Dim no = CInt(ord.txtInvNo.Text)
+        ord.Close()
+        Assert.Equal(220D, CDec(Scalar("SELECT OrdTotalTtc FROM SaOrdersTitle WHERE OrdNo = @p0 AND OrdYear = @p1", no, Now.Year)))
+
+        ord = Forms.SaleOrders
+        ord.Show()
+        Assert.Equal(no.ToString, ord.txtInvNo.Text)
+        Assert.Equal("Cash", ord.cboClient.Text)
+        Assert.Equal("Chair", ord.grdDetails.Rows(0).Cells("Description").Value)
+        Assert.Equal("200.00", ord.txtTotal.Text)
+        ord.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EstimateSavedAndFound()
+        NewProduct(931, "Cable", 5, 8, 0)
+        Query("INSERT INTO tbProjects (ProjNo, ProjName) VALUES (1, 'Tower')")
+        Dim est = Forms.Estimations
+        est.Show()
+        est.btnNew.PerformClick()
+        est.cboProject.SelectedValue = 1
+        est.txtRef.Text = "Phase 1"
+        Enter(est.grdDetails, 0, "Description", "931")
+        Enter(est.grdDetails, 0, "Qty", 12)
+        est.btnNew.PerformClick()
+        Dim no = CInt(est.txtInvNo.Text)
+        est.btnNew.PerformClick()
+        Enter(est.grdDetails, 0, "Description", "931")
+        est.btnNew.PerformClick()
+        Assert.NotEqual(no.ToString, est.txtInvNo.Text)
+
+        est.FindEstimate(no, Now.Year)
+        Assert.Equal("Phase 1", est.txtRef.Text)
+        Assert.Equal("60.00", est.txtTotal.Text)
+        Assert.Equal(60D, CDec(Scalar("SELECT Total FROM EstProjTitle WHERE ProjNo = 1 AND InvNo = @p0", no)))
+        est.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RequestForQuotationSavedAndFound()
+        Dim rfq = Forms.RequestQuotes
+        rfq.Show()
+        rfq.btnNew.PerformClick()
+        rfq.txtName.Text = "Mona"
+        rfq.txtCompany.Text = "Cedar Build"
+        rfq.txtPhone.Text = "555-0142"
+        rfq.txtPrice.Text = "1500"
+        rfq.btnNew.PerformClick()
+        Dim id = CInt(rfq.txtId.Text)
+        rfq.btnNew.PerformClick()
+        rfq.txtName.Text = "Other"
+        rfq.btnNew.PerformClick()
+        rfq.Close()
+
+        rfq = Forms.RequestQuotes
+        rfq.Show()
+        Assert.Equal("&New", rfq.btnNew.Text)
+        rfq.FillDetails(id)
+        Assert.Equal("Cedar Build", rfq.txtCompany.Text)
+        Assert.Equal("555-0142", rfq.txtPhone.Text)
+        Assert.Equal("New", rfq.cboStatus.Text)
+        rfq.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CoefficientChangesThePricesOfOneType()
+        Query("INSERT INTO [Type] (TypeNo, TypeName) VALUES (7, 'Paint')")
+        NewProduct(941, "White Paint", 20, 40, 0)
+        NewProduct(942, "Brush", 2, 5, 0)
+        Query("UPDATE Stock SET ProdType = 7 WHERE ProdNumber = 941")
+        Dim frm = Forms.Coeff
+        frm.Show()
+        frm.btnNew.PerformClick()
+        frm.txtCoeff.Text = "1.25"
+        frm.cboType.SelectedValue = 7
+        Answer("Yes")
+        frm.btnNew.PerformClick()
+        Assert.Equal(50D, CDec(Scalar("SELECT Sale FROM Stock WHERE ProdNumber = 941")))
+        Assert.Equal(5D, CDec(Scalar("SELECT Sale FROM Stock WHERE ProdNumber = 942")))
+        Assert.Equal("Paint", frm.grdCoeff.Rows(0).Cells("Type").Value)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BankStatementRunsTheBalance()
+        Query("INSERT INTO Banks (BankNo, BankName, Branch) VALUES (5, 'Harbour Bank', 'Port')")
+        Query("INSERT INTO BankAcc (AccNo, BankNo, AccCurrency, AccNumber) VALUES (1, 5, 1, '5501')")
+        Dim rows = {New Object() {1, "In", 100D, #1/15/2002#}, New Object() {2, "In", 50D, #3/1/2003#}, New Object() {3, "Out", 30D, #3/20/2003#}}
+        For Each r In rows
+            Query("INSERT INTO Checks (CheckId, InOut, AccNo, BankNo, CheckDateSent, Amount, AmountRate, Currency, CheckReturn, TrsNo, TrsYear, TrsAmount, TrsRate, TrsCurrency) " &
+                  "VALUES (0, @p1, 1, 5, @p3, @p2, 1, 1, 0, @p0, 2003, @p2, 1, 1)", r)
+        Next
+        Dim frm = Forms.BankStat
+        frm.Show()
+        frm.cboBank.SelectedValue = 5
+        frm.cboAccount.SelectedValue = 1
+        frm.DateTimePicker1.Value = #1/1/2003#
+        frm.DateTimePicker2.Value = #12/31/2003#
+        frm.btnView.PerformClick()
+        Dim balances = frm.grdStatement.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CDec(r.Cells("Balance").Value)).ToArray()
+        Assert.Equal({100D, 150D, 120D}, balances)
+        Assert.Equal("Withdrawal", frm.grdStatement.Rows(2).Cells("Type").Value)
+        Assert.Equal("120.00", frm.txtTotBalance.Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub VatSummaryOfAFewSales()
+        ' Two sales and a credit note in March 2004, one sale after it; VAT at 10 %.
+        Dim sales = {New Object() {1, #3/2/2004#, 100D, 100D, 10D, 0}, New Object() {2, #3/9/2004#, 250D, 200D, 20D, 0},
+                     New Object() {1, #3/20/2004#, -50D, -50D, -5D, 1}, New Object() {3, #4/2/2004#, 80D, 80D, 8D, 0}}
+        For Each s In sales
+            Query("INSERT INTO BillTitle (BillNo, BillYear, BillDate, BillCurrency, BillLowRate, BillTotal, BillTotalWithVat, BillTotalVat, BillTotalTtc, IsReturn, ClientNo) " &
+                  "VALUES (@p0, 2004, @p1, 1, 1, @p2, @p3, @p4, @p2 + @p4, @p5, 1)", s)
+        Next
+        Dim frm = Forms.VAT
+        frm.Show()
+        frm.DateTimePicker1.Value = #3/1/2004#
+        frm.DateTimePicker2.Value = #3/31/2004#
+        frm.btnView.PerformClick()
+        Assert.Equal(3, frm.grdVat.RowCount)
+        Assert.Equal("Credit Note", frm.grdVat.Rows(2).Cells("Type").Value)
+        Assert.Equal(50D, CDec(frm.grdVat.Rows(1).Cells("Total without Vat").Value))
+        Assert.Equal("25.00", frm.txtSalesVat.Text)
+        Assert.Equal("25.00", frm.txtVatDue.Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GiftCardSpentInASale()
+        Dim gc = Forms.GCard
+        gc.Show()
+        gc.btnNew.PerformClick()
+        gc.txtCardNo.Text = "7701"
+        gc.txtAmount.Text = "5000"
+        gc.btnNew.PerformClick()
+        Assert.Equal("5,000.00", gc.txtRest.Text)
+        gc.Close()
+
+        ' The gift-card button (configuration flag 21) pays the sale with the card read; the sale
+        ' reads this station's configuration row.
+        NewProduct(951, "Perfume", 1500, 3000, 5)
+        Dim config = Module1.pCurrentConfig.ToCharArray()
+        config(21) = "1"c
+        Module1.pCurrentConfig = New String(config)
+        If CInt(Scalar("SELECT COUNT(*) FROM Configure WHERE StationId = @p0", Module1.PcName)) = 0 Then
+            Query("INSERT INTO Configure (StationId, Config, WareNo, CurrNo, CurrNoDefault, LocationTypeNo, CurrNoAccount, BarcNo, DisplayMsg1, DisplayMsg2) " &
+                  "VALUES (@p0, @p1, 1, 1, 1, 0, 1, 0, '', '')", Module1.PcName, Module1.pCurrentConfig)
+        End If
+        Module1.pDTConfig = Query("SELECT a.*, COALESCE(a.CurrNoDefault, 1) AS 'DefaultCurr', b.CurrSymb, COALESCE(a.LocationTypeNo, 0) AS 'LocType' " &
+                                  "FROM Configure a LEFT OUTER JOIN Currencys b ON a.CurrNo = b.CurrNo WHERE StationId = @p0", Module1.PcName)
+        Dim s = New Sale
+        s.Show()
+        s.btnNew.PerformClick()
+        Enter(s.grdDetails, 0, "Description", "951")
+        If Not s.PanelSett.Visible Then s.btnSettlement.PerformClick()
+        WhenShown(Of CardSwipe)(Sub(f)
+                                    f.txtCode.Text = "7701"
+                                    f.btnOk.PerformClick()
+                                End Sub)
+        s.btnPayGift.PerformClick()
+        s.btnNew.PerformClick()
+        Assert.Equal("&New", s.btnNew.Text)
+        s.Close()
+        Assert.Equal(3000D, CDec(Scalar("SELECT PayAmount FROM GCard WHERE CardNo = 7701")))
+
+        gc = Forms.GCard
+        gc.Show()
+        Assert.Equal("2,000.00", gc.txtRest.Text)
+        gc.Close()
+    End Sub
+
+End Class
