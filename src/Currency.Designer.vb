@@ -37,8 +37,6 @@ Partial Class Currency
         Me.txtLowRate = New System.Windows.Forms.TextBox
         Me.lblHighRate = New System.Windows.Forms.Label
         Me.txtHighRate = New System.Windows.Forms.TextBox
-        Me.lblRate = New System.Windows.Forms.Label
-        Me.txtRate = New System.Windows.Forms.TextBox
         Me.btnAddRate = New System.Windows.Forms.Button
         Me.btnDelRate = New System.Windows.Forms.Button
         Me.btnNew = New System.Windows.Forms.Button
@@ -78,8 +76,6 @@ Partial Class Currency
         '
         Me.Panel2.Controls.Add(Me.btnDelRate)
         Me.Panel2.Controls.Add(Me.btnAddRate)
-        Me.Panel2.Controls.Add(Me.txtRate)
-        Me.Panel2.Controls.Add(Me.lblRate)
         Me.Panel2.Controls.Add(Me.txtHighRate)
         Me.Panel2.Controls.Add(Me.lblHighRate)
         Me.Panel2.Controls.Add(Me.txtLowRate)
@@ -241,38 +237,21 @@ Partial Class Currency
         Me.txtHighRate.Size = New System.Drawing.Size(155, 20)
         Me.txtHighRate.TabIndex = 17
         '
-        'lblRate
-        '
-        Me.lblRate.AutoSize = True
-        Me.lblRate.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblRate.Location = New System.Drawing.Point(380, 173)
-        Me.lblRate.Name = "lblRate"
-        Me.lblRate.TabIndex = 18
-        Me.lblRate.Text = "Rate :"
-        '
-        'txtRate
-        '
-        Me.txtRate.BackColor = System.Drawing.SystemColors.ControlLightLight
-        Me.txtRate.Location = New System.Drawing.Point(430, 170)
-        Me.txtRate.Name = "txtRate"
-        Me.txtRate.Size = New System.Drawing.Size(70, 20)
-        Me.txtRate.TabIndex = 19
-        '
         'btnAddRate
         '
-        Me.btnAddRate.Location = New System.Drawing.Point(505, 168)
+        Me.btnAddRate.Location = New System.Drawing.Point(430, 170)
         Me.btnAddRate.Name = "btnAddRate"
-        Me.btnAddRate.Size = New System.Drawing.Size(80, 22)
-        Me.btnAddRate.TabIndex = 20
+        Me.btnAddRate.Size = New System.Drawing.Size(75, 25)
+        Me.btnAddRate.TabIndex = 18
         Me.btnAddRate.Text = "Add &Rate"
         Me.btnAddRate.UseVisualStyleBackColor = True
         '
         'btnDelRate
         '
-        Me.btnDelRate.Location = New System.Drawing.Point(505, 191)
+        Me.btnDelRate.Location = New System.Drawing.Point(510, 170)
         Me.btnDelRate.Name = "btnDelRate"
-        Me.btnDelRate.Size = New System.Drawing.Size(80, 20)
-        Me.btnDelRate.TabIndex = 21
+        Me.btnDelRate.Size = New System.Drawing.Size(75, 25)
+        Me.btnDelRate.TabIndex = 19
         Me.btnDelRate.Text = "Remo&ve"
         Me.btnDelRate.UseVisualStyleBackColor = True
         '
@@ -282,7 +261,7 @@ Partial Class Currency
         Me.btnNew.Location = New System.Drawing.Point(4, 267)
         Me.btnNew.Name = "btnNew"
         Me.btnNew.Size = New System.Drawing.Size(57, 57)
-        Me.btnNew.TabIndex = 22
+        Me.btnNew.TabIndex = 20
         Me.btnNew.Text = "&New"
         Me.btnNew.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnNew.UseVisualStyleBackColor = True
@@ -293,7 +272,7 @@ Partial Class Currency
         Me.btnModify.Location = New System.Drawing.Point(67, 267)
         Me.btnModify.Name = "btnModify"
         Me.btnModify.Size = New System.Drawing.Size(57, 57)
-        Me.btnModify.TabIndex = 23
+        Me.btnModify.TabIndex = 21
         Me.btnModify.Text = "&Modify"
         Me.btnModify.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnModify.UseVisualStyleBackColor = True
@@ -304,7 +283,7 @@ Partial Class Currency
         Me.btnDelete.Location = New System.Drawing.Point(130, 267)
         Me.btnDelete.Name = "btnDelete"
         Me.btnDelete.Size = New System.Drawing.Size(57, 57)
-        Me.btnDelete.TabIndex = 24
+        Me.btnDelete.TabIndex = 22
         Me.btnDelete.Text = "&Delete"
         Me.btnDelete.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnDelete.UseVisualStyleBackColor = True
@@ -315,7 +294,7 @@ Partial Class Currency
         Me.btnList.Location = New System.Drawing.Point(193, 267)
         Me.btnList.Name = "btnList"
         Me.btnList.Size = New System.Drawing.Size(57, 57)
-        Me.btnList.TabIndex = 25
+        Me.btnList.TabIndex = 23
         Me.btnList.Text = "&List"
         Me.btnList.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnList.UseVisualStyleBackColor = True
@@ -325,7 +304,7 @@ Partial Class Currency
         Me.btnMoveFirst.Location = New System.Drawing.Point(256, 284)
         Me.btnMoveFirst.Name = "btnMoveFirst"
         Me.btnMoveFirst.Size = New System.Drawing.Size(40, 40)
-        Me.btnMoveFirst.TabIndex = 26
+        Me.btnMoveFirst.TabIndex = 24
         Me.btnMoveFirst.Text = "|<"
         Me.btnMoveFirst.UseVisualStyleBackColor = True
         '
@@ -334,7 +313,7 @@ Partial Class Currency
         Me.btnMovePrevious.Location = New System.Drawing.Point(302, 284)
         Me.btnMovePrevious.Name = "btnMovePrevious"
         Me.btnMovePrevious.Size = New System.Drawing.Size(40, 40)
-        Me.btnMovePrevious.TabIndex = 27
+        Me.btnMovePrevious.TabIndex = 25
         Me.btnMovePrevious.Text = "<"
         Me.btnMovePrevious.UseVisualStyleBackColor = True
         '
@@ -346,7 +325,7 @@ Partial Class Currency
         Me.txtRecordPosition.Name = "txtRecordPosition"
         Me.txtRecordPosition.ReadOnly = True
         Me.txtRecordPosition.Size = New System.Drawing.Size(90, 20)
-        Me.txtRecordPosition.TabIndex = 28
+        Me.txtRecordPosition.TabIndex = 26
         Me.txtRecordPosition.TabStop = False
         Me.txtRecordPosition.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
@@ -355,7 +334,7 @@ Partial Class Currency
         Me.btnMoveNext.Location = New System.Drawing.Point(444, 284)
         Me.btnMoveNext.Name = "btnMoveNext"
         Me.btnMoveNext.Size = New System.Drawing.Size(40, 40)
-        Me.btnMoveNext.TabIndex = 29
+        Me.btnMoveNext.TabIndex = 27
         Me.btnMoveNext.Text = ">"
         Me.btnMoveNext.UseVisualStyleBackColor = True
         '
@@ -364,7 +343,7 @@ Partial Class Currency
         Me.btnMoveLast.Location = New System.Drawing.Point(490, 284)
         Me.btnMoveLast.Name = "btnMoveLast"
         Me.btnMoveLast.Size = New System.Drawing.Size(40, 40)
-        Me.btnMoveLast.TabIndex = 30
+        Me.btnMoveLast.TabIndex = 28
         Me.btnMoveLast.Text = ">|"
         Me.btnMoveLast.UseVisualStyleBackColor = True
         '
@@ -374,7 +353,7 @@ Partial Class Currency
         Me.btnClose.Location = New System.Drawing.Point(536, 267)
         Me.btnClose.Name = "btnClose"
         Me.btnClose.Size = New System.Drawing.Size(57, 57)
-        Me.btnClose.TabIndex = 31
+        Me.btnClose.TabIndex = 29
         Me.btnClose.Text = "&Close"
         Me.btnClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.btnClose.UseVisualStyleBackColor = True
@@ -427,8 +406,6 @@ Partial Class Currency
     Friend WithEvents txtLowRate As System.Windows.Forms.TextBox
     Friend WithEvents lblHighRate As System.Windows.Forms.Label
     Friend WithEvents txtHighRate As System.Windows.Forms.TextBox
-    Friend WithEvents lblRate As System.Windows.Forms.Label
-    Friend WithEvents txtRate As System.Windows.Forms.TextBox
     Friend WithEvents btnAddRate As System.Windows.Forms.Button
     Friend WithEvents btnDelRate As System.Windows.Forms.Button
     Friend WithEvents btnNew As System.Windows.Forms.Button

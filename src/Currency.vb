@@ -70,7 +70,7 @@ Public Class Currency
             .SelectCommand = New SqlCommand
             With .SelectCommand
                 .Connection = objConn
-                .CommandText = "SELECT Id, DateRate AS Date, LowRate AS Low, HighRate AS High, CurrRate AS Rate " & _
+                .CommandText = "SELECT Id, DateRate AS Date, LowRate AS Low, HighRate AS High " & _
                                "FROM Rates WHERE CurrNo = @CurrNo ORDER BY DateRate DESC, Id DESC "
                 .Parameters.AddWithValue("@CurrNo", IIf(txtCurrNo.Text = "", 0, txtCurrNo.Text))
             End With
@@ -185,7 +185,7 @@ Public Class Currency
             ckActive.Visible = False
             btnAccounts.Visible = True
             grdRates.Visible = False
-            For Each ctl As Control In New Control() {lblDateRate, dtpDateRate, lblLowRate, txtLowRate, lblHighRate, txtHighRate, lblRate, txtRate, btnAddRate, btnDelRate}
+            For Each ctl As Control In New Control() {lblDateRate, dtpDateRate, lblLowRate, txtLowRate, lblHighRate, txtHighRate, btnAddRate, btnDelRate}
                 ctl.Visible = False
             Next
         End If
@@ -344,19 +344,17 @@ Public Class Currency
             txtLowRate.Focus()
             Exit Sub
         End If
-        ' A missing high or average rate takes the low rate.
+        ' A missing high rate takes the low rate.
         If Not IsNumeric(txtHighRate.Text) Then txtHighRate.Text = txtLowRate.Text
-        If Not IsNumeric(txtRate.Text) Then txtRate.Text = txtLowRate.Text
 
         Dim cmd As New SqlCommand
         With cmd
             .Connection = objConn
-            .CommandText = "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate, CurrRate) VALUES (@CurrNo, @DateRate, @LowRate, @HighRate, @CurrRate) "
+            .CommandText = "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (@CurrNo, @DateRate, @LowRate, @HighRate) "
             .Parameters.AddWithValue("@CurrNo", txtCurrNo.Text)
             .Parameters.AddWithValue("@DateRate", dtpDateRate.Value.Date)
             .Parameters.AddWithValue("@LowRate", CDec(txtLowRate.Text))
             .Parameters.AddWithValue("@HighRate", CDec(txtHighRate.Text))
-            .Parameters.AddWithValue("@CurrRate", CDec(txtRate.Text))
         End With
         objConn.Open()
         Try
@@ -367,7 +365,7 @@ Public Class Currency
         objConn.Close()
 
         InsertLog(Me.Name, "New Rate " & txtCurrSymb.Text & ": " & txtLowRate.Text & " Date: " & dtpDateRate.Value.Date, False)
-        txtLowRate.Text = "" : txtHighRate.Text = "" : txtRate.Text = ""
+        txtLowRate.Text = "" : txtHighRate.Text = ""
         FillGrdRates()
     End Sub
 

@@ -33,10 +33,10 @@ Public Class LookupTests
     Public Sub WarehouseBrandReachesTheBrandList()
         Module1.pFormName = "Brands"
         Using f As New Warehouse
-            f.Show()
-            f.btnNew.PerformClick()
+            Open(f)
+            Click(f.btnNew)
             f.txtName.Text = "Lookup Brand Test"
-            f.btnNew.PerformClick()
+            Click(f.btnNew)
             Assert.Equal("&New", f.btnNew.Text)
             Assert.Equal("Lookup Brand Test", f.txtName.Text)
         End Using
@@ -53,20 +53,20 @@ Public Class LookupTests
     Public Sub CurrencyRateIsTheLastRate()
         Module1.pFormName = "Currency"
         Using f As New Currency
-            f.Show()
-            f.btnNew.PerformClick()
+            Open(f)
+            Click(f.btnNew)
             f.txtCurrName.Text = "Lookup Test Currency"
             f.txtCurrSymb.Text = "LT$"
-            f.btnNew.PerformClick()
+            Click(f.btnNew)
             Dim intCurrNo As Integer = CInt(f.txtCurrNo.Text)
             Assert.Equal("Lookup Test Currency", Scalar("SELECT CurrName FROM Currencys WHERE CurrNo = @p0", intCurrNo))
 
             f.dtpDateRate.Value = New Date(2020, 1, 1)
             f.txtLowRate.Text = "1400"
-            f.btnAddRate.PerformClick()
+            Click(f.btnAddRate)
             f.dtpDateRate.Value = New Date(2021, 6, 1)
             f.txtLowRate.Text = "1507.5"
-            f.btnAddRate.PerformClick()
+            Click(f.btnAddRate)
             Assert.Equal(2, f.grdRates.RowCount)
             Assert.Equal(1507.5D, Module1.SelectLastRate(intCurrNo))
         End Using
@@ -80,21 +80,21 @@ Public Class LookupTests
     Public Sub BankOpensItsAccounts()
         Module1.pFormName = "AccType"
         Using w As New Warehouse
-            w.Show()
-            w.btnNew.PerformClick()
+            Open(w)
+            Click(w.btnNew)
             w.txtName.Text = "Lookup Current Accounts"
-            w.btnNew.PerformClick()
+            Click(w.btnNew)
         End Using
         Module1.pFormName = "Bank"
         Dim f = Global.Alvetra.My.MyProject.Forms.Currency
         Try
-            f.Show()
-            f.btnNew.PerformClick()
+            Open(f)
+            Click(f.btnNew)
             f.txtCurrName.Text = "Lookup Test Bank"
             f.txtCurrSymb.Text = "Main Street"
-            f.btnNew.PerformClick()
+            Click(f.btnNew)
             Assert.Equal("Main Street", Scalar("SELECT Branch FROM Banks WHERE BankName = 'Lookup Test Bank'"))
-            f.btnAccounts.PerformClick()
+            Click(f.btnAccounts)
             Dim a = Global.Alvetra.My.MyProject.Forms.Accounts
             Assert.Equal("Accounts of Bank Lookup Test Bank", a.lblTitle.Text)
             a.Close()
@@ -109,10 +109,10 @@ Public Class LookupTests
         Dim main = Global.Alvetra.My.MyProject.Forms.MainMenu
         main.SetColorAndBackground()
         Using f As New FormColor
-            f.Show()
+            Open(f)
             f.pnlColor.BackColor = Color.FromArgb(10, 120, 230)
             f.ckColorGrid.Checked = True
-            f.btnSave.PerformClick()
+            Click(f.btnSave)
         End Using
         Module1.mycolor2 = Color.White
         main.SetColorAndBackground()
@@ -157,18 +157,18 @@ Public Class LookupTests
     <Fact>
     Public Sub PasswordVaultKeepsThePasswordEncrypted()
         Using f As New PVault
-            f.Show()
-            f.btnNew.PerformClick()
+            Open(f)
+            Click(f.btnNew)
             f.txtName.Text = "Lookup Test Router"
             f.txtUserName.Text = "root"
             f.txtPassword.Text = "S3cret!"
-            f.btnNew.PerformClick()
+            Click(f.btnNew)
         End Using
         Dim stored = Scalar("SELECT Password FROM PVault WHERE Name = 'Lookup Test Router'").ToString
         Assert.NotEqual("S3cret!", stored)
         Using f As New PVault
-            f.Show()
-            f.btnMoveLast.PerformClick()
+            Open(f)
+            Click(f.btnMoveLast)
             Assert.Equal("Lookup Test Router", f.txtName.Text)
             Assert.Equal("S3cret!", f.txtPassword.Text)
         End Using
@@ -180,7 +180,7 @@ Public Class LookupTests
         Scalar("INSERT INTO Clients (ClientNo, ClientName, ClientLName, Ph1, Ph2, Ph3, IsInactive) " &
                "VALUES (9301, 'Lookup', 'Caller', '', '70123456', '', 0)")
         Using f As New CallerID
-            f.Show()
+            Open(f)
             f.AddCall("DATE = 0321")
             f.AddCall("NMBR = 70123456")
             f.AddCall("NMBR = 70999999")
@@ -195,10 +195,10 @@ Public Class LookupTests
     <Fact>
     Public Sub TcpServerShowsWhatIsSent()
         Using f As New TcpServer
-            f.Show()
+            Open(f)
             Dim port = FreePort()
             f.nupPort.Value = port
-            f.btnStart.PerformClick()
+            Click(f.btnStart)
             Using c As New TcpClient("127.0.0.1", port)
                 Dim data = Text.Encoding.UTF8.GetBytes("hello server" & vbCrLf)
                 c.GetStream().Write(data, 0, data.Length)
@@ -209,7 +209,7 @@ Public Class LookupTests
                 End While
             End Using
             Assert.Contains("hello server", f.txtLog.Text)
-            f.btnStart.PerformClick()
+            Click(f.btnStart)
         End Using
     End Sub
 
@@ -217,15 +217,24 @@ Public Class LookupTests
     <Fact>
     Public Sub SynchConfigKeepsTheTickedTables()
         Using f As New SynchConfig
-            f.Show()
+            Open(f)
             Dim dt = CType(f.grdTables.DataSource, DataTable)
             Dim row = dt.Rows.Cast(Of DataRow).First(Function(r) r("TableName").ToString = "Brands")
             row("ImportData") = True
-            f.btnSave.PerformClick()
+            Click(f.btnSave)
         End Using
         Assert.Equal(True, CBool(Scalar("SELECT ImportData FROM SynchConfig WHERE TableName = 'Brands'")))
         Assert.Equal(False, CBool(Scalar("SELECT ExportData FROM SynchConfig WHERE TableName = 'Brands'")))
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM SynchConfig")))
+    End Sub
+
+    ''' <summary>Clicks b; a message box it shows is closed (and the test goes on to fail) rather than left waiting.</summary>
+    Private Shared Sub Click(b As Button)
+        OutsideRun.Answering(Sub() b.PerformClick())
+    End Sub
+
+    Private Shared Sub Open(f As Form)
+        OutsideRun.Answering(Sub() f.Show())
     End Sub
 
     Private Shared Function FreePort() As Integer
