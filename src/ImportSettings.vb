@@ -30,6 +30,8 @@ Public Class ImportSettings
             .DisplayMember = "Server"
             .ValueMember = "name"
         End With
+        ' Binding selects the first server before ValueMember is set, so its database is filled here.
+        cboServer_SelectedIndexChanged(cboServer, EventArgs.Empty)
     End Sub
 
     Private Sub cboServer_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboServer.SelectedIndexChanged
