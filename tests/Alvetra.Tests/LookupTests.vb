@@ -34,10 +34,13 @@ Public Class LookupTests
         Module1.pFormName = "Brands"
         Using f As New Warehouse
             Open(f)
+            Hold("Brands", "BrandNo", "BrandName", 9320)
             Click(f.btnNew)
             f.txtName.Text = "Lookup Brand Test"
             Click(f.btnNew)
+            Release("Brands", "BrandNo", 9320)
             Assert.Equal("&New", f.btnNew.Text)
+            Assert.Equal("9321", f.txtNo.Text)
             Assert.Equal("Lookup Brand Test", f.txtName.Text)
         End Using
         ' The list Stock's brand combo is filled from (LabTest.FillStockCboBrand, the same query).
@@ -54,10 +57,12 @@ Public Class LookupTests
         Module1.pFormName = "Currency"
         Using f As New Currency
             Open(f)
+            Hold("Currencys", "CurrNo", "CurrName", 9300)
             Click(f.btnNew)
             f.txtCurrName.Text = "Lookup Test Currency"
             f.txtCurrSymb.Text = "LT$"
             Click(f.btnNew)
+            Release("Currencys", "CurrNo", 9300)
             Dim intCurrNo As Integer = CInt(f.txtCurrNo.Text)
             Assert.Equal("Lookup Test Currency", Scalar("SELECT CurrName FROM Currencys WHERE CurrNo = @p0", intCurrNo))
 
@@ -81,18 +86,22 @@ Public Class LookupTests
         Module1.pFormName = "AccType"
         Using w As New Warehouse
             Open(w)
+            Hold("AccType", "AccNo", "AccName", 9330)
             Click(w.btnNew)
             w.txtName.Text = "Lookup Current Accounts"
             Click(w.btnNew)
+            Release("AccType", "AccNo", 9330)
         End Using
         Module1.pFormName = "Bank"
         Dim f = Global.Alvetra.My.MyProject.Forms.Currency
         Try
             Open(f)
+            Hold("Banks", "BankNo", "BankName", 9310)
             Click(f.btnNew)
             f.txtCurrName.Text = "Lookup Test Bank"
             f.txtCurrSymb.Text = "Main Street"
             Click(f.btnNew)
+            Release("Banks", "BankNo", 9310)
             Assert.Equal("Main Street", Scalar("SELECT Branch FROM Banks WHERE BankName = 'Lookup Test Bank'"))
             Click(f.btnAccounts)
             Dim a = Global.Alvetra.My.MyProject.Forms.Accounts
@@ -158,11 +167,13 @@ Public Class LookupTests
     Public Sub PasswordVaultKeepsThePasswordEncrypted()
         Using f As New PVault
             Open(f)
+            Hold("PVault", "No", "Name", 9340)
             Click(f.btnNew)
             f.txtName.Text = "Lookup Test Router"
             f.txtUserName.Text = "root"
             f.txtPassword.Text = "S3cret!"
             Click(f.btnNew)
+            Release("PVault", "No", 9340)
         End Using
         Dim stored = Scalar("SELECT Password FROM PVault WHERE Name = 'Lookup Test Router'").ToString
         Assert.NotEqual("S3cret!", stored)
@@ -189,6 +200,44 @@ Public Class LookupTests
             Assert.Equal("", f.grdCalls.Rows(0).Cells("Client").Value)
             Assert.Equal("Lookup Caller", f.grdCalls.Rows(1).Cells("Client").Value.ToString.Trim)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' ImportSettings copies the switches of a station kept behind a linked server (here the test
+    ''' server itself, as sys.servers names it) into this station's Configure row.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportSettingsCopiesAStationsSwitches()
+        Dim strConfig = "1" & New String("0"c, 60) & "1" & New String("0"c, 58)
+        Dim strOwn = Scalar("SELECT Config FROM Configure WHERE StationId = @p0", Module1.PcName)
+        Scalar("INSERT INTO Configure (StationId, Config) VALUES ('LookupPOS', @p0)", strConfig)
+        If strOwn Is Nothing Then Scalar("INSERT INTO Configure (StationId, Config) VALUES (@p0, @p1)", Module1.PcName, New String("0"c, 120))
+        Using f As New ImportSettings
+            Open(f)
+            Assert.Equal(Module1.pDatabaseName, f.txtDatabase.Text)
+            Click(f.btnStations)
+            f.grdStations.CurrentCell = f.grdStations.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Station").Value.ToString = "LookupPOS").Cells("Station")
+            ' The confirmation is answered Yes, any other message box OK.
+            Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler tmr.Tick, Sub()
+                                     For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm" AndAlso x.Visible).ToList()
+                                         Dim yes = m.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                         If yes IsNot Nothing Then yes.PerformClick() Else m.Close()
+                                     Next
+                                 End Sub
+            tmr.Start()
+            f.btnImport.PerformClick()
+            tmr.Stop()
+            tmr.Dispose()
+        End Using
+        Dim strNow = Scalar("SELECT Config FROM Configure WHERE StationId = @p0", Module1.PcName)
+        ' This station's own row is put back as it was for the tests after this one.
+        If strOwn Is Nothing Then
+            Scalar("DELETE FROM Configure WHERE StationId IN ('LookupPOS', @p0)", Module1.PcName)
+        Else
+            Scalar("DELETE FROM Configure WHERE StationId = 'LookupPOS'; UPDATE Configure SET Config = @p1 WHERE StationId = @p0", Module1.PcName, strOwn)
+        End If
+        Assert.Equal(strConfig, strNow)
     End Sub
 
     ''' <summary>The TCP server shows what a peer sends.</summary>
@@ -231,6 +280,18 @@ Public Class LookupTests
     ''' <summary>Clicks b; a message box it shows is closed (and the test goes on to fail) rather than left waiting.</summary>
     Private Shared Sub Click(b As Button)
         OutsideRun.Answering(Sub() b.PerformClick())
+    End Sub
+
+    ''' <summary>
+    ''' A placeholder row numbered no, so that the form numbers the record it saves no + 1, in the
+    ''' 9xxx range no other test uses; Release takes the placeholder away once it is saved.
+    ''' </summary>
+    Private Shared Sub Hold(table As String, noColumn As String, nameColumn As String, no As Integer)
+        Scalar("INSERT INTO " & table & " (" & noColumn & ", " & nameColumn & ") VALUES (@p0, 'placeholder')", no)
+    End Sub
+
+    Private Shared Sub Release(table As String, noColumn As String, no As Integer)
+        Scalar("DELETE FROM " & table & " WHERE " & noColumn & " = @p0", no)
     End Sub
 
     Private Shared Sub Open(f As Form)
