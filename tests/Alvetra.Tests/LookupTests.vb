@@ -212,6 +212,9 @@ Public Class LookupTests
         Dim strOwn = Scalar("SELECT Config FROM Configure WHERE StationId = @p0", Module1.PcName)
         Scalar("INSERT INTO Configure (StationId, Config) VALUES ('LookupPOS', @p0)", strConfig)
         If strOwn Is Nothing Then Scalar("INSERT INTO Configure (StationId, Config) VALUES (@p0, @p1)", Module1.PcName, New String("0"c, 120))
+        ' Importing reconfigures the main menu, which reads the mail settings of the database again;
+        ' they are put back for the tests that send mail with the program's defaults.
+        Dim mail = GetType(ModuleEmail).GetFields().Where(Function(x) x.Name.StartsWith("Smtp")).ToDictionary(Function(x) x, Function(x) x.GetValue(Nothing))
         Using f As New ImportSettings
             Open(f)
             Assert.Equal(Module1.pDatabaseName, f.txtDatabase.Text)
@@ -230,6 +233,9 @@ Public Class LookupTests
             tmr.Stop()
             tmr.Dispose()
         End Using
+        For Each kv In mail
+            kv.Key.SetValue(Nothing, kv.Value)
+        Next
         Dim strNow = Scalar("SELECT Config FROM Configure WHERE StationId = @p0", Module1.PcName)
         ' This station's own row is put back as it was for the tests after this one.
         If strOwn Is Nothing Then
