@@ -95,6 +95,8 @@ Partial Public Class MainMenu
     Public WithEvents MServices As New ToolStripMenuItem("Services")
     Public WithEvents MInventoryCount As New ToolStripMenuItem("Inventory")
     Public WithEvents MInventoryDiff As New ToolStripMenuItem("Inventory Diff.")
+    Public WithEvents MFinancialStatement As New ToolStripMenuItem("Financial Statement")
+    Public WithEvents MDeliveryNote As New ToolStripMenuItem("Delivery Note")
 
     ''' <summary>
     ''' Screen size is taken once, from the primary screen, when the form is constructed. It

@@ -8,7 +8,8 @@ Partial Public Class MainMenu
         ResetUserSecurity = False
         If pUserLogOff Then
             ResetUserSecurity = True
-            pCurrentSecurity = "000000000000000000000000000000000000000000000000000000000000000000000"
+            pCurrentSecurity = New String("0"c, Security.strDefaultSecurity.Length)
+            pUserAdmin = False
         ElseIf (CompareStr(pParamUName.ToLower, pAdminUsername) And CompareStr(pParamUPass.ToLower, pAdminPassword)) _
         Or (CompareStr(pParamUName.ToLower, pAdminUsername2) And CompareStr(pParamUPass.ToLower, pAdminPassword2)) Then
             pUserAdmin = True

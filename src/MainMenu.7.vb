@@ -337,7 +337,7 @@ Partial Public Class MainMenu
 		PBalance.Select()
 	End Sub
 
-	Private Sub btnPayment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPayment.Click, MPay.Click
+	Private Sub btnPayment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPayment.Click, MPay.Click, PaymentsToolStripMenuItem.Click
 		Payments.MdiParent = Me
 		Payments.Show()
 		Payments.Select()

@@ -70,7 +70,7 @@ Partial Public Class MainMenu
         End With
     End Sub
 
-    Private Sub MStatementofAccount_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MStatementofAccount.Click
+    Private Sub MStatementofAccount_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MStatementofAccount.Click, StatementOfAccountToolStripMenuItem.Click
         With My.Forms.AccStatement
             .MdiParent = Me
             .Show()
@@ -78,7 +78,7 @@ Partial Public Class MainMenu
         End With
     End Sub
 
-    Private Sub MTrialBalance_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MTrialBalance.Click
+    Private Sub MTrialBalance_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MTrialBalance.Click, TrialBalanceToolStripMenuItem.Click
         With My.Forms.TrialBalance
             .MdiParent = Me
             .Show()
@@ -94,7 +94,7 @@ Partial Public Class MainMenu
         End With
     End Sub
 
-    Private Sub MListCollPayExp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MListCollPayExp.Click
+    Private Sub MListCollPayExp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MListCollPayExp.Click, ListOfCollectionsToolStripMenuItem.Click
         With My.Forms.ListofCollect
             .MdiParent = Me
             .Show()
@@ -102,7 +102,7 @@ Partial Public Class MainMenu
         End With
     End Sub
 
-    Private Sub MProjects_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MProjects.Click
+    Private Sub MProjects_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MProjects.Click, ProjectsToolStripMenuItem.Click, ToolStripBtnProject.Click
         With My.Forms.Projects
             .MdiParent = Me
             .Show()
@@ -118,7 +118,7 @@ Partial Public Class MainMenu
         End With
     End Sub
 
-    Private Sub MProfitLoss_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MProfitLoss.Click
+    Private Sub MProfitLoss_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MProfitLoss.Click, ProfitandLossToolStripMenuItem.Click
         With My.Forms.ProfitLoss
             .MdiParent = Me
             .Show()
@@ -153,7 +153,7 @@ Partial Public Class MainMenu
         End With
     End Sub
 
-    Private Sub MEstimations_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MEstimations.Click
+    Private Sub MEstimations_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MEstimations.Click, EstimationsToolStripMenuItem.Click
         With My.Forms.Estimations
             .MdiParent = Me
             .Show()
@@ -169,7 +169,7 @@ Partial Public Class MainMenu
         End With
     End Sub
 
-    Private Sub MInventoryCount_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MInventoryCount.Click
+    Private Sub MInventoryCount_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MInventoryCount.Click, InventoryCountToolStripMenuItem.Click
         With My.Forms.Inventory
             .MdiParent = Me
             .Show()
@@ -177,7 +177,7 @@ Partial Public Class MainMenu
         End With
     End Sub
 
-    Private Sub MInventoryDiff_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MInventoryDiff.Click
+    Private Sub MInventoryDiff_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MInventoryDiff.Click, InventoryDifferenceToolStripMenuItem.Click
         With My.Forms.InventoryDiff
             .MdiParent = Me
             .Show()
@@ -306,7 +306,7 @@ Partial Public Class MainMenu
         setMyCursor(Me, False)
     End Sub
 
-    Private Sub ContentsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContentsToolStripMenuItem.Click
+    Private Sub ContentsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContentsToolStripMenuItem.Click, IndexToolStripMenuItem.Click, SearchToolStripMenuItem.Click
         Try
             ' Process.Start opens helpfile with its associated program. Any failure, including a
             ' missing file, is shown to the user.
@@ -637,7 +637,7 @@ Partial Public Class MainMenu
         If intHideNavPanel = 40 AndAlso AllowHideNavPanel Then PanelBannersNavigator.Visible = False
     End Sub
 
-    Private Sub PictureBoxBanners_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBoxBanners.MouseEnter, PictureBoxBanners.MouseMove
+    Private Sub PictureBoxBanners_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBoxBanners.MouseEnter, PictureBoxBanners.MouseMove, PanelBannersNavigator.MouseEnter, btnPlay.MouseEnter, btnNext.MouseEnter, btnPrevious.MouseEnter
         PanelBannersNavigator.Visible = True
         intHideNavPanel = 0
     End Sub

@@ -133,7 +133,7 @@ Partial Public Class MainMenu
         LabTest.Select()
     End Sub
 
-    Private Sub CallerIDToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CallerIDToolStripMenuItem.Click
+    Private Sub CallerIDToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CallerIDToolStripMenuItem.Click, ToolStripBtnCalls.Click
         Try
             CallerID.MdiParent = Me
             CallerID.Show()

@@ -239,7 +239,7 @@ Partial Class MainMenu
         Me.SuspendLayout()
         'MenuStrip
         Me.MenuStrip.BackColor = System.Drawing.SystemColors.Control
-        Me.MenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenu, Me.InvoicingToolStripMenuItem, Me.StockToolStripMenuItem, Me.AccountingToolStripMenuItem, Me.ReportsToolStripMenuItem1, Me.ThirdPartyToolStripMenuItem, Me.HelpMenu, Me.WindowsMenu, Me.ToolStripTxtEmpName, Me.ToolStripTxtYear})
+        Me.MenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenu, Me.InvoicingToolStripMenuItem, Me.StockToolStripMenuItem, Me.AccountingToolStripMenuItem, Me.ReportsToolStripMenuItem1, Me.ThirdPartyToolStripMenuItem, Me.HelpMenu, Me.WindowsMenu, Me.ToolStripTxtEmpName, Me.ToolStripTxtYear, New System.Windows.Forms.ToolStripControlHost(Me.nupYears) With {.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right}})
         Me.MenuStrip.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip.MdiWindowListItem = Me.WindowsMenu
         Me.MenuStrip.Name = "MenuStrip"
