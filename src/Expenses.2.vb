@@ -43,7 +43,7 @@ Partial Public Class Expenses
     End Function
 
 #Region "Navigation"
-    Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
 
         With Me
             If CheckConnection() = False Then Return
@@ -177,7 +177,7 @@ Partial Public Class Expenses
         End With
     End Sub
 
-    Private Sub btnModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModify.Click
         If CheckConnection() = False Then Exit Sub
         If btnModify.Text = "&Modify" Then
             With Me
@@ -284,7 +284,7 @@ Partial Public Class Expenses
             End With
         End If
     End Sub
-    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         If CheckConnection() = False Then Exit Sub
         If MessageBox.Show("Are You Sure You Want To Delete This Record?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             ' The journal call with True runs before the rows are deleted, while the header still
@@ -333,28 +333,28 @@ Partial Public Class Expenses
             End If
         End If
     End Sub
-    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
     End Sub
 
-    Private Sub btnMovePrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMovePrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMovePrevious.Click
         ' CurrencyManager keeps the position within the list, so stepping past either end stays on
         ' the first or last record.
         objCurrencyManager.Position -= 1
         ShowPosition()
     End Sub
-    Private Sub btnMoveNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMoveNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMoveNext.Click
         objCurrencyManager.Position += 1
         ShowPosition()
     End Sub
-    Private Sub btnMoveFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMoveFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMoveFirst.Click
         objCurrencyManager.Position = 0
         ShowPosition()
     End Sub
-    Private Sub btnMoveLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMoveLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMoveLast.Click
         objCurrencyManager.Position = objCurrencyManager.Count - 1
         ShowPosition()
     End Sub
-    Private Sub btnViewList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnViewList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewList.Click
         pFormName = "Expenses"
         ' The current record is passed as number/year text.
         pProdNumber = txtExpNo.Text & "/" & txtExpYear.Text
@@ -363,7 +363,7 @@ Partial Public Class Expenses
         ' Nothing is selected if the list leaves pInvNo or pInvYear at 0.
         FindExpenses(pInvNo, pInvYear)
     End Sub
-    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         ' The button captions are the mode flags: "&Save" on btnNew means a new record is open,
         ' and "&Save" on btnModify means an edit is open. Changing a caption string breaks this
         ' check and the matching checks in the New, Modify and FindExpenses handlers.

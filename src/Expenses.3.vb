@@ -21,10 +21,14 @@ Partial Public Class Expenses
     Friend WithEvents lblLL2 As System.Windows.Forms.Label
 
     Dim DTExpPayment, DTExpDetails As DataTable
+    Dim DTNoYear As New DataTable
+    Dim DV As DataView
+    Dim objCurrencyManager As CurrencyManager
+    Dim DAExpDetails As New SqlDataAdapter
     Dim DAAcc As SqlDataAdapter : Dim DTAcc As DataTable
     Dim UpdateGrid As Boolean
 
-    Private Sub txtDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDate.ValueChanged
 
         ' Only while a new voucher is being entered. Numbers are kept per ExpYear, so moving the
         ' date into another year gives the voucher another number.
@@ -35,7 +39,7 @@ Partial Public Class Expenses
 
     End Sub
 
-    Private Sub txtReference_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtReference_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtReference.KeyDown
 
         ' Enter moves focus on like Tab.
         If e.KeyCode = Keys.Enter Then
@@ -44,7 +48,7 @@ Partial Public Class Expenses
 
     End Sub
 
-    Private Sub txtDate_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtDate_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDate.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send("{TAB}")
@@ -52,7 +56,7 @@ Partial Public Class Expenses
 
     End Sub
 
-    Private Sub cboCurrency_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboCurrency_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCurrency.SelectedValueChanged
 
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
             lblLL1.Text = Me.cboCurrency.Text
@@ -71,7 +75,7 @@ Partial Public Class Expenses
 
     End Sub
 
-    Private Sub cboCurrency_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboCurrency_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboCurrency.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send("{TAB}")
@@ -79,7 +83,7 @@ Partial Public Class Expenses
 
     End Sub
 
-    Private Sub cboAmountCurr_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboAmountCurr_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAmountCurr.SelectedValueChanged
 
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
             txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("n2")
@@ -203,7 +207,7 @@ Partial Public Class Expenses
 
     End Sub
 
-    Private Sub grdExpDetails_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub grdExpDetails_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grdExpDetails.KeyDown
 
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
 
@@ -225,7 +229,7 @@ Partial Public Class Expenses
 
     End Sub
 
-    Private Sub grdExpDetails_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub grdExpDetails_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdExpDetails.CellClick
 
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
 
@@ -271,11 +275,11 @@ Partial Public Class Expenses
 
     End Sub
 
-    Private Sub grdExpDetails_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub grdExpDetails_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdExpDetails.CellDoubleClick
 
     End Sub
 
-    Private Sub grdExpDetails_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub grdExpDetails_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdExpDetails.CellValueChanged
 
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
             If Me.UpdateGrid = True Then
@@ -336,7 +340,7 @@ Partial Public Class Expenses
 
     End Sub
 
-    Private Sub grdExpDetails_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs)
+    Private Sub grdExpDetails_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles grdExpDetails.RowPrePaint
 
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
             With Me.grdExpDetails.CurrentRow
@@ -363,16 +367,16 @@ Partial Public Class Expenses
 
     End Sub
 
-    Private Sub grdExpDetails_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs)
+    Private Sub grdExpDetails_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles grdExpDetails.DataError
 
     End Sub
 
-    Private Sub grdExpDetails_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub grdExpDetails_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdExpDetails.Leave
         ' Commits a pending cell edit when focus leaves, so totals and saving see the typed value.
         Me.grdExpDetails.EndEdit()
     End Sub
 
-    Private Sub grdPayment_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub grdPayment_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdPayment.CellDoubleClick
 
         If Me.grdPayment.RowCount = 0 Then Exit Sub
 

@@ -148,7 +148,7 @@ Partial Public Class Expenses
         Me.txtAmount.Text = CDec(Me.RestAmountToPay).ToString("n2")
     End Sub
 
-    Private Sub btnCash_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCash_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCash.Click
 
         ' When nothing is left to pay, no settlement row is added.
         If CDbl(Me.txtAmount.Text) = 0 Then Exit Sub
@@ -182,7 +182,7 @@ Partial Public Class Expenses
         Me.txtAmount.Text = CDec(Me.RestAmountToPay).ToString("n2")
 
     End Sub
-    Private Sub btnDiscount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDiscount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDiscount.Click
 
         If CDbl(Me.txtAmount.Text) = 0 Then Exit Sub
 
@@ -198,7 +198,7 @@ Partial Public Class Expenses
         Me.txtAmount.Text = CDec(Me.RestAmountToPay).ToString("n2")
 
     End Sub
-    Private Sub btnAccnt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAccnt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAccnt.Click
 
         If CDbl(Me.txtAmount.Text) = 0 Then Exit Sub
 
@@ -218,7 +218,7 @@ Partial Public Class Expenses
         End With
 
     End Sub
-    Private Sub btnCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheck.Click
 
         If CDbl(Me.txtAmount.Text) = 0 Then Exit Sub
 
@@ -235,7 +235,7 @@ Partial Public Class Expenses
 
     End Sub
 
-    Private Sub txtAmount_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtAmount_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAmount.Leave
 
         Try
             Me.txtAmount.Text = CDec(Me.txtAmount.Text).ToString("n2")
@@ -244,7 +244,7 @@ Partial Public Class Expenses
         End Try
 
     End Sub
-    Private Sub txtAmountRate_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtAmountRate_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAmountRate.Leave
 
         Try
             Me.txtAmountRate.Text = CDec(Me.txtAmountRate.Text).ToString("n2")
@@ -258,7 +258,7 @@ Partial Public Class Expenses
 
     End Sub
 
-    Private Sub txtTotal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtTotal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTotal.KeyPress
 
         If e.KeyChar = ChrW(Keys.Enter) Then
             ' Enter acts as Tab. Leaving the box runs the Leave handlers that reformat the text
@@ -268,7 +268,7 @@ Partial Public Class Expenses
         End If
 
     End Sub
-    Private Sub txtTotal_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtTotal_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTotal.Leave
 
         Try
             Me.txtTotal.Text = CDec(txtTotal.Text).ToString("n2")
@@ -287,7 +287,7 @@ Partial Public Class Expenses
         Me.txtAmount.Text = CDec(Me.RestAmountToPay).ToString("n2")
 
     End Sub
-    Private Sub txtTotalVat_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtTotalVat_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTotalVat.Leave
 
         Try
             Me.txtTotalVat.Text = CDec(txtTotalVat.Text).ToString("n2")
@@ -325,7 +325,7 @@ Partial Public Class Expenses
 
     End Function
 
-    Private Sub lblTitle_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lblTitle_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblTitle.MouseDoubleClick
 
         With Journal
             .MdiParent = MainMenu
@@ -339,7 +339,7 @@ Partial Public Class Expenses
 
     End Sub
 
-    Private Sub btnPayTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPayTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPayTo.Click
 
         ' Total stays editable only for types 4, 5 and 6. For types 1 and 3 it comes from the
         ' details grid. For any other type, pFormName keeps its previous value.
@@ -378,7 +378,7 @@ Partial Public Class Expenses
         End If
 
     End Sub
-    Private Sub cboCateg_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboCateg_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboType.SelectedValueChanged
 
         ' Acts only while a new or changed expense is being edited, i.e. while one of the buttons
         ' reads "&Save".
@@ -517,7 +517,7 @@ Partial Public Class Expenses
 
     End Sub
 
-    Private Sub btnRenumbering_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRenumbering_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRenumbering.Click
         Me.RenumberingExpNoYear()
     End Sub
 #End Region

@@ -1,5 +1,22 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Expenses
     Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'REMARQUE : la procédure suivante est requise par le Concepteur Windows Form
     'Elle doit être modifiée à l'aide du Concepteur Windows Form.  
@@ -848,4 +865,39 @@ Partial Class Expenses
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents AlvetraDataSet As Alvetra.AlvetraDataSet
+    Friend WithEvents btnMoveFirst As System.Windows.Forms.Button
+    Friend WithEvents btnMovePrevious As System.Windows.Forms.Button
+    Friend WithEvents txtRecordPosition As System.Windows.Forms.TextBox
+    Friend WithEvents btnMoveLast As System.Windows.Forms.Button
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents btnMoveNext As System.Windows.Forms.Button
+    Friend WithEvents btnViewList As System.Windows.Forms.Button
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents btnRenumbering As System.Windows.Forms.Button
+    Friend WithEvents btnPayTo As System.Windows.Forms.Button
+    Friend WithEvents txtReference As System.Windows.Forms.TextBox
+    Friend WithEvents txtExpNote As System.Windows.Forms.TextBox
+    Friend WithEvents lblNote As System.Windows.Forms.Label
+    Friend WithEvents lblSlash As System.Windows.Forms.Label
+    Friend WithEvents lblDate As System.Windows.Forms.Label
+    Friend WithEvents lblReference As System.Windows.Forms.Label
+    Friend WithEvents lblRate As System.Windows.Forms.Label
+    Friend WithEvents lblCurrency As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents cboVatCurr As System.Windows.Forms.ComboBox
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents lblTotal As System.Windows.Forms.Label
+    Friend WithEvents lblVat As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents lblRate2 As System.Windows.Forms.Label
+    Friend WithEvents btnDiscount As System.Windows.Forms.Button
+    Friend WithEvents btnCash As System.Windows.Forms.Button
+    Friend WithEvents btnAccnt As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents btnCheck As System.Windows.Forms.Button
 End Class

@@ -15,7 +15,7 @@ Partial Public Class Expenses
     Friend WithEvents btnUnpaid As System.Windows.Forms.Button
     Friend WithEvents btnRemarks As System.Windows.Forms.Button
 
-    Private Sub Expenses_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Expenses_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MainMenu.StatusStrip1.Items.AddRange(New ToolStripItem() {MainMenu.MExpenses})
         MainMenu.MExpenses.ForeColor = Color.Blue
         AlvetraClass.FillCboCurrency(cboCurrency, False)
