@@ -139,7 +139,7 @@ Partial Public Class AccStatement
                 Dim MyStrin2 As String = MyStrin1
                 If grdAccouts.Visible = True Then
                     MyStrin1 = ""
-                    MyStrin2 = "WHERE AccId IN (" & fnGetAccountsId() & ") "
+                    MyStrin2 = "WHERE AccId IN (" & AlvetraClass.fnGetAccountsId(grdAccouts) & ") "
                     grdAccouts.Visible = False
                 End If
                 If ckDivisionByMonth.Checked = True Then

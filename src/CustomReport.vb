@@ -175,7 +175,7 @@ Public Class CustomReport
                 Dim ChartOfAccType As String = "WHERE AccTypeNo IN (11,12,13,14,15)"
                 Dim ChartOfAccId As String = ChartOfAccType
                 ChartOfAccType = ""
-                ChartOfAccId = "WHERE AccId IN (" & fnGetAccountsId() & ") "
+                ChartOfAccId = "WHERE AccId IN (" & fnGetAccountsId(grdAccounts) & ") "
                 grdAccounts.Visible = False
                 
 
@@ -715,21 +715,6 @@ Public Class CustomReport
             dtGrdAccounts.Rows.Add(dr)
         End If
     End Sub
-
-    ''' <summary>
-    ''' Joins the listed ids with commas for the IN clause, so 4 and 17 give "4,17". An empty list
-    ''' gives "".
-    ''' </summary>
-    Private Function fnGetAccountsId() As String
-        Dim pConditionId As String = ""
-        For i As Integer = 0 To grdAccounts.RowCount - 1
-            pConditionId &= "," & grdAccounts.Rows(i).Cells("AccId").Value
-        Next
-        If Not pConditionId = "" Then
-            pConditionId = pConditionId.Substring(1, pConditionId.Length - 1)
-        End If
-        Return pConditionId
-    End Function
 
     Private Sub grdAccouts_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdAccounts.CellDoubleClick
         Try
