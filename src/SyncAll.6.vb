@@ -36,7 +36,7 @@ Partial Public Class SyncAll
         FillWarehousesAndTables()
 
         For WareCounter As Integer = 0 To DTWare.Rows.Count - 1
-            Dim svr As String = GetServerDataSource(DTWare.Rows(WareCounter)("ServerName"))
+            Dim svr As String = pGetDataSource(DTWare.Rows(WareCounter)("ServerName"))
             If pConnWithPassword = False Then
                 SynchTestConn.ConnectionString = "Data Source= " & svr & ";Initial Catalog='" & DTWare.Rows(WareCounter)("DatabaseName") & "'; Integrated Security=True"
             Else

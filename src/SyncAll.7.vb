@@ -37,9 +37,9 @@ Partial Public Class SyncAll
 
             'Check if connect to server with database username and password    
             If pConnWithPassword = False Then
-                SynchTestConn.ConnectionString = "Data Source= " & GetServerDataSource(DTWare.Rows(WareRowIndex).Item("ServerName")) & ";Initial Catalog='" & DTWare.Rows(WareRowIndex).Item("DatabaseName") & "'; Integrated Security=True"
+                SynchTestConn.ConnectionString = "Data Source= " & pGetDataSource(DTWare.Rows(WareRowIndex).Item("ServerName")) & ";Initial Catalog='" & DTWare.Rows(WareRowIndex).Item("DatabaseName") & "'; Integrated Security=True"
             Else
-                SynchTestConn.ConnectionString = "Data Source= " & GetServerDataSource(DTWare.Rows(WareRowIndex).Item("ServerName")) & ";Initial Catalog='" & DTWare.Rows(WareRowIndex).Item("DatabaseName") & "';User ID=SyncUser; Password=YOUR_PASSWORD;"
+                SynchTestConn.ConnectionString = "Data Source= " & pGetDataSource(DTWare.Rows(WareRowIndex).Item("ServerName")) & ";Initial Catalog='" & DTWare.Rows(WareRowIndex).Item("DatabaseName") & "';User ID=SyncUser; Password=YOUR_PASSWORD;"
             End If
 
             Try

@@ -64,7 +64,7 @@ Partial Public Class SyncAll
             ' A failed Open below is only logged and the table loop still runs. Fill opens a
             ' closed connection itself, so each table retries the connection and logs its own
             ' error.
-            sSynchInternetConnention.ConnectionString = "Data Source= " & GetServerDataSource(DTWare.Rows(iWare).Item("ServerName")) & ";Initial Catalog='" & DTWare.Rows(iWare).Item("DatabaseName") & "'" & IIf(pConnWithPassword, ";User ID=sync_user; Password=YOUR_PASSWORD;", ";Integrated Security=True;")
+            sSynchInternetConnention.ConnectionString = "Data Source= " & pGetDataSource(DTWare.Rows(iWare).Item("ServerName")) & ";Initial Catalog='" & DTWare.Rows(iWare).Item("DatabaseName") & "'" & IIf(pConnWithPassword, ";User ID=sync_user; Password=YOUR_PASSWORD;", ";Integrated Security=True;")
 
             Try
                 sSynchInternetConnention.Open()

@@ -41,7 +41,7 @@ Partial Public Class SyncAll
             ' warehouse's totals.
             DeletedRec = 0
             UpdateRec = 0
-            sSynchInternetConnention.ConnectionString = "Data Source= " & GetServerDataSource(DTWare.Rows(WarehouseCount).Item("ServerName")) & ";Initial Catalog='" & DTWare.Rows(WarehouseCount).Item("DatabaseName") & "'" & IIf(pConnWithPassword = True, ";User ID=app_user; Password=YOUR_PASSWORD;", ";Integrated Security=True;")
+            sSynchInternetConnention.ConnectionString = "Data Source= " & pGetDataSource(DTWare.Rows(WarehouseCount).Item("ServerName")) & ";Initial Catalog='" & DTWare.Rows(WarehouseCount).Item("DatabaseName") & "'" & IIf(pConnWithPassword = True, ";User ID=app_user; Password=YOUR_PASSWORD;", ";Integrated Security=True;")
             Try
                 sSynchInternetConnention.Open()
                 _AddToLog(ListViewDone, "Connecting to: " & DTWare.Rows(WarehouseCount).Item("ServerName") & " Succeeded on " & Now.ToLongTimeString, False, True, False)
