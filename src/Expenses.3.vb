@@ -20,7 +20,7 @@ Partial Public Class Expenses
     Friend WithEvents grdExpDetails As System.Windows.Forms.DataGridView
     Friend WithEvents lblLL2 As System.Windows.Forms.Label
 
-    Dim DTExpPayment, DTExpDetails As DataTable
+    Dim DTExpPayment As New DataTable, DTExpDetails As DataTable
     Dim DTNoYear As New DataTable
     Dim DV As DataView
     Dim objCurrencyManager As CurrencyManager

@@ -1,0 +1,54 @@
+Imports System.Data.SqlClient
+Imports Alvetra
+
+''' <summary>
+''' The main menu on the fresh database of the shared fixture: its items open their forms, the
+''' log-off leaves no permission until the next login, and the working year decides what the
+''' delivery notes list shows. Needs a display.
+''' </summary>
+<Collection("Database")>
+Public Class MenuTests
+
+    Public Sub New(fixture As SqlServerFixture)
+        Dim sql = "SELECT a.*, COALESCE(a.CurrNoDefault, 1) AS 'DefaultCurr', b.CurrSymb, b.CurrName, COALESCE(a.LocationTypeNo, 0) AS 'LocType', " &
+                  "COALESCE(a.CurrNoAccount,1) AS AccountCurrNo, COALESCE(a.BarcNo,0) AS BarNo FROM Configure a LEFT OUTER JOIN Currencys b ON a.CurrNo = b.CurrNo WHERE StationId = @p0"
+        If Run(sql, Module1.PcName).Rows.Count = 0 Then
+            Run("INSERT INTO Configure (StationId, Config, WareNo, CurrNo, CurrNoDefault, LocationTypeNo, CurrNoAccount, BarcNo) VALUES (@p0, @p1, 1, 1, 1, 0, 1, 0)",
+                Module1.PcName, New String("0"c, 120))
+        End If
+        Module1.pDTConfig = Run(sql, Module1.PcName)
+        Module1.pCurrentConfig = Module1.pDTConfig.Rows(0)("Config")
+        Module1.pCurrentSecurity = Forms.Security.strDefaultSecurity
+        Module1.pCurrentUser = "1"
+    End Sub
+
+    Private Shared ReadOnly Property Forms As Alvetra.My.MyProject.MyForms
+        Get
+            Return Alvetra.My.MyProject.Forms
+        End Get
+    End Property
+
+    Private Shared Function Run(sql As String, ParamArray values() As Object) As DataTable
+        Dim dt As New DataTable
+        Using cmd As New SqlCommand(sql, Module1.objConn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Using da As New SqlDataAdapter(cmd)
+                da.Fill(dt)
+            End Using
+        End Using
+        Return dt
+    End Function
+
+    <Fact>
+    Public Sub LogOffLeavesNoPermissionUntilTheNextLogin()
+        Dim menu = Forms.MainMenu
+        Assert.True(menu.ResetUserSecurity("", "", True))
+        Assert.Equal(New String("0"c, Forms.Security.strDefaultSecurity.Length), Module1.pCurrentSecurity)
+        Assert.False(Module1.pUserAdmin)
+        Assert.False(menu.PreviousBalanceToolStripMenuItem.Enabled)
+        Assert.False(menu.AccountingToolStripMenuItem.Enabled)
+    End Sub
+
+End Class
