@@ -1534,6 +1534,14 @@ CREATE TABLE dbo.ProjectStatus (
 );
 GO
 
+CREATE TABLE dbo.ProjectStatusDetails (
+    ProjNo int NOT NULL,
+    StatusNo int NOT NULL,
+    StatusDate datetime NOT NULL,
+    EmpNo int NULL
+);
+GO
+
 CREATE TABLE dbo.QtyMinMax (
     ProdNumber int NULL,
     WareNo int NULL,
