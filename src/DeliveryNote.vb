@@ -135,7 +135,7 @@ Public Class DeliveryNote
             lblEmpName.Text = "User: " & DTDeliveryNoteTitle.Rows(objCurrencyManager.Position).Item("EmpName")
             txtDeliveryNoteNo.Text = DTDeliveryNoteTitle.Rows(objCurrencyManager.Position).Item("DeliveryNoteNo")
             txtDeliveryNoteYear.Text = DTDeliveryNoteTitle.Rows(objCurrencyManager.Position).Item("DeliveryNoteYear")
-            txtDeliveryNoteDate.Text = DTDeliveryNoteTitle.Rows(objCurrencyManager.Position).Item("DeliveryNoteDate")
+            txtDeliveryNoteDate.Value = DTDeliveryNoteTitle.Rows(objCurrencyManager.Position).Item("DeliveryNoteDate")
             txtRate.Text = DTDeliveryNoteTitle.Rows(objCurrencyManager.Position).Item("DeliveryNoteLowRate")
             txtClientNo.Text = DTDeliveryNoteTitle.Rows(objCurrencyManager.Position).Item("ClientNo")
             txtClientName.Text = DTDeliveryNoteTitle.Rows(objCurrencyManager.Position).Item("ClientName")
@@ -268,7 +268,7 @@ Public Class DeliveryNote
 
             ' Setting the date raises ValueChanged, which fills txtDeliveryNoteNo and
             ' txtDeliveryNoteYear for that date's year.
-            txtDeliveryNoteDate.Text = Now
+            txtDeliveryNoteDate.Value = Now
             nupGlobalDisc.Text = "0.00"
             txtTotal.Text = "0.00"
             txtTotalVAT.Text = "0.00"

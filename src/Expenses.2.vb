@@ -48,7 +48,7 @@ Partial Public Class Expenses
         With Me
             If CheckConnection() = False Then Return
             If btnNew.Text = "&New" Then
-                .txtDate.Text = Now
+                .txtDate.Value = Now
                 .txtExpYear.Text = Now.Year
                 ' This number is only shown. It is drawn again when the record is saved.
                 .txtExpNo.Text = FillInvAutoNbr("ExpTitle", "ExpNo", "ExpYear", Now.Year, objConn, "")

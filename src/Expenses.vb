@@ -467,7 +467,7 @@ Partial Public Class Expenses
         NewRow("Id") = 0I
         NewRow("CurrNo") = 0I
         DTExpDetails.Rows.Add(NewRow)
-        grdExpDetails.CurrentRow.Cells("Account No").Selected = True
+        grdExpDetails.CurrentCell = grdExpDetails.Rows(grdExpDetails.RowCount - 1).Cells("Account No")
     End Sub
 
 #End Region

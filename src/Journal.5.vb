@@ -91,7 +91,7 @@ Partial Public Class Journal
                     nupPeriod.Value = .Item("JnvMonth")
                     txtJnvRef.Text = .Item("JnvRef")
                     txtReference.Text = .Item("JnvReference")
-                    txtDate.Text = .Item("JnvDate")
+                    txtDate.Value = .Item("JnvDate")
                     ' The rate is shown with two decimals, and CalculateTotals divides by this
                     ' rounded text, not by the stored rate.
                     lblRate.Text = CDec(.Item("JnvRate")).ToString("n2")
@@ -377,7 +377,7 @@ Partial Public Class Journal
 
         '//  Select the first cell of the current row
         '//--------------------------------------------
-        grdDetails.CurrentRow.Cells("Account No").Selected = True
+        grdDetails.CurrentCell = grdDetails.Rows(grdDetails.RowCount - 1).Cells("Account No")
 
 
     End Sub

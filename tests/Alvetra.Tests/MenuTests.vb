@@ -51,4 +51,22 @@ Public Class MenuTests
         Assert.False(menu.AccountingToolStripMenuItem.Enabled)
     End Sub
 
+    <Fact>
+    Public Sub WorkingYearDecidesTheDeliveryNotesListed()
+        For Each n In {New Object() {2029, "Nadim", "2029-03-01"}, New Object() {2030, "Rania", "2030-05-01"}}
+            Run("INSERT INTO DeliveryNoteTitle (DeliveryNoteNo, DeliveryNoteYear, ClientName, ClientNo, DeliveryNoteCurrency, DeliveryNoteDate, " &
+                "DeliveryNoteGlobalDisc, DeliveryNoteLowRate, DeliveryNoteTotalTtc, DeliveryNoteTotalVat, EmpNo) VALUES (1, @p0, @p1, 1, 1, @p2, 0, 1, 10, 0, 1)",
+                n(0), n(1), CDate(n(2)))
+        Next
+        Dim menu = Forms.MainMenu
+        For Each y In {New Object() {2029, "Nadim"}, New Object() {2030, "Rania"}}
+            menu.nupYears.Value = y(0)
+            Dim dn = Forms.DeliveryNote
+            dn.Show()
+            Assert.Equal(y(1), dn.txtClientName.Text)
+            Assert.Equal(CStr(y(0)), dn.txtDeliveryNoteYear.Text)
+            dn.Close()
+        Next
+    End Sub
+
 End Class

@@ -1,0 +1,249 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports Alvetra
+
+''' <summary>
+''' The accounting jobs the main menu opens, on the fresh database of the shared fixture, each
+''' driven through its own form as a user would: a journal voucher saved and listed in the general
+''' ledger, the trial balance and profit and loss of a few vouchers, the statement of an account
+''' opened from the trial balance, and an expense paid by cheque with its journal. The vouchers of
+''' the reports are dated in 2031 and 2032 so that the other tests' rows stay out. Needs a display.
+''' </summary>
+<Collection("Database")>
+Public Class AccountingTests
+
+    Private Const Cash As Integer = 1101, Bank As Integer = 1201, Revenue As Integer = 4101, Rent As Integer = 6101, Staff As Integer = 6201
+
+    Public Sub New(fixture As SqlServerFixture)
+        Dim sql = "SELECT a.*, COALESCE(a.CurrNoDefault, 1) AS 'DefaultCurr', b.CurrSymb, b.CurrName, COALESCE(a.LocationTypeNo, 0) AS 'LocType', " &
+                  "COALESCE(a.CurrNoAccount,1) AS AccountCurrNo, COALESCE(a.BarcNo,0) AS BarNo FROM Configure a LEFT OUTER JOIN Currencys b ON a.CurrNo = b.CurrNo WHERE StationId = @p0"
+        If Run(sql, Module1.PcName).Rows.Count = 0 Then
+            Run("INSERT INTO Configure (StationId, Config, WareNo, CurrNo, CurrNoDefault, LocationTypeNo, CurrNoAccount, BarcNo, LaserPrinter) VALUES (@p0, @p1, 1, 1, 1, 0, 1, 0, '')",
+                Module1.PcName, New String("0"c, 120))
+        End If
+        Module1.pDTConfig = Run(sql, Module1.PcName)
+        ' Cheques (79) and posting every document to the journal (91) on.
+        Dim cfg = New String("0"c, 120).ToCharArray()
+        cfg(79) = "1"c : cfg(91) = "1"c
+        Module1.pCurrentConfig = New String(cfg)
+        Module1.pCurrentSecurity = Forms.Security.strDefaultSecurity
+        Module1.pCurrentUser = "1"
+        Module1.pLockDate = Date.MinValue
+
+        If Run("SELECT AccId FROM ChartAcc WHERE AccId = @p0", Cash).Rows.Count = 0 Then
+            For Each t In {New Object() {1, "Assets"}, New Object() {11, "Revenues"}, New Object() {13, "Expenses"}}
+                Run("INSERT INTO QuickAccConfig (InvTypeNo, InvTypeName) VALUES (@p0, @p1)", t(0), t(1))
+            Next
+            For Each a In {New Object() {Cash, "Cash", 1, DBNull.Value}, New Object() {Bank, "Bank Account", 1, 511},
+                           New Object() {Revenue, "Sales Revenue", 11, DBNull.Value}, New Object() {Rent, "Rent", 13, DBNull.Value},
+                           New Object() {Staff, "Walid", 13, 39}}
+                Run("INSERT INTO ChartAcc (AccId, AccNo, AccName, AccTypeNo, AccCurrNo, IsSubAcc, AccRef) VALUES (@p0, @p1, @p2, @p3, 1, 0, @p4)",
+                    a(0), CStr(a(0)), a(1), a(2), a(3))
+            Next
+            Run("UPDATE ChartAcc SET SubAccMap = dbo.fnGetAccIdTreeMap(AccId)")
+            Run("INSERT INTO Employees (EmpNo, EmpName) VALUES (9, 'Walid')")
+            Run("INSERT INTO Banks (BankNo, BankName, Branch) VALUES (1, 'City Bank', 'Main')")
+            Run("INSERT INTO BankAcc (BankNo, AccNo, AccNumber, AccCurrency) VALUES (1, 1, '100-200', 1)")
+        End If
+    End Sub
+
+#Region "Helpers"
+
+    Private Shared ReadOnly Property Forms As Alvetra.My.MyProject.MyForms
+        Get
+            Return Alvetra.My.MyProject.Forms
+        End Get
+    End Property
+
+    Private Shared Function Run(sql As String, ParamArray values() As Object) As DataTable
+        Dim dt As New DataTable
+        Using cmd As New SqlCommand(sql, Module1.objConn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Using da As New SqlDataAdapter(cmd)
+                da.Fill(dt)
+            End Using
+        End Using
+        Return dt
+    End Function
+
+    ''' <summary>
+    ''' Runs act on the dialog of type T as soon as a caller's ShowDialog shows it.
+    ''' </summary>
+    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                 If f IsNot Nothing AndAlso f.Visible Then
+                                     tmr.Stop()
+                                     tmr.Dispose()
+                                     act(f)
+                                 End If
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Raises a control's protected On... event method, as the user's key or click would.
+    ''' </summary>
+    Private Shared Sub Raise(ctl As Control, method As String, args As EventArgs)
+        ctl.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {args.GetType()}, Nothing).Invoke(ctl, {args})
+    End Sub
+
+    ''' <summary>
+    ''' Types the account number on the last line of the voucher; the account list that opens on
+    ''' it is confirmed.
+    ''' </summary>
+    Private Shared Sub PickAccount(jnv As Journal, accId As Integer)
+        With jnv.grdDetails
+            .CurrentCell = .Rows(.RowCount - 1).Cells("Account No")
+            WhenShown(Of ChartOfAccList)(Sub(f)
+                                             f.grd.Refresh()
+                                             f.btnOk.PerformClick()
+                                         End Sub)
+            .CurrentCell.Value = CStr(accId)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' A voucher debiting one account and crediting another, entered and saved in Journal.
+    ''' </summary>
+    Private Shared Sub PostVoucher(dt As Date, ref As String, debitAcc As Integer, creditAcc As Integer, amount As Decimal)
+        Dim jnv = Forms.Journal
+        jnv.Show()
+        jnv.btnNew.PerformClick()
+        jnv.txtDate.Value = dt
+        jnv.txtReference.Text = ref
+        PickAccount(jnv, debitAcc)
+        With jnv.grdDetails
+            .CurrentCell = .CurrentRow.Cells("Amount")
+            .CurrentCell.Value = amount
+            Raise(jnv.grdDetails, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        End With
+        ' The second line takes the difference, on the credit side.
+        PickAccount(jnv, creditAcc)
+        jnv.btnNew.PerformClick()
+        jnv.Close()
+    End Sub
+
+#End Region
+
+    <Fact>
+    Public Sub JournalVoucherIsSavedAndListed()
+        PostVoucher(Now.Date, "JV-LIST", Cash, Revenue, 250D)
+        Dim lines = Run("SELECT a.AccId, a.TypeNo, a.Amount FROM JnvDetails a INNER JOIN JnvTitle b ON a.JnvNo = b.JnvNo AND a.JnvYear = b.JnvYear " &
+                        "AND a.JnvRef = b.JnvRef WHERE b.JnvReference = 'JV-LIST' ORDER BY a.TypeNo")
+        Assert.Equal(2, lines.Rows.Count)
+        Assert.Equal(Cash, CInt(lines.Rows(0)("AccId")))
+        Assert.Equal(250D, CDec(lines.Rows(0)("Amount")))
+        Assert.Equal(Revenue, CInt(lines.Rows(1)("AccId")))
+        Assert.Equal(2, CInt(lines.Rows(1)("TypeNo")))
+
+        Dim gl = Forms.GeneralLedger
+        gl.Show()
+        gl.rBtnJournals.Checked = True
+        gl.ckBxReqDate.Checked = False
+        gl.DateTimePicker0.Value = Now.Date
+        gl.btnViewDetails.PerformClick()
+        Dim accounts = gl.grd.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("Account").Value.ToString).ToList()
+        Assert.Contains(accounts, Function(a) a.Contains("Sales Revenue"))
+        Assert.Contains(accounts, Function(a) a.Contains("Cash"))
+        gl.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TrialBalanceAndProfitAndLossOfAFewVouchers()
+        PostVoucher(New Date(2031, 3, 5), "TB-1", Cash, Revenue, 1000D)
+        PostVoucher(New Date(2031, 3, 9), "TB-2", Rent, Cash, 300D)
+
+        Dim tb = Forms.TrialBalance
+        tb.Show()
+        tb.rbtnYear.Checked = True
+        tb.nupYear.Value = 2031
+        tb.btnView.PerformClick()
+        ' The totals are of the balances: cash 700 and rent 300 on the debit side, the revenue 1000.
+        Assert.Equal("Total Debit: " & 1000D.ToString("n2"), tb.lblTotalDebit.Text)
+        Assert.Equal("Total Credit: " & 1000D.ToString("n2"), tb.lblTotalCredit.Text)
+        Assert.Equal("Balance: " & 0D.ToString("n2"), tb.lblTotalBalance.Text)
+        tb.Close()
+
+        Dim pl = Forms.ProfitLoss
+        pl.Show()
+        pl.rbtnYear.Checked = True
+        pl.nupYear.Value = 2031
+        pl.btnView.PerformClick()
+        Assert.Equal("Total Profit: " & 700D.ToString("n2"), pl.lblTotalDebit.Text)
+        Assert.Equal("Total Loss: " & 0D.ToString("n2"), pl.lblTotalCredit.Text)
+        pl.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StatementOfAnAccountFromTheTrialBalance()
+        PostVoucher(New Date(2032, 6, 1), "ST-1", Bank, Revenue, 800D)
+        PostVoucher(New Date(2032, 6, 2), "ST-2", Rent, Bank, 120D)
+
+        ' The statement opens inside the main window, as the trial balance puts it.
+        Forms.MainMenu.Show()
+        Dim tb = Forms.TrialBalance
+        tb.Show()
+        tb.rbtnYear.Checked = True
+        tb.nupYear.Value = 2032
+        tb.btnView.PerformClick()
+        Dim row = tb.grd.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("AccId").Value) = Bank)
+        tb.grd.CurrentCell = row.Cells("Account")
+        Raise(tb.grd, "OnCellDoubleClick", New DataGridViewCellEventArgs(row.Cells("Account").ColumnIndex, row.Index))
+
+        Dim st = Forms.AccStatement
+        Assert.True(st.Visible)
+        Assert.Equal(2, st.grd.RowCount)
+        Assert.Equal("Total Debit: " & 800D.ToString("n2"), st.lblTotalDebit.Text)
+        Assert.Equal("Total Credit: " & 120D.ToString("n2"), st.lblTotalCredit.Text)
+        Assert.Equal("Balance: " & 680D.ToString("n2"), st.lblTotalBalance.Text)
+        st.btnClose.PerformClick()
+        tb.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ExpensePaidByChequeAndPostedToTheJournal()
+        Dim exp = Forms.Expenses
+        exp.Show()
+        exp.btnNew.PerformClick()
+        exp.cboType.SelectedValue = 5
+        ' The employee as the Pay To list hands him back.
+        exp.txtCompNo.Text = "9"
+        exp.txtCompName.Text = "Walid"
+        exp.txtReference.Text = "Advance"
+        exp.txtTotal.Text = "500"
+        Raise(exp.txtTotal, "OnLeave", EventArgs.Empty)
+        WhenShown(Of Cheque)(Sub(f)
+                                 f.txtCheckNo.Text = "7788"
+                                 f.btnSave.PerformClick()
+                             End Sub)
+        exp.btnCheck.PerformClick()
+        Assert.Equal(1, exp.grdPayment.RowCount)
+        exp.btnNew.PerformClick()
+        Dim no = CInt(exp.txtExpNo.Text), yr = CInt(exp.txtExpYear.Text)
+        exp.btnClose.PerformClick()
+
+        Assert.Equal("Walid", Run("SELECT SelectName FROM ExpTitle WHERE ExpNo = @p0 AND ExpYear = @p1", no, yr).Rows(0)(0))
+        Dim settl = Run("SELECT a.Type, a.Amount, b.CheckNo, b.InOut, b.BankNo, b.AccNo FROM ExpSettl a INNER JOIN Checks b ON a.CheckId = b.CheckId WHERE a.ExpNo = @p0 AND a.ExpYear = @p1", no, yr)
+        Assert.Equal(1, settl.Rows.Count)
+        Assert.Equal(5, CInt(settl.Rows(0)("Type")))
+        Assert.Equal(500D, CDec(settl.Rows(0)("Amount")))
+        Assert.Equal(7788, CInt(settl.Rows(0)("CheckNo")))
+        Assert.Equal("Out", settl.Rows(0)("InOut"))
+
+        ' The employee's account is debited, the bank account of the cheque credited.
+        Dim jnvRef = CLng("209" & CStr(yr).Substring(2, 2) & no)
+        Dim lines = Run("SELECT AccId, TypeNo, Amount FROM JnvDetails WHERE JnvRef = @p0 ORDER BY TypeNo", jnvRef)
+        Assert.Equal(2, lines.Rows.Count)
+        Assert.Equal(Staff, CInt(lines.Rows(0)("AccId")))
+        Assert.Equal(1, CInt(lines.Rows(0)("TypeNo")))
+        Assert.Equal(500D, CDec(lines.Rows(0)("Amount")))
+        Assert.Equal(Bank, CInt(lines.Rows(1)("AccId")))
+        Assert.Equal(2, CInt(lines.Rows(1)("TypeNo")))
+        Assert.Equal(1, Run("SELECT JnvType FROM JnvTitle WHERE JnvRef = @p0", jnvRef).Rows.Count)
+    End Sub
+
+End Class
