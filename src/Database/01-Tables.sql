@@ -293,7 +293,7 @@ CREATE TABLE dbo.Checks (
     CheckDate datetime NULL,
     CheckDateSent datetime NULL,
     CheckDateValue datetime NULL,
-    CheckNo int NULL,
+    CheckNo nvarchar(100) NULL,
     CheckReturn bit NULL DEFAULT 0,
     Currency int NULL,
     EmpNo int NULL,
@@ -497,7 +497,7 @@ CREATE TABLE dbo.ConsDetails (
     ConsYear int NULL,
     Id int NULL,
     Col int NULL,
-    ConsType int NULL,
+    ConsType nvarchar(100) NULL,
     Cost decimal(18,2) NULL,
     Discount decimal(18,2) NULL,
     ExpDate datetime NULL,
@@ -1353,6 +1353,7 @@ CREATE TABLE dbo.PicLocation (
     PicTop int NULL,
     PicWidth int NULL,
     SectorNo int NULL,
+    WareNo int NULL,
     CONSTRAINT PK_PicLocation PRIMARY KEY (Id)
 );
 GO
@@ -1605,7 +1606,7 @@ CREATE TABLE dbo.RecDetails (
     RecYear int NULL,
     BillCurrency int NULL,
     BillDate datetime NULL,
-    BillPaid bit NULL DEFAULT 0,
+    BillPaid decimal(18,2) NULL,
     BillTotal decimal(18,2) NULL,
     BillType int NULL,
     LowRate decimal(18,6) NULL
@@ -2160,7 +2161,8 @@ CREATE TABLE dbo.TicketInfo (
     CategNo int NULL,
     EventId int NULL,
     ProdNumber int NULL,
-    SectorNo int NULL
+    SectorNo int NULL,
+    TextInfo nvarchar(max) NULL
 );
 GO
 
