@@ -224,7 +224,7 @@ Public Class Accounts
             btnMovePrevious.Enabled = False
 
             ' The picker takes the current time, but only Value.Date is saved.
-            txtDate.Text = Now()
+            txtDate.Value = Now()
             ' Index 0 needs at least one currency and one account type. The fill methods close the
             ' form when either list is empty.
             cboCurrency.SelectedIndex = 0 : cboType.SelectedIndex = 0

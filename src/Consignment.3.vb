@@ -278,7 +278,7 @@ Partial Public Class Consignment
 
             InsertFirstRowTemp()
 
-            txtConsDate.Text = Now
+            txtConsDate.Value = Now
             txtConsYear.Text = Now.Year
             ' The default currency is set before SelectRates runs below, so the rate shown belongs
             ' to it.

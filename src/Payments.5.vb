@@ -21,7 +21,7 @@ Partial Public Class Payments
 
             ' The year is taken from the current date here. Changing txtPayDate later does not
             ' update txtPayYear.
-            txtPayDate.Text = Now
+            txtPayDate.Value = Now
             txtPayYear.Text = Now.Year
 
             cboPayCurrency.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")

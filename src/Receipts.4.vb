@@ -14,7 +14,7 @@ Partial Public Class Receipts
             btnModify.Enabled = False
             EnableButtons()
             btnUnpaidINV.Visible = False
-            txtRecDate.Text = Now
+            txtRecDate.Value = Now
             txtInvYear.Text = Now.Year
             cboCurrency.SelectedValue = pDTConfig.Rows(0)("DefaultCurr")
             txtRate.Text = SelectLastRate(cboCurrency.SelectedValue)

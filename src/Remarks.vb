@@ -363,7 +363,7 @@ Public Class Remarks
         With dt
             If .Rows.Count > 0 Then
                 txtId.Text = .Rows(0).Item("Id")
-                txtDate.Text = .Rows(0).Item("Date")
+                txtDate.Value = .Rows(0).Item("Date")
                 cboStatus.SelectedValue = .Rows(0).Item("StatusId")
                 lblUser.Text = "User: " & .Rows(0).Item("EmpName")
                 txtRemark.Text = .Rows(0).Item("Details")

@@ -382,7 +382,7 @@ Partial Public Class Sale
         End If
 
         ' The date must be set before FillInvAutoNbr reads txtDate.Value.Year.
-        txtDate.Text = Now()
+        txtDate.Value = Now()
         txtInvYear.Text = Now.Year
         ' The currency is set before its rate is looked up.
         cboCurrency.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")
