@@ -1552,6 +1552,14 @@ CREATE TABLE dbo.ProjectStatus (
 );
 GO
 
+CREATE TABLE dbo.ProjectStatusDetails (
+    ProjNo int NOT NULL,
+    StatusNo int NOT NULL,
+    StatusDate datetime NOT NULL,
+    EmpNo int NULL
+);
+GO
+
 CREATE TABLE dbo.PVault (
     [No] int NOT NULL,
     [Name] nvarchar(250) NULL,
