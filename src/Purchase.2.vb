@@ -27,7 +27,7 @@ Partial Public Class Purchase
     ''' Declared WithEvents so table events such as row or column changes can be handled with
     ''' Handles DT1 clauses.
     ''' </summary>
-    Private WithEvents DT1 As System.Data.DataTable
+    Private WithEvents DT1 As New System.Data.DataTable
 #End Region
 
 End Class

@@ -15,7 +15,7 @@ Partial Public Class Purchase
     Inherits System.Windows.Forms.Form
 
 #Region " Declaration "
-    Private Sub Purchase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Purchase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Location = New Point(0, 0)
         MainMenu.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {MainMenu.MPurch})
         MainMenu.MPurch.ForeColor = Color.Blue

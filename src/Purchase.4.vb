@@ -19,6 +19,7 @@ Partial Public Class Purchase
                 .Parameters.AddWithValue("@StationId", PcName)
                 objConn.Open()
                 Try
+                    .ExecuteNonQuery()
                 Catch ex As SqlException
                     MessageBox.Show(ex.Message)
                 End Try

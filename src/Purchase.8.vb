@@ -15,7 +15,7 @@ Partial Public Class Purchase
 
 #Region "GRID"
 
-    Private Sub grdCellValueChanged(ByVal sender As Object, ByVal e As System.Data.DataColumnChangeEventArgs)
+    Private Sub grdCellValueChanged(ByVal sender As Object, ByVal e As System.Data.DataColumnChangeEventArgs) Handles DT1.ColumnChanged
         'Check IF '0' Divising
         Dim TTotProperty As Decimal = 0
         If RbtnForeign.Checked = True Then 'Update Totals

@@ -93,10 +93,10 @@ Partial Public Class Purchase
 
 #End Region
 
-    Private Sname As String
+    Private Sname As String = My.Computer.Registry.GetValue(AlvetraClass.strWindowsRegistryKey, "LocationKey", "Default Value")
     Private blnOut As Boolean
 
-    Private AccessConnImport As OleDb.OleDbConnection
+    Private AccessConnImport As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=\\" & Sname & "\C\Export\Data.mdb")
 
     ''' <summary>
     ''' In Visual Basic a single As clause at the end applies to every name in the list, so all four
@@ -105,7 +105,7 @@ Partial Public Class Purchase
     Private DA1, _
             DA5, _
             DA20, _
-            DA21 As SqlClient.SqlDataAdapter
+            DA21 As New SqlClient.SqlDataAdapter
 
     ''' <summary>
     ''' As with the adapters above, the trailing As clause types all four fields as DataTable.
@@ -113,23 +113,23 @@ Partial Public Class Purchase
     Private DTNoYear, _
             DT9, _
             DT20, _
-            DT21 As DataTable
+            DT21 As New DataTable
 
     Public DVP As DataView
     Public objCurrencyManagerP As CurrencyManager
 
     Private DSVol As DataSet
 
-    Private UpdateDataGridView As Boolean
+    Private UpdateDataGridView As Boolean = True
     ''' <summary>
     ''' This has no As clause, so it is typed Object. Every member call made through it is
     ''' late-bound and is checked only at run time.
     ''' </summary>
-    Private PrgsBar
+    Private PrgsBar = MainMenu.ToolStripProgressBar1
 
     Private AddRowTemp As Boolean
 
-    Private DAExpDetails As SqlClient.SqlDataAdapter
+    Private DAExpDetails As New SqlClient.SqlDataAdapter
 
     Private DTExpDetails As DataTable
 
@@ -143,10 +143,10 @@ Partial Public Class Purchase
 
     Public DTItemsNotPurchased As DataTable
 
-    Private DAAcc As SqlClient.SqlDataAdapter
-    Private DTAcc As DataTable
+    Private DAAcc As New SqlClient.SqlDataAdapter
+    Private DTAcc As New DataTable
 
-    Private UpdateGrid As Boolean
+    Private UpdateGrid As Boolean = True
     ''' <summary>
     ''' A Point is a structure, so this field starts as (0, 0). That value is also a real cell
     ''' position.
