@@ -13,7 +13,7 @@ Partial Public Class Inventory
         If CheckConnection() = False Then Exit Sub
         Dim sqlCmdIns As SqlCommand
         If btnNew.Text = "&New" Then
-            txtComDate.Text = Now
+            txtComDate.Value = Now
             txtInvYear.Text = Now.Year
             ' This number is only shown to the user. It is fetched again at save time.
             txtInvNo.Text = FillInvAutoNbr("InvTitle", "InvNo", "InvYear", txtComDate.Value.Year, objConn, "")

@@ -9,7 +9,7 @@ Partial Public Class Purchase
         ' The button switches between New and Save mode by its caption, so the caption must stay
         ' exactly "&New" or "&Save".
         If btnNew.Text = "&New" Then
-            txtComDate.Text = Now
+            txtComDate.Value = Now
             txtComYear.Text = Now.Year
             txtComNo.Text = FillInvAutoNbr("ComTitle", "ComNo", "ComYear", Now.Year, objConn, "")
             Dim objCommand As New SqlCommand

@@ -26,7 +26,7 @@ Partial Public Class Returns
         '-------------------------------------------------------------------------------------
         If btnNew.Text = "&New" Then
             'Empty Grd and Fill INV No , Date , Year
-            txtDate.Text = Now
+            txtDate.Value = Now
             txtInvYear.Text = Now.Year
             cboCurrency.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")
             txtInvNo.Text = FillInvAutoNbr("RetTitle", "RetNo", "RetYear", txtDate.Value.Year, objConn, "")

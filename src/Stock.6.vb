@@ -45,7 +45,7 @@ Partial Public Class Stock
             txtQtyMin.Text = "0"
             txtQtyMax.Text = "0"
             txtWebsite.Text = ""
-            txtIntroDate.Text = Now()
+            txtIntroDate.Value = Now()
             pContraIndic = ""
             txtLocation.Text = ""
             CkbNSSF.Checked = False
