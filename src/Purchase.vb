@@ -96,7 +96,11 @@ Partial Public Class Purchase
     Private Sname As String = My.Computer.Registry.GetValue(AlvetraClass.strWindowsRegistryKey, "LocationKey", "Default Value")
     Private blnOut As Boolean
 
-    Private AccessConnImport As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=\\" & Sname & "\C\Export\Data.mdb")
+    ''' <summary>
+    ''' The branch's exported sale, read through Jet. Mono has no OleDb (building one there ends the
+    ''' process from its finalizer), so under Mono the field stays Nothing.
+    ''' </summary>
+    Private AccessConnImport As OleDb.OleDbConnection = If(Type.GetType("Mono.Runtime") Is Nothing, New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=\\" & Sname & "\C\Export\Data.mdb"), Nothing)
 
     ''' <summary>
     ''' In Visual Basic a single As clause at the end applies to every name in the list, so all four
