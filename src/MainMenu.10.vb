@@ -46,7 +46,25 @@ Partial Public Class MainMenu
             Dim cnx As New SqlCeConnection(strCnx)
             Dim blnError As Boolean = False
             Dim IsZeroQty As Boolean = False
-            ImportInvertoryFromDataCollector(cnx, blnError)
+            ' The collector file holds three tables: counted lines (InvDetails), transfers between
+            ' warehouses (TrsDetails) and product locations (TrsWareZone). Each import runs only when
+            ' its table has rows; an empty transfer table would otherwise still write a zero transfer.
+            Dim intInvRows As Integer = CollectorRowCount(cnx, "InvDetails")
+            Dim intTrsRows As Integer = CollectorRowCount(cnx, "TrsDetails")
+            Dim intZoneRows As Integer = CollectorRowCount(cnx, "TrsWareZone")
+            If intInvRows = 0 And intTrsRows = 0 And intZoneRows = 0 Then
+                MsgBox("No data found to Import.")
+                Exit Sub
+            End If
+            If intInvRows > 0 Then
+                ImportInvertoryFromDataCollector(cnx, blnError)
+            End If
+            If blnError = False And intTrsRows > 0 Then
+                ImportTransferFromDataCollector(cnx, blnError)
+            End If
+            If blnError = False And intZoneRows > 0 Then
+                ImportWareZoneFromDataCollector(cnx, blnError)
+            End If
             ' The collector file is deleted only after a clean import. After a failure it stays in
             ' place, so the import can be run again.
             If blnError = False And IsZeroQty = False Then
@@ -61,6 +79,25 @@ Partial Public Class MainMenu
             MsgBox("No data found to Import.")
         End If
     End Sub
+    ''' <summary>
+    ''' Rows in one table of the collector file; 0 when the table is missing or cannot be read
+    ''' (older collector files have no TrsDetails or TrsWareZone).
+    ''' </summary>
+    Private Function CollectorRowCount(ByVal conn As SqlCeConnection, ByVal strTable As String) As Integer
+        Dim adp As New SqlCeDataAdapter
+        Dim dt As New DataTable
+        adp.SelectCommand = New SqlCeCommand
+        adp.SelectCommand.Connection = conn
+        adp.SelectCommand.CommandText = "SELECT COUNT(*) FROM " & strTable
+        Try
+            adp.Fill(dt)
+        Catch ex As Exception
+            Return 0
+        End Try
+        If dt.Rows.Count = 0 Then Return 0
+        Return CInt(dt.Rows(0).Item(0))
+    End Function
+
     ''' <summary>
     ''' Sets blnError to True when nothing is found or a step fails. The caller uses it to decide
     ''' whether to delete the collector file.
