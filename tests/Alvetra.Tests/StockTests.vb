@@ -10,7 +10,10 @@ Imports Alvetra
 <Collection("Database")>
 Public Class StockTests
 
+    Private ReadOnly Fixture As SqlServerFixture
+
     Public Sub New(fixture As SqlServerFixture)
+        Me.Fixture = fixture
         ' Logged in with every permission, one workstation configured on warehouse 1, and no
         ' configuration switch on.
         Module1.pCurrentSecurity = New String("1"c, 200)
@@ -77,6 +80,79 @@ Public Class StockTests
         tmr.Start()
     End Sub
 
+    ''' <summary>
+    ''' Runs act, closing every message box it shows (the answer is Yes) and returning their texts.
+    ''' </summary>
+    Private Shared Function Answering(act As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                                     If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                                         texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                         f.DialogResult = DialogResult.Yes
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+        Try
+            act()
+        Finally
+            tmr.Stop()
+            tmr.Dispose()
+        End Try
+        Return texts
+    End Function
+
+    ''' <summary>Runs act on the first open form of type T as soon as a caller shows it.</summary>
+    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                 If f IsNot Nothing AndAlso f.Visible Then
+                                     tmr.Stop()
+                                     tmr.Dispose()
+                                     act(f)
+                                 End If
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    Private Shared Function Table(sql As String, ParamArray values() As Object) As DataTable
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter(sql, Module1.objConn)
+            For i As Integer = 0 To values.Length - 1
+                da.SelectCommand.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    ''' <summary>
+    ''' A second database on the fixture's server, made from src/Database as the fixture makes MyDB,
+    ''' for the jobs that replace whole tables.
+    ''' </summary>
+    Private Sub CreateDatabase(name As String)
+        Dim d = New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not IO.Directory.Exists(IO.Path.Combine(d.FullName, "stubs", "SqlServer"))
+            d = d.Parent
+        End While
+        Dim exe = {"Debug", "Release"}.Select(Function(c) IO.Path.Combine(d.FullName, "stubs", "SqlServer", "bin", c, "net48", "SqlServer.exe")) _
+            .Where(AddressOf IO.File.Exists).OrderByDescending(Function(f) IO.File.GetLastWriteTimeUtc(f)).First()
+        Dim dbDir = IO.Path.Combine(d.FullName, "src", "Database")
+        Dim scripts = IO.Directory.GetFiles(dbDir, "*.sql", IO.SearchOption.AllDirectories).OrderBy(Function(f) f, StringComparer.Ordinal)
+        Dim runner As New ProcessStartInfo("mono", """" & exe & """ --script " & String.Join(" ", scripts.Select(Function(f) """" & f & """")) &
+            " --server 127.0.0.1," & Fixture.Port & " --user " & Fixture.Login & " --password " & Fixture.Password & " --database " & name & " --create") With {
+            .UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True}
+        Using p = Process.Start(runner)
+            Dim errors = p.StandardError.ReadToEndAsync()
+            p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Assert.True(p.ExitCode = 0, errors.Result)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ItemCreatedFoundModifiedAndDeleted()
         Dim stk = Forms.Stock
@@ -114,6 +190,97 @@ Public Class StockTests
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Stock WHERE ProdNumber = @p0", CInt(code))))
         Assert.Equal("Bandage", stk.txtProdName.Text)
         stk.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Form1 > Import All SFT Stock runs the ImportAllSoftNewData script on the Soft tables that
+    ''' ImportSoftData loads from the FoxPro files: products, suppliers, brands, forms, sizes,
+    ''' countries, families, generics, quantities by expiry month, barcodes and the opening
+    ''' inventory. Run on a database of its own, as it replaces whole tables.
+    ''' </summary>
+    <Fact>
+    Public Sub SoftStagingTablesImportedIntoStock()
+        CreateDatabase("SoftDB")
+        Module1.ChangeConnection("127.0.0.1," & Fixture.Port, "SoftDB", Fixture.Login, Fixture.Password)
+        Try
+            Execute("CREATE TABLE SoftMarque (mrq_cod nvarchar(max) NULL, mrq_nam nvarchar(max) NULL, mrq_supp nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftSup (supp_cod nvarchar(max) NULL, supp_adr nvarchar(max) NULL, supp_cont nvarchar(max) NULL, supp_agent bit NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftLabo (lab_cod nvarchar(max) NULL, lab_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftFamily (fam_cod nvarchar(max) NULL, fam_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftCategory (cat_cod nvarchar(max) NULL, cat_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftMadein (mad_cod nvarchar(max) NULL, mad_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftClasse (cla_cod nvarchar(max) NULL, cla_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftActif (act_cod nvarchar(max) NULL, act_nam nvarchar(max) NULL, act_cla nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftItm (itm_cod int NULL, itm_nam nvarchar(max) NULL, itm_para bit NULL, itm_mrq nvarchar(max) NULL, itm_mad nvarchar(max) NULL, " &
+                    "  itm_lab nvarchar(max) NULL, itm_fam nvarchar(max) NULL, itm_cat nvarchar(max) NULL, itm_cnss bit NULL, itm_cur int NULL, itm_cstll Decimal(18,4) NULL, " &
+                    "  itm_cstus Decimal(18,4) NULL, itm_tvaprc Decimal(18,4) NULL, itm_prcll Decimal(18,4) NULL, itm_prcus Decimal(18,4) NULL, itm_mrg Decimal(18,4) NULL, " &
+                    "  itm_min int NULL, itm_max int NULL, itm_bar nvarchar(max) NULL, itm_dte DateTime NULL, itm_disc bit NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftExpiry (exp_cod int NULL, exp_qty int NULL, exp_dte DateTime NULL, NewCode int identity(1,1) NOT NULL); ")
+            Execute("INSERT INTO SoftMarque VALUES ('M1', 'PHARMA DEPOT', 'S1'); INSERT INTO SoftMarque VALUES ('M2', 'ALPHA-MEDICAL', 'S2'); " &
+                    "INSERT INTO SoftSup VALUES ('S1', 'Beirut', 'Call before noon', 0); INSERT INTO SoftSup VALUES ('S2', 'Tripoli', NULL, 1); " &
+                    "INSERT INTO SoftLabo VALUES ('L1', 'SANOFI'); INSERT INTO SoftFamily VALUES ('F1', 'TABLETS'); " &
+                    "INSERT INTO SoftCategory VALUES ('C1', '500 MG'); INSERT INTO SoftCategory VALUES ('C1', '500 MG AGAIN'); INSERT INTO SoftCategory VALUES ('C2', '100 ML'); " &
+                    "INSERT INTO SoftMadein VALUES ('FR', 'FRANCE'); INSERT INTO SoftClasse VALUES ('K1', 'ANALGESICS'); " &
+                    "INSERT INTO SoftActif VALUES ('A1', 'PARACETAMOL', 'K1'); " &
+                    "INSERT INTO SoftItm VALUES (1, 'PANADOL EXTRA', 0, 'M1', 'FR', 'L1', 'F1', 'C1', 1, 1, 5500, 0, 0, 8000, 0, 45, 2, 10, '6281000000011', '2015-03-01', 0); " &
+                    "INSERT INTO SoftItm VALUES (2, @p0, 1, 'M2', NULL, NULL, NULL, 'C2', 0, 1, 7700, 0, 10, 11000, 0, 30, NULL, NULL, NULL, NULL, 1); " &
+                    "INSERT INTO SoftExpiry VALUES (1, 5, '2027-03-15'); INSERT INTO SoftExpiry VALUES (1, 3, '2027-03-28'); INSERT INTO SoftExpiry VALUES (1, 4, '2028-06-02'); " &
+                    "INSERT INTO SoftExpiry VALUES (2, 7, '1990-01-01'); INSERT INTO SoftExpiry VALUES (99, 1, '2027-01-01'); ", "JOHN'S BABY OIL")
+            ' ImportSoftData adds NewCode after loading a table (ALTER TABLE ... ADD NewCode int
+            ' identity); the SQL Server stand-in leaves existing rows NULL there, so here the column
+            ' is made with the table and numbers the rows as they come.
+            Assert.Equal(2, CInt(Scalar("SELECT MAX(NewCode) FROM SoftItm")))
+            Execute("INSERT INTO Stock (ProdNumber, ProdName) VALUES (7, 'Old item'); INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol) VALUES (7, 9, 1, 1, 1)")
+
+            Dim frm = Forms.Form1
+            frm.Show()
+            Dim msgs = Answering(Sub() frm.btnImportAllSFTStock.PerformClick())
+            frm.Close()
+            Assert.Equal(2, msgs.Count)
+            Assert.True(msgs(1) = "Import Stock Operation Successfully!", msgs(1))
+
+            Dim stock = Table("SELECT ProdNumber, ProdName, ProdType, SupNo, CountryNo, BrandNo, DosageNo, WtVolNo, NSSF, AvgCost, Sale, Vat, QtyMin, ProdBarcode, ProdIsDisc FROM Stock ORDER BY ProdNumber")
+            Assert.Equal(2, stock.Rows.Count)
+            Assert.Equal(New Object() {100001, "Panadol Extra", 1, 1, 1, 1, 1, 1}, stock.Rows(0).ItemArray.Take(8).Select(Function(v) If(TypeOf v Is String, v, CObj(CInt(v)))).ToArray())
+            Assert.Equal(5500D, CDec(stock.Rows(0)("AvgCost")))
+            Assert.Equal(8000D, CDec(stock.Rows(0)("Sale")))
+            Assert.Equal("6281000000011", stock.Rows(0)("ProdBarcode"))
+            Assert.Equal(New Object() {100002, "John's Baby Oil", 2, 2, 0, 0, 0, 3}, stock.Rows(1).ItemArray.Take(8).Select(Function(v) If(TypeOf v Is String, v, CObj(CInt(v)))).ToArray())
+            Assert.Equal(7000D, CDec(stock.Rows(1)("AvgCost")))
+            Assert.Equal(10000D, CDec(stock.Rows(1)("Sale")))
+            Assert.Equal(1D, CDec(stock.Rows(1)("QtyMin")))
+
+            Dim sups = Table("SELECT SupNo, SupName, Address, Drugstore FROM Suppliers ORDER BY SupNo")
+            Assert.Equal({"Pharma Depot", "Alpha-Medical"}, sups.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("SupName"))).ToArray())
+            Assert.Equal("Beirut", sups.Rows(0)("Address"))
+            Assert.True(CBool(sups.Rows(0)("Drugstore")))
+            Assert.False(CBool(sups.Rows(1)("Drugstore")))
+            Assert.Equal("Sanofi", Scalar("SELECT BrandName FROM Brands WHERE BrandNo = 1"))
+            Assert.Equal("Tablets", Scalar("SELECT FormName FROM Form WHERE FormNo = 1"))
+            Assert.Equal({"500 Mg", "100 Ml"}, Table("SELECT VolName FROM WeightVol ORDER BY VolNo").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+            Assert.Equal("France", Scalar("SELECT CountName FROM Countries WHERE CountNo = 1"))
+            Assert.Equal("Analgesics", Scalar("SELECT PhfName FROM Family WHERE PhfNo = 1"))
+            Assert.Equal(1, CInt(Scalar("SELECT PhfNo FROM Generic WHERE PhgName = 'Paracetamol'")))
+
+            Dim items = Table("SELECT IteNo, IteQty, IteExpdate, IteWare, Price FROM Items ORDER BY IteNo, IteExpdate")
+            Assert.Equal(3, items.Rows.Count)
+            Assert.Equal(8D, CDec(items.Rows(0)("IteQty")))
+            Assert.Equal(New Date(2027, 3, 1), CDate(items.Rows(0)("IteExpdate")))
+            Assert.Equal(8000D, CDec(items.Rows(0)("Price")))
+            Assert.Equal(4D, CDec(items.Rows(1)("IteQty")))
+            Assert.Equal(New Date(2028, 6, 1), CDate(items.Rows(1)("IteExpdate")))
+            Assert.Equal(7D, CDec(items.Rows(2)("IteQty")))
+            Assert.True(IsDBNull(items.Rows(2)("IteExpdate")))
+
+            Assert.Equal(100001, CInt(Scalar("SELECT ProdNumber FROM Barcode WHERE Barcode = '6281000000011'")))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Barcode")))
+            Assert.Equal(27, CInt(Scalar("SELECT COUNT(*) FROM InvTitle")))
+            Assert.Equal("Letter P", Scalar("SELECT InvRef FROM InvTitle WHERE InvNo = 16"))
+            Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM InvDetails WHERE InvNo = 16")))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM InvDetails WHERE InvNo = 10")))
+        Finally
+            Module1.ChangeConnection("127.0.0.1," & Fixture.Port, SqlServerFixture.DatabaseName, Fixture.Login, Fixture.Password)
+        End Try
     End Sub
 
 End Class
