@@ -595,7 +595,11 @@ BehindEND:
 
         DTExpDetails.Rows.Add(drNew)
 
-        Me.grdExpDetails.CurrentRow.Cells("Account No").Selected = True
+        ' A grid that has never been shown has no current row (the expenses grid stays hidden
+        ' while the items are on view), so the account cell is selected only when there is one.
+        If Me.grdExpDetails.CurrentRow IsNot Nothing Then
+            Me.grdExpDetails.CurrentRow.Cells("Account No").Selected = True
+        End If
 
     End Sub
 

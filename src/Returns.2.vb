@@ -432,7 +432,7 @@ Partial Public Class Returns
                 .DefaultCellStyle.ForeColor = Color.Red
                 .DefaultCellStyle.SelectionBackColor = Color.Red
             End With
-            .Columns("grdBtnStock").Width = 40
+            .Columns("grdbtnStock").Width = 40
             iColumnsToFill -= 40
             With .Columns("Description")
                 ' If the visible columns are wider than the grid, this width can come out small or
@@ -491,6 +491,10 @@ Partial Public Class Returns
 
         ' This needs a current row in the grid, which the row just added to the bound table
         ' provides.
+        ' Mono's grid does not make the first row of an emptied table current by itself.
+        If grdDetails.CurrentRow Is Nothing AndAlso grdDetails.RowCount > 0 Then
+            grdDetails.CurrentCell = grdDetails.Rows(grdDetails.RowCount - 1).Cells("Description")
+        End If
         grdDetails.CurrentRow.Cells("Description").Selected = True
 
         ' Validation is restored only after the row has been added and selected.

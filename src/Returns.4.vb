@@ -57,6 +57,9 @@ Partial Public Class Returns
             EnableButtons()
             ' The table is emptied and then one blank row is added, so Rows(0) exists when the
             ' Description cell is selected.
+            ' With no return saved yet the form opened with its grid unbound; it is bound to the
+            ' (empty) temp lines first, so the blank line below shows in it.
+            If grdDetails.DataSource Is Nothing Then FillgrdDetails("BillDetailsTemp", "Bill")
             DT1.Clear()
             txtRate.Text = SelectLastRate(cboCurrency.SelectedValue)
             AddGrdDataRowNew()

@@ -296,7 +296,11 @@ Partial Public Class Returns
                         With grdDetails.CurrentRow
                             ' Net Total uses Cost, not Sale. Cost 10, Qty 3 and Disc% 10 give 30 /
                             ' 100 * 90 = 27. A negative In quantity gives a negative total.
+                            ' Writing the cell raises this handler again; the flag keeps that
+                            ' from repeating the update (Mono raises it even for an unchanged value).
+                            UpdateDataGridView = False
                             .Cells("Net Total").Value = ((.Cells("Cost").Value * .Cells("Qty").Value) / 100) * (100 - .Cells("Disc%").Value)
+                            UpdateDataGridView = True
                         End With
                     End If
                 End With

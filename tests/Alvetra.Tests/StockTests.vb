@@ -19,6 +19,7 @@ Public Class StockTests
         Module1.pCurrentSecurity = New String("1"c, 200)
         Module1.pCurrentConfig = New String("0"c, 120)
         Module1.pUserAdmin = True
+        Module1.pCurrentUser = "1"
         If CInt(Scalar("SELECT COUNT(*) FROM Configure WHERE StationId = @p0", Module1.PcName)) = 0 Then
             Execute("INSERT INTO Configure (StationId, Config, CurrNo, CurrNoDefault, WareNo, LocationTypeNo, BarcNo) VALUES (@p0, @p1, 1, 1, 1, 0, 0)",
                     Module1.PcName, Module1.pCurrentConfig)
@@ -29,6 +30,9 @@ Public Class StockTests
             da.Fill(dt)
         End Using
         Module1.pDTConfig = dt
+        ' The suppliers list reads the Projects form's project number on every search; while that
+        ' form's designer is still missing its text box is made here.
+        If Forms.Projects.txtProjectNo Is Nothing Then Forms.Projects.txtProjectNo = New TextBox()
     End Sub
 
     Private Shared ReadOnly Property Forms As Alvetra.My.MyProject.MyForms
@@ -281,6 +285,126 @@ Public Class StockTests
         Finally
             Module1.ChangeConnection("127.0.0.1," & Fixture.Port, SqlServerFixture.DatabaseName, Fixture.Login, Fixture.Password)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Picks the supplier whose number is code in the suppliers list the caller opens, as a user
+    ''' would: the row is highlighted (RowPrePaint hands it back) and Ok pressed.
+    ''' </summary>
+    Private Shared Sub PickSupplierWhenShown(code As Integer)
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim f = Application.OpenForms.OfType(Of SuppliersList)().FirstOrDefault()
+                                 If f Is Nothing OrElse Not f.Visible Then Return
+                                 Dim g = f.grdSupList
+                                 Dim row = g.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) CStr(r.Cells("No").Value) = CStr(code))
+                                 If row Is Nothing Then Return
+                                 tmr.Stop()
+                                 tmr.Dispose()
+                                 g.CurrentCell = row.Cells("Name")
+                                 row.Selected = True
+                                 g.Refresh()
+                                 Application.DoEvents()
+                                 f.btnOk.PerformClick()
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Types text into a cell of a line-entry grid (code or barcode in Description, then the
+    ''' quantity) the way the grid commits it: current cell, value, end of edit.
+    ''' </summary>
+    Private Shared Sub TypeInto(g As DataGridView, rowIndex As Integer, column As String, value As Object)
+        g.CurrentCell = g.Rows(rowIndex).Cells(column)
+        g.Rows(rowIndex).Cells(column).Value = value
+        g.EndEdit()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>A key pressed on a control, as its KeyDown handlers see it.</summary>
+    Private Shared Sub PressKey(c As Control, key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(key)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Purchase > New: supplier from the list, reference, two lines entered by code and barcode
+    ''' with their quantities, Save. The invoice is written (ComTitle, ComDetails) and the stock
+    ''' on hand rises by the quantities bought.
+    ''' </summary>
+    <Fact>
+    Public Sub PurchaseRaisesTheQuantities()
+        Execute("DELETE FROM Suppliers WHERE SupNo = 501; INSERT INTO Suppliers (SupNo, SupName, Drugstore, IsInactive) VALUES (501, 'Depot Test', 1, 0)")
+        Execute("DELETE FROM Stock WHERE ProdNumber IN (601, 602); DELETE FROM Items WHERE IteNo IN (601, 602); " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (601, 'Vitamin C', 1, 4, 1, 4, 6, 1, 0, 0, 0, '5901234123457'); " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (602, 'Zinc', 1, 2, 1, 2, 3, 1, 11, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (602, 5, NULL, 1, 1, 1, 3, 0, 3)")
+        ' Purchase > New selects the second payment type and the first limit.
+        Execute("IF NOT EXISTS (SELECT * FROM ComPay) INSERT INTO ComPay (PayNo, PayName) VALUES (1, 'Cash'); " &
+                "IF (SELECT COUNT(*) FROM ComPay) < 2 INSERT INTO ComPay (PayNo, PayName) VALUES (2, 'Credit'); " &
+                "IF NOT EXISTS (SELECT * FROM ComLimit) INSERT INTO ComLimit (LimitNo, LimitName) VALUES (1, '30 Days')")
+        Dim pur = Forms.Purchase
+        pur.Show()
+        PickSupplierWhenShown(501)
+        Dim msgs = Answering(Sub() pur.btnNew.PerformClick())
+        Assert.Equal("&Save", pur.btnNew.Text)
+        Assert.Equal("501", pur.txtSupNoHiden.Text)
+        Dim comNo = CInt(pur.txtComNo.Text)
+        pur.txtReference.Text = "INV-77"
+
+        Dim g = pur.grdItemDetails
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Description", "5901234123457")))
+        Assert.Equal("Vitamin C", CStr(g.Rows(0).Cells("Description").Value))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Qty", 10)))
+        PressKey(g, Keys.Enter)
+        msgs.AddRange(Answering(Sub() TypeInto(g, 1, "Description", "602")))
+        Assert.Equal("Zinc", CStr(g.Rows(1).Cells("Description").Value))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 1, "Qty", 4)))
+        Assert.Equal("14", pur.txtTotQty.Text)
+
+        msgs.AddRange(Answering(Sub() pur.btnNew.PerformClick()))
+        Assert.True("&New" = pur.btnNew.Text, String.Join(" | ", msgs))
+        Assert.Equal("INV-77", Scalar("SELECT ComRef FROM ComTitle WHERE ComNo = @p0 AND ComYear = @p1", comNo, Now.Year))
+        Assert.Equal(501, CInt(Scalar("SELECT SupNo FROM ComTitle WHERE ComNo = @p0 AND ComYear = @p1", comNo, Now.Year)))
+        Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM ComDetails WHERE ComNo = @p0 AND ComYear = @p1", comNo, Now.Year)))
+        Assert.Equal(10D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 601")))
+        Assert.Equal(9D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 602")))
+        pur.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Returns > New: supplier from the list, a line entered by code with its quantity, Save. The
+    ''' return is written (RetTitle, RetDetails) and the stock on hand falls by the quantity sent
+    ''' back.
+    ''' </summary>
+    <Fact>
+    Public Sub SupplierReturnLowersTheQuantity()
+        Execute("DELETE FROM Suppliers WHERE SupNo = 502; INSERT INTO Suppliers (SupNo, SupName, Drugstore, IsInactive) VALUES (502, 'Return Depot', 1, 0)")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 603; DELETE FROM Items WHERE IteNo = 603; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (603, 'Gauze', 1, 1.5, 1, 1.5, 2.5, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (603, 10, NULL, 1, 1, 1, 2.5, 0, 2.5)")
+        Dim ret = Forms.Returns
+        ret.Show()
+        PickSupplierWhenShown(502)
+        Dim msgs = Answering(Sub() ret.btnNew.PerformClick())
+        Assert.Equal("&Save", ret.btnNew.Text)
+        Assert.Equal("502", ret.txtSupNoHiden.Text)
+        Dim retNo = CInt(ret.txtInvNo.Text)
+        ret.txtReference.Text = "RET-5"
+
+        Dim g = ret.grdDetails
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Description", "603")))
+        Assert.True("Gauze" = CStr(g.Rows(0).Cells("Description").Value), String.Join(" | ", msgs))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Qty", 4)))
+        Assert.Equal(4D, CDec(ret.txtTotQty.Text))
+
+        msgs.AddRange(Answering(Sub() ret.btnNew.PerformClick()))
+        Assert.True("&New" = ret.btnNew.Text, String.Join(" | ", msgs))
+        Assert.Equal("RET-5", Scalar("SELECT RetRef FROM RetTitle WHERE RetNo = @p0 AND RetYear = @p1", retNo, Now.Year))
+        Assert.Equal(502, CInt(Scalar("SELECT SupNo FROM RetTitle WHERE RetNo = @p0 AND RetYear = @p1", retNo, Now.Year)))
+        Assert.Equal(4D, CDec(Scalar("SELECT SUM(Quantity) FROM RetDetails WHERE RetNo = @p0 AND RetYear = @p1 AND ProdNumber = 603", retNo, Now.Year)))
+        Assert.Equal(6D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 603")))
+        ret.Close()
     End Sub
 
 End Class
