@@ -2,7 +2,7 @@ Partial Public Class Barcode
 
     ''' <summary>
     ''' The label number (11 digits: product, month and year of expiry or size and colour, and the
-    ''' product's first digit) completed with its UPC-A check digit, 12 digits in all.
+    ''' price line) completed with its UPC-A check digit, 12 digits in all.
     ''' </summary>
     Private Function TranferToUPCABarcode(ByVal strCode As String) As String
         If strCode.Length <> 11 Or Not IsNumeric(strCode) Then Return strCode

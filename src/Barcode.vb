@@ -127,7 +127,7 @@ Public Class Barcode
                     btnAddBasket.Text = "Empty Basket"
                     ' Reads every station's shared basket rows. WSale is a constant column so
                     ' ResizeColumns and PrintBarcode find it.
-                    .CommandText = "SELECT ComRef, SupName, ProdName AS Description, ProdNumber, Quantity AS Qty, ExpDate AS Expiry, SaleTTc, " & _
+                    .CommandText = "SELECT ComRef, SupName, ProdName AS Description, ProdNumber, Quantity AS Qty, ExpDate AS Expiry, SaleTTC AS SaleTtc, " & _
                                    "SupNo, FormName, 0.00 AS WSale, CurrSymb AS Curr FROM RepComBarcode " & _
                                    "WHERE Quantity > 0 AND Station = 'Basket' "
                     strBasket = .CommandText
@@ -248,7 +248,7 @@ Public Class Barcode
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
             End With
 
-            With .Columns("SaleTTc")
+            With .Columns("SaleTtc")
                 .ReadOnly = True
                 .HeaderText = "Price"
                 .Width = 65

@@ -345,8 +345,12 @@ Partial Public Class Inventory
                         End If
                     End With
                     With grdDetails.CurrentRow
-                        ' Same net total formula as when the row was added.
+                        ' Same net total formula as when the row was added. Writing the cell
+                        ' raises this handler again; the flag keeps that from repeating the
+                        ' update (Mono raises it even for an unchanged value).
+                        UpdateDataGridView = False
                         .Cells("Net Total").Value = ((.Cells("Cost").Value * .Cells("Qty").Value) / 100) * (100 - .Cells("Disc%").Value)
+                        UpdateDataGridView = True
                     End With
 
                 End If

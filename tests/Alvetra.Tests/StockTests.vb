@@ -407,4 +407,93 @@ Public Class StockTests
         ret.Close()
     End Sub
 
+    ''' <summary>
+    ''' Inventory > New on a counting session (Inventory type 2): the session from the list,
+    ''' reference, a product counted by code with the quantity found on the shelf, Save. The count
+    ''' is written (InvTitle, InvDetails), the session keeps the stock it was compared with
+    ''' (InvItems) and the stock on hand is posted to the count.
+    ''' </summary>
+    <Fact>
+    Public Sub InventoryCountPostedToTheStock()
+        Execute("DELETE FROM Inventory WHERE InvNo = 701; INSERT INTO Inventory (InvNo, InvName, InvLocked, InvTypeNo) VALUES (701, 'Count Session Test', 0, 2); DELETE FROM InvItems WHERE InventoryNo = 701")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 604; DELETE FROM Items WHERE IteNo = 604; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (604, 'Bandage Roll', 1, 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (604, 10, NULL, 1, 1, 1, 2, 0, 2)")
+        Dim inv = Forms.Inventory
+        inv.Show()
+        PickSupplierWhenShown(701)
+        Dim msgs = Answering(Sub() inv.btnNew.PerformClick())
+        Assert.Equal("&Save", inv.btnNew.Text)
+        Assert.Equal("701", inv.txtInventoryNo.Text)
+        Assert.Equal("2", inv.txtInvTypeNo.Text)
+        Dim invNo = CInt(inv.txtInvNo.Text)
+        inv.txtReference.Text = "Shelf A"
+
+        Dim g = inv.grdDetails
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Description", "604")))
+        Assert.True("Bandage Roll" = CStr(g.Rows(0).Cells("Description").Value), String.Join(" | ", msgs))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Qty", 7)))
+        Assert.Equal(7D, CDec(inv.txtTotQty.Text))
+
+        msgs.AddRange(Answering(Sub() inv.btnNew.PerformClick()))
+        Assert.True("&New" = inv.btnNew.Text, String.Join(" | ", msgs))
+        Assert.Equal("Shelf A", Scalar("SELECT InvRef FROM InvTitle WHERE InvNo = @p0 AND InvYear = @p1", invNo, Now.Year))
+        Assert.Equal(701, CInt(Scalar("SELECT InventoryNo FROM InvTitle WHERE InvNo = @p0 AND InvYear = @p1", invNo, Now.Year)))
+        Assert.Equal(7D, CDec(Scalar("SELECT SUM(Quantity) FROM InvDetails WHERE InvNo = @p0 AND InvYear = @p1 AND ProdNumber = 604", invNo, Now.Year)))
+        Dim kept = Table("SELECT IteQty, IteQtyOld FROM InvItems WHERE InventoryNo = 701 AND IteNo = 604")
+        Assert.Equal(1, kept.Rows.Count)
+        Assert.Equal(7D, CDec(kept.Rows(0)("IteQty")))
+        Assert.Equal(10D, CDec(kept.Rows(0)("IteQtyOld")))
+        Assert.Equal(7D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 604")))
+        inv.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Stock > Barcode on an item with two lots: the label list shows each lot with its number
+    ''' (product, month and year of expiry or 0000, the price line), and Print writes one
+    ''' label per piece with the number completed by its UPC-A check digit (RepComBarcode).
+    ''' </summary>
+    <Fact>
+    Public Sub LabelNumbersCarryTheirCheckDigit()
+        Execute("DELETE FROM Stock WHERE ProdNumber = 123456; DELETE FROM Items WHERE IteNo = 123456; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, Sale, SaleCurr, WSale, WSaleCurr, Vat, Discount, CDiscount, ProdBarcode, PrintBarc, IntroDate) VALUES (123456, 'Label Test', 1, 1, 1, 10, 1, 10, 1, 0, 0, 0, '', 1, '2025-01-01'); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (123456, 2, '2027-03-01', 1, 1, 1, 10, 0, 10); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (123456, 1, NULL, 1, 1, 1, 10, 0, 10); " &
+                "UPDATE Configure SET BarcodePrinter = '' WHERE StationId = @p0", Module1.PcName)
+        Module1.pDTConfig.Rows(0)("BarcodePrinter") = ""
+        If Module1.pDTCompany.Rows.Count = 0 Then
+            Using da As New SqlDataAdapter("SELECT * FROM Company", Module1.objConn)
+                da.Fill(Module1.pDTCompany)
+            End Using
+        End If
+        ' Switch 34 is the label printing (the Barcode and Basket buttons).
+        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(34, 1).Insert(34, "1")
+        Dim stk = Forms.Stock
+        stk.Show()
+        stk.FindStockItem("123456")
+        Assert.Equal("Label Test", stk.txtProdName.Text)
+
+        Dim listed As New List(Of String)
+        Dim msgs As New List(Of String)
+        WhenShown(Of Barcode)(Sub(f)
+                                  For Each r As DataGridViewRow In f.grdBarcode.Rows
+                                      listed.Add(CStr(r.Cells("ProdNumber").Value) & " x" & CStr(r.Cells("Qty").Value))
+                                  Next
+                                  msgs.AddRange(Answering(Sub() f.btnPrint.PerformClick()))
+                                  f.Close()
+                              End Sub)
+        Dim errs As New List(Of String)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s2, e2) errs.Add(e2.Exception.ToString())
+        AddHandler Application.ThreadException, onError
+        msgs.AddRange(Answering(Sub() stk.btnBarcode.PerformClick()))
+        RemoveHandler Application.ThreadException, onError
+        stk.Close()
+        Module1.pCurrentConfig = New String("0"c, 120)
+        Assert.True(errs.Count = 0, String.Join(vbLf, errs))
+        listed.Sort()
+        Assert.True(New List(Of String) From {"12345600000 x1", "12345603270 x2"}.SequenceEqual(listed), String.Join(", ", listed) & " | " & String.Join(" | ", msgs))
+        Dim labels = Table("SELECT ProdNumber FROM RepComBarcode WHERE Station = @p0 ORDER BY ProdNumber", Module1.PcName).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray()
+        Assert.Equal({"123456000001", "123456032705", "123456032705"}, labels)
+    End Sub
+
 End Class
