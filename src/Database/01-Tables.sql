@@ -1696,14 +1696,16 @@ CREATE TABLE dbo.RepBasket (
 );
 GO
 
+-- Label rows (Barcode.PrintBarcode): ProdNumber is the printed label number (12 digits, or
+-- EAN-13 font characters) and ExpDate the expiry as shown ("03/2027"), both text.
 CREATE TABLE dbo.RepComBarcode (
     SupNo int NULL,
     ComRef nvarchar(100) NULL,
     CurrSymb nvarchar(100) NULL,
-    ExpDate datetime NULL,
+    ExpDate nvarchar(100) NULL,
     FormName nvarchar(250) NULL,
     ProdName nvarchar(250) NULL,
-    ProdNumber int NULL,
+    ProdNumber nvarchar(100) NULL,
     Quantity decimal(18,2) NULL,
     SaleTTc decimal(18,2) NULL,
     Station nvarchar(100) NULL,
