@@ -496,4 +496,58 @@ Public Class StockTests
         Assert.Equal({"123456000001", "123456032705", "123456032705"}, labels)
     End Sub
 
+    ''' <summary>
+    ''' File > Data Collector > Import with a collector file that holds a transfer and a product
+    ''' location (no count): the transfer is written (TrsTitle, TrsDetails), the quantity moves
+    ''' from the first warehouse to the second, and the location lands in ProdZone.
+    ''' </summary>
+    <Fact>
+    Public Sub DataCollectorTransferAndLocationImported()
+        Execute("DELETE FROM Stock WHERE ProdNumber = 605; DELETE FROM Items WHERE IteNo = 605; DELETE FROM ProdZone WHERE ProdNumber = 605; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (605, 'Syringe', 1, 1, 1, 2, 1, 0, 0, 0, '5000605'); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (605, 10, NULL, 1, 1, 1, 2, 0, 2)")
+        Environment.CurrentDirectory = Application.StartupPath
+        Dim dc = IO.Path.Combine(Application.StartupPath, "Data Collector")
+        If IO.Directory.Exists(dc) Then IO.Directory.Delete(dc, True)
+        Dim menu = Forms.MainMenu
+        Dim msgs = Answering(Sub() menu.ExportToolStripMenuItem.PerformClick())
+        Assert.Equal({"Export Data Complete!"}, msgs)
+
+        Dim collector = IO.Path.Combine(dc, "Import", "PDA2", "Inventory.sdf")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(collector))
+        IO.File.Copy(IO.Path.Combine(dc, "Export", "Inventory.sdf"), collector)
+        Dim sdf As New Data.SqlServerCe.SqlCeConnection("Data Source='" & collector & "';")
+        sdf.Open()
+        Dim cmd As New Data.SqlServerCe.SqlCeCommand With {.Connection = sdf, .CommandText =
+            "INSERT INTO TrsDetails (Code, Description, Quantity, ExpDate, Cost, Sale, Vat, WareNo, WareNo2, StationId) " &
+            "VALUES (605, 'Syringe', 3, NULL, 1, 2, 0, 1, 2, 'PDA2')"}
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "INSERT INTO TrsWareZone (Code, Description, WareNo, ZoneNo, BinNo, StationId) VALUES (605, 'Syringe', 2, 4, 7, 'PDA2')"
+        cmd.ExecuteNonQuery()
+        sdf.Close()
+
+        ' The collector list hands its choice back in pstrDataCollectorName (while that form is
+        ' still missing from the tree its stand-in gets the grid the menu fills).
+        If Forms.SelectDataCollector.grd Is Nothing Then Forms.SelectDataCollector.grd = New DataGridView()
+        WhenShown(Of SelectDataCollector)(Sub(f)
+                                              menu.pstrDataCollectorName = "PDA2"
+                                              f.Close()
+                                          End Sub)
+        msgs = Answering(Sub() menu.ImportToolStripMenuItem.PerformClick())
+        Assert.True(msgs.SequenceEqual({"Import Data Complete!"}), String.Join(" | ", msgs))
+        Dim trs = Table("SELECT TOP 1 TrsNo, TrsYear, WareNo1, WareNo2, TrsNote FROM TrsTitle WHERE TrsNote LIKE 'Sent From Data Collector%' ORDER BY TrsYear DESC, TrsNo DESC")
+        Assert.Equal(1, trs.Rows.Count)
+        Assert.Equal("Sent From Data Collector PDA2", trs.Rows(0)("TrsNote"))
+        Assert.Equal(1, CInt(trs.Rows(0)("WareNo1")))
+        Assert.Equal(2, CInt(trs.Rows(0)("WareNo2")))
+        Assert.Equal(3D, CDec(Scalar("SELECT SUM(Quantity) FROM TrsDetails WHERE TrsNo = @p0 AND TrsYear = @p1 AND ProdNumber = 605", trs.Rows(0)("TrsNo"), trs.Rows(0)("TrsYear"))))
+        Assert.Equal(7D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 605 AND IteWare = 1")))
+        Assert.Equal(3D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 605 AND IteWare = 2")))
+        Dim zone = Table("SELECT ZoneNo, BinNo FROM ProdZone WHERE ProdNumber = 605 AND WareNo = 2")
+        Assert.Equal(1, zone.Rows.Count)
+        Assert.Equal(4, CInt(zone.Rows(0)("ZoneNo")))
+        Assert.Equal(7, CInt(zone.Rows(0)("BinNo")))
+        Assert.False(IO.File.Exists(collector))
+    End Sub
+
 End Class
