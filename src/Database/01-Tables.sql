@@ -1706,14 +1706,16 @@ CREATE TABLE dbo.RepBasket (
 );
 GO
 
+-- Label rows (Barcode.PrintBarcode): ProdNumber is the printed label number (12 digits, or
+-- EAN-13 font characters) and ExpDate the expiry as shown ("03/2027"), both text.
 CREATE TABLE dbo.RepComBarcode (
     SupNo int NULL,
     ComRef nvarchar(100) NULL,
     CurrSymb nvarchar(100) NULL,
-    ExpDate datetime NULL,
+    ExpDate nvarchar(100) NULL,
     FormName nvarchar(250) NULL,
     ProdName nvarchar(250) NULL,
-    ProdNumber int NULL,
+    ProdNumber nvarchar(100) NULL,
     Quantity decimal(18,2) NULL,
     SaleTTc decimal(18,2) NULL,
     Station nvarchar(100) NULL,
@@ -2202,7 +2204,7 @@ CREATE TABLE dbo.TrsDetails (
     TInvYear int NULL,
     TrsConfirm bit NULL DEFAULT 0,
     TrsReturn bit NULL DEFAULT 0,
-    TrsType int NULL,
+    TrsType nvarchar(100) NULL,
     tsPOS bigint NULL,
     TWareNo int NULL,
     Vat decimal(18,2) NULL,
@@ -2225,7 +2227,7 @@ CREATE TABLE dbo.TrsTitle (
     TrsDate datetime NULL,
     TrsLowRate decimal(18,6) NULL,
     TrsNote nvarchar(500) NULL,
-    TrsRef int NULL,
+    TrsRef nvarchar(100) NULL,
     TrsTotal decimal(18,2) NULL,
     TrsTotalTtc decimal(18,2) NULL,
     TrsTotalVat decimal(18,2) NULL,
