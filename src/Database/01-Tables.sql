@@ -761,8 +761,15 @@ GO
 
 CREATE TABLE dbo.EventsSetup (
     EventId int NOT NULL,
+    EndNumber int NULL,
     EventDateTime datetime NULL,
+    EventName nvarchar(250) NULL,
     EventNo int NULL,
+    ImagePath nvarchar(500) NULL,
+    ReservedType int NULL DEFAULT 0,
+    StartNumber int NULL,
+    TotalTickets int NULL,
+    UseNumbering bit NULL DEFAULT 0,
     CONSTRAINT PK_EventsSetup PRIMARY KEY (EventId)
 );
 GO
