@@ -93,10 +93,11 @@ Partial Public Class EventSetup
             grdTickets.Enabled = True
             FillGrdTicketInfo()
         Else
-            EnableControls(False)
+            ' The grid may repaint (and follow its old current row) as soon as it is enabled again.
             Dim intEventId As Integer = Val(txtId.Text)
             FillGrdNewEventsInfo()
             FindEvent(intEventId)
+            EnableControls(False)
         End If
         SetButtons()
     End Sub
@@ -119,7 +120,7 @@ Partial Public Class EventSetup
 
     Private Sub FillGrdNewEventsInfo()
         DTEventsInfo = FillDT("SELECT a.EventId AS Id, COALESCE(b.TypeName,'') AS Event, COALESCE(a.EventName,'') AS Name, a.EventDateTime AS 'Date', " & _
-                              "CASE COALESCE(a.ReservedType,0) WHEN 1 THEN 'General Admission' WHEN 2 THEN 'Both' ELSE 'Reserved' END AS Seats, " & _
+                              "(CASE COALESCE(a.ReservedType,0) WHEN 1 THEN 'General Admission' WHEN 2 THEN 'Both' ELSE 'Reserved' END) AS Seats, " & _
                               "COALESCE(a.StartNumber,0) AS 'Start No', COALESCE(a.EndNumber,0) AS 'End No', COALESCE(a.TotalTickets,0) AS 'Total Tickets', " & _
                               "COALESCE(a.ImagePath,'') AS Image, a.EventNo, COALESCE(a.ReservedType,0) AS ReservedType, COALESCE(a.UseNumbering,0) AS UseNumbering " & _
                               "FROM EventsSetup a LEFT OUTER JOIN [Type] b ON a.EventNo = b.TypeNo " & _
