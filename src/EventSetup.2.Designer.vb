@@ -423,7 +423,6 @@ Partial Class EventSetup
         Me.grdNewEventsInfo.Name = "grdNewEventsInfo"
         Me.grdNewEventsInfo.ReadOnly = True
         Me.grdNewEventsInfo.RowHeadersVisible = False
-        Me.grdNewEventsInfo.RowTemplate.Height = 17
         Me.grdNewEventsInfo.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.grdNewEventsInfo.Size = New System.Drawing.Size(982, 366)
         Me.grdNewEventsInfo.TabIndex = 14
@@ -469,7 +468,6 @@ Partial Class EventSetup
         Me.grdEvents.Name = "grdEvents"
         Me.grdEvents.ReadOnly = True
         Me.grdEvents.RowHeadersVisible = False
-        Me.grdEvents.RowTemplate.Height = 17
         Me.grdEvents.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.grdEvents.Size = New System.Drawing.Size(600, 468)
         Me.grdEvents.TabIndex = 1
@@ -591,7 +589,6 @@ Partial Class EventSetup
         Me.grdTickets.Name = "grdTickets"
         Me.grdTickets.ReadOnly = True
         Me.grdTickets.RowHeadersVisible = False
-        Me.grdTickets.RowTemplate.Height = 17
         Me.grdTickets.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.grdTickets.Size = New System.Drawing.Size(336, 466)
         Me.grdTickets.TabIndex = 4
@@ -610,7 +607,6 @@ Partial Class EventSetup
         Me.grdTicketInfo.Name = "grdTicketInfo"
         Me.grdTicketInfo.ReadOnly = True
         Me.grdTicketInfo.RowHeadersVisible = False
-        Me.grdTicketInfo.RowTemplate.Height = 17
         Me.grdTicketInfo.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.grdTicketInfo.Size = New System.Drawing.Size(640, 466)
         Me.grdTicketInfo.TabIndex = 5
@@ -661,7 +657,6 @@ Partial Class EventSetup
         Me.grdSeats.Name = "grdSeats"
         Me.grdSeats.ReadOnly = True
         Me.grdSeats.RowHeadersVisible = False
-        Me.grdSeats.RowTemplate.Height = 17
         Me.grdSeats.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.grdSeats.Size = New System.Drawing.Size(560, 460)
         Me.grdSeats.TabIndex = 2
@@ -680,7 +675,6 @@ Partial Class EventSetup
         Me.grdNewTickets.Name = "grdNewTickets"
         Me.grdNewTickets.ReadOnly = True
         Me.grdNewTickets.RowHeadersVisible = False
-        Me.grdNewTickets.RowTemplate.Height = 17
         Me.grdNewTickets.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.grdNewTickets.Size = New System.Drawing.Size(416, 460)
         Me.grdNewTickets.TabIndex = 3

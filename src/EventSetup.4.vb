@@ -461,6 +461,10 @@ Partial Public Class EventSetup
     Private Function SaveSeats() As Boolean
         grdSeats.EndEdit()
         CType(Me.BindingContext(DTSeats), CurrencyManager).EndCurrentEdit()
+        ' A blank line is left out of the save (Mono's grid hands its empty new line to the table).
+        For Each dr As DataRow In DTSeats.Select("[Row] IS NULL AND SeatCount IS NULL")
+            dr.AcceptChanges()
+        Next
         Try
             DASeats.Update(DTSeats)
         Catch ex As SqlException
@@ -566,6 +570,7 @@ Partial Public Class EventSetup
             cmd.ExecuteNonQuery()
             For Each dr As DataRow In DTTickets.Rows
                 If dr.RowState = DataRowState.Deleted Then Continue For
+                If IsDBNull(dr("CategNo")) And IsDBNull(dr("Ticket No")) Then Continue For
                 cmdInsert.Parameters.Clear()
                 cmdInsert.Parameters.AddWithValue("@EventId", CInt(txtEventNo.Text))
                 cmdInsert.Parameters.AddWithValue("@CategNo", dr("CategNo"))

@@ -153,6 +153,7 @@ Public Class EventSetupTests
         Next
         f.btnModify.PerformClick()
         Assert.Equal("&Modify", f.btnModify.Text)
+        Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM Seats WHERE EventId = @p0", id)))
         Assert.Equal(7, CInt(Scalar("SELECT SUM(SeatCount) FROM Seats WHERE EventId = @p0 AND CategNo = 2 AND SectorNo = 0 AND WareNo = 1", id)))
 
         ' Reservations lists the event and draws its seats from those rows; saved, each has its place.
