@@ -132,6 +132,8 @@ Partial Public Class EventSetup
             .Columns("UseNumbering").Visible = False
             .Columns("Id").Width = 50
             .Columns("Date").DefaultCellStyle.Format = "dd/MM/yyyy HH:mm"
+            .Columns("Date").Width = 110
+            .Columns("Seats").Width = 120
             .Columns("Image").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         End With
         lblTotEvents.Text = DTEventsInfo.Rows.Count & " Events"
