@@ -47,7 +47,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         End Function
 
         ''' <summary>What the report holds, as plain text: its non-empty text objects, its rows (in the
-        ''' order of its sort fields) and its subreports. Suppressed objects are left out.</summary>
+        ''' order of its sort fields, images left out) and its subreports. Suppressed objects are left out.</summary>
         Friend Function ToText() As String
             Dim sb As New StringBuilder
             sb.AppendLine("Report: " & ReportName())
@@ -58,7 +58,9 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 End If
             Next
             If dtSource IsNot Nothing Then
-                Dim cols = dtSource.Columns.Cast(Of DataColumn)().Where(Function(c) c.DataType IsNot GetType(Byte())).ToList()
+                ' A column is left out when an object named after it (ProdName1 for ProdName) is suppressed.
+                Dim hidden = ReportDefinition.ReportObjects.Where(Function(o) o.ObjectFormat.EnableSuppress).Select(Function(o) o.Name.TrimEnd("0123456789".ToCharArray())).ToList()
+                Dim cols = dtSource.Columns.Cast(Of DataColumn)().Where(Function(c) c.DataType IsNot GetType(Byte()) AndAlso Not hidden.Contains(c.ColumnName, StringComparer.OrdinalIgnoreCase)).ToList()
                 Dim rows = New DataView(dtSource, "", DataDefinition.SortFields.SortText(dtSource), DataViewRowState.CurrentRows)
                 Dim cells = rows.Cast(Of DataRowView)().Select(Function(r) cols.Select(Function(c) Convert.ToString(r(c.ColumnName))).ToArray()).ToList()
                 Dim widths = cols.Select(Function(c, i) Math.Min(40, Math.Max(c.ColumnName.Length, cells.Select(Function(r) r(i).Length).DefaultIfEmpty(0).Max()))).ToArray()
