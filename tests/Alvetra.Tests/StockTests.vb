@@ -1,0 +1,553 @@
+Imports System.Data.SqlClient
+Imports Alvetra
+
+''' <summary>
+''' The stock-side forms on the fresh database of the shared fixture, driven through their own
+''' buttons as a user would, with the rows checked in the database: an item created, found,
+''' modified and deleted in Stock; a purchase raising the stock; a supplier return lowering it; an
+''' inventory count and its posting; the label numbers with their check digit. Needs a display.
+''' </summary>
+<Collection("Database")>
+Public Class StockTests
+
+    Private ReadOnly Fixture As SqlServerFixture
+
+    Public Sub New(fixture As SqlServerFixture)
+        Me.Fixture = fixture
+        ' Logged in with every permission, one workstation configured on warehouse 1, and no
+        ' configuration switch on.
+        Module1.pCurrentSecurity = New String("1"c, 200)
+        Module1.pCurrentConfig = New String("0"c, 120)
+        Module1.pUserAdmin = True
+        Module1.pCurrentUser = "1"
+        If CInt(Scalar("SELECT COUNT(*) FROM Configure WHERE StationId = @p0", Module1.PcName)) = 0 Then
+            Execute("INSERT INTO Configure (StationId, Config, CurrNo, CurrNoDefault, WareNo, LocationTypeNo, BarcNo) VALUES (@p0, @p1, 1, 1, 1, 0, 0)",
+                    Module1.PcName, Module1.pCurrentConfig)
+        End If
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter("SELECT a.*, COALESCE(a.CurrNoDefault, 1) AS 'DefaultCurr', COALESCE(a.LocationTypeNo, 0) AS 'LocType', COALESCE(a.BarcNo,0) AS BarNo FROM Configure a WHERE StationId = @p0", Module1.objConn)
+            da.SelectCommand.Parameters.AddWithValue("@p0", Module1.PcName)
+            da.Fill(dt)
+        End Using
+        Module1.pDTConfig = dt
+        ' The suppliers list reads the Projects form's project number on every search; while that
+        ' form's designer is still missing its text box is made here.
+        If Forms.Projects.txtProjectNo Is Nothing Then Forms.Projects.txtProjectNo = New TextBox()
+    End Sub
+
+    Private Shared ReadOnly Property Forms As Alvetra.My.MyProject.MyForms
+        Get
+            Return Alvetra.My.MyProject.Forms
+        End Get
+    End Property
+
+    Private Shared Function Scalar(sql As String, ParamArray values() As Object) As Object
+        Using cmd As New SqlCommand(sql, Module1.objConn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Dim dt As New DataTable
+            Using da As New SqlDataAdapter(cmd)
+                da.Fill(dt)
+            End Using
+            Return If(dt.Rows.Count = 0, Nothing, dt.Rows(0)(0))
+        End Using
+    End Function
+
+    Private Shared Sub Execute(sql As String, ParamArray values() As Object)
+        Using cmd As New SqlCommand(sql, Module1.objConn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Module1.objConn.Open()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                Module1.objConn.Close()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next message box with Yes as soon as a caller shows it.
+    ''' </summary>
+    Private Shared Sub AnswerYes()
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal AndAlso x.GetType().Name.Contains("MessageBox"))
+                                 If f IsNot Nothing Then
+                                     tmr.Stop()
+                                     tmr.Dispose()
+                                     f.DialogResult = DialogResult.Yes
+                                 End If
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Runs act, closing every message box it shows (the answer is Yes) and returning their texts.
+    ''' </summary>
+    Private Shared Function Answering(act As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                                     If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                                         texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                         f.DialogResult = DialogResult.Yes
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+        Try
+            act()
+        Finally
+            tmr.Stop()
+            tmr.Dispose()
+        End Try
+        Return texts
+    End Function
+
+    ''' <summary>Runs act on the first open form of type T as soon as a caller shows it.</summary>
+    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                 If f IsNot Nothing AndAlso f.Visible Then
+                                     tmr.Stop()
+                                     tmr.Dispose()
+                                     act(f)
+                                 End If
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    Private Shared Function Table(sql As String, ParamArray values() As Object) As DataTable
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter(sql, Module1.objConn)
+            For i As Integer = 0 To values.Length - 1
+                da.SelectCommand.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    ''' <summary>
+    ''' A second database on the fixture's server, made from src/Database as the fixture makes MyDB,
+    ''' for the jobs that replace whole tables.
+    ''' </summary>
+    Private Sub CreateDatabase(name As String)
+        Dim d = New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not IO.Directory.Exists(IO.Path.Combine(d.FullName, "stubs", "SqlServer"))
+            d = d.Parent
+        End While
+        Dim exe = {"Debug", "Release"}.Select(Function(c) IO.Path.Combine(d.FullName, "stubs", "SqlServer", "bin", c, "net48", "SqlServer.exe")) _
+            .Where(AddressOf IO.File.Exists).OrderByDescending(Function(f) IO.File.GetLastWriteTimeUtc(f)).First()
+        Dim dbDir = IO.Path.Combine(d.FullName, "src", "Database")
+        Dim scripts = IO.Directory.GetFiles(dbDir, "*.sql", IO.SearchOption.AllDirectories).OrderBy(Function(f) f, StringComparer.Ordinal)
+        Dim runner As New ProcessStartInfo("mono", """" & exe & """ --script " & String.Join(" ", scripts.Select(Function(f) """" & f & """")) &
+            " --server 127.0.0.1," & Fixture.Port & " --user " & Fixture.Login & " --password " & Fixture.Password & " --database " & name & " --create") With {
+            .UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True}
+        Using p = Process.Start(runner)
+            Dim errors = p.StandardError.ReadToEndAsync()
+            p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Assert.True(p.ExitCode = 0, errors.Result)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ItemCreatedFoundModifiedAndDeleted()
+        Dim stk = Forms.Stock
+        stk.Show()
+        stk.btnNew.PerformClick()
+        Assert.Equal("&Save", stk.btnNew.Text)
+        Dim code = stk.txtProdNumber.Text
+        stk.txtProdName.Text = "Aspirin 100"
+        stk.txtSale.Text = "12.50"
+        stk.txtVAT.Text = "10.00"
+        stk.txtQtyMin.Text = "3"
+        stk.btnNew.PerformClick()
+        Assert.Equal("&New", stk.btnNew.Text)
+        Assert.Equal("Aspirin 100", Scalar("SELECT ProdName FROM Stock WHERE ProdNumber = @p0", CInt(code)))
+        Assert.Equal(12.5D, CDec(Scalar("SELECT Sale FROM Stock WHERE ProdNumber = @p0", CInt(code))))
+        Assert.Equal(3D, CDec(Scalar("SELECT QtyMin FROM QtyMinMax WHERE ProdNumber = @p0 AND WareNo = 1", CInt(code))))
+
+        ' A second item, then back to the first by its code.
+        stk.btnNew.PerformClick()
+        stk.txtProdName.Text = "Bandage"
+        stk.btnNew.PerformClick()
+        Assert.Equal("Bandage", stk.txtProdName.Text)
+        stk.FindStockItem(code)
+        Assert.Equal("Aspirin 100", stk.txtProdName.Text)
+        Assert.Equal("13.75", stk.txtSaleTTC.Text)
+
+        stk.btnModify.PerformClick()
+        stk.txtProdName.Text = "Aspirin 500"
+        stk.btnModify.PerformClick()
+        Assert.Equal("&Modify", stk.btnModify.Text)
+        Assert.Equal("Aspirin 500", Scalar("SELECT ProdName FROM Stock WHERE ProdNumber = @p0", CInt(code)))
+
+        AnswerYes()
+        stk.btnDelete.PerformClick()
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Stock WHERE ProdNumber = @p0", CInt(code))))
+        Assert.Equal("Bandage", stk.txtProdName.Text)
+        stk.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Form1 > Import All SFT Stock runs the ImportAllSoftNewData script on the Soft tables that
+    ''' ImportSoftData loads from the FoxPro files: products, suppliers, brands, forms, sizes,
+    ''' countries, families, generics, quantities by expiry month, barcodes and the opening
+    ''' inventory. Run on a database of its own, as it replaces whole tables.
+    ''' </summary>
+    <Fact>
+    Public Sub SoftStagingTablesImportedIntoStock()
+        CreateDatabase("SoftDB")
+        Module1.ChangeConnection("127.0.0.1," & Fixture.Port, "SoftDB", Fixture.Login, Fixture.Password)
+        Try
+            Execute("CREATE TABLE SoftMarque (mrq_cod nvarchar(max) NULL, mrq_nam nvarchar(max) NULL, mrq_supp nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftSup (supp_cod nvarchar(max) NULL, supp_adr nvarchar(max) NULL, supp_cont nvarchar(max) NULL, supp_agent bit NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftLabo (lab_cod nvarchar(max) NULL, lab_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftFamily (fam_cod nvarchar(max) NULL, fam_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftCategory (cat_cod nvarchar(max) NULL, cat_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftMadein (mad_cod nvarchar(max) NULL, mad_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftClasse (cla_cod nvarchar(max) NULL, cla_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftActif (act_cod nvarchar(max) NULL, act_nam nvarchar(max) NULL, act_cla nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftItm (itm_cod int NULL, itm_nam nvarchar(max) NULL, itm_para bit NULL, itm_mrq nvarchar(max) NULL, itm_mad nvarchar(max) NULL, " &
+                    "  itm_lab nvarchar(max) NULL, itm_fam nvarchar(max) NULL, itm_cat nvarchar(max) NULL, itm_cnss bit NULL, itm_cur int NULL, itm_cstll Decimal(18,4) NULL, " &
+                    "  itm_cstus Decimal(18,4) NULL, itm_tvaprc Decimal(18,4) NULL, itm_prcll Decimal(18,4) NULL, itm_prcus Decimal(18,4) NULL, itm_mrg Decimal(18,4) NULL, " &
+                    "  itm_min int NULL, itm_max int NULL, itm_bar nvarchar(max) NULL, itm_dte DateTime NULL, itm_disc bit NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftExpiry (exp_cod int NULL, exp_qty int NULL, exp_dte DateTime NULL, NewCode int identity(1,1) NOT NULL); ")
+            Execute("INSERT INTO SoftMarque VALUES ('M1', 'PHARMA DEPOT', 'S1'); INSERT INTO SoftMarque VALUES ('M2', 'ALPHA-MEDICAL', 'S2'); " &
+                    "INSERT INTO SoftSup VALUES ('S1', 'Beirut', 'Call before noon', 0); INSERT INTO SoftSup VALUES ('S2', 'Tripoli', NULL, 1); " &
+                    "INSERT INTO SoftLabo VALUES ('L1', 'SANOFI'); INSERT INTO SoftFamily VALUES ('F1', 'TABLETS'); " &
+                    "INSERT INTO SoftCategory VALUES ('C1', '500 MG'); INSERT INTO SoftCategory VALUES ('C1', '500 MG AGAIN'); INSERT INTO SoftCategory VALUES ('C2', '100 ML'); " &
+                    "INSERT INTO SoftMadein VALUES ('FR', 'FRANCE'); INSERT INTO SoftClasse VALUES ('K1', 'ANALGESICS'); " &
+                    "INSERT INTO SoftActif VALUES ('A1', 'PARACETAMOL', 'K1'); " &
+                    "INSERT INTO SoftItm VALUES (1, 'PANADOL EXTRA', 0, 'M1', 'FR', 'L1', 'F1', 'C1', 1, 1, 5500, 0, 0, 8000, 0, 45, 2, 10, '6281000000011', '2015-03-01', 0); " &
+                    "INSERT INTO SoftItm VALUES (2, @p0, 1, 'M2', NULL, NULL, NULL, 'C2', 0, 1, 7700, 0, 10, 11000, 0, 30, NULL, NULL, NULL, NULL, 1); " &
+                    "INSERT INTO SoftExpiry VALUES (1, 5, '2027-03-15'); INSERT INTO SoftExpiry VALUES (1, 3, '2027-03-28'); INSERT INTO SoftExpiry VALUES (1, 4, '2028-06-02'); " &
+                    "INSERT INTO SoftExpiry VALUES (2, 7, '1990-01-01'); INSERT INTO SoftExpiry VALUES (99, 1, '2027-01-01'); ", "JOHN'S BABY OIL")
+            ' ImportSoftData adds NewCode after loading a table (ALTER TABLE ... ADD NewCode int
+            ' identity); the SQL Server stand-in leaves existing rows NULL there, so here the column
+            ' is made with the table and numbers the rows as they come.
+            Assert.Equal(2, CInt(Scalar("SELECT MAX(NewCode) FROM SoftItm")))
+            Execute("INSERT INTO Stock (ProdNumber, ProdName) VALUES (7, 'Old item'); INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol) VALUES (7, 9, 1, 1, 1)")
+
+            Dim frm = Forms.Form1
+            frm.Show()
+            Dim msgs = Answering(Sub() frm.btnImportAllSFTStock.PerformClick())
+            frm.Close()
+            Assert.Equal(2, msgs.Count)
+            Assert.True(msgs(1) = "Import Stock Operation Successfully!", msgs(1))
+
+            Dim stock = Table("SELECT ProdNumber, ProdName, ProdType, SupNo, CountryNo, BrandNo, DosageNo, WtVolNo, NSSF, AvgCost, Sale, Vat, QtyMin, ProdBarcode, ProdIsDisc FROM Stock ORDER BY ProdNumber")
+            Assert.Equal(2, stock.Rows.Count)
+            Assert.Equal(New Object() {100001, "Panadol Extra", 1, 1, 1, 1, 1, 1}, stock.Rows(0).ItemArray.Take(8).Select(Function(v) If(TypeOf v Is String, v, CObj(CInt(v)))).ToArray())
+            Assert.Equal(5500D, CDec(stock.Rows(0)("AvgCost")))
+            Assert.Equal(8000D, CDec(stock.Rows(0)("Sale")))
+            Assert.Equal("6281000000011", stock.Rows(0)("ProdBarcode"))
+            Assert.Equal(New Object() {100002, "John's Baby Oil", 2, 2, 0, 0, 0, 3}, stock.Rows(1).ItemArray.Take(8).Select(Function(v) If(TypeOf v Is String, v, CObj(CInt(v)))).ToArray())
+            Assert.Equal(7000D, CDec(stock.Rows(1)("AvgCost")))
+            Assert.Equal(10000D, CDec(stock.Rows(1)("Sale")))
+            Assert.Equal(1D, CDec(stock.Rows(1)("QtyMin")))
+
+            Dim sups = Table("SELECT SupNo, SupName, Address, Drugstore FROM Suppliers ORDER BY SupNo")
+            Assert.Equal({"Pharma Depot", "Alpha-Medical"}, sups.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("SupName"))).ToArray())
+            Assert.Equal("Beirut", sups.Rows(0)("Address"))
+            Assert.True(CBool(sups.Rows(0)("Drugstore")))
+            Assert.False(CBool(sups.Rows(1)("Drugstore")))
+            Assert.Equal("Sanofi", Scalar("SELECT BrandName FROM Brands WHERE BrandNo = 1"))
+            Assert.Equal("Tablets", Scalar("SELECT FormName FROM Form WHERE FormNo = 1"))
+            Assert.Equal({"500 Mg", "100 Ml"}, Table("SELECT VolName FROM WeightVol ORDER BY VolNo").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+            Assert.Equal("France", Scalar("SELECT CountName FROM Countries WHERE CountNo = 1"))
+            Assert.Equal("Analgesics", Scalar("SELECT PhfName FROM Family WHERE PhfNo = 1"))
+            Assert.Equal(1, CInt(Scalar("SELECT PhfNo FROM Generic WHERE PhgName = 'Paracetamol'")))
+
+            Dim items = Table("SELECT IteNo, IteQty, IteExpdate, IteWare, Price FROM Items ORDER BY IteNo, IteExpdate")
+            Assert.Equal(3, items.Rows.Count)
+            Assert.Equal(8D, CDec(items.Rows(0)("IteQty")))
+            Assert.Equal(New Date(2027, 3, 1), CDate(items.Rows(0)("IteExpdate")))
+            Assert.Equal(8000D, CDec(items.Rows(0)("Price")))
+            Assert.Equal(4D, CDec(items.Rows(1)("IteQty")))
+            Assert.Equal(New Date(2028, 6, 1), CDate(items.Rows(1)("IteExpdate")))
+            Assert.Equal(7D, CDec(items.Rows(2)("IteQty")))
+            Assert.True(IsDBNull(items.Rows(2)("IteExpdate")))
+
+            Assert.Equal(100001, CInt(Scalar("SELECT ProdNumber FROM Barcode WHERE Barcode = '6281000000011'")))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Barcode")))
+            Assert.Equal(27, CInt(Scalar("SELECT COUNT(*) FROM InvTitle")))
+            Assert.Equal("Letter P", Scalar("SELECT InvRef FROM InvTitle WHERE InvNo = 16"))
+            Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM InvDetails WHERE InvNo = 16")))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM InvDetails WHERE InvNo = 10")))
+        Finally
+            Module1.ChangeConnection("127.0.0.1," & Fixture.Port, SqlServerFixture.DatabaseName, Fixture.Login, Fixture.Password)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Picks the supplier whose number is code in the suppliers list the caller opens, as a user
+    ''' would: the row is highlighted (RowPrePaint hands it back) and Ok pressed.
+    ''' </summary>
+    Private Shared Sub PickSupplierWhenShown(code As Integer)
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim f = Application.OpenForms.OfType(Of SuppliersList)().FirstOrDefault()
+                                 If f Is Nothing OrElse Not f.Visible Then Return
+                                 Dim g = f.grdSupList
+                                 Dim row = g.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) CStr(r.Cells("No").Value) = CStr(code))
+                                 If row Is Nothing Then Return
+                                 tmr.Stop()
+                                 tmr.Dispose()
+                                 g.CurrentCell = row.Cells("Name")
+                                 row.Selected = True
+                                 g.Refresh()
+                                 Application.DoEvents()
+                                 f.btnOk.PerformClick()
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Types text into a cell of a line-entry grid (code or barcode in Description, then the
+    ''' quantity) the way the grid commits it: current cell, value, end of edit.
+    ''' </summary>
+    Private Shared Sub TypeInto(g As DataGridView, rowIndex As Integer, column As String, value As Object)
+        g.CurrentCell = g.Rows(rowIndex).Cells(column)
+        g.Rows(rowIndex).Cells(column).Value = value
+        g.EndEdit()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>A key pressed on a control, as its KeyDown handlers see it.</summary>
+    Private Shared Sub PressKey(c As Control, key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(key)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Purchase > New: supplier from the list, reference, two lines entered by code and barcode
+    ''' with their quantities, Save. The invoice is written (ComTitle, ComDetails) and the stock
+    ''' on hand rises by the quantities bought.
+    ''' </summary>
+    <Fact>
+    Public Sub PurchaseRaisesTheQuantities()
+        Execute("DELETE FROM Suppliers WHERE SupNo = 501; INSERT INTO Suppliers (SupNo, SupName, Drugstore, IsInactive) VALUES (501, 'Depot Test', 1, 0)")
+        Execute("DELETE FROM Stock WHERE ProdNumber IN (601, 602); DELETE FROM Items WHERE IteNo IN (601, 602); " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (601, 'Vitamin C', 1, 4, 1, 4, 6, 1, 0, 0, 0, '5901234123457'); " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (602, 'Zinc', 1, 2, 1, 2, 3, 1, 11, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (602, 5, NULL, 1, 1, 1, 3, 0, 3)")
+        ' Purchase > New selects the second payment type and the first limit.
+        Execute("IF NOT EXISTS (SELECT * FROM ComPay) INSERT INTO ComPay (PayNo, PayName) VALUES (1, 'Cash'); " &
+                "IF (SELECT COUNT(*) FROM ComPay) < 2 INSERT INTO ComPay (PayNo, PayName) VALUES (2, 'Credit'); " &
+                "IF NOT EXISTS (SELECT * FROM ComLimit) INSERT INTO ComLimit (LimitNo, LimitName) VALUES (1, '30 Days')")
+        Dim pur = Forms.Purchase
+        pur.Show()
+        PickSupplierWhenShown(501)
+        Dim msgs = Answering(Sub() pur.btnNew.PerformClick())
+        Assert.Equal("&Save", pur.btnNew.Text)
+        Assert.Equal("501", pur.txtSupNoHiden.Text)
+        Dim comNo = CInt(pur.txtComNo.Text)
+        pur.txtReference.Text = "INV-77"
+
+        Dim g = pur.grdItemDetails
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Description", "5901234123457")))
+        Assert.Equal("Vitamin C", CStr(g.Rows(0).Cells("Description").Value))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Qty", 10)))
+        PressKey(g, Keys.Enter)
+        msgs.AddRange(Answering(Sub() TypeInto(g, 1, "Description", "602")))
+        Assert.Equal("Zinc", CStr(g.Rows(1).Cells("Description").Value))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 1, "Qty", 4)))
+        Assert.Equal("14", pur.txtTotQty.Text)
+
+        msgs.AddRange(Answering(Sub() pur.btnNew.PerformClick()))
+        Assert.True("&New" = pur.btnNew.Text, String.Join(" | ", msgs))
+        Assert.Equal("INV-77", Scalar("SELECT ComRef FROM ComTitle WHERE ComNo = @p0 AND ComYear = @p1", comNo, Now.Year))
+        Assert.Equal(501, CInt(Scalar("SELECT SupNo FROM ComTitle WHERE ComNo = @p0 AND ComYear = @p1", comNo, Now.Year)))
+        Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM ComDetails WHERE ComNo = @p0 AND ComYear = @p1", comNo, Now.Year)))
+        Assert.Equal(10D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 601")))
+        Assert.Equal(9D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 602")))
+        pur.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Returns > New: supplier from the list, a line entered by code with its quantity, Save. The
+    ''' return is written (RetTitle, RetDetails) and the stock on hand falls by the quantity sent
+    ''' back.
+    ''' </summary>
+    <Fact>
+    Public Sub SupplierReturnLowersTheQuantity()
+        Execute("DELETE FROM Suppliers WHERE SupNo = 502; INSERT INTO Suppliers (SupNo, SupName, Drugstore, IsInactive) VALUES (502, 'Return Depot', 1, 0)")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 603; DELETE FROM Items WHERE IteNo = 603; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (603, 'Gauze', 1, 1.5, 1, 1.5, 2.5, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (603, 10, NULL, 1, 1, 1, 2.5, 0, 2.5)")
+        Dim ret = Forms.Returns
+        ret.Show()
+        PickSupplierWhenShown(502)
+        Dim msgs = Answering(Sub() ret.btnNew.PerformClick())
+        Assert.Equal("&Save", ret.btnNew.Text)
+        Assert.Equal("502", ret.txtSupNoHiden.Text)
+        Dim retNo = CInt(ret.txtInvNo.Text)
+        ret.txtReference.Text = "RET-5"
+
+        Dim g = ret.grdDetails
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Description", "603")))
+        Assert.True("Gauze" = CStr(g.Rows(0).Cells("Description").Value), String.Join(" | ", msgs))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Qty", 4)))
+        Assert.Equal(4D, CDec(ret.txtTotQty.Text))
+
+        msgs.AddRange(Answering(Sub() ret.btnNew.PerformClick()))
+        Assert.True("&New" = ret.btnNew.Text, String.Join(" | ", msgs))
+        Assert.Equal("RET-5", Scalar("SELECT RetRef FROM RetTitle WHERE RetNo = @p0 AND RetYear = @p1", retNo, Now.Year))
+        Assert.Equal(502, CInt(Scalar("SELECT SupNo FROM RetTitle WHERE RetNo = @p0 AND RetYear = @p1", retNo, Now.Year)))
+        Assert.Equal(4D, CDec(Scalar("SELECT SUM(Quantity) FROM RetDetails WHERE RetNo = @p0 AND RetYear = @p1 AND ProdNumber = 603", retNo, Now.Year)))
+        Assert.Equal(6D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 603")))
+        ret.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Inventory > New on a counting session (Inventory type 2): the session from the list,
+    ''' reference, a product counted by code with the quantity found on the shelf, Save. The count
+    ''' is written (InvTitle, InvDetails), the session keeps the stock it was compared with
+    ''' (InvItems) and the stock on hand is posted to the count.
+    ''' </summary>
+    <Fact>
+    Public Sub InventoryCountPostedToTheStock()
+        Execute("DELETE FROM Inventory WHERE InvNo = 701; INSERT INTO Inventory (InvNo, InvName, InvLocked, InvTypeNo) VALUES (701, 'Count Session Test', 0, 2); DELETE FROM InvItems WHERE InventoryNo = 701")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 604; DELETE FROM Items WHERE IteNo = 604; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (604, 'Bandage Roll', 1, 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (604, 10, NULL, 1, 1, 1, 2, 0, 2)")
+        Dim inv = Forms.Inventory
+        inv.Show()
+        PickSupplierWhenShown(701)
+        Dim msgs = Answering(Sub() inv.btnNew.PerformClick())
+        Assert.Equal("&Save", inv.btnNew.Text)
+        Assert.Equal("701", inv.txtInventoryNo.Text)
+        Assert.Equal("2", inv.txtInvTypeNo.Text)
+        Dim invNo = CInt(inv.txtInvNo.Text)
+        inv.txtReference.Text = "Shelf A"
+
+        Dim g = inv.grdDetails
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Description", "604")))
+        Assert.True("Bandage Roll" = CStr(g.Rows(0).Cells("Description").Value), String.Join(" | ", msgs))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Qty", 7)))
+        Assert.Equal(7D, CDec(inv.txtTotQty.Text))
+
+        msgs.AddRange(Answering(Sub() inv.btnNew.PerformClick()))
+        Assert.True("&New" = inv.btnNew.Text, String.Join(" | ", msgs))
+        Assert.Equal("Shelf A", Scalar("SELECT InvRef FROM InvTitle WHERE InvNo = @p0 AND InvYear = @p1", invNo, Now.Year))
+        Assert.Equal(701, CInt(Scalar("SELECT InventoryNo FROM InvTitle WHERE InvNo = @p0 AND InvYear = @p1", invNo, Now.Year)))
+        Assert.Equal(7D, CDec(Scalar("SELECT SUM(Quantity) FROM InvDetails WHERE InvNo = @p0 AND InvYear = @p1 AND ProdNumber = 604", invNo, Now.Year)))
+        Dim kept = Table("SELECT IteQty, IteQtyOld FROM InvItems WHERE InventoryNo = 701 AND IteNo = 604")
+        Assert.Equal(1, kept.Rows.Count)
+        Assert.Equal(7D, CDec(kept.Rows(0)("IteQty")))
+        Assert.Equal(10D, CDec(kept.Rows(0)("IteQtyOld")))
+        Assert.Equal(7D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 604")))
+        inv.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Stock > Barcode on an item with two lots: the label list shows each lot with its number
+    ''' (product, month and year of expiry or 0000, the price line), and Print writes one
+    ''' label per piece with the number completed by its UPC-A check digit (RepComBarcode).
+    ''' </summary>
+    <Fact>
+    Public Sub LabelNumbersCarryTheirCheckDigit()
+        Execute("DELETE FROM Stock WHERE ProdNumber = 123456; DELETE FROM Items WHERE IteNo = 123456; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, Sale, SaleCurr, WSale, WSaleCurr, Vat, Discount, CDiscount, ProdBarcode, PrintBarc, IntroDate) VALUES (123456, 'Label Test', 1, 1, 1, 10, 1, 10, 1, 0, 0, 0, '', 1, '2025-01-01'); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (123456, 2, '2027-03-01', 1, 1, 1, 10, 0, 10); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (123456, 1, NULL, 1, 1, 1, 10, 0, 10); " &
+                "UPDATE Configure SET BarcodePrinter = '' WHERE StationId = @p0", Module1.PcName)
+        Module1.pDTConfig.Rows(0)("BarcodePrinter") = ""
+        If Module1.pDTCompany.Rows.Count = 0 Then
+            Using da As New SqlDataAdapter("SELECT * FROM Company", Module1.objConn)
+                da.Fill(Module1.pDTCompany)
+            End Using
+        End If
+        ' Switch 34 is the label printing (the Barcode and Basket buttons).
+        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(34, 1).Insert(34, "1")
+        Dim stk = Forms.Stock
+        stk.Show()
+        stk.FindStockItem("123456")
+        Assert.Equal("Label Test", stk.txtProdName.Text)
+
+        Dim listed As New List(Of String)
+        Dim msgs As New List(Of String)
+        WhenShown(Of Barcode)(Sub(f)
+                                  For Each r As DataGridViewRow In f.grdBarcode.Rows
+                                      listed.Add(CStr(r.Cells("ProdNumber").Value) & " x" & CStr(r.Cells("Qty").Value))
+                                  Next
+                                  msgs.AddRange(Answering(Sub() f.btnPrint.PerformClick()))
+                                  f.Close()
+                              End Sub)
+        Dim errs As New List(Of String)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s2, e2) errs.Add(e2.Exception.ToString())
+        AddHandler Application.ThreadException, onError
+        msgs.AddRange(Answering(Sub() stk.btnBarcode.PerformClick()))
+        RemoveHandler Application.ThreadException, onError
+        stk.Close()
+        Module1.pCurrentConfig = New String("0"c, 120)
+        Assert.True(errs.Count = 0, String.Join(vbLf, errs))
+        listed.Sort()
+        Assert.True(New List(Of String) From {"12345600000 x1", "12345603270 x2"}.SequenceEqual(listed), String.Join(", ", listed) & " | " & String.Join(" | ", msgs))
+        Dim labels = Table("SELECT ProdNumber FROM RepComBarcode WHERE Station = @p0 ORDER BY ProdNumber", Module1.PcName).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray()
+        Assert.Equal({"123456000001", "123456032705", "123456032705"}, labels)
+    End Sub
+
+    ''' <summary>
+    ''' File > Data Collector > Import with a collector file that holds a transfer and a product
+    ''' location (no count): the transfer is written (TrsTitle, TrsDetails), the quantity moves
+    ''' from the first warehouse to the second, and the location lands in ProdZone.
+    ''' </summary>
+    <Fact>
+    Public Sub DataCollectorTransferAndLocationImported()
+        Execute("DELETE FROM Stock WHERE ProdNumber = 605; DELETE FROM Items WHERE IteNo = 605; DELETE FROM ProdZone WHERE ProdNumber = 605; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (605, 'Syringe', 1, 1, 1, 2, 1, 0, 0, 0, '5000605'); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (605, 10, NULL, 1, 1, 1, 2, 0, 2)")
+        Environment.CurrentDirectory = Application.StartupPath
+        Dim dc = IO.Path.Combine(Application.StartupPath, "Data Collector")
+        If IO.Directory.Exists(dc) Then IO.Directory.Delete(dc, True)
+        Dim menu = Forms.MainMenu
+        Dim msgs = Answering(Sub() menu.ExportToolStripMenuItem.PerformClick())
+        Assert.Equal({"Export Data Complete!"}, msgs)
+
+        Dim collector = IO.Path.Combine(dc, "Import", "PDA2", "Inventory.sdf")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(collector))
+        IO.File.Copy(IO.Path.Combine(dc, "Export", "Inventory.sdf"), collector)
+        Dim sdf As New Data.SqlServerCe.SqlCeConnection("Data Source='" & collector & "';")
+        sdf.Open()
+        Dim cmd As New Data.SqlServerCe.SqlCeCommand With {.Connection = sdf, .CommandText =
+            "INSERT INTO TrsDetails (Code, Description, Quantity, ExpDate, Cost, Sale, Vat, WareNo, WareNo2, StationId) " &
+            "VALUES (605, 'Syringe', 3, NULL, 1, 2, 0, 1, 2, 'PDA2')"}
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "INSERT INTO TrsWareZone (Code, Description, WareNo, ZoneNo, BinNo, StationId) VALUES (605, 'Syringe', 2, 4, 7, 'PDA2')"
+        cmd.ExecuteNonQuery()
+        sdf.Close()
+
+        ' The collector list hands its choice back in pstrDataCollectorName (while that form is
+        ' still missing from the tree its stand-in gets the grid the menu fills).
+        If Forms.SelectDataCollector.grd Is Nothing Then Forms.SelectDataCollector.grd = New DataGridView()
+        WhenShown(Of SelectDataCollector)(Sub(f)
+                                              menu.pstrDataCollectorName = "PDA2"
+                                              f.Close()
+                                          End Sub)
+        msgs = Answering(Sub() menu.ImportToolStripMenuItem.PerformClick())
+        Assert.True(msgs.SequenceEqual({"Import Data Complete!"}), String.Join(" | ", msgs))
+        Dim trs = Table("SELECT TOP 1 TrsNo, TrsYear, WareNo1, WareNo2, TrsNote FROM TrsTitle WHERE TrsNote LIKE 'Sent From Data Collector%' ORDER BY TrsYear DESC, TrsNo DESC")
+        Assert.Equal(1, trs.Rows.Count)
+        Assert.Equal("Sent From Data Collector PDA2", trs.Rows(0)("TrsNote"))
+        Assert.Equal(1, CInt(trs.Rows(0)("WareNo1")))
+        Assert.Equal(2, CInt(trs.Rows(0)("WareNo2")))
+        Assert.Equal(3D, CDec(Scalar("SELECT SUM(Quantity) FROM TrsDetails WHERE TrsNo = @p0 AND TrsYear = @p1 AND ProdNumber = 605", trs.Rows(0)("TrsNo"), trs.Rows(0)("TrsYear"))))
+        Assert.Equal(7D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 605 AND IteWare = 1")))
+        Assert.Equal(3D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 605 AND IteWare = 2")))
+        Dim zone = Table("SELECT ZoneNo, BinNo FROM ProdZone WHERE ProdNumber = 605 AND WareNo = 2")
+        Assert.Equal(1, zone.Rows.Count)
+        Assert.Equal(4, CInt(zone.Rows(0)("ZoneNo")))
+        Assert.Equal(7, CInt(zone.Rows(0)("BinNo")))
+        Assert.False(IO.File.Exists(collector))
+    End Sub
+
+End Class
