@@ -11,18 +11,26 @@ Imports Alvetra
 ''' </summary>
 <Collection("Database")>
 Public Class DialogTests
+    Implements IDisposable
+
+    ''' <summary>The callers this test used; disposed after it, so the next test builds its own.</summary>
+    Private ReadOnly Used As New List(Of Form)
 
     Public Sub New(fixture As SqlServerFixture)
-        ' This station's configuration as the start reads it: every option off but quantities
-        ' with decimals (68), with which Sale offers the units of a pack.
+        ' Every option off but quantities with decimals (68), with which Sale offers the units of
+        ' a pack; the station's row as the start reads it.
+        Dim config As Char() = New String("0"c, 200).ToCharArray()
+        config(68) = "1"c
+        Module1.pCurrentConfig = New String(config)
         Dim sql = "SELECT a.*, COALESCE(a.CurrNoDefault, 1) AS 'DefaultCurr', b.CurrSymb, b.CurrName, COALESCE(a.LocationTypeNo, 0) AS 'LocType', " &
                   "COALESCE(a.CurrNoAccount,1) AS AccountCurrNo, COALESCE(a.BarcNo,0) AS BarNo FROM Configure a LEFT OUTER JOIN Currencys b ON a.CurrNo = b.CurrNo WHERE StationId = @p0"
         If Run(sql, Module1.PcName).Rows.Count = 0 Then
-            Run("INSERT INTO Configure (StationId, Config, WareNo, CurrNo, CurrNoDefault, LocationTypeNo, CurrNoAccount, BarcNo) VALUES (@p0, @p1, 1, 1, 1, 0, 1, 0)",
-                Module1.PcName, New String("0"c, 68) & "1" & New String("0"c, 51))
+            ' The values Configure gives a new station's first row.
+            Run("INSERT INTO Configure (StationId, Config, WareNo, CurrNo, LaserPrinter, BarcodePrinter, ReceiptPrinter, LabelPrinter, DrawerPort, DisplayPort, " &
+                "DisplayMsg1, DisplayMsg2, TextOnReceipt, RoundValue, RoundUpPer, RoundDownPer, CurrNoDefault, EventServerName, LocationTypeNo, CurrNoAccount, BarcNo) " &
+                "VALUES (@p0, @p1, 1, 1, '', '', '', '', '', '', '', '', '', 0, 50, 50, 1, '', 0, 1, 0)", Module1.PcName, Module1.pCurrentConfig)
         End If
         Module1.pDTConfig = Run(sql, Module1.PcName)
-        Module1.pCurrentConfig = Module1.pDTConfig.Rows(0)("Config")
         Module1.pCurrentUser = "1"
         Module1.pCurrentSecurity = New String("1"c, 200)
     End Sub
@@ -141,6 +149,17 @@ Public Class DialogTests
         Return Global.Alvetra.My.MyProject.Forms
     End Function
 
+    Private Function Caller(Of T As Form)(f As T) As T
+        Used.Add(f)
+        Return f
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Used.Where(Function(x) Not x.IsDisposed)
+            f.Dispose()
+        Next
+    End Sub
+
 #End Region
 
     <Fact>
@@ -149,7 +168,7 @@ Public Class DialogTests
             "INSERT INTO BillDetailsTemp (BillNo, BillYear, BillType, ProdNumber, Quantity, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col, PriceId, IsReturn) " &
             "VALUES (9401, 2026, 'Sale', 9401, 1, 0, 5, 10, 0, 1, 9401, @p0, 1, 1, 0, 0), (9401, 2026, 'Sale', 9402, 1, 5, 5, 10, 0, 1, 9402, @p0, 1, 1, 0, 0)",
             Module1.PcName & "Sale")
-        Dim sale = Forms.Sale
+        Dim sale = Caller(Forms.Sale)
         sale.txtInvNo.Text = "9401" : sale.txtInvYear.Text = "2026"
 
         Using ui As New UiDriver
@@ -167,9 +186,9 @@ Public Class DialogTests
     End Sub
 
     ''' <summary>A sale being entered: its station's lines are this test's only.</summary>
-    Private Shared Function NewSale(no As Integer) As Sale
+    Private Function NewSale(no As Integer) As Sale
         Run("DELETE FROM BillDetailsTemp WHERE StationId = @p0", Module1.PcName & "Sale")
-        Dim sale = Forms.Sale
+        Dim sale = Caller(Forms.Sale)
         sale.txtInvNo.Text = no.ToString : sale.txtInvYear.Text = "2026"
         Return sale
     End Function
@@ -257,7 +276,7 @@ Public Class DialogTests
         Run("INSERT INTO Stock (ProdNumber, ProdName) VALUES (9431, 'Shelved item'); " &
             "INSERT INTO Zones (ZoneNo, ZoneName, WareNo) VALUES (9431, 'Cold room', 1); " &
             "INSERT INTO Bins (BinNo, BinName) VALUES (9431, 'B-07')")
-        Dim stock = Forms.Stock
+        Dim stock = Caller(Forms.Stock)
         stock.txtProdNumber.Text = "9431" : stock.txtProdName.Text = "Shelved item"
 
         Using ui As New UiDriver
@@ -282,7 +301,7 @@ Public Class DialogTests
     Public Sub TextNoteEditsALabTestLineAndCloseKeepsIt()
         Run("INSERT INTO Stock (ProdNumber, ProdName) VALUES (9451, 'Culture'); " &
             "INSERT INTO TestDetails (TestNo, TestYear, ProdNumber, Quantity, Cost, Sale, Discount, VAT, Treatment, OrderId) VALUES (9451, 2026, 9451, 1, 0, 20, 0, 0, 'before', 1)")
-        Dim test = Forms.LabTest
+        Dim test = Caller(Forms.LabTest)
         test.txtTestNo.Text = "9451" : test.txtTestYear.Text = "2026"
         Invoke(test, "FillTestDetails")
         Invoke(test, "ArrangeColumns")
@@ -312,7 +331,7 @@ Public Class DialogTests
     Public Sub DataCollectorPickedForTheInventoryImport()
         Dim import = Path.Combine(Application.StartupPath, "Data Collector", "Import")
         Directory.CreateDirectory(Path.Combine(import, "Scanner9461"))
-        Dim menu = Forms.MainMenu
+        Dim menu = Caller(Forms.MainMenu)
 
         Using ui As New UiDriver
             ui.OnForm(Of SelectDataCollector)(Sub(d)
@@ -390,7 +409,7 @@ Public Class DialogTests
             Forms.SaleList.Dispose()
             Assert.Equal(no + 1, CInt(Module1.pInvNo))
             Assert.Equal(2026, CInt(Module1.pInvYear))
-            If mode = "Journal" Then Assert.Equal(7, Forms.Journal.JournalRef)
+            If mode = "Journal" Then Assert.Equal(7, Caller(Forms.Journal).JournalRef)
 
             Forms.SaleList.ShowDialog()
             Forms.SaleList.Dispose()
@@ -402,7 +421,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub SaleListClosedImportsNoPurchaseIntoATransfer()
-        Dim transfer = Forms.WTransfer
+        Dim transfer = Caller(Forms.WTransfer)
         Using ui As New UiDriver
             ui.OnForm(Of SaleList)(Sub(d) d.btnClose.PerformClick())
             Click(transfer, "btnImportPurchase_Click")
@@ -419,7 +438,7 @@ Public Class DialogTests
             "INSERT INTO ComDetails (ComNo, ComYear, Id, ProdNumber, Quantity, Cost, Discount, Vat, Sale, WareNo, Siz, Col, ExpDate) VALUES " &
             "(9561, 2026, 1, 9561, 5, 3, 0, 0, 4, 1, 1, 1, '2030-01-01'), (9561, 2026, 2, 9562, 2, 7, 0, 0, 9, 1, 1, 1, NULL)")
         Dim retNo = CInt(Scalar("SELECT COALESCE(MAX(RetNo),0)+1 FROM RetTitle WHERE RetYear = @p0", Now.Year))
-        Dim purchase = Forms.Purchase
+        Dim purchase = Caller(Forms.Purchase)
         purchase.txtComNo.Text = "9561" : purchase.txtComYear.Text = "2026"
         purchase.txtSupNoHiden.Text = "1" : purchase.txtSupName.Text = "Supplier"
         Module1.pFormName = ""
@@ -440,7 +459,7 @@ Public Class DialogTests
         ' Purchase then hands the purchase to Returns for a new return on these lines (its New,
         ' which loads them, needs the main window shown).
         Assert.Equal("OpenNewReturn", Module1.pFormName)
-        Dim returns = Forms.Returns
+        Dim returns = Caller(Forms.Returns)
         Assert.Equal({9561, 2026, 1}, {returns.intComNo, returns.intComYear, returns.intSupNo})
     End Sub
 
@@ -449,7 +468,7 @@ Public Class DialogTests
         Run("INSERT INTO Stock (ProdNumber, ProdName) VALUES (9571, 'A'), (9572, 'B'), (9573, 'C'); " &
             "INSERT INTO Orders (OrderNo, ProdNumber, Qty) VALUES (9571, 9571, 5), (9571, 9572, 3); " &
             "INSERT INTO TrsDetails (TrsNo, TrsYear, Id, ProdNumber, Quantity) VALUES (9571, 2026, 1, 9571, 4), (9571, 2026, 2, 9573, 1)")
-        Dim transfer = Forms.WTransfer
+        Dim transfer = Caller(Forms.WTransfer)
         transfer.txtInvNo.Text = "9571" : transfer.txtInvYear.Text = "2026" : transfer.txtOrderNo.Text = "9571"
         Dim shown As String = ""
 
@@ -475,7 +494,7 @@ Public Class DialogTests
             "INSERT INTO JnvTitle (JnvNo, JnvYear, JnvRef, JnvReference) VALUES (9581, 2026, 202269581, '1-9581-2026'); " &
             "INSERT INTO JnvDetails (JnvNo, JnvYear, JnvRef, Id, AccId, Amount) VALUES (9581, 2026, 202269581, 1, 1, 10)")
         Module1.pUserAdmin = True
-        Dim configure = Forms.Configure
+        Dim configure = Caller(Forms.Configure)
 
         Using ui As New UiDriver
             ui.OnForm(Of UpdateSale)(Sub(d)
@@ -504,7 +523,7 @@ Public Class DialogTests
             "INSERT INTO Money (Amount1, Amount2) VALUES (1000, 10), (500, 5); " &
             "INSERT INTO CashMov (Type, Date, Amount, CurrNo, WareNo, Description) VALUES ('Cash Deposit', @p1, 2500, 1, 1, 'float')",
             Module1.ConvertStringToMD5("pw9591"), Now)
-        Dim cash = Forms.Cash
+        Dim cash = Caller(Forms.Cash)
         cash.Show()
         ' The day's cash total, as the start-of-day count leaves it in Cash.
         cash.txtGrTotal.Text = "2,300.00"
@@ -538,7 +557,7 @@ Public Class DialogTests
             "INSERT INTO BankAcc (BankNo, AccNo, AccCurrency) VALUES (9601, 9601, 1); " &
             "INSERT INTO Checks (CheckId, InOut, ToOrder, BankName, CheckNo, CheckDate, Amount, Currency, CheckReturn, WareNo) VALUES " &
             "(9601, 'In', 'Client A', 'Other Bank', 111, '2026-03-01', 250, 1, 0, 1), (9602, 'In', 'Client B', 'Other Bank', 222, '2026-03-02', 80, 1, 0, 1)")
-        Dim bank = Forms.BankInOut
+        Dim bank = Caller(Forms.BankInOut)
         bank.Show()
         bank.cboBank.SelectedValue = 9601
 
