@@ -83,11 +83,17 @@ Public Class DialogTests
         Private ReadOnly Started As Date = Now
         Private WithEvents Tmr As New Timer With {.Interval = 50}
 
+        Private Failure As Exception
+
         Public Sub New()
+            ' Mono hands an exception of a form's handler (a Load, say) to this event.
+            AddHandler Application.ThreadException, AddressOf Unhandled
             Tmr.Start()
         End Sub
 
-        Private Failure As Exception
+        Private Sub Unhandled(sender As Object, e As Threading.ThreadExceptionEventArgs)
+            If Failure Is Nothing Then Failure = e.Exception
+        End Sub
 
         Public Sub OnForm(Of T As Form)(act As Action(Of T))
             Steps.Enqueue(Function(f)
@@ -135,11 +141,12 @@ Public Class DialogTests
 
         ''' <summary>Every expected form was answered, without a failed check.</summary>
         Public Sub Finish()
-            If Failure IsNot Nothing Then Throw New Exception("In the dialog: " & Failure.Message, Failure)
+            If Failure IsNot Nothing Then Throw New Exception("In a form: " & Failure.ToString, Failure)
             Assert.Equal(0, Steps.Count)
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
+            RemoveHandler Application.ThreadException, AddressOf Unhandled
             Tmr.Stop()
             Tmr.Dispose()
         End Sub
@@ -149,7 +156,11 @@ Public Class DialogTests
         Return Global.Alvetra.My.MyProject.Forms
     End Function
 
-    Private Function Caller(Of T As Form)(f As T) As T
+    ''' <summary>The caller's default instance, built afresh for this test (whatever an earlier test left).</summary>
+    Private Function Caller(Of T As Form)() As T
+        Dim prop = GetType(Global.Alvetra.My.MyProject.MyForms).GetProperty(GetType(T).Name)
+        prop.SetValue(Forms, Nothing)
+        Dim f = CType(prop.GetValue(Forms), T)
         Used.Add(f)
         Return f
     End Function
@@ -168,7 +179,7 @@ Public Class DialogTests
             "INSERT INTO BillDetailsTemp (BillNo, BillYear, BillType, ProdNumber, Quantity, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col, PriceId, IsReturn) " &
             "VALUES (9401, 2026, 'Sale', 9401, 1, 0, 5, 10, 0, 1, 9401, @p0, 1, 1, 0, 0), (9401, 2026, 'Sale', 9402, 1, 5, 5, 10, 0, 1, 9402, @p0, 1, 1, 0, 0)",
             Module1.PcName & "Sale")
-        Dim sale = Caller(Forms.Sale)
+        Dim sale = Caller(Of Sale)()
         sale.txtInvNo.Text = "9401" : sale.txtInvYear.Text = "2026"
 
         Using ui As New UiDriver
@@ -188,7 +199,7 @@ Public Class DialogTests
     ''' <summary>A sale being entered: its station's lines are this test's only.</summary>
     Private Function NewSale(no As Integer) As Sale
         Run("DELETE FROM BillDetailsTemp WHERE StationId = @p0", Module1.PcName & "Sale")
-        Dim sale = Caller(Forms.Sale)
+        Dim sale = Caller(Of Sale)()
         sale.txtInvNo.Text = no.ToString : sale.txtInvYear.Text = "2026"
         Return sale
     End Function
@@ -276,7 +287,7 @@ Public Class DialogTests
         Run("INSERT INTO Stock (ProdNumber, ProdName) VALUES (9431, 'Shelved item'); " &
             "INSERT INTO Zones (ZoneNo, ZoneName, WareNo) VALUES (9431, 'Cold room', 1); " &
             "INSERT INTO Bins (BinNo, BinName) VALUES (9431, 'B-07')")
-        Dim stock = Caller(Forms.Stock)
+        Dim stock = Caller(Of Stock)()
         stock.txtProdNumber.Text = "9431" : stock.txtProdName.Text = "Shelved item"
 
         Using ui As New UiDriver
@@ -301,7 +312,7 @@ Public Class DialogTests
     Public Sub TextNoteEditsALabTestLineAndCloseKeepsIt()
         Run("INSERT INTO Stock (ProdNumber, ProdName) VALUES (9451, 'Culture'); " &
             "INSERT INTO TestDetails (TestNo, TestYear, ProdNumber, Quantity, Cost, Sale, Discount, VAT, Treatment, OrderId) VALUES (9451, 2026, 9451, 1, 0, 20, 0, 0, 'before', 1)")
-        Dim test = Caller(Forms.LabTest)
+        Dim test = Caller(Of LabTest)()
         test.txtTestNo.Text = "9451" : test.txtTestYear.Text = "2026"
         Invoke(test, "FillTestDetails")
         Invoke(test, "ArrangeColumns")
@@ -331,7 +342,7 @@ Public Class DialogTests
     Public Sub DataCollectorPickedForTheInventoryImport()
         Dim import = Path.Combine(Application.StartupPath, "Data Collector", "Import")
         Directory.CreateDirectory(Path.Combine(import, "Scanner9461"))
-        Dim menu = Caller(Forms.MainMenu)
+        Dim menu = Forms.MainMenu
 
         Using ui As New UiDriver
             ui.OnForm(Of SelectDataCollector)(Sub(d)
@@ -357,8 +368,11 @@ Public Class DialogTests
     Private Shared ReadOnly Documents As New Dictionary(Of String, String) From {
         {"Sale", "INSERT INTO BillTitle (BillNo, BillYear, IsReturn, BillDate, ClientName) VALUES (@p0, 2026, 0, '2026-03-01', 'Client')"},
         {"CreditNote", "INSERT INTO BillTitle (BillNo, BillYear, IsReturn, BillDate, ClientName) VALUES (@p0, 2026, 1, '2026-03-01', 'Client')"},
-        {"Purchase", "INSERT INTO ComTitle (ComNo, ComYear, ComDate, ComRef) VALUES (@p0, 2026, '2026-03-01', 'INV-1')"},
-        {"Return", "INSERT INTO RetTitle (RetNo, RetYear, RetDate) VALUES (@p0, 2026, '2026-03-01')"},
+        {"Purchase", "INSERT INTO ComTitle (ComNo, ComYear, ComDate, ComRef, SupNo, EmpNo, ComCurrency, ComLowRate, ComPay, ComLimit, ComTotalTtc, ComTotalWithVat, ComTotalVat, ComTotal, " &
+                     "ComGlobalDisc, ComTotalSale, ComType, ComExpTotInv, ComExpShipping, ComExpTravel, ComExpVat) VALUES (@p0, 2026, '2026-03-01', 'INV-1', 1, 1, 1, 1, 1, 0, 0, 0, 0, 0, 0, 0, 1, 0, 0, 0, 0)"},
+        {"Return", "IF NOT EXISTS (SELECT SupNo FROM Suppliers WHERE SupNo = 1) INSERT INTO Suppliers (SupNo, SupName) VALUES (1, 'Supplier'); " &
+                   "INSERT INTO RetTitle (RetNo, RetYear, RetDate, SupNo, EmpNo, RetCurrency, RetLowRate, RetGlobalDisc, RetRef, ComNo, ComYear, ComRef, Note, RetTotal, RetTotalTtc, RetTotalVat, RetTotalWithVat) " &
+                   "VALUES (@p0, 2026, '2026-03-01', 1, 1, 1, 1, 0, '', 0, 0, '', '', 0, 0, 0, 0)"},
         {"Receipt", "INSERT INTO RecTitle (RecNo, RecYear, RecDate, ClientName) VALUES (@p0, 2026, '2026-03-01', 'Client')"},
         {"Payment", "INSERT INTO PayTitle (PayNo, PayYear, PayDate, PayTo) VALUES (@p0, 2026, '2026-03-01', 'Landlord')"},
         {"Expenses", "INSERT INTO ExpTitle (ExpNo, ExpYear, ExpDate, SelectName) VALUES (@p0, 2026, '2026-03-01', 'Power')"},
@@ -371,6 +385,23 @@ Public Class DialogTests
         {"Inventory", "INSERT INTO InvTitle (InvNo, InvYear, InvDate, InvWareNo) VALUES (@p0, 2026, '2026-03-01', 1)"},
         {"Journal", "INSERT INTO JnvTitle (JnvNo, JnvYear, JnvRef, JnvDate, JnvMonth, JnvReference, JnvRemark, JnvRate, JnvCurrNo, JnvType, Posted) VALUES (@p0, 2026, 7, '2026-03-01', 3, 'R', '', 1, 1, 1, 0)"},
         {"Test", "INSERT INTO TestTitle (TestNo, TestYear, TestDate, ClientName) VALUES (@p0, 2026, '2026-03-01', 'Patient')"}}
+
+    ''' <summary>Where each caller's documents are kept: table and number column.</summary>
+    Private Shared ReadOnly DocumentKeys As New Dictionary(Of String, String()) From {
+        {"Sale", {"BillTitle", "BillNo"}},
+        {"CreditNote", {"BillTitle", "BillNo"}},
+        {"Purchase", {"ComTitle", "ComNo"}},
+        {"Return", {"RetTitle", "RetNo"}},
+        {"Receipt", {"RecTitle", "RecNo"}},
+        {"Payment", {"PayTitle", "PayNo"}},
+        {"Expenses", {"ExpTitle", "ExpNo"}},
+        {"BankInOut", {"Checks", "TrsNo"}},
+        {"Consignment", {"ConsTitle", "ConsNo"}},
+        {"Delivery", {"DelTitle", "DelNo"}},
+        {"DeliveryNote", {"DeliveryNoteTitle", "DeliveryNoteNo"}},
+        {"Inventory", {"InvTitle", "InvNo"}},
+        {"Journal", {"JnvTitle", "JnvNo"}},
+        {"Test", {"TestTitle", "TestNo"}}}
 
     ''' <summary>
     ''' SaleList as each caller opens it: pFormName names the documents and pProdNumber the caller's
@@ -397,6 +428,7 @@ Public Class DialogTests
         Run(Documents(mode), no + 1)
         Module1.pFormName = mode
         Module1.pProdNumber = no & If(withYear, "/2026", "")
+        Dim journal = If(mode = "Journal", Caller(Of Journal)(), Nothing)
 
         Using ui As New UiDriver
             ui.OnForm(Of SaleList)(Sub(d)
@@ -409,7 +441,7 @@ Public Class DialogTests
             Forms.SaleList.Dispose()
             Assert.Equal(no + 1, CInt(Module1.pInvNo))
             Assert.Equal(2026, CInt(Module1.pInvYear))
-            If mode = "Journal" Then Assert.Equal(7, Caller(Forms.Journal).JournalRef)
+            If mode = "Journal" Then Assert.Equal(7, journal.JournalRef)
 
             Forms.SaleList.ShowDialog()
             Forms.SaleList.Dispose()
@@ -417,11 +449,34 @@ Public Class DialogTests
             Assert.Null(Module1.pInvYear)
             ui.Finish()
         End Using
+        ' The bare documents are taken away again, out of the way of the tests that open their forms.
+        Run("DELETE FROM " & DocumentKeys(mode)(0) & " WHERE " & DocumentKeys(mode)(1) & " IN (@p0, @p1)", no, no + 1)
+    End Sub
+
+    <Fact>
+    Public Sub SaleListBringsPurchaseToThePickedInvoice()
+        Run(Documents("Purchase"), 9541)
+        Run(Documents("Purchase"), 9542)
+        Dim purchase = Caller(Of Purchase)()
+        purchase.Show()
+
+        Using ui As New UiDriver
+            ui.OnForm(Of SaleList)(Sub(d)
+                                       Assert.Equal("Purchases", d.lblTitle.Text)
+                                       d.grd.CurrentCell = d.grd.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("No").Value) = 9541).Cells("No")
+                                       d.btnOk.PerformClick()
+                                   End Sub)
+            Click(purchase, "btnViewList_Click")
+            ui.Finish()
+        End Using
+
+        Assert.Equal("9541", purchase.txtComNo.Text)
+        Assert.Equal("2026", purchase.txtComYear.Text)
     End Sub
 
     <Fact>
     Public Sub SaleListClosedImportsNoPurchaseIntoATransfer()
-        Dim transfer = Caller(Forms.WTransfer)
+        Dim transfer = Caller(Of WTransfer)()
         Using ui As New UiDriver
             ui.OnForm(Of SaleList)(Sub(d) d.btnClose.PerformClick())
             Click(transfer, "btnImportPurchase_Click")
@@ -434,11 +489,14 @@ Public Class DialogTests
     <Fact>
     Public Sub ReturnItemsTurnsTheTickedPurchaseLinesIntoANewReturn()
         Run("INSERT INTO Stock (ProdNumber, ProdName) VALUES (9561, 'Returned item'), (9562, 'Kept item'); " &
-            "INSERT INTO ComTitle (ComNo, ComYear, ComDate) VALUES (9561, 2026, '2026-03-01'); " &
             "INSERT INTO ComDetails (ComNo, ComYear, Id, ProdNumber, Quantity, Cost, Discount, Vat, Sale, WareNo, Siz, Col, ExpDate) VALUES " &
             "(9561, 2026, 1, 9561, 5, 3, 0, 0, 4, 1, 1, 1, '2030-01-01'), (9561, 2026, 2, 9562, 2, 7, 0, 0, 9, 1, 1, 1, NULL)")
+        Run(Documents("Purchase"), 9561)
         Dim retNo = CInt(Scalar("SELECT COALESCE(MAX(RetNo),0)+1 FROM RetTitle WHERE RetYear = @p0", Now.Year))
-        Dim purchase = Caller(Forms.Purchase)
+        ' Returns opens as a child of the main window.
+        Forms.MainMenu.Show()
+        Dim returns = Caller(Of Returns)()
+        Dim purchase = Caller(Of Purchase)()
         purchase.txtComNo.Text = "9561" : purchase.txtComYear.Text = "2026"
         purchase.txtSupNoHiden.Text = "1" : purchase.txtSupName.Text = "Supplier"
         Module1.pFormName = ""
@@ -453,14 +511,16 @@ Public Class DialogTests
             ui.Finish()
         End Using
 
+        ' The ticked line, with its quantity and cost, as this station's next return.
         Dim lines = Run("SELECT BillNo, BillYear, BillType, ProdNumber, Quantity, Cost FROM BillDetailsTemp WHERE StationId = @p0", Module1.PcName & "Return")
         Assert.Equal(1, lines.Rows.Count)
         Assert.Equal({CObj(retNo), Now.Year, "Out", 9561, 2D, 3D}, lines.Rows(0).ItemArray.Select(Function(v) If(TypeOf v Is Decimal, v, If(TypeOf v Is String, v, CObj(CInt(v))))).ToArray())
-        ' Purchase then hands the purchase to Returns for a new return on these lines (its New,
-        ' which loads them, needs the main window shown).
-        Assert.Equal("OpenNewReturn", Module1.pFormName)
-        Dim returns = Caller(Forms.Returns)
-        Assert.Equal({9561, 2026, 1}, {returns.intComNo, returns.intComYear, returns.intSupNo})
+        ' Purchase then opens Returns on a new return of that number, showing the line.
+        Assert.Equal("&Save", returns.btnNew.Text)
+        Assert.Equal(retNo.ToString, returns.txtInvNo.Text)
+        Assert.Equal("9561", returns.txtComNo.Text)
+        Dim line = returns.grdDetails.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Not IsDBNull(r.Cells("Code").Value) AndAlso CInt(r.Cells("Code").Value) <> 0)
+        Assert.Equal({9561D, 2D, 3D}, {CDec(line.Cells("Code").Value), CDec(line.Cells("Qty").Value), CDec(line.Cells("Cost").Value)})
     End Sub
 
     <Fact>
@@ -468,7 +528,7 @@ Public Class DialogTests
         Run("INSERT INTO Stock (ProdNumber, ProdName) VALUES (9571, 'A'), (9572, 'B'), (9573, 'C'); " &
             "INSERT INTO Orders (OrderNo, ProdNumber, Qty) VALUES (9571, 9571, 5), (9571, 9572, 3); " &
             "INSERT INTO TrsDetails (TrsNo, TrsYear, Id, ProdNumber, Quantity) VALUES (9571, 2026, 1, 9571, 4), (9571, 2026, 2, 9573, 1)")
-        Dim transfer = Caller(Forms.WTransfer)
+        Dim transfer = Caller(Of WTransfer)()
         transfer.txtInvNo.Text = "9571" : transfer.txtInvYear.Text = "2026" : transfer.txtOrderNo.Text = "9571"
         Dim shown As String = ""
 
@@ -494,7 +554,7 @@ Public Class DialogTests
             "INSERT INTO JnvTitle (JnvNo, JnvYear, JnvRef, JnvReference) VALUES (9581, 2026, 202269581, '1-9581-2026'); " &
             "INSERT INTO JnvDetails (JnvNo, JnvYear, JnvRef, Id, AccId, Amount) VALUES (9581, 2026, 202269581, 1, 1, 10)")
         Module1.pUserAdmin = True
-        Dim configure = Caller(Forms.Configure)
+        Dim configure = Caller(Of Configure)()
 
         Using ui As New UiDriver
             ui.OnForm(Of UpdateSale)(Sub(d)
@@ -514,6 +574,8 @@ Public Class DialogTests
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM BillSettl WHERE BillNo = 9589 AND BillYear = 2026")))
         Assert.Equal(202269589L, CLng(Scalar("SELECT JnvRef FROM JnvTitle WHERE JnvNo = 9589 AND JnvYear = 2026")))
         Assert.Equal(202269589L, CLng(Scalar("SELECT JnvRef FROM JnvDetails WHERE JnvNo = 9589 AND JnvYear = 2026")))
+        ' The one-sided voucher is taken away again, out of the way of the accounting tests.
+        Run("DELETE FROM JnvDetails WHERE JnvNo = 9589; DELETE FROM JnvTitle WHERE JnvNo = 9589")
     End Sub
 
     <Fact>
@@ -523,7 +585,7 @@ Public Class DialogTests
             "INSERT INTO Money (Amount1, Amount2) VALUES (1000, 10), (500, 5); " &
             "INSERT INTO CashMov (Type, Date, Amount, CurrNo, WareNo, Description) VALUES ('Cash Deposit', @p1, 2500, 1, 1, 'float')",
             Module1.ConvertStringToMD5("pw9591"), Now)
-        Dim cash = Caller(Forms.Cash)
+        Dim cash = Caller(Of Cash)()
         cash.Show()
         ' The day's cash total, as the start-of-day count leaves it in Cash.
         cash.txtGrTotal.Text = "2,300.00"
@@ -557,7 +619,10 @@ Public Class DialogTests
             "INSERT INTO BankAcc (BankNo, AccNo, AccCurrency) VALUES (9601, 9601, 1); " &
             "INSERT INTO Checks (CheckId, InOut, ToOrder, BankName, CheckNo, CheckDate, Amount, Currency, CheckReturn, WareNo) VALUES " &
             "(9601, 'In', 'Client A', 'Other Bank', 111, '2026-03-01', 250, 1, 0, 1), (9602, 'In', 'Client B', 'Other Bank', 222, '2026-03-02', 80, 1, 0, 1)")
-        Dim bank = Caller(Forms.BankInOut)
+        ' The latest bank transaction, the one BankInOut opens on.
+        Run("INSERT INTO Checks (CheckId, InOut, TrsNo, TrsYear, TrsRef, CheckDateSent, CheckDateValue, TrsAmount, TrsRate, TrsCurrency, Amount, AmountRate, Currency, " &
+            "BankNo, AccNo, FromCash, CheckReturn, PartNo, IsInterest, WareNo, ToOrder) VALUES (0, 'In', 9601, 2099, 'R', '2026-03-01', '2026-03-01', 5, 1, 1, 5, 1, 1, 9601, 9601, 0, 0, 1, 0, 1, 'Cash')")
+        Dim bank = Caller(Of BankInOut)()
         bank.Show()
         bank.cboBank.SelectedValue = 9601
 
@@ -587,6 +652,7 @@ Public Class DialogTests
             ui.Finish()
         End Using
         bank.Close()
+        Run("DELETE FROM Checks WHERE TrsYear = 2099")
     End Sub
 
 End Class
