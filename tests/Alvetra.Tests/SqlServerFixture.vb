@@ -7,6 +7,9 @@ Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
 
+' Forms built on two threads at once end Mono's test host: the test classes run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Class SqlServerFixture
     Implements IDisposable
 
