@@ -229,10 +229,11 @@ Partial Module Module1
 
 #Region "Text and Pictures"
     ''' <summary>
-    ''' Exact comparison, case included.
+    ''' Comparison that ignores case: the built-in administrator's name and password are taken in
+    ''' any case, as the login's callers lower-case what was typed.
     ''' </summary>
     Public Function CompareStr(ByVal str1 As String, ByVal str2 As String) As Boolean
-        Return String.CompareOrdinal(str1, str2) = 0
+        Return String.Compare(str1, str2, StringComparison.OrdinalIgnoreCase) = 0
     End Function
 
     ''' <summary>
