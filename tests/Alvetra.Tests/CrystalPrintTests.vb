@@ -36,7 +36,8 @@ Public Class CrystalPrintTests
             Table("INSERT INTO Configure (StationId, Config, WareNo, CurrNo, CurrNoDefault, LocationTypeNo, CurrNoAccount, BarcNo, DisplayMsg1, DisplayMsg2) " &
                   "VALUES (@p0, @p1, 1, 1, 1, 0, 1, 0, '', '')", Module1.PcName, Module1.pCurrentConfig)
         End If
-        Table("UPDATE Configure SET LaserPrinter = N'Office Laser' WHERE StationId = @p0", Module1.PcName)
+        ' A configured station: its laser printer, and the pole display's messages Sale > New shows.
+        Table("UPDATE Configure SET LaserPrinter = N'Office Laser', DisplayMsg1 = COALESCE(DisplayMsg1, ''), DisplayMsg2 = COALESCE(DisplayMsg2, '') WHERE StationId = @p0", Module1.PcName)
         Module1.pDTConfig = Table("SELECT a.*, COALESCE(a.CurrNoDefault, 1) AS 'DefaultCurr', b.CurrSymb, b.CurrName, COALESCE(a.LocationTypeNo, 0) AS 'LocType', " &
                                   "COALESCE(a.CurrNoAccount,1) AS AccountCurrNo, COALESCE(a.BarcNo,0) AS BarNo " &
                                   "FROM Configure a LEFT OUTER JOIN Currencys b ON a.CurrNo = b.CurrNo WHERE StationId = @p0", Module1.PcName)
