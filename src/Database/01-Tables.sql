@@ -465,28 +465,30 @@ CREATE TABLE dbo.ComTitle (
 );
 GO
 
+-- A station's row: the printer, port and message columns are '' until Configure sets them, as
+-- Configure.InsertFirstRowConfigure writes them; printing and the pole display read them as text.
 CREATE TABLE dbo.Configure (
     Id int IDENTITY(1,1) NOT NULL,
     BarcNo int NULL,
-    BarcodePrinter nvarchar(100) NULL,
+    BarcodePrinter nvarchar(100) NULL DEFAULT '',
     Config nvarchar(max) NULL,
     CurrNo int NULL,
     CurrNoAccount int NULL,
     CurrNoDefault int NULL,
-    DisplayMsg1 nvarchar(500) NULL,
-    DisplayMsg2 nvarchar(500) NULL,
-    DisplayPort nvarchar(100) NULL,
-    DrawerPort nvarchar(100) NULL,
-    EventServerName nvarchar(250) NULL,
-    LabelPrinter nvarchar(100) NULL,
-    LaserPrinter nvarchar(100) NULL,
+    DisplayMsg1 nvarchar(500) NULL DEFAULT '',
+    DisplayMsg2 nvarchar(500) NULL DEFAULT '',
+    DisplayPort nvarchar(100) NULL DEFAULT '',
+    DrawerPort nvarchar(100) NULL DEFAULT '',
+    EventServerName nvarchar(250) NULL DEFAULT '',
+    LabelPrinter nvarchar(100) NULL DEFAULT '',
+    LaserPrinter nvarchar(100) NULL DEFAULT '',
     LocationTypeNo int NULL,
-    ReceiptPrinter nvarchar(100) NULL,
+    ReceiptPrinter nvarchar(100) NULL DEFAULT '',
     RoundDownPer decimal(18,2) NULL,
     RoundUpPer decimal(18,2) NULL,
     RoundValue decimal(18,2) NULL,
     StationId nvarchar(100) NULL,
-    TextOnReceipt nvarchar(500) NULL,
+    TextOnReceipt nvarchar(500) NULL DEFAULT '',
     WareNo int NULL,
     CONSTRAINT PK_Configure PRIMARY KEY (Id)
 );
@@ -1948,7 +1950,7 @@ CREATE TABLE dbo.Stock (
     BrandNo int NULL,
     CDiscount decimal(18,2) NULL,
     CodeMOPH int NULL,
-    Contra bit NULL DEFAULT 0,
+    Contra nvarchar(13) NULL,  -- the 13 contraindication flags as digits (Contra form)
     ContraName nvarchar(250) NULL,
     CountryNo int NULL,
     Discount decimal(18,2) NULL,

@@ -39,6 +39,13 @@ INSERT INTO SettlType (TypeNo, TypeName) VALUES (9, N'Credit');
 INSERT INTO SettlType (TypeNo, TypeName) VALUES (11, N'Unpaid');
 GO
 
+-- Purchase > New selects the second purchase type and the first purchase limit (by index, with
+-- no check); the Warehouse form in its ComPay/ComLimit modes adds more.
+INSERT INTO ComPay (PayNo, PayName) VALUES (1, N'Cash');
+INSERT INTO ComPay (PayNo, PayName) VALUES (2, N'Credit');
+INSERT INTO ComLimit (LimitNo, LimitName, LimitDays) VALUES (1, N'Immediate', 0);
+GO
+
 -- The accounting configuration rows the posting code reads by TrsNo (Sale, Returns, Payments,
 -- BankInOut, WTransfer, Delivery, PBalance, Configure); Configure only edits their accounts.
 INSERT INTO AccConfig (TrsNo, TrsName, AccDetails) VALUES (1, N'Purchases', 0);

@@ -293,10 +293,10 @@ Module Fn
             If TypeOf x Is String Then
                 Dim s = CStr(x).Trim(), l As Long
                 If s = "" Then Return 0L
-                If Long.TryParse(s, NumberStyles.AllowLeadingSign, Conv.Inv, l) Then Return l
+                If Long.TryParse(s, NumberStyles.AllowLeadingSign, Conv.Inv, l) Then Return InRange(l, t)
                 Throw New SqlError(245, "Conversion failed when converting the varchar value '" & CStr(x) & "' to data type " & t.Name & ".")
             End If
-            Return ToLng(x)
+            Return InRange(ToLng(x), t)
         End If
         If t.IsExact Then Return Math.Round(ToDec(x), t.Scale, MidpointRounding.AwayFromZero)
         If t.Name = "float" OrElse t.Name = "real" Then Return ToDbl(x)

@@ -163,7 +163,7 @@ Partial Class Session
                 If(kv.Key = "sys.columns", ", PRIMARY KEY (object_id, column_id)) WITHOUT ROWID", ")"))
         Next
         Dim schemas As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase) From {{"dbo", 1}, {"sys", 4}}
-        Using tx = Db.BeginTransaction()
+        Using tx = If(TranCount > 0, Nothing, Db.BeginTransaction())
             Dim sid = 5
             For Each s In Query("SELECT name FROM __schemas ORDER BY name")
                 schemas(CStr(s(0))) = sid : sid += 1
@@ -204,7 +204,7 @@ Partial Class Session
             For Each l In Srv.Linked
                 Ins("sys.servers", 1, l, "127.0.0.1," & Srv.Port, "SQL Server", "SQLNCLI", True)
             Next
-            tx.Commit()
+            If tx IsNot Nothing Then tx.Commit()
         End Using
     End Sub
 

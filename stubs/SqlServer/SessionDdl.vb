@@ -199,6 +199,7 @@ Partial Class Session
                     If run Then
                         If src.Cols.Any(Function(c) def.StartsWith(Tr.Q(c.Name) & " ", StringComparison.OrdinalIgnoreCase)) Then Throw New SqlError(2705, "Column names in each table must be unique. Column name '" & def.Split(""""c)(1) & "' in table '" & tname & "' is specified more than once.")
                         Wrap(Sub() Raw("ALTER TABLE " & src.Sql & " ADD COLUMN " & def))
+                        If d.Identity IsNot Nothing Then IdentityColumn(src.Prefix, tname, d, src.Prefix = "temp.")
                         If d.Timestamp IsNot Nothing Then
                             TimestampTriggers(src.Prefix, tname, d.Timestamp)
                             Raw("UPDATE " & src.Sql & " SET " & Tr.Q(d.Timestamp) & " = tf('ts')")

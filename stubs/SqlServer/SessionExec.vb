@@ -253,19 +253,25 @@ Partial Class Session
     Sub CreateTable(prefix As String, table As String, d As Tr.TableDef, isTemp As Boolean)
         Dim qt = prefix & Tr.Q(table), bare = Tr.Q(table)
         If isTemp Then Raw("CREATE TEMP TABLE IF NOT EXISTS __tident(tbl TEXT PRIMARY KEY COLLATE NOCASE, col TEXT, seed INTEGER, inc INTEGER, cur INTEGER)")
-        Dim it = If(isTemp, "__tident", "__ident")
         Raw("CREATE " & If(isTemp, "TEMP ", "") & "TABLE " & If(isTemp, bare, qt) & " (" & String.Join(", ", d.Cols.Concat(d.Constraints)) & ")")
         Raw("DELETE FROM " & IdentTable(isTemp, prefix) & " WHERE tbl = '" & table.Replace("'", "''") & "'")
-        If d.Identity IsNot Nothing Then
-            Dim lit = "'" & table.Replace("'", "''") & "'", ic = Tr.Q(d.Identity)
-            Raw("INSERT INTO " & IdentTable(isTemp, prefix) & " VALUES (" & lit & ", '" & d.Identity.Replace("'", "''") & "', " & d.Seed & ", " & d.Inc & ", " & (d.Seed - d.Inc) & ")")
-            Raw("CREATE " & If(isTemp, "TEMP ", "") & "TRIGGER " & If(isTemp, "", prefix) & Tr.Q(table & "_identity") & " AFTER INSERT ON " & bare & " BEGIN " &
-                "UPDATE " & it & " SET cur = CASE WHEN NEW." & ic & " IS NULL THEN cur + inc WHEN NEW." & ic & " > cur THEN NEW." & ic & " ELSE cur END WHERE tbl = " & lit & "; " &
-                "UPDATE " & bare & " SET " & ic & " = (SELECT cur FROM " & it & " WHERE tbl = " & lit & ") WHERE rowid = NEW.rowid AND NEW." & ic & " IS NULL; " &
-                "SELECT tf('setident', (SELECT " & ic & " FROM " & bare & " WHERE rowid = NEW.rowid)); END")
-        End If
+        If d.Identity IsNot Nothing Then IdentityColumn(prefix, table, d, isTemp)
         If d.Timestamp IsNot Nothing Then TimestampTriggers(prefix, table, d.Timestamp)
         Srv.SchemaVersion += 1
+    End Sub
+
+    ''' <summary>Makes d.Identity the table's identity column: its counter, and the trigger that numbers
+    ''' new rows. Rows already there (ALTER TABLE ... ADD col int IDENTITY) are numbered in their
+    ''' order, as SQL Server numbers them.</summary>
+    Sub IdentityColumn(prefix As String, table As String, d As Tr.TableDef, isTemp As Boolean)
+        Dim qt = prefix & Tr.Q(table), bare = Tr.Q(table), it = If(isTemp, "__tident", "__ident")
+        Dim lit = "'" & table.Replace("'", "''") & "'", ic = Tr.Q(d.Identity)
+        Raw("UPDATE " & qt & " SET " & ic & " = " & d.Seed & " + (`_n`.`rn` - 1) * " & d.Inc & " FROM (SELECT rowid AS `rid`, row_number() OVER (ORDER BY rowid) AS `rn` FROM " & qt & ") AS `_n` WHERE " & bare & ".rowid = `_n`.`rid`")
+        Raw("INSERT INTO " & IdentTable(isTemp, prefix) & " VALUES (" & lit & ", '" & d.Identity.Replace("'", "''") & "', " & d.Seed & ", " & d.Inc & ", " & d.Seed & " + ((SELECT count(*) FROM " & qt & ") - 1) * " & d.Inc & ")")
+        Raw("CREATE " & If(isTemp, "TEMP ", "") & "TRIGGER " & If(isTemp, "", prefix) & Tr.Q(table & "_identity") & " AFTER INSERT ON " & bare & " BEGIN " &
+            "UPDATE " & it & " SET cur = CASE WHEN NEW." & ic & " IS NULL THEN cur + inc WHEN NEW." & ic & " > cur THEN NEW." & ic & " ELSE cur END WHERE tbl = " & lit & "; " &
+            "UPDATE " & bare & " SET " & ic & " = (SELECT cur FROM " & it & " WHERE tbl = " & lit & ") WHERE rowid = NEW.rowid AND NEW." & ic & " IS NULL; " &
+            "SELECT tf('setident', (SELECT " & ic & " FROM " & bare & " WHERE rowid = NEW.rowid)); END")
     End Sub
 
     Sub TimestampTriggers(prefix As String, table As String, col As String)

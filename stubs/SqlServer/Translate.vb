@@ -460,7 +460,7 @@ Class Tr
     Function ConvertEx(e As Ex, t As SqlType, style As Ex) As Ex
         Dim et = e.Type
         If style Is Nothing AndAlso et IsNot Nothing Then
-            Dim same = (et.IsInteger AndAlso t.IsInteger AndAlso t.Name <> "bit") OrElse
+            Dim same = (et.IsInteger AndAlso t.IsInteger AndAlso t.Name <> "bit" AndAlso et.Rank() >= t.Rank()) OrElse
                 (et.IsString AndAlso t.IsString AndAlso t.Name.Contains("var") AndAlso (t.Length = -1 OrElse (et.Length > 0 AndAlso et.Length <= t.Length))) OrElse
                 (et.Name = t.Name AndAlso Not t.IsString AndAlso (t.Name <> "decimal" OrElse et.Scale = t.Scale))
             If same Then Return New Ex(e.Sql, t)

@@ -11,7 +11,7 @@ Partial Class Tr
         If src Is Nothing Then Return True
         If dst.IsDate Then Return Not src.IsDate
         If dst.Name = "bit" Then Return Not (src.Name = "bit" OrElse e.Sql = "0" OrElse e.Sql = "1")
-        If dst.IsInteger Then Return Not src.IsInteger
+        If dst.IsInteger Then Return Not src.IsInteger OrElse src.Rank() < dst.Rank()
         If dst.IsExact Then Return Not (src.IsInteger OrElse (src.IsExact AndAlso src.Scale <= dst.Scale))
         If dst.IsString Then Return Not src.IsString OrElse ((dst.Name = "char" OrElse dst.Name = "nchar") AndAlso dst.Length > 0)
         Return False

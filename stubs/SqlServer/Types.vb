@@ -199,6 +199,14 @@ Module Conv
         Return CLng(v)
     End Function
 
+    ''' <summary>An integer for a column or CAST of integer type t; out of t's range is SQL Server's error 8115.</summary>
+    Function InRange(l As Long, t As SqlType) As Long
+        Dim max = If(t.Name = "tinyint", 255L, If(t.Name = "smallint", 32767L, If(t.Name = "int", CLng(Integer.MaxValue), Long.MaxValue)))
+        Dim min = If(t.Name = "tinyint", 0L, If(t.Name = "smallint", -32768L, If(t.Name = "int", CLng(Integer.MinValue), Long.MinValue)))
+        If l > max OrElse l < min Then Throw New SqlError(8115, "Arithmetic overflow error converting expression to data type " & t.Name & ".")
+        Return l
+    End Function
+
     Function ToStr(v As Object) As String
         If TypeOf v Is String Then Return CStr(v)
         If TypeOf v Is Date Then Return CDate(v).ToString("MMM d yyyy h:mmtt", Inv)
@@ -257,7 +265,7 @@ Module Conv
         If IsNull(v) OrElse t Is Nothing Then Return ToSqlite(v)
         If t.IsDate Then Return FormatDate(ToDate(v))
         If t.Name = "bit" Then Return If(CBool(ToType(v, t)), 1L, 0L)
-        If t.IsInteger Then Return ToLng(v)
+        If t.IsInteger Then Return InRange(ToLng(v), t)
         If t.IsExact Then
             Return ToSqlite(Math.Round(ToDec(v), t.Scale, MidpointRounding.AwayFromZero))
         End If

@@ -48,6 +48,16 @@ Public Class DatabaseTests
         Assert.Equal(22, CInt(Scalar("SELECT COUNT(*) FROM AccConfig")))
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM PasswordConfig")))
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM ProductionConfig")))
+        ' Purchase > New takes the second purchase type and the first limit.
+        Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM ComPay")))
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM ComLimit")))
+    End Sub
+
+    ' Stock.Contra holds the Contra form's 13 flags as digits; the sale reads them one by one.
+    <Fact>
+    Public Sub StockContraKeepsTheThirteenFlags()
+        Run("INSERT INTO Stock (ProdNumber, ProdName, Contra) VALUES (9504, 'Contra Test', @p0)", "0010000000001")
+        Assert.Equal("0010000000001", Scalar("SELECT Contra FROM Stock WHERE ProdNumber = 9504"))
     End Sub
 
     <Fact>

@@ -291,6 +291,15 @@ Public Class SqlServerTests
         Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM Sizes")))
     End Sub
 
+    ' ImportSoftData: the imported rows get their new key from an identity column added afterwards.
+    <Fact>
+    Public Sub IdentityAddedToATableNumbersItsRows()
+        Exec("CREATE TABLE [SoftSup] ([SupName] nvarchar(max) NULL) INSERT INTO [SoftSup] VALUES ('B') INSERT INTO [SoftSup] VALUES ('A')")
+        Exec("ALTER TABLE [SoftSup] ADD NewCode int identity(1,1) NOT NULL;")
+        Exec("INSERT INTO SoftSup (SupName) VALUES ('C')")
+        Assert.Equal("B:1,A:2,C:3", String.Join(",", Table("SELECT SupName, NewCode FROM SoftSup ORDER BY NewCode").Rows.Cast(Of DataRow).Select(Function(x) x(0) & ":" & x(1))))
+    End Sub
+
     ' Form1/SyncAll/SynchData: the catalogue as the program queries it, and ALTER TABLE ADD behind IF NOT EXISTS.
     <Fact>
     Public Sub CatalogueQueries()

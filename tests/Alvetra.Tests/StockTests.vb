@@ -339,10 +339,6 @@ Public Class StockTests
                 "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (601, 'Vitamin C', 1, 4, 1, 4, 6, 1, 0, 0, 0, '5901234123457'); " &
                 "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (602, 'Zinc', 1, 2, 1, 2, 3, 1, 11, 0, 0, ''); " &
                 "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (602, 5, NULL, 1, 1, 1, 3, 0, 3)")
-        ' Purchase > New selects the second payment type and the first limit.
-        Execute("IF NOT EXISTS (SELECT * FROM ComPay) INSERT INTO ComPay (PayNo, PayName) VALUES (1, 'Cash'); " &
-                "IF (SELECT COUNT(*) FROM ComPay) < 2 INSERT INTO ComPay (PayNo, PayName) VALUES (2, 'Credit'); " &
-                "IF NOT EXISTS (SELECT * FROM ComLimit) INSERT INTO ComLimit (LimitNo, LimitName) VALUES (1, '30 Days')")
         Dim pur = Forms.Purchase
         pur.Show()
         PickSupplierWhenShown(501)
