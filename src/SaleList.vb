@@ -67,6 +67,14 @@ Public Class SaleList
                 lblTitle.Text = "Journal Vouchers"
                 strSql = "SELECT JnvNo AS No, JnvYear AS Year, COALESCE(JnvRef,0) AS Ref, JnvDate AS Date, JnvRemark AS Name, JnvReference AS Reference " & _
                          "FROM JnvTitle "
+            Case "Proforma"
+                lblTitle.Text = "Proformas"
+                strSql = "SELECT ProformaNo AS No, ProformaYear AS Year, ProformaDate AS Date, ClientName AS Name, Remarks AS Reference, ProformaTotalTtc AS Total " & _
+                         "FROM ProformaTitle "
+            Case "Transfer"
+                lblTitle.Text = "Transfers"
+                strSql = "SELECT a.TrsNo AS No, a.TrsYear AS Year, a.TrsDate AS Date, b.WareName AS Name, a.TrsRef AS Reference, a.TrsTotal AS Total " & _
+                         "FROM TrsTitle a LEFT OUTER JOIN Warehouse b ON a.WareNo2 = b.WareNo "
             Case "Test"
                 lblTitle.Text = "Tests"
                 strSql = "SELECT TestNo AS No, TestYear AS Year, TestDate AS Date, ClientName AS Name, InvRef AS Reference, TestTotalTtc AS Total " & _
