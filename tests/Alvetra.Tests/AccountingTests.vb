@@ -11,21 +11,17 @@ Imports Alvetra
 ''' </summary>
 <Collection("Database")>
 Public Class AccountingTests
+    Implements IDisposable
 
     Private Const Cash As Integer = 1101, Bank As Integer = 1201, Revenue As Integer = 4101, Rent As Integer = 6101, Staff As Integer = 6201
+    Private ReadOnly Fx As SqlServerFixture
 
     Public Sub New(fixture As SqlServerFixture)
-        Dim sql = "SELECT a.*, COALESCE(a.CurrNoDefault, 1) AS 'DefaultCurr', b.CurrSymb, b.CurrName, COALESCE(a.LocationTypeNo, 0) AS 'LocType', " &
-                  "COALESCE(a.CurrNoAccount,1) AS AccountCurrNo, COALESCE(a.BarcNo,0) AS BarNo FROM Configure a LEFT OUTER JOIN Currencys b ON a.CurrNo = b.CurrNo WHERE StationId = @p0"
-        If Run(sql, Module1.PcName).Rows.Count = 0 Then
-            Run("INSERT INTO Configure (StationId, Config, WareNo, CurrNo, CurrNoDefault, LocationTypeNo, CurrNoAccount, BarcNo, LaserPrinter) VALUES (@p0, @p1, 1, 1, 1, 0, 1, 0, '')",
-                Module1.PcName, New String("0"c, 120))
-        End If
-        Module1.pDTConfig = Run(sql, Module1.PcName)
         ' Cheques (79) and posting every document to the journal (91) on.
         Dim cfg = New String("0"c, 120).ToCharArray()
         cfg(79) = "1"c : cfg(91) = "1"c
-        Module1.pCurrentConfig = New String(cfg)
+        Fx = fixture
+        Fx.ConfigureStation(New String(cfg))
         Module1.pCurrentSecurity = Forms.Security.strDefaultSecurity
         Module1.pCurrentUser = "1"
         Module1.pLockDate = Date.MinValue
@@ -45,6 +41,10 @@ Public Class AccountingTests
             Run("INSERT INTO Banks (BankNo, BankName, Branch) VALUES (1, 'City Bank', 'Main')")
             Run("INSERT INTO BankAcc (BankNo, AccNo, AccNumber, AccCurrency) VALUES (1, 1, '100-200', 1)")
         End If
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Fx.RemoveStation()
     End Sub
 
 #Region "Helpers"

@@ -9,6 +9,17 @@ Imports Alvetra
 ''' </summary>
 <Collection("Database")>
 Public Class CrystalPrintTests
+    Implements IDisposable
+
+    Private ReadOnly Fx As SqlServerFixture
+
+    Public Sub New(fixture As SqlServerFixture)
+        Fx = fixture
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Fx.RemoveStation()
+    End Sub
 
     Private Shared Function Table(sql As String, ParamArray values() As Object) As DataTable
         Dim dt As New DataTable
@@ -27,20 +38,12 @@ Public Class CrystalPrintTests
     Public Sub SaleInvoiceIsPrintedWithItsLinesAndTotalInWords()
         Dim strDir = Path.Combine(Path.GetTempPath(), "alvetra-printed-" & Guid.NewGuid().ToString("N"))
         Environment.SetEnvironmentVariable("ALVETRA_PRINT_DIR", strDir)
-        ' Every switch off: no Print Preview, so the invoice goes to the printer in its full layout.
-        Module1.pCurrentConfig = New String("0"c, 200)
+        ' Every switch off: no Print Preview, so the invoice goes to the station's laser printer in
+        ' its full layout.
+        Fx.ConfigureStation(New String("0"c, 200), "Office Laser")
         Module1.pCurrentSecurity = New String("1"c, 200)
         Module1.pCurrentUser = "1"
         Module1.pLockDate = #1/1/2000#
-        If Table("SELECT StationId FROM Configure WHERE StationId = @p0", Module1.PcName).Rows.Count = 0 Then
-            Table("INSERT INTO Configure (StationId, Config, WareNo, CurrNo, CurrNoDefault, LocationTypeNo, CurrNoAccount, BarcNo, DisplayMsg1, DisplayMsg2) " &
-                  "VALUES (@p0, @p1, 1, 1, 1, 0, 1, 0, '', '')", Module1.PcName, Module1.pCurrentConfig)
-        End If
-        ' A configured station: its laser printer, and the pole display's messages Sale > New shows.
-        Table("UPDATE Configure SET LaserPrinter = N'Office Laser', DisplayMsg1 = COALESCE(DisplayMsg1, ''), DisplayMsg2 = COALESCE(DisplayMsg2, '') WHERE StationId = @p0", Module1.PcName)
-        Module1.pDTConfig = Table("SELECT a.*, COALESCE(a.CurrNoDefault, 1) AS 'DefaultCurr', b.CurrSymb, b.CurrName, COALESCE(a.LocationTypeNo, 0) AS 'LocType', " &
-                                  "COALESCE(a.CurrNoAccount,1) AS AccountCurrNo, COALESCE(a.BarcNo,0) AS BarNo " &
-                                  "FROM Configure a LEFT OUTER JOIN Currencys b ON a.CurrNo = b.CurrNo WHERE StationId = @p0", Module1.PcName)
         If Table("SELECT ProdNumber FROM Stock WHERE ProdNumber = 301").Rows.Count = 0 Then
             Table("INSERT INTO Stock (ProdNumber, ProdName, Sale, SaleCurr, WSale, WSaleCurr, Vat, AvgCost, AvgCostCurr, LastCost, LastCostCurr, Discount, CDiscount, ProdIsDisc, QtyMin, Production) " &
                   "VALUES (301, N'Zinc 15mg', 2500, 1, 2500, 1, 0, 1500, 1, 1500, 1, 0, 0, 0, 0, 1)")

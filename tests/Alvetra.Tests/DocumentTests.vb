@@ -10,11 +10,19 @@ Imports Alvetra
 ''' </summary>
 <Collection("Database")>
 Public Class DocumentTests
+    Implements IDisposable
+
+    Private ReadOnly Fx As SqlServerFixture
 
     Public Sub New(fixture As SqlServerFixture)
+        Fx = fixture
+        Fx.ConfigureStation(New String("0"c, 120))
         Module1.pCurrentSecurity = New String("1"c, 142)
-        Module1.pCurrentConfig = New String("0"c, 120)
         Module1.pCurrentUser = "1"
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Fx.RemoveStation()
     End Sub
 
     Private Shared ReadOnly Property Forms As Alvetra.My.MyProject.MyForms
@@ -299,18 +307,11 @@ Public Class DocumentTests
         Assert.Equal("5,000.00", gc.txtRest.Text)
         gc.Close()
 
-        ' The gift-card button (configuration flag 21) pays the sale with the card read; the sale
-        ' reads this station's configuration row.
+        ' The gift-card button (configuration flag 21) pays the sale with the card read.
         NewProduct(951, "Perfume", 1500, 3000, 5)
         Dim config = Module1.pCurrentConfig.ToCharArray()
         config(21) = "1"c
-        Module1.pCurrentConfig = New String(config)
-        If CInt(Scalar("SELECT COUNT(*) FROM Configure WHERE StationId = @p0", Module1.PcName)) = 0 Then
-            Query("INSERT INTO Configure (StationId, Config, WareNo, CurrNo, CurrNoDefault, LocationTypeNo, CurrNoAccount, BarcNo, DisplayMsg1, DisplayMsg2) " &
-                  "VALUES (@p0, @p1, 1, 1, 1, 0, 1, 0, '', '')", Module1.PcName, Module1.pCurrentConfig)
-        End If
-        Module1.pDTConfig = Query("SELECT a.*, COALESCE(a.CurrNoDefault, 1) AS 'DefaultCurr', b.CurrSymb, COALESCE(a.LocationTypeNo, 0) AS 'LocType' " &
-                                  "FROM Configure a LEFT OUTER JOIN Currencys b ON a.CurrNo = b.CurrNo WHERE StationId = @p0", Module1.PcName)
+        Fx.ConfigureStation(New String(config))
         Dim s = New Sale
         s.Show()
         s.btnNew.PerformClick()

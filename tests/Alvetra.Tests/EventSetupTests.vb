@@ -19,13 +19,9 @@ Public Class EventSetupTests
 
     Public Sub New(fixture As SqlServerFixture)
         Fx = fixture
-        Module1.pCurrentConfig = New String("0"c, 200)
+        Fx.ConfigureStation(New String("0"c, 200))
         Module1.pCurrentSecurity = New String("1"c, 200)
         Module1.pCurrentUser = "1"
-        If CInt(Scalar("SELECT COUNT(*) FROM Configure WHERE StationId = @p0", Module1.PcName)) = 0 Then
-            Exec("INSERT INTO Configure (StationId, Config, WareNo, CurrNo) VALUES (@p0, @p1, 1, 1)", Module1.PcName, Module1.pCurrentConfig)
-        End If
-        Module1.pDTConfig = Table("SELECT * FROM Configure WHERE StationId = @p0", Module1.PcName)
         AddHandler Watch.Tick, AddressOf AnswerMessageBoxes
         Watch.Start()
         AddHandler Application.ThreadException, AddressOf Thrown
@@ -46,6 +42,7 @@ Public Class EventSetupTests
         Watch.Stop()
         Watch.Dispose()
         RemoveHandler Application.ThreadException, AddressOf Thrown
+        Fx.RemoveStation()
     End Sub
 
     Private Shared Function Table(sql As String, ParamArray values() As Object) As DataTable

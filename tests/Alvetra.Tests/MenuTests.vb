@@ -8,18 +8,19 @@ Imports Alvetra
 ''' </summary>
 <Collection("Database")>
 Public Class MenuTests
+    Implements IDisposable
+
+    Private ReadOnly Fx As SqlServerFixture
 
     Public Sub New(fixture As SqlServerFixture)
-        Dim sql = "SELECT a.*, COALESCE(a.CurrNoDefault, 1) AS 'DefaultCurr', b.CurrSymb, b.CurrName, COALESCE(a.LocationTypeNo, 0) AS 'LocType', " &
-                  "COALESCE(a.CurrNoAccount,1) AS AccountCurrNo, COALESCE(a.BarcNo,0) AS BarNo FROM Configure a LEFT OUTER JOIN Currencys b ON a.CurrNo = b.CurrNo WHERE StationId = @p0"
-        If Run(sql, Module1.PcName).Rows.Count = 0 Then
-            Run("INSERT INTO Configure (StationId, Config, WareNo, CurrNo, CurrNoDefault, LocationTypeNo, CurrNoAccount, BarcNo) VALUES (@p0, @p1, 1, 1, 1, 0, 1, 0)",
-                Module1.PcName, New String("0"c, 120))
-        End If
-        Module1.pDTConfig = Run(sql, Module1.PcName)
-        Module1.pCurrentConfig = Module1.pDTConfig.Rows(0)("Config")
+        Fx = fixture
+        Fx.ConfigureStation(New String("0"c, 120))
         Module1.pCurrentSecurity = Forms.Security.strDefaultSecurity
         Module1.pCurrentUser = "1"
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Fx.RemoveStation()
     End Sub
 
     Private Shared ReadOnly Property Forms As Alvetra.My.MyProject.MyForms
@@ -59,6 +60,7 @@ Public Class MenuTests
                 n(0), n(1), CDate(n(2)))
         Next
         Dim menu = Forms.MainMenu
+        Dim year = menu.nupYears.Value
         For Each y In {New Object() {2029, "Nadim"}, New Object() {2030, "Rania"}}
             menu.nupYears.Value = y(0)
             Dim dn = Forms.DeliveryNote
@@ -67,6 +69,7 @@ Public Class MenuTests
             Assert.Equal(CStr(y(0)), dn.txtDeliveryNoteYear.Text)
             dn.Close()
         Next
+        menu.nupYears.Value = year
     End Sub
 
 End Class

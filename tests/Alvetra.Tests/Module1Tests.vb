@@ -52,6 +52,8 @@ Public Class Module1Tests
         Assert.Equal(8, Module1.FillInvAutoNbr("BillTitle", "BillNo", "BillYear", 2091, Module1.objConn, " AND IsReturn = 1 "))
         Assert.Equal(6, Module1.FillInvAutoNbr("BillTitle", "BillNo", "BillYear", 2092, Module1.objConn, " AND COALESCE(IsReturn,0) = 0 "))
         Assert.Equal(1, Module1.FillInvAutoNbr("BillTitle", "BillNo", "BillYear", 2093, Module1.objConn, " AND IsReturn = 1 "))
+        ' Sales without a date are taken away again: Sale's list of months has no place for them.
+        Exec("DELETE FROM BillTitle WHERE BillYear IN (2091, 2092)")
         ' A table numbered without years (SalesMen.vb:419) passes ("0", 0).
         Exec("INSERT INTO SalesMen (ManNo, ManName) VALUES (9041, 'Test')")
         Assert.Equal(CInt(Scalar("SELECT MAX(ManNo) + 1 FROM SalesMen")), Module1.FillInvAutoNbr("SalesMen", "ManNo", "0", 0, Module1.objConn, ""))

@@ -82,14 +82,22 @@ End Module
 
 <Collection("Database")>
 Public Class OutsideDatabaseTests
+    Implements IDisposable
+
+    Private ReadOnly Fx As SqlServerFixture
 
     Public Sub New(fixture As SqlServerFixture)
+        Fx = fixture
+        Fx.ConfigureStation(New String("0"c, 120))
         Module1.pCurrentSecurity = New String("1"c, 200)
-        Module1.pCurrentConfig = New String("0"c, 120)
         Module1.pUserAdmin = True
         ' The program runs from its own folder, where it keeps "Data Collector" and the files
         ' its relative paths name.
         Environment.CurrentDirectory = Application.StartupPath
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Fx.RemoveStation()
     End Sub
 
     ''' <summary>
@@ -99,8 +107,8 @@ Public Class OutsideDatabaseTests
     ''' </summary>
     <Fact>
     Public Sub DataCollectorExportWritesTheItemsAndImportReadsACountBack()
-        Execute("INSERT INTO Stock (ProdNumber, ProdName, ProdBarcode, Sale, SaleCurr, Vat) VALUES (901, @p0, '5000901', 2.5, 1, 11)", "Tea O'Brien")
-        Execute("INSERT INTO Items (IteNo, IteExpdate, IteWare, IteQty) VALUES (901, @p0, 1, 7)", New Date(2027, 3, 15))
+        Execute("INSERT INTO Stock (ProdNumber, ProdName, ProdBarcode, Sale, SaleCurr, Vat) VALUES (801, @p0, '5000801', 2.5, 1, 11)", "Tea O'Brien")
+        Execute("INSERT INTO Items (IteNo, IteExpdate, IteWare, IteQty) VALUES (801, @p0, 1, 7)", New Date(2027, 3, 15))
         Dim dc = Path.Combine(Application.StartupPath, "Data Collector")
         If Directory.Exists(dc) Then Directory.Delete(dc, True)
         Dim menu = Alvetra.My.MyProject.Forms.MainMenu
@@ -109,11 +117,11 @@ Public Class OutsideDatabaseTests
         Assert.Equal({"Export Data Complete!"}, msgs)
         Dim stock As New DataTable, items As New DataTable
         Dim sdf As New SqlCeConnection("Data Source='" & Path.Combine(dc, "Export", "Stock.sdf") & "';")
-        Dim da As New SqlCeDataAdapter With {.SelectCommand = New SqlCeCommand With {.Connection = sdf, .CommandText = "SELECT Code, Description, Barcode FROM Stock WHERE Code = 901"}}
+        Dim da As New SqlCeDataAdapter With {.SelectCommand = New SqlCeCommand With {.Connection = sdf, .CommandText = "SELECT Code, Description, Barcode FROM Stock WHERE Code = 801"}}
         da.Fill(stock)
-        da.SelectCommand.CommandText = "SELECT Code, Quantity, WareNo FROM Items WHERE Code = 901"
+        da.SelectCommand.CommandText = "SELECT Code, Quantity, WareNo FROM Items WHERE Code = 801"
         da.Fill(items)
-        Assert.Equal({901L, "Tea O'Brien", "5000901"}, stock.Rows(0).ItemArray)
+        Assert.Equal({801L, "Tea O'Brien", "5000801"}, stock.Rows(0).ItemArray)
         Assert.Equal(7, CInt(items.Rows(0)("Quantity")))
 
         Dim collector = Path.Combine(dc, "Import", "PDA1", "Inventory.sdf")
@@ -123,14 +131,14 @@ Public Class OutsideDatabaseTests
         inv.Open()
         Dim cmd As New SqlCeCommand With {.Connection = inv, .CommandText =
             "INSERT INTO InvDetails (Code, Description, Quantity, ExpDate, Discount, Cost, Sale, Vat, WareNo, ZoneNo, InventoryNo, StationId) " &
-            "VALUES (901, 'Tea', 5, '2027-03-15', 0, 1.25, 2.5, 11, 1, 0, 1, 'PDA1')"}
+            "VALUES (801, 'Tea', 5, '2027-03-15', 0, 1.25, 2.5, 11, 1, 0, 1, 'PDA1')"}
         cmd.ExecuteNonQuery()
         inv.Close()
 
         WhenShown(Of SelectDataCollector)(Sub(f) f.btnOk.PerformClick())
         msgs = Answering(Sub() menu.ImportToolStripMenuItem.PerformClick())
         Assert.Equal({"Import Data Complete!"}, msgs)
-        Dim counted = Table("SELECT Quantity, WareNo, ExpDate FROM InvDetails WHERE ProdNumber = 901")
+        Dim counted = Table("SELECT Quantity, WareNo, ExpDate FROM InvDetails WHERE ProdNumber = 801")
         Assert.Equal(5D, CDec(counted.Rows(0)("Quantity")))
         Assert.Equal(New Date(2027, 3, 1), CDate(counted.Rows(0)("ExpDate")))
         Assert.False(File.Exists(collector))
@@ -173,7 +181,13 @@ Public Class OutsideDatabaseTests
         GC.Collect()
         GC.WaitForPendingFinalizers()
         Dim menu = Alvetra.My.MyProject.Forms.MainMenu
+        ' Its Load reads the database's mail settings (none here): the program's own are put back
+        ' for the tests that send mail.
+        Dim mail = GetType(ModuleEmail).GetFields().Where(Function(x) x.Name.StartsWith("Smtp")).ToDictionary(Function(x) x, Function(x) x.GetValue(Nothing))
         Answering(Sub() menu.Show())
+        For Each kv In mail
+            kv.Key.SetValue(Nothing, kv.Value)
+        Next
         Assert.True(menu.PasswordVaultToolStripMenuItem.Available)
     End Sub
 

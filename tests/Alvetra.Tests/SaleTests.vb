@@ -33,18 +33,10 @@ Public Class SaleTests
         Dim config As Char() = New String("0"c, 200).ToCharArray()
         config(0) = "1"c
         config(22) = "1"c
-        Module1.pCurrentConfig = New String(config)
+        Fx.ConfigureStation(New String(config))
         Module1.pCurrentSecurity = New String("1"c, 200)
         Module1.pCurrentUser = "1"
         Module1.pLockDate = #1/1/2000#
-
-        If Scalar("SELECT COUNT(*) FROM Configure WHERE StationId = @p0", Module1.PcName) = 0 Then
-            Exec("INSERT INTO Configure (StationId, Config, WareNo, CurrNo, CurrNoDefault, LocationTypeNo, CurrNoAccount, BarcNo, DisplayMsg1, DisplayMsg2) " &
-                 "VALUES (@p0, @p1, 1, 1, 1, 0, 1, 0, '', '')", Module1.PcName, Module1.pCurrentConfig)
-        End If
-        Module1.pDTConfig = Table("SELECT a.*, COALESCE(a.CurrNoDefault, 1) AS 'DefaultCurr', b.CurrSymb, b.CurrName, COALESCE(a.LocationTypeNo, 0) AS 'LocType', " &
-                                  "COALESCE(a.CurrNoAccount,1) AS AccountCurrNo, COALESCE(a.BarcNo,0) AS BarNo " &
-                                  "FROM Configure a LEFT OUTER JOIN Currencys b ON a.CurrNo = b.CurrNo WHERE StationId = @p0", Module1.PcName)
 
         If Scalar("SELECT COUNT(*) FROM Currencys WHERE CurrNo = 2") = 0 Then
             Exec("INSERT INTO Currencys (CurrNo, CurrName, CurrSymb, CurrActive, LowRate, HighRate, CurrRate, UpdateRate) VALUES (2, N'US Dollar', N'$', 1, @p0, @p0, @p0, 0)", DollarRate)
@@ -77,6 +69,7 @@ Public Class SaleTests
         Watch.Stop()
         Watch.Dispose()
         RemoveHandler Application.ThreadException, AddressOf Thrown
+        Fx.RemoveStation()
     End Sub
 
 #Region " Helpers "

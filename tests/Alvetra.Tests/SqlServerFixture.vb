@@ -61,6 +61,35 @@ Public Class SqlServerFixture
         Return "Data Source=127.0.0.1," & Port & ";Initial Catalog='" & db & "';User ID=" & Login & "; Password=" & Password & ";"
     End Function
 
+    ''' <summary>
+    ''' This workstation's Configure row made afresh as Configure makes a station's first row, with
+    ''' the given switches and laser printer, and read into pDTConfig as the start reads it;
+    ''' pCurrentConfig takes the switches. A test class calls it in its constructor and RemoveStation
+    ''' in its Dispose, so that no class meets another's row.
+    ''' </summary>
+    Public Sub ConfigureStation(config As String, Optional laserPrinter As String = "")
+        Module1.pDTConfig = New DataTable
+        Using da As New SqlClient.SqlDataAdapter("DELETE FROM Configure WHERE StationId = @p0; " &
+                "INSERT INTO Configure (StationId, Config, WareNo, CurrNo, LaserPrinter, BarcodePrinter, ReceiptPrinter, LabelPrinter, DrawerPort, DisplayPort, " &
+                "DisplayMsg1, DisplayMsg2, TextOnReceipt, RoundValue, RoundUpPer, RoundDownPer, CurrNoDefault, EventServerName, LocationTypeNo, CurrNoAccount, BarcNo) " &
+                "VALUES (@p0, @p1, 1, 1, @p2, '', '', '', '', '', '', '', '', 0, 50, 50, 1, '', 0, 1, 0); " &
+                "SELECT a.*, COALESCE(a.CurrNoDefault, 1) AS 'DefaultCurr', b.CurrSymb, b.CurrName, COALESCE(a.LocationTypeNo, 0) AS 'LocType', " &
+                "COALESCE(a.CurrNoAccount,1) AS AccountCurrNo, COALESCE(a.BarcNo,0) AS BarNo FROM Configure a LEFT OUTER JOIN Currencys b ON a.CurrNo = b.CurrNo WHERE StationId = @p0", Module1.objConn)
+            da.SelectCommand.Parameters.AddWithValue("@p0", Module1.PcName)
+            da.SelectCommand.Parameters.AddWithValue("@p1", config)
+            da.SelectCommand.Parameters.AddWithValue("@p2", laserPrinter)
+            da.Fill(Module1.pDTConfig)
+        End Using
+        Module1.pCurrentConfig = config
+    End Sub
+
+    Public Sub RemoveStation()
+        Using da As New SqlClient.SqlDataAdapter("DELETE FROM Configure WHERE StationId = @p0", Module1.objConn)
+            da.SelectCommand.Parameters.AddWithValue("@p0", Module1.PcName)
+            da.Fill(New DataTable)
+        End Using
+    End Sub
+
     Private Shared Function Quote(s As String) As String
         Return """" & s & """"
     End Function

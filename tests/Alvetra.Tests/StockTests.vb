@@ -9,6 +9,7 @@ Imports Alvetra
 ''' </summary>
 <Collection("Database")>
 Public Class StockTests
+    Implements IDisposable
 
     Private ReadOnly Fixture As SqlServerFixture
 
@@ -17,22 +18,16 @@ Public Class StockTests
         ' Logged in with every permission, one workstation configured on warehouse 1, and no
         ' configuration switch on.
         Module1.pCurrentSecurity = New String("1"c, 200)
-        Module1.pCurrentConfig = New String("0"c, 120)
         Module1.pUserAdmin = True
         Module1.pCurrentUser = "1"
-        If CInt(Scalar("SELECT COUNT(*) FROM Configure WHERE StationId = @p0", Module1.PcName)) = 0 Then
-            Execute("INSERT INTO Configure (StationId, Config, CurrNo, CurrNoDefault, WareNo, LocationTypeNo, BarcNo) VALUES (@p0, @p1, 1, 1, 1, 0, 0)",
-                    Module1.PcName, Module1.pCurrentConfig)
-        End If
-        Dim dt As New DataTable
-        Using da As New SqlDataAdapter("SELECT a.*, COALESCE(a.CurrNoDefault, 1) AS 'DefaultCurr', COALESCE(a.LocationTypeNo, 0) AS 'LocType', COALESCE(a.BarcNo,0) AS BarNo FROM Configure a WHERE StationId = @p0", Module1.objConn)
-            da.SelectCommand.Parameters.AddWithValue("@p0", Module1.PcName)
-            da.Fill(dt)
-        End Using
-        Module1.pDTConfig = dt
+        fixture.ConfigureStation(New String("0"c, 120))
         ' The suppliers list reads the Projects form's project number on every search; while that
         ' form's designer is still missing its text box is made here.
         If Forms.Projects.txtProjectNo Is Nothing Then Forms.Projects.txtProjectNo = New TextBox()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Fixture.RemoveStation()
     End Sub
 
     Private Shared ReadOnly Property Forms As Alvetra.My.MyProject.MyForms
@@ -454,9 +449,7 @@ Public Class StockTests
         Execute("DELETE FROM Stock WHERE ProdNumber = 123456; DELETE FROM Items WHERE IteNo = 123456; " &
                 "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, Sale, SaleCurr, WSale, WSaleCurr, Vat, Discount, CDiscount, ProdBarcode, PrintBarc, IntroDate) VALUES (123456, 'Label Test', 1, 1, 1, 10, 1, 10, 1, 0, 0, 0, '', 1, '2025-01-01'); " &
                 "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (123456, 2, '2027-03-01', 1, 1, 1, 10, 0, 10); " &
-                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (123456, 1, NULL, 1, 1, 1, 10, 0, 10); " &
-                "UPDATE Configure SET BarcodePrinter = '' WHERE StationId = @p0", Module1.PcName)
-        Module1.pDTConfig.Rows(0)("BarcodePrinter") = ""
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (123456, 1, NULL, 1, 1, 1, 10, 0, 10)")
         If Module1.pDTCompany.Rows.Count = 0 Then
             Using da As New SqlDataAdapter("SELECT * FROM Company", Module1.objConn)
                 da.Fill(Module1.pDTCompany)
