@@ -19,6 +19,7 @@ Public Module OutsideRun
     ''' </summary>
     Public Function Answering(act As Action) As List(Of String)
         Dim texts As New List(Of String)
+        Dim seen As Integer = 0
         Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler tmr.Tick, Sub()
                                  For Each f In Application.OpenForms.Cast(Of Form)().ToList()
@@ -26,7 +27,9 @@ Public Module OutsideRun
                                          texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                                          f.Close()
                                      ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
-                                         CType(f.AcceptButton, Button).PerformClick()
+                                         ' Mono lists the folder on a thread of its own; let it finish first.
+                                         seen += 1
+                                         If seen > 10 Then CType(f.AcceptButton, Button).PerformClick()
                                      End If
                                  Next
                              End Sub
@@ -201,7 +204,8 @@ Public Class OutsideTests
     ''' </summary>
     <Fact>
     Public Sub ExportToExcelWritesTheGridToTheChosenFile()
-        Dim target = Path.Combine(Path.GetTempPath(), "alvetra-export-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "alvetra-export-" & Guid.NewGuid().ToString("N"))).FullName
+        Dim target = Path.Combine(folder, "Items.xlsx")
         Using f As New Form, grd As New DataGridView
             f.Controls.Add(grd)
             grd.AllowUserToAddRows = False
@@ -215,7 +219,7 @@ Public Class OutsideTests
             Answering(Sub() Module1.ExportDatagridToExcel(grd, 0, target, "Items"))
         End Using
         Assert.Equal({"Items,", ",", "Code,Name", "901,""Tea, green""", "902,Coffee"}, File.ReadAllLines(target))
-        File.Delete(target)
+        Directory.Delete(folder, True)
     End Sub
 
     ''' <summary>
