@@ -65,6 +65,7 @@ Public Class CrystalPrintTests
         s.ckBxminiReceipt.Checked = False
         s.btnPrint.PerformClick()
         Dim printed = File.ReadAllText(Directory.GetFiles(strDir).Single())
+        Directory.Delete(strDir, True)
         s.Close()
         s.Dispose()
         Assert.StartsWith("Printer: Office Laser", printed)
