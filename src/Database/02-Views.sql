@@ -117,3 +117,32 @@ FROM RetDetails a INNER JOIN RetTitle b ON a.RetNo = b.RetNo AND a.RetYear = b.R
 WHERE a.RetType = 'In'
 GROUP BY a.RetNo, a.RetYear, a.ProdNumber, b.RetLowRate;
 GO
+
+-- Read from a POS station by SyncAll (pSvrDbo.ViewPosSales): every sale with its title, one row
+-- per line and settlement (a line repeats on each settlement row of its bill; DISTINCT on the Ts
+-- columns takes it once). A bill without lines or settlements keeps NULL there, which the
+-- reading statements' WHERE BillType / Type IS NOT NULL leave out. The column order is
+-- ImportSalesTemp's after AutoNbr, which "INSERT ... SELECT AutoNbr, H.*" relies on.
+CREATE VIEW dbo.ViewPosSales AS
+SELECT t.BillNo, t.BillYear, t.ClientNo, t.EmpNo, t.BillDate, t.BillCurrency, t.BillLowRate, t.BillTotal,
+       t.BillTotalVat, t.BillTotalTtc, t.BillTotalWithVat, t.BillGlobalDisc, t.BillProfit, t.BillRealTotal,
+       t.ClientName, t.Credit, t.OrgNo, t.BillRef, t.TWareNo, t.Sent, t.Ts AS BillTitleTs,
+       d.BillType, d.ProdNumber, d.Quantity, d.ExpDate, d.Discount, d.Cost, d.Sale, d.Vat, d.WareNo, d.Id,
+       d.StationId, d.Siz, d.Col, d.Ts AS BillDetailsTs,
+       s.[Type], s.Amount, s.CurrNo, s.Rate, s.CheckId, s.CardNo, s.Ts AS BillSettlTs
+FROM BillTitle t
+     LEFT OUTER JOIN BillDetails d ON t.BillNo = d.BillNo AND t.BillYear = d.BillYear AND t.IsReturn = d.IsReturn
+     LEFT OUTER JOIN BillSettl s ON t.BillNo = s.BillNo AND t.BillYear = s.BillYear AND t.IsReturn = s.IsReturn;
+GO
+
+-- Read from a POS station by SyncAll (pSvrDbo.ViewPosTransfer): every transfer line with its
+-- title (a transfer without lines keeps NULL there, left out by WHERE TrsType IS NOT NULL), in
+-- ImportTrsTemp's column order after AutoNbr.
+CREATE VIEW dbo.ViewPosTransfer AS
+SELECT t.TrsNo, t.TrsYear, t.TrsDate, t.TrsCurrency, t.TrsLowRate, t.TrsTotal, t.EmpNo, t.WareNo1, t.WareNo2,
+       t.TrsRef, t.TrsNote, t.Ts AS Ts_T,
+       d.TrsType, d.ProdNumber, d.Quantity, d.ExpDate, d.Cost, d.Sale, d.Vat, d.WareNo, d.Id, d.StationId,
+       d.Siz, d.Col, d.TrsConfirm, d.TrsReturn, d.Ts AS Ts_D
+FROM TrsTitle t
+     LEFT OUTER JOIN TrsDetails d ON t.TrsNo = d.TrsNo AND t.TrsYear = d.TrsYear;
+GO

@@ -152,7 +152,7 @@ BEGIN
     SET @Target = '[' + REPLACE(@DatabaseName, ']', ']]') + '].dbo.[' + REPLACE(@TableName, ']', ']]') + ']';
     SELECT @Cols = COALESCE(@Cols + ', ', '') + '[' + name + ']',
            @ACols = COALESCE(@ACols + ', ', '') + 'a.[' + name + ']'
-    FROM sys.columns WHERE object_id = OBJECT_ID(@TableName) ORDER BY column_id;
+    FROM sys.columns WHERE object_id = OBJECT_ID(@TableName) AND system_type_id <> 189 ORDER BY column_id; -- a rowversion (Ts) takes no value
     SELECT @Identity = COUNT(*) FROM sys.columns WHERE object_id = OBJECT_ID(@TableName) AND is_identity = 1;
     SET @Stat = 'IF OBJECT_ID(N''' + REPLACE(@Target, '''', '''''') + ''') IS NULL SELECT a.* INTO ' + @Target + ' FROM dbo.[' + @TableName + '] a WHERE 1 = 0; ';
     IF @WithDelete = 'TRUE' SET @Stat = @Stat + 'DELETE FROM ' + @Target + '; ';

@@ -34,7 +34,7 @@ Public Class DatabaseTests
         Assert.True(CInt(Scalar("SELECT COUNT(*) FROM sys.tables")) >= 161)
         For Each name In {"ViewCurrToCurrRate", "ViewLastDateRate", "ViewAvgCost", "ViewAvgCostRet", "ViewAvgSaleRet",
                           "ViewSumQtyBillD", "ViewSumQtyBillDTemp", "ViewSumQtyComD", "ViewSumQtyConsD", "ViewSumQtyItems",
-                          "ViewSumQtyRetD", "ViewSumQtyTrsD", "fnGetAccNoTreeMap", "fnGetAccIdTreeMap", "fnGetStockProdName",
+                          "ViewSumQtyRetD", "ViewSumQtyTrsD", "ViewPosSales", "ViewPosTransfer", "fnGetAccNoTreeMap", "fnGetAccIdTreeMap", "fnGetStockProdName",
                           "fnGetWarehouseName", "fnGetMissingPriceId", "fnCalculateTotalVolumeQty", "fnGetQtyExpdateWare",
                           "fnCopyFromToTable", "GetPercentageOfTwoStringMatching"}
             Assert.False(IsDBNull(Scalar("SELECT OBJECT_ID(@p0)", "dbo." & name)), name)
@@ -196,6 +196,44 @@ Public Class DatabaseTests
         Dim stat As String = Scalar("SELECT dbo.fnCopyFromToTable('BillDetails', 'Data2020', 'Bill', 'TRUE', '2020', 'BillTitle', 'TRUE', 'TRUE')")
         Assert.Contains("INSERT INTO [Data2020].dbo.[BillDetails] (", stat)
         Assert.Contains("INNER JOIN dbo.[BillTitle] b ON a.BillNo = b.BillNo AND a.BillYear = b.BillYear WHERE YEAR(b.BillDate) = 2020", stat)
+    End Sub
+
+    ' SyncAll imports a POS station's sales and transfers with "INSERT INTO ImportSalesTemp SELECT
+    ' AutoNbr, H.* FROM <station>.dbo.ViewPosSales AS H ..." (no column list); here the fixture's
+    ' own database is the station. A sale of one line and one settlement gives one row.
+    <Fact>
+    Public Sub ViewPosSalesAndTransferFillTheImportTables()
+        Try
+            Run("INSERT INTO BillTitle (BillNo, BillYear, BillDate, ClientNo, BillRef, BillTotal) VALUES (9601, 2001, '2001-02-01', 1, 'POS9601', 10); " &
+                "INSERT INTO BillDetails (BillNo, BillYear, Id, BillType, ProdNumber, Quantity, Sale, WareNo, StationId) VALUES (9601, 2001, 1, 'Sale', 9601, 2, 5, 1, 'POS1'); " &
+                "INSERT INTO BillSettl (BillNo, BillYear, [Type], Amount, CurrNo, Rate) VALUES (9601, 2001, 1, 10, 1, 1); " &
+                "INSERT INTO TrsTitle (TrsNo, TrsYear, TrsDate, WareNo1, WareNo2, Sent) VALUES (9601, 2001, '2001-02-01', 1, 2, 1); " &
+                "INSERT INTO TrsDetails (TrsNo, TrsYear, Id, TrsType, ProdNumber, Quantity, WareNo) VALUES (9601, 2001, 1, 'Out', 9601, 3, 1)")
+            Run("INSERT INTO ImportSalesTemp SELECT @p0, H.* FROM dbo.ViewPosSales AS H WHERE H.BillNo = @p1 AND H.BillYear = 2001; " &
+                "INSERT INTO ImportTrsTemp SELECT @p0, H.* FROM dbo.ViewPosTransfer AS H WHERE H.TrsNo = @p1 AND H.TrsYear = 2001", 7, 9601)
+            Dim sale = Run("SELECT a.AutoNbr, a.BillRef, a.ProdNumber, a.Quantity, a.StationId, a.[Type], a.Amount, CONVERT(bigint, a.BillTitleTs) AS TsPos, CONVERT(bigint, b.Ts) AS Ts " &
+                           "FROM ImportSalesTemp a INNER JOIN BillTitle b ON a.BillNo = b.BillNo AND a.BillYear = b.BillYear WHERE a.BillNo = 9601")
+            Assert.Equal(1, sale.Rows.Count)
+            Assert.Equal(7, CInt(sale.Rows(0)("AutoNbr")))
+            Assert.Equal("POS9601", sale.Rows(0)("BillRef"))
+            Assert.Equal(9601, CInt(sale.Rows(0)("ProdNumber")))
+            Assert.Equal(2D, CDec(sale.Rows(0)("Quantity")))
+            Assert.Equal("POS1", sale.Rows(0)("StationId"))
+            Assert.Equal(1, CInt(sale.Rows(0)("Type")))
+            Assert.Equal(10D, CDec(sale.Rows(0)("Amount")))
+            Assert.Equal(CLng(sale.Rows(0)("Ts")), CLng(sale.Rows(0)("TsPos")))
+            Dim trs = Run("SELECT AutoNbr, WareNo2, TrsType, Quantity, CONVERT(bigint, Ts_D) AS Ts_D FROM ImportTrsTemp WHERE TrsNo = 9601").Rows
+            Assert.Equal(1, trs.Count)
+            Assert.Equal(2, CInt(trs(0)("WareNo2")))
+            Assert.Equal("Out", trs(0)("TrsType"))
+            Assert.Equal(3D, CDec(trs(0)("Quantity")))
+            Assert.Equal(CLng(Scalar("SELECT CONVERT(bigint, Ts) FROM TrsDetails WHERE TrsNo = 9601 AND TrsYear = 2001")), CLng(trs(0)("Ts_D")))
+        Finally
+            Run("DELETE FROM ImportSalesTemp WHERE BillNo = 9601; DELETE FROM ImportTrsTemp WHERE TrsNo = 9601; " &
+                "DELETE FROM BillTitle WHERE BillNo = 9601 AND BillYear = 2001; DELETE FROM BillDetails WHERE BillNo = 9601 AND BillYear = 2001; " &
+                "DELETE FROM BillSettl WHERE BillNo = 9601 AND BillYear = 2001; DELETE FROM TrsTitle WHERE TrsNo = 9601 AND TrsYear = 2001; " &
+                "DELETE FROM TrsDetails WHERE TrsNo = 9601 AND TrsYear = 2001")
+        End Try
     End Sub
 
 End Class
