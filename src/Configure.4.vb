@@ -143,10 +143,10 @@ Partial Public Class Configure
         ' This block swallows only SqlException. Any other failure, such as a value outside a
         ' NumericUpDown's range, propagates to the caller.
         Try
-            cboWare.SelectedValue = lDataRow.Item("WareNo").ToString
-            cboCurrSettl.SelectedValue = lDataRow.Item("CurrNo").ToString
-            cboCurrDefault.SelectedValue = lDataRow.Item("DefaultCurr").ToString
-            cboAcc2ndCurr.SelectedValue = lDataRow.Item("AccountCurrNo").ToString
+            cboWare.SelectedValue = lDataRow.Item("WareNo")
+            cboCurrSettl.SelectedValue = lDataRow.Item("CurrNo")
+            cboCurrDefault.SelectedValue = lDataRow.Item("DefaultCurr")
+            cboAcc2ndCurr.SelectedValue = lDataRow.Item("AccountCurrNo")
             ' Printer and port lists match by item, so a saved name that is not in the list leaves
             ' nothing selected.
             cboLaserPrinter.SelectedItem = lDataRow.Item("LaserPrinter").ToString

@@ -173,6 +173,23 @@ Public Class OutsideDatabaseTests
     End Sub
 
     ''' <summary>
+    ''' Configure, where the display and drawer ports are chosen, saves this station's row with its
+    ''' warehouse and currencies as it read them, so that the sale form still opens after it.
+    ''' </summary>
+    <Fact>
+    Public Sub ConfigureSaveKeepsTheWarehouseAndCurrencies()
+        Dim mail = GetType(ModuleEmail).GetFields().Where(Function(x) x.Name.StartsWith("Smtp")).ToDictionary(Function(x) x, Function(x) x.GetValue(Nothing))
+        Dim f As New Configure
+        f.Show()
+        Answering(Sub() f.btnSave.PerformClick())
+        For Each kv In mail
+            kv.Key.SetValue(Nothing, kv.Value)
+        Next
+        Dim row = Table("SELECT WareNo, CurrNo, CurrNoDefault, CurrNoAccount FROM Configure WHERE StationId = @p0", Module1.PcName).Rows(0)
+        Assert.Equal({1, 1, 1, 1}, row.ItemArray.Select(Function(v) If(v Is DBNull.Value, 0, CInt(v))))
+    End Sub
+
+    ''' <summary>
     ''' The forms whose fields Mono could not build (Access connections, the Shell object) are
     ''' built and finalized without ending the process, and the main menu's Load runs past the
     ''' disk check to the administrator's menus.
