@@ -11,7 +11,7 @@ set -e
 DIR=${1:-/tmp/alvetra-servers}
 HERE=$(cd "$(dirname "$0")" && pwd)
 FTP=$HERE/../FtpServer/bin/Debug/net48/FtpServer.exe
-mkdir -p "$DIR/www/Software_Updates" "$DIR/mail/new" "$DIR/mail/cur" "$DIR/mail/tmp"
+mkdir -p "$DIR/www/Software_Updates/Alvetra/other" "$DIR/mail/new" "$DIR/mail/cur" "$DIR/mail/tmp"
 grep -q " appserver.example" /etc/hosts ||
   echo "127.0.0.1 appserver.example www.appserver.example updates.example mail.mailer.example" >> /etc/hosts
 odbcinst -i -s -l -f "$HERE/odbc.ini"
