@@ -163,4 +163,20 @@ Partial Public Class Orders
         End If
     End Sub
 
+    ''' <summary>
+    ''' The order's remarks: the order has no year column, so its year is that of its date. An internal
+    ''' order has supplier 0, which Remarks takes as no filter.
+    ''' </summary>
+    Private Sub btnRemarks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemarks.Click
+        With Remarks
+            .intSelectTypeNo = pConstSupplier
+            .intSelectNo = Val(txtSupNo.Text)
+            .intInvTypeNo = pConstOrder
+            .intInvNo = txtNo.Text
+            .intInvYear = txtDate.Value.Year
+        End With
+        Remarks.ShowDialog(Me)
+        Remarks.Dispose()
+    End Sub
+
 End Class

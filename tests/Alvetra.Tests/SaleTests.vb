@@ -6,10 +6,10 @@ Imports Alvetra
 ''' The sale side on the fresh database of the shared fixture, each form shown and driven through
 ''' its own buttons and grid as a cashier would, with the rows checked in the database: a cash sale
 ''' recorded and found again, a sale settled in two currencies, a credit invoice paid by a receipt,
-''' a proforma numbered, saved and deleted, a lab test recorded with its invoice, and the seats of
-''' an event laid out, reserved, confirmed and cancelled. Dialogs the
-''' program opens (client list, message boxes, proforma numbering) are answered by a timer as the
-''' user would answer them. Needs a display.
+''' a proforma numbered, saved and deleted, a remark written on a purchase order, a lab test
+''' recorded with its invoice, and the seats of an event laid out, reserved, confirmed and
+''' cancelled. Dialogs the program opens (client list, message boxes, proforma numbering,
+''' remarks) are answered by a timer as the user would answer them. Needs a display.
 ''' </summary>
 <Collection("Database")>
 Public Class SaleTests
@@ -306,6 +306,33 @@ Public Class SaleTests
         p.btnNew.PerformClick()
         Assert.Equal("100", p.txtProformaNo.Text)
         Assert.Equal(2, Seen.Count)
+    End Sub
+
+    <Fact>
+    Public Sub OrderRemarkWrittenForTheOrder()
+        ' A saved order to supplier 601, today: the form opens on it as the month's last one.
+        Exec("IF NOT EXISTS (SELECT SupNo FROM Suppliers WHERE SupNo = 601) INSERT INTO Suppliers (SupNo, SupName) VALUES (601, 'Order Depot')")
+        Dim no = CInt(Scalar("SELECT COALESCE(MAX(OrderNo),0) + 1 FROM Orders"))
+        Exec("INSERT INTO Orders (OrderNo, Date, ProdNumber, Qty, Offer, SupNo, TWareNo, TrsConfirm, EmpNo, IsInternal) VALUES (@p0, @p1, 104, 4, 0, 601, 1, 0, 1, 0)", no, Date.Today)
+        Dim o = Open(New Orders)
+        Assert.Equal(no.ToString(), o.txtNo.Text)
+        Assert.True(o.btnRemarks.Visible)
+        WhenShown(Of Remarks)(Sub(f)
+                                  f.btnNew.PerformClick()
+                                  f.txtRemark.Text = "Deliver before Friday"
+                                  ' Mono does not match the Integer 1 of btnNew to the status "1": the user picks it.
+                                  f.cboStatus.SelectedIndex = 0
+                                  f.btnNew.PerformClick()
+                                  f.btnClose.PerformClick()
+                              End Sub)
+        o.btnRemarks.PerformClick()
+        Dim r = Table("SELECT InvTypeNo, InvYear, SelectTypeNo, SelectNo, Details FROM Remarks WHERE InvNo = @p0 AND InvTypeNo = 25", no)
+        Assert.Equal(1, r.Rows.Count)
+        Assert.Equal(Date.Today.Year, CInt(r.Rows(0)("InvYear")))
+        Assert.Equal(7, CInt(r.Rows(0)("SelectTypeNo")))
+        Assert.Equal(601, CInt(r.Rows(0)("SelectNo")))
+        Assert.Equal("Deliver before Friday", CStr(r.Rows(0)("Details")))
+        Assert.Empty(Seen)
     End Sub
 
     <Fact>
