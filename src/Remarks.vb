@@ -101,7 +101,7 @@ Public Class Remarks
         Dim tblStatus As New DataTable
         With tblStatus
             If .Columns.Count = 0 Then
-                .Columns.Add("StatusNo")
+                .Columns.Add("StatusNo", GetType(Integer))
                 .Columns.Add("StatusName", Type.GetType("System.String"))
 
                 If .Rows.Count = 0 Then

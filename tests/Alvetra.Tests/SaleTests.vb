@@ -320,8 +320,6 @@ Public Class SaleTests
         WhenShown(Of Remarks)(Sub(f)
                                   f.btnNew.PerformClick()
                                   f.txtRemark.Text = "Deliver before Friday"
-                                  ' Mono does not match the Integer 1 of btnNew to the status "1": the user picks it.
-                                  f.cboStatus.SelectedIndex = 0
                                   f.btnNew.PerformClick()
                                   f.btnClose.PerformClick()
                               End Sub)
