@@ -701,11 +701,16 @@ CREATE TABLE dbo.Employees (
 );
 GO
 
+-- TimeManage shows SELECT StartTime, StartTime, * with the key and EmpNo hidden, StartTime and
+-- EndTime as times, WHours hidden and a wide note column last, and saves edits through a builder.
 CREATE TABLE dbo.EmpTime (
+    Id int IDENTITY(1,1) NOT NULL,
     EmpNo int NULL,
-    EndTime datetime NULL,
     StartTime datetime NULL,
-    WHours int NULL
+    EndTime datetime NULL,
+    WHours int NULL,
+    Note nvarchar(250) NULL,
+    CONSTRAINT PK_EmpTime PRIMARY KEY (Id)
 );
 GO
 

@@ -72,4 +72,30 @@ Public Class MenuTests
         menu.nupYears.Value = year
     End Sub
 
+    ''' <summary>
+    ''' Attendance > Time Report shows the first employee's punches of this month: the day, the
+    ''' date, the start and end times, the hidden key, employee and hours, and the note column.
+    ''' </summary>
+    <Fact>
+    Public Sub TimeReportShowsTheMonthsPunches()
+        Dim emp = Run("SELECT MIN(EmpNo) FROM Employees").Rows(0)(0)
+        If IsDBNull(emp) Then
+            emp = 9701
+            Run("INSERT INTO Employees (EmpNo, EmpName) VALUES (9701, N'Time Card')")
+        End If
+        Dim start = Date.Today.AddHours(8)
+        Run("INSERT INTO EmpTime (EmpNo, StartTime, EndTime) VALUES (@p0, @p1, @p2)", emp, start, start.AddHours(9))
+        Try
+            Forms.MainMenu.Show()
+            Forms.MainMenu.TimeReportToolStripMenuItem.PerformClick()
+            Dim grd = Forms.TimeManage.grdEmpTime
+            Assert.Equal(8, grd.Columns.Count)
+            Assert.Contains(grd.Rows.Cast(Of DataGridViewRow)(), Function(r) CDate(r.Cells("StartTime").Value) = start)
+            Assert.False(grd.Columns("EmpNo").Visible)
+            Forms.TimeManage.Close()
+        Finally
+            Run("DELETE FROM EmpTime WHERE EmpNo = @p0 AND StartTime = @p1", emp, start)
+        End Try
+    End Sub
+
 End Class
