@@ -258,7 +258,7 @@ Partial Public Class BarcodeCustom
         ShowPosition()
 
         ' The zoom values are stored as strings from "25" to "400".
-        cboZoom.SelectedValue = 200
+        cboZoom.SelectedValue = "200"
 
         ' Set last so the change handlers fired while the combos and position load do not save
         ' field changes.

@@ -286,6 +286,10 @@ Partial Public Class WTransfer
             End If
         Next
         DTDetails.Rows.Add(NewRow)
+        ' Mono's grid does not make the first row of an emptied table current by itself.
+        If grdDetails.CurrentRow Is Nothing AndAlso grdDetails.RowCount > 0 Then
+            grdDetails.CurrentCell = grdDetails.Rows(grdDetails.RowCount - 1).Cells("Description")
+        End If
         grdDetails.CurrentRow.Cells("Description").Selected = True
         UpdateDataGridView = True
     End Sub

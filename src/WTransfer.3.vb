@@ -123,7 +123,7 @@ Partial Public Class WTransfer
                 .DefaultCellStyle.SelectionBackColor = Color.Red
             End With
 
-            With .Columns.Item("grdBtnStock")
+            With .Columns.Item("grdbtnStock")
                 .Width = 40
                 lWidth -= 40
             End With

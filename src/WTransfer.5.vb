@@ -332,7 +332,11 @@ Partial Public Class WTransfer
 
                         'total=cost*qty
                         With .CurrentRow
+                            ' Writing the cell raises this handler again (Mono raises it even for
+                            ' an unchanged value); the flag keeps that from repeating the update.
+                            UpdateDataGridView = False
                             .Cells("Net Total").Value = .Cells("Cost").Value * .Cells("Qty").Value
+                            UpdateDataGridView = True
                         End With
                     End If
                 End With

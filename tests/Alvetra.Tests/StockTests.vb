@@ -440,6 +440,38 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
+    ''' Warehouse Transfer > New: the second warehouse picked, a line entered by code with its
+    ''' quantity, Save. The transfer is written (TrsTitle, TrsDetails) and the quantity moves from the
+    ''' first warehouse to the second.
+    ''' </summary>
+    <Fact>
+    Public Sub TransferMovesTheQuantityBetweenWarehouses()
+        Execute("DELETE FROM Warehouse WHERE WareNo = 3; INSERT INTO Warehouse (WareNo, WareName) VALUES (3, 'Branch Test')")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 606; DELETE FROM Items WHERE IteNo = 606; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (606, 'Ear Drops', 1, 4, 1, 4, 7, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (606, 8, NULL, 1, 1, 1, 7, 0, 7)")
+        Dim trs = Forms.WTransfer
+        trs.Show()
+        Dim msgs = Answering(Sub() trs.btnNew.PerformClick())
+        Assert.Equal("&Save", trs.btnNew.Text)
+        Dim trsNo = CInt(trs.txtInvNo.Text)
+        trs.cboWare2.SelectedIndex = trs.cboWare2.Items.Cast(Of Object).ToList().FindIndex(Function(o) trs.cboWare2.GetItemText(o) = "Branch Test")
+        Dim g = trs.grdDetails
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Description", "606")))
+        Assert.True("Ear Drops" = CStr(g.Rows(0).Cells("Description").Value), String.Join(" | ", msgs))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Qty", 3)))
+        Assert.Equal(3D, CDec(trs.txtTotQty.Text))
+
+        msgs.AddRange(Answering(Sub() trs.btnNew.PerformClick()))
+        Assert.True("&New" = trs.btnNew.Text, String.Join(" | ", msgs))
+        Assert.Equal(3, CInt(Scalar("SELECT WareNo2 FROM TrsTitle WHERE TrsNo = @p0 AND TrsYear = @p1", trsNo, Now.Year)))
+        Assert.Equal(3D, CDec(Scalar("SELECT SUM(Quantity) FROM TrsDetails WHERE TrsNo = @p0 AND TrsYear = @p1 AND ProdNumber = 606", trsNo, Now.Year)))
+        Assert.Equal(5D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 606 AND IteWare = 1")))
+        Assert.Equal(3D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 606 AND IteWare = 3")))
+        trs.Close()
+    End Sub
+
+    ''' <summary>
     ''' Stock > Barcode on an item with two lots: the label list shows each lot with its number
     ''' (product, month and year of expiry or 0000, the price line), and Print writes one
     ''' label per piece with the number completed by its UPC-A check digit (RepComBarcode).
