@@ -61,7 +61,7 @@ Partial Public Class Delivery
             ' This number is only a preview. It is fetched again just before the insert.
             txtNo.Text = FillInvAutoNbr("DelTitle", "DelNo", "DelYear", Now.Year, objConn, "")
             txtReference.Text = ""
-            cboEmp.SelectedValue = pCurrentUser
+            cboEmp.SelectedValue = CInt(pCurrentUser)
             txtClientNo1.Text = "0"
             txtClientNo2.Text = "0"
             txtClientName1.Text = ""

@@ -409,4 +409,13 @@ Public Class SaleTests
         Assert.Empty(Seen)
     End Sub
 
+    <Fact>
+    Public Sub DeliveryNewTakesTheUserAsEmployee()
+        If Scalar("SELECT COUNT(*) FROM Employees WHERE EmpNo = 1") = 0 Then Exec("INSERT INTO Employees (EmpNo, EmpName) VALUES (1, N'Admin Clerk')")
+        Dim d = Open(New Delivery)
+        d.btnNew.PerformClick()
+        ' The user's number is text; the employee list holds numbers.
+        Assert.Equal(1, CInt(d.cboEmp.SelectedValue))
+    End Sub
+
 End Class
