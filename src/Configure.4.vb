@@ -156,7 +156,7 @@ Partial Public Class Configure
             cboDrwSerialPort.SelectedItem = lDataRow.Item("DrawerPort").ToString
             cboDspSerialPort.SelectedItem = lDataRow.Item("DisplayPort").ToString
             cboAppType.SelectedValue = lDataRow.Item("LocType").ToString
-            cboBarcode.SelectedValue = lDataRow.Item("BarNo").ToString
+            cboBarcode.SelectedValue = lDataRow.Item("BarNo")
             txtMsg1.Text = lDataRow.Item("DisplayMsg1").ToString
             txtMsg2.Text = lDataRow.Item("DisplayMsg2").ToString
             txtOnReceipt.Text = lDataRow.Item("TextOnReceipt").ToString

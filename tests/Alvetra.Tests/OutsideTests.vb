@@ -174,7 +174,7 @@ Public Class OutsideDatabaseTests
 
     ''' <summary>
     ''' Configure, where the display and drawer ports are chosen, saves this station's row with its
-    ''' warehouse and currencies as it read them, so that the sale form still opens after it.
+    ''' warehouse, currencies and label as it read them, so that the sale form still opens after it.
     ''' </summary>
     <Fact>
     Public Sub ConfigureSaveKeepsTheWarehouseAndCurrencies()
@@ -185,8 +185,8 @@ Public Class OutsideDatabaseTests
         For Each kv In mail
             kv.Key.SetValue(Nothing, kv.Value)
         Next
-        Dim row = Table("SELECT WareNo, CurrNo, CurrNoDefault, CurrNoAccount FROM Configure WHERE StationId = @p0", Module1.PcName).Rows(0)
-        Assert.Equal({1, 1, 1, 1}, row.ItemArray.Select(Function(v) If(v Is DBNull.Value, 0, CInt(v))))
+        Dim row = Table("SELECT WareNo, CurrNo, CurrNoDefault, CurrNoAccount, BarcNo FROM Configure WHERE StationId = @p0", Module1.PcName).Rows(0)
+        Assert.Equal({1, 1, 1, 1, 0}, row.ItemArray.Select(Function(v) If(v Is DBNull.Value, -1, CInt(v))))
     End Sub
 
     ''' <summary>
