@@ -116,10 +116,10 @@ Partial Public Class Projects
                 txtClientName.Text = .Item("ClientName").ToString
                 txtClientNo.Text = .Item("ClientNo").ToString
                 txtProjectDetails.Text = .Item("ProjectDetails").ToString
-                cboPriority.SelectedValue = .Item("PriorityNo").ToString
+                cboPriority.SelectedValue = .Item("PriorityNo")
                 ' The country list puts a row with CountNo 0 and a blank name first in the union,
                 ' so COALESCE to 0 here makes a project with no country show that blank row.
-                cboCountry.SelectedValue = .Item("CountryNo").ToString
+                cboCountry.SelectedValue = .Item("CountryNo")
                 txtCompany.Text = .Item("Company").ToString
                 txtContactPerson.Text = .Item("ContactName").ToString
                 txtPhoneNumber.Text = .Item("Phone").ToString

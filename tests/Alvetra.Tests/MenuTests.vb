@@ -98,4 +98,27 @@ Public Class MenuTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Projects from its side button shows the last project with the priority and country it was
+    ''' saved with.
+    ''' </summary>
+    <Fact>
+    Public Sub ProjectShowsItsPriorityAndCountry()
+        Run("INSERT INTO ProjectPriority (PriorityNo, PriorityName) VALUES (9801, N'Urgent 9801')")
+        Run("INSERT INTO Countries (CountNo, CountName, CurrNo) VALUES (9801, N'Country 9801', 1)")
+        Run("INSERT INTO tbProjects (ProjNo, ProjName, Address, TypeNo, ClassNo, SpaceM2, nbrUnits, nbrFloors, nbrBlocks, nbrBasement, nbrStore, nbrPark, " &
+            "StartDate, FinishDate, DeadLineDate, PriorityNo, CountryNo) VALUES (9801, N'Tower 9801', N'Main St', 0, 0, 100, 1, 1, 1, 0, 0, 0, @p0, @p0, @p0, 9801, 9801)", Date.Today)
+        Try
+            Forms.MainMenu.Show()
+            Forms.MainMenu.ToolStripBtnProject.PerformClick()
+            Dim p = Forms.Projects
+            Assert.Equal("Tower 9801", p.txtProjectName.Text)
+            Assert.Equal("Urgent 9801", p.cboPriority.Text)
+            Assert.Equal("Country 9801", p.cboCountry.Text)
+            p.Close()
+        Finally
+            Run("DELETE FROM tbProjects WHERE ProjNo = 9801; DELETE FROM Countries WHERE CountNo = 9801; DELETE FROM ProjectPriority WHERE PriorityNo = 9801")
+        End Try
+    End Sub
+
 End Class
