@@ -333,7 +333,7 @@ Partial Public Class Configure
             CkProdAutoSale.CheckState = CType(.Rows(0).Item("AutoSale"), CheckState)
             txtProdClientNo.Text = .Rows(0).Item("ClientNo").ToString
             CkProdCredit.CheckState = CType(.Rows(0).Item("Credit"), CheckState)
-            cboProdSalePrice.SelectedValue = .Rows(0).Item("SalePrice")
+            cboProdSalePrice.SelectedValue = .Rows(0).Item("SalePrice").ToString
             NupProdSpecialDisc.Value = CDec(.Rows(0).Item("SpecialDisc"))
 
             CkProdAutoPurchase.CheckState = CType(.Rows(0).Item("AutoPurchase"), CheckState)

@@ -1484,7 +1484,7 @@ CREATE TABLE dbo.ProductionConfig (
     ITypeNo int NULL,
     IVolNo int NULL,
     IWareNo int NULL,
-    SalePrice decimal(18,2) NULL,
+    SalePrice int NULL,
     SpecialDisc decimal(18,2) NULL
 );
 GO

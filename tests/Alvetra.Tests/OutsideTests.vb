@@ -174,7 +174,7 @@ Public Class OutsideDatabaseTests
 
     ''' <summary>
     ''' Configure, where the display and drawer ports are chosen, saves this station's row with its
-    ''' warehouse, currencies and label as it read them, so that the sale form still opens after it.
+    ''' warehouse, currencies, label and production price as it read them, so that the sale form still opens after it.
     ''' </summary>
     <Fact>
     Public Sub ConfigureSaveKeepsTheWarehouseAndCurrencies()
@@ -187,6 +187,7 @@ Public Class OutsideDatabaseTests
         Next
         Dim row = Table("SELECT WareNo, CurrNo, CurrNoDefault, CurrNoAccount, BarcNo FROM Configure WHERE StationId = @p0", Module1.PcName).Rows(0)
         Assert.Equal({1, 1, 1, 1, 0}, row.ItemArray.Select(Function(v) If(v Is DBNull.Value, -1, CInt(v))))
+        Assert.Equal(1, CInt(Table("SELECT SalePrice FROM ProductionConfig").Rows(0)(0)))
     End Sub
 
     ''' <summary>
