@@ -145,11 +145,13 @@ Partial Public Class Orders
 
     ''' <summary>
     ''' Loads the order headers for the selected month, filtered by warehouse or supplier only when
-    ''' pLocType is 3. It returns without doing anything while the month combo is filling or is
-    ''' empty.
+    ''' pLocType is 3. It returns without doing anything while the month combo is filling; with no
+    ''' month at all (no orders yet) it makes only the empty view and its manager, which
+    ''' Orders_Load and ShowPosition use.
     ''' </summary>
     Private Sub FillTitle()
         If FillingCboMonthYear Or cboMonth.Items.Count = 0 Then
+            If Not FillingCboMonthYear Then DVOrders = New DataView(DTOrders) : objCurrencyManager = CType(BindingContext(DVOrders), CurrencyManager)
             Exit Sub
         End If
         FillingDateGrid = True

@@ -9,7 +9,8 @@ Partial Public Class Orders
 #Region "Data Navigation Methods"
     Private Sub ShowPosition()
         ' With no records the fields keep their old values. The details grid is still refilled
-        ' from them, and the counter shows "0 of 0" because Position is -1.
+        ' from them (before any order the supplier and warehouse are still empty: Val reads 0),
+        ' and the counter shows "0 of 0" because Position is -1.
         If objCurrencyManager.Count = 0 Then
         Else
             lblEmpName.Text = "User: " & GetEmpName(DTOrders.Rows(objCurrencyManager.Position).Item("EmpNo"))
@@ -28,7 +29,7 @@ Partial Public Class Orders
             End If
 
         End If
-        FillGrdDetails(txtNo.Text, txtSupNo.Text, txtTWareNo.Text, rbtnInternal.Checked)
+        FillGrdDetails(txtNo.Text, Val(txtSupNo.Text), Val(txtTWareNo.Text), rbtnInternal.Checked)
         txtRecordPosition.Text = CStr(objCurrencyManager.Position + 1) & " of " & objCurrencyManager.Count
     End Sub
 
@@ -491,7 +492,9 @@ Partial Public Class Orders
                         Next
                     Next
                 End If
-                grdList.CurrentRow.Cells("TotalQty").Value = intOrder
+                ' Mono raises CellValueChanged again even for an equal value, so the total is
+                ' written only when it changes (or this handler calls itself without end).
+                If grdList.CurrentRow.Cells("TotalQty").Value <> intOrder Then grdList.CurrentRow.Cells("TotalQty").Value = intOrder
 
                 Dim TotalQty As Double = 0
                 For i = 0 To grdList.Rows.Count - 1

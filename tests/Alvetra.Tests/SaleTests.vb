@@ -334,6 +334,35 @@ Public Class SaleTests
     End Sub
 
     <Fact>
+    Public Sub OrdersOpenOnAnEmptyTableAndSaveTheFirstOrder()
+        Exec("IF NOT EXISTS (SELECT SupNo FROM Suppliers WHERE SupNo = 601) INSERT INTO Suppliers (SupNo, SupName) VALUES (601, 'Order Depot')")
+        Product(105, "Gauze", 800D, 300D)
+        Exec("UPDATE Stock SET SupNo = 601 WHERE ProdNumber = 105")
+        Exec("DELETE FROM Orders")
+        Dim o = Open(New Orders)
+        Assert.Empty(Seen)
+        Assert.Equal("0 of 0", o.txtRecordPosition.Text)
+
+        ' New, Add Item 105 from the stock list, five of it ordered, Save.
+        o.btnNew.PerformClick()
+        WhenShown(Of StockList)(Sub(f)
+                                    f.grdStockList.CurrentCell = f.grdStockList.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("Code").Value) = 105).Cells("Description")
+                                    Module1.pProdNumber = "105"
+                                    f.btnOk.PerformClick()
+                                End Sub)
+        o.btnNewProd.PerformClick()
+        Dim row = o.grdList.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("ProdNumber").Value) = 105)
+        o.grdList.CurrentCell = row.Cells("Order")
+        row.Cells("Order").Value = 5
+        o.btnNew.PerformClick()
+        Assert.Equal("&New", o.btnNew.Text)
+        Assert.Equal("1 of 1", o.txtRecordPosition.Text)
+        Assert.Equal("Order Depot", o.txtSupName.Text)
+        Assert.Equal(5D, CDec(Scalar("SELECT Qty FROM Orders WHERE OrderNo = 1 AND ProdNumber = 105 AND SupNo = 601")))
+        Assert.Empty(Seen)
+    End Sub
+
+    <Fact>
     Public Sub SeatsLaidOutReservedConfirmedAndCancelled()
         ' An event next week with one row of three seats in category 1, no sectors.
         If Scalar("SELECT COUNT(*) FROM EventsSetup WHERE EventId = 1") = 0 Then
