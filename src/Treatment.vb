@@ -15,6 +15,9 @@ Public Class Treatment
         If pFormName = "Sale" Then
             Sale.SaleNewQty = nupQty.Value
             Sale.strTreatment = txtTreatment.Text.Trim
+        ElseIf pFormName = "Proforma" Then
+            Proforma.SaleNewQty = nupQty.Value
+            Proforma.strTreatment = txtTreatment.Text.Trim
         End If
         Me.Close()
     End Sub
