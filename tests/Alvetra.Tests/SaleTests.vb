@@ -308,6 +308,35 @@ Public Class SaleTests
         Assert.Equal(2, Seen.Count)
     End Sub
 
+    ''' <summary>
+    ''' Proforma's Treatment button: the dialog's quantity and treatment reach the current line.
+    ''' </summary>
+    <Fact>
+    Public Sub TreatmentAddedToAProformaLine()
+        Product(104, "Bandage", 500D, 200D)
+        If Scalar("SELECT COUNT(*) FROM ProformaConfig WHERE FieldName = 'txtStart' AND ISNUMERIC(FieldText) = 1") = 0 Then
+            WhenShown(Of ProformaConfig)(Sub(f)
+                                             f.txtStart.Text = "100"
+                                             f.txtSkip.Text = "5"
+                                             f.btnSave.PerformClick()
+                                         End Sub)
+        End If
+        Dim p = Open(Alvetra.My.MyProject.Forms.Proforma)
+        p.btnNew.PerformClick()
+        TypeCode(p.grdDetails, 104)
+        p.grdDetails.CurrentCell = p.grdDetails.Rows(0).Cells("Qty")
+        WhenShown(Of Treatment)(Sub(f)
+                                    f.nupQty.Value = 4
+                                    f.txtTreatment.Text = "1 tablet twice a day"
+                                    f.btnSave.PerformClick()
+                                End Sub)
+        p.GetType().GetMethod("btnTreatment_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p, {p, EventArgs.Empty})
+        Assert.Equal("1 tablet twice a day", p.grdDetails.Rows(0).Cells("Treatment").Value)
+        Assert.Equal(4D, CDec(p.grdDetails.Rows(0).Cells("Qty").Value))
+        Assert.Equal(2000D, CDec(p.grdDetails.Rows(0).Cells("Total").Value))
+        p.btnClose.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub OrderRemarkWrittenForTheOrder()
         ' A saved order to supplier 601, today: the form opens on it as the month's last one.
