@@ -968,7 +968,7 @@ Public Class Backup
             strData = strFile.Substring(39, strFile.Length - 39)
             strDate = strFile.Substring(0, 17)
             Try
-                If pDatabaseName.ToLower = strData.Substring(0, pDatabaseName.Length) AndAlso Path.GetFileName(strData) = strData Then
+                If pDatabaseName.ToLower = strData.Substring(0, pDatabaseName.Length).ToLower AndAlso Path.GetFileName(strData) = strData Then
                     drNew = dtbDownFiles.NewRow
                     drNew.Item(0) = strData
                     drNew.Item(1) = strDate
