@@ -116,6 +116,17 @@ Public Class SaleTests
         Return f
     End Function
 
+    ''' <summary>The first proforma asks for the numbering: from 100, five numbers at a time.</summary>
+    Private Sub NumberProformasFrom100()
+        If Scalar("SELECT COUNT(*) FROM ProformaConfig WHERE FieldName = 'txtStart' AND ISNUMERIC(FieldText) = 1") = 0 Then
+            WhenShown(Of ProformaConfig)(Sub(f)
+                                             f.txtStart.Text = "100"
+                                             f.txtSkip.Text = "5"
+                                             f.btnSave.PerformClick()
+                                         End Sub)
+        End If
+    End Sub
+
     ''' <summary>Types a product number into the blank line of a grid, as the cashier does.</summary>
     Private Shared Sub TypeCode(grd As DataGridView, code As Integer)
         Dim row = grd.Rows(grd.RowCount - 1)
@@ -277,14 +288,7 @@ Public Class SaleTests
     <Fact>
     Public Sub ProformaNumberedSavedAndDeleted()
         Product(104, "Bandage", 500D, 200D)
-        ' The first proforma asks for the numbering: from 100, five numbers at a time.
-        If Scalar("SELECT COUNT(*) FROM ProformaConfig WHERE FieldName = 'txtStart' AND ISNUMERIC(FieldText) = 1") = 0 Then
-            WhenShown(Of ProformaConfig)(Sub(f)
-                                             f.txtStart.Text = "100"
-                                             f.txtSkip.Text = "5"
-                                             f.btnSave.PerformClick()
-                                         End Sub)
-        End If
+        NumberProformasFrom100()
         Dim p = Open(New Proforma)
         p.btnNew.PerformClick()
         Assert.Equal("100", p.txtProformaNo.Text)
@@ -314,13 +318,7 @@ Public Class SaleTests
     <Fact>
     Public Sub TreatmentAddedToAProformaLine()
         Product(104, "Bandage", 500D, 200D)
-        If Scalar("SELECT COUNT(*) FROM ProformaConfig WHERE FieldName = 'txtStart' AND ISNUMERIC(FieldText) = 1") = 0 Then
-            WhenShown(Of ProformaConfig)(Sub(f)
-                                             f.txtStart.Text = "100"
-                                             f.txtSkip.Text = "5"
-                                             f.btnSave.PerformClick()
-                                         End Sub)
-        End If
+        NumberProformasFrom100()
         Dim p = Open(Alvetra.My.MyProject.Forms.Proforma)
         p.btnNew.PerformClick()
         TypeCode(p.grdDetails, 104)
