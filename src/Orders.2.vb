@@ -393,9 +393,9 @@ Partial Public Class Orders
 
             lblTotQty.Text = "Tot Qty: " & CDec(TotQty).ToString("n0")
             lblTotItems.Text = "Items: " & CDec(grdList.RowCount).ToString("n0")
-            ' The buttons are set from the confirmed state first, then from the permission digits,
-            ' and finally by the lock date check.
-            If ckConfirmed.Checked Then
+            ' The buttons are set from the confirmed state first (an order not yet sent can be sent,
+            ' as after a save), then from the permission digits, and finally by the lock date check.
+            If Not ckConfirmed.Checked Then
                 btnSend.Enabled = True
                 btnModify.Enabled = True
                 btnDelete.Enabled = True

@@ -179,4 +179,104 @@ Partial Public Class Orders
         Remarks.Dispose()
     End Sub
 
+    ''' <summary>
+    ''' The order shown is printed on the transfer's layout (CrTransfer), as WTransfer prints a
+    ''' transfer: the order's supplier in the place of the source, its warehouse as the destination,
+    ''' each item with its quantity and offer, and the user who made it as "Requested By".
+    ''' </summary>
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+        Dim DAPrint As New SqlDataAdapter("SELECT LTRIM(STR(a.OrderNo)) AS InvNo, @Supplier AS Ware1, c.WareName AS Ware2, CAST(CONVERT(char(8), a.Date, 112) AS DateTime) AS Date, " & _
+                                          "       b.ProdNumber, b.ProdName, a.Qty AS Quantity, a.Offer " & _
+                                          "FROM Orders a LEFT OUTER JOIN Stock b ON a.ProdNumber = b.ProdNumber " & _
+                                          "              LEFT OUTER JOIN Warehouse c ON a.TWareNo = c.WareNo " & _
+                                          "WHERE a.OrderNo = @OrderNo " & IIf(rbtnInternal.Checked, "", "AND a.SupNo = @SupNo ") & "AND a.TWareNo = @WareNo ORDER BY b.ProdName ", objConn)
+        With DAPrint.SelectCommand.Parameters
+            .AddWithValue("@Supplier", txtSupName.Text)
+            .AddWithValue("@OrderNo", Val(txtNo.Text))
+            .AddWithValue("@SupNo", Val(txtSupNo.Text))
+            .AddWithValue("@WareNo", Val(txtTWareNo.Text))
+        End With
+        Dim DTPrint As New DataTable
+        Try
+            DAPrint.Fill(DTPrint)
+        Catch ex As SqlException
+            MsgBox(ex.Message)
+        End Try
+        pReport = New CrTransfer
+        Dim TextObject As CrystalDecisions.CrystalReports.Engine.TextObject = pReport.ReportDefinition.ReportObjects.Item("txtRequestedByName")
+        TextObject.Text = "Requested By: " & lblEmpName.Text.Replace("User: ", "")
+        FillReportData(pReport, DTPrint, pDTConfig.Rows(0).Item("LaserPrinter"), 0, "", True, True, False, "")
+    End Sub
+
+    ''' <summary>
+    ''' An order picked in the list (SaleList) is shown: its month is chosen, then the order in
+    ''' that month's orders.
+    ''' </summary>
+    Private Sub btnViewList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewList.Click
+        pFormName = "Orders"
+        pProdNumber = txtNo.Text & "/" & txtDate.Value.Year
+        SaleList.ShowDialog(Me)
+        SaleList.Dispose()
+        If CInt(pInvNo) = 0 Then Exit Sub
+
+        Dim cmd As New SqlCommand("SELECT MAX(Date) FROM Orders WHERE OrderNo = @OrderNo ", objConn)
+        cmd.Parameters.AddWithValue("@OrderNo", CInt(pInvNo))
+        Dim objDate As Object = Nothing
+        objConn.Open()
+        Try
+            objDate = cmd.ExecuteScalar()
+        Catch ex As SqlException
+            MsgBox(ex.Message)
+        End Try
+        objConn.Close()
+        If objDate Is Nothing OrElse IsDBNull(objDate) Then Exit Sub
+
+        ' The month's value is the year and the unpadded month, as FillCboYearMonth builds it.
+        cboMonth.SelectedValue = CDate(objDate).Year & CDate(objDate).Month
+        For i As Integer = 0 To DTOrders.Rows.Count - 1
+            If DTOrders.Rows(i).Item("Number") = CInt(pInvNo) Then
+                objCurrencyManager.Position = i
+                Exit For
+            End If
+        Next
+        ShowPosition()
+    End Sub
+
+    ''' <summary>
+    ''' Send (on the server) marks the order shown as Sent (TrsConfirm 1), the status in which the
+    ''' synchronisation takes orders: all its lines for an internal order, else this supplier's.
+    ''' </summary>
+    Private Sub btnSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSend.Click
+        Dim cmd As New SqlCommand("UPDATE Orders SET TrsConfirm = 1 WHERE OrderNo = @No " & IIf(rbtnInternal.Checked, "", "AND SupNo = @SupNo "), objConn)
+        cmd.Parameters.AddWithValue("@No", txtNo.Text)
+        cmd.Parameters.AddWithValue("@SupNo", txtSupNo.Text)
+        objConn.Open()
+        Try
+            cmd.ExecuteNonQuery()
+        Catch ex As SqlException
+            MsgBox(ex.Message)
+        End Try
+        objConn.Close()
+        InsertLog(Me.Name, "Send Order: " & txtNo.Text & " Date: " & txtDate.Value.Date & " Supplier: " & txtSupName.Text.Replace("'", ""), False)
+
+        Dim intPosition As Integer = objCurrencyManager.Position
+        FillTitle()
+        objCurrencyManager.Position = intPosition
+        ShowPosition()
+    End Sub
+
+    ''' <summary>
+    ''' The orders keep no settings table of their own; the one setting they read is which suppliers
+    ''' get a quantity column of their own in a new order (Suppliers.IsOrder, "Show in Orders",
+    ''' GetSupplierOrder). Settings opens the suppliers' file for it, as the main menu opens it.
+    ''' </summary>
+    Private Sub btnSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSettings.Click
+        pFormName = "Suppliers"
+        MainMenu.MSup.Text = pFormName
+        Suppliers.Close()
+        Suppliers.MdiParent = MainMenu
+        Suppliers.Show()
+        Suppliers.Select()
+    End Sub
+
 End Class

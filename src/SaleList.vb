@@ -79,6 +79,11 @@ Public Class SaleList
                 lblTitle.Text = "Tests"
                 strSql = "SELECT TestNo AS No, TestYear AS Year, TestDate AS Date, ClientName AS Name, InvRef AS Reference, TestTotalTtc AS Total " & _
                          "FROM TestTitle "
+            Case "Orders"
+                lblTitle.Text = "Orders"
+                strSql = "SELECT a.OrderNo AS No, YEAR(MAX(a.Date)) AS Year, MAX(a.Date) AS Date, MAX(CASE WHEN COALESCE(a.IsInternal,0) = 1 THEN 'Internal: ' + c.WareName ELSE b.SupName END) AS Name, '' AS Reference, SUM(a.Qty) AS Total " & _
+                         "FROM Orders a LEFT OUTER JOIN Suppliers b ON a.SupNo = b.SupNo LEFT OUTER JOIN Warehouse c ON a.TWareNo = c.WareNo " & _
+                         "GROUP BY a.OrderNo "
         End Select
         If strSql = "" Then Exit Sub
 
