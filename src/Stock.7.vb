@@ -475,6 +475,40 @@ Partial Public Class Stock
         FindStockItem(pProdNumber)
     End Sub
 
+    ''' <summary>
+    ''' A code read in (CardSwipe, "Enter Code") is looked up as the item's barcode (Stock.ProdBarcode,
+    ''' then the Barcode table) and the item is shown. Configuration flag 48 adds the zero some
+    ''' readers drop at the beginning.
+    ''' </summary>
+    Private Sub btnReader_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReader.Click
+        CardSwipe.lblTitle.Text = "Enter Code"
+        CardSwipe.ShowDialog(Me)
+        CardSwipe.Dispose()
+        If pStrLCard = "" Then Exit Sub
+        Dim strCode As String = pStrLCard
+        If pCurrentConfig.Substring(48, 1) = 1 Then strCode = "0" & strCode
+
+        Dim cmd As New SqlCommand("SELECT ProdNumber FROM Stock WHERE ProdBarcode = @Barcode ", objConn)
+        cmd.Parameters.AddWithValue("@Barcode", strCode)
+        Dim Result As Object = Nothing
+        objConn.Open()
+        Try
+            Result = cmd.ExecuteScalar()
+            If Result Is Nothing Then
+                cmd.CommandText = "SELECT ProdNumber FROM Barcode WHERE Barcode = @Barcode "
+                Result = cmd.ExecuteScalar()
+            End If
+        Catch ex As SqlException
+            MsgBox(ex.Message)
+        End Try
+        objConn.Close()
+        If Result Is Nothing OrElse IsDBNull(Result) Then
+            MsgBox("Invalid Code", MsgBoxStyle.Critical, "Attention")
+        Else
+            FindStockItem(Result.ToString)
+        End If
+    End Sub
+
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         ' "&Cancel" means a new record or an edit is in progress; any other caption closes the
         ' form.
