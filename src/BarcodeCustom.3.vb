@@ -663,7 +663,7 @@ Partial Public Class BarcodeCustom
         FormFinishLoading = True
     End Sub
 
-    Private Sub btnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click
+    Private Sub btnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click, CrRepPreview.Click
         ' The preview is told whether an edit is open, using the same caption flag as the other
         ' buttons.
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then

@@ -80,4 +80,73 @@ Partial Public Class BarcodeCustom
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Export writes the label shown (its BarcCustom rows) to a file; Import reads such a file back
+    ''' as a new label, under the next label number, and shows it.
+    ''' </summary>
+    Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport.Click
+        Dim DTExport As New DataTable("BarcCustom")
+        Dim da As New SqlClient.SqlDataAdapter("SELECT * FROM BarcCustom WHERE BarNo = @BarNo ORDER BY Id ", AlvetraClass.objConn)
+        da.SelectCommand.Parameters.AddWithValue("@BarNo", txtBarNo.Text)
+        Try
+            da.Fill(DTExport)
+        Catch ex As SqlClient.SqlException
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
+        Dim dlgSave As New SaveFileDialog
+        dlgSave.Filter = "Label (*.xml)|*.xml"
+        dlgSave.FileName = txtBarName.Text & ".xml"
+        If dlgSave.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+        DTExport.WriteXml(dlgSave.FileName, XmlWriteMode.WriteSchema)
+    End Sub
+
+    Private Sub btnImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImport.Click
+        Dim dlgOpen As New OpenFileDialog
+        dlgOpen.Filter = "Label (*.xml)|*.xml"
+        If dlgOpen.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+        Dim DTImport As New DataTable
+        Try
+            DTImport.ReadXml(dlgOpen.FileName)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
+
+        Dim strColumns As String = "BarName,BarSizeW,BarSizeH,FieldName,IsHiden,PrintName,Thermal,FontName,FontSize,FontBold,SizeW,SizeH,LocX,LocY,NoPrintLeft,NoPrintRight,NoPrintTop,NoPrintBottom,PageSizeId,PageSizeName"
+        Dim Command As New SqlClient.SqlCommand("INSERT INTO BarcCustom (BarNo," & strColumns & ") VALUES (@BarNo,@" & strColumns.Replace(",", ",@") & ") ", AlvetraClass.objConn)
+        Command.Parameters.AddWithValue("@BarNo", AlvetraClass.FillInvAutoNbr("BarcCustom", "BarNo", "0", 0, AlvetraClass.objConn, ""))
+        For Each strColumn As String In strColumns.Split(","c)
+            Command.Parameters.Add(New SqlClient.SqlParameter("@" & strColumn, DBNull.Value))
+        Next
+        AlvetraClass.objConn.Open()
+        Try
+            For Each dr As DataRow In DTImport.Rows
+                For Each strColumn As String In strColumns.Split(","c)
+                    Command.Parameters("@" & strColumn).Value = dr(strColumn)
+                Next
+                Command.ExecuteNonQuery()
+            Next
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        AlvetraClass.objConn.Close()
+
+        FillBarcTitle()
+        objCurrencyManager.Position = objCurrencyManager.Count - 1
+        ShowPosition()
+    End Sub
+
+    ''' <summary>
+    ''' Thermal picks the label's template as Barcode prints it (CrBarcodeTCustom, else
+    ''' CrBarcodeA4Custom); the viewer shows the template picked.
+    ''' </summary>
+    Private Sub ckThermal_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckThermal.CheckedChanged
+        If ckThermal.Checked Then
+            CrRepPreview.ReportSource = New CrBarcodeTCustom
+        Else
+            CrRepPreview.ReportSource = New CrBarcodeA4Custom
+        End If
+    End Sub
+
 End Class
