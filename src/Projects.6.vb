@@ -350,6 +350,34 @@ Partial Public Class Projects
         End If
     End Sub
 
+    ''' <summary>
+    ''' A phase clicked in the project's phases (or Enter on it) becomes the phase chosen, as btnPhase
+    ''' chooses one from the list.
+    ''' </summary>
+    Private Sub grdPhases_CellClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdPhases.CellClick, grdPhases.KeyDown
+        If TypeOf e Is KeyEventArgs AndAlso CType(e, KeyEventArgs).KeyCode <> Keys.Enter Then Exit Sub
+        If grdPhases.CurrentRow Is Nothing Then Exit Sub
+        OpenList = False
+        ckBxProjectPhase.Checked = True
+        OpenList = True
+        txtPhaseNo.Text = grdPhases.CurrentRow.Cells("No").Value.ToString
+        txtPhaseName.Text = grdPhases.CurrentRow.Cells("Phase").Value.ToString
+    End Sub
+
+    ''' <summary>
+    ''' An empty handler keeps the grid from showing its default data-error dialog.
+    ''' </summary>
+    Private Sub grdPhases_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles grdPhases.DataError
+
+    End Sub
+
+    ''' <summary>
+    ''' Status reloads the project's status history (the statuses it went through, latest first).
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        FillGrdStatusDetails(Val(txtProjectNo.Text))
+    End Sub
+
     Private Sub ckBxBankAcc_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckBxBankAcc.CheckedChanged
         PanelBankAcc.Enabled = ckBxBankAcc.Checked
     End Sub
