@@ -5,7 +5,9 @@ Imports Alvetra
 ''' The document, file and report forms on the fresh database of the shared fixture, each shown and
 ''' driven through its own buttons and grid cells as a user would, with the rows checked in the
 ''' database: a write-off, a production run, a sale order, an estimate, a request for quotation,
-''' a gift card spent in a sale, a price coefficient, the bank statement and the VAT summary.
+''' a gift card spent in a sale, a price coefficient, the bank statement and the VAT summary, a
+''' purchase order printed, picked from the list and sent, an item found by the barcode reader, and
+''' a label exported and imported as a new one.
 ''' Needs a display.
 ''' </summary>
 <Collection("Database")>
@@ -331,6 +333,134 @@ Public Class DocumentTests
         gc.Show()
         Assert.Equal("2,000.00", gc.txtRest.Text)
         gc.Close()
+    End Sub
+
+    ''' <summary>Answers the next file dialog (Mono's) with the file strPath.</summary>
+    Private Shared Sub AnswerFile(strPath As String)
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 100}
+        Dim seen = 0
+        AddHandler tmr.Tick, Sub()
+                                 Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
+                                 If f Is Nothing Then Return
+                                 ' Mono lists the folder on a thread of its own; let it finish first.
+                                 seen += 1
+                                 If seen < 5 Then Return
+                                 tmr.Stop()
+                                 tmr.Dispose()
+                                 f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = strPath
+                                 CType(f.AcceptButton, Button).PerformClick()
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    ''' <summary>A purchase order of today for supplier 971 (Nile Pharma), numbered after all others, and its number.</summary>
+    Private Shared Function NewOrder(ParamArray lines()() As Object) As Integer
+        If Scalar("SELECT SupNo FROM Suppliers WHERE SupNo = 971") Is Nothing Then Query("INSERT INTO Suppliers (SupNo, SupName, TypeNo) VALUES (971, 'Nile Pharma', 0)")
+        Dim no = CInt(Scalar("SELECT COALESCE(MAX(OrderNo), 0) + 1 FROM Orders"))
+        For Each line In lines
+            Query("INSERT INTO Orders (OrderNo, Date, ProdNumber, Qty, Offer, SupNo, TWareNo, TrsConfirm, EmpNo, IsInternal) VALUES (@p0, @p1, @p2, @p3, @p4, 971, 1, 0, 1, 0)", no, Now, line(0), line(1), line(2))
+        Next
+        Return no
+    End Function
+
+    <Fact>
+    Public Sub OrderPrintedOnTheTransferLayout()
+        Dim strDir = IO.Path.Combine(IO.Path.GetTempPath(), "alvetra-printed-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("ALVETRA_PRINT_DIR", strDir)
+        NewProduct(961, "Bandage 5cm", 2, 3, 0)
+        NewProduct(962, "Iodine 50ml", 3, 4, 0)
+        Dim no = NewOrder({961, 12, 2}, {962, 6, 0})
+        Dim ord = Forms.Orders
+        ord.Show()
+        ord.btnPrint.PerformClick()
+        ord.Close()
+        Query("DELETE FROM Orders WHERE OrderNo = @p0", no)
+        Dim printed = IO.File.ReadAllText(IO.Directory.GetFiles(strDir).Single())
+        IO.Directory.Delete(strDir, True)
+        Assert.Contains("Report: CrTransfer.rpt", printed)
+        Assert.Matches(no & " +\| Nile Pharma +\| Main .*\| Bandage 5cm +\| 12\.00 +\| 2\.00", printed)
+        Assert.Matches("\| Iodine 50ml +\| 6\.00 ", printed)
+    End Sub
+
+    <Fact>
+    Public Sub OrderPickedFromTheList()
+        NewProduct(963, "Gloves", 1, 2, 0)
+        Dim older = NewOrder({963, 40, 0})
+        Query("UPDATE Orders SET Date = @p1 WHERE OrderNo = @p0", older, #3/14/2005#)
+        Dim no = NewOrder({963, 10, 0})
+        Dim ord = Forms.Orders
+        ord.Show()
+        Assert.Equal(no.ToString, ord.txtNo.Text)
+        WhenShown(Of SaleList)(Sub(f)
+                                   f.grd.CurrentCell = f.grd.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("No").Value) = older).Cells("No")
+                                   f.btnOk.PerformClick()
+                               End Sub)
+        ord.btnViewList.PerformClick()
+        Assert.Equal(older.ToString, ord.txtNo.Text)
+        Assert.Equal("3 / 2005", ord.cboMonth.Text)
+        Assert.Equal("Tot Qty: 40", ord.lblTotQty.Text)
+        ord.Close()
+        Query("DELETE FROM Orders WHERE OrderNo IN (@p0, @p1)", older, no)
+    End Sub
+
+    <Fact>
+    Public Sub OrderSentFromTheServer()
+        NewProduct(964, "Syringe 5ml", 1, 2, 0)
+        Dim no = NewOrder({964, 100, 0})
+        Module1.pLocType = 1
+        Try
+            Dim ord = Forms.Orders
+            ord.Show()
+            ord.btnSend.PerformClick()
+            Assert.False(ord.btnSend.Enabled)
+            ord.Close()
+        Finally
+            Module1.pLocType = 0
+        End Try
+        Assert.True(CBool(Scalar("SELECT TrsConfirm FROM Orders WHERE OrderNo = @p0", no)))
+        Query("DELETE FROM Orders WHERE OrderNo = @p0", no)
+    End Sub
+
+    <Fact>
+    Public Sub ReaderShowsTheItemOfABarcode()
+        NewProduct(965, "Gauze Roll", 1, 2, 0)
+        NewProduct(966, "Saline 1L", 1, 2, 0)
+        Query("INSERT INTO Barcode (Barcode, ProdNumber) VALUES ('0845000966', 966)")
+        ' Flag 48: the reader drops the leading zero, which the program adds back.
+        Dim config = Module1.pCurrentConfig.ToCharArray()
+        config(48) = "1"c
+        Fx.ConfigureStation(New String(config))
+        Dim stk = Forms.Stock
+        stk.Show()
+        stk.FindStockItem("965")
+        WhenShown(Of CardSwipe)(Sub(f)
+                                    f.txtCode.Text = "845000966"
+                                    f.btnOk.PerformClick()
+                                End Sub)
+        stk.btnReader.PerformClick()
+        Assert.Equal("Saline 1L", stk.txtProdName.Text)
+        stk.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LabelExportedAndImportedAsANewLabel()
+        Dim strFile = IO.Path.Combine(IO.Path.GetTempPath(), "alvetra-label-" & Guid.NewGuid().ToString("N") & ".xml")
+        Dim lbl = Forms.BarcodeCustom
+        lbl.Show()
+        Dim no = CInt(lbl.txtBarNo.Text)
+        AnswerFile(strFile)
+        lbl.btnExport.PerformClick()
+        AnswerFile(strFile)
+        lbl.btnImport.PerformClick()
+        Dim newNo = CInt(lbl.txtBarNo.Text)
+        lbl.Close()
+        IO.File.Delete(strFile)
+        Assert.NotEqual(no, newNo)
+        Assert.Equal(CInt(Scalar("SELECT MAX(BarNo) FROM BarcCustom")), newNo)
+        Dim fields = "SELECT BarName, FieldName, LocX, LocY, SizeW, FontName, FontSize, Thermal FROM BarcCustom WHERE BarNo = @p0 ORDER BY Id"
+        Dim rows = Function(n As Integer) Query(fields, n).Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
+        Assert.NotEmpty(rows(no))
+        Assert.Equal(rows(no), rows(newNo))
     End Sub
 
 End Class
