@@ -4,6 +4,9 @@ Imports MultiLibrary.AlvetraClass
 Partial Public Class AccStatement
     Inherits System.Windows.Forms.Form
 
+    Private Sub AccStatement_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    End Sub
+
     ''' <summary>
     ''' TrialBalance and Journal set the account (and the period, with pChangeDate False) on the
     ''' new default instance and pFormName "AccStatement" before showing it: the statement is then

@@ -3,6 +3,9 @@ Imports MultiLibrary.AlvetraClass
 Partial Public Class ProfitLoss
     Inherits System.Windows.Forms.Form
 
+    Private Sub ProfitLoss_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    End Sub
+
     Private Sub ProfitLoss_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MainMenu.StatusStrip1.Items.AddRange(New ToolStripItem() {MainMenu.MProfitLoss})
         MainMenu.MProfitLoss.ForeColor = Color.Blue
