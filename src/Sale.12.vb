@@ -391,6 +391,30 @@ Partial Public Class Sale
         End If
     End Sub
 
+    ''' <summary>
+    ''' After a settlement entry focus rests on whichever button reads "&Save": Up or Left goes
+    ''' back to the paid field. Enter presses the button itself.
+    ''' </summary>
+    Private Sub btnNew_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles btnNew.KeyDown, btnModify.KeyDown
+        If CType(sender, Button).Text = "&Save" And (e.KeyCode = Keys.Up Or e.KeyCode = Keys.Left) Then
+            txtSettLL.Focus()
+            txtSettLL.SelectAll()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Down goes into the open settlement panel, Up to the last line of the bill.
+    ''' </summary>
+    Private Sub btnSettlement_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles btnSettlement.KeyDown
+        If e.KeyCode = Keys.Down And PanelSett.Visible Then
+            txtSettLL.Focus()
+            txtSettLL.SelectAll()
+        ElseIf e.KeyCode = Keys.Up And grdDetails.RowCount <> 0 Then
+            grdDetails.Focus()
+            grdDetails.Rows(grdDetails.RowCount - 1).Cells("Description").Selected = True
+        End If
+    End Sub
+
     Private Sub cboRetCurr_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRetCurr.SelectedValueChanged
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
             ' The last stored rate for the chosen currency is loaded only in edit mode. Outside
