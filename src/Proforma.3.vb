@@ -795,6 +795,144 @@ Partial Public Class Proforma
         End If
     End Sub
 
+    ''' <summary>
+    ''' Prints the proforma shown as DeliveryNote prints its note: one row per line with the
+    ''' header fields repeated, the price VAT-inclusive, on the delivery note layout titled as
+    ''' this form is.
+    ''' </summary>
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+        Dim dadSearch As New SqlDataAdapter, dtbSearch As New DataTable
+        With dadSearch
+            .SelectCommand = New SqlCommand
+            With .SelectCommand
+                .Connection = objConn
+                .CommandText = "SELECT LTRIM(STR(a.ProformaNo)) + '/' + LTRIM(STR(a.ProformaYear)) AS InvNo, " & _
+                               "       (CASE WHEN a.ClientName IS NULL THEN b.ClientName+' '+COALESCE(b.ClientLName,'') ELSE a.ClientName END) AS ClientName, " & _
+                               "       b.Address, COALESCE(b.Ph1,'')+' '+COALESCE(b.Ph2,'')+' '+COALESCE(b.Ph3,'') AS Phone, " & _
+                               "       a.ProformaDate AS Date, c.Quantity AS Qty, d.ProdName AS Description, " & _
+                               "       (c.Sale * ((c.Vat / 100)+1)) AS Sale, ((((c.Sale * ((c.Vat / 100)+1)) * c.Quantity) * (100-c.Discount)) / 100) AS Total, " & _
+                               "       e.ManName, DATEDIFF(YEAR,b.DOB,GETDATE()) AS Age, b.FinancialNo, e.PcUserID, c.Treatment, a.Remarks" & _
+                               " FROM  ProformaTitle a LEFT OUTER JOIN Clients b ON a.ClientNo = b.ClientNo " & _
+                               "                      LEFT OUTER JOIN ProformaDetails c ON a.ProformaNo = c.ProformaNo AND a.ProformaYear = c.ProformaYear " & _
+                               "                      LEFT OUTER JOIN Stock d ON c.ProdNumber = d.ProdNumber " & _
+                               "                      LEFT OUTER JOIN Salesmen e ON a.SalesmanNo = e.ManNo" & _
+                               " WHERE a.ProformaNo = @InvNo AND a.ProformaYear = @InvYear"
+                .Parameters.AddWithValue("@InvNo", txtProformaNo.Text)
+                .Parameters.AddWithValue("@InvYear", txtProformaYear.Text)
+            End With
+            Try
+                .Fill(dtbSearch)
+            Catch ex As SqlException
+                MsgBox(ex.Message)
+                Exit Sub
+            End Try
+        End With
+
+        If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\Rep\CrDeliveryNote.rpt") Then
+            pReport = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            pReport.Load(My.Application.Info.DirectoryPath & "\Rep\CrDeliveryNote.rpt")
+        Else
+            pReport = New CrDeliveryNote
+        End If
+        ' Wrapped in Try so a layout without lblTitle still prints.
+        Try
+            CType(pReport.ReportDefinition.ReportObjects("lblTitle"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = lblTitle.Text
+        Catch ex As Exception
+        End Try
+
+        FillReportData(pReport, dtbSearch, pDTConfig.Rows(0).Item("LaserPrinter"), Convert.ToDecimal(txtTotalTTC.Text), cboCurrency.SelectedValue, False, True, False, "")
+    End Sub
+
+    ''' <summary>
+    ''' As Sale's Drug Interaction: a line whose generic interacts with a generic of another line
+    ''' (InterGen) is coloured by the highest level found and its description shows that level.
+    ''' The lines may not be saved yet, so their codes are read from the grid.
+    ''' </summary>
+    Private Sub btnInteract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInteract.Click
+        If grdDetails.RowCount = 0 Then Exit Sub
+        Dim DAInter As New SqlDataAdapter, DTInter As New DataTable, strCodes As String = ""
+        DAInter.SelectCommand = New SqlCommand
+        With DAInter.SelectCommand
+            .Connection = objConn
+            For i As Integer = 0 To grdDetails.RowCount - 1
+                strCodes &= IIf(i = 0, "", ",") & "@Code" & i
+                .Parameters.AddWithValue("@Code" & i, grdDetails.Rows(i).Cells("Code").Value)
+            Next
+            .CommandText = "WITH Altern AS (SELECT a.PhgNo FROM Generic a INNER JOIN ProdGen b ON a.PhgNo = b.GenerNo WHERE b.ProdNumber IN (" & strCodes & ")) " & _
+                           "SELECT a.ProdNumber AS Code, a.ProdName + '  (Interaction Level: ' + LTRIM(STR(MAX(c.LevelNo)))+')' AS Description, MAX(c.LevelNo) AS LevelNo " & _
+                           "FROM  Stock a INNER JOIN ProdGen b ON a.ProdNumber = b.ProdNumber " & _
+                           "      INNER JOIN InterGen c ON c.InterNo = b.GenerNo " & _
+                           "      INNER JOIN Altern d ON c.GenerNo = d.PhgNo " & _
+                           "WHERE a.ProdNumber IN (" & strCodes & ") GROUP BY a.ProdNumber, a.ProdName "
+        End With
+        Try
+            DAInter.Fill(DTInter)
+        Catch SqlExc As SqlException
+            MsgBox(SqlExc.Message)
+        End Try
+
+        UpdateGrid = False
+        For Each drInter As DataRow In DTInter.Rows
+            For Each grdRow As DataGridViewRow In grdDetails.Rows
+                If drInter("Code") = grdRow.Cells("Code").Value Then
+                    If drInter("LevelNo") = 1 Then
+                        grdRow.DefaultCellStyle.ForeColor = Color.Green
+                        grdRow.DefaultCellStyle.BackColor = Color.LightBlue
+                    ElseIf drInter("LevelNo") = 2 Then
+                        grdRow.DefaultCellStyle.ForeColor = Color.Blue
+                        grdRow.DefaultCellStyle.BackColor = Color.Pink
+                    ElseIf drInter("LevelNo") = 3 Then
+                        grdRow.DefaultCellStyle.ForeColor = Color.Red
+                        grdRow.DefaultCellStyle.BackColor = Color.Yellow
+                    ElseIf drInter("LevelNo") = 4 Then
+                        grdRow.DefaultCellStyle.ForeColor = Color.Red
+                        grdRow.DefaultCellStyle.BackColor = Color.Pink
+                    End If
+                    grdRow.Cells("Description").Value = drInter("Description")
+                End If
+            Next
+        Next
+        UpdateGrid = True
+    End Sub
+
+    ''' <summary>
+    ''' As Sale's Alternative button: lines that share a generic with another line are marked,
+    ''' the same substance given twice.
+    ''' </summary>
+    Private Sub btnAlternative_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlternative.Click
+        Dim DAAltern As New SqlDataAdapter, DTAltern As New DataTable
+        DAAltern.SelectCommand = New SqlCommand
+        With DAAltern.SelectCommand
+            .Connection = objConn
+            .CommandText = "WITH Altern AS (SELECT Generic.PhgNo " & _
+                           "FROM Generic INNER JOIN ProdGen ON Generic.PhgNo = ProdGen.GenerNo " & _
+                           "WHERE ProdGen.ProdNumber = @ProdNumber) " & _
+                           "SELECT DISTINCT Stock.ProdNumber, Stock.ProdName " & _
+                           "FROM   ProdGen INNER JOIN Stock ON ProdGen.ProdNumber = Stock.ProdNumber INNER JOIN " & _
+                           "       Altern ON ProdGen.GenerNo = Altern.PhgNo " & _
+                           "WHERE  Stock.ProdNumber <> @ProdNumber "
+            .Parameters.Add("@ProdNumber", SqlDbType.Int)
+        End With
+        For Each grdRow As DataGridViewRow In grdDetails.Rows
+            DAAltern.SelectCommand.Parameters("@ProdNumber").Value = grdRow.Cells("Code").Value
+            DTAltern.Clear()
+            Try
+                DAAltern.Fill(DTAltern)
+            Catch SqlExc As SqlException
+                MsgBox(SqlExc.Message)
+                Exit Sub
+            End Try
+            For Each drAltern As DataRow In DTAltern.Rows
+                For Each grdRow1 As DataGridViewRow In grdDetails.Rows
+                    If drAltern("ProdNumber") = grdRow1.Cells("Code").Value Then
+                        grdRow1.DefaultCellStyle.ForeColor = Color.Brown
+                        grdRow1.DefaultCellStyle.BackColor = Color.Aquamarine
+                    End If
+                Next
+            Next
+        Next
+    End Sub
+
     Private Sub cboCurrency_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCurrency.SelectedValueChanged
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
             txtRate.Text = SelectLastRate(CInt(cboCurrency.SelectedValue))
