@@ -433,6 +433,64 @@ Partial Public Class Receipts
         FindReceipt(CType(pInvNo, Integer), CType(pInvYear, Integer))
     End Sub
 
+    ''' <summary>
+    ''' Prints the receipt shown on the List of Collections layout, as that list prints it for
+    ''' this receipt alone: its payment lines, and their sums by type in the receipt's currency.
+    ''' </summary>
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+        Dim DAPrint As New SqlDataAdapter, DTPrint As New DataTable, DTPrintSett As New DataTable
+        With DAPrint
+            .SelectCommand = New SqlCommand
+            With .SelectCommand
+                .Connection = objConn
+                .CommandText = "SELECT 'Rec' AS InvType, LTRIM(STR(a.RecNo)) +'/'+LTRIM(STR(a.RecYear)) AS 'InvNo', '' AS Category, " & _
+                               "COALESCE(b.ClientName,c.OrgName) AS Name, a.RecDate AS 'Date', " & _
+                               "       TypeName AS 'Type', COALESCE(d.Amount,0.00) AS Total, e.CurrSymb AS Currency, COALESCE(d.Rate,1.00) AS LowRate, a.RecNo, a.RecYear " & _
+                               "FROM RecTitle a LEFT OUTER JOIN Clients b ON a.ClientNo = b.ClientNo " & _
+                               "                LEFT OUTER JOIN Organizations c ON a.OrgNo = c.OrgNo " & _
+                               "                LEFT OUTER JOIN RecSettl d ON a.RecNo = d.RecNo AND a.RecYear = d.RecYear " & _
+                               "                LEFT OUTER JOIN Currencys e ON d.CurrNo = e.CurrNo " & _
+                               "                LEFT OUTER JOIN SettlType f ON d.Type = f.TypeNo" & _
+                               " WHERE d.Type NOT IN (2,3) AND a.RecNo = @RecNo AND a.RecYear = @RecYear"
+                .Parameters.AddWithValue("@RecNo", txtInvNo.Text)
+                .Parameters.AddWithValue("@RecYear", txtInvYear.Text)
+                .Parameters.AddWithValue("@CurrNo", cboCurrency.SelectedValue)
+            End With
+            Try
+                .Fill(DTPrint)
+                .SelectCommand.CommandText = "SELECT f.TypeNo, f.TypeName AS 'Type', COALESCE(SUM(d.Amount),0.00) AS Total, e.CurrSymb AS Currency, " & _
+                    "       SUM((CASE WHEN @CurrNo = 1 THEN d.Amount*COALESCE(j.CurrRate2,1) ELSE (d.Amount/(CASE WHEN COALESCE(j.CurrRate2,1) = 0 THEN 1 ELSE COALESCE(j.CurrRate2,1) END)) END)) AS Amount" & _
+                    " FROM RecSettl d LEFT OUTER JOIN Currencys e ON d.CurrNo = e.CurrNo " & _
+                    "                 LEFT OUTER JOIN SettlType f ON d.Type = f.TypeNo " & _
+                    "                 LEFT OUTER JOIN (SELECT * FROM ViewCurrToCurrRate WHERE CurrNo = @CurrNo) j ON d.CurrNo = j.CurrNo2 " & _
+                    " WHERE d.Type NOT IN (2,3) AND d.RecNo = @RecNo AND d.RecYear = @RecYear " & _
+                    " GROUP BY f.TypeNo, f.TypeName, e.CurrSymb, d.CurrNo ORDER BY f.TypeNo, f.TypeName, d.CurrNo"
+                .Fill(DTPrintSett)
+            Catch ex As SqlException
+                MsgBox(ex.Message)
+                Exit Sub
+            End Try
+        End With
+
+        If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\Rep\CrListCollPay.rpt") Then
+            pReport = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
+            pReport.Load(My.Application.Info.DirectoryPath & "\Rep\CrListCollPay.rpt")
+        Else
+            pReport = New CrListCollPay
+        End If
+        With pReport.ReportDefinition
+            CType(.ReportObjects("txtTitle"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = lblTitle.Text & " " & txtInvNo.Text & "/" & txtInvYear.Text
+            CType(.ReportObjects("DateFromTo"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = "Date: " & txtRecDate.Value.Day & "/" & txtRecDate.Value.Month & "/" & txtRecDate.Value.Year
+            CType(.ReportObjects("txtTotDisc"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = (CDec(txtTotal.Text) - CDec(txtTotalNet.Text)).ToString("n2")
+            CType(.ReportObjects("txtTotal"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = txtTotalNet.Text
+            CType(.ReportObjects("txtCurrSymb1"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = cboCurrency.Text
+            CType(.ReportObjects("txtCurrSymb2"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = cboCurrency.Text
+        End With
+        pReport.DataSourceConnections.Item(0).SetConnection(pServerName, pDatabaseName, True)
+        pReport.Subreports.Item("CrListCollPaySettl.rpt").SetDataSource(DTPrintSett)
+        FillReportData(pReport, DTPrint, CStr(pDTConfig.Rows(0).Item("LaserPrinter")), 0, cboCurrency.SelectedValue, True, True, False, "")
+    End Sub
+
     Private Sub btnSettlement_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSettlement.Click
         pFormName = "Receipt"
         pDiscount = 0
