@@ -110,6 +110,15 @@ Partial Public Class LabTest
         End With
     End Sub
 
+    ''' <summary>
+    ''' The test's invoice is opened in Sale, as Invoice does, and printed by Sale's own Print;
+    ''' only when Sale could show it (Sale is not in the middle of a bill).
+    ''' </summary>
+    Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrint.Click
+        btnInvoice.PerformClick()
+        If Sale.txtInvNo.Text = txtInvNo.Text And Sale.txtInvYear.Text = txtInvYear.Text Then Sale.btnPrint.PerformClick()
+    End Sub
+
     Private Sub txtClientName_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtClientName.MouseDoubleClick
         With Clients
             .MdiParent = MainMenu
