@@ -199,6 +199,40 @@ Public Class SaleTests
             .Select(Function(r) String.Format("{0} {1:0.00} {2} {3:0.##}", r("Type"), r("Amount"), r("CurrNo"), r("Rate"))).ToArray()
     End Function
 
+    ''' <summary>What act printed: the one file the Crystal Reports stand-in wrote.</summary>
+    Private Shared Function PrintedBy(act As Action) As String
+        Dim strDir = IO.Path.Combine(IO.Path.GetTempPath(), "alvetra-printed-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("ALVETRA_PRINT_DIR", strDir)
+        act()
+        Dim printed = IO.File.ReadAllText(IO.Directory.GetFiles(strDir).Single())
+        IO.Directory.Delete(strDir, True)
+        Return printed
+    End Function
+
+    ''' <summary>
+    ''' A prescription (Interaction and Overdose shown) being entered with three lines: 501 and 503
+    ''' of one generic, 502 of a generic that interacts with it at level 3.
+    ''' </summary>
+    Private Function PrescriptionOfThreeDrugs() As Proforma
+        Product(501, "Paracetamol 500mg", 2000D, 1000D)
+        Product(502, "Warfarin 5mg", 9000D, 6000D)
+        Product(503, "Panadol Extra", 3000D, 1500D)
+        If Scalar("SELECT COUNT(*) FROM Generic WHERE PhgNo = 91") = 0 Then
+            Exec("INSERT INTO Generic (PhgNo, PhgName) VALUES (91, N'Paracetamol'); INSERT INTO Generic (PhgNo, PhgName) VALUES (92, N'Warfarin')")
+            Exec("INSERT INTO ProdGen (GenerNo, ProdNumber) VALUES (91, 501); INSERT INTO ProdGen (GenerNo, ProdNumber) VALUES (92, 502); INSERT INTO ProdGen (GenerNo, ProdNumber) VALUES (91, 503)")
+            Exec("INSERT INTO InterGen (GenerNo, InterNo, LevelNo) VALUES (91, 92, 3)")
+        End If
+        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(65, 1).Insert(65, "1")
+        NumberProformasFrom100()
+        Dim p = Open(New Proforma)
+        p.btnNew.PerformClick()
+        For Each code In {501, 502, 503}
+            If code <> 501 Then p.GetType().GetMethod("grdDetails_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p, {p.grdDetails, New KeyEventArgs(Keys.Enter)})
+            TypeCode(p.grdDetails, code)
+        Next
+        Return p
+    End Function
+
 #End Region
 
     <Fact>
@@ -462,6 +496,87 @@ Public Class SaleTests
         Dim bill = Table("SELECT BillNo, BillYear, BillTotalTtc FROM BillTitle WHERE LTRIM(STR(BillYear)) + LTRIM(STR(BillNo)) = @p0", invRef).Rows(0)
         Assert.Equal(25000D, CDec(bill("BillTotalTtc")))
         Assert.Equal({"1 25000.00 1 1"}, Settlement(CInt(bill("BillNo")), CInt(bill("BillYear"))))
+        Assert.Empty(Seen)
+    End Sub
+
+    ''' <summary>Saved, the proforma is printed when asked, on the delivery note layout.</summary>
+    <Fact>
+    Public Sub ProformaPrintedAfterItsSave()
+        Product(104, "Bandage", 500D, 200D)
+        NumberProformasFrom100()
+        Dim p = Open(New Proforma)
+        p.btnNew.PerformClick()
+        p.txtClientName.Text = "Walk-in patient"
+        TypeCode(p.grdDetails, 104)
+        Answers.Enqueue(DialogResult.Yes) ' print it?
+        Dim printed = PrintedBy(Sub() p.btnNew.PerformClick())
+        Assert.Contains("Report: CrDeliveryNote.rpt", printed)
+        Assert.Contains("lblTitle: Proforma", printed)
+        Assert.Matches(p.txtProformaNo.Text & "/" & p.txtProformaYear.Text & " +[|] Walk-in patient .*[|] Bandage ", printed)
+        Assert.Contains("txtSumOf: " & Module1.NToEnglish(500D, 1), printed)
+        ' Deleted, its number goes back to the numbering.
+        Answers.Enqueue(DialogResult.Yes)
+        p.btnDelete.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub ProformaLinesThatInteractAreMarked()
+        Dim p = PrescriptionOfThreeDrugs()
+        p.btnInteract.PerformClick()
+        Assert.Equal("Warfarin 5mg  (Interaction Level: 3)", p.grdDetails.Rows(1).Cells("Description").Value)
+        Assert.Equal(Color.Yellow, p.grdDetails.Rows(1).DefaultCellStyle.BackColor)
+        Assert.Equal("Paracetamol 500mg", p.grdDetails.Rows(0).Cells("Description").Value)
+        Assert.Empty(Seen)
+    End Sub
+
+    ''' <summary>Overdose: the two lines of one generic are marked, the third is not.</summary>
+    <Fact>
+    Public Sub ProformaLinesOfOneGenericAreMarkedAsOverdose()
+        Dim p = PrescriptionOfThreeDrugs()
+        p.btnAlternative.PerformClick()
+        Assert.Equal({Color.Aquamarine, Color.Empty, Color.Aquamarine}, p.grdDetails.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.DefaultCellStyle.BackColor))
+        Assert.Empty(Seen)
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptPrintedWithItsPayment()
+        If Scalar("SELECT COUNT(*) FROM Clients WHERE ClientNo = 5") = 0 Then
+            Exec("INSERT INTO Clients (ClientNo, ClientName, OrgNo, Discount, MaxLimit, Days, Points, IsInactive) VALUES (5, N'Karim Nassar', 0, 0, 0, 0, 0, 0)")
+        End If
+        Dim year = Date.Today.Year, no = CInt(Scalar("SELECT COALESCE(MAX(RecNo),0) + 1 FROM RecTitle WHERE RecYear = @p0", Date.Today.Year))
+        Exec("INSERT INTO RecTitle (RecNo, RecYear, RecDate, RecCurrency, RecLowRate, ClientNo, OrgNo, RecTotal, RecGlobalDisc, EmpNo, TWareNo) VALUES (@p0, @p1, @p2, 1, 1, 5, 0, 1500, 0, 1, 1)", no, year, Now)
+        Exec("INSERT INTO RecSettl (Amount, CardNo, CheckId, CurrNo, Rate, RecNo, RecYear, Type) VALUES (1500, 0, 0, 1, 1, @p0, @p1, 1)", no, year)
+        Dim r = Open(New Receipts)
+        r.FindReceipt(no, year)
+        Dim printed = PrintedBy(Sub() r.btnPrint.PerformClick())
+        Assert.Contains("Report: CrListCollPay.rpt", printed)
+        Assert.Contains("txtTitle: Receipt " & no & "/" & year, printed)
+        Assert.Matches("Rec +[|] " & no & "/" & year & " +[|] +[|] Karim Nassar +[|] .* [|] Cash +[|] 1500.00 ", printed)
+        Assert.Contains("Report: CrListCollPaySettl.rpt", printed)
+        Assert.Empty(Seen)
+    End Sub
+
+    ''' <summary>A lab test's Print prints its invoice through Sale, as Sale prints it.</summary>
+    <Fact>
+    Public Sub LabTestPrintsItsInvoice()
+        Product(201, "Blood count", 25000D, 0D)
+        ' Sale opens as a window of the main menu. Its Load reads the database's mail settings (none
+        ' here): the program's own are put back for the tests that send mail.
+        Dim mail = GetType(ModuleEmail).GetFields().Where(Function(x) x.Name.StartsWith("Smtp")).ToDictionary(Function(x) x, Function(x) x.GetValue(Nothing))
+        Alvetra.My.MyProject.Forms.MainMenu.Show()
+        For Each kv In mail
+            kv.Key.SetValue(Nothing, kv.Value)
+        Next
+        Dim t = Open(New LabTest)
+        t.btnNew.PerformClick()
+        PickClient(2)
+        t.btnClientsList.PerformClick()
+        TypeCode(t.grdDetails, 201)
+        t.btnNew.PerformClick()
+        Shown.Add(Alvetra.My.MyProject.Forms.Sale)
+        Dim printed = PrintedBy(Sub() t.btnPrint.PerformClick())
+        Assert.Contains("Report: CrSaleMini.rpt", printed)
+        Assert.Matches(t.txtInvNo.Text & "/" & t.txtInvYear.Text & " +[|] Rana Haddad .*[|] Blood count ", printed)
         Assert.Empty(Seen)
     End Sub
 
