@@ -102,8 +102,10 @@ Partial Public Class Reservations
                 Case "TabPageInvitations"
                     FillColors(PanelInvitations, cboEvents.SelectedValue, 4, 0)
             End Select
-        Else
-            FillColors(PanelAllMap, cboEvents.SelectedValue, cboCategory.SelectedValue, cboSector.SelectedValue)
+        ElseIf Not BackgroundWorker1.IsBusy Then
+            ' The statuses are read in the background and the map coloured when they are read.
+            ProgressBar1.Style = ProgressBarStyle.Marquee : ProgressBar1.Visible = True
+            BackgroundWorker1.RunWorkerAsync(New Integer() {SelectedNo(cboEvents), SelectedNo(cboCategory), SelectedNo(cboSector)})
         End If
 
     End Sub

@@ -331,28 +331,62 @@ Partial Public Class Reservations
     End Sub
 
     ''' <summary>
-    ''' Colours the seats of pnl from Reserved for the event, category and sector (0 = any),
-    ''' keeps each status in the seat's Tag, hides the hidden ones and writes the totals.
+    ''' The seat statuses (Reserved) of the event, category and sector (0 = any), read on conn.
     ''' </summary>
-    Private Sub FillColors(ByVal pnl As Panel, ByVal intEventId As Integer, ByVal intCategNo As Integer, ByVal intSectorNo As Integer)
+    Private Function ReadStatus(ByVal conn As SqlConnection, ByVal intEventId As Integer, ByVal intCategNo As Integer, ByVal intSectorNo As Integer) As DataTable
         Dim DAStatus As New SqlDataAdapter
         Dim DTStatus As New DataTable
         With DAStatus
             .SelectCommand = New SqlCommand
-            .SelectCommand.Connection = pServerConn
+            .SelectCommand.Connection = conn
             .SelectCommand.CommandTimeout = 400
             .SelectCommand.CommandText = "SELECT Seat, COALESCE(Status,0) AS Status FROM Reserved " & _
                                          "WHERE (@EventId = 0 OR EventId = @EventId) AND (@CategNo = 0 OR CategNo = @CategNo) AND (@SectorNo = 0 OR SectorNo = @SectorNo) "
             .SelectCommand.Parameters.AddWithValue("@EventId", intEventId)
             .SelectCommand.Parameters.AddWithValue("@CategNo", intCategNo)
             .SelectCommand.Parameters.AddWithValue("@SectorNo", intSectorNo)
+            .Fill(DTStatus)
+        End With
+        Return DTStatus
+    End Function
+
+    ''' <summary>
+    ''' Refresh of the map (RefreshData): the seat statuses are read here, away from the screen,
+    ''' on a connection of their own, while ProgressBar1 runs...
+    ''' </summary>
+    Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
+        Dim intArgs() As Integer = e.Argument
+        Using conn As SqlConnection = CType(pServerConn, ICloneable).Clone
+            e.Result = ReadStatus(conn, intArgs(0), intArgs(1), intArgs(2))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' ...and the map is coloured with them once they are read.
+    ''' </summary>
+    Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        ProgressBar1.Visible = False
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message)
+        Else
+            FillColors(PanelAllMap, 0, 0, 0, e.Result)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Colours the seats of pnl from Reserved for the event, category and sector (0 = any), or
+    ''' from the statuses already read (DTStatus), keeps each status in the seat's Tag, hides the
+    ''' hidden ones and writes the totals.
+    ''' </summary>
+    Private Sub FillColors(ByVal pnl As Panel, ByVal intEventId As Integer, ByVal intCategNo As Integer, ByVal intSectorNo As Integer, Optional ByVal DTStatus As DataTable = Nothing)
+        If DTStatus Is Nothing Then
             Try
-                .Fill(DTStatus)
+                DTStatus = ReadStatus(pServerConn, intEventId, intCategNo, intSectorNo)
             Catch ex As SqlException
                 MsgBox(ex.Message)
                 Exit Sub
             End Try
-        End With
+        End If
 
         Dim dicStatus As New Dictionary(Of String, Integer)
         For Each dr As DataRow In DTStatus.Rows
@@ -645,26 +679,29 @@ Partial Public Class Reservations
     End Sub
 
     ''' <summary>
-    ''' Draws the band; PanelAllMap_MouseUp takes SelectRect in the form's coordinates (it
-    ''' subtracts the panel's place and border) and selects the seats inside.
+    ''' Draws the band on the panel under the mouse (the map, or a category page's panel);
+    ''' PanelAllMap_MouseUp takes SelectRect in the form's coordinates (it subtracts the panel's
+    ''' place and border) and selects the seats inside.
     ''' </summary>
-    Private Sub PanelAllMap_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelAllMap.MouseMove
+    Private Sub PanelAllMap_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelAllMap.MouseMove, PanelRegular.MouseMove, PanelVIP.MouseMove, PanelVVIP.MouseMove, PanelInvitations.MouseMove, PanelMap.MouseMove
         If Not blnSelecting OrElse e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
+        Dim pnl As Panel = CType(sender, Panel)
         Dim rect As New Rectangle(Math.Min(SelectStart.X, e.X), Math.Min(SelectStart.Y, e.Y), Math.Abs(e.X - SelectStart.X), Math.Abs(e.Y - SelectStart.Y))
-        Using g As Graphics = PanelAllMap.CreateGraphics
-            g.Clear(PanelAllMap.BackColor)
+        Using g As Graphics = pnl.CreateGraphics
+            g.Clear(pnl.BackColor)
             Using pen As New Pen(Color.Gray)
                 pen.DashStyle = Drawing2D.DashStyle.Dash
                 g.DrawRectangle(pen, rect)
             End Using
         End Using
-        SelectRect = New Rectangle(rect.X + PanelAllMap.Location.X + 2, rect.Y + PanelAllMap.Location.Y + 2, rect.Width, rect.Height)
+        SelectRect = New Rectangle(rect.X + pnl.Location.X + 2, rect.Y + pnl.Location.Y + 2, rect.Width, rect.Height)
     End Sub
 
     ''' <summary>
-    ''' A click on the empty map lets go of the picture or stage held by the handles.
+    ''' A click on the empty map (or on a category page's panel) lets go of the picture or stage
+    ''' held by the handles.
     ''' </summary>
-    Private Sub PanelAllMap_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelAllMap.MouseClick
+    Private Sub PanelAllMap_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelAllMap.MouseClick, PanelRegular.MouseClick, PanelVIP.MouseClick, PanelVVIP.MouseClick, PanelInvitations.MouseClick, PanelMap.MouseClick
         blnSelecting = False
         If SelControl IsNot Nothing Then
             SelControl = Nothing
