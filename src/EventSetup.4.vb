@@ -90,6 +90,7 @@ Partial Public Class EventSetup
             FillGrdSeats()
         ElseIf TabControlCreateEvents.SelectedTab Is TabPageTickets Then
             EditGrid(grdTicketInfo, False)
+            txtTicketName.ReadOnly = True
             grdTickets.Enabled = True
             FillGrdTicketInfo()
         Else
@@ -193,6 +194,14 @@ Partial Public Class EventSetup
         End If
     End Sub
 
+    ''' <summary>
+    ''' The Series grid and the grid beside the rows of seats: nothing in the form fills them, so
+    ''' there is no selection of theirs to follow, as the form's other grids follow theirs.
+    ''' </summary>
+    Private Sub grdEvents_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles grdEvents.RowPrePaint, grdNewTickets.RowPrePaint
+
+    End Sub
+
     Private Sub EnableControls(ByVal blnEdit As Boolean)
         cboEvents.Enabled = blnEdit
         txtEventName.ReadOnly = Not blnEdit
@@ -286,9 +295,11 @@ Partial Public Class EventSetup
             ElseIf TabControlCreateEvents.SelectedTab Is TabPageTickets Then
                 grdTickets.Enabled = False
                 EditGrid(grdTicketInfo, True)
-                ' The ticket is chosen from the stock list by a click on it, not typed.
+                ' The ticket is chosen from the stock list by a click on it, or typed by its name in
+                ' the ticket box above the lines, not in the lines.
                 grdTicketInfo.Columns("Ticket No").ReadOnly = True
                 grdTicketInfo.Columns("Ticket").ReadOnly = True
+                txtTicketName.ReadOnly = False
             Else
                 EnableControls(True)
             End If
@@ -377,6 +388,11 @@ Partial Public Class EventSetup
             MsgBox(ex.Message)
         End Try
         objConn.Close()
+    End Sub
+
+    Private Sub txtEventName_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEventName.Leave
+        ' Only in edit mode, so browsing never rewrites the shown name.
+        If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then txtEventName.Text = ChangeTextToUpperLowerCase(txtEventName.Text)
     End Sub
 
     Private Sub txtNumber_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtStartNumber.Leave, txtEndNumber.Leave, txtTotalTickets.Leave
@@ -481,6 +497,31 @@ Partial Public Class EventSetup
 
     End Sub
 
+    ''' <summary>
+    ''' While the rows are modified a click edits the cell at once; the category and sector lists
+    ''' drop down.
+    ''' </summary>
+    Private Sub grdSeats_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdSeats.CellClick
+        If btnModify.Text <> "&Save" Or e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
+        grdSeats.BeginEdit(True)
+        If TypeOf grdSeats.EditingControl Is ComboBox Then CType(grdSeats.EditingControl, ComboBox).DroppedDown = True
+    End Sub
+
+    ''' <summary>
+    ''' Enter or Down on the last row, once it has its row name, goes on to the blank line at its
+    ''' category, where the next row starts (the grid itself moves down from the category).
+    ''' </summary>
+    Private Sub grdSeats_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grdSeats.KeyDown
+        If btnModify.Text <> "&Save" Or grdSeats.CurrentRow Is Nothing Then Exit Sub
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
+            With grdSeats
+                If .CurrentRow.Index = .RowCount - 2 AndAlso .Rows(.RowCount - 1).IsNewRow AndAlso .CurrentRow.Cells("Row").Value & "" <> "" Then
+                    .CurrentCell = .CurrentRow.Cells("CategNo")
+                End If
+            End With
+        End If
+    End Sub
+
 #End Region
 
 #Region " Tickets: the ticket of each category and sector "
@@ -559,6 +600,42 @@ Partial Public Class EventSetup
 
     Private Sub grdTicketInfo_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles grdTicketInfo.DataError
 
+    End Sub
+
+    ''' <summary>
+    ''' Enter on the ticket of a line chooses it from the stock list, as a click does.
+    ''' </summary>
+    Private Sub grdTicketInfo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grdTicketInfo.KeyDown
+        If e.KeyCode <> Keys.Enter Or grdTicketInfo.CurrentCell Is Nothing Then Exit Sub
+        Dim intColumn As Integer = grdTicketInfo.CurrentCell.ColumnIndex
+        If grdTicketInfo.Columns(intColumn).Name <> "Ticket" And grdTicketInfo.Columns(intColumn).Name <> "Ticket No" Then Exit Sub
+        e.Handled = True
+        grdTicketInfo_CellClick(sender, New DataGridViewCellEventArgs(intColumn, grdTicketInfo.CurrentCell.RowIndex))
+    End Sub
+
+    ''' <summary>
+    ''' While the tickets are modified a ticket may be typed by its name: the item of that name
+    ''' goes on the current line.
+    ''' </summary>
+    Private Sub txtTicketName_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTicketName.Leave
+        If txtTicketName.ReadOnly Or grdTicketInfo.CurrentRow Is Nothing Then Exit Sub
+        If grdTicketInfo.CurrentRow.IsNewRow Or txtTicketName.Text = grdTicketInfo.CurrentRow.Cells("Ticket").Value & "" Then Exit Sub
+        Dim cmd As New SqlCommand("SELECT ProdNumber FROM Stock WHERE ProdName = @ProdName ", objConn)
+        cmd.Parameters.AddWithValue("@ProdName", txtTicketName.Text)
+        objConn.Open()
+        Try
+            txtTicketNo.Text = cmd.ExecuteScalar & ""
+        Catch ex As SqlException
+            MsgBox(ex.Message)
+        End Try
+        objConn.Close()
+        If txtTicketNo.Text = "" Then
+            MsgBox("Ticket Not Found", MsgBoxStyle.Information, "Attention")
+            txtTicketName.Text = grdTicketInfo.CurrentRow.Cells("Ticket").Value & ""
+            Exit Sub
+        End If
+        grdTicketInfo.CurrentRow.Cells("Ticket No").Value = CInt(txtTicketNo.Text)
+        grdTicketInfo.CurrentRow.Cells("Ticket").Value = txtTicketName.Text
     End Sub
 
     Private Function SaveTicketInfo() As Boolean
