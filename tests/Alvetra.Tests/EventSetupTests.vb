@@ -42,8 +42,76 @@ Public Class EventSetupTests
         Watch.Stop()
         Watch.Dispose()
         RemoveHandler Application.ThreadException, AddressOf Thrown
+        Exec("DELETE FROM Seats WHERE EventId >= 9600; DELETE FROM SeatLocation WHERE EventId >= 9600; DELETE FROM Reserved WHERE EventId >= 9600; " &
+             "DELETE FROM TicketInfo WHERE EventId >= 9600; DELETE FROM EventsSetup WHERE EventId >= 9600")
         Fx.RemoveStation()
     End Sub
+
+    ''' <summary>
+    ''' Event 9600 + n of the gala in ten days, with its rows of seats (category, row, seats) and,
+    ''' when placed, each seat at its place on the map; the balcony (2) and stalls (3) categories.
+    ''' </summary>
+    Private Shared Function NewEvent(n As Integer, placed As Boolean, ParamArray rows() As Object) As Integer
+        If CInt(Scalar("SELECT COUNT(*) FROM [Type] WHERE TypeNo = 60")) = 0 Then Exec("INSERT INTO [Type] (TypeNo, TypeName) VALUES (60, N'Spring Gala')")
+        If CInt(Scalar("SELECT COUNT(*) FROM Brands WHERE BrandNo = 2")) = 0 Then Exec("INSERT INTO Brands (BrandNo, BrandName) VALUES (2, N'Balcony')")
+        If CInt(Scalar("SELECT COUNT(*) FROM Brands WHERE BrandNo = 3")) = 0 Then Exec("INSERT INTO Brands (BrandNo, BrandName) VALUES (3, N'Stalls')")
+        Dim id = 9600 + n
+        Exec("INSERT INTO EventsSetup (EventId, EventNo, EventDateTime, ReservedType) VALUES (@p0, 60, @p1, 0)", id, Date.Today.AddDays(10).AddHours(21))
+        For i As Integer = 0 To rows.Length - 1 Step 3
+            Exec("INSERT INTO Seats (EventId, CategNo, SectorNo, [Row], SeatCount, WareNo) VALUES (@p0, @p1, 0, @p2, @p3, 1)", id, rows(i), rows(i + 1), rows(i + 2))
+            For s As Integer = 1 To If(placed, CInt(rows(i + 2)), 0)
+                Exec("INSERT INTO SeatLocation (Seat, LocatX, LocatY, CategNo, EventId, WareNo, SectorNo) VALUES (@p0, @p1, @p2, @p3, @p4, 1, 0)", rows(i + 1) & s, s * 40, 150 + i * 15, rows(i), id)
+            Next
+        Next
+        Return id
+    End Function
+
+    ''' <summary>A ticket item in stock in warehouse 1.</summary>
+    Private Shared Sub Ticket(no As Integer, name As String)
+        If CInt(Scalar("SELECT COUNT(*) FROM Stock WHERE ProdNumber = @p0", no)) <> 0 Then Return
+        Exec("INSERT INTO Stock (ProdNumber, ProdName, Sale, SaleCurr, Vat, AvgCost, AvgCostCurr, LastCost, LastCostCurr, Discount, CDiscount, ProdIsDisc, QtyMin, Production) " &
+             "VALUES (@p0, @p1, 25, 1, 0, 0, 1, 0, 1, 0, 0, 0, 0, 0)", no, name)
+        Exec("INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol, PriceId) VALUES (@p0, 100, 1, 1, 1, 0)", no)
+    End Sub
+
+    ''' <summary>An event of a control raised as the user gives it (OnLeave, OnKeyDown, OnCellClick...).</summary>
+    Private Shared Sub Raise(ctl As Control, name As String, e As EventArgs)
+        ctl.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {e.GetType()}, Nothing).Invoke(ctl, {e})
+    End Sub
+
+    ''' <summary>Runs act on the dialog of type T as soon as a caller's ShowDialog shows it.</summary>
+    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                 If f IsNot Nothing AndAlso f.Visible AndAlso f.Modal AndAlso Not Loading() Then
+                                     tmr.Stop()
+                                     tmr.Dispose()
+                                     act(f)
+                                 End If
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    ''' <summary>EventSetup on the Tickets tab with the event's line, in Save mode, a line of category 2 added.</summary>
+    Private Function TicketLines(id As Integer) As EventSetup
+        Dim f = Open(New EventSetup)
+        f.TabControlCreateEvents.SelectedTab = f.TabPageTickets
+        f.grdTickets.CurrentCell = f.grdTickets.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("Id").Value) = id).Cells("Event")
+        f.grdTickets.Refresh()
+        Assert.Equal(CStr(id), f.txtEventNo.Text)
+        f.btnModify.PerformClick()
+        Dim lines = CType(f.grdTicketInfo.DataSource, DataTable)
+        Dim dr = lines.NewRow()
+        dr("CategNo") = 2
+        lines.Rows.Add(dr)
+        f.grdTicketInfo.CurrentCell = f.grdTicketInfo.Rows(0).Cells("Ticket")
+        Return f
+    End Function
+
+    Private Shared Function Seats(r As Reservations) As Dictionary(Of String, Button)
+        Return r.PanelAllMap.Controls.OfType(Of Button)().Where(Function(b) b.Name <> "STAGE").ToDictionary(Function(b) b.Text)
+    End Function
 
     Private Shared Function Table(sql As String, ParamArray values() As Object) As DataTable
         Dim cmd As New SqlCommand(sql, Module1.objConn)
@@ -175,6 +243,124 @@ Public Class EventSetupTests
         Assert.Equal(0, CInt(Scalar("SELECT (SELECT COUNT(*) FROM EventsSetup WHERE EventId = @p0) + (SELECT COUNT(*) FROM Seats WHERE EventId = @p0) + (SELECT COUNT(*) FROM SeatLocation WHERE EventId = @p0)", id)))
         Assert.DoesNotContain(f.grdNewEventsInfo.Rows.Cast(Of DataGridViewRow)(), Function(r) CInt(r.Cells("Id").Value) = id)
         Assert.Equal(2, Seen.Count)
+    End Sub
+
+    <Fact>
+    Public Sub EventNameLeftWithCapitals()
+        Dim f = Open(New EventSetup)
+        f.btnNew.PerformClick()
+        f.txtEventName.Text = "opening   NIGHT"
+        Raise(f.txtEventName, "OnLeave", EventArgs.Empty)
+        Assert.Equal("Opening Night", f.txtEventName.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SeatRowCellClickedDropsTheCategories()
+        Dim id = NewEvent(1, False, 2, "A", 4)
+        Dim f = Open(New EventSetup)
+        f.TabControlCreateEvents.SelectedTab = f.TabPageCreateTickets
+        f.cboNewEvent.SelectedValue = id
+        f.btnModify.PerformClick()
+        Dim cell = f.grdSeats.Rows(0).Cells("CategNo")
+        f.grdSeats.CurrentCell = cell
+        Raise(f.grdSeats, "OnCellClick", New DataGridViewCellEventArgs(cell.ColumnIndex, cell.RowIndex))
+        Assert.True(CType(f.grdSeats.EditingControl, ComboBox).DroppedDown)
+    End Sub
+
+    <Fact>
+    Public Sub EnterOnTheLastRowOfSeatsStartsTheNextAtItsCategory()
+        Dim id = NewEvent(2, False, 2, "A", 4)
+        Dim f = Open(New EventSetup)
+        f.TabControlCreateEvents.SelectedTab = f.TabPageCreateTickets
+        f.cboNewEvent.SelectedValue = id
+        f.btnModify.PerformClick()
+        f.grdSeats.CurrentCell = f.grdSeats.Rows(0).Cells("Row")
+        Raise(f.grdSeats, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.NotEqual(0, f.grdSeats.CurrentCell.RowIndex)
+        Assert.Equal("CategNo", f.grdSeats.Columns(f.grdSeats.CurrentCell.ColumnIndex).Name)
+    End Sub
+
+    <Fact>
+    Public Sub TicketChosenWithEnterFromTheStockList()
+        Ticket(9601, "Gala Ticket") : Ticket(9602, "Balcony Ticket")
+        Dim id = NewEvent(3, False, 2, "A", 4)
+        Dim f = TicketLines(id)
+        WhenShown(Of StockList)(Sub(s)
+                                    s.grdStockList.CurrentCell = s.grdStockList.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("Code").Value) = 9602).Cells("Description")
+                                    Module1.pProdNumber = "9602" : Module1.pProdName = "Balcony Ticket"
+                                    s.btnOk.PerformClick()
+                                End Sub)
+        Raise(f.grdTicketInfo, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal("Balcony Ticket", f.txtTicketName.Text)
+        f.btnModify.PerformClick()
+        Assert.Equal(9602, CInt(Scalar("SELECT ProdNumber FROM TicketInfo WHERE EventId = @p0 AND CategNo = 2", id)))
+    End Sub
+
+    <Fact>
+    Public Sub TicketTypedByItsNameGoesOnTheLine()
+        Ticket(9601, "Gala Ticket")
+        Dim id = NewEvent(4, False, 2, "A", 4)
+        Dim f = TicketLines(id)
+        f.txtTicketName.Text = "Gala Ticket"
+        Raise(f.txtTicketName, "OnLeave", EventArgs.Empty)
+        f.btnModify.PerformClick()
+        Assert.Equal(9601, CInt(Scalar("SELECT ProdNumber FROM TicketInfo WHERE EventId = @p0 AND CategNo = 2", id)))
+        Assert.Empty(Seen)
+    End Sub
+
+    <Fact>
+    Public Sub RefreshReadsTheStatusesInTheBackground()
+        Dim id = NewEvent(5, True, 2, "A", 3)
+        Module1.pServerConn.ConnectionString = Fx.ConnectionString()
+        Dim r = Open(New Reservations)
+        r.cboEvents.SelectedValue = id
+        r.btnView.PerformClick()
+        ' Another station reserves A2; A1 is confirmed for another event.
+        Exec("INSERT INTO Reserved (Seat, Status, CategNo, EventId, WareNo, SectorNo) VALUES ('A2', 2, 2, @p0, 1, 0), ('A1', 1, 2, @p1, 1, 0)", id, id + 1)
+        r.btnRefresh.PerformClick()
+        Assert.True(r.ProgressBar1.Visible)
+        Dim until = Date.Now.AddSeconds(20)
+        While r.ProgressBar1.Visible AndAlso Date.Now < until
+            Application.DoEvents()
+        End While
+        Assert.Equal(Color.Blue, Seats(r)("A2").BackColor)
+        Assert.Equal("1 Reserved", r.lblReserverdAll.Text)
+        Assert.Equal("0 Confirmed", r.lblConfirmedAll.Text)
+        Assert.Empty(Seen)
+    End Sub
+
+    ''' <summary>
+    ''' Full Map of the maximized map in the main window, as the side button opens it: under Mono the
+    ''' form sized itself to its panels against the maximized size, without end.
+    ''' </summary>
+    <Fact>
+    Public Sub FullMapOpensAndTheSeatsAreReservedAfter()
+        Dim id = NewEvent(6, True, 2, "A", 3)
+        Module1.pServerConn.ConnectionString = Fx.ConnectionString()
+        Dim c = New String("0"c, 200).ToCharArray()
+        c(52) = "1"c
+        Fx.ConfigureStation(New String(c))
+        Dim menu = Alvetra.My.MyProject.Forms.MainMenu
+        menu.Show()
+        menu.ToolStripBtnReservations.PerformClick()
+        Dim r = Alvetra.My.MyProject.Forms.Reservations
+        Shown.Add(r)
+        r.cboEvents.SelectedValue = id
+        r.btnView.PerformClick()
+        Application.DoEvents()
+        ' The map opened and shown again before the events are let in: a form that sizes itself
+        ' without end has begun to by then (and a test that let it go on would not end).
+        Dim resized = 0
+        AddHandler r.SizeChanged, Sub() resized += 1
+        r.btnFullMap.PerformClick()
+        Dim opened = r.PanelMapImage.Visible And resized < 3
+        r.btnFullMap.PerformClick()
+        Application.DoEvents()
+        Assert.True(opened)
+        Seats(r)("A1").PerformClick()
+        r.btnReserve.PerformClick()
+        Assert.Equal(2, CInt(Scalar("SELECT Status FROM Reserved WHERE Seat = 'A1' AND EventId = @p0 AND CategNo = 2", id)))
+        Assert.Empty(Seen)
     End Sub
 
 End Class
