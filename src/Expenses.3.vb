@@ -25,8 +25,8 @@ Partial Public Class Expenses
     Dim DV As DataView
     Dim objCurrencyManager As CurrencyManager
     Dim DAExpDetails As New SqlDataAdapter
-    Dim DAAcc As SqlDataAdapter : Dim DTAcc As DataTable
-    Dim UpdateGrid As Boolean
+    Dim DAAcc As New SqlDataAdapter : Dim DTAcc As New DataTable
+    Dim UpdateGrid As Boolean = True
 
     Private Sub txtDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDate.ValueChanged
 
