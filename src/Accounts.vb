@@ -70,9 +70,10 @@ Public Class Accounts
         ' With no currencies the form closes and sends the user to the currency screen. The
         ' account type check below does the same for types.
         If DT7.Rows.Count = 0 Then
-            Me.Close()
             MsgBox("You Have To Create Currency First")
             MainMenu.CurrencyToolStripMenuItem.PerformClick()
+            ' Closed once Load is over: Mono's Show fails on an MDI child closed in its own Load.
+            BeginInvoke(New MethodInvoker(AddressOf Close))
         End If
     End Sub
 
@@ -86,9 +87,9 @@ Public Class Accounts
             .ValueMember = "AccNo"
         End With
         If DT8.Rows.Count = 0 Then
-            Me.Close()
             MsgBox("You Have To Create Account Type First")
             MainMenu.AccountsTypeToolStripMenuItem.PerformClick()
+            BeginInvoke(New MethodInvoker(AddressOf Close))
         End If
     End Sub
 
@@ -185,7 +186,7 @@ Public Class Accounts
         txtDesc.DataBindings.Clear()
         txtRemarks.DataBindings.Clear()
 
-        txtDate.DataBindings.Add("TEXT", DV, "AccDate")
+        txtDate.DataBindings.Add("Value", DV, "AccDate")
         txtAccNo.DataBindings.Add("TEXT", DV, "AccNo")
         txtAccNumber.DataBindings.Add("TEXT", DV, "AccNumber")
         txtDesc.DataBindings.Add("TEXT", DV, "AccDescription")

@@ -160,7 +160,7 @@ Module ModuleConfigure
                 "FROM " & pTblName & " a LEFT OUTER JOIN ChartAcc b ON @RefTypeNo+LTRIM(STR(a." & pColNo & ")) = b.AccRef " & _
                 "WHERE b.AccId IS NULL AND a." & pColNo & " = @strNo " & _
                 IIf(pTblName = "BankAcc", "AND a.BankNo = @BankNo", "") & _
-                "" & _
+                " " & _
                 IIf(pTblName = "BankAcc", "UPDATE ChartAcc SET SubAccNo = b.SubAccNo " & _
                 "FROM ChartAcc a INNER JOIN " & _
                 "     (SELECT a.AccId, b.AccId AS SubAccNo " & _
