@@ -80,6 +80,16 @@ Public Class Money
         Me.Close()
     End Sub
 
+    ''' <summary>
+    ''' The L.L. cash Cash computes for the day (its total of currency 1; 0 when it has none), which
+    ''' the count is compared with.
+    ''' </summary>
+    Private Function CashTotalLL() As Decimal
+        For Each DR As DataRow In Cash.DTCashTot.Select("CurrNo = 1")
+            CashTotalLL += DR("Amount")
+        Next
+    End Function
+
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         If pFormName = "Close Shift" Then
             ' Only the L.L. total gates the save and is stored. The U.S. total is only shown.
@@ -100,9 +110,9 @@ Public Class Money
                             .AddWithValue("@EmpNo1", pCurrentUser)
                             .AddWithValue("@EmpNo2", pOtherUser)
                             .AddWithValue("@Amount", Convert.ToDecimal(txtTotLL.Text))
-                            ' The difference is the counted amount minus Cash.txtGrTotal. For
-                            ' example, 1,000,000 counted against 1,050,000 expected gives -50,000.
-                            .AddWithValue("@Diff", Convert.ToDecimal(txtTotLL.Text) - Convert.ToDecimal(Cash.txtGrTotal.Text))
+                            ' The difference is the counted amount minus the cash Cash computes.
+                            ' For example, 1,000,000 counted against 1,050,000 expected gives -50,000.
+                            .AddWithValue("@Diff", Convert.ToDecimal(txtTotLL.Text) - CashTotalLL())
                         End With
 
                         objConn.Open()
@@ -140,7 +150,7 @@ Public Class Money
                             .AddWithValue("@EmpNo1", pCurrentUser)
                             .AddWithValue("@EmpNo2", pOtherUser)
                             .AddWithValue("@Amount", Convert.ToDecimal(txtTotLL.Text))
-                            .AddWithValue("@Diff", Convert.ToDecimal(txtTotLL.Text) - Convert.ToDecimal(Cash.txtGrTotal.Text))
+                            .AddWithValue("@Diff", Convert.ToDecimal(txtTotLL.Text) - CashTotalLL())
                         End With
 
                         objConn.Open()

@@ -8,6 +8,16 @@ VALUES (1, N'Lebanese Pound', N'L.L.', 1, 1, 1, 1, 0);
 INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (1, '2000-01-01', 1, 1);
 GO
 
+-- The notes Cash's Close Shift and Close Cash count, one value a row in each of the two columns
+-- Money heads "L.L." (Amount1) and "U.S." (Amount2).
+INSERT INTO Money (Amount1, Amount2) VALUES (100000, 100);
+INSERT INTO Money (Amount1, Amount2) VALUES (50000, 50);
+INSERT INTO Money (Amount1, Amount2) VALUES (20000, 20);
+INSERT INTO Money (Amount1, Amount2) VALUES (10000, 10);
+INSERT INTO Money (Amount1, Amount2) VALUES (5000, 5);
+INSERT INTO Money (Amount1, Amount2) VALUES (1000, 1);
+GO
+
 -- Warehouse 1 is the one Configure's first row of a workstation gives it.
 INSERT INTO Warehouse (WareNo, WareName) VALUES (1, N'Main');
 GO

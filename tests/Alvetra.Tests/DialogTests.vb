@@ -587,8 +587,8 @@ Public Class DialogTests
             Module1.ConvertStringToMD5("pw9591"), Now)
         Dim cash = Caller(Of Cash)()
         cash.Show()
-        ' The day's cash total, as the start-of-day count leaves it in Cash.
-        cash.txtGrTotal.Text = "2,300.00"
+        ' The day's cash in L.L., as Cash computes it.
+        Dim expected = cash.grdTotal.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CInt(r.Cells("CurrNo").Value) = 1).Sum(Function(r) CDec(r.Cells("Amount").Value))
 
         Using ui As New UiDriver
             ui.OnForm(Of CloseCashShift)(Sub(d)
@@ -609,7 +609,7 @@ Public Class DialogTests
 
         Dim mov = Run("SELECT Amount, Differences, EmpNo2 FROM CashMov WHERE Type = 'Shift'").Rows(0)
         Assert.Equal(2000D, CDec(mov("Amount")))
-        Assert.Equal(-300D, CDec(mov("Differences")))
+        Assert.Equal(2000D - expected, CDec(mov("Differences")))
         Assert.Equal(9591, CInt(mov("EmpNo2")))
     End Sub
 
