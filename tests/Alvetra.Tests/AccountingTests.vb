@@ -39,7 +39,7 @@ Public Class AccountingTests
             Run("UPDATE ChartAcc SET SubAccMap = dbo.fnGetAccIdTreeMap(AccId)")
             Run("INSERT INTO Employees (EmpNo, EmpName) VALUES (9, 'Walid')")
             Run("INSERT INTO Banks (BankNo, BankName, Branch) VALUES (1, 'City Bank', 'Main')")
-            Run("INSERT INTO BankAcc (BankNo, AccNo, AccNumber, AccCurrency) VALUES (1, 1, '100-200', 1)")
+            Run("INSERT INTO BankAcc (BankNo, AccNo, AccNumber, AccCurrency, AccDate) VALUES (1, 1, '100-200', 1, '2030-01-02')")
         End If
     End Sub
 
@@ -83,6 +83,28 @@ Public Class AccountingTests
                              End Sub
         tmr.Start()
     End Sub
+
+    ''' <summary>
+    ''' Runs act, answering Yes to every message box it shows; returns their texts.
+    ''' </summary>
+    Private Shared Function Answering(act As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm" AndAlso x.Visible).ToList()
+                                     texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                     f.DialogResult = DialogResult.Yes
+                                 Next
+                             End Sub
+        tmr.Start()
+        Try
+            act()
+        Finally
+            tmr.Stop()
+            tmr.Dispose()
+        End Try
+        Return texts
+    End Function
 
     ''' <summary>
     ''' Raises a control's protected On... event method, as the user's key or click would.
@@ -244,6 +266,125 @@ Public Class AccountingTests
         Assert.Equal(Bank, CInt(lines.Rows(1)("AccId")))
         Assert.Equal(2, CInt(lines.Rows(1)("TypeNo")))
         Assert.Equal(1, Run("SELECT JnvType FROM JnvTitle WHERE JnvRef = @p0", jnvRef).Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' Expenses > New of type Other, paid on lines by account: the account typed on the line
+    ''' opens the account list, the amount makes the total, the rest goes on account. Saved
+    ''' with its line (ExpDetails) and its journal (the rent account debited).
+    ''' </summary>
+    <Fact>
+    Public Sub ExpenseOfTypeOtherOnLinesByAccount()
+        Dim exp = Forms.Expenses
+        exp.Show()
+        exp.btnNew.PerformClick()
+        exp.cboType.SelectedValue = 1
+        exp.txtCompName.Text = "Landlord"
+        exp.txtReference.Text = "Rent June"
+        With exp.grdExpDetails
+            .CurrentCell = .Rows(0).Cells("Account No")
+            WhenShown(Of ChartOfAccList)(Sub(f)
+                                             f.grd.Refresh()
+                                             f.btnOk.PerformClick()
+                                         End Sub)
+            .CurrentCell.Value = CStr(Rent)
+            Assert.Equal(Rent, CInt(.Rows(0).Cells("AccId").Value))
+            .CurrentCell = .Rows(0).Cells("Amount")
+            .CurrentCell.Value = 450D
+        End With
+        Assert.Equal(450D.ToString("n2"), exp.txtTotal.Text)
+        Dim msgs = Answering(Sub() exp.btnNew.PerformClick())
+        Assert.True("&New" = exp.btnNew.Text, String.Join(" | ", msgs))
+        Dim no = CInt(exp.txtExpNo.Text), yr = CInt(exp.txtExpYear.Text)
+        exp.btnClose.PerformClick()
+
+        Dim lines = Run("SELECT AccId, Amount FROM ExpDetails WHERE ExpNo = @p0 AND ExpYear = @p1", no, yr)
+        Assert.Equal(1, lines.Rows.Count)
+        Assert.Equal(Rent, CInt(lines.Rows(0)("AccId")))
+        Assert.Equal(450D, CDec(lines.Rows(0)("Amount")))
+        Dim debit = Run("SELECT AccId, Amount FROM JnvDetails WHERE JnvRef = @p0 AND TypeNo = 1", CLng("209" & CStr(yr).Substring(2, 2) & no))
+        Assert.Equal(Rent, CInt(debit.Rows(0)("AccId")))
+        Assert.Equal(450D, CDec(debit.Rows(0)("Amount")))
+    End Sub
+
+    ''' <summary>
+    ''' Bank > Bank\Accounts File > Accounts > New: the bank's new account is saved (BankAcc) with
+    ''' its ledger account under the banks' account (AccRef 5, bank, account), and the form shows it.
+    ''' </summary>
+    <Fact>
+    Public Sub BankAccountSavedWithItsLedgerAccount()
+        Run("UPDATE AccConfig SET DebitAccId = @p0 WHERE TrsNo = 18; DELETE FROM AccType", Bank)
+        Dim menu = Forms.MainMenu
+        menu.Show()
+        menu.FileToolStripMenuItem.PerformClick()
+        ' With no account type yet, Accounts sends the user to the types and closes.
+        Dim msgs = Answering(Sub()
+                                 Forms.Currency.btnAccounts.PerformClick()
+                                 Application.DoEvents()
+                             End Sub)
+        Assert.Equal({"You Have To Create Account Type First"}, msgs)
+        Assert.True(Application.OpenForms.OfType(Of Accounts)().All(Function(f) f.IsDisposed))
+        Dim types = Forms.Warehouse
+        Assert.Equal("Accounts Type", types.lblTitle.Text)
+        types.btnNew.PerformClick()
+        types.txtName.Text = "Current"
+        types.btnNew.PerformClick()
+        types.Close()
+
+        msgs = Answering(Sub() Forms.Currency.btnAccounts.PerformClick())
+        Dim acc = Forms.Accounts
+        Assert.True(acc.Visible, String.Join(" | ", msgs))
+        acc.btnNew.PerformClick()
+        Dim accNo = CInt(acc.txtAccNo.Text)
+        acc.txtAccNumber.Text = "300-400"
+        msgs = Answering(Sub() acc.btnNew.PerformClick())
+        Assert.True("&New" = acc.btnNew.Text, String.Join(" | ", msgs))
+        Assert.Equal("300-400", acc.txtAccNumber.Text)
+        acc.Close()
+        Forms.Currency.Close()
+
+        Assert.Equal(1, Run("SELECT AccNo FROM BankAcc WHERE BankNo = 1 AND AccNumber = '300-400'").Rows.Count)
+        Dim ledger = Run("SELECT AccName, SubAccNo FROM ChartAcc WHERE AccRef = @p0", CLng("51" & accNo))
+        Assert.Equal(1, ledger.Rows.Count)
+        Assert.Equal("300-400", ledger.Rows(0)("AccName"))
+        Assert.Equal(Bank, CInt(ledger.Rows(0)("SubAccNo")))
+    End Sub
+
+    ''' <summary>
+    ''' Cash Movements > Close Cash: the notes counted in the note grid (Money's rows) are saved,
+    ''' once a user confirms, with their difference from the day's cash that Cash computes.
+    ''' </summary>
+    <Fact>
+    Public Sub CloseCashCountsTheNotesAgainstTheDaysCash()
+        Run("DELETE FROM Security WHERE EmpNo = 9; INSERT INTO Security (EmpNo, UserName, Password) VALUES (9, 'walid', @p0); " &
+            "INSERT INTO CashMov (Type, Date, Amount, CurrNo, WareNo, Description) VALUES ('Cash Deposit', @p1, 150000, 1, 1, 'float')",
+            Module1.ConvertStringToMD5("pw9"), Now)
+        Dim menu = Forms.MainMenu
+        menu.Show()
+        menu.CashMovementsToolStripMenuItem.PerformClick()
+        Dim cash = Forms.Cash
+        Dim expected = cash.grdTotal.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CInt(r.Cells("CurrNo").Value) = 1).Sum(Function(r) CDec(r.Cells("Amount").Value))
+        Dim msgs As New List(Of String)
+        WhenShown(Of CloseCashShift)(Sub(d)
+                                         ' Saved before anything is counted first.
+                                         msgs.AddRange(Answering(Sub() d.btnSave.PerformClick()))
+                                         d.grdMoney.Rows.Cast(Of DataGridViewRow)().First(Function(r) CDec(r.Cells(0).Value) = 50000D).Cells(1).Value = 3
+                                         WhenShown(Of UserPassword)(Sub(u)
+                                                                        u.txtUserName.Text = "walid"
+                                                                        u.txtPassword.Text = "pw9"
+                                                                        u.btnOK.PerformClick()
+                                                                    End Sub)
+                                         d.btnSave.PerformClick()
+                                     End Sub)
+        msgs.AddRange(Answering(Sub() cash.btnCloseCash.PerformClick()))
+        cash.btnClose.PerformClick()
+
+        Assert.Equal({"You Have To Add Amount First"}, msgs)
+        Dim mov = Run("SELECT Amount, Differences, EmpNo2 FROM CashMov WHERE Type = 'Close Cash'")
+        Assert.Equal(1, mov.Rows.Count)
+        Assert.Equal(150000D, CDec(mov.Rows(0)("Amount")))
+        Assert.Equal(150000D - expected, CDec(mov.Rows(0)("Differences")))
+        Assert.Equal(9, CInt(mov.Rows(0)("EmpNo2")))
     End Sub
 
 End Class
