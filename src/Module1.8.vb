@@ -162,19 +162,22 @@ Partial Module Module1
     End Function
 
     ''' <summary>
-    ''' Stock rows of the same product, expiry, warehouse, size, colour and price are one lot:
-    ''' rows repeated under another PriceId are merged into the one with the smallest PriceId.
+    ''' Stock rows of the same product, expiry, warehouse, size and colour are one lot (and, with
+    ''' the multi-price switch 36 on, of the same price): rows repeated under another PriceId are
+    ''' merged into the one with the smallest PriceId, at the lowest price (without the switch, the
+    ''' 0 of the lots that purchases, transfers and counts make).
     ''' </summary>
     Public Sub FixItemsPriceId()
+        Dim strPrice As String = IIf(pCurrentConfig.Substring(36, 1) = 1, ", Price", "")
         Dim sqlCmd As New SqlCommand
         With sqlCmd
             .Connection = objConn
-            .CommandText = "SELECT IteNo, IteExpdate, IteWare, IteSiz, IteCol, Price, MIN(PriceId) AS PriceId, SUM(IteQty) AS IteQty, MAX(PriceNew) AS PriceNew " & _
+            .CommandText = "SELECT IteNo, IteExpdate, IteWare, IteSiz, IteCol, MIN(Price) AS Price, MIN(PriceId) AS PriceId, SUM(IteQty) AS IteQty, MAX(PriceNew) AS PriceNew " & _
                            "INTO #ItemsLots FROM Items " & _
-                           "GROUP BY IteNo, IteExpdate, IteWare, IteSiz, IteCol, Price HAVING COUNT(*) > 1; " & _
+                           "GROUP BY IteNo, IteExpdate, IteWare, IteSiz, IteCol" & strPrice & " HAVING COUNT(*) > 1; " & _
                            "DELETE FROM Items FROM Items a INNER JOIN #ItemsLots b " & _
                            "     ON a.IteNo = b.IteNo AND COALESCE(a.IteExpdate, 0) = COALESCE(b.IteExpdate, 0) AND a.IteWare = b.IteWare " & _
-                           "     AND a.IteSiz = b.IteSiz AND a.IteCol = b.IteCol AND COALESCE(a.Price, 0) = COALESCE(b.Price, 0); " & _
+                           "     AND a.IteSiz = b.IteSiz AND a.IteCol = b.IteCol" & IIf(strPrice = "", "", " AND COALESCE(a.Price, 0) = COALESCE(b.Price, 0)") & "; " & _
                            "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) " & _
                            "SELECT IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew FROM #ItemsLots; " & _
                            "DROP TABLE #ItemsLots; "
