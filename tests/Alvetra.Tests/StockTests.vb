@@ -571,4 +571,42 @@ Public Class StockTests
         Assert.False(IO.File.Exists(collector))
     End Sub
 
+    ''' <summary>
+    ''' Multi-price switch (36) off: a purchase at another price than the lot in stock leaves one
+    ''' row for the lot, so a supplier return of 2 then takes 2 off the 9 once (it took 2 off
+    ''' each price's row).
+    ''' </summary>
+    <Fact>
+    Public Sub ReturnAfterAPurchaseAtAnotherPriceTakesTheQuantityOnce()
+        Execute("DELETE FROM Suppliers WHERE SupNo = 503; INSERT INTO Suppliers (SupNo, SupName, Drugstore, IsInactive) VALUES (503, 'Syrup Depot', 1, 0)")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 607; DELETE FROM Items WHERE IteNo = 607; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (607, 'Cough Syrup', 1, 2, 1, 2, 4, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (607, 5, NULL, 1, 1, 1, 4, 0, 4)")
+        Dim pur = Forms.Purchase
+        pur.Show()
+        PickSupplierWhenShown(503)
+        Dim msgs = Answering(Sub() pur.btnNew.PerformClick())
+        pur.txtReference.Text = "INV-78"
+        Dim g = pur.grdItemDetails
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Description", "607")))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Qty", 4)))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Sale", 5D)))
+        msgs.AddRange(Answering(Sub() pur.btnNew.PerformClick()))
+        Assert.True("&New" = pur.btnNew.Text, String.Join(" | ", msgs))
+        pur.Close()
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Items WHERE IteNo = 607")))
+
+        Dim ret = Forms.Returns
+        ret.Show()
+        PickSupplierWhenShown(503)
+        msgs = Answering(Sub() ret.btnNew.PerformClick())
+        ret.txtReference.Text = "RET-6"
+        msgs.AddRange(Answering(Sub() TypeInto(ret.grdDetails, 0, "Description", "607")))
+        msgs.AddRange(Answering(Sub() TypeInto(ret.grdDetails, 0, "Qty", 2)))
+        msgs.AddRange(Answering(Sub() ret.btnNew.PerformClick()))
+        Assert.True("&New" = ret.btnNew.Text, String.Join(" | ", msgs))
+        ret.Close()
+        Assert.Equal(7D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 607")))
+    End Sub
+
 End Class
