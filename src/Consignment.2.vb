@@ -167,7 +167,7 @@ Partial Public Class Consignment
 		FillandBindCboConsCurrency()
 		txtConsNo.DataBindings.Add("TEXT", DV, "ConsNo")
 		txtConsYear.DataBindings.Add("TEXT", DV, "ConsYear")
-		txtConsDate.DataBindings.Add("TEXT", DV, "ConsDate")
+		txtConsDate.DataBindings.Add("Value", DV, "ConsDate")
 		txtRate.DataBindings.Add("TEXT", DV, "ConsLowRate")
 		' Formatting is enabled so "n2" applies, for example 1234.5 shows as "1,234.50" under the
 		' current culture.

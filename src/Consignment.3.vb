@@ -142,6 +142,8 @@ Partial Public Class Consignment
                 SCmd.ExecuteNonQuery()
                 txtConsNo.Text = "1"
                 txtConsYear.Text = "1"
+                ' Mono's grid would keep the unbound grid's new row as a line of the bound one.
+                grdConsDetails.AllowUserToAddRows = False
                 FillDetailsTemp()
                 objConn.Close()
                 objConn.Open()
@@ -355,6 +357,7 @@ Partial Public Class Consignment
                         .CommandText = "UPDATE BillDetailsTemp SET BillNo = @ConsNo, BillYear = @ConsYear WHERE StationId = @StationId ; "
                         objConn.Open()
                         Try
+                            .ExecuteNonQuery()
                             PrgsBar.PerformStep()
                         Catch ex0 As SqlException
                             MessageBox.Show("Error T1/2 " & ex0.Message)

@@ -28,6 +28,22 @@ Partial Public Class Consignment
             cboConsCurrency.Enabled = False
             cboWare1.Enabled = False
 
+            ' The saved lines become this station's working lines, which FillDetailsTemp shows and
+            ' Save writes back (with none there, Save emptied the consignment).
+            EmptyConsDetailTemp()
+            Dim CmdCopy As New SqlCommand("INSERT INTO BillDetailsTemp (BillNo, BillYear, BillType, ProdNumber, Quantity, ExpDate, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col) " & _
+                "SELECT ConsNo, ConsYear, ConsType, ProdNumber, Quantity, ExpDate, Discount, Cost, Sale, Vat, WareNo, Id, @StationId, Siz, Col " & _
+                "FROM ConsDetails WHERE ConsNo = @ConsNo AND ConsYear = @ConsYear ", objConn)
+            CmdCopy.Parameters.AddWithValue("@StationId", PcName & "Consignment")
+            CmdCopy.Parameters.AddWithValue("@ConsNo", txtConsNo.Text)
+            CmdCopy.Parameters.AddWithValue("@ConsYear", txtConsYear.Text)
+            objConn.Open()
+            Try
+                CmdCopy.ExecuteNonQuery()
+            Catch ex As SqlException
+                MessageBox.Show(ex.Message)
+            End Try
+            objConn.Close()
             FillDetailsTemp()
             grdConsDetails.Focus()
             grdConsDetails.Item("Description", grdConsDetails.RowCount() - 1).Selected() = True

@@ -76,6 +76,7 @@ Partial Public Class Consignment
             objConn.Open()
 
             Try
+                .ExecuteNonQuery()
             Catch ex As SqlException
                 MsgBox(ex.Message)
                 ChkSave = False

@@ -112,6 +112,7 @@ Partial Public Class Consignment
                             .Parameters.AddWithValue("@StationId", PcName & "Consignment")
                             objConn.Open()
                             Try
+                                .ExecuteNonQuery()
                             Catch sqlexec As SqlException
                                 MessageBox.Show(sqlexec.Message)
                                 grdConsDetails.Rows.Remove(grdConsDetails.CurrentRow)

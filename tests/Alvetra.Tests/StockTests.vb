@@ -609,4 +609,60 @@ Public Class StockTests
         Assert.Equal(7D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 607")))
     End Sub
 
+    ''' <summary>
+    ''' Invoicing > Consignment from the main warehouse to a second one: two lines typed by code with
+    ''' their quantities, Save (refused first with the same warehouse on both sides), Modify of a
+    ''' quantity and Delete, with the stock moved, moved again and given back.
+    ''' </summary>
+    <Fact>
+    Public Sub ConsignmentSavedModifiedAndDeleted()
+        Execute("DELETE FROM Warehouse WHERE WareNo = 4; INSERT INTO Warehouse (WareNo, WareName) VALUES (4, 'Consign Shop')")
+        Execute("DELETE FROM Stock WHERE ProdNumber IN (608, 609); DELETE FROM Items WHERE IteNo IN (608, 609); " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (608, 'Hand Cream', 1, 3, 1, 3, 1, 6, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (609, 'Lip Balm', 1, 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (608, 10, NULL, 1, 1, 1, 0, 0, 0); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (609, 6, NULL, 1, 1, 1, 0, 0, 0)")
+        Dim qty = Function(ware As Integer) Table("SELECT IteQty FROM Items WHERE IteNo IN (608, 609) AND IteWare = @p0 ORDER BY IteNo", ware).Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0))).ToArray()
+        Forms.MainMenu.Show()
+        Forms.MainMenu.ConsignmentToolStripMenuItem.PerformClick()
+        Dim cons = Forms.Consignment
+        Dim msgs = Answering(Sub() cons.btnNew.PerformClick())
+        cons.cboWare1.SelectedValue = 1
+        Dim g = cons.grdConsDetails
+        For Each line In {New Object() {"608", 3}, New Object() {"609", 2}}
+            ' Mono's grid takes one line from its new row and leaves a blank line above it (its
+            ' CurrencyManager commits the added row at once); the next line is typed there.
+            Dim blank = g.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) Not r.IsNewRow AndAlso Convert.ToString(r.Cells("Code").Value) = "")
+            msgs.AddRange(Answering(Sub() TypeInto(g, If(blank Is Nothing, g.NewRowIndex, blank.Index), "Description", line(0))))
+            msgs.AddRange(Answering(Sub() TypeInto(g, g.CurrentRow.Index, "Qty", line(1))))
+        Next
+        Assert.Equal("11.00", cons.txtTotal.Text)
+        cons.cboWare2.SelectedValue = 1
+        msgs.AddRange(Answering(Sub() cons.btnNew.PerformClick()))
+        Assert.Equal(" You Can Not Tarasfer To Same Warehouse", msgs.Last())
+        cons.cboWare2.SelectedValue = 4
+        msgs.AddRange(Answering(Sub() cons.btnNew.PerformClick()))
+        Assert.True("&New" = cons.btnNew.Text, String.Join(" | ", msgs))
+        Dim consNo = CInt(cons.txtConsNo.Text)
+        Assert.Equal(4, CInt(Scalar("SELECT WareNo2 FROM ConsTitle WHERE ConsNo = @p0 AND ConsYear = @p1", consNo, Now.Year)))
+        Assert.Equal(5D, CDec(Scalar("SELECT SUM(Quantity) FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1", consNo, Now.Year)))
+        Assert.Equal({7D, 4D}, qty(1))
+        Assert.Equal({3D, 2D}, qty(4))
+
+        msgs.AddRange(Answering(Sub() cons.btnModify.PerformClick()))
+        Dim row608 = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) Convert.ToString(r.Cells("Code").Value) = "608").Index
+        msgs.AddRange(Answering(Sub() TypeInto(g, row608, "Qty", 5)))
+        msgs.AddRange(Answering(Sub() cons.btnModify.PerformClick()))
+        Assert.True("&Modify" = cons.btnModify.Text, String.Join(" | ", msgs))
+        Assert.Equal(5D, CDec(Scalar("SELECT Quantity FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1 AND ProdNumber = 608", consNo, Now.Year)))
+        Assert.Equal({5D, 4D}, qty(1))
+        Assert.Equal({5D, 2D}, qty(4))
+
+        msgs.AddRange(Answering(Sub() cons.btnDelete.PerformClick()))
+        cons.Close()
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1", consNo, Now.Year)))
+        Assert.Equal({10D, 6D}, qty(1))
+        Assert.Equal({0D, 0D}, qty(4))
+    End Sub
+
 End Class
