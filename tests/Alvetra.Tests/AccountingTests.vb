@@ -85,6 +85,25 @@ Public Class AccountingTests
     End Sub
 
     ''' <summary>
+    ''' Logs Walid in on the main menu with every permission, as the login does, so that its menu
+    ''' items are enabled whatever an earlier login left them.
+    ''' </summary>
+    Private Shared Function LogIn() As MainMenu
+        Run("DELETE FROM Security WHERE EmpNo = 9; INSERT INTO Security (EmpNo, UserName, Password, Security, Discount, Limit) VALUES (9, 'walid', @p0, @p1, 0, 0)",
+            Module1.ConvertStringToMD5("pw9"), Forms.Security.strDefaultSecurity)
+        ' The menu's first Load reads the database's mail settings (none here): the program's own
+        ' are put back for the tests that send mail.
+        Dim mail = GetType(ModuleEmail).GetFields().Where(Function(x) x.Name.StartsWith("Smtp")).ToDictionary(Function(x) x, Function(x) x.GetValue(Nothing))
+        Dim menu = Forms.MainMenu
+        menu.Show()
+        For Each kv In mail
+            kv.Key.SetValue(Nothing, kv.Value)
+        Next
+        Assert.True(menu.ResetUserSecurity("walid", "pw9", False))
+        Return menu
+    End Function
+
+    ''' <summary>
     ''' Runs act, answering Yes to every message box it shows; returns their texts.
     ''' </summary>
     Private Shared Function Answering(act As Action) As List(Of String)
@@ -314,8 +333,7 @@ Public Class AccountingTests
     <Fact>
     Public Sub BankAccountSavedWithItsLedgerAccount()
         Run("UPDATE AccConfig SET DebitAccId = @p0 WHERE TrsNo = 18; DELETE FROM AccType", Bank)
-        Dim menu = Forms.MainMenu
-        menu.Show()
+        Dim menu = LogIn()
         menu.FileToolStripMenuItem.PerformClick()
         ' With no account type yet, Accounts sends the user to the types and closes.
         Dim msgs = Answering(Sub()
@@ -356,12 +374,8 @@ Public Class AccountingTests
     ''' </summary>
     <Fact>
     Public Sub CloseCashCountsTheNotesAgainstTheDaysCash()
-        Run("DELETE FROM Security WHERE EmpNo = 9; INSERT INTO Security (EmpNo, UserName, Password) VALUES (9, 'walid', @p0); " &
-            "INSERT INTO CashMov (Type, Date, Amount, CurrNo, WareNo, Description) VALUES ('Cash Deposit', @p1, 150000, 1, 1, 'float')",
-            Module1.ConvertStringToMD5("pw9"), Now)
-        Dim menu = Forms.MainMenu
-        menu.Show()
-        menu.CashMovementsToolStripMenuItem.PerformClick()
+        Run("INSERT INTO CashMov (Type, Date, Amount, CurrNo, WareNo, Description) VALUES ('Cash Deposit', @p0, 150000, 1, 1, 'float')", Now)
+        LogIn().CashMovementsToolStripMenuItem.PerformClick()
         Dim cash = Forms.Cash
         Dim expected = cash.grdTotal.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CInt(r.Cells("CurrNo").Value) = 1).Sum(Function(r) CDec(r.Cells("Amount").Value))
         Dim msgs As New List(Of String)

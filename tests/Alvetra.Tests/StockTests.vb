@@ -623,9 +623,8 @@ Public Class StockTests
                 "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (608, 10, NULL, 1, 1, 1, 0, 0, 0); " &
                 "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (609, 6, NULL, 1, 1, 1, 0, 0, 0)")
         Dim qty = Function(ware As Integer) Table("SELECT IteQty FROM Items WHERE IteNo IN (608, 609) AND IteWare = @p0 ORDER BY IteNo", ware).Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0))).ToArray()
-        Forms.MainMenu.Show()
-        Forms.MainMenu.ConsignmentToolStripMenuItem.PerformClick()
         Dim cons = Forms.Consignment
+        cons.Show()
         Dim msgs = Answering(Sub() cons.btnNew.PerformClick())
         cons.cboWare1.SelectedValue = 1
         Dim g = cons.grdConsDetails
