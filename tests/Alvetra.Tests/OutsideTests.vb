@@ -237,7 +237,8 @@ Public Class OutsideTests
             Answering(Sub() Module1.ExportDatagridToExcel(grd, 0, target, "Items"))
         End Using
         Assert.Equal({"Items,", ",", "Code,Name", "901,""Tea, green""", "902,Coffee"}, File.ReadAllLines(target))
-        Directory.Delete(folder, True)
+        ' The folder stays: Mono's next file dialog opens in it, and hangs where it is gone.
+        File.Delete(target)
     End Sub
 
     ''' <summary>
