@@ -60,7 +60,7 @@ Class SqlType
         Return Name = "decimal" OrElse Name.EndsWith("money")
     End Function
 
-    Shared ReadOnly Order As String() = {"datetime2", "datetime", "smalldatetime", "date", "time", "float", "real", "decimal", "money", "smallmoney", "bigint", "int", "smallint", "tinyint", "bit", "uniqueidentifier", "nvarchar", "nchar", "ntext", "varchar", "char", "text", "varbinary", "binary", "image", "timestamp"}
+    Shared ReadOnly Order As String() = {"datetime2", "datetime", "smalldatetime", "date", "time", "float", "real", "decimal", "money", "smallmoney", "bigint", "int", "smallint", "tinyint", "bit", "ntext", "text", "image", "timestamp", "uniqueidentifier", "nvarchar", "nchar", "varchar", "char", "varbinary", "binary"}
 
     Function Rank() As Integer
         Dim i = Array.IndexOf(Order, Name)

@@ -187,4 +187,54 @@ Public Class PeopleTests
         emp.Close()
     End Sub
 
+    ''' <summary>
+    ''' A salesman saved without a picture is shown again and modified; given a picture, he is shown
+    ''' with it when Salesman is opened again and a Modify keeps it (COALESCE(ManPicture, '') reads bytes).
+    ''' </summary>
+    <Fact>
+    Public Sub SalesmanWithAndWithoutPictureSavedAndModified()
+        Dim man = Forms.SalesMen
+        man.Show()
+        man.btnNew.PerformClick()
+        man.txtName.Text = "Sami Picture"
+        man.btnNew.PerformClick()
+        Dim no = CInt(man.txtNo.Text)
+        man.btnModify.PerformClick()
+        man.txtPhone1.Text = "555-0303"
+        man.btnModify.PerformClick()
+        Assert.Equal("555-0303", Scalar("SELECT Ph1 FROM SalesMen WHERE ManNo = @p0", no))
+        man.Close()
+
+        Dim bytes As Byte()
+        Using bmp As New Bitmap(40, 30), ms As New IO.MemoryStream
+            bmp.Save(ms, Imaging.ImageFormat.Bmp)
+            bytes = ms.ToArray()
+        End Using
+        Scalar("UPDATE SalesMen SET ManPicture = @p1 WHERE ManNo = @p0", no, bytes)
+        man = Forms.SalesMen
+        man.Show()
+        man.btnMoveLast.PerformClick()
+        Assert.Equal(New Size(40, 30), man.ManPicture.Image.Size)
+        man.btnModify.PerformClick()
+        man.btnModify.PerformClick()
+        Assert.Equal(bytes, Scalar("SELECT ManPicture FROM SalesMen WHERE ManNo = @p0", no))
+        man.Close()
+    End Sub
+
+    ''' <summary>Attendance > In and Out: a card swiped twice in a day checks its employee in, then out.</summary>
+    <Fact>
+    Public Sub CardSwipedTwiceChecksInThenOut()
+        Dim empNo = NewEmployee("Ina Punch", "9601")
+        Forms.Employees.Close()
+        For Each punch In {"Check In", "Check Out"}
+            WhenShown(Of CardSwipe)(Sub(f)
+                                        f.txtCode.Text = "9601"
+                                        f.btnOk.PerformClick()
+                                    End Sub)
+            WhenShown(Of TimeInOut)(Sub(f) If f.btnCheckIn.Enabled Then f.btnCheckIn.PerformClick() Else f.btnCheckOut.PerformClick())
+            Assert.StartsWith("Your " & punch & " Time is ", OutsideRun.Answering(Sub() Forms.MainMenu.EnterTimeToolStripMenuItem.PerformClick()).Single())
+        Next
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM EmpTime WHERE EmpNo = @p0 AND EndTime IS NOT NULL", empNo)))
+    End Sub
+
 End Class
