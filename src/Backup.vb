@@ -76,7 +76,8 @@ Public Class Backup
 
             Dim CheckFile As Boolean = My.Computer.FileSystem.FileExists(strDataBaseName & "\" & strBackupCopy)
             If CheckFile = True Then
-                My.Computer.FileSystem.DeleteFile(strDataBaseName & "\" & strBackupCopy, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                ' Mono's DeleteFile with UI and recycle-bin options looks for a folder and throws: the oldest copy is deleted plainly.
+                My.Computer.FileSystem.DeleteFile(strDataBaseName & "\" & strBackupCopy)
             End If
 
             BkupName = strBackupCopy

@@ -83,7 +83,7 @@ Public Class SoftwareConfig
         Dim strLocalFile As String = Path.Combine(strLocalFolder, strFileName)
         DownloadFiles(strUrl, strLocalFile)
 
-        If blnDecompress AndAlso strLocalFile.ToLower.EndsWith(".zip") AndAlso File.Exists(strLocalFile) Then
+        If blnDecompress AndAlso strLocalFile.ToLower.EndsWith(".zip") AndAlso File.Exists(strLocalFile.Replace("\", "/")) Then
             DecompressFile(strLocalFile, strLocalFile.Substring(0, strLocalFile.Length - 4))
         End If
     End Sub

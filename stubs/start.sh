@@ -13,7 +13,9 @@ APP=$ROOT/src/bin/Debug/net48/Alvetra.exe
 LOGIN=Velvolix PASSWORD='<DB_PASSWORD>'
 export MONO_IOMAP=all
 [ -f "$APP" ] && [ -f "$SQL" ] || dotnet build -nologo -v q "$ROOT/tests/Alvetra.Tests" > /dev/null
-mkdir -p "$DIR/sql"
+DIR=$(mkdir -p "$DIR/sql" && cd "$DIR" && pwd)
+# The replacement runs in the program's folder too: a path C:\X both name is the same file there.
+cd "$ROOT/src/bin/Debug/net48"
 if ! ss -ltn | grep -q '127.0.0.1:1433 '; then
   nohup mono "$SQL" --port 1433 --data "$DIR/sql" --login "$LOGIN=$PASSWORD" > "$DIR/sql.log" 2>&1 &
   sleep 2
@@ -32,5 +34,4 @@ grep -qs LocationKey "$KEY/values.xml" || cat > "$KEY/values.xml" <<'XML'
 <value name="Online" type="string">0</value>
 </values>
 XML
-cd "$ROOT/src/bin/Debug/net48"
 exec mono Alvetra.exe

@@ -237,10 +237,9 @@ Partial Class Session
     End Sub
 
     ' ---- database files ----
+    ''' <summary>A Windows path as Mono names it for the program: C:\X is the folder C: in the working folder (the program's).</summary>
     Function MapPath(p As String) As String
-        Dim s = p.Replace("\", "/")
-        If s.Length >= 2 AndAlso s(1) = ":"c Then s = s.Substring(2)
-        Return s
+        Return p.Replace("\", "/")
     End Function
 
     Private Sub BackupRestore(tr As Tr, results As List(Of Object), run As Boolean)
@@ -273,14 +272,18 @@ Partial Class Session
             Return
         End If
         If Not File.Exists(bak) Then Throw New SqlError(3201, "Cannot open backup device '" & bak & "'. Operating system error 2(The system cannot find the bak specified.).")
-        If kind = "FILELISTONLY" OrElse kind = "HEADERONLY" Then
-            Dim origin As String
+        Dim origin As String
+        Try
             Using c As New SqliteConnection("Data Source=" & bak & ";Version=3;Read Only=True")
                 c.Open()
                 Using cmd As New SqliteCommand("SELECT v FROM __meta WHERE k = 'dbname'", c)
                     origin = CStr(If(cmd.ExecuteScalar(), Path.GetFileNameWithoutExtension(bak)))
                 End Using
             End Using
+        Catch e As SqliteException
+            Throw New SqlError(3241, "The media family on device '" & bak & "' is incorrectly formed. SQL Server cannot process this media family.")
+        End Try
+        If kind = "FILELISTONLY" OrElse kind = "HEADERONLY" Then
             Dim rs As ResultSet
             If kind = "FILELISTONLY" Then
                 rs = ListResult("LogicalName nvarchar(128), PhysicalName nvarchar(260), Type char(1), FileGroupName nvarchar(128), Size decimal(20), MaxSize decimal(20), FileId bigint")

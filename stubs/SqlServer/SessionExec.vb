@@ -55,7 +55,7 @@ Partial Class Session
         End Try
     End Sub
 
-    Shared ReadOnly StatementLevel As New HashSet(Of Integer) From {2627, 2601, 515, 547, 8152, 3902, 3903}
+    Shared ReadOnly StatementLevel As New HashSet(Of Integer) From {2627, 2601, 515, 547, 8152, 3902, 3903, 3201, 3241}
 
     Private StmtDepth, FailDepth As Integer
 

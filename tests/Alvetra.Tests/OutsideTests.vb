@@ -14,18 +14,21 @@ Public Module OutsideRun
     Public ReadOnly ServersDir As String = "/tmp/alvetra-servers"
 
     ''' <summary>
-    ''' Runs act, closing every message box it shows with OK and accepting every file dialog with
-    ''' the name the code gave it; returns the message texts.
+    ''' Runs act, closing every message box it shows with OK (or the answer given), accepting every
+    ''' InputBox as filled in and every file dialog with the name the code gave it; returns the
+    ''' message texts.
     ''' </summary>
-    Public Function Answering(act As Action) As List(Of String)
+    Public Function Answering(act As Action, Optional answer As DialogResult = DialogResult.None) As List(Of String)
         Dim texts As New List(Of String)
         Dim seen As Integer = 0
         Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler tmr.Tick, Sub()
                                  For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-                                     If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                                     If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
                                          texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-                                         f.Close()
+                                         If answer = DialogResult.None Then f.Close() Else f.DialogResult = answer
+                                     ElseIf f.GetType() Is GetType(Form) AndAlso f.Modal AndAlso f.Visible Then
+                                         CType(f.AcceptButton, Button).PerformClick()
                                      ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
                                          ' Mono lists the folder on a thread of its own; let it finish first.
                                          seen += 1
@@ -201,6 +204,10 @@ Public Class OutsideDatabaseTests
         End Using
         GC.Collect()
         GC.WaitForPendingFinalizers()
+        Assert.True(ShownMainMenu().PasswordVaultToolStripMenuItem.Available)
+    End Sub
+
+    Private Shared Function ShownMainMenu() As MainMenu
         Dim menu = Alvetra.My.MyProject.Forms.MainMenu
         ' Its Load reads the database's mail settings (none here): the program's own are put back
         ' for the tests that send mail.
@@ -209,7 +216,31 @@ Public Class OutsideDatabaseTests
         For Each kv In mail
             kv.Key.SetValue(Nothing, kv.Value)
         Next
-        Assert.True(menu.PasswordVaultToolStripMenuItem.Available)
+        Return menu
+    End Function
+
+    ''' <summary>
+    ''' Backup (Online) sends this database's copy to the update server; Restore (Online) downloads
+    ''' it into C:\LorrofenBackup\Download, expands it and restores it: a supplier added in between
+    ''' is gone and the database is online again.
+    ''' </summary>
+    <Fact>
+    Public Sub RestoreOnlineBringsBackTheOnlineBackup()
+        Dim served = Path.Combine(ServersDir, "www", "Software_Updates", "Alvetra", "backup", Module1.pDatabaseName.ToLower())
+        If Directory.Exists(served) Then Directory.Delete(served, True)
+        Execute("INSERT INTO Suppliers (SupNo, SupName) VALUES (3701, 'Kept')")
+        Dim menu = ShownMainMenu()
+        menu.BackupToolStripMenuItem.PerformClick()
+        Alvetra.My.MyProject.Forms.Backup.rbtnOnline.Checked = True
+        Assert.Equal("Backup Operation Complete", Answering(Sub() Alvetra.My.MyProject.Forms.Backup.btnBackup.PerformClick(), DialogResult.Yes).Last())
+        Execute("INSERT INTO Suppliers (SupNo, SupName) VALUES (3702, 'Dropped')")
+
+        menu.BackupToolStripMenuItem.PerformClick()
+        Alvetra.My.MyProject.Forms.Backup.rbtnOnline.Checked = True
+        Assert.Equal("Restore Operation Complete", Answering(Sub() Alvetra.My.MyProject.Forms.Backup.btnRestore.PerformClick(), DialogResult.Yes).Last())
+        ' The restore ends the program (Application.Exit): the quit it leaves for the next message loop is taken here.
+        Application.DoEvents()
+        Assert.Equal({3701}, Table("SELECT SupNo FROM Suppliers WHERE SupNo > 3700").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
     End Sub
 
 End Class

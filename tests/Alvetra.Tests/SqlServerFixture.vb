@@ -1,8 +1,9 @@
 ' Shared fixture of every database test (xunit collection "Database"): starts the SQL Server
 ' replacement (stubs/SqlServer, built through the ProjectReference of this project) with mono on a
-' free port and a temporary data folder with one SQL login, creates a fresh database MyDB from every
-' *.sql file under src/Database in name order (an empty database while that folder does not exist),
-' and points the program at it through Module1.ChangeConnection with SQL login. Stops it on dispose.
+' free port, in the program's folder as stubs/start.sh does, and a temporary data folder with one SQL
+' login, creates a fresh database MyDB from every *.sql file under src/Database in name order (an
+' empty database while that folder does not exist), and points the program at it through
+' Module1.ChangeConnection with SQL login. Stops it on dispose.
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -28,7 +29,7 @@ Public Class SqlServerFixture
         Directory.CreateDirectory(DataDir)
         Port = FreePort()
         Server = Process.Start(New ProcessStartInfo("mono", Quote(exe) & " --port " & Port & " --data " & Quote(DataDir) & " --login " & Login & "=" & Password & " --parent " & Process.GetCurrentProcess().Id) With {
-            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = False})
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = False, .WorkingDirectory = Application.StartupPath})
         Dim ready = Server.StandardOutput.ReadLineAsync()
         If Not ready.Wait(60000) OrElse ready.Result Is Nothing OrElse Not ready.Result.StartsWith("listening") Then
             Dispose()

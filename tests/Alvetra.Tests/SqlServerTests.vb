@@ -386,6 +386,13 @@ Public Class SqlServerTests
                                "ALTER DATABASE [" & Db & "] set ONLINE WITH ROLLBACK immediate;", m)
             c.Parameters.AddWithValue("@BackupPath", bak)
             c.ExecuteNonQuery()
+            ' A RESTORE that fails (no such file, not a backup) ends that statement only: the batch
+            ' goes on to SET ONLINE and the database is kept.
+            IO.File.WriteAllText(bak & ".bad", "not a backup")
+            For Each wrong In {bak & ".missing", bak & ".bad"}
+                c.Parameters("@BackupPath").Value = wrong
+                Assert.Throws(Of SqlException)(Sub() c.ExecuteNonQuery())
+            Next
             Assert.Equal(Db, New SqlCommand("Restore filelistonly From Disk = '" & bak & "'", m).ExecuteScalar())
         End Using
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Sizes")))
