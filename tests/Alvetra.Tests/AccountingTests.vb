@@ -91,14 +91,8 @@ Public Class AccountingTests
     Private Shared Function LogIn() As MainMenu
         Run("DELETE FROM Security WHERE EmpNo = 9; INSERT INTO Security (EmpNo, UserName, Password, Security, Discount, Limit) VALUES (9, 'walid', @p0, @p1, 0, 0)",
             Module1.ConvertStringToMD5("pw9"), Forms.Security.strDefaultSecurity)
-        ' The menu's first Load reads the database's mail settings (none here): the program's own
-        ' are put back for the tests that send mail.
-        Dim mail = GetType(ModuleEmail).GetFields().Where(Function(x) x.Name.StartsWith("Smtp")).ToDictionary(Function(x) x, Function(x) x.GetValue(Nothing))
         Dim menu = Forms.MainMenu
         menu.Show()
-        For Each kv In mail
-            kv.Key.SetValue(Nothing, kv.Value)
-        Next
         Assert.True(menu.ResetUserSecurity("walid", "pw9", False))
         Return menu
     End Function

@@ -209,13 +209,7 @@ Public Class OutsideDatabaseTests
 
     Private Shared Function ShownMainMenu() As MainMenu
         Dim menu = Alvetra.My.MyProject.Forms.MainMenu
-        ' Its Load reads the database's mail settings (none here): the program's own are put back
-        ' for the tests that send mail.
-        Dim mail = GetType(ModuleEmail).GetFields().Where(Function(x) x.Name.StartsWith("Smtp")).ToDictionary(Function(x) x, Function(x) x.GetValue(Nothing))
         Answering(Sub() menu.Show())
-        For Each kv In mail
-            kv.Key.SetValue(Nothing, kv.Value)
-        Next
         Return menu
     End Function
 
@@ -309,6 +303,9 @@ Public Class OutsideTests
     Public Sub SendEmailReachesTheMailServer()
         Dim subject = "Announcement " & Guid.NewGuid().ToString("N")
         Dim sent As Boolean, err As String = ""
+        ' The program's own mail settings (a main menu's Load blanks them where the database has none).
+        ModuleEmail.SmtpServerHost = "mail.mailer.example" : ModuleEmail.SmtpServerPort = "25"
+        ModuleEmail.SmtpEmailAddress = "software@mailer.example" : ModuleEmail.SmtpEmailName = "Alvetra"
         ModuleEmail.SendEmail("client@example.com", "", subject, "<b>Open on Sunday</b>", New List(Of String), sent, err, False)
         Assert.True(sent, err)
         Dim mail = Directory.GetFiles(Path.Combine(ServersDir, "mail", "new")).Select(AddressOf File.ReadAllText).Single(Function(m) m.Contains(subject))

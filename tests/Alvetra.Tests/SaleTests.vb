@@ -560,13 +560,8 @@ Public Class SaleTests
     <Fact>
     Public Sub LabTestPrintsItsInvoice()
         Product(201, "Blood count", 25000D, 0D)
-        ' Sale opens as a window of the main menu. Its Load reads the database's mail settings (none
-        ' here): the program's own are put back for the tests that send mail.
-        Dim mail = GetType(ModuleEmail).GetFields().Where(Function(x) x.Name.StartsWith("Smtp")).ToDictionary(Function(x) x, Function(x) x.GetValue(Nothing))
+        ' Sale opens as a window of the main menu.
         Alvetra.My.MyProject.Forms.MainMenu.Show()
-        For Each kv In mail
-            kv.Key.SetValue(Nothing, kv.Value)
-        Next
         Dim t = Open(New LabTest)
         t.btnNew.PerformClick()
         PickClient(2)
