@@ -106,8 +106,8 @@ Partial Public Class ChangeQty
                     'Log
                     InsertLog(Me.Name, "Change Prices of Stock Items: Date: " & Now.Date, False, "", 0)
                 End If
-                If Not MainMenu.BWorkerUpdateWebsite.IsBusy Then
-                    MainMenu.BWorkerUpdateWebsite.RunWorkerAsync()
+                If Not MainMenu.BWorkerUpdate.IsBusy Then
+                    MainMenu.BWorkerUpdate.RunWorkerAsync()
                 End If
             ElseIf strView = "StockAdjustment" Then
                 MsgBox("Attention!, Make sure that there is no Stock In/Out Transactions happened durning the changes you just made like Sales, Purchases, Etc.." & vbNewLine & _

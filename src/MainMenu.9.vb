@@ -27,6 +27,12 @@ Partial Public Class MainMenu
         End If
     End Sub
 
+    Private Sub PublishAndUploadToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PublishAndUploadToolStripMenuItem.Click
+        ' This program, uncompressed, into the update folder, where CheckSoftwareVersionUpdateOnline
+        ' compares it and Get Latest Version downloads it.
+        SoftwareConfig.UploadFileToServer(pFtpDefaultAddress & "/Software_Updates/" & Application.ProductName, pFtpDefaultLogin, pFtpDefaultPassword, Application.ExecutablePath, False, True, False)
+    End Sub
+
     Private Sub FTPServerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FTPServerToolStripMenuItem.Click
         FtpServer.MdiParent = Me
         FtpServer.Show()
@@ -103,6 +109,15 @@ Partial Public Class MainMenu
         Catch ex As Exception
             AttendanceTimer.Enabled = False
         End Try
+    End Sub
+    Private Sub SynchTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SynchTimer.Tick
+        ' One tick a minute: every updateDatabaseEveryMinutes minutes the website takes the stock
+        ' again, unless it is still taking it.
+        intUpdateStockData += 1
+        If intUpdateStockData >= updateDatabaseEveryMinutes Then
+            intUpdateStockData = 0
+            If Not BWorkerUpdate.IsBusy Then BWorkerUpdate.RunWorkerAsync()
+        End If
     End Sub
     Private Sub UpdateDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateDataToolStripMenuItem.Click
         AlvetraClass.UpdateSuppliers()

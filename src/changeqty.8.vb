@@ -105,8 +105,8 @@ Partial Public Class ChangeQty
 
             ' This runs whenever the grid has rows, whatever the answer to the prompt.
             ' RunWorkerAsync throws if the worker is already running, hence the IsBusy check.
-            If MainMenu.BWorkerUpdateWebsite.IsBusy <> True Then ' Start the asynchronous operation.
-                MainMenu.BWorkerUpdateWebsite.RunWorkerAsync()
+            If MainMenu.BWorkerUpdate.IsBusy <> True Then ' Start the asynchronous operation.
+                MainMenu.BWorkerUpdate.RunWorkerAsync()
             End If
 
         End If
