@@ -243,6 +243,48 @@ Partial Public Class Form1
         objSynchTsConn.Close()
     End Sub
 
+    ''' <summary>
+    ''' Brings the rows of the tables SynchConfig marks for import from each other connected
+    ''' warehouse, one TestSynch per warehouse and table, until Stop is ticked.
+    ''' </summary>
+    Private Sub btnSynchData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSynchData.Click
+        DTWare.Clear()
+        DtImpTables.Clear()
+        Dim DAWare As New SqlDataAdapter("SELECT WareNo, ServerName, DatabaseName FROM Warehouse WHERE COALESCE(Connected,0) = 1 AND WareNo <> @WareNo ORDER BY WareNo ", AlvetraClass.objConn)
+        DAWare.SelectCommand.Parameters.AddWithValue("@WareNo", AlvetraClass.pDTConfig.Rows(0).Item("WareNo"))
+        Dim DAImpTables As New SqlDataAdapter("SELECT TableName FROM SynchConfig WHERE ImportData = 1 ORDER BY TableName ", AlvetraClass.objConn)
+        ' The staging table of the keys, as SynchDataOld makes it.
+        Dim cmd As New SqlCommand("IF NOT EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'[dbo].[SynchTsTemp]') AND type in (N'U')) " & _
+                                  "BEGIN CREATE TABLE SynchTsTemp (TsPrimary bigint NOT NULL); END ", AlvetraClass.objConn)
+        Try
+            DAWare.Fill(DTWare)
+            DAImpTables.Fill(DtImpTables)
+            AlvetraClass.objConn.Open()
+            cmd.ExecuteNonQuery()
+        Catch ex As SqlException
+            MsgBox(ex.Message)
+            AlvetraClass.objConn.Close()
+            Exit Sub
+        End Try
+        AlvetraClass.objConn.Close()
+
+        ckStop.Checked = False
+        With Me.ProgressBarSQLTables
+            .Minimum = 0
+            .Maximum = DTWare.Rows.Count * DtImpTables.Rows.Count
+            .Value = 0
+            .Step = 1
+        End With
+        For Each drWare As DataRow In DTWare.Rows
+            For Each drTable As DataRow In DtImpTables.Rows
+                If ckStop.Checked Then Exit Sub
+                TestSynch(drWare("WareNo"), AlvetraClass.pGetDataSource(drWare("ServerName")), drWare("DatabaseName"), drTable("TableName"))
+                ProgressBarSQLTables.PerformStep()
+            Next
+        Next
+        lblTableSynch.Text = "Synch Data Complete"
+    End Sub
+
     Private Sub AddSynchParameters(ByVal cmd As SqlClient.SqlCommand, ByVal sWhere As String, ByVal sOtherWareNo As String, ByVal oWareNo2 As Object)
         ' A parameter is added only when the filter text refers to it. An empty filter therefore
         ' adds none.

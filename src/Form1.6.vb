@@ -232,6 +232,178 @@ Partial Public Class Form1
         txtSQL.Text = "SELECT " & IIf(strColumns = "", "*", Mid(strColumns, 3)) & " FROM [" & grdTables.CurrentRow.Cells("TableName").Value & "] "
     End Sub
 
+    ''' <summary>
+    ''' The table whose columns grdColumns shows.
+    ''' </summary>
+    Private strColumnsTable As String = ""
+
+    ''' <summary>
+    ''' The columns follow the table selected, with the keys as well as with the mouse; painting
+    ''' comes often, so they are read again only when the table changed.
+    ''' </summary>
+    Private Sub grdTables_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles grdTables.RowPrePaint
+        If Not FormFinishLoading OrElse grdTables.SelectedCells.Count = 0 Then Exit Sub
+        If strColumnsTable = grdTables.SelectedCells(0).Value & "" Then Exit Sub
+        strColumnsTable = grdTables.SelectedCells(0).Value & ""
+        FillgrdColumns()
+    End Sub
+
+    Private Sub btnDescribeTable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDescribeTable.Click
+        If grdTables.CurrentRow Is Nothing Then Exit Sub
+        txtSQL.Text = "SELECT b.column_id, b.name AS 'Column Name', b.system_type_id, b.max_length, b.precision, b.scale, b.is_nullable, b.is_identity " & _
+                      "FROM sys.tables a INNER JOIN sys.columns b ON a.object_id = b.object_id " & _
+                      "WHERE a.name = N'" & CStr(grdTables.CurrentRow.Cells("TableName").Value & "").Replace("'", "''") & "' ORDER BY b.column_id "
+        btnExecuteSQL.PerformClick()
+    End Sub
+
+    Private Sub btnQtyLessthan0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQtyLessthan0.Click
+        txtSQL.Text = "SELECT a.IteNo, b.ProdName, a.IteQty, a.IteExpdate, a.IteWare, a.IteSiz, a.IteCol " & _
+                      "FROM Items a LEFT OUTER JOIN Stock b ON a.IteNo = b.ProdNumber WHERE a.IteQty < 0 ORDER BY a.IteNo "
+        btnExecuteSQL.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' The quantities on hand that differ from what the documents moved: purchased, less sold
+    ''' (credit notes count negative), plus returned in, less returned out.
+    ''' </summary>
+    Private Sub btnDiffQty_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDiffQty.Click
+        txtSQL.Text = "WITH vMov AS (SELECT ProdNumber, SumQuantity AS Qty FROM ViewSumQtyComD " & _
+                      "              UNION ALL SELECT ProdNumber, -SumQuantity FROM ViewSumQtyBillD " & _
+                      "              UNION ALL SELECT ProdNumber, (CASE WHEN RetType = 'In' THEN SumQuantity ELSE -SumQuantity END) FROM ViewSumQtyRetD), " & _
+                      "     vSumMov AS (SELECT ProdNumber, SUM(Qty) AS QtyMov FROM vMov GROUP BY ProdNumber) " & _
+                      "SELECT a.IteNo, c.ProdName, a.QtyTot, COALESCE(b.QtyMov, 0) AS QtyMov " & _
+                      "FROM ViewSumQtyItems a LEFT OUTER JOIN vSumMov b ON a.IteNo = b.ProdNumber LEFT OUTER JOIN Stock c ON a.IteNo = c.ProdNumber " & _
+                      "WHERE a.QtyTot <> COALESCE(b.QtyMov, 0) ORDER BY a.IteNo "
+        btnExecuteSQL.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' The items whose average cost, in the currency of their sale price, is not below it.
+    ''' </summary>
+    Private Sub btnDiffCostSalePrice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDiffCostSalePrice.Click
+        txtSQL.Text = "SELECT a.ProdNumber, a.ProdName, a.AvgCost, a.AvgCostCurr, a.LastCost, a.LastCostCurr, a.Sale, a.SaleCurr " & _
+                      "FROM Stock a LEFT OUTER JOIN ViewCurrToCurrRate b ON a.SaleCurr = b.CurrNo AND a.AvgCostCurr = b.CurrNo2 " & _
+                      "WHERE COALESCE(a.AvgCost, 0) * COALESCE(b.CurrRate2, 1) >= COALESCE(a.Sale, 0) ORDER BY a.ProdNumber "
+        btnExecuteSQL.PerformClick()
+    End Sub
+
+    Private Sub btnSelectMaxRowsItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectMaxRowsItems.Click
+        txtSQL.Text = "SELECT a.IteNo, b.ProdName, COUNT(*) AS NbrOfRows, SUM(a.IteQty) AS QtyTot " & _
+                      "FROM Items a LEFT OUTER JOIN Stock b ON a.IteNo = b.ProdNumber GROUP BY a.IteNo, b.ProdName ORDER BY COUNT(*) DESC, a.IteNo "
+        btnExecuteSQL.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Gives the selected table the columns the synchronisation compares (TestSynch,
+    ''' SynchDataOld): its row version TsPrimary, and TsForeign, where a copied row keeps the
+    ''' version of its source row.
+    ''' </summary>
+    Private Sub btnAddTimestamp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddTimestamp.Click
+        If grdTables.CurrentRow Is Nothing Then Exit Sub
+        Dim strTable As String = grdTables.CurrentRow.Cells("TableName").Value & ""
+        Dim cmdTimestamp As New SqlCommand("IF NOT EXISTS (SELECT Name FROM sys.columns WHERE OBJECT_NAME(object_id) = @TableName AND Name = 'TsPrimary') " & _
+                                           "BEGIN ALTER TABLE [" & strTable.Replace("]", "]]") & "] ADD TsPrimary timestamp NOT NULL; END; " & _
+                                           "IF NOT EXISTS (SELECT Name FROM sys.columns WHERE OBJECT_NAME(object_id) = @TableName AND Name = 'TsForeign') " & _
+                                           "BEGIN ALTER TABLE [" & strTable.Replace("]", "]]") & "] ADD TsForeign varbinary(max) NULL; END; ", objConn)
+        cmdTimestamp.Parameters.AddWithValue("@TableName", strTable)
+        objConn.Open()
+        Try
+            cmdTimestamp.ExecuteNonQuery()
+            MsgBox("Command completed successfully.", MsgBoxStyle.Information, "T-SQL")
+        Catch ex As SqlException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "T-SQL")
+        End Try
+        objConn.Close()
+        FillgrdColumns()
+    End Sub
+
+    ''' <summary>
+    ''' The source ticked below the bar, read through ODBC at the path box: the dBASE (FoxPro)
+    ''' files or the CSV files of a folder, an Excel workbook or an Access database. "" when none
+    ''' is ticked.
+    ''' </summary>
+    Private Function GetOdbcSourceConnString() As String
+        If ckBxODBCFoxProw.Checked Then Return "Dsn=dBASE Files;dbq=" & txtFoxProwFilePath.Text & ";defaultdir=" & txtFoxProwFilePath.Text & ";driverid=533;maxbuffersize=2048;pagetimeout=5"
+        If ckBxODBCExcel.Checked Then Return "Dsn=Excel Files;dbq=" & txtFoxProwFilePath.Text & ";driverid=1046;maxbuffersize=2048;pagetimeout=5"
+        If ckBxODBCcsv.Checked Then Return "Driver={Microsoft Text Driver (*.txt; *.csv)};Dbq=" & txtFoxProwFilePath.Text & ";Extensions=asc,csv,tab,txt"
+        If ckBxAccess.Checked Then Return "Driver={Microsoft Access Driver (*.mdb)};Dbq=" & txtFoxProwFilePath.Text
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' Runs txtSQL on the source ticked below the bar instead of this database; with none ticked
+    ''' it is Execute SQL.
+    ''' </summary>
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Dim strConn As String = GetOdbcSourceConnString()
+        If strConn = "" Then
+            btnExecuteSQL.PerformClick()
+            Exit Sub
+        End If
+        DTSQLResult = New DataTable
+        Try
+            Dim daSource As New Odbc.OdbcDataAdapter(txtSQL.Text, strConn)
+            daSource.Fill(DTSQLResult)
+            grdResult.DataSource = DTSQLResult
+            lblRowsCount.Text = CDec(DTSQLResult.Rows.Count).ToString("n0") & " Rows"
+            TabControl1.SelectedTab = TabResult
+        Catch ex As Odbc.OdbcException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "T-SQL")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Copies every table of the ticked source into the table of the same name of this database,
+    ''' in place of its rows, and lists what each copy did.
+    ''' </summary>
+    Private Sub btnImportToSQLData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImportToSQLData.Click
+        Dim strConn As String = GetOdbcSourceConnString()
+        If strConn = "" Then Exit Sub
+        Using connSource As New Odbc.OdbcConnection(strConn)
+            Try
+                connSource.Open()
+                For Each drTable As DataRow In connSource.GetSchema("Tables").Rows
+                    Dim strTable As String = drTable("TABLE_NAME").ToString
+                    Dim dtTable As New DataTable, strError As String = ""
+                    Dim daTable As New Odbc.OdbcDataAdapter("SELECT * FROM [" & strTable & "]", connSource)
+                    daTable.Fill(dtTable)
+                    Dim intRows As Integer = dtTable.Rows.Count
+                    EmptyTable(strTable, objConn, strError)
+                    If strError = "" Then CopyDataToSQLTable(dtTable, strTable, objConn, strError)
+                    txtSQL.Text &= strTable & ": " & IIf(strError = "", intRows & " Rows", strError) & vbCrLf
+                Next
+            Catch ex As Exception
+                ' Mono's ODBC has no table list (GetSchema fails there).
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Import")
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The dBASE and CSV files are read from their folder, a workbook or Access database from its
+    ''' file.
+    ''' </summary>
+    Private Sub btnBrowseDataPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseDataPath.Click
+        If ckBxODBCFoxProw.Checked Or ckBxODBCcsv.Checked Then
+            Dim dlgFolder As New FolderBrowserDialog
+            If dlgFolder.ShowDialog() = DialogResult.OK Then txtFoxProwFilePath.Text = dlgFolder.SelectedPath
+        Else
+            Dim dlgOpen As New OpenFileDialog
+            dlgOpen.Filter = "Excel File|*.xls|Access Database|*.mdb|All Files|*.*"
+            dlgOpen.Title = "Data Path"
+            If dlgOpen.ShowDialog() = DialogResult.OK Then txtFoxProwFilePath.Text = dlgOpen.FileName
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A starter query for the source ticked, as MySQL Server gives one: the STOCK file of the
+    ''' folder, or the first sheet of the workbook.
+    ''' </summary>
+    Private Sub ckBxODBCFoxProw_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckBxODBCFoxProw.CheckedChanged, ckBxODBCExcel.CheckedChanged
+        If sender Is ckBxODBCFoxProw And ckBxODBCFoxProw.Checked Then txtSQL.Text = "SELECT * FROM STOCK"
+        If sender Is ckBxODBCExcel And ckBxODBCExcel.Checked Then txtSQL.Text = "SELECT * FROM [Sheet1$]"
+    End Sub
+
     Private Sub grdResult_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles grdResult.DataError
         'Do not remove this line of code
     End Sub
@@ -296,6 +468,25 @@ Partial Public Class Form1
 
     Private Sub btnGetAllComputersOnNetwork_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetAllComputersOnNetwork.Click
         GetAllComputersOnNetwork(txtIpHostName.Text)
+    End Sub
+
+    ''' <summary>
+    ''' The address this network has outside, as the service that My.Settings.ExternalIpAddressUrl
+    ''' names answers it; a failure is written in its place, as the lookups beside it do.
+    ''' </summary>
+    Private Sub btnGetExternalIpAddress_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetExternalIpAddress.Click
+        Try
+            Dim wcIp As New Net.WebClient
+            txtSQL.Text = txtSQL.Text & "External IP Address: " & wcIp.DownloadString(My.Settings.ExternalIpAddressUrl).Trim & vbCrLf
+            wcIp.Dispose()
+        Catch ex As Exception
+            txtSQL.Text = txtSQL.Text & ex.Message & vbCrLf
+        End Try
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' As Help > Send File, uncompressed.
+        SoftwareConfig.UploadFileToServer(pFtpDefaultAddress & "/Software_Updates/" & Application.ProductName & "/other", pFtpDefaultLogin, pFtpDefaultPassword, "", False, True, False)
     End Sub
 
     Private Sub btnHelpFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelpFile.Click

@@ -72,6 +72,19 @@ Namespace My
                 Return CType(Me("StockConnectionString"),String)
             End Get
         End Property
+        
+        '''<summary>
+        '''The service that answers this network's outside address as text (Software Maintenance >
+        '''External Ip Address); by default on the program's own server, as the updates are.
+        '''</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.appserver.example/ip")>  _
+        Public ReadOnly Property ExternalIpAddressUrl() As String
+            Get
+                Return CType(Me("ExternalIpAddressUrl"),String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
