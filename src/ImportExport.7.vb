@@ -196,6 +196,110 @@ Partial Public Class ImportExport
         Next
     End Sub
 
+    ''' <summary>
+    ''' "Import Stock KSA" names a layout the program has nowhere, so it runs the one stock import
+    ''' there is, as Import Stock does.
+    ''' </summary>
+    Private Sub btnImportStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImportStock.Click, btnImportStockKSA.Click
+        ImportStock()
+    End Sub
+
+    ''' <summary>
+    ''' Gives the sales and transfers of the database txtDbName the columns SyncAll joins (a row
+    ''' version, and the branch row's version kept by its copy), named as txtCol1 and txtCol2 say.
+    ''' </summary>
+    Private Sub BtnAddTsTsPos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddTsTsPos.Click, DelTsTsPos.Click
+        If sender Is DelTsTsPos Then
+            If MessageBox.Show("Are you sure you want to Delete the columns " & txtCol1.Text & " and " & txtCol2.Text & " of the Sales and Transfers of " & txtDbName.Text & "?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        End If
+        Dim strDb As String = "[" & txtDbName.Text.Replace("]", "]]") & "]"
+        Dim strCol1 As String = "[" & txtCol1.Text.Replace("]", "]]") & "]"
+        Dim strCol2 As String = "[" & txtCol2.Text.Replace("]", "]]") & "]"
+        Dim strSQL As String = ""
+        For Each strTable As String In New String() {"BillTitle", "BillDetails", "BillSettl", "TrsTitle", "TrsDetails"}
+            Dim strColumn As String = "SELECT b.name FROM " & strDb & ".sys.tables a INNER JOIN " & strDb & ".sys.columns b ON a.object_id = b.object_id WHERE a.name = '" & strTable & "' AND b.name = "
+            If sender Is DelTsTsPos Then
+                strSQL &= "IF EXISTS (" & strColumn & "@Col1) BEGIN ALTER TABLE " & strDb & ".dbo." & strTable & " DROP COLUMN " & strCol1 & "; END; " & _
+                          "IF EXISTS (" & strColumn & "@Col2) BEGIN ALTER TABLE " & strDb & ".dbo." & strTable & " DROP COLUMN " & strCol2 & "; END; "
+            Else
+                strSQL &= "IF NOT EXISTS (" & strColumn & "@Col1) BEGIN ALTER TABLE " & strDb & ".dbo." & strTable & " ADD " & strCol1 & " rowversion; END; " & _
+                          "IF NOT EXISTS (" & strColumn & "@Col2) BEGIN ALTER TABLE " & strDb & ".dbo." & strTable & " ADD " & strCol2 & " bigint NULL; END; "
+            End If
+        Next
+        Dim cmd As New SqlCommand(strSQL, AlvetraClass.objConn)
+        cmd.Parameters.AddWithValue("@Col1", txtCol1.Text)
+        cmd.Parameters.AddWithValue("@Col2", txtCol2.Text)
+        AlvetraClass.objConn.Open()
+        Try
+            cmd.ExecuteNonQuery()
+            txtDone.Text &= "Done: " & CType(sender, Button).Text & vbNewLine
+        Catch ex As SqlException
+            txtErrors.Text &= "Error: " & CType(sender, Button).Text & " : " & ex.Message & vbNewLine
+        End Try
+        AlvetraClass.objConn.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Empties the tables the data imports fill, as the import from the pharmacy data does first,
+    ''' asking before when Confirm Before Delete is ticked.
+    ''' </summary>
+    Private Sub btnDeleteAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteAll.Click
+        If ckConfirmDel.Checked Then
+            If MessageBox.Show("Are you sure you want to Delete All Data?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        End If
+        Dim strSQL As String = ""
+        For Each strTable As String In New String() {"Security", "Stock", "Barcode", "Items", "Suppliers", "Type", "Brands", "Countries", "Form", "WeightVol", "Warehouse", _
+                                                     "Clients", "Employees", "Organizations", "BillTitle", "BillDetails", "BillSettl", "Family", "Generic", "ProdFam", _
+                                                     "ProdGen", "Coeff", "InvTitle", "InvDetails", "CashMov", "CashStartEnd", "Checks", "ComTitle", "ComDetails", "RetTitle", _
+                                                     "RetDetails", "ConsTitle", "ConsDetails", "Orders", "OrgStock", "PayCat", "PayTitle", "PayDetails", "PaySettl", "PBalance", _
+                                                     "ProdTitle", "ProdDetails", "ProformaConfig", "ProformaTitle", "ProformaDetails", "ProformaSkip", "QtyMinMax", "RecTitle", _
+                                                     "RecDetails", "RecSettl", "SaleOrders", "TFormulas", "TrsTitle", "TrsDetails", "Inventory", "WorkTime"}
+            strSQL &= "DELETE FROM " & strTable & "; "
+        Next
+        Dim cmd As New SqlCommand(strSQL, AlvetraClass.objConn)
+        AlvetraClass.objConn.Open()
+        Try
+            cmd.ExecuteNonQuery()
+            txtDone.Text &= "Done: Delete All Data" & vbNewLine
+        Catch ex As SqlException
+            txtErrors.Text &= "Error: Delete All Data : " & ex.Message & vbNewLine
+        End Try
+        AlvetraClass.objConn.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Numbers the products 1, 2, 3... in the order of their present numbers, in Stock and in
+    ''' every table that names a product by ProdNumber or IteNo; Stock goes last, since every
+    ''' statement maps the old numbers through it.
+    ''' </summary>
+    Private Sub btnRenumbering_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRenumbering.Click
+        If MessageBox.Show("Are you sure you want to Renumbering Stock?", "Renumbering", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        Dim DTColumns As New DataTable
+        Dim DAColumns As New SqlDataAdapter("SELECT a.name AS TableName, b.name AS ColName FROM sys.tables a INNER JOIN sys.columns b ON a.object_id = b.object_id " & _
+                                            "WHERE b.name IN ('ProdNumber', 'IteNo') AND a.name <> 'Stock' ORDER BY a.name ", AlvetraClass.objConn)
+        Try
+            DAColumns.Fill(DTColumns)
+        Catch ex As SqlException
+            txtErrors.Text &= "Error: Renumbering Stock : " & ex.Message & vbNewLine
+            Exit Sub
+        End Try
+        Dim strNewNo As String = "(SELECT ROW_NUMBER() OVER(ORDER BY ProdNumber) AS NewNo, ProdNumber FROM Stock) b"
+        Dim strSQL As String = ""
+        For Each DR As DataRow In DTColumns.Rows
+            strSQL &= "UPDATE [" & DR("TableName") & "] SET [" & DR("ColName") & "] = b.NewNo FROM [" & DR("TableName") & "] a INNER JOIN " & strNewNo & " ON a.[" & DR("ColName") & "] = b.ProdNumber; "
+        Next
+        strSQL &= "UPDATE Stock SET ProdNumber = b.NewNo FROM Stock a INNER JOIN " & strNewNo & " ON a.ProdNumber = b.ProdNumber; "
+        Dim cmd As New SqlCommand(strSQL, AlvetraClass.objConn)
+        AlvetraClass.objConn.Open()
+        Try
+            cmd.ExecuteNonQuery()
+            txtDone.Text &= "Done: Renumbering Stock" & vbNewLine
+        Catch ex As SqlException
+            txtErrors.Text &= "Error: Renumbering Stock : " & ex.Message & vbNewLine
+        End Try
+        AlvetraClass.objConn.Close()
+    End Sub
+
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
