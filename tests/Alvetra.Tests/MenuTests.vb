@@ -121,4 +121,211 @@ Public Class MenuTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Fills the first text or list box of the window titled title with value as soon as it shows,
+    ''' and accepts it.
+    ''' </summary>
+    Private Shared Sub Answer(title As String, value As String)
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Text = title AndAlso x.Visible)
+                                 If f Is Nothing Then Return
+                                 tmr.Stop()
+                                 Dim box = f.Controls.OfType(Of Control)().First(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox)
+                                 If TypeOf box Is ComboBox Then CType(box, ComboBox).SelectedIndex = CType(box, ComboBox).FindStringExact(value) Else box.Text = value
+                                 If f.AcceptButton IsNot Nothing Then CType(f.AcceptButton, Button).PerformClick() Else f.Controls.OfType(Of Button)().First().PerformClick()
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Runs act, which reads the settings of a database into the main menu (its mail settings
+    ''' among them, none here), and puts the program's own mail settings back for the tests that
+    ''' send mail.
+    ''' </summary>
+    Private Shared Sub KeepingMail(act As Action)
+        Dim mail = GetType(ModuleEmail).GetFields().Where(Function(x) x.Name.StartsWith("Smtp")).ToDictionary(Function(x) x, Function(x) x.GetValue(Nothing))
+        Try
+            act()
+        Finally
+            For Each kv In mail
+                kv.Key.SetValue(Nothing, kv.Value)
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Configuration > New Company makes a database with the program's tables and first rows and
+    ''' the company's name, and the program works on it (registry "Data" too); File > Change
+    ''' Company takes it back to the first database.
+    ''' </summary>
+    <Fact>
+    Public Sub NewCompanyIsMadeAndChangeCompanyGoesBack()
+        Dim key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Velvolix\Alvetra\Key")
+        Dim data = key.GetValue("Data")
+        Dim menu = Forms.MainMenu
+        Try
+            KeepingMail(Sub() OutsideRun.Answering(Sub() menu.Show()))
+            Answer("New Company", "Cedar 9901")
+            KeepingMail(Sub() Assert.Empty(OutsideRun.Answering(Sub() menu.NewCompanyToolStripMenuItem.PerformClick())))
+            Assert.Equal({"Cedar 9901", "Cedar 9901", "Cedar 9901"}, {Module1.pDatabaseName, CStr(key.GetValue("Data")), menu.ToolStripTxtYear.Text})
+            Assert.Equal("Lebanese Pound", Run("SELECT CurrName FROM Currencys WHERE CurrNo = 1").Rows(0)(0))
+            Assert.Equal(1, Run("SELECT StationId FROM Configure WHERE StationId = @p0", Module1.PcName).Rows.Count)
+
+            Answer("Change Company", SqlServerFixture.DatabaseName)
+            KeepingMail(Sub() OutsideRun.Answering(Sub() menu.ChangeCompanyToolStripMenuItem.PerformClick()))
+            Assert.Equal({SqlServerFixture.DatabaseName, SqlServerFixture.DatabaseName}, {Module1.pDatabaseName, CStr(key.GetValue("Data"))})
+        Finally
+            If data Is Nothing Then key.DeleteValue("Data", False) Else key.SetValue("Data", data)
+            Module1.ChangeConnection(Module1.pServerName, SqlServerFixture.DatabaseName, Fx.Login, Fx.Password)
+            Fx.ConfigureStation(New String("0"c, 120))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Help > Publish and Upload puts this program on the update server, where the update check
+    ''' then finds a newer version.
+    ''' </summary>
+    <Fact>
+    Public Sub PublishAndUploadPutsTheProgramWhereTheUpdateCheckFindsIt()
+        Dim served = IO.Path.Combine(OutsideRun.ServersDir, "www", "Software_Updates", "Alvetra", IO.Path.GetFileName(Application.ExecutablePath))
+        Dim menu = Forms.MainMenu
+        KeepingMail(Sub() OutsideRun.Answering(Sub() menu.Show()))
+        Try
+            Assert.Equal({"Upload Complete"}, OutsideRun.Answering(Sub() menu.PublishAndUploadToolStripMenuItem.PerformClick()))
+            Assert.Equal(IO.File.ReadAllBytes(Application.ExecutablePath), IO.File.ReadAllBytes(served))
+            Dim status = ""
+            Module1.CheckSoftwareVersionUpdateOnline(False, True, status)
+            Assert.Contains("A new version", status)
+        Finally
+            IO.File.Delete(served)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' While the main menu is open, SynchTimer has the worker ask the website (registry "Address")
+    ''' to take this database's stock again every few ticks.
+    ''' </summary>
+    <Fact>
+    Public Sub SynchTimerHasTheWebsiteTakeTheStock()
+        Dim www = IO.Path.Combine(OutsideRun.ServersDir, "www")
+        IO.File.WriteAllText(IO.Path.Combine(www, "UpdateStock"), "")
+        Dim log = IO.Path.Combine(OutsideRun.ServersDir, "http.log")
+        Dim asked = Function() IO.File.ReadAllLines(log).Count(Function(l) l.Contains("GET /UpdateStock?Database=MyDB "))
+        Dim before = asked()
+        ' The worker reports back through the context of the thread that starts it, as in the
+        ' program (Application.Run gives it the forms' one), not through the test runner's, which
+        ' would move the later tests to another thread.
+        Dim context = Threading.SynchronizationContext.Current
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Dim menu = Forms.MainMenu
+        KeepingMail(Sub() OutsideRun.Answering(Sub() menu.Show()))
+        Module1.pUpdateAddress = "www.appserver.example"
+        menu.SynchTimer.Stop()
+        menu.SynchTimer.Interval = 50
+        menu.SynchTimer.Start()
+        Try
+            Dim t = Now.AddSeconds(10)
+            While asked() = before AndAlso Now < t
+                Application.DoEvents()
+            End While
+            Assert.True(asked() > before)
+        Finally
+            menu.SynchTimer.Stop()
+            While menu.BWorkerUpdate.IsBusy
+                Application.DoEvents()
+            End While
+            menu.SynchTimer.Interval = 60000
+            menu.SynchTimer.Start()
+            Module1.pUpdateAddress = Nothing
+            Threading.SynchronizationContext.SetSynchronizationContext(context)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The check buttons of Software Maintenance write their query into the T-SQL box and show
+    ''' what it finds: a lot below zero, stock that differs from its documents, cost not below
+    ''' price (in the sale's currency), the item with most lots, and a table's columns.
+    ''' </summary>
+    <Fact>
+    Public Sub MaintenanceChecksShowTheRowsTheyLookFor()
+        Run("INSERT INTO Stock (ProdNumber, ProdName, AvgCost, AvgCostCurr, Sale, SaleCurr) VALUES (9901, N'Aspirin', 3, 1, 5, 1), (9902, N'Bandage', 6, 1, 5, 1)")
+        Run("INSERT INTO Items (IteNo, IteExpdate, IteWare, IteSiz, IteCol, IteQty) VALUES (9901, '2027-01-01', 1, 1, 1, 4), (9901, '2028-01-01', 1, 1, 1, -2), " &
+            "(9901, '2029-01-01', 1, 1, 1, 1), (9901, '2030-01-01', 1, 1, 1, 1), (9901, '2031-01-01', 1, 1, 1, 1), (9902, NULL, 1, 1, 1, 9)")
+        Run("INSERT INTO ComDetails (ComNo, ComYear, ProdNumber, Quantity, WareNo, Siz, Col) VALUES (9901, 2026, 9902, 9, 1, 1, 1)")
+        Try
+            Using f As New Form1
+                f.Show()
+                Dim rows = Function(b As Button)
+                               f.TabControl1.SelectedTab = f.TabMain
+                               b.PerformClick()
+                               Return CType(f.grdResult.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString() & " " & r(1).ToString()).ToList()
+                           End Function
+                Assert.Equal({"9901 Aspirin"}, rows(f.btnQtyLessthan0).Where(Function(r) r.StartsWith("990")))
+                Assert.Equal({"9901 Aspirin"}, rows(f.btnDiffQty).Where(Function(r) r.StartsWith("990")))
+                Assert.Equal({"9902 Bandage"}, rows(f.btnDiffCostSalePrice).Where(Function(r) r.StartsWith("990")))
+                Assert.Equal("9901 Aspirin", rows(f.btnSelectMaxRowsItems).First())
+                f.grdTables.CurrentCell = f.grdTables.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("TableName").Value) = "Items").Cells(0)
+                Assert.Contains("7 IteQty", rows(f.btnDescribeTable))
+            End Using
+        Finally
+            Run("DELETE FROM Items WHERE IteNo IN (9901, 9902); DELETE FROM Stock WHERE ProdNumber IN (9901, 9902); DELETE FROM ComDetails WHERE ComNo = 9901")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The columns follow the table selected in the tables list, and Add Timestamp gives that
+    ''' table the columns the synchronisation compares.
+    ''' </summary>
+    <Fact>
+    Public Sub AddTimestampGivesTheSelectedTableTheSyncColumns()
+        Run("CREATE TABLE SynchTest9901 (Id int NOT NULL)")
+        Using f As New Form1
+            f.Show()
+            f.grdTables.CurrentCell = f.grdTables.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("TableName").Value) = "SynchTest9901").Cells(0)
+            f.grdTables.Refresh()
+            Application.DoEvents()
+            Dim columns = Function() CType(f.grdColumns.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Column Name")))
+            Assert.Equal({"Id"}, columns())
+            Assert.Equal({"Command completed successfully."}, OutsideRun.Answering(Sub() f.btnAddTimestamp.PerformClick()))
+            Assert.Equal({"Id", "TsPrimary", "TsForeign"}, columns())
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' External Ip Address writes what the service of the program's setting answers (here the
+    ''' HTTP server of stubs/Servers, from a file).
+    ''' </summary>
+    <Fact>
+    Public Sub ExternalIpAddressIsAskedOfTheServiceTheSettingNames()
+        IO.File.WriteAllText(IO.Path.Combine(OutsideRun.ServersDir, "www", "ip"), "127.0.0.1" & vbLf)
+        Using f As New Form1
+            f.Show()
+            f.btnGetExternalIpAddress.PerformClick()
+            Assert.Equal("External IP Address: 127.0.0.1" & vbCrLf, f.txtSQL.Text)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Ticking ODBC Excel gives a starter query, and the red Execute button runs the T-SQL box on
+    ''' that source (the "Excel Files" data source of stubs/Servers) instead of this database.
+    ''' </summary>
+    <Fact>
+    Public Sub ExecuteRunsTheQueryOnTheTickedOdbcSource()
+        Using conn As New Odbc.OdbcConnection("Dsn=Excel Files")
+            conn.Open()
+            For Each statement In {"DROP TABLE IF EXISTS Sheet9901", "CREATE TABLE Sheet9901 (Code int, Name text)", "INSERT INTO Sheet9901 VALUES (1, 'Gauze')"}
+                Call New Odbc.OdbcCommand(statement, conn).ExecuteNonQuery()
+            Next
+        End Using
+        Using f As New Form1
+            f.Show()
+            f.ckBxODBCExcel.Checked = True
+            Assert.Equal("SELECT * FROM [Sheet1$]", f.txtSQL.Text)
+            f.txtSQL.Text = "SELECT Code, Name FROM [Sheet9901]"
+            f.Button2.PerformClick()
+            Assert.Equal({1L, "Gauze"}, CType(f.grdResult.DataSource, DataTable).Rows(0).ItemArray.Select(Function(v) If(TypeOf v Is String, v, CObj(CLng(v)))))
+        End Using
+    End Sub
+
 End Class
