@@ -139,22 +139,6 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
-    ''' Runs act, which reads the settings of a database into the main menu (its mail settings
-    ''' among them, none here), and puts the program's own mail settings back for the tests that
-    ''' send mail.
-    ''' </summary>
-    Private Shared Sub KeepingMail(act As Action)
-        Dim mail = GetType(ModuleEmail).GetFields().Where(Function(x) x.Name.StartsWith("Smtp")).ToDictionary(Function(x) x, Function(x) x.GetValue(Nothing))
-        Try
-            act()
-        Finally
-            For Each kv In mail
-                kv.Key.SetValue(Nothing, kv.Value)
-            Next
-        End Try
-    End Sub
-
-    ''' <summary>
     ''' Configuration > New Company makes a database with the program's tables and first rows and
     ''' the company's name, and the program works on it (registry "Data" too); File > Change
     ''' Company takes it back to the first database.
@@ -165,15 +149,15 @@ Public Class MenuTests
         Dim data = key.GetValue("Data")
         Dim menu = Forms.MainMenu
         Try
-            KeepingMail(Sub() OutsideRun.Answering(Sub() menu.Show()))
+            OutsideRun.Answering(Sub() menu.Show())
             Answer("New Company", "Cedar 9901")
-            KeepingMail(Sub() Assert.Empty(OutsideRun.Answering(Sub() menu.NewCompanyToolStripMenuItem.PerformClick())))
+            Assert.Empty(OutsideRun.Answering(Sub() menu.NewCompanyToolStripMenuItem.PerformClick()))
             Assert.Equal({"Cedar 9901", "Cedar 9901", "Cedar 9901"}, {Module1.pDatabaseName, CStr(key.GetValue("Data")), menu.ToolStripTxtYear.Text})
             Assert.Equal("Lebanese Pound", Run("SELECT CurrName FROM Currencys WHERE CurrNo = 1").Rows(0)(0))
             Assert.Equal(1, Run("SELECT StationId FROM Configure WHERE StationId = @p0", Module1.PcName).Rows.Count)
 
             Answer("Change Company", SqlServerFixture.DatabaseName)
-            KeepingMail(Sub() OutsideRun.Answering(Sub() menu.ChangeCompanyToolStripMenuItem.PerformClick()))
+            OutsideRun.Answering(Sub() menu.ChangeCompanyToolStripMenuItem.PerformClick())
             Assert.Equal({SqlServerFixture.DatabaseName, SqlServerFixture.DatabaseName}, {Module1.pDatabaseName, CStr(key.GetValue("Data"))})
         Finally
             If data Is Nothing Then key.DeleteValue("Data", False) Else key.SetValue("Data", data)
@@ -190,7 +174,7 @@ Public Class MenuTests
     Public Sub PublishAndUploadPutsTheProgramWhereTheUpdateCheckFindsIt()
         Dim served = IO.Path.Combine(OutsideRun.ServersDir, "www", "Software_Updates", "Alvetra", IO.Path.GetFileName(Application.ExecutablePath))
         Dim menu = Forms.MainMenu
-        KeepingMail(Sub() OutsideRun.Answering(Sub() menu.Show()))
+        OutsideRun.Answering(Sub() menu.Show())
         Try
             Assert.Equal({"Upload Complete"}, OutsideRun.Answering(Sub() menu.PublishAndUploadToolStripMenuItem.PerformClick()))
             Assert.Equal(IO.File.ReadAllBytes(Application.ExecutablePath), IO.File.ReadAllBytes(served))
@@ -219,7 +203,7 @@ Public Class MenuTests
         Dim context = Threading.SynchronizationContext.Current
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Dim menu = Forms.MainMenu
-        KeepingMail(Sub() OutsideRun.Answering(Sub() menu.Show()))
+        OutsideRun.Answering(Sub() menu.Show())
         Module1.pUpdateAddress = "www.appserver.example"
         menu.SynchTimer.Stop()
         menu.SynchTimer.Interval = 50
