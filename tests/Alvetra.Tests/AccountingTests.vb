@@ -101,22 +101,7 @@ Public Class AccountingTests
     ''' Runs act, answering Yes to every message box it shows; returns their texts.
     ''' </summary>
     Private Shared Function Answering(act As Action) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler tmr.Tick, Sub()
-                                 For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm" AndAlso x.Visible).ToList()
-                                     texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                                     f.DialogResult = DialogResult.Yes
-                                 Next
-                             End Sub
-        tmr.Start()
-        Try
-            act()
-        Finally
-            tmr.Stop()
-            tmr.Dispose()
-        End Try
-        Return texts
+        Return OutsideRun.Answering(act, DialogResult.Yes)
     End Function
 
     ''' <summary>
