@@ -6,6 +6,69 @@ Partial Public Class ImportExport
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' Empties the tables the data imports fill (the pharmacy import's first step, and Delete All Data).
+    ''' </summary>
+    Private ReadOnly strDeleteAllData As String =
+        "DELETE FROM Security; " & _
+        "DELETE FROM Stock;" & _
+        "DELETE FROM Barcode;" & _
+        "DELETE FROM Items;" & _
+        "DELETE FROM Suppliers;" & _
+        "DELETE FROM Type;" & _
+        "DELETE FROM Brands;" & _
+        "DELETE FROM Countries;" & _
+        "DELETE FROM Form;" & _
+        "DELETE FROM WeightVol;" & _
+        "DELETE FROM Warehouse;" & _
+        "DELETE FROM Clients;" & _
+        "DELETE FROM Employees;" & _
+        "DELETE FROM Organizations;" & _
+        "DELETE FROM BillTitle;" & _
+        "DELETE FROM BillDetails;" & _
+        "DELETE FROM BillSettl;" & _
+        "DELETE FROM Family;" & _
+        "DELETE FROM Generic;" & _
+        "DELETE FROM ProdFam;" & _
+        "DELETE FROM ProdGen;" & _
+        "DELETE FROM Coeff;" & _
+        "DELETE FROM InvTitle;" & _
+        "DELETE FROM InvDetails;" & _
+        "DELETE FROM CashMov;" & _
+        "DELETE FROM CashStartEnd;" & _
+        "DELETE FROM Checks;" & _
+        "DELETE FROM ComTitle;" & _
+        "DELETE FROM ComDetails;" & _
+        "DELETE FROM RetTitle;" & _
+        "DELETE FROM RetDetails;" & _
+        "DELETE FROM ConsTitle;" & _
+        "DELETE FROM ConsDetails;" & _
+        "DELETE FROM Orders;" & _
+        "DELETE FROM OrgStock;" & _
+        "DELETE FROM PayCat;" & _
+        "DELETE FROM PayTitle;" & _
+        "DELETE FROM PayDetails;" & _
+        "DELETE FROM PaySettl;" & _
+        "DELETE FROM PBalance;" & _
+        "DELETE FROM ProdTitle;" & _
+        "DELETE FROM ProdDetails;" & _
+        "DELETE FROM ProformaConfig;" & _
+        "DELETE FROM ProformaTitle;" & _
+        "DELETE FROM ProformaDetails;" & _
+        "DELETE FROM ProformaSkip;" & _
+        "DELETE FROM QtyMinMax;" & _
+        "DELETE FROM RecTitle;" & _
+        "DELETE FROM RecDetails;" & _
+        "DELETE FROM RecSettl;" & _
+        "DELETE FROM SaleOrders;" & _
+        "DELETE FROM TFormulas;" & _
+        "DELETE FROM TrsTitle;" & _
+        "DELETE FROM TrsDetails;" & _
+        "DELETE FROM InvTitle;" & _
+        "DELETE FROM InvDetails;" & _
+        "DELETE FROM Inventory;" & _
+        "DELETE FROM WorkTime; "
+
+    ''' <summary>
     ''' Imports the dBASE pharmacy data in three phases: copy each source table into a ...Temp table
     ''' on SQL Server, empty the live tables, then fill them from the copies with the SQL in
     ''' strInsert. Steps are not grouped in a transaction. Each step catches its own error, logs it
@@ -401,64 +464,7 @@ Partial Public Class ImportExport
             ' refills, and the whole list gets one log line. It runs whether or not the copies
             ' above succeeded. Currencys and Rates are not listed, so they keep their current
             ' rows.
-            .CommandText = "DELETE FROM Security; " & _
-        "DELETE FROM Stock;" & _
-        "DELETE FROM Barcode;" & _
-        "DELETE FROM Items;" & _
-        "DELETE FROM Suppliers;" & _
-        "DELETE FROM Type;" & _
-        "DELETE FROM Brands;" & _
-        "DELETE FROM Countries;" & _
-        "DELETE FROM Form;" & _
-        "DELETE FROM WeightVol;" & _
-        "DELETE FROM Warehouse;" & _
-        "DELETE FROM Clients;" & _
-        "DELETE FROM Employees;" & _
-        "DELETE FROM Organizations;" & _
-        "DELETE FROM BillTitle;" & _
-        "DELETE FROM BillDetails;" & _
-        "DELETE FROM BillSettl;" & _
-        "DELETE FROM Family;" & _
-        "DELETE FROM Generic;" & _
-        "DELETE FROM ProdFam;" & _
-        "DELETE FROM ProdGen;" & _
-        "DELETE FROM Coeff;" & _
-        "DELETE FROM InvTitle;" & _
-        "DELETE FROM InvDetails;" & _
-        "DELETE FROM CashMov;" & _
-        "DELETE FROM CashStartEnd;" & _
-        "DELETE FROM Checks;" & _
-        "DELETE FROM ComTitle;" & _
-        "DELETE FROM ComDetails;" & _
-        "DELETE FROM RetTitle;" & _
-        "DELETE FROM RetDetails;" & _
-        "DELETE FROM ConsTitle;" & _
-        "DELETE FROM ConsDetails;" & _
-        "DELETE FROM Orders;" & _
-        "DELETE FROM OrgStock;" & _
-        "DELETE FROM PayCat;" & _
-        "DELETE FROM PayTitle;" & _
-        "DELETE FROM PayDetails;" & _
-        "DELETE FROM PaySettl;" & _
-        "DELETE FROM PBalance;" & _
-        "DELETE FROM ProdTitle;" & _
-        "DELETE FROM ProdDetails;" & _
-        "DELETE FROM ProformaConfig;" & _
-        "DELETE FROM ProformaTitle;" & _
-        "DELETE FROM ProformaDetails;" & _
-        "DELETE FROM ProformaSkip;" & _
-        "DELETE FROM QtyMinMax;" & _
-        "DELETE FROM RecTitle;" & _
-        "DELETE FROM RecDetails;" & _
-        "DELETE FROM RecSettl;" & _
-        "DELETE FROM SaleOrders;" & _
-        "DELETE FROM TFormulas;" & _
-        "DELETE FROM TrsTitle;" & _
-        "DELETE FROM TrsDetails;" & _
-        "DELETE FROM InvTitle;" & _
-        "DELETE FROM InvDetails;" & _
-        "DELETE FROM Inventory;" & _
-        "DELETE FROM WorkTime; "
+            .CommandText = strDeleteAllData
 
             ' Open is outside the Try. If it throws, the temp tables are left in place and the
             ' method ends.

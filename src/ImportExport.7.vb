@@ -229,12 +229,19 @@ Partial Public Class ImportExport
         Dim cmd As New SqlCommand(strSQL, AlvetraClass.objConn)
         cmd.Parameters.AddWithValue("@Col1", txtCol1.Text)
         cmd.Parameters.AddWithValue("@Col2", txtCol2.Text)
+        ExecuteJob(cmd, CType(sender, Button).Text)
+    End Sub
+
+    ''' <summary>
+    ''' Runs cmd and logs it as strJob in Done, or its error in Errors.
+    ''' </summary>
+    Private Sub ExecuteJob(ByVal cmd As SqlCommand, ByVal strJob As String)
         AlvetraClass.objConn.Open()
         Try
             cmd.ExecuteNonQuery()
-            txtDone.Text &= "Done: " & CType(sender, Button).Text & vbNewLine
+            txtDone.Text &= "Done: " & strJob & vbNewLine
         Catch ex As SqlException
-            txtErrors.Text &= "Error: " & CType(sender, Button).Text & " : " & ex.Message & vbNewLine
+            txtErrors.Text &= "Error: " & strJob & " : " & ex.Message & vbNewLine
         End Try
         AlvetraClass.objConn.Close()
     End Sub
@@ -247,24 +254,7 @@ Partial Public Class ImportExport
         If ckConfirmDel.Checked Then
             If MessageBox.Show("Are you sure you want to Delete All Data?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) <> Windows.Forms.DialogResult.Yes Then Exit Sub
         End If
-        Dim strSQL As String = ""
-        For Each strTable As String In New String() {"Security", "Stock", "Barcode", "Items", "Suppliers", "Type", "Brands", "Countries", "Form", "WeightVol", "Warehouse", _
-                                                     "Clients", "Employees", "Organizations", "BillTitle", "BillDetails", "BillSettl", "Family", "Generic", "ProdFam", _
-                                                     "ProdGen", "Coeff", "InvTitle", "InvDetails", "CashMov", "CashStartEnd", "Checks", "ComTitle", "ComDetails", "RetTitle", _
-                                                     "RetDetails", "ConsTitle", "ConsDetails", "Orders", "OrgStock", "PayCat", "PayTitle", "PayDetails", "PaySettl", "PBalance", _
-                                                     "ProdTitle", "ProdDetails", "ProformaConfig", "ProformaTitle", "ProformaDetails", "ProformaSkip", "QtyMinMax", "RecTitle", _
-                                                     "RecDetails", "RecSettl", "SaleOrders", "TFormulas", "TrsTitle", "TrsDetails", "Inventory", "WorkTime"}
-            strSQL &= "DELETE FROM " & strTable & "; "
-        Next
-        Dim cmd As New SqlCommand(strSQL, AlvetraClass.objConn)
-        AlvetraClass.objConn.Open()
-        Try
-            cmd.ExecuteNonQuery()
-            txtDone.Text &= "Done: Delete All Data" & vbNewLine
-        Catch ex As SqlException
-            txtErrors.Text &= "Error: Delete All Data : " & ex.Message & vbNewLine
-        End Try
-        AlvetraClass.objConn.Close()
+        ExecuteJob(New SqlCommand(strDeleteAllData, AlvetraClass.objConn), "Delete All Data")
     End Sub
 
     ''' <summary>
@@ -289,15 +279,7 @@ Partial Public Class ImportExport
             strSQL &= "UPDATE [" & DR("TableName") & "] SET [" & DR("ColName") & "] = b.NewNo FROM [" & DR("TableName") & "] a INNER JOIN " & strNewNo & " ON a.[" & DR("ColName") & "] = b.ProdNumber; "
         Next
         strSQL &= "UPDATE Stock SET ProdNumber = b.NewNo FROM Stock a INNER JOIN " & strNewNo & " ON a.ProdNumber = b.ProdNumber; "
-        Dim cmd As New SqlCommand(strSQL, AlvetraClass.objConn)
-        AlvetraClass.objConn.Open()
-        Try
-            cmd.ExecuteNonQuery()
-            txtDone.Text &= "Done: Renumbering Stock" & vbNewLine
-        Catch ex As SqlException
-            txtErrors.Text &= "Error: Renumbering Stock : " & ex.Message & vbNewLine
-        End Try
-        AlvetraClass.objConn.Close()
+        ExecuteJob(New SqlCommand(strSQL, AlvetraClass.objConn), "Renumbering Stock")
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
