@@ -85,34 +85,6 @@ Public Class DocumentTests
         tmr.Start()
     End Sub
 
-    ''' <summary>
-    ''' True while a form is being shown: Mono runs the timers from inside Visible = True, before the
-    ''' dialog's Load and its modal loop.
-    ''' </summary>
-    Private Shared Function Loading() As Boolean
-        For Each fr In New StackTrace().GetFrames()
-            Select Case fr.GetMethod().Name
-                Case "RunLoop" : Return False
-                Case "SetVisibleCore", "OnLoad" : Return True
-            End Select
-        Next
-        Return False
-    End Function
-
-    ''' <summary>Runs act on the dialog of type T as soon as a caller's ShowDialog shows it.</summary>
-    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
-        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler tmr.Tick, Sub()
-                                 Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                                 If f IsNot Nothing AndAlso f.Visible AndAlso f.Modal AndAlso Not Loading() Then
-                                     tmr.Stop()
-                                     tmr.Dispose()
-                                     act(f)
-                                 End If
-                             End Sub
-        tmr.Start()
-    End Sub
-
     <Fact>
     Public Sub WriteOffLowersTheQuantity()
         NewProduct(901, "Milk", 2, 3, 10)

@@ -79,20 +79,6 @@ Public Class EventSetupTests
         ctl.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {e.GetType()}, Nothing).Invoke(ctl, {e})
     End Sub
 
-    ''' <summary>Runs act on the dialog of type T as soon as a caller's ShowDialog shows it.</summary>
-    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
-        Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler tmr.Tick, Sub()
-                                 Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                                 If f IsNot Nothing AndAlso f.Visible AndAlso f.Modal AndAlso Not Loading() Then
-                                     tmr.Stop()
-                                     tmr.Dispose()
-                                     act(f)
-                                 End If
-                             End Sub
-        tmr.Start()
-    End Sub
-
     ''' <summary>EventSetup on the Tickets tab with the event's line, in Save mode, a line of category 2 added.</summary>
     Private Function TicketLines(id As Integer) As EventSetup
         Dim f = Open(New EventSetup)
@@ -164,16 +150,6 @@ Public Class EventSetupTests
             End If
         Next
     End Sub
-
-    Private Shared Function Loading() As Boolean
-        For Each fr In New StackTrace().GetFrames()
-            Select Case fr.GetMethod().Name
-                Case "RunLoop" : Return False
-                Case "SetVisibleCore", "OnLoad" : Return True
-            End Select
-        Next
-        Return False
-    End Function
 
     <Fact>
     Public Sub EventCreatedIsListedAndItsSeatsLaidOutInReservations()

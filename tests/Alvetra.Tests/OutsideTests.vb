@@ -46,12 +46,28 @@ Public Module OutsideRun
         Return texts
     End Function
 
-    ''' <summary>Runs act on the first open form of type T as soon as a caller shows it.</summary>
+    ''' <summary>
+    ''' True while a form is being shown: Mono maps the window (and runs these timers) from inside
+    ''' Visible = True, before the modal loop starts, and a dialog closed then is disposed under
+    ''' its ShowDialog. Only the frames above the innermost modal loop count: a dialog may run
+    ''' inside another form's Load.
+    ''' </summary>
+    Public Function Loading() As Boolean
+        For Each fr In New StackTrace().GetFrames()
+            Select Case fr.GetMethod().Name
+                Case "RunLoop" : Return False
+                Case "SetVisibleCore", "OnLoad" : Return True
+            End Select
+        Next
+        Return False
+    End Function
+
+    ''' <summary>Runs act on the dialog of type T as soon as a caller's ShowDialog shows it.</summary>
     Public Sub WhenShown(Of T As Form)(act As Action(Of T))
         Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler tmr.Tick, Sub()
                                  Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                                 If f IsNot Nothing AndAlso f.Visible Then
+                                 If f IsNot Nothing AndAlso f.Visible AndAlso f.Modal AndAlso Not Loading() Then
                                      tmr.Stop()
                                      tmr.Dispose()
                                      act(f)
