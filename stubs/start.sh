@@ -4,8 +4,9 @@
 # made from src/Database on the first start, the servers and serial devices of stubs/Servers and
 # stubs/Devices, and the program's registry settings (Mono keeps HKEY_LOCAL_MACHINE under
 # /etc/mono/registry) pointing it at 127.0.0.1 with SQL login. Then runs the program with mono.
-# Needs a display (DISPLAY, e.g. from Xvfb); starts the window manager openbox there where it does not run,
-# since Mono sends the program's SendKeys to the active window.   Usage: stubs/start.sh [DIR]   (default ~/.alvetra)
+# Needs a display (DISPLAY, e.g. from Xvfb), where it starts the window manager openbox (which ends
+# at once where one runs): Mono sends the program's SendKeys to the active window.
+# Usage: stubs/start.sh [DIR]   (default ~/.alvetra)
 set -e
 ROOT=$(cd "$(dirname "$0")/.." && pwd)
 DIR=${1:-$HOME/.alvetra}
@@ -35,5 +36,6 @@ grep -qs LocationKey "$KEY/values.xml" || cat > "$KEY/values.xml" <<'XML'
 <value name="Online" type="string">0</value>
 </values>
 XML
-pgrep -x openbox > /dev/null || { openbox > "$DIR/openbox.log" 2>&1 & sleep 1; }
+openbox > "$DIR/openbox.log" 2>&1 &
+sleep 1
 exec mono Alvetra.exe
