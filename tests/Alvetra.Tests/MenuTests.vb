@@ -156,8 +156,10 @@ Public Class MenuTests
             Assert.Equal("Lebanese Pound", Run("SELECT CurrName FROM Currencys WHERE CurrNo = 1").Rows(0)(0))
             Assert.Equal(1, Run("SELECT StationId FROM Configure WHERE StationId = @p0", Module1.PcName).Rows.Count)
 
+            ' Only Answer answers this dialog: Answering accepts a plain dialog as it shows (the first
+            ' database), and Mono skips a due timer in a pass where a timer before it in its list stops.
             Answer("Change Company", SqlServerFixture.DatabaseName)
-            OutsideRun.Answering(Sub() menu.ChangeCompanyToolStripMenuItem.PerformClick())
+            menu.ChangeCompanyToolStripMenuItem.PerformClick()
             Assert.Equal({SqlServerFixture.DatabaseName, SqlServerFixture.DatabaseName}, {Module1.pDatabaseName, CStr(key.GetValue("Data"))})
         Finally
             If data Is Nothing Then key.DeleteValue("Data", False) Else key.SetValue("Data", data)
