@@ -513,7 +513,7 @@ Partial Public Class MainMenu
     End Sub
 
     Private Sub CheckForUpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForUpdateToolStripMenuItem.Click
-
+        GetLatestVersionToolStripMenuItem_Click(sender, e)
     End Sub
 
     Private Sub GetLatestVersionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetLatestVersionToolStripMenuItem.Click
@@ -523,7 +523,8 @@ Partial Public Class MainMenu
         CheckForUpdateToolStripMenuItem.Text = "Software is updating..."
         GetLatestVersionToolStripMenuItem.Enabled = False
         GetLatestVersionToolStripMenuItem.Text = "Software is updating..."
-        blnGetLatestVersion = True
+        ' Check for update only tells whether a newer version is there; Get Latest Version installs it.
+        blnGetLatestVersion = sender Is GetLatestVersionToolStripMenuItem
         blnUpdateSystemInSilentMode = False
         ' DoWork calls ReportProgress, which throws unless WorkerReportsProgress is true, so this
         ' must be set before RunWorkerAsync.

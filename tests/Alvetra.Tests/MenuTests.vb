@@ -169,22 +169,31 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
-    ''' Help > Publish and Upload puts this program on the update server, where the update check
-    ''' then finds a newer version.
+    ''' Help > Publish and Upload puts this program on the update server, where Help > Check for
+    ''' update then finds a newer version and installs nothing.
     ''' </summary>
     <Fact>
     Public Sub PublishAndUploadPutsTheProgramWhereTheUpdateCheckFindsIt()
         Dim served = IO.Path.Combine(OutsideRun.ServersDir, "www", "Software_Updates", "Alvetra", IO.Path.GetFileName(Application.ExecutablePath))
+        Dim context = Threading.SynchronizationContext.Current
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Dim menu = Forms.MainMenu
         OutsideRun.Answering(Sub() menu.Show())
         Try
             Assert.Equal({"Upload Complete"}, OutsideRun.Answering(Sub() menu.PublishAndUploadToolStripMenuItem.PerformClick()))
             Assert.Equal(IO.File.ReadAllBytes(Application.ExecutablePath), IO.File.ReadAllBytes(served))
-            Dim status = ""
-            Module1.CheckSoftwareVersionUpdateOnline(False, True, status)
-            Assert.Contains("A new version", status)
+            Dim msgs = OutsideRun.Answering(Sub()
+                                                menu.CheckForUpdateToolStripMenuItem.PerformClick()
+                                                While Not menu.CheckForUpdateToolStripMenuItem.Enabled
+                                                    Application.DoEvents()
+                                                End While
+                                            End Sub)
+            Assert.Contains("A new version", String.Join("", msgs))
+            Assert.Contains("A new version", menu.Text)
+            Assert.False(IO.File.Exists(Application.ExecutablePath & ".old"))
         Finally
             IO.File.Delete(served)
+            Threading.SynchronizationContext.SetSynchronizationContext(context)
         End Try
     End Sub
 
