@@ -92,6 +92,10 @@ Partial Public Class BarcodeCustom
         PreviewLabel(False)
     End Sub
     Private Sub FillFieldDetails(ByVal FieldNo As Integer, ByVal CommonField As Boolean)
+        ' Filling the boxes from a row is no edit: while FormFinishLoading is False their change
+        ' handlers do not save them (into the row just chosen) before all are filled.
+        Dim blnFinishLoading As Boolean = FormFinishLoading
+        FormFinishLoading = False
         Try
             ' With no rows there is no valid position, so stop before indexing DT.
             If DT.Rows.Count = 0 Then Exit Sub
@@ -153,6 +157,7 @@ Partial Public Class BarcodeCustom
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
+        FormFinishLoading = blnFinishLoading
     End Sub
     Private Sub FillCboPrinters()
         Dim PrintersList As New List(Of String)

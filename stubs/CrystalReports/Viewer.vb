@@ -17,6 +17,8 @@ Namespace CrystalDecisions.Windows.Forms
 
         Public Sub New()
             AddHandler tsTools.Items.Add("Print").Click, AddressOf btnPrint_Click
+            ' The report's text covers the viewer: a click on it is a click on the viewer.
+            AddHandler txtReport.Click, Sub(sender, e) OnClick(e)
             Controls.Add(txtReport)
             Controls.Add(tsTools)
         End Sub

@@ -435,4 +435,31 @@ Public Class DocumentTests
         Assert.Equal(rows(no), rows(newNo))
     End Sub
 
+    ''' <summary>
+    ''' While a label is modified, a field's new X shows when the preview is clicked (a real click),
+    ''' and choosing another field fills its boxes without saving the first field's into it.
+    ''' </summary>
+    <Fact>
+    Public Sub LabelFieldMovedAndAnotherChosenKeepsItsPlace()
+        Dim lbl = Forms.BarcodeCustom
+        lbl.Show()
+        Dim no = CInt(lbl.txtBarNo.Text)
+        Dim place = "SELECT LocX, LocY, SizeW, SizeH FROM BarcCustom WHERE BarNo = @p0 AND FieldName = @p1"
+        Dim other = Query(place, no, "SupName1").Rows(0).ItemArray
+        lbl.btnModify.PerformClick()
+        Dim box = lbl.grBxLabel.Controls.Cast(Of TextBox)().First(Function(x) CStr(x.Tag) = lbl.cboFieldName.Text)
+        lbl.nupFieldLocX.Value = 900
+        Dim pt = lbl.CrRepPreview.PointToScreen(New Point(100, 200))
+        Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1").WaitForExit()
+        Dim t = Now.AddSeconds(5)
+        While box.Left <> 120 AndAlso Now < t
+            Application.DoEvents()
+        End While
+        Assert.Equal(120, box.Left)
+        lbl.cboFieldName.SelectedValue = "SupName1"
+        lbl.btnModify.PerformClick()
+        lbl.Close()
+        Assert.Equal(other, Query(place, no, "SupName1").Rows(0).ItemArray)
+    End Sub
+
 End Class
