@@ -134,12 +134,14 @@ Partial Public Class Projects
             FillGrdPhases(CType(txtProjectNo.Text, Integer))
             FillGrdStatusDetails(CType(txtProjectNo.Text, Integer))
             ' The first row of the status grid is taken as the current status. With no status
-            ' history, 0 is used.
+            ' history, 0 is used. The project's own status is no change of the user's: no question.
+            blnCboProjectStatusChanging = True
             If grdProjectStatusDetails.RowCount > 0 Then
                 cboProjectStatus.SelectedValue = grdProjectStatusDetails.Rows(0).Cells("StatusNo").Value
             Else
                 cboProjectStatus.SelectedValue = 0
             End If
+            blnCboProjectStatusChanging = False
             ' If no status item matched, SelectedValue is Nothing and this yields 0.
             IntCurrentStatus = CType(cboProjectStatus.SelectedValue, Integer)
         End If

@@ -149,7 +149,8 @@ Partial Public Class Projects
                 .DefaultCellStyle.Format = "n2"
             End With
             If rBtnGlobal.Checked = True Or RbtnSummary.Checked = True Then
-                If rBtnGlobal.Checked Then .AlternatingRowsDefaultCellStyle = Nothing
+                ' An empty style, as Nothing gives on Windows: Mono's grid paints with the style it keeps.
+                If rBtnGlobal.Checked Then .AlternatingRowsDefaultCellStyle = New DataGridViewCellStyle
                 .Columns("Ref").Visible = True
                 .Columns("Ref").Width = 60
                 intRemainWidth = intRemainWidth - 60

@@ -122,6 +122,38 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
+    ''' Moving between projects shows each one's status without asking to change it, and the Items
+    ''' tab's Global view lists an estimation with its items and paints.
+    ''' </summary>
+    <Fact>
+    Public Sub ProjectsMoveWithoutAskingAndShowTheGlobalItems()
+        Run("INSERT INTO ProjectStatus (StatusNo, StatusName) VALUES (9811, N'Design'), (9812, N'Building')")
+        Run("INSERT INTO tbProjects (ProjNo, ProjName, Address, TypeNo, ClassNo, SpaceM2, nbrUnits, nbrFloors, nbrBlocks, nbrBasement, nbrStore, nbrPark, StartDate, FinishDate, DeadLineDate, PriorityNo, CountryNo) " &
+            "VALUES (9811, N'Cedar 9811', N'', 0, 0, 1, 1, 1, 1, 0, 0, 0, @p0, @p0, @p0, 0, 0), (9812, N'Olive 9812', N'', 0, 0, 1, 1, 1, 1, 0, 0, 0, @p0, @p0, @p0, 0, 0)", Date.Today)
+        Run("INSERT INTO ProjectStatusDetails (ProjNo, StatusNo, StatusDate, EmpNo) VALUES (9811, 9811, @p0, 1), (9812, 9812, @p0, 1)", Date.Today)
+        Run("INSERT INTO EstProjTitle (InvNo, InvYear, CurrNo, ProjNo, LowRate, Total, TotalVat, InvRef, InvNote) VALUES (9812, 2026, 1, 9812, 1, 500, 55, N'E-1', N'')")
+        Run("INSERT INTO EstProjDetails (Cost, InvNo, InvYear, ProdNumber, Quantity, VAT, VolNo, VolValue) VALUES (50, 9812, 2026, 0, 10, 11, 0, 1)")
+        Try
+            Forms.MainMenu.Show()
+            Forms.MainMenu.ToolStripBtnProject.PerformClick()
+            Dim p = Forms.Projects
+            Assert.Empty(OutsideRun.Answering(Sub() p.btnMovePrevious.PerformClick()))
+            Assert.Equal({"Cedar 9811", "Design"}, {p.txtProjectName.Text, p.cboProjectStatus.Text})
+            Assert.Empty(OutsideRun.Answering(Sub() p.btnMoveNext.PerformClick()))
+            Assert.Equal("Building", p.cboProjectStatus.Text)
+            p.TabControl1.SelectedTab = p.TabPagePhoto
+            p.rBtnGlobal.Checked = True
+            p.btnViewDetails.PerformClick()
+            Assert.Equal(2, p.grdDetails.RowCount)
+            p.grdDetails.DrawToBitmap(New Bitmap(p.grdDetails.Width, p.grdDetails.Height), p.grdDetails.ClientRectangle)
+            p.Close()
+        Finally
+            Run("DELETE FROM EstProjDetails WHERE InvNo = 9812; DELETE FROM EstProjTitle WHERE InvNo = 9812; DELETE FROM ProjectStatusDetails WHERE ProjNo IN (9811, 9812); " &
+                "DELETE FROM tbProjects WHERE ProjNo IN (9811, 9812); DELETE FROM ProjectStatus WHERE StatusNo IN (9811, 9812)")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Fills the first text or list box of the window titled title with value as soon as it shows,
     ''' and accepts it.
     ''' </summary>
