@@ -238,7 +238,7 @@ GO
 
 CREATE TABLE dbo.CashMov (
     Amount decimal(18,2) NULL,
-    CurrNo int NULL,
+    CurrNo int NULL DEFAULT 1,
     [Date] datetime NULL,
     [Description] nvarchar(500) NULL,
     Differences decimal(18,2) NULL,

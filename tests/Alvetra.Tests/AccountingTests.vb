@@ -349,7 +349,8 @@ Public Class AccountingTests
 
     ''' <summary>
     ''' Cash Movements > Close Cash: the notes counted in the note grid (Money's rows) are saved,
-    ''' once a user confirms, with their difference from the day's cash that Cash computes.
+    ''' once a user confirms, with their difference from the day's cash that Cash computes, and
+    ''' Cash's total no longer counts them.
     ''' </summary>
     <Fact>
     Public Sub CloseCashCountsTheNotesAgainstTheDaysCash()
@@ -370,6 +371,7 @@ Public Class AccountingTests
                                          d.btnSave.PerformClick()
                                      End Sub)
         msgs.AddRange(Answering(Sub() cash.btnCloseCash.PerformClick()))
+        Dim left = cash.grdTotal.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CInt(r.Cells("CurrNo").Value) = 1).Sum(Function(r) CDec(r.Cells("Amount").Value))
         cash.btnClose.PerformClick()
 
         Assert.Equal({"You Have To Add Amount First"}, msgs)
@@ -378,6 +380,8 @@ Public Class AccountingTests
         Assert.Equal(150000D, CDec(mov.Rows(0)("Amount")))
         Assert.Equal(150000D - expected, CDec(mov.Rows(0)("Differences")))
         Assert.Equal(9, CInt(mov.Rows(0)("EmpNo2")))
+        ' The closing (in L.L.) takes the count and its difference out of the day's cash.
+        Assert.Equal(expected - 150000D - (150000D - expected), left)
     End Sub
 
 End Class
