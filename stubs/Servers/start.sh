@@ -4,8 +4,9 @@
 #   FTP  (stubs/FtpServer, login alvetra) for Backup online, Restore/Update Data, Send File and
 #        the FTP Server form; its folder is DIR/www.
 #   HTTP (Python's http.server) serving DIR/www, e.g. http://www.appserver.example/Software_Updates/,
-#        and answering from files the program's calls to the website: /UpdateStock (the stock
-#        update of BWorkerUpdate) and /ip (External Ip Address, My.Settings.ExternalIpAddressUrl).
+#        and answering from files the program's calls to the website: /UpdateSuppliers, /UpdateStock
+#        and /UpdateSales (Update Data; BWorkerUpdate asks the stock only) and /ip (External Ip
+#        Address, My.Settings.ExternalIpAddressUrl).
 #   SMTP (aiosmtpd) for Announcement > Send; each message is a file in DIR/mail/new.
 # Debian packages: python3-aiosmtpd unixodbc libsqliteodbc (and mono, dotnet for stubs/FtpServer).
 # Usage: start.sh [DIR]   (DIR defaults to /tmp/alvetra-servers)
@@ -14,7 +15,7 @@ DIR=${1:-/tmp/alvetra-servers}
 HERE=$(cd "$(dirname "$0")" && pwd)
 FTP=$HERE/../FtpServer/bin/Debug/net48/FtpServer.exe
 mkdir -p "$DIR/www/Software_Updates/Alvetra/other" "$DIR/mail/new" "$DIR/mail/cur" "$DIR/mail/tmp"
-touch "$DIR/www/UpdateStock"
+touch "$DIR/www/UpdateSuppliers" "$DIR/www/UpdateStock" "$DIR/www/UpdateSales"
 echo 127.0.0.1 > "$DIR/www/ip"
 grep -q " appserver.example" /etc/hosts ||
   echo "127.0.0.1 appserver.example www.appserver.example updates.example mail.mailer.example" >> /etc/hosts

@@ -270,6 +270,22 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
+    ''' Help > Update Data has the website (registry "Address", here with a trailing slash) take
+    ''' this database's suppliers, stock and sales: each answers (stubs/Servers), no failure shows.
+    ''' </summary>
+    <Fact>
+    Public Sub UpdateDataIsAnsweredForSuppliersStockAndSales()
+        Dim menu = Forms.MainMenu
+        OutsideRun.Answering(Sub() menu.Show())
+        Module1.pUpdateAddress = "www.appserver.example/"
+        Try
+            Assert.Empty(OutsideRun.Answering(Sub() menu.UpdateDataToolStripMenuItem.PerformClick()))
+        Finally
+            Module1.pUpdateAddress = Nothing
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The check buttons of Software Maintenance write their query into the T-SQL box and show
     ''' what it finds: a lot below zero, stock that differs from its documents, cost not below
     ''' price (in the sale's currency), the item with most lots, and a table's columns.
