@@ -122,6 +122,38 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
+    ''' Moving between projects shows each one's status without asking to change it, and the Items
+    ''' tab's Global view lists an estimation with its items and paints.
+    ''' </summary>
+    <Fact>
+    Public Sub ProjectsMoveWithoutAskingAndShowTheGlobalItems()
+        Run("INSERT INTO ProjectStatus (StatusNo, StatusName) VALUES (9811, N'Design'), (9812, N'Building')")
+        Run("INSERT INTO tbProjects (ProjNo, ProjName, Address, TypeNo, ClassNo, SpaceM2, nbrUnits, nbrFloors, nbrBlocks, nbrBasement, nbrStore, nbrPark, StartDate, FinishDate, DeadLineDate, PriorityNo, CountryNo) " &
+            "VALUES (9811, N'Cedar 9811', N'', 0, 0, 1, 1, 1, 1, 0, 0, 0, @p0, @p0, @p0, 0, 0), (9812, N'Olive 9812', N'', 0, 0, 1, 1, 1, 1, 0, 0, 0, @p0, @p0, @p0, 0, 0)", Date.Today)
+        Run("INSERT INTO ProjectStatusDetails (ProjNo, StatusNo, StatusDate, EmpNo) VALUES (9811, 9811, @p0, 1), (9812, 9812, @p0, 1)", Date.Today)
+        Run("INSERT INTO EstProjTitle (InvNo, InvYear, CurrNo, ProjNo, LowRate, Total, TotalVat, InvRef, InvNote) VALUES (9812, 2026, 1, 9812, 1, 500, 55, N'E-1', N'')")
+        Run("INSERT INTO EstProjDetails (Cost, InvNo, InvYear, ProdNumber, Quantity, VAT, VolNo, VolValue) VALUES (50, 9812, 2026, 0, 10, 11, 0, 1)")
+        Try
+            Forms.MainMenu.Show()
+            Forms.MainMenu.ToolStripBtnProject.PerformClick()
+            Dim p = Forms.Projects
+            Assert.Empty(OutsideRun.Answering(Sub() p.btnMovePrevious.PerformClick()))
+            Assert.Equal({"Cedar 9811", "Design"}, {p.txtProjectName.Text, p.cboProjectStatus.Text})
+            Assert.Empty(OutsideRun.Answering(Sub() p.btnMoveNext.PerformClick()))
+            Assert.Equal("Building", p.cboProjectStatus.Text)
+            p.TabControl1.SelectedTab = p.TabPagePhoto
+            p.rBtnGlobal.Checked = True
+            p.btnViewDetails.PerformClick()
+            Assert.Equal(2, p.grdDetails.RowCount)
+            p.grdDetails.DrawToBitmap(New Bitmap(p.grdDetails.Width, p.grdDetails.Height), p.grdDetails.ClientRectangle)
+            p.Close()
+        Finally
+            Run("DELETE FROM EstProjDetails WHERE InvNo = 9812; DELETE FROM EstProjTitle WHERE InvNo = 9812; DELETE FROM ProjectStatusDetails WHERE ProjNo IN (9811, 9812); " &
+                "DELETE FROM tbProjects WHERE ProjNo IN (9811, 9812); DELETE FROM ProjectStatus WHERE StatusNo IN (9811, 9812)")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Fills the first text or list box of the window titled title with value as soon as it shows,
     ''' and accepts it.
     ''' </summary>
@@ -156,8 +188,10 @@ Public Class MenuTests
             Assert.Equal("Lebanese Pound", Run("SELECT CurrName FROM Currencys WHERE CurrNo = 1").Rows(0)(0))
             Assert.Equal(1, Run("SELECT StationId FROM Configure WHERE StationId = @p0", Module1.PcName).Rows.Count)
 
+            ' Only Answer answers this dialog: Answering accepts a plain dialog as it shows (the first
+            ' database), and Mono skips a due timer in a pass where a timer before it in its list stops.
             Answer("Change Company", SqlServerFixture.DatabaseName)
-            OutsideRun.Answering(Sub() menu.ChangeCompanyToolStripMenuItem.PerformClick())
+            menu.ChangeCompanyToolStripMenuItem.PerformClick()
             Assert.Equal({SqlServerFixture.DatabaseName, SqlServerFixture.DatabaseName}, {Module1.pDatabaseName, CStr(key.GetValue("Data"))})
         Finally
             If data Is Nothing Then key.DeleteValue("Data", False) Else key.SetValue("Data", data)
@@ -167,22 +201,31 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
-    ''' Help > Publish and Upload puts this program on the update server, where the update check
-    ''' then finds a newer version.
+    ''' Help > Publish and Upload puts this program on the update server, where Help > Check for
+    ''' update then finds a newer version and installs nothing.
     ''' </summary>
     <Fact>
     Public Sub PublishAndUploadPutsTheProgramWhereTheUpdateCheckFindsIt()
         Dim served = IO.Path.Combine(OutsideRun.ServersDir, "www", "Software_Updates", "Alvetra", IO.Path.GetFileName(Application.ExecutablePath))
+        Dim context = Threading.SynchronizationContext.Current
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Dim menu = Forms.MainMenu
         OutsideRun.Answering(Sub() menu.Show())
         Try
             Assert.Equal({"Upload Complete"}, OutsideRun.Answering(Sub() menu.PublishAndUploadToolStripMenuItem.PerformClick()))
             Assert.Equal(IO.File.ReadAllBytes(Application.ExecutablePath), IO.File.ReadAllBytes(served))
-            Dim status = ""
-            Module1.CheckSoftwareVersionUpdateOnline(False, True, status)
-            Assert.Contains("A new version", status)
+            Dim msgs = OutsideRun.Answering(Sub()
+                                                menu.CheckForUpdateToolStripMenuItem.PerformClick()
+                                                While Not menu.CheckForUpdateToolStripMenuItem.Enabled
+                                                    Application.DoEvents()
+                                                End While
+                                            End Sub)
+            Assert.Contains("A new version", String.Join("", msgs))
+            Assert.Contains("A new version", menu.Text)
+            Assert.False(IO.File.Exists(Application.ExecutablePath & ".old"))
         Finally
             IO.File.Delete(served)
+            Threading.SynchronizationContext.SetSynchronizationContext(context)
         End Try
     End Sub
 
@@ -223,6 +266,22 @@ Public Class MenuTests
             menu.SynchTimer.Start()
             Module1.pUpdateAddress = Nothing
             Threading.SynchronizationContext.SetSynchronizationContext(context)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Help > Update Data has the website (registry "Address", here with a trailing slash) take
+    ''' this database's suppliers, stock and sales: each answers (stubs/Servers), no failure shows.
+    ''' </summary>
+    <Fact>
+    Public Sub UpdateDataIsAnsweredForSuppliersStockAndSales()
+        Dim menu = Forms.MainMenu
+        OutsideRun.Answering(Sub() menu.Show())
+        Module1.pUpdateAddress = "www.appserver.example/"
+        Try
+            Assert.Empty(OutsideRun.Answering(Sub() menu.UpdateDataToolStripMenuItem.PerformClick()))
+        Finally
+            Module1.pUpdateAddress = Nothing
         End Try
     End Sub
 
