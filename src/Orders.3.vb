@@ -448,6 +448,9 @@ Partial Public Class Orders
 
         ' Enter is left to the grid.
         If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then Exit Sub
+        ' Mono raises KeyPress on the grid for the key that begins a cell's edit too: that key
+        ' is the cell's (a quantity typed), not the search's.
+        If grdList.IsCurrentCellInEditMode Then Exit Sub
 
         ' Typing on the grid is redirected to the search box. Backspace is sent as a key so it
         ' deletes in the search box, and any other character is appended.

@@ -392,6 +392,39 @@ Public Class SaleTests
         Assert.Empty(Seen)
     End Sub
 
+    ''' <summary>
+    ''' Quantities typed with the keys into a line's Order column and a supplier's column: under
+    ''' Mono the key that begins the edit reached the grid's search too, which took the focus.
+    ''' </summary>
+    <Fact>
+    Public Sub OrderQuantitiesTypedInTheSuppliersColumns()
+        Exec("IF NOT EXISTS (SELECT SupNo FROM Suppliers WHERE SupNo = 602) INSERT INTO Suppliers (SupNo, SupName, IsOrder, IsInactive) VALUES (602, 'North Drugs', 1, 0)")
+        Product(106, "Swabs", 400D, 200D)
+        Dim o = Open(New Orders)
+        o.btnNew.PerformClick()
+        WhenShown(Of StockList)(Sub(f)
+                                    Module1.pProdNumber = "106"
+                                    f.btnOk.PerformClick()
+                                End Sub)
+        o.btnNewProd.PerformClick()
+        Dim row = o.grdList.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("ProdNumber").Value) = 106)
+        ' The keys go to the focused control once the stock list's window is gone.
+        o.grdList.Focus()
+        For i = 1 To 20
+            Application.DoEvents() : Threading.Thread.Sleep(20)
+        Next
+        For Each typed In {New String() {"Order", "5"}, New String() {"602", "12"}}
+            o.grdList.CurrentCell = row.Cells(typed(0))
+            SendKeys.SendWait(typed(1))
+            Application.DoEvents()
+        Next
+        o.btnNew.PerformClick()
+        Dim no = CInt(o.txtNo.Text)
+        Assert.Equal(5D, CDec(Scalar("SELECT Qty FROM Orders WHERE OrderNo = @p0 AND ProdNumber = 106 AND SupNo IS NULL", no)))
+        Assert.Equal(12D, CDec(Scalar("SELECT Qty FROM Orders WHERE OrderNo = @p0 AND ProdNumber = 106 AND SupNo = 602", no)))
+        Assert.Empty(Seen)
+    End Sub
+
     <Fact>
     Public Sub SeatsLaidOutReservedConfirmedAndCancelled()
         ' An event next week with one row of three seats in category 1, no sectors.
