@@ -222,7 +222,9 @@ Partial Public Class Payments
         If (btnNew.Text = "&Save" Or btnModify.Text = "&Save") And Not grdDetailsUnpaid.RowCount = 0 And Not btnUnpaidINV.Visible Then
             If UpdateGrd Then
                 With grdDetailsUnpaid
-                    .CurrentRow.Cells("Rest").Value = .CurrentRow.Cells("Amount").Value - .CurrentRow.Cells("Paid").Value
+                    ' Mono raises CellValueChanged again even for an equal value, so Rest is written
+                    ' only when it changes (or this handler calls itself without end).
+                    If .CurrentRow.Cells("Rest").Value <> .CurrentRow.Cells("Amount").Value - .CurrentRow.Cells("Paid").Value Then .CurrentRow.Cells("Rest").Value = .CurrentRow.Cells("Amount").Value - .CurrentRow.Cells("Paid").Value
                     If .CurrentRow.Cells("Rest").Value <> 0 And .CurrentRow.Cells("Paid").Value <> 0 Then
                         .CurrentRow.DefaultCellStyle.ForeColor = Color.Blue
                     ElseIf .CurrentRow.Cells("Rest").Value = 0 Then

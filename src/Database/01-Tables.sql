@@ -1294,7 +1294,7 @@ CREATE TABLE dbo.PayDetails (
     PayYear int NULL,
     InvCurrency int NULL,
     InvDate datetime NULL,
-    InvPaid bit NULL DEFAULT 0,
+    InvPaid decimal(18,2) NULL DEFAULT 0,
     InvRef nvarchar(100) NULL,
     InvTotal decimal(18,2) NULL,
     InvType nvarchar(10) NULL,

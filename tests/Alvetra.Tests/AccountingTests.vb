@@ -380,4 +380,39 @@ Public Class AccountingTests
         Assert.Equal(9, CInt(mov.Rows(0)("EmpNo2")))
     End Sub
 
+    ''' <summary>
+    ''' Payments > New: a supplier's purchase paid in part, the amount typed with the keys on its
+    ''' line. Under Mono the line's Rest set in CellValueChanged raised it again without end; the
+    ''' amount paid is saved in PayDetails as the amount it is.
+    ''' </summary>
+    <Fact>
+    Public Sub SupplierPurchasePaidInPartByATypedAmount()
+        Run("IF NOT EXISTS (SELECT SupNo FROM Suppliers WHERE SupNo = 631) INSERT INTO Suppliers (SupNo, SupName) VALUES (631, 'Cedar Pharma')")
+        Run("INSERT INTO ComTitle (ComNo, ComYear, ComCurrency, ComDate, ComLowRate, ComRef, ComTotalTtc, SupNo) VALUES (9631, 2030, 1, '2030-03-01', 1, '1-9631/2030', 8000, 631)")
+        Dim pay = Forms.Payments
+        pay.Show()
+        WhenShown(Of SuppliersList)(Sub(f)
+                                        Module1.pStrCode = "631" : Module1.pStrName = "Cedar Pharma"
+                                        f.btnOk.PerformClick()
+                                    End Sub)
+        pay.btnNew.PerformClick()
+        With pay.grdDetailsUnpaid
+            Dim line = .Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("InvNo").Value) = 9631)
+            ' The keys go to the focused control once the supplier list's window is gone.
+            .Focus()
+            For i = 1 To 20
+                Application.DoEvents() : Threading.Thread.Sleep(20)
+            Next
+            .CurrentCell = line.Cells("Paid")
+            SendKeys.SendWait("2500.50")
+            Application.DoEvents()
+            .CurrentCell = line.Cells("Reference")
+            Assert.Equal(5499.5D, CDec(line.Cells("Rest").Value))
+        End With
+        Dim msgs = Answering(Sub() pay.btnNew.PerformClick())
+        Assert.True("&New" = pay.btnNew.Text, String.Join(" | ", msgs))
+        pay.Close()
+        Assert.Equal(2500.5D, CDec(Run("SELECT InvPaid FROM PayDetails WHERE InvNo = 9631 AND InvYear = 2030 AND InvType = 'PR'").Rows(0)(0)))
+    End Sub
+
 End Class
