@@ -112,14 +112,9 @@ Partial Public Class LabTest
         drnNewRow("VAT") = 0
         drnNewRow("Total") = 0
         DTTestDetails.Rows.Add(drnNewRow)
-        ' A grid that has no current line yet (Mono leaves it so until the user clicks) gets the
-        ' new line as its current one.
+        ' The new line's Description becomes the current cell, so the next code typed goes there.
         With grdDetails
-            If .CurrentRow Is Nothing Then
-                .CurrentCell = .Rows(.RowCount - 1).Cells("Description")
-            Else
-                .CurrentRow.Cells("Description").Selected = True
-            End If
+            .CurrentCell = .Rows(.RowCount - 1).Cells("Description")
         End With
     End Sub
 

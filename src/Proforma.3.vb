@@ -307,14 +307,9 @@ Partial Public Class Proforma
         drnNewRow("VAT") = 0
         drnNewRow("Total") = 0
         DTProformaDetails.Rows.Add(drnNewRow)
-        ' A grid that has no current line yet (Mono leaves it so until the user clicks) gets the
-        ' new line as its current one.
+        ' The new line's Description becomes the current cell, so the next code typed goes there.
         With grdDetails
-            If .CurrentRow Is Nothing Then
-                .CurrentCell = .Rows(.RowCount - 1).Cells("Description")
-            Else
-                .CurrentRow.Cells("Description").Selected = True
-            End If
+            .CurrentCell = .Rows(.RowCount - 1).Cells("Description")
         End With
     End Sub
 

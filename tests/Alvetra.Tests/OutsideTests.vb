@@ -76,6 +76,32 @@ Public Module OutsideRun
         tmr.Start()
     End Sub
 
+    ''' <summary>
+    ''' Clicks the cell with the mouse, then types with real keys (xdotool): the words of keys are
+    ''' typed, those in braces pressed ("101 {Return}"), each press given a second to be answered.
+    ''' A message loop runs meanwhile: Mono hands Return and the arrows to the grid from there only.
+    ''' </summary>
+    Public Sub TypeInto(cell As DataGridViewCell, keys As String)
+        Dim grd = cell.DataGridView
+        Dim r = grd.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, False)
+        Dim pt = grd.PointToScreen(New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2))
+        Dim script = String.Format("xdotool mousemove {0} {1} click 1; sleep 0.5", pt.X, pt.Y)
+        For Each k In keys.Split(" "c)
+            script &= If(k.StartsWith("{"), "; xdotool key " & k.Trim("{"c, "}"c) & "; sleep 1", "; xdotool type " & k)
+        Next
+        grd.FindForm().Activate()
+        Application.DoEvents()
+        Dim ctx As New ApplicationContext
+        Dim xdo = Process.Start("sh", "-c """ & script & """")
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 If xdo.HasExited Then ctx.ExitThread()
+                             End Sub
+        tmr.Start()
+        Application.Run(ctx)
+        tmr.Dispose()
+    End Sub
+
     Public Sub Execute(sql As String, ParamArray values() As Object)
         Using cmd As New SqlCommand(sql, Module1.objConn)
             For i As Integer = 0 To values.Length - 1

@@ -315,6 +315,26 @@ Public Class SaleTests
         Assert.Equal(2, Seen.Count)
     End Sub
 
+    Private Const ThreeCodesTyped As String = "101 {Return} {Return} 102 {Return} {Return} 103 {Return}"
+
+    ''' <summary>
+    ''' Three proforma lines typed with real keys: a code and Return fill the line, Return again
+    ''' adds the next blank line with the cursor on its Description.
+    ''' </summary>
+    <Fact>
+    Public Sub ProformaLinesTypedWithRealKeys()
+        Product(101, "Aspirin 500", 1000D, 600D)
+        Product(102, "Vitamin C", 3000D, 2000D)
+        Product(103, "Insulin pen", 2000D, 1500D)
+        NumberProformasFrom100()
+        Dim p = Open(New Proforma)
+        p.btnNew.PerformClick()
+        OutsideRun.TypeInto(p.grdDetails.Rows(0).Cells("Description"), ThreeCodesTyped)
+        Assert.Equal({101, 102, 103}, p.grdDetails.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("Code").Value)))
+        Assert.Equal(6000D, CDec(p.txtTotalTTC.Text))
+        Assert.Empty(Seen)
+    End Sub
+
     ''' <summary>
     ''' Proforma's Treatment button: the dialog's quantity and treatment reach the current line.
     ''' </summary>
@@ -465,6 +485,20 @@ Public Class SaleTests
         Dim bill = Table("SELECT BillNo, BillYear, BillTotalTtc FROM BillTitle WHERE LTRIM(STR(BillYear)) + LTRIM(STR(BillNo)) = @p0", invRef).Rows(0)
         Assert.Equal(25000D, CDec(bill("BillTotalTtc")))
         Assert.Equal({"1 25000.00 1 1"}, Settlement(CInt(bill("BillNo")), CInt(bill("BillYear"))))
+        Assert.Empty(Seen)
+    End Sub
+
+    ''' <summary>Three lab test lines typed with real keys, as the proforma's are.</summary>
+    <Fact>
+    Public Sub LabTestLinesTypedWithRealKeys()
+        Product(101, "Aspirin 500", 1000D, 600D)
+        Product(102, "Vitamin C", 3000D, 2000D)
+        Product(103, "Insulin pen", 2000D, 1500D)
+        Dim t = Open(New LabTest)
+        t.btnNew.PerformClick()
+        OutsideRun.TypeInto(t.grdDetails.Rows(0).Cells("Description"), ThreeCodesTyped)
+        Assert.Equal({101, 102, 103}, t.grdDetails.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("Code").Value)))
+        Assert.Equal(6000D, CDec(t.txtTotalTTC.Text))
         Assert.Empty(Seen)
     End Sub
 
