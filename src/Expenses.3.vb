@@ -289,45 +289,10 @@ Partial Public Class Expenses
                     With Me.grdExpDetails
                         If .Columns(.CurrentCell.ColumnIndex).Name = "Account No" Then        'account no
 
-                            With StockList
-                                Try
-                                    ' The typed text is put in pStrCode before the dialog opens,
-                                    ' and pStrCode is read again after it closes. A value that
-                                    ' cannot become a string leaves it empty.
-                                    pStrCode = Me.grdExpDetails.CurrentRow.Cells("Account No").Value
-                                Catch
-                                    pStrCode = ""
-                                End Try
-
-                                With ChartOfAccList
-                                    .grd.Focus()
-
-                                    .ShowDialog(Me)
-                                    .Dispose()
-                                    ' Commits the pending edit before the account cells are
-                                    ' overwritten.
-                                    Me.grdExpDetails.EndEdit()
-
-                                    If pStrCode <> "" Then
-                                        Me.SelectAndInsertValuesFromChartAcc(pStrCode)
-                                    Else
-
-                                        ' No account was picked. A line that never had one (AccId
-                                        ' 0) has its typed text cleared. A line that had one gets
-                                        ' its saved account name back.
-                                        If Me.grdExpDetails.CurrentRow.Cells("AccId").Value = 0 Then
-                                            Me.UpdateGrid = False
-                                            Me.grdExpDetails.CurrentRow.Cells("Account No").Value = ""
-                                            Me.UpdateGrid = True
-                                        Else
-                                            Me.SelectAndInsertValuesFromChartAcc(Me.grdExpDetails.CurrentRow.Cells("AccId").Value, True)
-                                        End If
-
-                                    End If
-
-                                End With
-
-                            End With
+                            ' The account list opens once the cell's commit is over: inside it,
+                            ' Mono's EndEdit in PickTypedAccount commits the cell again and
+                            ' reopens the list, endlessly.
+                            Me.BeginInvoke(New MethodInvoker(AddressOf Me.PickTypedAccount))
 
                         End If
                     End With
@@ -340,13 +305,59 @@ Partial Public Class Expenses
 
     End Sub
 
+    ''' <summary>
+    ''' The account list for the account number typed on the current line; the line is filled
+    ''' from the chosen account.
+    ''' </summary>
+    Private Sub PickTypedAccount()
+        With StockList
+            Try
+                ' The typed text is put in pStrCode before the dialog opens, and pStrCode is read
+                ' again after it closes. A value that cannot become a string leaves it empty.
+                pStrCode = Me.grdExpDetails.CurrentRow.Cells("Account No").Value
+            Catch
+                pStrCode = ""
+            End Try
+
+            With ChartOfAccList
+                .grd.Focus()
+
+                .ShowDialog(Me)
+                .Dispose()
+                ' Commits the pending edit before the account cells are overwritten.
+                Me.grdExpDetails.EndEdit()
+
+                If pStrCode <> "" Then
+                    Me.SelectAndInsertValuesFromChartAcc(pStrCode)
+                Else
+
+                    ' No account was picked. A line that never had one (AccId 0) has its typed
+                    ' text cleared. A line that had one gets its saved account name back.
+                    If Me.grdExpDetails.CurrentRow.Cells("AccId").Value = 0 Then
+                        Me.UpdateGrid = False
+                        Me.grdExpDetails.CurrentRow.Cells("Account No").Value = ""
+                        Me.UpdateGrid = True
+                    Else
+                        Me.SelectAndInsertValuesFromChartAcc(Me.grdExpDetails.CurrentRow.Cells("AccId").Value, True)
+                    End If
+
+                End If
+
+            End With
+
+        End With
+        Me.CalculateTotals()
+    End Sub
+
     Private Sub grdExpDetails_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles grdExpDetails.RowPrePaint
 
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
             With Me.grdExpDetails.CurrentRow
                 ' This uses CurrentRow rather than the row being painted. A line without an
                 ' account only lets Account No be edited. Amount and Description open once an
-                ' account is set. TypeNo, Currency and Rate stay read-only.
+                ' account is set. TypeNo, Currency and Rate stay read-only. Account No is not
+                ' read-only as a column: Mono keeps every cell of a read-only column closed,
+                ' whatever the cell says.
                 If .Cells("AccId").Value = 0 Then
                     .Cells("Account No").ReadOnly = False
                     .Cells("TypeNo").ReadOnly = True

@@ -439,7 +439,6 @@ Partial Public Class Expenses
                 .Width = CInt(intWidth / 2)
             End With
             With .Columns("Account No")
-                .ReadOnly = True
                 .Width = CInt(intWidth / 2)
             End With
             Dim I As Integer

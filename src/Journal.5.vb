@@ -454,7 +454,6 @@ Partial Public Class Journal
             '//  Resize Amount Column
             '//--------------------------------------
             With .Columns("Amount")
-                .ReadOnly = True
                 .Width = 120
                 VisibleColumnsWidths -= 120
                 .DefaultCellStyle.Format = "n"
@@ -519,7 +518,6 @@ Partial Public Class Journal
             End With
 
             With .Columns("Account No")
-                .ReadOnly = True
                 .Width = VisibleColumnsWidths / 2
             End With
 

@@ -16,37 +16,10 @@ Partial Public Class Journal
 
             With grdDetails
                 If .Columns(.CurrentCell.ColumnIndex).Name = "Account No" Then
-                    With StockList
-                        Try
-                            ' If the cell value can't be read as a code, the lookup starts from an
-                            ' empty code.
-                            pStrCode = grdDetails.CurrentRow.Cells("Account No").Value
-                        Catch
-                            pStrCode = ""
-                        End Try
-                        With ChartOfAccList
-                            .grd.Focus()
-                            .ShowDialog(Me)
-                            .Dispose()
-                        End With
-                        ' Commits the pending cell edit before the row is filled from the chosen
-                        ' account.
-                        grdDetails.EndEdit()
-                        If pStrCode <> "" Then
-                            SelectAndInsertValuesFromChartAcc(pStrCode, False)
-                        Else
-                            ' When the dialog returns no code, a row that never had an account is
-                            ' blanked again, and a row that had one is refilled from its existing
-                            ' AccId.
-                            If grdDetails.CurrentRow.Cells("AccId").Value = 0 Then
-                                UpdateGrid = False
-                                grdDetails.CurrentRow.Cells("Account No").Value = ""
-                                UpdateGrid = True
-                            Else
-                                SelectAndInsertValuesFromChartAcc(grdDetails.CurrentRow.Cells("AccId").Value, True)
-                            End If
-                        End If
-                    End With
+                    ' The account list opens once the cell's commit is over: inside it, Mono's
+                    ' EndEdit in PickTypedAccount commits the cell again and reopens the list,
+                    ' endlessly.
+                    BeginInvoke(New MethodInvoker(AddressOf PickTypedAccount))
                 ElseIf .Columns(.CurrentCell.ColumnIndex).Name = "CurrNo" Then
                     UpdateGrid = False
                     .CurrentRow.Cells("Rate").Value = SelectLastRate(.CurrentRow.Cells("CurrNo").Value)
@@ -86,11 +59,49 @@ Partial Public Class Journal
         End If
     End Sub
 
+    ''' <summary>
+    ''' The account list for the account number typed on the current line; the line is filled
+    ''' from the chosen account.
+    ''' </summary>
+    Private Sub PickTypedAccount()
+        With StockList
+            Try
+                ' If the cell value can't be read as a code, the lookup starts from an empty code.
+                pStrCode = grdDetails.CurrentRow.Cells("Account No").Value
+            Catch
+                pStrCode = ""
+            End Try
+            With ChartOfAccList
+                .grd.Focus()
+                .ShowDialog(Me)
+                .Dispose()
+            End With
+            ' Commits the pending cell edit before the row is filled from the chosen account.
+            grdDetails.EndEdit()
+            If pStrCode <> "" Then
+                SelectAndInsertValuesFromChartAcc(pStrCode, False)
+            Else
+                ' When the dialog returns no code, a row that never had an account is blanked
+                ' again, and a row that had one is refilled from its existing AccId.
+                If grdDetails.CurrentRow.Cells("AccId").Value = 0 Then
+                    UpdateGrid = False
+                    grdDetails.CurrentRow.Cells("Account No").Value = ""
+                    UpdateGrid = True
+                Else
+                    SelectAndInsertValuesFromChartAcc(grdDetails.CurrentRow.Cells("AccId").Value, True)
+                End If
+            End If
+        End With
+        CalculateTotals()
+    End Sub
+
     Private Sub grdDetails_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles grdDetails.RowPrePaint
 
         If btnNew.Tag = 1 Or btnModify.Tag = 1 Then
             With grdDetails.CurrentRow
                 ' Until an account is picked (AccId 0), only the account cell can be edited.
+                ' Account No and Amount are not read-only as columns: Mono keeps every cell of a
+                ' read-only column closed, whatever the cell says.
                 If .Cells("AccId").Value = 0 Then
                     .Cells("Account No").ReadOnly = False
                     .Cells("TypeNo").ReadOnly = True

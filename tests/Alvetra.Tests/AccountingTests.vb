@@ -123,6 +123,8 @@ Public Class AccountingTests
                                              f.btnOk.PerformClick()
                                          End Sub)
             .CurrentCell.Value = CStr(accId)
+            ' The list opens once the cell's commit is over.
+            Application.DoEvents()
         End With
     End Sub
 
@@ -170,6 +172,32 @@ Public Class AccountingTests
         Assert.Contains(accounts, Function(a) a.Contains("Sales Revenue"))
         Assert.Contains(accounts, Function(a) a.Contains("Cash"))
         gl.Close()
+    End Sub
+
+    ''' <summary>
+    ''' A voucher typed with real keys: the account and Return open the account list (Return picks
+    ''' it), then the amount; Return adds the next line, which takes the difference. Unbalanced, it
+    ''' is refused; balanced, saved.
+    ''' </summary>
+    <Fact>
+    Public Sub JournalVoucherTypedWithRealKeys()
+        Dim jnv = Forms.Journal
+        jnv.Show()
+        jnv.btnNew.PerformClick()
+        jnv.txtReference.Text = "JV-KEYS"
+        With jnv.grdDetails
+            OutsideRun.TypeInto(.Rows(0).Cells("Account No"), "1101 {Return} {Return}")
+            OutsideRun.TypeInto(.Rows(0).Cells("Amount"), "250 {Return} {Return}")
+            OutsideRun.TypeInto(.Rows(1).Cells("Account No"), "4101 {Return} {Return}")
+            OutsideRun.TypeInto(.Rows(1).Cells("Amount"), "200 {Return}")
+            Assert.Contains("Voucher with difference balance cannot be saved ", Answering(Sub() jnv.btnNew.PerformClick()))
+            OutsideRun.TypeInto(.Rows(1).Cells("Amount"), "250 {Return}")
+        End With
+        jnv.btnNew.PerformClick()
+        jnv.Close()
+        Dim lines = Run("SELECT a.AccId, a.TypeNo, a.Amount FROM JnvDetails a INNER JOIN JnvTitle b ON a.JnvNo = b.JnvNo AND a.JnvYear = b.JnvYear " &
+                        "AND a.JnvRef = b.JnvRef WHERE b.JnvReference = 'JV-KEYS' ORDER BY a.TypeNo")
+        Assert.Equal({"1101 1 250.00", "4101 2 250.00"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) String.Format("{0} {1} {2:0.00}", r(0), r(1), r(2))))
     End Sub
 
     <Fact>
@@ -267,9 +295,10 @@ Public Class AccountingTests
     End Sub
 
     ''' <summary>
-    ''' Expenses > New of type Other, paid on lines by account: the account typed on the line
-    ''' opens the account list, the amount makes the total, the rest goes on account. Saved
-    ''' with its line (ExpDetails) and its journal (the rent account debited).
+    ''' Expenses > New of type Other, paid on lines by account, typed with real keys: the account
+    ''' and Return open the account list (Return picks it), then the amount; Return adds the next
+    ''' line. The amounts make the total, the rest goes on account. Saved with its lines
+    ''' (ExpDetails) and its journal (the two accounts debited).
     ''' </summary>
     <Fact>
     Public Sub ExpenseOfTypeOtherOnLinesByAccount()
@@ -280,29 +309,21 @@ Public Class AccountingTests
         exp.txtCompName.Text = "Landlord"
         exp.txtReference.Text = "Rent June"
         With exp.grdExpDetails
-            .CurrentCell = .Rows(0).Cells("Account No")
-            WhenShown(Of ChartOfAccList)(Sub(f)
-                                             f.grd.Refresh()
-                                             f.btnOk.PerformClick()
-                                         End Sub)
-            .CurrentCell.Value = CStr(Rent)
-            Assert.Equal(Rent, CInt(.Rows(0).Cells("AccId").Value))
-            .CurrentCell = .Rows(0).Cells("Amount")
-            .CurrentCell.Value = 450D
+            OutsideRun.TypeInto(.Rows(0).Cells("Account No"), "6101 {Return} {Return}")
+            OutsideRun.TypeInto(.Rows(0).Cells("Amount"), "450 {Return} {Return}")
+            OutsideRun.TypeInto(.Rows(1).Cells("Account No"), "6201 {Return} {Return}")
+            OutsideRun.TypeInto(.Rows(1).Cells("Amount"), "120 {Return}")
         End With
-        Assert.Equal(450D.ToString("n2"), exp.txtTotal.Text)
+        Assert.Equal(570D.ToString("n2"), exp.txtTotal.Text)
         Dim msgs = Answering(Sub() exp.btnNew.PerformClick())
         Assert.True("&New" = exp.btnNew.Text, String.Join(" | ", msgs))
         Dim no = CInt(exp.txtExpNo.Text), yr = CInt(exp.txtExpYear.Text)
         exp.btnClose.PerformClick()
 
-        Dim lines = Run("SELECT AccId, Amount FROM ExpDetails WHERE ExpNo = @p0 AND ExpYear = @p1", no, yr)
-        Assert.Equal(1, lines.Rows.Count)
-        Assert.Equal(Rent, CInt(lines.Rows(0)("AccId")))
-        Assert.Equal(450D, CDec(lines.Rows(0)("Amount")))
-        Dim debit = Run("SELECT AccId, Amount FROM JnvDetails WHERE JnvRef = @p0 AND TypeNo = 1", CLng("209" & CStr(yr).Substring(2, 2) & no))
-        Assert.Equal(Rent, CInt(debit.Rows(0)("AccId")))
-        Assert.Equal(450D, CDec(debit.Rows(0)("Amount")))
+        Dim lines = Run("SELECT AccId, Amount FROM ExpDetails WHERE ExpNo = @p0 AND ExpYear = @p1 ORDER BY AccId", no, yr)
+        Assert.Equal({"6101 450.00", "6201 120.00"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) String.Format("{0} {1:0.00}", r(0), r(1))))
+        Dim debit = Run("SELECT AccId, Amount FROM JnvDetails WHERE JnvRef = @p0 AND TypeNo = 1 ORDER BY AccId", CLng("209" & CStr(yr).Substring(2, 2) & no))
+        Assert.Equal({"6101 450.00", "6201 120.00"}, debit.Rows.Cast(Of DataRow)().Select(Function(r) String.Format("{0} {1:0.00}", r(0), r(1))))
     End Sub
 
     ''' <summary>
