@@ -29,9 +29,6 @@ Partial Public Class Expenses
         ' The list is sorted by year, then number, so the last position opens the latest expense.
         objCurrencyManager.Position = objCurrencyManager.Count - 1
         ShowPosition()
-        ' This must run after ShowPosition has bound the grid. Columns such as "AccId" do not
-        ' exist until then, and .Columns("AccId") would return Nothing.
-        ResizeGrdExpColumns()
         txtAmountRate.Text = CDec(AlvetraClass.SelectLastRate(cboAmountCurr.SelectedValue)).ToString("n2")
         If AlvetraClass.pUserAdmin = True Then
             btnRenumbering.Visible = True
@@ -199,11 +196,16 @@ Partial Public Class Expenses
             Catch ex As SqlException
                 MsgBox(ex.Message)
             End Try
+            ' Mono drops the columns made for the last table, layout and all, and makes new ones
+            ' after the button and list columns: so each table is bound to a grid with no column
+            ' and laid out again.
+            grdExpDetails.Columns.Clear()
             grdExpDetails.DataSource = DTExpDetails
             ' If the fill fails, the table has no columns, so the column is checked for before it
-            ' is hidden.
+            ' is hidden and the columns laid out.
             If grdExpDetails.Columns.Contains("SubAccMap") Then
                 grdExpDetails.Columns("SubAccMap").Visible = False
+                ResizeGrdExpColumns()
             End If
             For i = 0 To grdExpDetails.RowCount - 1
                 ' TypeNo 1 is a debit and is shown in blue. TypeNo 2 is a credit and is shown in

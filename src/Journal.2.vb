@@ -36,7 +36,6 @@ Partial Public Class Journal
         AlvetraClass.FillCboCurrency(cboCurrency, False)
         Me.FillNoYear()
         Me.ShowPosition()
-        Me.ResizeColumns()
         ' This opens on the last record by going through the button's Click handler, the same path
         ' as a user click.
         Me.btnMoveLast.PerformClick()

@@ -142,10 +142,15 @@ Partial Public Class Journal
             End Try
 
             With grdDetails
+                ' Mono drops the columns made for the last table, layout and all, and makes new
+                ' ones after the button and list columns: so each table is bound to a grid with no
+                ' column and laid out again.
+                .Columns.Clear()
                 .DataSource = DTJnvDetails
 
                 If .Columns.Contains("SubAccMap") = True Then
                     .Columns("SubAccMap").Visible = False
+                    ResizeColumns()
                 End If
 
                 Dim i As Integer

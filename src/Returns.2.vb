@@ -46,7 +46,6 @@ Partial Public Class Returns
         ' Leftover temporary return lines are cleared, except when the form was opened to start a
         ' new return.
         If pFormName <> "OpenNewReturn" Then Call AlvetraClass.EmptyBillDetailTemp("Return", False)
-        Call DrawGrid()
 
         If pUserAdmin = True Then btnRenumbering.Visible = True
 
@@ -148,7 +147,12 @@ Partial Public Class Returns
         End Try
 
 
+        ' Mono drops the columns made for the last table, layout and all, and makes new ones
+        ' after the button and list columns: so each table is bound to a grid with no column and
+        ' laid out again.
+        grdDetails.Columns.Clear()
         grdDetails.DataSource = DT1
+        Call DrawGrid()
 
         'End of Code to supply data
 

@@ -177,7 +177,7 @@ Public Class AccountingTests
     ''' <summary>
     ''' A voucher typed with real keys: the account and Return open the account list (Return picks
     ''' it), then the amount; Return adds the next line, which takes the difference. Unbalanced, it
-    ''' is refused; balanced, saved.
+    ''' is refused; balanced, saved. The next voucher is typed in the grid the save bound again.
     ''' </summary>
     <Fact>
     Public Sub JournalVoucherTypedWithRealKeys()
@@ -194,10 +194,15 @@ Public Class AccountingTests
             OutsideRun.TypeInto(.Rows(1).Cells("Amount"), "250 {Return}")
         End With
         jnv.btnNew.PerformClick()
+        ' The amount is two cells right of the account, in the grid bound again by the save too.
+        jnv.btnNew.PerformClick()
+        jnv.txtReference.Text = "JV-KEYS2"
+        OutsideRun.TypeInto(jnv.grdDetails.Rows(0).Cells("Account No"), "6101 {Return} {Return} {Right} {Right} 80 {Return} {Return} 1101 {Return} {Return}")
+        jnv.btnNew.PerformClick()
         jnv.Close()
         Dim lines = Run("SELECT a.AccId, a.TypeNo, a.Amount FROM JnvDetails a INNER JOIN JnvTitle b ON a.JnvNo = b.JnvNo AND a.JnvYear = b.JnvYear " &
-                        "AND a.JnvRef = b.JnvRef WHERE b.JnvReference = 'JV-KEYS' ORDER BY a.TypeNo")
-        Assert.Equal({"1101 1 250.00", "4101 2 250.00"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) String.Format("{0} {1} {2:0.00}", r(0), r(1), r(2))))
+                        "AND a.JnvRef = b.JnvRef WHERE b.JnvReference LIKE 'JV-KEYS%' ORDER BY b.JnvReference, a.TypeNo")
+        Assert.Equal({"1101 1 250.00", "4101 2 250.00", "6101 1 80.00", "1101 2 80.00"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) String.Format("{0} {1} {2:0.00}", r(0), r(1), r(2))))
     End Sub
 
     <Fact>
@@ -317,6 +322,7 @@ Public Class AccountingTests
         Assert.Equal(570D.ToString("n2"), exp.txtTotal.Text)
         Dim msgs = Answering(Sub() exp.btnNew.PerformClick())
         Assert.True("&New" = exp.btnNew.Text, String.Join(" | ", msgs))
+        Assert.False(exp.grdExpDetails.Columns("AccId").Visible)
         Dim no = CInt(exp.txtExpNo.Text), yr = CInt(exp.txtExpYear.Text)
         exp.btnClose.PerformClick()
 

@@ -391,6 +391,7 @@ Public Class StockTests
 
         msgs.AddRange(Answering(Sub() ret.btnNew.PerformClick()))
         Assert.True("&New" = ret.btnNew.Text, String.Join(" | ", msgs))
+        Assert.False(ret.grdDetails.Columns("Id").Visible)
         Assert.Equal("RET-5", Scalar("SELECT RetRef FROM RetTitle WHERE RetNo = @p0 AND RetYear = @p1", retNo, Now.Year))
         Assert.Equal(502, CInt(Scalar("SELECT SupNo FROM RetTitle WHERE RetNo = @p0 AND RetYear = @p1", retNo, Now.Year)))
         Assert.Equal(4D, CDec(Scalar("SELECT SUM(Quantity) FROM RetDetails WHERE RetNo = @p0 AND RetYear = @p1 AND ProdNumber = 603", retNo, Now.Year)))
