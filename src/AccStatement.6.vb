@@ -183,7 +183,7 @@ Partial Public Class AccStatement
     End Sub
 
     Private Sub grdAccouts_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdAccouts.CellDoubleClick
-        If grdAccouts.CurrentRow IsNot Nothing Then grdAccouts.Rows.Remove(grdAccouts.CurrentRow)
+        If grdAccouts.CurrentRow IsNot Nothing Then RemoveRowInGrd(grdAccouts.CurrentRow)
         dtGrdAccounts.AcceptChanges()
     End Sub
 

@@ -649,7 +649,7 @@ Public Class BankInOut
             If grdDetails.RowCount <> 0 Then
                 Dim strClmName As String = grdDetails.Columns(grdDetails.SelectedCells(0).ColumnIndex).Name
                 If strClmName = "grdBtnDelete" Then
-                    grdDetails.Rows.Remove(grdDetails.CurrentRow)
+                    RemoveRowInGrd(grdDetails.CurrentRow)
                 End If
             End If
         End If

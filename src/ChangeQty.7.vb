@@ -24,7 +24,7 @@ Partial Public Class ChangeQty
                                    & vbNewLine & "Code: " & grdListStock.CurrentRow.Cells("IteNo").Value & "?", "Attention", _
                                    MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes Then
 
-                    grdListStock.Rows.Remove(grdListStock.CurrentRow)
+                    RemoveRowInGrd(grdListStock.CurrentRow)
 
                 End If
             End If

@@ -236,7 +236,7 @@ Public Class Cheque
             ' A visible Delete button means an existing grid row is being edited. The grid's
             ' current row is removed first so the save replaces it instead of adding a second row.
             If btnDelete.Visible = True Then
-                Sale.grdSettlment.Rows.Remove(Sale.grdSettlment.CurrentRow)
+                RemoveRowInGrd(Sale.grdSettlment.CurrentRow)
                 ' Commits the removal so the table does not keep the row as a pending deletion.
                 Sale.DTSaleSettl.AcceptChanges()
             End If
@@ -251,7 +251,7 @@ Public Class Cheque
                 Exit Sub
             End If
             If btnDelete.Visible = True Then
-                Receipts.grdSettlment.Rows.Remove(Receipts.grdSettlment.CurrentRow)
+                RemoveRowInGrd(Receipts.grdSettlment.CurrentRow)
                 Receipts.DTRecSettl.AcceptChanges()
             End If
             Receipts.SettlAddRow("Cheque", 5, CDec(txtCheckAmount.Text), cboAmountCurr.Text, cboAmountCurr.SelectedValue, CDec(txtCheckAmRate.Text), "0", "0", txtCheckNo.Text, txtCheckDate.Value.Date, txtClientName.Text, txtBank.Text)
@@ -306,7 +306,7 @@ Public Class Cheque
             End If
 
             If btnDelete.Visible = True Then
-                Payments.grdPayment.Rows.Remove(Payments.grdPayment.CurrentRow)
+                RemoveRowInGrd(Payments.grdPayment.CurrentRow)
             End If
 
             ' pCheckId is passed back so an edited cheque keeps its id.
@@ -324,7 +324,7 @@ Public Class Cheque
             End If
 
             If btnDelete.Visible = True Then
-                Expenses.grdPayment.Rows.Remove(Expenses.grdPayment.CurrentRow)
+                RemoveRowInGrd(Expenses.grdPayment.CurrentRow)
             End If
 
             Expenses.ExpSettlAddRow("Cheque", 5, CDec(txtCheckAmount.Text), cboAmountCurr.Text, cboAmountCurr.SelectedValue, CDec(txtCheckAmRate.Text), pCheckId, "0", "0", txtCheckNo.Text, txtCheckDate.Value.Date, txtClientName.Text, cboBank.SelectedValue, cboAccount.SelectedValue, 0)
@@ -332,7 +332,7 @@ Public Class Cheque
         ElseIf pFormName = "ExpAccount" Then
 
             If btnDelete.Visible = True Then
-                Expenses.grdPayment.Rows.Remove(Expenses.grdPayment.CurrentRow)
+                RemoveRowInGrd(Expenses.grdPayment.CurrentRow)
             End If
 
             ' The account settlement uses the same type 5, labelled "Account".
@@ -341,7 +341,7 @@ Public Class Cheque
         ElseIf pFormName = "PayAccount" Then
 
             If btnDelete.Visible = True Then
-                Payments.grdPayment.Rows.Remove(Payments.grdPayment.CurrentRow)
+                RemoveRowInGrd(Payments.grdPayment.CurrentRow)
             End If
 
             Payments.PaySettlAddRow("Account", 5, CDec(txtCheckAmount.Text), cboAmountCurr.Text, cboAmountCurr.SelectedValue, CDec(txtCheckAmRate.Text), pCheckId, "0", "0", txtCheckNo.Text, txtCheckDate.Value.Date, txtClientName.Text, cboBank.SelectedValue, cboAccount.SelectedValue, 0)
@@ -357,18 +357,18 @@ Public Class Cheque
         ' refresh the gridsettl
 
         If pFormName = "Sale" Then
-            Sale.grdSettlment.Rows.Remove(Sale.grdSettlment.CurrentRow)
+            RemoveRowInGrd(Sale.grdSettlment.CurrentRow)
             Sale.DTSaleSettl.AcceptChanges()
 
         ElseIf pFormName = "Receipt" Then
-            Receipts.grdSettlment.Rows.Remove(Receipts.grdSettlment.CurrentRow)
+            RemoveRowInGrd(Receipts.grdSettlment.CurrentRow)
             Receipts.DTRecSettl.AcceptChanges()
 
         ElseIf pFormName = "Payment" Or pFormName = "PayAccount" Then
-            Payments.grdPayment.Rows.Remove(Payments.grdPayment.CurrentRow)
+            RemoveRowInGrd(Payments.grdPayment.CurrentRow)
 
         ElseIf pFormName = "Expenses" Or pFormName = "ExpAccount" Then
-            Expenses.grdPayment.Rows.Remove(Expenses.grdPayment.CurrentRow)
+            RemoveRowInGrd(Expenses.grdPayment.CurrentRow)
 
 
         End If

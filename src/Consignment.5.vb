@@ -199,7 +199,7 @@ Partial Public Class Consignment
                             objConn.Close()
                         End With
                         If grdConsDetails.CurrentRow.IsNewRow = False Then
-                            grdConsDetails.Rows.Remove(grdConsDetails.CurrentRow)
+                            RemoveRowInGrd(grdConsDetails.CurrentRow)
                         End If
                     End If
                 Else
@@ -219,7 +219,7 @@ Partial Public Class Consignment
                         objConn.Close()
                     End With
                     If grdConsDetails.CurrentRow.IsNewRow = False Then
-                        grdConsDetails.Rows.Remove(grdConsDetails.CurrentRow)
+                        RemoveRowInGrd(grdConsDetails.CurrentRow)
                     End If
                 End If
             End If

@@ -237,7 +237,7 @@ Partial Public Class Consignment
             SelectValueFromStock()
         Catch
             If Not grdConsDetails.CurrentRow.IsNewRow Then
-                grdConsDetails.Rows.Remove(grdConsDetails.CurrentRow)
+                RemoveRowInGrd(grdConsDetails.CurrentRow)
             End If
             SendKeys.Send("{DOWN}")
         End Try
@@ -255,7 +255,7 @@ Partial Public Class Consignment
 
                     If grdConsDetails.Item("Qty", grdConsDetails.SelectedCells(0).RowIndex).Value.ToString = "" Then
                         If Not grdConsDetails.CurrentRow.IsNewRow Then
-                            grdConsDetails.Rows.Remove(grdConsDetails.CurrentRow)
+                            RemoveRowInGrd(grdConsDetails.CurrentRow)
                         End If
                         SendKeys.Send("{DOWN}")
                     Else
@@ -303,7 +303,7 @@ Partial Public Class Consignment
             Else
                 MsgBox("Quantity is Out of Stock")
                 If Not grdConsDetails.CurrentRow.IsNewRow Then
-                    grdConsDetails.Rows.Remove(grdConsDetails.CurrentRow)
+                    RemoveRowInGrd(grdConsDetails.CurrentRow)
                 End If
                 SendKeys.Send("{DOWN}")
             End If
@@ -314,7 +314,7 @@ Partial Public Class Consignment
 
             If grdConsDetails.Item("Qty", grdConsDetails.CurrentRow.Index).Value.ToString = "" Then
                 If Not grdConsDetails.CurrentRow.IsNewRow Then
-                    grdConsDetails.Rows.Remove(grdConsDetails.CurrentRow)
+                    RemoveRowInGrd(grdConsDetails.CurrentRow)
                 End If
                 SendKeys.Send("{DOWN}")
             Else
@@ -342,7 +342,7 @@ Partial Public Class Consignment
 
                 If grdConsDetails.Item("Qty", grdConsDetails.CurrentRow.Index).Value.ToString = "" Then
                     If Not grdConsDetails.CurrentRow.IsNewRow Then
-                        grdConsDetails.Rows.Remove(grdConsDetails.CurrentRow)
+                        RemoveRowInGrd(grdConsDetails.CurrentRow)
                     End If
                     SendKeys.Send("{DOWN}")
                 Else

@@ -115,7 +115,7 @@ Partial Public Class Consignment
                                 .ExecuteNonQuery()
                             Catch sqlexec As SqlException
                                 MessageBox.Show(sqlexec.Message)
-                                grdConsDetails.Rows.Remove(grdConsDetails.CurrentRow)
+                                RemoveRowInGrd(grdConsDetails.CurrentRow)
                                 SendKeys.Send("{ESC}")
                             End Try
                             objConn.Close()

@@ -720,7 +720,7 @@ Public Class CustomReport
         Try
             ' Removes the double-clicked account from the report list; AcceptChanges makes the
             ' removal final in dtGrdAccounts.
-            grdAccounts.Rows.Remove(grdAccounts.CurrentRow)
+            RemoveRowInGrd(grdAccounts.CurrentRow)
             dtGrdAccounts.AcceptChanges()
         Catch ex As Exception
 

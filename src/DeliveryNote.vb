@@ -591,7 +591,7 @@ Public Class DeliveryNote
                         SelectAndInsertValuesFromStock()
                     ElseIf .Columns(.CurrentCell.ColumnIndex).Name = "grdBtnDel" Then
                         If .CurrentRow.IsNewRow = False Then
-                            .Rows.Remove(.CurrentRow)
+                            RemoveRowInGrd(.CurrentRow)
                         End If
                         ' The grid is never left empty in edit mode; a blank entry row is put
                         ' back.

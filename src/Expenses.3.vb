@@ -253,7 +253,7 @@ Partial Public Class Expenses
                             ' The uncommitted new row cannot be removed; DataGridView throws if
                             ' asked to.
                             If Not Me.grdExpDetails.CurrentRow.IsNewRow Then
-                                .Rows.Remove(Me.grdExpDetails.CurrentRow)
+                                RemoveRowInGrd(Me.grdExpDetails.CurrentRow)
                             End If
 
                             ' The grid always keeps one row for entry. With no lines left, the
@@ -476,7 +476,7 @@ Partial Public Class Expenses
 
         Else
             If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
-                Me.grdPayment.Rows.Remove(Me.grdPayment.CurrentRow)
+                RemoveRowInGrd(Me.grdPayment.CurrentRow)
             End If
         End If
 

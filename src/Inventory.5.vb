@@ -190,7 +190,7 @@ Partial Public Class Inventory
             Try
                 .ExecuteNonQuery()
                 ' The grid row is removed only after the delete succeeded.
-                grdDetails.Rows.Remove(grdDetails.CurrentRow)
+                RemoveRowInGrd(grdDetails.CurrentRow)
             Catch ex As SqlException
                 MessageBox.Show(ex.Message)
             End Try

@@ -464,7 +464,7 @@ Partial Public Class ItemsList
             Exit Sub
         End If
         ' The grid is bound, so removing the row also removes it from the bound table.
-        grdListStock.Rows.Remove(grdListStock.CurrentRow)
+        RemoveRowInGrd(grdListStock.CurrentRow)
     End Sub
 
 

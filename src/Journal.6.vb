@@ -630,7 +630,7 @@ Partial Public Class Journal
                     ' The grid's new-row placeholder can't be removed, and an emptied grid gets a
                     ' fresh row.
                     If Not .CurrentRow.IsNewRow Then
-                        .Rows.Remove(.CurrentRow)
+                        RemoveRowInGrd(.CurrentRow)
                     End If
                     If .RowCount = 0 Then
                         AddNewGrdRow()

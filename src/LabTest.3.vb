@@ -329,7 +329,7 @@ Partial Public Class LabTest
                         If .CurrentRow.Cells("Code").Value <> 0 Then
 
                             If Not .CurrentRow.IsNewRow Then
-                                .Rows.Remove(.CurrentRow)
+                                RemoveRowInGrd(.CurrentRow)
                             End If
 
                             ' A new row is added whenever the grid becomes empty, so there is

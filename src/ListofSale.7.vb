@@ -123,7 +123,7 @@ Partial Public Class ListofSale
         ' VB evaluates For bounds once, so removing the last row each pass still runs RowCount - N
         ' times. For example, 50 rows with N = 10 removes 40 rows and keeps the first 10.
         For I As Integer = CInt(txtTopItems.Text) To grdListSale.RowCount - 1
-            grdListSale.Rows.Remove(grdListSale.Rows(grdListSale.RowCount - 1))
+            RemoveRowInGrd(grdListSale.Rows(grdListSale.RowCount - 1))
         Next
         DT.AcceptChanges()
 
@@ -145,7 +145,7 @@ Partial Public Class ListofSale
             ' at 10% keeps 2 rows, and 35 rows at 10% keeps 4.
             Dim rows As Integer = grdListSale.RowCount * nupTopPercent.Value / 100
             For I As Integer = rows To grdListSale.RowCount - 1
-                grdListSale.Rows.Remove(grdListSale.Rows(grdListSale.RowCount - 1))
+                RemoveRowInGrd(grdListSale.Rows(grdListSale.RowCount - 1))
             Next
             DT.AcceptChanges()
         End If
@@ -179,7 +179,7 @@ Partial Public Class ListofSale
         ' This keeps rows 0 through Index. For example, with cumulative values 40, 70, 90, 100 and
         ' a target of 75, three rows remain.
         For I As Integer = Index + 1 To grdListSale.RowCount - 1
-            grdListSale.Rows.Remove(grdListSale.Rows(grdListSale.RowCount - 1))
+            RemoveRowInGrd(grdListSale.Rows(grdListSale.RowCount - 1))
         Next
         DT.AcceptChanges()
 

@@ -508,12 +508,27 @@ Partial Module Module1
             objConn.Open()
             Try
                 .ExecuteNonQuery()
-                grd.Rows.Remove(grd.CurrentRow)
+                RemoveRowInGrd(grd.CurrentRow)
             Catch ex As SqlException
                 MsgBox(ex.Message)
             End Try
             objConn.Close()
         End With
+    End Sub
+
+    ''' <summary>
+    ''' Takes a row out of its grid as .NET's Rows.Remove does: on a bound grid the row's
+    ''' DataRowView is deleted (Mono's Rows.Remove takes out only the grid row and leaves the data
+    ''' row in the table); a row of an unbound grid is removed from the grid. A cell edit still
+    ''' open is dropped first, as the row goes: Mono would end it into the row that moves up.
+    ''' </summary>
+    Public Sub RemoveRowInGrd(ByVal grdRow As DataGridViewRow)
+        If TypeOf grdRow.DataBoundItem Is DataRowView Then
+            grdRow.DataGridView.CancelEdit()
+            CType(grdRow.DataBoundItem, DataRowView).Delete()
+        Else
+            grdRow.DataGridView.Rows.Remove(grdRow)
+        End If
     End Sub
 
     ''' <summary>

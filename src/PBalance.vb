@@ -345,7 +345,7 @@ Public Class PBalance
 
                     ' This runs only after the database delete succeeded. It removes the row from
                     ' the bound view as well.
-                    grd.Rows.Remove(grd.CurrentRow)
+                    RemoveRowInGrd(grd.CurrentRow)
 
                 Else
                     Exit Sub

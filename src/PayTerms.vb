@@ -297,7 +297,7 @@ Public Class PayTerms
                 If .Columns(.CurrentCell.ColumnIndex).Name = "grdBtnDel" Then
                     ' AcceptChanges right after the removal commits it, so the deleted row leaves
                     ' DTDetails for good.
-                    If Not .CurrentRow.IsNewRow Then .Rows.Remove(.CurrentRow)
+                    If Not .CurrentRow.IsNewRow Then RemoveRowInGrd(.CurrentRow)
                     DTDetails.AcceptChanges()
                 End If
             End With

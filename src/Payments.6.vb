@@ -391,7 +391,7 @@ Partial Public Class Payments
         Else
 
             If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
-                grdPayment.Rows.Remove(grdPayment.CurrentRow)
+                RemoveRowInGrd(grdPayment.CurrentRow)
 
             End If
         End If

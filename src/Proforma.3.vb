@@ -516,7 +516,7 @@ Partial Public Class Proforma
                         StockList.Dispose()
                         SelectAndInsertValuesFromStock()
                     ElseIf .Columns(.CurrentCell.ColumnIndex).Name = "grdBtnDel" Then
-                        If .CurrentRow.IsNewRow = False Then .Rows.Remove(.CurrentRow)
+                        If .CurrentRow.IsNewRow = False Then RemoveRowInGrd(.CurrentRow)
                         If .RowCount = 0 Then AddNewGrdRow()
                         DTProformaDetails.AcceptChanges()
                         CalculateTotals(False)

@@ -154,7 +154,7 @@ Partial Public Class Purchase
 
                         ' The grid's new-row placeholder cannot be removed.
                         If Not .CurrentRow.IsNewRow Then
-                            .Rows.Remove(.CurrentRow)
+                            RemoveRowInGrd(.CurrentRow)
 
                         End If
 

@@ -151,7 +151,7 @@ Partial Public Class Purchase
                         Try
                             Call .ExecuteNonQuery()
                         Catch Ex As SqlException
-                            grdItemDetails.Rows.Remove(grdItemDetails.CurrentRow)
+                            RemoveRowInGrd(grdItemDetails.CurrentRow)
                             SendKeys.Send("{UP}")
                         End Try
 
@@ -205,7 +205,7 @@ Partial Public Class Purchase
                             Try
                                 Call .ExecuteNonQuery()
                             Catch exac As SqlException
-                                grdItemDetails.Rows.Remove(grdItemDetails.CurrentRow)
+                                RemoveRowInGrd(grdItemDetails.CurrentRow)
                                 SendKeys.Send("{ESC}")
                             End Try
 
@@ -260,7 +260,7 @@ Partial Public Class Purchase
                             Try
                                 Call .ExecuteNonQuery()
                             Catch exaa As SqlException
-                                grdItemDetails.Rows.Remove(grdItemDetails.CurrentRow)
+                                RemoveRowInGrd(grdItemDetails.CurrentRow)
                                 SendKeys.Send("{ESC}")
                             End Try
 

@@ -284,7 +284,7 @@ Partial Public Class Purchase
                     objConn.Close()
                 End With
                 ' The grid row is removed after the DELETE has run against the temp table.
-                grdItemDetails.Rows.Remove(grdItemDetails.CurrentRow)
+                RemoveRowInGrd(grdItemDetails.CurrentRow)
                 ' The grid always keeps at least one row, so navigation into Description row 0
                 ' still works. Local or foreign can only be switched again once the grid is empty.
                 If grdItemDetails.RowCount = 0 Then

@@ -607,7 +607,7 @@ Partial Public Class Receipts
                     .Dispose()
                 End With
             ElseIf blnIsEdit Then
-                .Rows.Remove(.CurrentRow)
+                RemoveRowInGrd(.CurrentRow)
                 DTRecSettl.AcceptChanges()
             End If
         End With

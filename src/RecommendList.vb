@@ -388,7 +388,7 @@ Public Class RecommendList
                     ' The new-row placeholder can't be removed, so Remove is skipped for it.
                     ' Removed rows are deleted from ProdRecom on Save.
                     If Not .CurrentRow.IsNewRow Then
-                        .Rows.Remove(.CurrentRow)
+                        RemoveRowInGrd(.CurrentRow)
                     End If
 
                 End If

@@ -369,7 +369,7 @@ Partial Public Class Sale
                     End With
                 Else
                     If isSave = False Then
-                        grdSettlment.Rows.Remove(grdSettlment.CurrentRow)
+                        RemoveRowInGrd(grdSettlment.CurrentRow)
                         ' Commits the removal in DTSaleSettl, then totals are recalculated.
                         DTSaleSettl.AcceptChanges()
                         CalculateReturnCashDiscProfit(False)
@@ -380,7 +380,7 @@ Partial Public Class Sale
                 ' Any failure on the row also removes it while editing.
                 MsgBox("Invalid Check", MsgBoxStyle.Critical, "Attention")
                 If isSave = False Then
-                    grdSettlment.Rows.Remove(grdSettlment.CurrentRow)
+                    RemoveRowInGrd(grdSettlment.CurrentRow)
                     DTSaleSettl.AcceptChanges()
                     CalculateReturnCashDiscProfit(False)
                 End If

@@ -258,7 +258,7 @@ Partial Class Stock
             ' Remove throws when there is no current row or it is the new-row line, and that case
             ' is ignored.
             Try
-                grdFamily.Rows.Remove(grdFamily.CurrentRow)
+                RemoveRowInGrd(grdFamily.CurrentRow)
             Catch ex As Exception
 
             End Try
@@ -270,7 +270,7 @@ Partial Class Stock
     Private Sub btnDelGener_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelGener.Click
         If Me.grdGeneric.Rows.Count Then
             Try
-                grdGeneric.Rows.Remove(grdGeneric.CurrentRow)
+                RemoveRowInGrd(grdGeneric.CurrentRow)
             Catch ex As Exception
 
             End Try
@@ -345,7 +345,7 @@ Partial Class Stock
             ' new-row line cannot be removed.
             If grdBarcode.Columns(Me.grdBarcode.SelectedCells(0).ColumnIndex).Name = "grdBtnDelete" Then
                 If Not grdBarcode.CurrentRow.IsNewRow Then
-                    grdBarcode.Rows.Remove(grdBarcode.CurrentRow)
+                    RemoveRowInGrd(grdBarcode.CurrentRow)
                 End If
 
             End If
@@ -361,7 +361,7 @@ Partial Class Stock
                 If grdBarcode.CurrentCell.Value.ToString.Length < 5 Then
                     MsgBox("Barcode Can Not Be Less Than 5 Digits")
                     If Not grdBarcode.CurrentRow.IsNewRow Then
-                        grdBarcode.Rows.Remove(grdBarcode.CurrentRow)
+                        RemoveRowInGrd(grdBarcode.CurrentRow)
                         grdBarcode.Rows(grdBarcode.Rows.Count - 1).Selected = True
 
                     End If
@@ -377,7 +377,7 @@ Partial Class Stock
         If e.KeyCode = Keys.Delete Then
             Try
                 If Not grdBarcode.CurrentRow.IsNewRow Then
-                    grdBarcode.Rows.Remove(grdBarcode.CurrentRow)
+                    RemoveRowInGrd(grdBarcode.CurrentRow)
                 End If
 
             Catch ex As Exception
@@ -610,7 +610,7 @@ Partial Class Stock
 
     Private Sub btnDelIns_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelIns.Click
         If Me.grdInsurance.Rows.Count Then
-            grdInsurance.Rows.Remove(grdInsurance.CurrentRow)
+            RemoveRowInGrd(grdInsurance.CurrentRow)
 
         End If
 

@@ -151,7 +151,7 @@ Public Class SuppliersContacts
                 If .Columns(.CurrentCell.ColumnIndex).Name = "grdBtnDel" Then
 
                     If Not .CurrentRow.IsNewRow Then
-                        .Rows.Remove(.CurrentRow)
+                        RemoveRowInGrd(.CurrentRow)
                     End If
 
                     ' Keep at least one row so the user always has one to type into.

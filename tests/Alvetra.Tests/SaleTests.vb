@@ -236,6 +236,28 @@ Public Class SaleTests
         Assert.Empty(Seen)
     End Sub
 
+    ''' <summary>
+    ''' A line's red x takes its row out of the bill's table too (Mono's Rows.Remove on a bound
+    ''' grid took out only the grid's row, and the save billed the line again from the grid).
+    ''' </summary>
+    <Fact>
+    Public Sub LineDeletedWithItsRedXIsNotBilled()
+        Product(101, "Aspirin 500", 1000D, 600D)
+        Product(106, "Zinc 50", 5000D, 3000D)
+        Dim s = Open(New Sale)
+        s.btnNew.PerformClick()
+        TypeCode(s.grdDetails, 101)
+        TypeCode(s.grdDetails, 106)
+        s.grdDetails.CurrentCell = s.grdDetails.Rows(0).Cells("grdBtnDelete")
+        s.grdDetails.GetType().GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(s.grdDetails, {New DataGridViewCellEventArgs(s.grdDetails.CurrentCell.ColumnIndex, 0)})
+        Assert.Equal({"Zinc 50", ""}, s.grdDetails.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Description").Value)).ToArray())
+        s.btnNew.PerformClick()
+        Dim no = CInt(s.txtInvNo.Text), year = CInt(s.txtInvYear.Text)
+        Assert.Equal(5000D, CDec(Scalar("SELECT BillTotalTtc FROM BillTitle WHERE BillNo = @p0 AND BillYear = @p1", no, year)))
+        Assert.Equal(106, CInt(Table("SELECT ProdNumber FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1", no, year).Rows.Cast(Of DataRow)().Single()(0)))
+        Assert.Empty(Seen)
+    End Sub
+
     <Fact>
     Public Sub SaleSettledInPoundsAndDollars()
         Product(102, "Vitamin C", 3000D, 2000D)
