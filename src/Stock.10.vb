@@ -469,7 +469,9 @@ Partial Public Class Stock
         Next
         GrpBxSort.Enabled = False
         grdBarcode.ReadOnly = False
-        grdBarcode.AllowUserToAddRows = True
+        ' A blank line of DTBarc takes a new barcode: on a bound grid, Mono's own new row adds two
+        ' rows when it is entered, and Return in it can throw.
+        grdBarcode.AllowUserToAddRows = False : DTBarc.Rows.Add()
         grdOffers.ReadOnly = False
         btnClose.Text = "&Cancel"
     End Sub

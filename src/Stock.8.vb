@@ -342,9 +342,11 @@ Partial Class Stock
     Private Sub grdBarcode_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdBarcode.CellClick
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
             ' Clicking the delete-button column removes the row, but only while editing. The blank
-            ' new-row line cannot be removed.
-            If grdBarcode.Columns(Me.grdBarcode.SelectedCells(0).ColumnIndex).Name = "grdBtnDelete" Then
-                If Not grdBarcode.CurrentRow.IsNewRow Then
+            ' line for a new barcode cannot be removed. The clicked column is e's: Mono raises
+            ' CellClick before it selects the cell, so a grid with no current cell has no
+            ' SelectedCells yet.
+            If grdBarcode.Columns(e.ColumnIndex).Name = "grdBtnDelete" Then
+                If Not grdBarcode.CurrentRow.IsNewRow AndAlso grdBarcode.CurrentRow.Cells("Barcode").Value.ToString <> "" Then
                     RemoveRowInGrd(grdBarcode.CurrentRow)
                 End If
 
@@ -361,22 +363,31 @@ Partial Class Stock
                 If grdBarcode.CurrentCell.Value.ToString.Length < 5 Then
                     MsgBox("Barcode Can Not Be Less Than 5 Digits")
                     If Not grdBarcode.CurrentRow.IsNewRow Then
-                        RemoveRowInGrd(grdBarcode.CurrentRow)
-                        grdBarcode.Rows(grdBarcode.Rows.Count - 1).Selected = True
+                        ' Posted, to run once the commit is over: Mono's commit goes on with the
+                        ' current cell after this handler, and fails when its row has gone.
+                        Dim grdRow As DataGridViewRow = grdBarcode.CurrentRow
+                        grdBarcode.BeginInvoke(New MethodInvoker(Sub()
+                                                                     RemoveRowInGrd(grdRow)
+                                                                     ' The last line stays a blank one for the next barcode.
+                                                                     If grdBarcode.RowCount = 0 OrElse grdBarcode.Rows(grdBarcode.RowCount - 1).Cells("Barcode").Value.ToString <> "" Then DTBarc.Rows.Add()
+                                                                     grdBarcode.Rows(grdBarcode.Rows.Count - 1).Selected = True
+                                                                 End Sub))
 
                     End If
 
+                ElseIf e.RowIndex = grdBarcode.RowCount - 1 Then
+                    DTBarc.Rows.Add()
                 End If
             End If
         End If
     End Sub
 
     Private Sub grdBarcode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grdBarcode.KeyDown
-        ' The Delete key removes the row in any mode. The Catch covers the case where there is no
-        ' current row.
+        ' The Delete key removes the row in any mode, but not the blank line for a new barcode. The
+        ' Catch covers the case where there is no current row.
         If e.KeyCode = Keys.Delete Then
             Try
-                If Not grdBarcode.CurrentRow.IsNewRow Then
+                If Not grdBarcode.CurrentRow.IsNewRow AndAlso grdBarcode.CurrentRow.Cells("Barcode").Value.ToString <> "" Then
                     RemoveRowInGrd(grdBarcode.CurrentRow)
                 End If
 

@@ -518,6 +518,38 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
+    ''' Barcodes typed on an item's blank barcode line and committed as Return commits them: a
+    ''' too-short one is refused and dropped, the line stays for the next, and two are saved.
+    ''' </summary>
+    <Fact>
+    Public Sub BarcodesTypedOneRefusedTwoSaved()
+        Execute("DELETE FROM Stock WHERE ProdNumber = 9701; DELETE FROM Barcode WHERE ProdNumber = 9701; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, LastCost, LastCostCurr, Sale, SaleCurr, WSale, WSaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (9701, 'Barcode Test', 1, 1, 10, 1, 10, 1, 0, 0, 0, '')")
+        ' Switch 72 shows the barcode grid.
+        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(72, 1).Insert(72, "1")
+        Dim stk = Forms.Stock
+        stk.Show()
+        stk.FindStockItem("9701")
+        stk.btnModify.PerformClick()
+        Dim msgs As New List(Of String)
+        For Each strBarcode In {"99", "6221009701", "6221009702"}
+            With stk.grdBarcode
+                .CurrentCell = .Rows(.RowCount - 1).Cells("Barcode")
+                .BeginEdit(True)
+                .EditingControl.Text = strBarcode
+                msgs.AddRange(Answering(Sub() .EndEdit()))
+                Application.DoEvents()
+            End With
+        Next
+        Assert.Equal({"Barcode Can Not Be Less Than 5 Digits"}, msgs.ToArray())
+        Assert.Equal({"6221009701", "6221009702", ""}, stk.grdBarcode.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("Barcode").Value.ToString()).ToArray())
+        stk.btnModify.PerformClick()
+        stk.Close()
+        Module1.pCurrentConfig = New String("0"c, 120)
+        Assert.Equal({"6221009701", "6221009702"}, Table("SELECT Barcode FROM Barcode WHERE ProdNumber = 9701 ORDER BY Barcode").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+    End Sub
+
+    ''' <summary>
     ''' File > Data Collector > Import with a collector file that holds a transfer and a product
     ''' location (no count): the transfer is written (TrsTitle, TrsDetails), the quantity moves
     ''' from the first warehouse to the second, and the location lands in ProdZone.
