@@ -258,7 +258,7 @@ Partial Class Stock
             ' Remove throws when there is no current row or it is the new-row line, and that case
             ' is ignored.
             Try
-                grdFamily.Rows.Remove(grdFamily.CurrentRow)
+                RemoveRowInGrd(grdFamily.CurrentRow)
             Catch ex As Exception
 
             End Try
@@ -270,7 +270,7 @@ Partial Class Stock
     Private Sub btnDelGener_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelGener.Click
         If Me.grdGeneric.Rows.Count Then
             Try
-                grdGeneric.Rows.Remove(grdGeneric.CurrentRow)
+                RemoveRowInGrd(grdGeneric.CurrentRow)
             Catch ex As Exception
 
             End Try
@@ -342,10 +342,12 @@ Partial Class Stock
     Private Sub grdBarcode_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdBarcode.CellClick
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
             ' Clicking the delete-button column removes the row, but only while editing. The blank
-            ' new-row line cannot be removed.
-            If grdBarcode.Columns(Me.grdBarcode.SelectedCells(0).ColumnIndex).Name = "grdBtnDelete" Then
-                If Not grdBarcode.CurrentRow.IsNewRow Then
-                    grdBarcode.Rows.Remove(grdBarcode.CurrentRow)
+            ' line for a new barcode cannot be removed. The clicked column is e's: Mono raises
+            ' CellClick before it selects the cell, so a grid with no current cell has no
+            ' SelectedCells yet.
+            If grdBarcode.Columns(e.ColumnIndex).Name = "grdBtnDelete" Then
+                If Not grdBarcode.CurrentRow.IsNewRow AndAlso grdBarcode.CurrentRow.Cells("Barcode").Value.ToString <> "" Then
+                    RemoveRowInGrd(grdBarcode.CurrentRow)
                 End If
 
             End If
@@ -361,23 +363,32 @@ Partial Class Stock
                 If grdBarcode.CurrentCell.Value.ToString.Length < 5 Then
                     MsgBox("Barcode Can Not Be Less Than 5 Digits")
                     If Not grdBarcode.CurrentRow.IsNewRow Then
-                        grdBarcode.Rows.Remove(grdBarcode.CurrentRow)
-                        grdBarcode.Rows(grdBarcode.Rows.Count - 1).Selected = True
+                        ' Posted, to run once the commit is over: Mono's commit goes on with the
+                        ' current cell after this handler, and fails when its row has gone.
+                        Dim grdRow As DataGridViewRow = grdBarcode.CurrentRow
+                        grdBarcode.BeginInvoke(New MethodInvoker(Sub()
+                                                                     RemoveRowInGrd(grdRow)
+                                                                     ' The last line stays a blank one for the next barcode.
+                                                                     If grdBarcode.RowCount = 0 OrElse grdBarcode.Rows(grdBarcode.RowCount - 1).Cells("Barcode").Value.ToString <> "" Then DTBarc.Rows.Add()
+                                                                     grdBarcode.Rows(grdBarcode.Rows.Count - 1).Selected = True
+                                                                 End Sub))
 
                     End If
 
+                ElseIf e.RowIndex = grdBarcode.RowCount - 1 Then
+                    DTBarc.Rows.Add()
                 End If
             End If
         End If
     End Sub
 
     Private Sub grdBarcode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grdBarcode.KeyDown
-        ' The Delete key removes the row in any mode. The Catch covers the case where there is no
-        ' current row.
+        ' The Delete key removes the row in any mode, but not the blank line for a new barcode. The
+        ' Catch covers the case where there is no current row.
         If e.KeyCode = Keys.Delete Then
             Try
-                If Not grdBarcode.CurrentRow.IsNewRow Then
-                    grdBarcode.Rows.Remove(grdBarcode.CurrentRow)
+                If Not grdBarcode.CurrentRow.IsNewRow AndAlso grdBarcode.CurrentRow.Cells("Barcode").Value.ToString <> "" Then
+                    RemoveRowInGrd(grdBarcode.CurrentRow)
                 End If
 
             Catch ex As Exception
@@ -610,7 +621,7 @@ Partial Class Stock
 
     Private Sub btnDelIns_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelIns.Click
         If Me.grdInsurance.Rows.Count Then
-            grdInsurance.Rows.Remove(grdInsurance.CurrentRow)
+            RemoveRowInGrd(grdInsurance.CurrentRow)
 
         End If
 
