@@ -423,10 +423,15 @@ Partial Public Class Purchase
         GrpBxType.Enabled = False
         CalculateTotals()
         CalculateProfit()
-        Try
-            grdItemDetails.CurrentCell = grdItemDetails.CurrentRow.Cells("Qty")
-        Catch ex As Exception
-        End Try
+        ' The cell moves once the Description's commit is over: moved inside it, Mono commits the
+        ' cell again, endlessly.
+        Dim intRow As Integer = grdItemDetails.CurrentRow.Index
+        BeginInvoke(New MethodInvoker(Sub()
+                                          Try
+                                              grdItemDetails.CurrentCell = grdItemDetails.Rows(intRow).Cells("Qty")
+                                          Catch ex As Exception
+                                          End Try
+                                      End Sub))
     End Sub
 
     Private Sub grdItemDetails_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdItemDetails.CellClick

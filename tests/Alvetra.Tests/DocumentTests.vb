@@ -435,4 +435,31 @@ Public Class DocumentTests
         Assert.Equal(rows(no), rows(newNo))
     End Sub
 
+    ''' <summary>Lines typed with real keys: code, Return, quantity, Return, Return for the next line.</summary>
+    <Fact>
+    Public Sub PurchaseOfTypedLinesSaved()
+        NewProduct(981, "Rice 1kg", 2, 3, 10)
+        NewProduct(982, "Oil 1L", 4, 6, 0)
+        If Scalar("SELECT SupNo FROM Suppliers WHERE SupNo = 971") Is Nothing Then Query("INSERT INTO Suppliers (SupNo, SupName, TypeNo) VALUES (971, 'Nile Pharma', 0)")
+        Dim pur = Forms.Purchase
+        pur.Show()
+        WhenShown(Of SuppliersList)(Sub(f)
+                                        f.grdSupList.CurrentCell = f.grdSupList.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("No").Value) = 971).Cells("Name")
+                                        f.grdSupList.Refresh()
+                                        f.btnOk.PerformClick()
+                                    End Sub)
+        pur.btnNew.PerformClick()
+        pur.txtReference.Text = "INV-77"
+        pur.Activate()
+        pur.grdItemDetails.Focus()
+        ' The code's Return used to move the cell while it was committed, and Mono committed again
+        ' without end (a stack overflow).
+        Typing("981", "{Return}", "3", "{Return}", "{Return}", "982", "{Return}", "2", "{Return}")
+        pur.btnNew.PerformClick()
+        Assert.Equal("&New", pur.btnNew.Text)
+        Dim lines = Query("SELECT ProdNumber, Quantity FROM ComDetails WHERE ComNo = @p0 AND ComYear = @p1 ORDER BY ProdNumber", CInt(pur.txtComNo.Text), CInt(pur.txtComYear.Text))
+        Assert.Equal({"981|3.00", "982|2.00"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "|" & r(1)).ToArray())
+        pur.Close()
+    End Sub
+
 End Class

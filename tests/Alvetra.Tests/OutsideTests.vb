@@ -100,6 +100,31 @@ Public Module OutsideRun
         End Using
         Return dt
     End Function
+
+    ''' <summary>
+    ''' Types as the user does, with real keys (xdotool on the display) into the active window,
+    ''' while a message loop of the program's kind runs: Return and Tab reach a grid's cell only
+    ''' through it (Application.DoEvents leaves the dialog keys out). A step is text to type, or an
+    ''' xdotool key name in braces ("{Return}"); the loop ends once all were handled.
+    ''' </summary>
+    Public Sub Typing(ParamArray steps() As String)
+        Dim ctx As New ApplicationContext
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 500}
+        Dim i As Integer = 0
+        AddHandler tmr.Tick, Sub()
+                                 If i = steps.Length Then
+                                     tmr.Stop()
+                                     ctx.ExitThread()
+                                     Return
+                                 End If
+                                 Dim strArgs = If(steps(i).StartsWith("{"), "key " & steps(i).Trim("{"c, "}"c), "type """ & steps(i) & """")
+                                 Process.Start(New ProcessStartInfo("xdotool", strArgs) With {.UseShellExecute = False}).WaitForExit()
+                                 i += 1
+                             End Sub
+        tmr.Start()
+        Application.Run(ctx)
+        tmr.Dispose()
+    End Sub
 End Module
 
 <Collection("Database")>
