@@ -157,6 +157,18 @@ Partial Public Class Consignment
         End If
         'Initial row handling
     End Sub
+
+    ''' <summary>
+    ''' A blank line at the end of the grid's table, where the next line is typed.
+    ''' </summary>
+    Private Sub AddGrdDataRowNew()
+        UpdateDataGridView = False
+        With CType(grdConsDetails.DataSource, DataSet).Tables(grdConsDetails.DataMember)
+            .Rows.Add(.NewRow)
+        End With
+        UpdateDataGridView = True
+    End Sub
+
     Private Sub SelectRates()
         DT50.Clear()
         With DA50
@@ -208,7 +220,8 @@ Partial Public Class Consignment
 
     Private Sub EnableButtons()
         grdConsDetails.ReadOnly = False
-        grdConsDetails.AllowUserToAddRows = True
+        ' Lines are typed on a blank line of the form's own (AddGrdDataRowNew), not on the grid's
+        ' new row: on a bound grid Mono adds two rows for it and loses the line typed.
         Try
             ' Columns are addressed by index here. The Try ignores grids that have fewer than ten
             ' columns.
@@ -294,10 +307,10 @@ Partial Public Class Consignment
             btnNew.Text = "&Save"
             btnClose.Text = "&Cancel"
             btnModify.Enabled = False
-            ' EnableButtons must run before the cell selection below. It turns on
-            ' AllowUserToAddRows, which supplies row 0 even when there are no lines.
+            ' The blank line added after the clearing is row 0 of the cell selection below.
             EnableButtons()
             DS1.Clear()
+            AddGrdDataRowNew()
             SelectRates()
             grdConsDetails.Focus()
             grdConsDetails.Item("Description", 0).Selected = True

@@ -45,6 +45,7 @@ Partial Public Class Consignment
             End Try
             objConn.Close()
             FillDetailsTemp()
+            AddGrdDataRowNew()
             grdConsDetails.Focus()
             grdConsDetails.Item("Description", grdConsDetails.RowCount() - 1).Selected() = True
         Else

@@ -174,8 +174,8 @@ Partial Public Class Consignment
     Private Sub DeleteRecord()
 
         With grdConsDetails
-            ' The grid's new-entry row counts in RowCount, so at 1 there is no real line to
-            ' delete.
+            ' The blank line where lines are typed counts in RowCount, so at 1 there is no real
+            ' line to delete.
             If .RowCount > 1 Then
                 ' Lines of type "Out" or with a blank type are deleted; lines of any other type
                 ' are left untouched.
@@ -225,7 +225,7 @@ Partial Public Class Consignment
             End If
 
 
-            ' Only the new-entry row is left, so currency and warehouse can be chosen again.
+            ' Only the blank line is left, so currency and warehouse can be chosen again.
             If .RowCount = 1 Then
                 cboConsCurrency.Enabled = True
                 cboWare1.Enabled = True

@@ -152,6 +152,8 @@ Partial Public Class Consignment
 
             Catch
             End Try
+            ' The last line filled, the next is typed on a new blank line.
+            If grdConsDetails.CurrentRow.Index = grdConsDetails.RowCount - 1 Then AddGrdDataRowNew()
 
             'If it's an UPDATE
         Else

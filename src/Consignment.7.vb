@@ -10,7 +10,8 @@ Partial Public Class Consignment
                 Handles grdConsDetails.RowPrePaint
         Try
             Dim objRow As DataGridViewRow = grdConsDetails.CurrentRow
-            If objRow.IsNewRow Then
+            ' The blank line (no product yet) takes only its Description, as the grid's new row did.
+            If objRow.IsNewRow Or objRow.Cells("Code").Value.ToString = "" Then
                 objRow.Cells("Qty").ReadOnly = True
                 objRow.Cells("Expiry").ReadOnly = True
                 objRow.Cells("Cost").ReadOnly = True

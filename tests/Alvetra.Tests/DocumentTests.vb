@@ -462,4 +462,28 @@ Public Class DocumentTests
         pur.Close()
     End Sub
 
+    ''' <summary>A consignment's line typed with real keys, on the blank line the form adds itself.</summary>
+    <Fact>
+    Public Sub ConsignmentOfATypedLineSaved()
+        If Scalar("SELECT WareNo FROM Warehouse WHERE WareNo = 2") Is Nothing Then Query("INSERT INTO Warehouse (WareNo, WareName) VALUES (2, N'Branch')")
+        NewProduct(983, "Soap", 1, 2, 30)
+        Dim con = Forms.Consignment
+        con.Show()
+        con.btnNew.PerformClick()
+        con.cboWare2.SelectedValue = 2
+        con.Activate()
+        con.grdConsDetails.Focus()
+        con.grdConsDetails.CurrentCell = con.grdConsDetails.Rows(0).Cells("Description")
+        ' On the grid's own new row Mono added two rows and lost the line; Save then said so.
+        Answering(Sub()
+                      Typing("983", "{Return}")
+                      con.grdConsDetails.CurrentCell = con.grdConsDetails.Rows(0).Cells("Qty")
+                      Typing("5", "{Return}")
+                      con.btnNew.PerformClick()
+                  End Sub)
+        Assert.Equal("&New", con.btnNew.Text)
+        Assert.Equal(5D, CDec(Scalar("SELECT Quantity FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1 AND ProdNumber = 983", CInt(con.txtConsNo.Text), CInt(con.txtConsYear.Text))))
+        con.Close()
+    End Sub
+
 End Class
