@@ -493,8 +493,18 @@ Partial Public Class EventSetup
         Return True
     End Function
 
-    Private Sub grdSeats_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles grdSeats.DataError
-
+    ''' <summary>
+    ''' Mono's combo cell hands its display text ("Balcony") to the number column, which refuses
+    ''' it: the value chosen goes into the row instead and the edit ends (the ticket lines too).
+    ''' </summary>
+    Private Sub grdSeats_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles grdSeats.DataError, grdTicketInfo.DataError
+        Dim grd As DataGridView = sender
+        If (e.Context And DataGridViewDataErrorContexts.Commit) <> 0 AndAlso TypeOf grd.EditingControl Is ComboBox Then
+            Dim objValue As Object = CType(grd.EditingControl, ComboBox).SelectedValue
+            grd.CancelEdit()
+            ' A blank line Mono's grid shows without a row of the table behind it keeps nothing.
+            If objValue IsNot Nothing AndAlso grd.Rows(e.RowIndex).DataBoundItem IsNot Nothing Then grd.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = objValue
+        End If
     End Sub
 
     ''' <summary>
@@ -596,10 +606,6 @@ Partial Public Class EventSetup
             grdTicketInfo.Rows(e.RowIndex).Cells("Ticket No").Value = CInt(pProdNumber)
             grdTicketInfo.Rows(e.RowIndex).Cells("Ticket").Value = pProdName
         End If
-    End Sub
-
-    Private Sub grdTicketInfo_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles grdTicketInfo.DataError
-
     End Sub
 
     ''' <summary>

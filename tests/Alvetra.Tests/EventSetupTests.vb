@@ -339,4 +339,28 @@ Public Class EventSetupTests
         Assert.Empty(Seen)
     End Sub
 
+    ''' <summary>
+    ''' A row of seats typed with real keys, its category chosen in the drop-down list (Mono's combo
+    ''' cell hands the name chosen to the number column, which refused it).
+    ''' </summary>
+    <Fact>
+    Public Sub SeatRowOfACategoryChosenFromTheListSaved()
+        Dim id = NewEvent(7, False)
+        Dim f = Open(New EventSetup)
+        f.TabControlCreateEvents.SelectedTab = f.TabPageCreateTickets
+        f.cboNewEvent.SelectedValue = id
+        f.btnModify.PerformClick()
+        f.Activate()
+        f.grdSeats.Focus()
+        f.grdSeats.CurrentCell = f.grdSeats.Rows(0).Cells("CategNo")
+        Dim cell = f.grdSeats.CurrentCell
+        Raise(f.grdSeats, "OnCellClick", New DataGridViewCellEventArgs(cell.ColumnIndex, cell.RowIndex))
+        Typing("S", "{Return}")
+        f.grdSeats.CurrentCell = f.grdSeats.CurrentRow.Cells("Row")
+        Typing("B", "{Tab}", "6", "{Return}")
+        f.btnModify.PerformClick()
+        Dim dr = Table("SELECT CategNo, [Row], SeatCount FROM Seats WHERE EventId = @p0", id).Rows.Cast(Of DataRow)().Single()
+        Assert.Equal("3|B|6", String.Join("|", dr.ItemArray))
+    End Sub
+
 End Class
