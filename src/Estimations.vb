@@ -185,7 +185,7 @@ Public Class Estimations
                 Case "Description"
                     ' An estimate may take any product, whether it is in stock or not.
                     pQtyOut = False
-                    pWareNo = ""
+                    pWareNo = CStr(0)
                     pSearchForStockValues(Me, "Estimation", grdDetails, Val(txtRate.Text), .Cells("Description").Value.ToString, False, _
                                           StockList.txtSearch, Nothing, Items, StockList)
                     UpdateDataGridView = False

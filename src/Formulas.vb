@@ -103,7 +103,7 @@ Public Class Formulas
                 Case "Description"
                     ' Any product may be a material, whether it is in stock or not.
                     pQtyOut = False
-                    pWareNo = ""
+                    pWareNo = CStr(0)
                     pSearchForStockValues(Me, "Formula", grdDetails, 1, .Cells("Description").Value.ToString, False, _
                                           StockList.txtSearch, Nothing, Items, StockList)
                     UpdateDataGridView = False

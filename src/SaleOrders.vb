@@ -179,7 +179,7 @@ Public Class SaleOrders
                 Case "Description"
                     ' An order may take any product, whether it is in stock or not.
                     pQtyOut = False
-                    pWareNo = ""
+                    pWareNo = CStr(0)
                     pSearchForStockValues(Me, "SaleOrder", grdDetails, Val(txtRate.Text), .Cells("Description").Value.ToString, False, _
                                           StockList.txtSearch, Nothing, Items, StockList)
                     UpdateDataGridView = False

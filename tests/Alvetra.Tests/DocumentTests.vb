@@ -486,4 +486,24 @@ Public Class DocumentTests
         con.Close()
     End Sub
 
+    ''' <summary>A material of two lots: its lot is chosen in the lot list (Items), with Return.</summary>
+    <Fact>
+    Public Sub FormulaMaterialOfTwoLotsTakenFromTheLotList()
+        NewProduct(914, "Yeast", 1, 2, 5)
+        Query("INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol, PriceId, Price) VALUES (914, 7, 1, 1, 1, 1, 2.5)")
+        NewProduct(915, "Bread", 0, 4, 0, production:=True)
+        Dim frm = Forms.Formulas
+        frm.Show()
+        frm.cboFormula.SelectedValue = 915
+        frm.btnModify.PerformClick()
+        WhenShown(Of Items)(Sub(f)
+                                f.grdItemsList.Refresh()
+                                Process.Start("xdotool", "key Return").WaitForExit()
+                            End Sub)
+        Enter(frm.grdDetails, 0, "Description", "914")
+        frm.btnModify.PerformClick()
+        Assert.Equal(1D, CDec(Scalar("SELECT Quantity FROM TFormulas WHERE FormulaNo = 915 AND ProdNumber = 914")))
+        frm.Close()
+    End Sub
+
 End Class
