@@ -429,15 +429,7 @@ Public Class AccountingTests
         pay.btnNew.PerformClick()
         With pay.grdDetailsUnpaid
             Dim line = .Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("InvNo").Value) = 9631)
-            ' The keys go to the focused control once the supplier list's window is gone.
-            .Focus()
-            For i = 1 To 20
-                Application.DoEvents() : Threading.Thread.Sleep(20)
-            Next
-            .CurrentCell = line.Cells("Paid")
-            SendKeys.SendWait("2500.50")
-            Application.DoEvents()
-            .CurrentCell = line.Cells("Reference")
+            OutsideRun.TypeInto(line.Cells("Paid"), "2500.50 {Return}")
             Assert.Equal(5499.5D, CDec(line.Cells("Rest").Value))
         End With
         Dim msgs = Answering(Sub() pay.btnNew.PerformClick())

@@ -462,4 +462,75 @@ Public Class DocumentTests
         Assert.Equal(other, Query(place, no, "SupName1").Rows(0).ItemArray)
     End Sub
 
+    ''' <summary>Lines typed with real keys: code, Return, quantity, Return, Return for the next line.</summary>
+    <Fact>
+    Public Sub PurchaseOfTypedLinesSaved()
+        NewProduct(981, "Rice 1kg", 2, 3, 10)
+        NewProduct(982, "Oil 1L", 4, 6, 0)
+        If Scalar("SELECT SupNo FROM Suppliers WHERE SupNo = 971") Is Nothing Then Query("INSERT INTO Suppliers (SupNo, SupName, TypeNo) VALUES (971, 'Nile Pharma', 0)")
+        Dim pur = Forms.Purchase
+        pur.Show()
+        WhenShown(Of SuppliersList)(Sub(f)
+                                        f.grdSupList.CurrentCell = f.grdSupList.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("No").Value) = 971).Cells("Name")
+                                        f.grdSupList.Refresh()
+                                        f.btnOk.PerformClick()
+                                    End Sub)
+        pur.btnNew.PerformClick()
+        pur.txtReference.Text = "INV-77"
+        pur.Activate()
+        pur.grdItemDetails.Focus()
+        ' The code's Return used to move the cell while it was committed, and Mono committed again
+        ' without end (a stack overflow).
+        Typing("981", "{Return}", "3", "{Return}", "{Return}", "982", "{Return}", "2", "{Return}")
+        pur.btnNew.PerformClick()
+        Assert.Equal("&New", pur.btnNew.Text)
+        Dim lines = Query("SELECT ProdNumber, Quantity FROM ComDetails WHERE ComNo = @p0 AND ComYear = @p1 ORDER BY ProdNumber", CInt(pur.txtComNo.Text), CInt(pur.txtComYear.Text))
+        Assert.Equal({"981|3.00", "982|2.00"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "|" & r(1)).ToArray())
+        pur.Close()
+    End Sub
+
+    ''' <summary>A consignment's line typed with real keys, on the blank line the form adds itself.</summary>
+    <Fact>
+    Public Sub ConsignmentOfATypedLineSaved()
+        If Scalar("SELECT WareNo FROM Warehouse WHERE WareNo = 2") Is Nothing Then Query("INSERT INTO Warehouse (WareNo, WareName) VALUES (2, N'Branch')")
+        NewProduct(983, "Soap", 1, 2, 30)
+        Dim con = Forms.Consignment
+        con.Show()
+        con.btnNew.PerformClick()
+        con.cboWare2.SelectedValue = 2
+        con.Activate()
+        con.grdConsDetails.Focus()
+        con.grdConsDetails.CurrentCell = con.grdConsDetails.Rows(0).Cells("Description")
+        ' On the grid's own new row Mono added two rows and lost the line; Save then said so.
+        Answering(Sub()
+                      Typing("983", "{Return}")
+                      con.grdConsDetails.CurrentCell = con.grdConsDetails.Rows(0).Cells("Qty")
+                      Typing("5", "{Return}")
+                      con.btnNew.PerformClick()
+                  End Sub)
+        Assert.Equal("&New", con.btnNew.Text)
+        Assert.Equal(5D, CDec(Scalar("SELECT Quantity FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1 AND ProdNumber = 983", CInt(con.txtConsNo.Text), CInt(con.txtConsYear.Text))))
+        con.Close()
+    End Sub
+
+    ''' <summary>A material of two lots: its lot is chosen in the lot list (Items), with Return.</summary>
+    <Fact>
+    Public Sub FormulaMaterialOfTwoLotsTakenFromTheLotList()
+        NewProduct(914, "Yeast", 1, 2, 5)
+        Query("INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol, PriceId, Price) VALUES (914, 7, 1, 1, 1, 1, 2.5)")
+        NewProduct(915, "Bread", 0, 4, 0, production:=True)
+        Dim frm = Forms.Formulas
+        frm.Show()
+        frm.cboFormula.SelectedValue = 915
+        frm.btnModify.PerformClick()
+        WhenShown(Of Items)(Sub(f)
+                                f.grdItemsList.Refresh()
+                                Process.Start("xdotool", "key Return").WaitForExit()
+                            End Sub)
+        Enter(frm.grdDetails, 0, "Description", "914")
+        frm.btnModify.PerformClick()
+        Assert.Equal(1D, CDec(Scalar("SELECT Quantity FROM TFormulas WHERE FormulaNo = 915 AND ProdNumber = 914")))
+        frm.Close()
+    End Sub
+
 End Class

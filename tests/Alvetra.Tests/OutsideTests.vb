@@ -77,29 +77,17 @@ Public Module OutsideRun
     End Sub
 
     ''' <summary>
-    ''' Clicks the cell with the mouse, then types with real keys (xdotool): the words of keys are
-    ''' typed, those in braces pressed ("101 {Return}"), each press given a second to be answered.
-    ''' A message loop runs meanwhile: Mono hands Return and the arrows to the grid from there only.
+    ''' Clicks the cell with the mouse, then types with real keys as Typing does: the words of keys
+    ''' are typed, those in braces pressed ("101 {Return}").
     ''' </summary>
     Public Sub TypeInto(cell As DataGridViewCell, keys As String)
         Dim grd = cell.DataGridView
         Dim r = grd.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, False)
         Dim pt = grd.PointToScreen(New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2))
-        Dim script = String.Format("xdotool mousemove {0} {1} click 1; sleep 0.5", pt.X, pt.Y)
-        For Each k In keys.Split(" "c)
-            script &= If(k.StartsWith("{"), "; xdotool key " & k.Trim("{"c, "}"c) & "; sleep 1", "; xdotool type " & k)
-        Next
         grd.FindForm().Activate()
         Application.DoEvents()
-        Dim ctx As New ApplicationContext
-        Dim xdo = Process.Start("sh", "-c """ & script & """")
-        Dim tmr As New Windows.Forms.Timer With {.Interval = 100}
-        AddHandler tmr.Tick, Sub()
-                                 If xdo.HasExited Then ctx.ExitThread()
-                             End Sub
-        tmr.Start()
-        Application.Run(ctx)
-        tmr.Dispose()
+        Process.Start("xdotool", String.Format("mousemove {0} {1} click 1", pt.X, pt.Y)).WaitForExit()
+        Typing(keys.Split(" "c))
     End Sub
 
     Public Sub Execute(sql As String, ParamArray values() As Object)
@@ -126,6 +114,31 @@ Public Module OutsideRun
         End Using
         Return dt
     End Function
+
+    ''' <summary>
+    ''' Types as the user does, with real keys (xdotool on the display) into the active window,
+    ''' while a message loop of the program's kind runs: Return and Tab reach a grid's cell only
+    ''' through it (Application.DoEvents leaves the dialog keys out). A step is text to type, or an
+    ''' xdotool key name in braces ("{Return}"); the loop ends once all were handled.
+    ''' </summary>
+    Public Sub Typing(ParamArray steps() As String)
+        Dim ctx As New ApplicationContext
+        Dim tmr As New Windows.Forms.Timer With {.Interval = 500}
+        Dim i As Integer = 0
+        AddHandler tmr.Tick, Sub()
+                                 If i = steps.Length Then
+                                     tmr.Stop()
+                                     ctx.ExitThread()
+                                     Return
+                                 End If
+                                 Dim strArgs = If(steps(i).StartsWith("{"), "key " & steps(i).Trim("{"c, "}"c), "type """ & steps(i) & """")
+                                 Process.Start(New ProcessStartInfo("xdotool", strArgs) With {.UseShellExecute = False}).WaitForExit()
+                                 i += 1
+                             End Sub
+        tmr.Start()
+        Application.Run(ctx)
+        tmr.Dispose()
+    End Sub
 End Module
 
 <Collection("Database")>

@@ -450,16 +450,8 @@ Public Class SaleTests
                                 End Sub)
         o.btnNewProd.PerformClick()
         Dim row = o.grdList.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("ProdNumber").Value) = 106)
-        ' The keys go to the focused control once the stock list's window is gone.
-        o.grdList.Focus()
-        For i = 1 To 20
-            Application.DoEvents() : Threading.Thread.Sleep(20)
-        Next
-        For Each typed In {New String() {"Order", "5"}, New String() {"602", "12"}}
-            o.grdList.CurrentCell = row.Cells(typed(0))
-            SendKeys.SendWait(typed(1))
-            Application.DoEvents()
-        Next
+        OutsideRun.TypeInto(row.Cells("Order"), "5 {Return}")
+        OutsideRun.TypeInto(row.Cells("602"), "12 {Return}")
         o.btnNew.PerformClick()
         Dim no = CInt(o.txtNo.Text)
         Assert.Equal(5D, CDec(Scalar("SELECT Qty FROM Orders WHERE OrderNo = @p0 AND ProdNumber = 106 AND SupNo IS NULL", no)))
