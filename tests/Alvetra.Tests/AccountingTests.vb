@@ -436,6 +436,7 @@ Public Class AccountingTests
         Assert.True("&New" = pay.btnNew.Text, String.Join(" | ", msgs))
         pay.Close()
         Assert.Equal(2500.5D, CDec(Run("SELECT InvPaid FROM PayDetails WHERE InvNo = 9631 AND InvYear = 2030 AND InvType = 'PR'").Rows(0)(0)))
+        Run("DELETE FROM ComTitle WHERE ComNo = 9631 AND ComYear = 2030")
     End Sub
 
 End Class

@@ -228,6 +228,8 @@ Public Class OutsideDatabaseTests
             Dim row = CType(f.DataGridView1.DataSource, DataTable).Rows(0)
             Assert.Equal({"40100037", "Acme", "INV-5", "PU"}, {row("ACCT_NO"), row("ACCT_NAME"), row("INV_NO"), row("TYPE")})
         End Using
+        ' Not left as the last purchase, whose empty totals the Purchase form would open on.
+        Execute("DELETE FROM ComTitle WHERE ComNo = 5 AND ComYear = 2026")
     End Sub
 
     ''' <summary>
