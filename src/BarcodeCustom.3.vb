@@ -170,8 +170,9 @@ Partial Public Class BarcodeCustom
         Dim strSQL As String = ""
         Dim rpto As CrystalDecisions.CrystalReports.Engine.ReportObject
         For Each rpto In rptDocument.ReportDefinition.ReportObjects
-            ' Only field objects become rows. Text, line and other report objects are skipped.
-            If rpto.Kind = CrystalDecisions.[Shared].ReportObjectKind.FieldObject Then
+            ' Only field objects become rows. Text, line and other report objects are skipped,
+            ' and so is Curr1: it is not stored, the label's reading builds it from SaleTTC1.
+            If rpto.Kind = CrystalDecisions.[Shared].ReportObjectKind.FieldObject AndAlso rpto.Name <> "Curr1" Then
                 Dim myFieldObject As CrystalDecisions.CrystalReports.Engine.FieldObject
                 myFieldObject = CType(rpto, CrystalDecisions.CrystalReports.Engine.FieldObject)
                 With rptDocument.ReportDefinition
@@ -322,6 +323,8 @@ Partial Public Class BarcodeCustom
         ''''''''''''''''''''''''''''''''' Insert Data From DT '''''''''''''''''''''''''''''''
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         For i As Integer = 0 To DT.Rows.Count - 1
+            ' The Curr1 row is built from SaleTTC1 when the label is read: it is not stored.
+            If DT.Rows(i)("FieldName").ToString = "Curr1" Then Continue For
             Command = New SqlClient.SqlCommand
             With Command
                 .Connection = AlvetraClass.objConn

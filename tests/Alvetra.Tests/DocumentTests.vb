@@ -437,7 +437,8 @@ Public Class DocumentTests
 
     ''' <summary>
     ''' While a label is modified, a field's new X shows when the preview is clicked (a real click),
-    ''' and choosing another field fills its boxes without saving the first field's into it.
+    ''' and choosing another field fills its boxes without saving the first field's into it; the
+    ''' field list shows Curr1 once.
     ''' </summary>
     <Fact>
     Public Sub LabelFieldMovedAndAnotherChosenKeepsItsPlace()
@@ -446,6 +447,7 @@ Public Class DocumentTests
         Dim no = CInt(lbl.txtBarNo.Text)
         Dim place = "SELECT LocX, LocY, SizeW, SizeH FROM BarcCustom WHERE BarNo = @p0 AND FieldName = @p1"
         Dim other = Query(place, no, "SupName1").Rows(0).ItemArray
+        Assert.Equal(1, lbl.cboFieldName.Items.Cast(Of DataRowView)().Count(Function(r) CStr(r("FieldName")) = "Curr1"))
         lbl.btnModify.PerformClick()
         Dim box = lbl.grBxLabel.Controls.Cast(Of TextBox)().First(Function(x) CStr(x.Tag) = lbl.cboFieldName.Text)
         lbl.nupFieldLocX.Value = 900
@@ -459,6 +461,8 @@ Public Class DocumentTests
         lbl.cboFieldName.SelectedValue = "SupName1"
         lbl.btnModify.PerformClick()
         lbl.Close()
+        ' Curr1 is built from SaleTTC1 when the label is read: the Save stores no Curr1 row.
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM BarcCustom WHERE BarNo = @p0 AND FieldName = 'Curr1'", no)))
         Assert.Equal(other, Query(place, no, "SupName1").Rows(0).ItemArray)
     End Sub
 
