@@ -105,8 +105,38 @@ Partial Public Class EventSetup
 
     Private Sub EditGrid(ByVal grd As DataGridView, ByVal blnEdit As Boolean)
         grd.ReadOnly = Not blnEdit
-        grd.AllowUserToAddRows = blnEdit
         grd.AllowUserToDeleteRows = blnEdit
+        ' Rows are typed on a blank line of the form's own, not on the grid's new row: on a bound
+        ' grid Mono adds two rows for it and loses what is chosen on the second.
+        If blnEdit Then AddGrdDataRowNew(grd)
+    End Sub
+
+    ''' <summary>
+    ''' A blank line at the end of the grid's table, where the next row is typed.
+    ''' </summary>
+    Private Sub AddGrdDataRowNew(ByVal grd As DataGridView)
+        With CType(grd.DataSource, DataTable)
+            .Rows.Add(.NewRow)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' The last line filled, the next is typed on a new blank line.
+    ''' </summary>
+    Private Sub grdSeats_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdSeats.CellValueChanged, grdTicketInfo.CellValueChanged
+        If btnModify.Text = "&Save" And e.RowIndex = CType(sender, DataGridView).RowCount - 1 Then AddGrdDataRowNew(sender)
+    End Sub
+
+    ''' <summary>
+    ''' Mono's combo cell shows the number it holds ("2"), not its name in the list ("Balcony"):
+    ''' the name is looked up here.
+    ''' </summary>
+    Private Sub grdSeats_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles grdSeats.CellFormatting, grdTicketInfo.CellFormatting
+        Dim cboColumn As DataGridViewComboBoxColumn = TryCast(CType(sender, DataGridView).Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
+        If cboColumn Is Nothing OrElse Not IsNumeric(e.Value) Then Exit Sub
+        For Each dr As DataRow In CType(cboColumn.DataSource, DataTable).Select(cboColumn.ValueMember & " = " & CInt(e.Value))
+            e.Value = dr(cboColumn.DisplayMember) : e.FormattingApplied = True
+        Next
     End Sub
 
 #End Region
@@ -479,7 +509,7 @@ Partial Public Class EventSetup
     Private Function SaveSeats() As Boolean
         grdSeats.EndEdit()
         CType(Me.BindingContext(DTSeats), CurrencyManager).EndCurrentEdit()
-        ' A blank line is left out of the save (Mono's grid hands its empty new line to the table).
+        ' The blank line where the next row is typed is left out of the save.
         For Each dr As DataRow In DTSeats.Select("[Row] IS NULL AND SeatCount IS NULL")
             dr.AcceptChanges()
         Next
@@ -502,9 +532,25 @@ Partial Public Class EventSetup
         If (e.Context And DataGridViewDataErrorContexts.Commit) <> 0 AndAlso TypeOf grd.EditingControl Is ComboBox Then
             Dim objValue As Object = CType(grd.EditingControl, ComboBox).SelectedValue
             grd.CancelEdit()
-            ' A blank line Mono's grid shows without a row of the table behind it keeps nothing.
-            If objValue IsNot Nothing AndAlso grd.Rows(e.RowIndex).DataBoundItem IsNot Nothing Then grd.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = objValue
+            If objValue IsNot Nothing Then grd.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = objValue
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Mono's combo cell opens its list at the last name chosen in the column, not at the row's
+    ''' own, and leaving it put that name in the row: the list starts at the row's name. A name
+    ''' clicked in the list is committed at once, so that the next click moves the cell.
+    ''' </summary>
+    Private Sub grdSeats_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles grdSeats.EditingControlShowing, grdTicketInfo.EditingControlShowing
+        If Not TypeOf e.Control Is ComboBox Then Exit Sub
+        Dim cbo As ComboBox = e.Control
+        cbo.SelectedIndex = cbo.FindStringExact(CType(sender, DataGridView).CurrentCell.FormattedValue)
+        RemoveHandler cbo.SelectionChangeCommitted, AddressOf cboGrid_SelectionChangeCommitted
+        AddHandler cbo.SelectionChangeCommitted, AddressOf cboGrid_SelectionChangeCommitted
+    End Sub
+
+    Private Sub cboGrid_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
+        CType(sender, DataGridViewComboBoxEditingControl).EditingControlDataGridView.EndEdit()
     End Sub
 
     ''' <summary>
@@ -525,7 +571,7 @@ Partial Public Class EventSetup
         If btnModify.Text <> "&Save" Or grdSeats.CurrentRow Is Nothing Then Exit Sub
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             With grdSeats
-                If .CurrentRow.Index = .RowCount - 2 AndAlso .Rows(.RowCount - 1).IsNewRow AndAlso .CurrentRow.Cells("Row").Value & "" <> "" Then
+                If .CurrentRow.Index = .RowCount - 2 AndAlso .CurrentRow.Cells("Row").Value & "" <> "" Then
                     .CurrentCell = .CurrentRow.Cells("CategNo")
                 End If
             End With
@@ -592,8 +638,8 @@ Partial Public Class EventSetup
     Private Sub grdTicketInfo_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdTicketInfo.CellClick
         If btnModify.Text <> "&Save" Or e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
         If grdTicketInfo.Columns(e.ColumnIndex).Name <> "Ticket" And grdTicketInfo.Columns(e.ColumnIndex).Name <> "Ticket No" Then Exit Sub
-        ' A ticket goes on a line once its category is chosen (the grid's blank line is not one yet).
-        If grdTicketInfo.Rows(e.RowIndex).IsNewRow Then Exit Sub
+        ' A ticket goes on a line once its category is chosen (the blank line is not one yet).
+        If IsDBNull(grdTicketInfo.Rows(e.RowIndex).Cells("CategNo").Value) Then Exit Sub
         pProdNumber = grdTicketInfo.Rows(e.RowIndex).Cells("Ticket No").Value & ""
         pWareNo = CStr(pDTConfig.Rows(0)("WareNo"))
         With StockList
@@ -625,7 +671,7 @@ Partial Public Class EventSetup
     ''' </summary>
     Private Sub txtTicketName_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTicketName.Leave
         If txtTicketName.ReadOnly Or grdTicketInfo.CurrentRow Is Nothing Then Exit Sub
-        If grdTicketInfo.CurrentRow.IsNewRow Or txtTicketName.Text = grdTicketInfo.CurrentRow.Cells("Ticket").Value & "" Then Exit Sub
+        If IsDBNull(grdTicketInfo.CurrentRow.Cells("CategNo").Value) Or txtTicketName.Text = grdTicketInfo.CurrentRow.Cells("Ticket").Value & "" Then Exit Sub
         Dim cmd As New SqlCommand("SELECT ProdNumber FROM Stock WHERE ProdName = @ProdName ", objConn)
         cmd.Parameters.AddWithValue("@ProdName", txtTicketName.Text)
         objConn.Open()

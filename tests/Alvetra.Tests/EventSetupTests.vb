@@ -79,7 +79,7 @@ Public Class EventSetupTests
         ctl.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {e.GetType()}, Nothing).Invoke(ctl, {e})
     End Sub
 
-    ''' <summary>EventSetup on the Tickets tab with the event's line, in Save mode, a line of category 2 added.</summary>
+    ''' <summary>EventSetup on the Tickets tab with the event's line, in Save mode, its blank line given category 2.</summary>
     Private Function TicketLines(id As Integer) As EventSetup
         Dim f = Open(New EventSetup)
         f.TabControlCreateEvents.SelectedTab = f.TabPageTickets
@@ -87,10 +87,7 @@ Public Class EventSetupTests
         f.grdTickets.Refresh()
         Assert.Equal(CStr(id), f.txtEventNo.Text)
         f.btnModify.PerformClick()
-        Dim lines = CType(f.grdTicketInfo.DataSource, DataTable)
-        Dim dr = lines.NewRow()
-        dr("CategNo") = 2
-        lines.Rows.Add(dr)
+        CType(f.grdTicketInfo.DataSource, DataTable).Rows(0)("CategNo") = 2
         f.grdTicketInfo.CurrentCell = f.grdTicketInfo.Rows(0).Cells("Ticket")
         Return f
     End Function
@@ -340,8 +337,9 @@ Public Class EventSetupTests
     End Sub
 
     ''' <summary>
-    ''' A row of seats typed with real keys, its category chosen in the drop-down list (Mono's combo
-    ''' cell hands the name chosen to the number column, which refused it).
+    ''' Two rows of seats typed with real keys, each category chosen in the drop-down list (Mono's
+    ''' combo cell hands the name chosen to the number column, which refused it; the grid's own new
+    ''' row lost the second row) and shown by its name.
     ''' </summary>
     <Fact>
     Public Sub SeatRowOfACategoryChosenFromTheListSaved()
@@ -350,17 +348,15 @@ Public Class EventSetupTests
         f.TabControlCreateEvents.SelectedTab = f.TabPageCreateTickets
         f.cboNewEvent.SelectedValue = id
         f.btnModify.PerformClick()
-        f.Activate()
-        f.grdSeats.Focus()
-        f.grdSeats.CurrentCell = f.grdSeats.Rows(0).Cells("CategNo")
-        Dim cell = f.grdSeats.CurrentCell
-        Raise(f.grdSeats, "OnCellClick", New DataGridViewCellEventArgs(cell.ColumnIndex, cell.RowIndex))
-        Typing("S", "{Return}")
-        f.grdSeats.CurrentCell = f.grdSeats.CurrentRow.Cells("Row")
-        Typing("B", "{Tab}", "6", "{Return}")
+        For Each r In {New String() {"S", "B"}, New String() {"B", "C"}}
+            Dim i = f.grdSeats.RowCount - 1
+            TypeInto(f.grdSeats.Rows(i).Cells("CategNo"), r(0) & " {Return}")
+            TypeInto(f.grdSeats.Rows(i).Cells("Row"), r(1) & " {Tab} 6 {Return}")
+        Next
+        Assert.Equal("Stalls", f.grdSeats.Rows(0).Cells("CategNo").FormattedValue)
         f.btnModify.PerformClick()
-        Dim dr = Table("SELECT CategNo, [Row], SeatCount FROM Seats WHERE EventId = @p0", id).Rows.Cast(Of DataRow)().Single()
-        Assert.Equal("3|B|6", String.Join("|", dr.ItemArray))
+        Dim rows = Table("SELECT CategNo, [Row], SeatCount FROM Seats WHERE EventId = @p0 ORDER BY Id", id).Rows.Cast(Of DataRow)()
+        Assert.Equal({"3|B|6", "2|C|6"}, rows.Select(Function(dr) String.Join("|", dr.ItemArray)))
     End Sub
 
 End Class
