@@ -225,6 +225,8 @@ Partial Public Class Consignment
             End If
 
 
+            ' The blank line taken out (its x, or a code typed again), the next is typed on a new one.
+            If .RowCount = 0 OrElse .Rows(.RowCount - 1).Cells("Code").Value.ToString <> "" Then AddGrdDataRowNew()
             ' Only the blank line is left, so currency and warehouse can be chosen again.
             If .RowCount = 1 Then
                 cboConsCurrency.Enabled = True

@@ -742,7 +742,7 @@ Partial Public Class Stock
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
             If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
             If grdOffers.Columns(e.ColumnIndex).Name = "grdBtnOfferDel" Then
-                grdOffers.Rows.RemoveAt(e.RowIndex)
+                RemoveRowInGrd(grdOffers.Rows(e.RowIndex))
                 If grdOffers.RowCount = 0 Then AddGrdOfferNewRow()
             End If
         End If

@@ -701,8 +701,9 @@ Partial Class Stock
                 With objCmd.Parameters
                     .Clear()
                     .AddWithValue("@ProdNumber", Me.txtProdNumber.Text)
-                    .AddWithValue("@Qty", Me.grdOffers.Rows(r).Cells(0).Value)
-                    .AddWithValue("@Offer", Me.grdOffers.Rows(r).Cells(1).Value)
+                    ' By name: Mono puts the x column first when the page is first shown.
+                    .AddWithValue("@Qty", Me.grdOffers.Rows(r).Cells("Qty").Value)
+                    .AddWithValue("@Offer", Me.grdOffers.Rows(r).Cells("Offer").Value)
 
                 End With
 

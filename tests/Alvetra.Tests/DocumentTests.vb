@@ -489,7 +489,10 @@ Public Class DocumentTests
         pur.Close()
     End Sub
 
-    ''' <summary>A consignment's line typed with real keys, on the blank line the form adds itself.</summary>
+    ''' <summary>
+    ''' A consignment's line typed with real keys, on the blank line the form adds itself: after a
+    ''' code not found (its line is taken out and a blank one added); the blank line's x leaves one.
+    ''' </summary>
     <Fact>
     Public Sub ConsignmentOfATypedLineSaved()
         If Scalar("SELECT WareNo FROM Warehouse WHERE WareNo = 2") Is Nothing Then Query("INSERT INTO Warehouse (WareNo, WareName) VALUES (2, N'Branch')")
@@ -503,9 +506,11 @@ Public Class DocumentTests
         con.grdConsDetails.CurrentCell = con.grdConsDetails.Rows(0).Cells("Description")
         ' On the grid's own new row Mono added two rows and lost the line; Save then said so.
         Answering(Sub()
-                      Typing("983", "{Return}")
+                      Typing("98399", "{Return}", "983", "{Return}")
+                      OutsideRun.TypeInto(con.grdConsDetails.Rows(1).Cells("grdBtnDelete"), "")
                       con.grdConsDetails.CurrentCell = con.grdConsDetails.Rows(0).Cells("Qty")
                       Typing("5", "{Return}")
+                      Assert.Equal(2, con.grdConsDetails.RowCount)
                       con.btnNew.PerformClick()
                   End Sub)
         Assert.Equal("&New", con.btnNew.Text)

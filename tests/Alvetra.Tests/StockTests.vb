@@ -551,6 +551,32 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
+    ''' Two offers typed with real keys, the x of the first clicked: only the second is saved (the
+    ''' deleted one stayed in DTOffers and on screen; the save read the x column for the quantity).
+    ''' </summary>
+    <Fact>
+    Public Sub OfferDeletedWithItsXIsNotSaved()
+        Execute("DELETE FROM Stock WHERE ProdNumber = 9702; DELETE FROM Offers WHERE ProdNumber = 9702; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, LastCost, LastCostCurr, Sale, SaleCurr, WSale, WSaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (9702, 'Offer Test', 1, 1, 10, 1, 10, 1, 0, 0, 0, '')")
+        ' Switch 19 shows the offers page.
+        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(19, 1).Insert(19, "1")
+        Dim stk = Forms.Stock
+        stk.Show()
+        stk.FindStockItem("9702")
+        stk.btnModify.PerformClick()
+        stk.TabControlAll.SelectedTab = stk.TabPageOffers
+        With stk.grdOffers
+            OutsideRun.TypeInto(.Rows(0).Cells("Qty"), "10 {Tab} 2 {Return} {Return}")
+            OutsideRun.TypeInto(.Rows(1).Cells("Qty"), "20 {Tab} 5 {Return}")
+            OutsideRun.TypeInto(.Rows(0).Cells("grdBtnOfferDel"), "")
+        End With
+        Answering(Sub() stk.btnModify.PerformClick())
+        stk.Close()
+        Module1.pCurrentConfig = New String("0"c, 120)
+        Assert.Equal({"20.00|5"}, Table("SELECT Qty, Offer FROM Offers WHERE ProdNumber = 9702").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
+    End Sub
+
+    ''' <summary>
     ''' File > Data Collector > Import with a collector file that holds a transfer and a product
     ''' location (no count): the transfer is written (TrsTitle, TrsDetails), the quantity moves
     ''' from the first warehouse to the second, and the location lands in ProdZone.
