@@ -125,7 +125,8 @@ Public Class AdSearch
         ElseIf e.KeyCode = Keys.PageDown Then
             e.Handled = True
             grd.Focus()
-            SendKeys.Send("{PGDN}")
+            ' A page as Downs: Mono's SendKeys types {PGDN} as an apostrophe.
+            SendKeys.Send("{DOWN " & grd.DisplayedRowCount(False) & "}")
         End If
     End Sub
 End Class

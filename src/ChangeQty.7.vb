@@ -165,7 +165,8 @@ Partial Public Class ChangeQty
         ElseIf e.KeyCode = Keys.PageDown Then
             e.Handled = True
             grdListStock.Focus()
-            SendKeys.Send("{PGDN}")
+            ' A page as Downs: Mono's SendKeys types {PGDN} as an apostrophe and {PGUP} as a 1.
+            SendKeys.Send("{DOWN " & grdListStock.DisplayedRowCount(False) & "}")
         ElseIf e.KeyCode = Keys.Up Then
             e.Handled = True
             grdListStock.Focus()
@@ -174,7 +175,7 @@ Partial Public Class ChangeQty
             e.Handled = True
             grdListStock.Focus()
 
-            SendKeys.Send("{PGUP}")
+            SendKeys.Send("{UP " & grdListStock.DisplayedRowCount(False) & "}")
         End If
 
     End Sub

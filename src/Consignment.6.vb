@@ -169,7 +169,8 @@ Partial Public Class Consignment
                     Exit For
                 End If
             Next
-            SendKeys.Send("{PGDN}")
+            ' Down to the blank line below: Mono's SendKeys typed the {PGDN} here as an apostrophe in this line.
+            SendKeys.Send("{DOWN}")
         End If
 
         UpdateDataGridView = True

@@ -597,11 +597,12 @@ Partial Public Class Projects
         If e.KeyCode = Keys.Down Then
             strKey = "{DOWN}"
         ElseIf e.KeyCode = Keys.PageDown Then
-            strKey = "{PGDN}"
+            ' A page as Downs: Mono's SendKeys types {PGDN} as an apostrophe and {PGUP} as a 1.
+            strKey = "{DOWN " & grdDetails.DisplayedRowCount(False) & "}"
         ElseIf e.KeyCode = Keys.Up Then
             strKey = "{UP}"
         ElseIf e.KeyCode = Keys.PageUp Then
-            strKey = "{PGUP}"
+            strKey = "{UP " & grdDetails.DisplayedRowCount(False) & "}"
         End If
         If strKey <> "" Then
             e.Handled = True

@@ -425,7 +425,8 @@ Public Class RecommendList
         ElseIf e.KeyCode = Keys.PageDown Then
             e.Handled = True
             grdRecomList.Focus()
-            SendKeys.Send("{PGDN}")
+            ' A page as Downs: Mono's SendKeys types {PGDN} as an apostrophe and {PGUP} as a 1.
+            SendKeys.Send("{DOWN " & grdRecomList.DisplayedRowCount(False) & "}")
         ElseIf e.KeyCode = Keys.Up Then
             e.Handled = True
             grdRecomList.Focus()
@@ -433,7 +434,7 @@ Public Class RecommendList
         ElseIf e.KeyCode = Keys.PageUp Then
             e.Handled = True
             grdRecomList.Focus()
-            SendKeys.Send("{PGUP}")
+            SendKeys.Send("{UP " & grdRecomList.DisplayedRowCount(False) & "}")
         End If
     End Sub
 

@@ -457,7 +457,8 @@ Public Class StockList
         ElseIf e.KeyCode = Keys.PageDown Then
             e.Handled = True
             grdStockList.Focus()
-            System.Windows.Forms.SendKeys.Send("{PGDN}")
+            ' A page as Downs: Mono's SendKeys types {PGDN} as an apostrophe and {PGUP} as a 1.
+            System.Windows.Forms.SendKeys.Send("{DOWN " & grdStockList.DisplayedRowCount(False) & "}")
         ElseIf e.KeyCode = Keys.Up Then
             e.Handled = True
             grdStockList.Focus()
@@ -465,7 +466,7 @@ Public Class StockList
         ElseIf e.KeyCode = Keys.PageUp Then
             e.Handled = True
             grdStockList.Focus()
-            System.Windows.Forms.SendKeys.Send("{PGUP}")
+            System.Windows.Forms.SendKeys.Send("{UP " & grdStockList.DisplayedRowCount(False) & "}")
         End If
     End Sub
 

@@ -502,7 +502,8 @@ Public Class SuppliersList
             ' the selection.
             e.Handled = True : grdSupList.Focus() : SendKeys.Send("{DOWN}")
         ElseIf e.KeyCode = Keys.Next Then
-            e.Handled = True : grdSupList.Focus() : SendKeys.Send("{PGDN}")
+            ' A page as Downs: Mono's SendKeys types {PGDN} as an apostrophe.
+            e.Handled = True : grdSupList.Focus() : SendKeys.Send("{DOWN " & grdSupList.DisplayedRowCount(False) & "}")
         End If
     End Sub
 

@@ -224,7 +224,8 @@ Public Class TestList
         ElseIf e.KeyCode = Keys.Next Then
             e.Handled = True
             grd.Focus()
-            SendKeys.Send("{PGDN}")
+            ' A page as Downs: Mono's SendKeys types {PGDN} as an apostrophe and {PGUP} as a 1.
+            SendKeys.Send("{DOWN " & grd.DisplayedRowCount(False) & "}")
         ElseIf e.KeyCode = Keys.Up Then
             e.Handled = True
             grd.Focus()
@@ -232,7 +233,7 @@ Public Class TestList
         ElseIf e.KeyCode = Keys.Prior Then
             e.Handled = True
             grd.Focus()
-            SendKeys.Send("{PGUP}")
+            SendKeys.Send("{UP " & grd.DisplayedRowCount(False) & "}")
         End If
     End Sub
 

@@ -472,13 +472,12 @@ Public Class DocumentTests
         NewProduct(981, "Rice 1kg", 2, 3, 10)
         NewProduct(982, "Oil 1L", 4, 6, 0)
         If Scalar("SELECT SupNo FROM Suppliers WHERE SupNo = 971") Is Nothing Then Query("INSERT INTO Suppliers (SupNo, SupName, TypeNo) VALUES (971, 'Nile Pharma', 0)")
+        If Scalar("SELECT SupNo FROM Suppliers WHERE SupNo = 972") Is Nothing Then Query("INSERT INTO Suppliers (SupNo, SupName, TypeNo) VALUES (972, 'Nile Traders', 0)")
         Dim pur = Forms.Purchase
         pur.Show()
-        WhenShown(Of SuppliersList)(Sub(f)
-                                        f.grdSupList.CurrentCell = f.grdSupList.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("No").Value) = 971).Cells("Name")
-                                        f.grdSupList.Refresh()
-                                        f.btnOk.PerformClick()
-                                    End Sub)
+        ' The supplier's name typed in the list's search, PageDown goes to the last one found (Mono's
+        ' SendKeys typed the list's {PGDN} into the search as an apostrophe, which found none).
+        WhenShown(Of SuppliersList)(Sub(f) Typing("Nile", "{Next}", "{Return}"))
         pur.btnNew.PerformClick()
         pur.txtReference.Text = "INV-77"
         pur.Activate()
@@ -490,17 +489,20 @@ Public Class DocumentTests
         Assert.Equal("&New", pur.btnNew.Text)
         Dim lines = Query("SELECT ProdNumber, Quantity FROM ComDetails WHERE ComNo = @p0 AND ComYear = @p1 ORDER BY ProdNumber", CInt(pur.txtComNo.Text), CInt(pur.txtComYear.Text))
         Assert.Equal({"981|3.00", "982|2.00"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "|" & r(1)).ToArray())
+        Assert.Equal(972, CInt(Scalar("SELECT SupNo FROM ComTitle WHERE ComNo = @p0 AND ComYear = @p1", CInt(pur.txtComNo.Text), CInt(pur.txtComYear.Text))))
         pur.Close()
     End Sub
 
     ''' <summary>
     ''' A consignment's line typed with real keys, on the blank line the form adds itself: after a
-    ''' code not found (its line is taken out and a blank one added); the blank line's x leaves one.
+    ''' code not found (its line is taken out and a blank one added); the blank line's x leaves one;
+    ''' a code typed again adds 1 to its line, and the next is typed on the blank line.
     ''' </summary>
     <Fact>
     Public Sub ConsignmentOfATypedLineSaved()
         If Scalar("SELECT WareNo FROM Warehouse WHERE WareNo = 2") Is Nothing Then Query("INSERT INTO Warehouse (WareNo, WareName) VALUES (2, N'Branch')")
         NewProduct(983, "Soap", 1, 2, 30)
+        NewProduct(984, "Sponge", 1, 3, 30)
         Dim con = Forms.Consignment
         con.Show()
         con.btnNew.PerformClick()
@@ -514,11 +516,17 @@ Public Class DocumentTests
                       OutsideRun.TypeInto(con.grdConsDetails.Rows(1).Cells("grdBtnDelete"), "")
                       con.grdConsDetails.CurrentCell = con.grdConsDetails.Rows(0).Cells("Qty")
                       Typing("5", "{Return}")
-                      Assert.Equal(2, con.grdConsDetails.RowCount)
+                      ' Typed again, a code adds 1 to its line and the cursor goes down to the blank line
+                      ' (Mono typed the form's {PGDN} as an apostrophe into the line, and 984 after it).
+                      OutsideRun.TypeInto(con.grdConsDetails.Rows(1).Cells("Description"), "983 {Return}")
+                      Assert.Equal(1, con.grdConsDetails.CurrentCell.RowIndex)
+                      Typing("984", "{Return}")
+                      Assert.Equal(3, con.grdConsDetails.RowCount)
                       con.btnNew.PerformClick()
                   End Sub)
         Assert.Equal("&New", con.btnNew.Text)
-        Assert.Equal(5D, CDec(Scalar("SELECT Quantity FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1 AND ProdNumber = 983", CInt(con.txtConsNo.Text), CInt(con.txtConsYear.Text))))
+        Assert.Equal(6D, CDec(Scalar("SELECT Quantity FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1 AND ProdNumber = 983", CInt(con.txtConsNo.Text), CInt(con.txtConsYear.Text))))
+        Assert.Equal(1D, CDec(Scalar("SELECT Quantity FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1 AND ProdNumber = 984", CInt(con.txtConsNo.Text), CInt(con.txtConsYear.Text))))
         con.Close()
     End Sub
 
