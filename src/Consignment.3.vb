@@ -159,9 +159,11 @@ Partial Public Class Consignment
     End Sub
 
     ''' <summary>
-    ''' A blank line at the end of the grid's table, where the next line is typed.
+    ''' A blank line at the end of the grid's table, where the next line is typed, unless the last
+    ''' line is one already.
     ''' </summary>
     Private Sub AddGrdDataRowNew()
+        If grdConsDetails.RowCount > 0 AndAlso grdConsDetails.Rows(grdConsDetails.RowCount - 1).Cells("Code").Value.ToString = "" Then Exit Sub
         UpdateDataGridView = False
         With CType(grdConsDetails.DataSource, DataSet).Tables(grdConsDetails.DataMember)
             .Rows.Add(.NewRow)

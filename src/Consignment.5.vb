@@ -226,7 +226,7 @@ Partial Public Class Consignment
 
 
             ' The blank line taken out (its x, or a code typed again), the next is typed on a new one.
-            If .RowCount = 0 OrElse .Rows(.RowCount - 1).Cells("Code").Value.ToString <> "" Then AddGrdDataRowNew()
+            AddGrdDataRowNew()
             ' Only the blank line is left, so currency and warehouse can be chosen again.
             If .RowCount = 1 Then
                 cboConsCurrency.Enabled = True

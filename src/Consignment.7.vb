@@ -53,7 +53,7 @@ Partial Public Class Consignment
                             SearchForBarcode()
                             ' A code not found takes its blank line out: the next is typed on a new one, which is
                             ' the current cell where there was none left (Mono's commit goes on with it).
-                            If .RowCount = 0 OrElse .Rows(.RowCount - 1).Cells("Code").Value.ToString <> "" Then AddGrdDataRowNew()
+                            AddGrdDataRowNew()
                             If .CurrentCell Is Nothing Then .CurrentCell = .Rows(.RowCount - 1).Cells("Description")
                         Case "Qty"
                             Code = .CurrentRow.Cells("Code").Value
