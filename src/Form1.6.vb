@@ -155,6 +155,8 @@ Partial Public Class Form1
 #Region "T-SQL"
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        DefltLocation = txtSQL.Location
+        DefltSize = New Point(txtSQL.Width, txtSQL.Height)
         FillGrdTables()
         FillgrdSchema()
         FillcboStations()

@@ -613,6 +613,10 @@ Partial Public Class Projects
 
     Private Sub rBtnFilter_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rBtnFilter.CheckedChanged
         txtSearch.Text = ""
+        If Not rBtnFilter.Checked Then
+            DV.RowFilter = ""
+            CalculateTotals()
+        End If
         txtSearch.Focus()
     End Sub
 

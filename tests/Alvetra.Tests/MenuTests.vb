@@ -154,6 +154,34 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
+    ''' On the Items tab, Search after a Filter looks through every line again, not only the filtered ones.
+    ''' </summary>
+    <Fact>
+    Public Sub ProjectItemsSearchAfterAFilterFindsEveryLine()
+        Run("INSERT INTO Stock (ProdNumber, ProdName, AvgCost, AvgCostCurr, Sale, SaleCurr) VALUES (9821, N'Saline 9821', 1, 1, 2, 1), (9822, N'Ear Drops 9822', 1, 1, 2, 1)")
+        Run("INSERT INTO tbProjects (ProjNo, ProjName, Address, TypeNo, ClassNo, SpaceM2, nbrUnits, nbrFloors, nbrBlocks, nbrBasement, nbrStore, nbrPark, StartDate, FinishDate, DeadLineDate, PriorityNo, CountryNo) " &
+            "VALUES (9821, N'Clinic 9821', N'', 0, 0, 1, 1, 1, 1, 0, 0, 0, @p0, @p0, @p0, 0, 0)", Date.Today)
+        Run("INSERT INTO EstProjTitle (InvNo, InvYear, CurrNo, ProjNo, LowRate, Total, TotalVat, InvRef, InvNote) VALUES (9821, 2026, 1, 9821, 1, 30, 0, N'E-2', N'')")
+        Run("INSERT INTO EstProjDetails (Cost, InvNo, InvYear, ProdNumber, Quantity, VAT, VolNo, VolValue) VALUES (1, 9821, 2026, 9821, 10, 0, 0, 1), (2, 9821, 2026, 9822, 10, 0, 0, 1)")
+        Try
+            Forms.MainMenu.Show()
+            Forms.MainMenu.ToolStripBtnProject.PerformClick()
+            Dim p = Forms.Projects
+            p.TabControl1.SelectedTab = p.TabPagePhoto
+            p.RbtnDetails.Checked = True
+            p.btnViewDetails.PerformClick()
+            p.txtSearch.Text = "sal"
+            Assert.Equal(1, p.grdDetails.RowCount)
+            p.RbtnSearch.Checked = True
+            p.txtSearch.Text = "ear"
+            Assert.Equal("Ear Drops 9822", p.grdDetails.CurrentRow.Cells("Description").Value)
+            p.Close()
+        Finally
+            Run("DELETE FROM EstProjDetails WHERE InvNo = 9821; DELETE FROM EstProjTitle WHERE InvNo = 9821; DELETE FROM tbProjects WHERE ProjNo = 9821; DELETE FROM Stock WHERE ProdNumber IN (9821, 9822)")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Fills the first text or list box of the window titled title with value as soon as it shows,
     ''' and accepts it.
     ''' </summary>
@@ -314,6 +342,24 @@ Public Class MenuTests
         Finally
             Run("DELETE FROM Items WHERE IteNo IN (9901, 9902); DELETE FROM Stock WHERE ProdNumber IN (9901, 9902); DELETE FROM ComDetails WHERE ComNo = 9901")
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' After a result, the T-SQL box stays above its grid on the Result tab and goes back to its place
+    ''' on the main tab, so the next statement can be typed.
+    ''' </summary>
+    <Fact>
+    Public Sub TSqlBoxStaysReachableAfterAResult()
+        Using f As New Form1
+            f.Show()
+            Dim bounds = f.txtSQL.Bounds
+            f.txtSQL.Text = "SELECT 1 AS One"
+            f.btnExecuteSQL.PerformClick()
+            Assert.Equal(New Rectangle(1, 1, bounds.Width, bounds.Height - 70), f.txtSQL.Bounds)
+            Assert.Equal(f.txtSQL.Bottom + 2, f.grdResult.Top)
+            f.TabControl1.SelectedTab = f.TabMain
+            Assert.Equal(bounds, f.txtSQL.Bounds)
+        End Using
     End Sub
 
     ''' <summary>
