@@ -296,6 +296,8 @@ Partial Public Class BarcodeCustom
     End Sub
 
     Private Sub SaveLabelDetails(ByVal blnIsNew As Boolean)
+        ' The chosen field's boxes are kept in DT first, as a field change or a preview does.
+        SaveFieldChanges()
         If blnIsNew Then
             txtBarNo.Text = AlvetraClass.FillInvAutoNbr("BarcCustom", "BarNo", "0", 0, AlvetraClass.objConn, "")
         End If
@@ -309,8 +311,6 @@ Partial Public Class BarcodeCustom
         With Command
             .Connection = AlvetraClass.objConn
             .CommandText = "DELETE FROM BarcCustom WHERE BarNo = @BarNo "
-            ' A new label has already had its number replaced above, so this delete runs for that
-            ' number.
             .Parameters.AddWithValue("@BarNo", txtBarNo.Text)
 
             Try
@@ -403,7 +403,8 @@ Partial Public Class BarcodeCustom
 
             Dim LabelNo As String = AlvetraClass.FillInvAutoNbr("BarcCustom", "BarNo", "0", 0, AlvetraClass.objConn, "")
             ' The template rows are written to the database as soon as New is pressed, before
-            ' Save. Cancelling leaves them in the table.
+            ' Save, which writes the label over them under this number. Cancelling leaves them in
+            ' the table.
             InsertDataFromCrRep(LabelNo, "Label " & LabelNo)
 
             FillBarcTitle()
@@ -417,7 +418,7 @@ Partial Public Class BarcodeCustom
 
         Else
             If Not cboPrintServer.SelectedItem.ToString = "" Then
-                SaveLabelDetails(True)
+                SaveLabelDetails(False)
                 btnNew.Text = "&New"
                 btnNew.Image = My.Resources.Modif
                 btnClose.Text = "&Close"

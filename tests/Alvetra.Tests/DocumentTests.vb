@@ -6,8 +6,8 @@ Imports Alvetra
 ''' driven through its own buttons and grid cells as a user would, with the rows checked in the
 ''' database: a write-off, a production run, a sale order, an estimate, a request for quotation,
 ''' a gift card spent in a sale, a price coefficient, the bank statement and the VAT summary, a
-''' purchase order printed, picked from the list and sent, an item found by the barcode reader, and
-''' a label exported and imported as a new one.
+''' purchase order printed, picked from the list and sent, an item found by the barcode reader,
+''' a label exported and imported as a new one, and a new label saved once with a field's Y typed.
 ''' Needs a display.
 ''' </summary>
 <Collection("Database")>
@@ -464,6 +464,36 @@ Public Class DocumentTests
         ' Curr1 is built from SaleTTC1 when the label is read: the Save stores no Curr1 row.
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM BarcCustom WHERE BarNo = @p0 AND FieldName = 'Curr1'", no)))
         Assert.Equal(other, Query(place, no, "SupName1").Rows(0).ItemArray)
+    End Sub
+
+    ''' <summary>
+    ''' New, a name and a field's Y typed with real keys, Save clicked: one new label, under the
+    ''' number New took (no template label left beside it), with the Y typed.
+    ''' </summary>
+    <Fact>
+    Public Sub LabelNewSavedOnceWithItsTypedY()
+        Dim lbl = Forms.BarcodeCustom
+        lbl.Show()
+        Dim labels = CInt(Scalar("SELECT COUNT(DISTINCT BarNo) FROM BarcCustom"))
+        lbl.btnNew.PerformClick()
+        Dim no = CInt(lbl.txtBarNo.Text)
+        Dim field = lbl.cboFieldName.Text
+        Dim click = Sub(c As Control)
+                        Dim pt = c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2))
+                        Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1").WaitForExit()
+                    End Sub
+        lbl.Activate()
+        click(lbl.txtBarName)
+        Typing("{End}", "{shift+Home}", "Shelf 40x25")
+        click(lbl.nupFieldLocY)
+        Typing("{End}", "{shift+Home}", "640")
+        ' The click on Save is handled in Typing's message loop.
+        click(lbl.btnNew)
+        Typing()
+        lbl.Close()
+        Assert.Equal(labels + 1, CInt(Scalar("SELECT COUNT(DISTINCT BarNo) FROM BarcCustom")))
+        Assert.Equal("Shelf 40x25", CStr(Scalar("SELECT MAX(BarName) FROM BarcCustom WHERE BarNo = @p0", no)))
+        Assert.Equal(640, CInt(Scalar("SELECT LocY FROM BarcCustom WHERE BarNo = @p0 AND FieldName = @p1", no, field)))
     End Sub
 
     ''' <summary>Lines typed with real keys: code, Return, quantity, Return, Return for the next line.</summary>
