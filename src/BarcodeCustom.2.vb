@@ -87,7 +87,7 @@ Partial Public Class BarcodeCustom
         objCurrencyManager2 = CType(BindingContext.Item(DV2), CurrencyManager)
 
         FillFieldDetails(objCurrencyManager2.Position, True)
-        FillFieldDetails(objCurrencyManager2.Position, True)
+        FillFieldDetails(objCurrencyManager2.Position, False)
 
         PreviewLabel(False)
     End Sub

@@ -468,7 +468,8 @@ Public Class DocumentTests
 
     ''' <summary>
     ''' New, a name and a field's Y typed with real keys, Save clicked: one new label, under the
-    ''' number New took (no template label left beside it), with the Y typed.
+    ''' number New took (no template label left beside it), with the Y typed and the field's
+    ''' template size kept.
     ''' </summary>
     <Fact>
     Public Sub LabelNewSavedOnceWithItsTypedY()
@@ -478,6 +479,7 @@ Public Class DocumentTests
         lbl.btnNew.PerformClick()
         Dim no = CInt(lbl.txtBarNo.Text)
         Dim field = lbl.cboFieldName.Text
+        Dim size = Scalar("SELECT SizeW FROM BarcCustom WHERE BarNo = @p0 AND FieldName = @p1", no, field)
         Dim click = Sub(c As Control)
                         Dim pt = c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2))
                         Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1").WaitForExit()
@@ -494,6 +496,7 @@ Public Class DocumentTests
         Assert.Equal(labels + 1, CInt(Scalar("SELECT COUNT(DISTINCT BarNo) FROM BarcCustom")))
         Assert.Equal("Shelf 40x25", CStr(Scalar("SELECT MAX(BarName) FROM BarcCustom WHERE BarNo = @p0", no)))
         Assert.Equal(640, CInt(Scalar("SELECT LocY FROM BarcCustom WHERE BarNo = @p0 AND FieldName = @p1", no, field)))
+        Assert.Equal(size, Scalar("SELECT SizeW FROM BarcCustom WHERE BarNo = @p0 AND FieldName = @p1", no, field))
     End Sub
 
     ''' <summary>Lines typed with real keys: code, Return, quantity, Return, Return for the next line.</summary>
