@@ -358,8 +358,8 @@ Partial Class Stock
     Private Sub grdBarcode_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdBarcode.CellValueChanged
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
             If Not grdBarcode.CurrentRow.IsNewRow Then
-                ' A barcode shorter than 5 characters drops the whole row, and the last row is
-                ' then selected.
+                ' A barcode shorter than 5 characters drops the whole row, and the next is typed on
+                ' the last (blank) row.
                 If grdBarcode.CurrentCell.Value.ToString.Length < 5 Then
                     MsgBox("Barcode Can Not Be Less Than 5 Digits")
                     If Not grdBarcode.CurrentRow.IsNewRow Then
@@ -370,13 +370,16 @@ Partial Class Stock
                                                                      RemoveRowInGrd(grdRow)
                                                                      ' The last line stays a blank one for the next barcode.
                                                                      If grdBarcode.RowCount = 0 OrElse grdBarcode.Rows(grdBarcode.RowCount - 1).Cells("Barcode").Value.ToString <> "" Then DTBarc.Rows.Add()
-                                                                     grdBarcode.Rows(grdBarcode.Rows.Count - 1).Selected = True
+                                                                     grdBarcode.CurrentCell = grdBarcode.Rows(grdBarcode.Rows.Count - 1).Cells("Barcode")
                                                                  End Sub))
 
                     End If
 
                 ElseIf e.RowIndex = grdBarcode.RowCount - 1 Then
                     DTBarc.Rows.Add()
+                    ' Down to the new blank line once the commit is over: under Mono, Return moves down only
+                    ' where a row was below before it, and the next barcode replaced this one.
+                    grdBarcode.BeginInvoke(New MethodInvoker(Sub() If grdBarcode.CurrentCell Is grdBarcode.Rows(e.RowIndex).Cells("Barcode") Then grdBarcode.CurrentCell = grdBarcode.Rows(grdBarcode.RowCount - 1).Cells("Barcode")))
                 End If
             End If
         End If

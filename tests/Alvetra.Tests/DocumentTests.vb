@@ -85,18 +85,24 @@ Public Class DocumentTests
         tmr.Start()
     End Sub
 
+    ''' <summary>
+    ''' Three codes typed with real keys, each with Return, then the first line's quantity: each code
+    ''' goes on the blank line the form adds (under Mono the next code replaced the line before).
+    ''' </summary>
     <Fact>
     Public Sub WriteOffLowersTheQuantity()
         NewProduct(901, "Milk", 2, 3, 10)
+        NewProduct(902, "Cream", 1, 2, 10)
+        NewProduct(903, "Butter", 3, 4, 10)
         Dim des = Forms.Destruction
         des.Show()
         des.btnNew.PerformClick()
-        Enter(des.grdDetails, 0, "Description", "901")
+        OutsideRun.TypeInto(des.grdDetails.Rows(0).Cells("Description"), "901 {Return} 902 {Return} 903 {Return}")
         Enter(des.grdDetails, 0, "Qty", 4)
         des.btnNew.PerformClick()
         Assert.Equal("&New", des.btnNew.Text)
-        Assert.Equal(6D, StockQty(901))
-        Assert.Equal(8D, CDec(Scalar("SELECT DesTotal FROM DesTitle WHERE DesNo = @p0 AND DesYear = @p1", CInt(des.txtInvNo.Text), Now.Year)))
+        Assert.Equal({6D, 9D, 9D}, {StockQty(901), StockQty(902), StockQty(903)})
+        Assert.Equal(12D, CDec(Scalar("SELECT DesTotal FROM DesTitle WHERE DesNo = @p0 AND DesYear = @p1", CInt(des.txtInvNo.Text), Now.Year)))
         des.Close()
     End Sub
 

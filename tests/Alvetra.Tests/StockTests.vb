@@ -519,11 +519,12 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
-    ''' Barcodes typed on an item's blank barcode line and committed as Return commits them: a
-    ''' too-short one is refused and dropped, the line stays for the next, and two are saved.
+    ''' Barcodes typed with real keys, each with Return, on the blank barcode line the form adds: a
+    ''' too-short one is refused and dropped, the line stays for the next, and three are saved (under
+    ''' Mono the next barcode replaced the line before).
     ''' </summary>
     <Fact>
-    Public Sub BarcodesTypedOneRefusedTwoSaved()
+    Public Sub BarcodesTypedOneRefusedThreeSaved()
         Execute("DELETE FROM Stock WHERE ProdNumber = 9701; DELETE FROM Barcode WHERE ProdNumber = 9701; " &
                 "INSERT INTO Stock (ProdNumber, ProdName, LastCost, LastCostCurr, Sale, SaleCurr, WSale, WSaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (9701, 'Barcode Test', 1, 1, 10, 1, 10, 1, 0, 0, 0, '')")
         ' Switch 72 shows the barcode grid.
@@ -532,22 +533,13 @@ Public Class StockTests
         stk.Show()
         stk.FindStockItem("9701")
         stk.btnModify.PerformClick()
-        Dim msgs As New List(Of String)
-        For Each strBarcode In {"99", "6221009701", "6221009702"}
-            With stk.grdBarcode
-                .CurrentCell = .Rows(.RowCount - 1).Cells("Barcode")
-                .BeginEdit(True)
-                .EditingControl.Text = strBarcode
-                msgs.AddRange(Answering(Sub() .EndEdit()))
-                Application.DoEvents()
-            End With
-        Next
+        Dim msgs = Answering(Sub() OutsideRun.TypeInto(stk.grdBarcode.Rows(0).Cells("Barcode"), "6221009701 {Return} 99 {Return} 6221009702 {Return} 6221009703 {Return}"))
         Assert.Equal({"Barcode Can Not Be Less Than 5 Digits"}, msgs.ToArray())
-        Assert.Equal({"6221009701", "6221009702", ""}, stk.grdBarcode.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("Barcode").Value.ToString()).ToArray())
+        Assert.Equal({"6221009701", "6221009702", "6221009703", ""}, stk.grdBarcode.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("Barcode").Value.ToString()).ToArray())
         stk.btnModify.PerformClick()
         stk.Close()
         Module1.pCurrentConfig = New String("0"c, 120)
-        Assert.Equal({"6221009701", "6221009702"}, Table("SELECT Barcode FROM Barcode WHERE ProdNumber = 9701 ORDER BY Barcode").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        Assert.Equal({"6221009701", "6221009702", "6221009703"}, Table("SELECT Barcode FROM Barcode WHERE ProdNumber = 9701 ORDER BY Barcode").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
     End Sub
 
     ''' <summary>
