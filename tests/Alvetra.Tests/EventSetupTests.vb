@@ -359,4 +359,16 @@ Public Class EventSetupTests
         Assert.Equal({"3|B|6", "2|C|6"}, rows.Select(Function(dr) String.Join("|", dr.ItemArray)))
     End Sub
 
+    ''' <summary>Rows typed with keys only, each with Return: each takes a line of its own.</summary>
+    <Fact>
+    Public Sub RowsTypedWithReturnEachTakeALine()
+        Dim id = NewEvent(8, False)
+        Dim f = Open(New EventSetup)
+        f.TabControlCreateEvents.SelectedTab = f.TabPageCreateTickets
+        f.cboNewEvent.SelectedValue = id
+        f.btnModify.PerformClick()
+        TypeInto(f.grdSeats.Rows(0).Cells("Row"), "A {Return} B {Return} C {Return}")
+        Assert.Equal({"A", "B", "C", ""}, f.grdSeats.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("Row").Value & ""))
+    End Sub
+
 End Class
