@@ -26,9 +26,7 @@ Partial Class CloseCashShift
         '
         'CloseCashShift
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(361, 389)
         Me.Name = "CloseCashShift"
         Me.ResumeLayout(False)
         Me.PerformLayout()

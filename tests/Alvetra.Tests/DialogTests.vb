@@ -596,7 +596,10 @@ Public Class DialogTests
                                              Dim row = d.grdMoney.Rows.Cast(Of DataGridViewRow)().First(Function(r) CDec(r.Cells(0).Value) = 1000D)
                                              row.Cells(1).Value = 2
                                              Assert.Equal("2,000.00", d.txtTotLL.Text)
-                                             d.btnSave.PerformClick()
+                                             ' Save and Close lie whole in the dialog, and Save takes a real click in its middle.
+                                             Assert.True(d.ClientRectangle.Contains(d.btnSave.Bounds) AndAlso d.ClientRectangle.Contains(d.btnClose.Bounds))
+                                             Dim pt = d.btnSave.PointToScreen(New Point(d.btnSave.Width \ 2, d.btnSave.Height \ 2))
+                                             Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1").WaitForExit()
                                          End Sub)
             ui.OnForm(Of UserPassword)(Sub(d)
                                            d.txtUserName.Text = "super9591" : d.txtPassword.Text = "pw9591"
