@@ -179,8 +179,8 @@ Partial Public Class Consignment
             If .RowCount > 1 Then
                 ' Lines of type "Out" or with a blank type are deleted; lines of any other type
                 ' are left untouched.
-                If grdConsDetails("Type", grdConsDetails.SelectedCells(0).RowIndex).Value.ToString <> "" Then
-                    If grdConsDetails("Type", grdConsDetails.SelectedCells(0).RowIndex).Value = "Out" Then
+                If grdConsDetails("Type", grdConsDetails.CurrentRow.Index).Value.ToString <> "" Then
+                    If grdConsDetails("Type", grdConsDetails.CurrentRow.Index).Value = "Out" Then
                         Dim objCommand As New SqlCommand
                         With objCommand
                             .Connection = objConn

@@ -152,8 +152,12 @@ Partial Public Class Consignment
 
             Catch
             End Try
-            ' The last line filled, the next is typed on a new blank line.
-            If grdConsDetails.CurrentRow.Index = grdConsDetails.RowCount - 1 Then AddGrdDataRowNew()
+            ' The last line filled, the next is typed on a new blank line, made the current cell once the
+            ' commit is over: under Mono, Return moves down only where a row below was before it.
+            If grdConsDetails.CurrentRow.Index = grdConsDetails.RowCount - 1 Then
+                AddGrdDataRowNew()
+                BeginInvoke(New MethodInvoker(Sub() grdConsDetails.CurrentCell = grdConsDetails.Rows(grdConsDetails.RowCount - 1).Cells("Description")))
+            End If
 
             'If it's an UPDATE
         Else
@@ -400,7 +404,7 @@ Partial Public Class Consignment
                 End If
 
                 Try
-                    Dim temp As String = .Columns(.SelectedCells(0).ColumnIndex).Name
+                    Dim temp As String = .Columns(e.ColumnIndex).Name
 
                     If temp = "grdBtnStock" Then
 

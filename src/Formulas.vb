@@ -114,7 +114,12 @@ Public Class Formulas
                         .Cells("Cost").Value = pDTStockItems.Rows(0).Item("AvgCost")
                         .Cells("Total").Value = pDTStockItems.Rows(0).Item("AvgCost")
                         UpdateDataGridView = True
-                        If e.RowIndex = grdDetails.RowCount - 1 Then AddGrdDataRowNew()
+                        ' The next material is typed on the new blank line once the commit is over: under Mono,
+                        ' Return moves down only where a row below was before it.
+                        If e.RowIndex = grdDetails.RowCount - 1 Then
+                            AddGrdDataRowNew()
+                            BeginInvoke(New MethodInvoker(Sub() grdDetails.CurrentCell = grdDetails.Rows(grdDetails.RowCount - 1).Cells("Description")))
+                        End If
                     Else
                         .Cells("Description").Value = DBNull.Value
                     End If

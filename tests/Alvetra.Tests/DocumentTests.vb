@@ -530,6 +530,33 @@ Public Class DocumentTests
         con.Close()
     End Sub
 
+    ''' <summary>
+    ''' Three codes typed with keys only (code, Return) keep three lines: the next code went on the line
+    ''' just filled and replaced it. A line's x, clicked with the cursor on its Qty, deletes it at once.
+    ''' </summary>
+    <Fact>
+    Public Sub ConsignmentOfThreeTypedCodesAndALineDeletedWithItsX()
+        If Scalar("SELECT WareNo FROM Warehouse WHERE WareNo = 2") Is Nothing Then Query("INSERT INTO Warehouse (WareNo, WareName) VALUES (2, N'Branch')")
+        NewProduct(985, "Towel", 1, 2, 30)
+        NewProduct(986, "Comb", 1, 2, 30)
+        NewProduct(987, "Brush", 1, 2, 30)
+        Dim con = Forms.Consignment
+        con.Show()
+        con.btnNew.PerformClick()
+        con.cboWare2.SelectedValue = 2
+        con.Activate()
+        con.grdConsDetails.Focus()
+        con.grdConsDetails.CurrentCell = con.grdConsDetails.Rows(0).Cells("Description")
+        Typing("985", "{Return}", "986", "{Return}", "987", "{Return}")
+        Assert.Equal(4, con.grdConsDetails.RowCount)
+        OutsideRun.TypeInto(con.grdConsDetails.Rows(1).Cells("Qty"), "")
+        OutsideRun.TypeInto(con.grdConsDetails.Rows(1).Cells("grdBtnDelete"), "")
+        con.btnNew.PerformClick()
+        Assert.Equal("&New", con.btnNew.Text)
+        Assert.Equal({985, 987}, Query("SELECT ProdNumber FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1 ORDER BY ProdNumber", CInt(con.txtConsNo.Text), CInt(con.txtConsYear.Text)).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray())
+        con.Close()
+    End Sub
+
     ''' <summary>A material of two lots: its lot is chosen in the lot list (Items), with Return.</summary>
     <Fact>
     Public Sub FormulaMaterialOfTwoLotsTakenFromTheLotList()
@@ -547,6 +574,26 @@ Public Class DocumentTests
         Enter(frm.grdDetails, 0, "Description", "914")
         frm.btnModify.PerformClick()
         Assert.Equal(1D, CDec(Scalar("SELECT Quantity FROM TFormulas WHERE FormulaNo = 915 AND ProdNumber = 914")))
+        frm.Close()
+    End Sub
+
+    ''' <summary>Three materials typed with keys only (code, Return) are three lines of the formula.</summary>
+    <Fact>
+    Public Sub FormulaOfThreeTypedMaterialsSaved()
+        NewProduct(916, "Malt", 1, 2, 5)
+        NewProduct(917, "Hops", 1, 2, 5)
+        NewProduct(918, "Water", 1, 2, 5)
+        NewProduct(919, "Beer", 0, 4, 0, production:=True)
+        Dim frm = Forms.Formulas
+        frm.Show()
+        frm.cboFormula.SelectedValue = 919
+        frm.btnModify.PerformClick()
+        frm.Activate()
+        frm.grdDetails.Focus()
+        frm.grdDetails.CurrentCell = frm.grdDetails.Rows(0).Cells("Description")
+        Typing("916", "{Return}", "917", "{Return}", "918", "{Return}")
+        frm.btnModify.PerformClick()
+        Assert.Equal({916, 917, 918}, Query("SELECT ProdNumber FROM TFormulas WHERE FormulaNo = 919 ORDER BY ProdNumber").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray())
         frm.Close()
     End Sub
 

@@ -691,8 +691,10 @@ Public Class StockTests
             ' Mono's grid takes one line from its new row and leaves a blank line above it (its
             ' CurrencyManager commits the added row at once); the next line is typed there.
             Dim blank = g.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) Not r.IsNewRow AndAlso Convert.ToString(r.Cells("Code").Value) = "")
-            msgs.AddRange(Answering(Sub() TypeInto(g, If(blank Is Nothing, g.NewRowIndex, blank.Index), "Description", line(0))))
-            msgs.AddRange(Answering(Sub() TypeInto(g, g.CurrentRow.Index, "Qty", line(1))))
+            Dim at = If(blank Is Nothing, g.NewRowIndex, blank.Index)
+            msgs.AddRange(Answering(Sub() TypeInto(g, at, "Description", line(0))))
+            ' The cursor has gone on to the next blank line: the Qty is the line's own.
+            msgs.AddRange(Answering(Sub() TypeInto(g, at, "Qty", line(1))))
         Next
         Assert.Equal("11.00", cons.txtTotal.Text)
         cons.cboWare2.SelectedValue = 1
