@@ -153,10 +153,12 @@ Partial Public Class Consignment
             Catch
             End Try
             ' The last line filled, the next is typed on a new blank line, made the current cell once the
-            ' commit is over: under Mono, Return moves down only where a row below was before it.
+            ' commit is over where the cursor stayed: under Mono, Return moves down only where a row
+            ' below was before it.
             If grdConsDetails.CurrentRow.Index = grdConsDetails.RowCount - 1 Then
                 AddGrdDataRowNew()
-                BeginInvoke(New MethodInvoker(Sub() grdConsDetails.CurrentCell = grdConsDetails.Rows(grdConsDetails.RowCount - 1).Cells("Description")))
+                Dim cellTyped As DataGridViewCell = grdConsDetails.CurrentCell
+                BeginInvoke(New MethodInvoker(Sub() If grdConsDetails.CurrentCell Is cellTyped Then grdConsDetails.CurrentCell = grdConsDetails.Rows(grdConsDetails.RowCount - 1).Cells("Description")))
             End If
 
             'If it's an UPDATE
