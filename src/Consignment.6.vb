@@ -152,13 +152,10 @@ Partial Public Class Consignment
 
             Catch
             End Try
-            ' The last line filled, the next is typed on a new blank line, made the current cell once the
-            ' commit is over where the cursor stayed: under Mono, Return moves down only where a row
-            ' below was before it.
+            ' The last line filled, the next is typed on a new blank line.
             If grdConsDetails.CurrentRow.Index = grdConsDetails.RowCount - 1 Then
                 AddGrdDataRowNew()
-                Dim cellTyped As DataGridViewCell = grdConsDetails.CurrentCell
-                BeginInvoke(New MethodInvoker(Sub() If grdConsDetails.CurrentCell Is cellTyped Then grdConsDetails.CurrentCell = grdConsDetails.Rows(grdConsDetails.RowCount - 1).Cells("Description")))
+                GoToNewLineAfterCommit(grdConsDetails.CurrentCell, "Description")
             End If
 
             'If it's an UPDATE

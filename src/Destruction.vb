@@ -209,9 +209,7 @@ Public Class Destruction
                         UpdateDataGridView = True
                         If e.RowIndex = grdDetails.RowCount - 1 Then
                             AddGrdDataRowNew()
-                            ' Down to the new blank line once the commit is over: under Mono, Return moves down
-                            ' only where a row was below before it, and the next code replaced this line.
-                            BeginInvoke(New MethodInvoker(Sub() If grdDetails.CurrentCell Is grdDetails.Rows(e.RowIndex).Cells("Description") Then grdDetails.CurrentCell = grdDetails.Rows(grdDetails.RowCount - 1).Cells("Description")))
+                            GoToNewLineAfterCommit(.Cells("Description"), "Description")
                         End If
                     Else
                         .Cells("Description").Value = DBNull.Value

@@ -121,15 +121,15 @@ Partial Public Class EventSetup
     End Sub
 
     ''' <summary>
-    ''' The last line filled, the next is typed on a new blank line. Where the cursor is still on
-    ''' a typed cell once the commit is over (Return: under Mono it moves down only where a row was
-    ''' below), it goes down to the new line; a combo cell moves neither on Return nor on Tab there.
+    ''' The last line filled, the next is typed on a new blank line, where a typed cell left with
+    ''' Return goes on; a combo cell is left as it is, since Mono moves from it neither on Return
+    ''' nor on Tab.
     ''' </summary>
     Private Sub grdSeats_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdSeats.CellValueChanged, grdTicketInfo.CellValueChanged
         Dim grd As DataGridView = sender
         If btnModify.Text = "&Save" And e.RowIndex = grd.RowCount - 1 Then
             AddGrdDataRowNew(grd)
-            If Not TypeOf grd.Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn Then BeginInvoke(New MethodInvoker(Sub() If grd.CurrentCell Is grd.Rows(e.RowIndex).Cells(e.ColumnIndex) Then grd.CurrentCell = grd.Rows(grd.RowCount - 1).Cells(e.ColumnIndex)))
+            If Not TypeOf grd.Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn Then GoToNewLineAfterCommit(grd.Rows(e.RowIndex).Cells(e.ColumnIndex), grd.Columns(e.ColumnIndex).Name)
         End If
     End Sub
 

@@ -114,11 +114,9 @@ Public Class Formulas
                         .Cells("Cost").Value = pDTStockItems.Rows(0).Item("AvgCost")
                         .Cells("Total").Value = pDTStockItems.Rows(0).Item("AvgCost")
                         UpdateDataGridView = True
-                        ' The next material is typed on the new blank line once the commit is over, where the
-                        ' cursor stayed: under Mono, Return moves down only where a row below was before it.
                         If e.RowIndex = grdDetails.RowCount - 1 Then
                             AddGrdDataRowNew()
-                            BeginInvoke(New MethodInvoker(Sub() If grdDetails.CurrentCell Is grdDetails.Rows(e.RowIndex).Cells("Description") Then grdDetails.CurrentCell = grdDetails.Rows(grdDetails.RowCount - 1).Cells("Description")))
+                            GoToNewLineAfterCommit(.Cells("Description"), "Description")
                         End If
                     Else
                         .Cells("Description").Value = DBNull.Value

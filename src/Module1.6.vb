@@ -532,6 +532,17 @@ Partial Module Module1
     End Sub
 
     ''' <summary>
+    ''' Once the commit of the cell typed is over, where the cursor stayed on it, goes down to the
+    ''' grid's last line, the blank one where the next is typed, in the column given: under Mono,
+    ''' Return moves down only where a row was below before the commit, and the next value typed
+    ''' replaced the line just entered.
+    ''' </summary>
+    Public Sub GoToNewLineAfterCommit(ByVal cellTyped As DataGridViewCell, ByVal strColumn As String)
+        Dim grd As DataGridView = cellTyped.DataGridView
+        grd.BeginInvoke(New MethodInvoker(Sub() If grd.CurrentCell Is cellTyped Then grd.CurrentCell = grd.Rows(grd.RowCount - 1).Cells(strColumn)))
+    End Sub
+
+    ''' <summary>
     ''' The Id of this station's line holding the stock row of pDTStockItems (row 0) with the same
     ''' direction (strTypeOut when pQtyOut, else strTypeIn), so that a repeated pick adds to it; 0
     ''' when there is none.

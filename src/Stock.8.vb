@@ -377,9 +377,7 @@ Partial Class Stock
 
                 ElseIf e.RowIndex = grdBarcode.RowCount - 1 Then
                     DTBarc.Rows.Add()
-                    ' Down to the new blank line once the commit is over: under Mono, Return moves down only
-                    ' where a row was below before it, and the next barcode replaced this one.
-                    grdBarcode.BeginInvoke(New MethodInvoker(Sub() If grdBarcode.CurrentCell Is grdBarcode.Rows(e.RowIndex).Cells("Barcode") Then grdBarcode.CurrentCell = grdBarcode.Rows(grdBarcode.RowCount - 1).Cells("Barcode")))
+                    GoToNewLineAfterCommit(grdBarcode.Rows(e.RowIndex).Cells("Barcode"), "Barcode")
                 End If
             End If
         End If
