@@ -598,8 +598,7 @@ Public Class DialogTests
                                              Assert.Equal("2,000.00", d.txtTotLL.Text)
                                              ' Save and Close lie whole in the dialog, and Save takes a real click in its middle.
                                              Assert.True(d.ClientRectangle.Contains(d.btnSave.Bounds) AndAlso d.ClientRectangle.Contains(d.btnClose.Bounds))
-                                             Dim pt = d.btnSave.PointToScreen(New Point(d.btnSave.Width \ 2, d.btnSave.Height \ 2))
-                                             Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1").WaitForExit()
+                                             ClickOn(d.btnSave)
                                          End Sub)
             ui.OnForm(Of UserPassword)(Sub(d)
                                            d.txtUserName.Text = "super9591" : d.txtPassword.Text = "pw9591"

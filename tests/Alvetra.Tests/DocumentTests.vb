@@ -457,8 +457,7 @@ Public Class DocumentTests
         lbl.btnModify.PerformClick()
         Dim box = lbl.grBxLabel.Controls.Cast(Of TextBox)().First(Function(x) CStr(x.Tag) = lbl.cboFieldName.Text)
         lbl.nupFieldLocX.Value = 900
-        Dim pt = lbl.CrRepPreview.PointToScreen(New Point(100, 200))
-        Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1").WaitForExit()
+        ClickOn(lbl.CrRepPreview, New Point(100, 200))
         Dim t = Now.AddSeconds(5)
         While box.Left <> 120 AndAlso Now < t
             Application.DoEvents()
@@ -486,17 +485,13 @@ Public Class DocumentTests
         Dim no = CInt(lbl.txtBarNo.Text)
         Dim field = lbl.cboFieldName.Text
         Dim size = Scalar("SELECT SizeW FROM BarcCustom WHERE BarNo = @p0 AND FieldName = @p1", no, field)
-        Dim click = Sub(c As Control)
-                        Dim pt = c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2))
-                        Process.Start("xdotool", "mousemove " & pt.X & " " & pt.Y & " click 1").WaitForExit()
-                    End Sub
         lbl.Activate()
-        click(lbl.txtBarName)
+        ClickOn(lbl.txtBarName)
         Typing("{End}", "{shift+Home}", "Shelf 40x25")
-        click(lbl.nupFieldLocY)
+        ClickOn(lbl.nupFieldLocY)
         Typing("{End}", "{shift+Home}", "640")
         ' The click on Save is handled in Typing's message loop.
-        click(lbl.btnNew)
+        ClickOn(lbl.btnNew)
         Typing()
         lbl.Close()
         Assert.Equal(labels + 1, CInt(Scalar("SELECT COUNT(DISTINCT BarNo) FROM BarcCustom")))
@@ -583,10 +578,7 @@ Public Class DocumentTests
         con.Show()
         con.btnNew.PerformClick()
         con.cboWare2.SelectedValue = 2
-        con.Activate()
-        con.grdConsDetails.Focus()
-        con.grdConsDetails.CurrentCell = con.grdConsDetails.Rows(0).Cells("Description")
-        Typing("985", "{Return}", "986", "{Return}", "987", "{Return}")
+        OutsideRun.TypeInto(con.grdConsDetails.Rows(0).Cells("Description"), "985 {Return} 986 {Return} 987 {Return}")
         Assert.Equal(4, con.grdConsDetails.RowCount)
         OutsideRun.TypeInto(con.grdConsDetails.Rows(1).Cells("Qty"), "")
         OutsideRun.TypeInto(con.grdConsDetails.Rows(1).Cells("grdBtnDelete"), "")
@@ -627,10 +619,7 @@ Public Class DocumentTests
         frm.Show()
         frm.cboFormula.SelectedValue = 919
         frm.btnModify.PerformClick()
-        frm.Activate()
-        frm.grdDetails.Focus()
-        frm.grdDetails.CurrentCell = frm.grdDetails.Rows(0).Cells("Description")
-        Typing("916", "{Return}", "917", "{Return}", "918", "{Return}")
+        OutsideRun.TypeInto(frm.grdDetails.Rows(0).Cells("Description"), "916 {Return} 917 {Return} 918 {Return}")
         frm.btnModify.PerformClick()
         Assert.Equal({916, 917, 918}, Query("SELECT ProdNumber FROM TFormulas WHERE FormulaNo = 919 ORDER BY ProdNumber").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray())
         frm.Close()

@@ -79,6 +79,15 @@ Public Class EventSetupTests
         ctl.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {e.GetType()}, Nothing).Invoke(ctl, {e})
     End Sub
 
+    ''' <summary>EventSetup with the event's rows of seats, in Save mode.</summary>
+    Private Function SeatRows(id As Integer) As EventSetup
+        Dim f = Open(New EventSetup)
+        f.TabControlCreateEvents.SelectedTab = f.TabPageCreateTickets
+        f.cboNewEvent.SelectedValue = id
+        f.btnModify.PerformClick()
+        Return f
+    End Function
+
     ''' <summary>EventSetup on the Tickets tab with the event's line, in Save mode, its blank line given category 2.</summary>
     Private Function TicketLines(id As Integer) As EventSetup
         Dim f = Open(New EventSetup)
@@ -230,10 +239,7 @@ Public Class EventSetupTests
     <Fact>
     Public Sub SeatRowCellClickedDropsTheCategories()
         Dim id = NewEvent(1, False, 2, "A", 4)
-        Dim f = Open(New EventSetup)
-        f.TabControlCreateEvents.SelectedTab = f.TabPageCreateTickets
-        f.cboNewEvent.SelectedValue = id
-        f.btnModify.PerformClick()
+        Dim f = SeatRows(id)
         Dim cell = f.grdSeats.Rows(0).Cells("CategNo")
         f.grdSeats.CurrentCell = cell
         Raise(f.grdSeats, "OnCellClick", New DataGridViewCellEventArgs(cell.ColumnIndex, cell.RowIndex))
@@ -243,10 +249,7 @@ Public Class EventSetupTests
     <Fact>
     Public Sub EnterOnTheLastRowOfSeatsStartsTheNextAtItsCategory()
         Dim id = NewEvent(2, False, 2, "A", 4)
-        Dim f = Open(New EventSetup)
-        f.TabControlCreateEvents.SelectedTab = f.TabPageCreateTickets
-        f.cboNewEvent.SelectedValue = id
-        f.btnModify.PerformClick()
+        Dim f = SeatRows(id)
         f.grdSeats.CurrentCell = f.grdSeats.Rows(0).Cells("Row")
         Raise(f.grdSeats, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         Assert.NotEqual(0, f.grdSeats.CurrentCell.RowIndex)
@@ -344,10 +347,7 @@ Public Class EventSetupTests
     <Fact>
     Public Sub SeatRowOfACategoryChosenFromTheListSaved()
         Dim id = NewEvent(7, False)
-        Dim f = Open(New EventSetup)
-        f.TabControlCreateEvents.SelectedTab = f.TabPageCreateTickets
-        f.cboNewEvent.SelectedValue = id
-        f.btnModify.PerformClick()
+        Dim f = SeatRows(id)
         For Each r In {New String() {"S", "B"}, New String() {"B", "C"}}
             Dim i = f.grdSeats.RowCount - 1
             TypeInto(f.grdSeats.Rows(i).Cells("CategNo"), r(0) & " {Return}")
@@ -363,10 +363,7 @@ Public Class EventSetupTests
     <Fact>
     Public Sub RowsTypedWithReturnEachTakeALine()
         Dim id = NewEvent(8, False)
-        Dim f = Open(New EventSetup)
-        f.TabControlCreateEvents.SelectedTab = f.TabPageCreateTickets
-        f.cboNewEvent.SelectedValue = id
-        f.btnModify.PerformClick()
+        Dim f = SeatRows(id)
         TypeInto(f.grdSeats.Rows(0).Cells("Row"), "A {Return} B {Return} C {Return}")
         Assert.Equal({"A", "B", "C", ""}, f.grdSeats.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("Row").Value & ""))
     End Sub

@@ -83,11 +83,16 @@ Public Module OutsideRun
     Public Sub TypeInto(cell As DataGridViewCell, keys As String)
         Dim grd = cell.DataGridView
         Dim r = grd.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, False)
-        Dim pt = grd.PointToScreen(New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2))
         grd.FindForm().Activate()
         Application.DoEvents()
-        Process.Start("xdotool", String.Format("mousemove {0} {1} click 1", pt.X, pt.Y)).WaitForExit()
+        ClickOn(grd, New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2))
         Typing(keys.Split(" "c))
+    End Sub
+
+    ''' <summary>Clicks with the mouse (xdotool) on the control, at the point given or in its middle.</summary>
+    Public Sub ClickOn(ctl As Control, Optional pt As Point? = Nothing)
+        Dim ptScreen = ctl.PointToScreen(If(pt, New Point(ctl.Width \ 2, ctl.Height \ 2)))
+        Process.Start("xdotool", String.Format("mousemove {0} {1} click 1", ptScreen.X, ptScreen.Y)).WaitForExit()
     End Sub
 
     Public Sub Execute(sql As String, ParamArray values() As Object)
