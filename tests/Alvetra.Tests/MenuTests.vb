@@ -42,6 +42,12 @@ Public Class MenuTests
         Return dt
     End Function
 
+    ''' <summary>A project of today, at the address and of the priority and country given.</summary>
+    Private Shared Sub NewProject(no As Integer, name As String, Optional address As String = "", Optional priority As Integer = 0, Optional country As Integer = 0)
+        Run("INSERT INTO tbProjects (ProjNo, ProjName, Address, TypeNo, ClassNo, SpaceM2, nbrUnits, nbrFloors, nbrBlocks, nbrBasement, nbrStore, nbrPark, StartDate, FinishDate, DeadLineDate, PriorityNo, CountryNo) " &
+            "VALUES (@p0, @p1, @p2, 0, 0, 1, 1, 1, 1, 0, 0, 0, @p3, @p3, @p3, @p4, @p5)", no, name, address, Date.Today, priority, country)
+    End Sub
+
     <Fact>
     Public Sub LogOffLeavesNoPermissionUntilTheNextLogin()
         Dim menu = Forms.MainMenu
@@ -106,8 +112,7 @@ Public Class MenuTests
     Public Sub ProjectShowsItsPriorityAndCountry()
         Run("INSERT INTO ProjectPriority (PriorityNo, PriorityName) VALUES (9801, N'Urgent 9801')")
         Run("INSERT INTO Countries (CountNo, CountName, CurrNo) VALUES (9801, N'Country 9801', 1)")
-        Run("INSERT INTO tbProjects (ProjNo, ProjName, Address, TypeNo, ClassNo, SpaceM2, nbrUnits, nbrFloors, nbrBlocks, nbrBasement, nbrStore, nbrPark, " &
-            "StartDate, FinishDate, DeadLineDate, PriorityNo, CountryNo) VALUES (9801, N'Tower 9801', N'Main St', 0, 0, 100, 1, 1, 1, 0, 0, 0, @p0, @p0, @p0, 9801, 9801)", Date.Today)
+        NewProject(9801, "Tower 9801", "Main St", 9801, 9801)
         Try
             Forms.MainMenu.Show()
             Forms.MainMenu.ToolStripBtnProject.PerformClick()
@@ -128,8 +133,7 @@ Public Class MenuTests
     <Fact>
     Public Sub ProjectsMoveWithoutAskingAndShowTheGlobalItems()
         Run("INSERT INTO ProjectStatus (StatusNo, StatusName) VALUES (9811, N'Design'), (9812, N'Building')")
-        Run("INSERT INTO tbProjects (ProjNo, ProjName, Address, TypeNo, ClassNo, SpaceM2, nbrUnits, nbrFloors, nbrBlocks, nbrBasement, nbrStore, nbrPark, StartDate, FinishDate, DeadLineDate, PriorityNo, CountryNo) " &
-            "VALUES (9811, N'Cedar 9811', N'', 0, 0, 1, 1, 1, 1, 0, 0, 0, @p0, @p0, @p0, 0, 0), (9812, N'Olive 9812', N'', 0, 0, 1, 1, 1, 1, 0, 0, 0, @p0, @p0, @p0, 0, 0)", Date.Today)
+        NewProject(9811, "Cedar 9811") : NewProject(9812, "Olive 9812")
         Run("INSERT INTO ProjectStatusDetails (ProjNo, StatusNo, StatusDate, EmpNo) VALUES (9811, 9811, @p0, 1), (9812, 9812, @p0, 1)", Date.Today)
         Run("INSERT INTO EstProjTitle (InvNo, InvYear, CurrNo, ProjNo, LowRate, Total, TotalVat, InvRef, InvNote) VALUES (9812, 2026, 1, 9812, 1, 500, 55, N'E-1', N'')")
         Run("INSERT INTO EstProjDetails (Cost, InvNo, InvYear, ProdNumber, Quantity, VAT, VolNo, VolValue) VALUES (50, 9812, 2026, 0, 10, 11, 0, 1)")
@@ -159,8 +163,7 @@ Public Class MenuTests
     <Fact>
     Public Sub ProjectItemsSearchAfterAFilterFindsEveryLine()
         Run("INSERT INTO Stock (ProdNumber, ProdName, AvgCost, AvgCostCurr, Sale, SaleCurr) VALUES (9821, N'Saline 9821', 1, 1, 2, 1), (9822, N'Ear Drops 9822', 1, 1, 2, 1)")
-        Run("INSERT INTO tbProjects (ProjNo, ProjName, Address, TypeNo, ClassNo, SpaceM2, nbrUnits, nbrFloors, nbrBlocks, nbrBasement, nbrStore, nbrPark, StartDate, FinishDate, DeadLineDate, PriorityNo, CountryNo) " &
-            "VALUES (9821, N'Clinic 9821', N'', 0, 0, 1, 1, 1, 1, 0, 0, 0, @p0, @p0, @p0, 0, 0)", Date.Today)
+        NewProject(9821, "Clinic 9821")
         Run("INSERT INTO EstProjTitle (InvNo, InvYear, CurrNo, ProjNo, LowRate, Total, TotalVat, InvRef, InvNote) VALUES (9821, 2026, 1, 9821, 1, 30, 0, N'E-2', N'')")
         Run("INSERT INTO EstProjDetails (Cost, InvNo, InvYear, ProdNumber, Quantity, VAT, VolNo, VolValue) VALUES (1, 9821, 2026, 9821, 10, 0, 0, 1), (2, 9821, 2026, 9822, 10, 0, 0, 1)")
         Try

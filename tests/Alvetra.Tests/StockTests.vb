@@ -317,6 +317,21 @@ Public Class StockTests
     End Sub
 
     ''' <summary>A key pressed on a control, as its KeyDown handlers see it.</summary>
+    ''' <summary>
+    ''' A new item shown in Stock in Modify, with the switch that shows its page on and no rows of
+    ''' its own in the table given.
+    ''' </summary>
+    Private Shared Function ItemModified(no As Integer, name As String, table As String, switchNo As Integer) As Stock
+        Execute("DELETE FROM Stock WHERE ProdNumber = @p0; DELETE FROM " & table & " WHERE ProdNumber = @p0; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, LastCost, LastCostCurr, Sale, SaleCurr, WSale, WSaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (@p0, @p1, 1, 1, 10, 1, 10, 1, 0, 0, 0, '')", no, name)
+        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(switchNo, 1).Insert(switchNo, "1")
+        Dim stk = Forms.Stock
+        stk.Show()
+        stk.FindStockItem(CStr(no))
+        stk.btnModify.PerformClick()
+        Return stk
+    End Function
+
     Private Shared Sub PressKey(c As Control, key As Keys)
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(key)})
         Application.DoEvents()
@@ -525,14 +540,8 @@ Public Class StockTests
     ''' </summary>
     <Fact>
     Public Sub BarcodesTypedOneRefusedThreeSaved()
-        Execute("DELETE FROM Stock WHERE ProdNumber = 9701; DELETE FROM Barcode WHERE ProdNumber = 9701; " &
-                "INSERT INTO Stock (ProdNumber, ProdName, LastCost, LastCostCurr, Sale, SaleCurr, WSale, WSaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (9701, 'Barcode Test', 1, 1, 10, 1, 10, 1, 0, 0, 0, '')")
         ' Switch 72 shows the barcode grid.
-        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(72, 1).Insert(72, "1")
-        Dim stk = Forms.Stock
-        stk.Show()
-        stk.FindStockItem("9701")
-        stk.btnModify.PerformClick()
+        Dim stk = ItemModified(9701, "Barcode Test", "Barcode", 72)
         Dim msgs = Answering(Sub() OutsideRun.TypeInto(stk.grdBarcode.Rows(0).Cells("Barcode"), "6221009701 {Return} 99 {Return} 6221009702 {Return} 6221009703 {Return}"))
         Assert.Equal({"Barcode Can Not Be Less Than 5 Digits"}, msgs.ToArray())
         Assert.Equal({"6221009701", "6221009702", "6221009703", ""}, stk.grdBarcode.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("Barcode").Value.ToString()).ToArray())
@@ -548,14 +557,8 @@ Public Class StockTests
     ''' </summary>
     <Fact>
     Public Sub OfferDeletedWithItsXIsNotSaved()
-        Execute("DELETE FROM Stock WHERE ProdNumber = 9702; DELETE FROM Offers WHERE ProdNumber = 9702; " &
-                "INSERT INTO Stock (ProdNumber, ProdName, LastCost, LastCostCurr, Sale, SaleCurr, WSale, WSaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (9702, 'Offer Test', 1, 1, 10, 1, 10, 1, 0, 0, 0, '')")
         ' Switch 19 shows the offers page.
-        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(19, 1).Insert(19, "1")
-        Dim stk = Forms.Stock
-        stk.Show()
-        stk.FindStockItem("9702")
-        stk.btnModify.PerformClick()
+        Dim stk = ItemModified(9702, "Offer Test", "Offers", 19)
         stk.TabControlAll.SelectedTab = stk.TabPageOffers
         With stk.grdOffers
             OutsideRun.TypeInto(.Rows(0).Cells("Qty"), "10 {Tab} 2 {Return} {Return}")
