@@ -315,6 +315,7 @@ Partial Public Class Consignment
             AddGrdDataRowNew()
             SelectRates()
             grdConsDetails.Focus()
+            grdConsDetails.CurrentCell = grdConsDetails.Item("Description", 0)
             grdConsDetails.Item("Description", 0).Selected = True
             Exit Sub
         Else

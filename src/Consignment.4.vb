@@ -47,6 +47,7 @@ Partial Public Class Consignment
             FillDetailsTemp()
             AddGrdDataRowNew()
             grdConsDetails.Focus()
+            grdConsDetails.CurrentCell = grdConsDetails.Item("Description", grdConsDetails.RowCount() - 1)
             grdConsDetails.Item("Description", grdConsDetails.RowCount() - 1).Selected() = True
         Else
             If grdConsDetails.Rows.Count = 0 Then

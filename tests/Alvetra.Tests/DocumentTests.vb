@@ -565,8 +565,11 @@ Public Class DocumentTests
     End Sub
 
     ''' <summary>
-    ''' Three codes typed with keys only (code, Return) keep three lines: the next code went on the line
-    ''' just filled and replaced it. A line's x, clicked with the cursor on its Qty, deletes it at once.
+    ''' New clicked, then keys only with no click in the grid: three codes typed (code, Return), an
+    ''' unknown one among them, keep three lines (no cell was current: the first Return threw and Mono
+    ''' ended the program; later the next code went on the line just filled and replaced it). A line's
+    ''' x, clicked with the cursor on its Qty, deletes it at once. After Modify, a code typed at once
+    ''' goes on the blank line (the cursor stayed on the first line's Stock button and the code was lost).
     ''' </summary>
     <Fact>
     Public Sub ConsignmentOfThreeTypedCodesAndALineDeletedWithItsX()
@@ -576,15 +579,22 @@ Public Class DocumentTests
         NewProduct(987, "Brush", 1, 2, 30)
         Dim con = Forms.Consignment
         con.Show()
-        con.btnNew.PerformClick()
-        con.cboWare2.SelectedValue = 2
-        OutsideRun.TypeInto(con.grdConsDetails.Rows(0).Cells("Description"), "985 {Return} 986 {Return} 987 {Return}")
+        con.Activate()
+        ' The click on New is handled in Typing's message loop.
+        OutsideRun.ClickOn(con.btnNew)
+        Answering(Sub() Typing("98599", "{Return}", "985", "{Return}", "986", "{Return}", "987", "{Return}"))
         Assert.Equal(4, con.grdConsDetails.RowCount)
         OutsideRun.TypeInto(con.grdConsDetails.Rows(1).Cells("Qty"), "")
         OutsideRun.TypeInto(con.grdConsDetails.Rows(1).Cells("grdBtnDelete"), "")
+        con.cboWare2.SelectedValue = 2
         con.btnNew.PerformClick()
         Assert.Equal("&New", con.btnNew.Text)
-        Assert.Equal({985, 987}, Query("SELECT ProdNumber FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1 ORDER BY ProdNumber", CInt(con.txtConsNo.Text), CInt(con.txtConsYear.Text)).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray())
+        Dim lines = Function() Query("SELECT ProdNumber FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1 ORDER BY ProdNumber", CInt(con.txtConsNo.Text), CInt(con.txtConsYear.Text)).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray()
+        Assert.Equal({985, 987}, lines())
+        OutsideRun.ClickOn(con.btnModify)
+        Typing("986", "{Return}")
+        con.btnModify.PerformClick()
+        Assert.Equal({985, 986, 987}, lines())
         con.Close()
     End Sub
 
