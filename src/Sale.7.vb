@@ -82,6 +82,7 @@ Partial Public Class Sale
             AddRowTemp = True
             AddGrdDataRowMod()
             grdDetails.Focus()
+            grdDetails.CurrentCell = grdDetails.Rows(grdDetails.RowCount - 1).Cells("Description")
             grdDetails.Rows(grdDetails.RowCount - 1).Cells("Description").Selected = True
 
         Else

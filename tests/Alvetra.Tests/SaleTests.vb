@@ -310,6 +310,29 @@ Public Class SaleTests
         Assert.Empty(Seen)
     End Sub
 
+    ''' <summary>
+    ''' Codes typed with keys only after New and after Modify (real clicks), one of them unknown:
+    ''' Modify left the cursor on the first line's Stock button, where the codes were lost.
+    ''' </summary>
+    <Fact>
+    Public Sub SaleLinesTypedWithKeysOnlyAfterNewAndModify()
+        For code = 121 To 126
+            Product(code, "Syrup " & code, 1000D, 500D)
+        Next
+        Dim s = Open(New Sale)
+        OutsideRun.ClickOn(s.btnNew)
+        OutsideRun.Typing("121 {Return} {Return} 122 {Return} {Return} 999 {Return} 123 {Return}".Split(" "c))
+        s.btnNew.PerformClick()
+        Dim no = CInt(s.txtInvNo.Text), year = CInt(s.txtInvYear.Text)
+        Assert.Equal({121, 122, 123}, Table("SELECT ProdNumber FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1 ORDER BY ProdNumber", no, year).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
+        OutsideRun.ClickOn(s.btnModify)
+        OutsideRun.Typing("124 {Return} {Return} 999 {Return} 125 {Return} {Return} 126 {Return}".Split(" "c))
+        s.btnModify.PerformClick()
+        Assert.Equal("&Modify", s.btnModify.Text)
+        Assert.Equal({121, 122, 123, 124, 125, 126}, Table("SELECT ProdNumber FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1 ORDER BY ProdNumber", no, year).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
+        Assert.Equal({"Attention: Item Does Not Exist or Qty is Out of Stock", "Attention: Item Does Not Exist or Qty is Out of Stock"}, Seen)
+    End Sub
+
     <Fact>
     Public Sub ProformaNumberedSavedAndDeleted()
         Product(104, "Bandage", 500D, 200D)
