@@ -534,6 +534,7 @@ Partial Public Class Sale
             AddGrdDataRowNew()
             grdDetails.Focus()
             ' Selects the blank row appended just above.
+            grdDetails.CurrentCell = grdDetails.Rows(grdDetails.RowCount - 1).Cells("Description")
             grdDetails.Rows(grdDetails.RowCount - 1).Cells("Description").Selected = True
         End If
 

@@ -311,8 +311,9 @@ Public Class SaleTests
     End Sub
 
     ''' <summary>
-    ''' Codes typed with keys only after New and after Modify (real clicks), one of them unknown:
-    ''' Modify left the cursor on the first line's Stock button, where the codes were lost.
+    ''' Codes typed with keys only after New, Hold and Back To Sale, and after Modify (real clicks),
+    ''' one of them unknown: Back To Sale and Modify left the cursor on the first line's Stock
+    ''' button, where the codes were lost.
     ''' </summary>
     <Fact>
     Public Sub SaleLinesTypedWithKeysOnlyAfterNewAndModify()
@@ -321,7 +322,11 @@ Public Class SaleTests
         Next
         Dim s = Open(New Sale)
         OutsideRun.ClickOn(s.btnNew)
-        OutsideRun.Typing("121 {Return} {Return} 122 {Return} {Return} 999 {Return} 123 {Return}".Split(" "c))
+        OutsideRun.Typing("121 {Return} {Return} 999 {Return} 122 {Return} {Return}".Split(" "c))
+        OutsideRun.ClickOn(s.btnHold)
+        OutsideRun.Typing()
+        OutsideRun.ClickOn(s.btnHold)
+        OutsideRun.Typing("123", "{Return}")
         s.btnNew.PerformClick()
         Dim no = CInt(s.txtInvNo.Text), year = CInt(s.txtInvYear.Text)
         Assert.Equal({121, 122, 123}, Table("SELECT ProdNumber FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1 ORDER BY ProdNumber", no, year).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
