@@ -618,6 +618,7 @@ Public Class Settlment
             txtTotSett.Focus()
         ElseIf e.KeyCode = Keys.Down Then
             grdSett.Focus()
+            grdSett.CurrentCell = grdSett(2, 0)
             grdSett(2, 0).Selected = True
         ElseIf e.KeyCode = Keys.Enter Then
             btnSave.Focus()

@@ -338,6 +338,36 @@ Public Class SaleTests
         Assert.Equal({"Attention: Item Does Not Exist or Qty is Out of Stock", "Attention: Item Does Not Exist or Qty is Out of Stock"}, Seen)
     End Sub
 
+    ''' <summary>
+    ''' A receipt's settlement counted with keys: Down from the change box goes to the first return
+    ''' note and Return counts that note alone (the first paid note stayed current under Mono and
+    ''' was counted with it).
+    ''' </summary>
+    <Fact>
+    Public Sub SettlementNoteCountedWithKeys()
+        Product(103, "Insulin pen", 2000D, 1500D)
+        Dim s = Open(New Sale)
+        s.btnNew.PerformClick()
+        PickClient(2)
+        s.btnClientsList.PerformClick()
+        TypeCode(s.grdDetails, 103)
+        s.btnNew.PerformClick()
+        Dim r = Open(Alvetra.My.MyProject.Forms.Receipts)
+        PickClient(2)
+        r.btnNew.PerformClick()
+        r.btnPaidAll.PerformClick()
+        Dim counts As Object() = Nothing
+        WhenShown(Of Settlment)(Sub(f)
+                                    OutsideRun.ClickOn(f.txtTotRet)
+                                    OutsideRun.Typing("{Down}", "{Return}")
+                                    counts = {f.grdSett(5, 0).Value, f.grdSett(9, 0).Value}
+                                    f.Close()
+                                End Sub)
+        r.btnSettlement.PerformClick()
+        Assert.Equal({0, 1}, counts.Select(Function(c) CInt(c)))
+        Assert.Empty(Seen)
+    End Sub
+
     <Fact>
     Public Sub ProformaNumberedSavedAndDeleted()
         Product(104, "Bandage", 500D, 200D)
