@@ -546,6 +546,7 @@ Public Class Settlment
         If e.KeyCode = Keys.Up Then
             grdSett.Focus()
             ' Up returns to the first cell of the last row.
+            grdSett.CurrentCell = grdSett(0, grdSett.RowCount - 1)
             grdSett(0, grdSett.RowCount - 1).Selected = True
         ElseIf e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
             txtTotRet.Focus()

@@ -340,8 +340,8 @@ Public Class SaleTests
 
     ''' <summary>
     ''' A receipt's settlement counted with keys: Down from the change box goes to the first return
-    ''' note and Return counts that note alone (the first paid note stayed current under Mono and
-    ''' was counted with it).
+    ''' note, Up from the paid box to the last paid note, and Return counts that note alone (the
+    ''' first paid note stayed current under Mono and was counted instead or as well).
     ''' </summary>
     <Fact>
     Public Sub SettlementNoteCountedWithKeys()
@@ -360,11 +360,14 @@ Public Class SaleTests
         WhenShown(Of Settlment)(Sub(f)
                                     OutsideRun.ClickOn(f.txtTotRet)
                                     OutsideRun.Typing("{Down}", "{Return}")
-                                    counts = {f.grdSett(5, 0).Value, f.grdSett(9, 0).Value}
+                                    OutsideRun.ClickOn(f.txtTotSett)
+                                    OutsideRun.Typing()
+                                    OutsideRun.Typing("{Up}", "{Return}")
+                                    counts = {f.grdSett(5, 0).Value, f.grdSett(9, 0).Value, f.grdSett(5, f.grdSett.RowCount - 1).Value}
                                     f.Close()
                                 End Sub)
         r.btnSettlement.PerformClick()
-        Assert.Equal({0, 1}, counts.Select(Function(c) CInt(c)))
+        Assert.Equal({0, 1, 1}, counts.Select(Function(c) CInt(c)))
         Assert.Empty(Seen)
     End Sub
 
