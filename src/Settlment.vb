@@ -546,6 +546,7 @@ Public Class Settlment
         If e.KeyCode = Keys.Up Then
             grdSett.Focus()
             ' Up returns to the first cell of the last row.
+            grdSett.CurrentCell = grdSett(0, grdSett.RowCount - 1)
             grdSett(0, grdSett.RowCount - 1).Selected = True
         ElseIf e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
             txtTotRet.Focus()
@@ -618,6 +619,7 @@ Public Class Settlment
             txtTotSett.Focus()
         ElseIf e.KeyCode = Keys.Down Then
             grdSett.Focus()
+            grdSett.CurrentCell = grdSett(2, 0)
             grdSett(2, 0).Selected = True
         ElseIf e.KeyCode = Keys.Enter Then
             btnSave.Focus()

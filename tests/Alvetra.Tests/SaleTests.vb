@@ -310,6 +310,67 @@ Public Class SaleTests
         Assert.Empty(Seen)
     End Sub
 
+    ''' <summary>
+    ''' Codes typed with keys only after New, Hold and Back To Sale, and after Modify (real clicks),
+    ''' one of them unknown: Back To Sale and Modify left the cursor on the first line's Stock
+    ''' button, where the codes were lost.
+    ''' </summary>
+    <Fact>
+    Public Sub SaleLinesTypedWithKeysOnlyAfterNewAndModify()
+        For code = 121 To 126
+            Product(code, "Syrup " & code, 1000D, 500D)
+        Next
+        Dim s = Open(New Sale)
+        OutsideRun.ClickOn(s.btnNew)
+        OutsideRun.Typing("121 {Return} {Return} 999 {Return} 122 {Return} {Return}".Split(" "c))
+        OutsideRun.ClickOn(s.btnHold)
+        OutsideRun.Typing()
+        OutsideRun.ClickOn(s.btnHold)
+        OutsideRun.Typing("123", "{Return}")
+        s.btnNew.PerformClick()
+        Dim no = CInt(s.txtInvNo.Text), year = CInt(s.txtInvYear.Text)
+        Assert.Equal({121, 122, 123}, Table("SELECT ProdNumber FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1 ORDER BY ProdNumber", no, year).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
+        OutsideRun.ClickOn(s.btnModify)
+        OutsideRun.Typing("124 {Return} {Return} 999 {Return} 125 {Return} {Return} 126 {Return}".Split(" "c))
+        s.btnModify.PerformClick()
+        Assert.Equal("&Modify", s.btnModify.Text)
+        Assert.Equal({121, 122, 123, 124, 125, 126}, Table("SELECT ProdNumber FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1 ORDER BY ProdNumber", no, year).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
+        Assert.Equal({"Attention: Item Does Not Exist or Qty is Out of Stock", "Attention: Item Does Not Exist or Qty is Out of Stock"}, Seen)
+    End Sub
+
+    ''' <summary>
+    ''' A receipt's settlement counted with keys: Down from the change box goes to the first return
+    ''' note, Up from the paid box to the last paid note, and Return counts that note alone (the
+    ''' first paid note stayed current under Mono and was counted instead or as well).
+    ''' </summary>
+    <Fact>
+    Public Sub SettlementNoteCountedWithKeys()
+        Product(103, "Insulin pen", 2000D, 1500D)
+        Dim s = Open(New Sale)
+        s.btnNew.PerformClick()
+        PickClient(2)
+        s.btnClientsList.PerformClick()
+        TypeCode(s.grdDetails, 103)
+        s.btnNew.PerformClick()
+        Dim r = Open(Alvetra.My.MyProject.Forms.Receipts)
+        PickClient(2)
+        r.btnNew.PerformClick()
+        r.btnPaidAll.PerformClick()
+        Dim counts As Object() = Nothing
+        WhenShown(Of Settlment)(Sub(f)
+                                    OutsideRun.ClickOn(f.txtTotRet)
+                                    OutsideRun.Typing("{Down}", "{Return}")
+                                    OutsideRun.ClickOn(f.txtTotSett)
+                                    OutsideRun.Typing()
+                                    OutsideRun.Typing("{Up}", "{Return}")
+                                    counts = {f.grdSett(5, 0).Value, f.grdSett(9, 0).Value, f.grdSett(5, f.grdSett.RowCount - 1).Value}
+                                    f.Close()
+                                End Sub)
+        r.btnSettlement.PerformClick()
+        Assert.Equal({0, 1, 1}, counts.Select(Function(c) CInt(c)))
+        Assert.Empty(Seen)
+    End Sub
+
     <Fact>
     Public Sub ProformaNumberedSavedAndDeleted()
         Product(104, "Bandage", 500D, 200D)
