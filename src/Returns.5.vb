@@ -61,6 +61,7 @@ Partial Public Class Returns
             grdDetails.Focus()
 
             ' Select Cell Description in Last Row
+            grdDetails.CurrentCell = grdDetails.Rows(grdDetails.RowCount - 1).Cells("Description")
             grdDetails.Rows(grdDetails.RowCount - 1).Cells("Description").Selected = True
 
         Else

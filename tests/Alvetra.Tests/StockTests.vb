@@ -415,6 +415,39 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
+    ''' Returns > New clicked, then keys only: the supplier from the list, Return on the date and the
+    ''' currency to the grid, codes with Return (a second Return opens the next line), one of them
+    ''' unknown; the same after Modify clicked (under Mono the cursor stayed on the first line's Code,
+    ''' the Description of the blank line only looked chosen, and the codes typed went nowhere).
+    ''' </summary>
+    <Fact>
+    Public Sub SupplierReturnOfCodesTypedAfterNewAndModify()
+        Execute("DELETE FROM Suppliers WHERE SupNo = 504; INSERT INTO Suppliers (SupNo, SupName, Drugstore, IsInactive) VALUES (504, 'Keyed Depot', 1, 0)")
+        For Each no In {611, 612, 613, 614, 615}
+            Execute("DELETE FROM Stock WHERE ProdNumber = @p0; DELETE FROM Items WHERE IteNo = @p0; " &
+                    "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (@p0, 'Keyed Item', 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                    "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (@p0, 10, NULL, 1, 1, 1, 2, 0, 2)", no)
+        Next
+        Dim ret = Forms.Returns
+        ret.Show()
+        OutsideRun.WhenShown(Of SuppliersList)(Sub(f) OutsideRun.Typing("Keyed", "{Next}", "{Return}"))
+        Dim msgs = Answering(Sub()
+                                 OutsideRun.ClickOn(ret.btnNew)
+                                 Do : Application.DoEvents() : Loop Until ret.btnNew.Text = "&Save"
+                                 OutsideRun.Typing("{Return}", "{Return}", "611", "{Return}", "{Return}", "699", "{Return}", "612", "{Return}", "{Return}", "613", "{Return}", "{Return}")
+                                 ret.btnNew.PerformClick()
+                                 OutsideRun.ClickOn(ret.btnModify)
+                                 Do : Application.DoEvents() : Loop Until ret.btnModify.Text = "&Save"
+                                 OutsideRun.Typing("614", "{Return}", "{Return}", "699", "{Return}", "615", "{Return}", "{Return}")
+                                 ret.btnModify.PerformClick()
+                             End Sub)
+        Assert.True("&Modify" = ret.btnModify.Text, String.Join(" | ", msgs))
+        Assert.Contains("Item Does Not Exist or Qty is Out of Stock", msgs)
+        Assert.Equal({"611|1.00", "612|1.00", "613|1.00", "614|1.00", "615|1.00"}, Table("SELECT ProdNumber, Quantity FROM RetDetails WHERE RetNo = @p0 AND RetYear = @p1 ORDER BY ProdNumber", CInt(ret.txtInvNo.Text), CInt(ret.txtInvYear.Text)).Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
+        ret.Close()
+    End Sub
+
+    ''' <summary>
     ''' Inventory > New on a counting session (Inventory type 2): the session from the list,
     ''' reference, a product counted by code with the quantity found on the shelf, Save. The count
     ''' is written (InvTitle, InvDetails), the session keeps the stock it was compared with
