@@ -433,6 +433,7 @@ Public Class DeliveryNote
         End If
         grdDetails.Focus()
         If grdDetails.RowCount <> 0 Then
+            grdDetails.CurrentCell = grdDetails.Rows(0).Cells("Description")
             grdDetails.Rows(0).Cells("Description").Selected = True
         End If
     End Sub
@@ -945,7 +946,8 @@ Public Class DeliveryNote
         drnNewRow("VAT") = 0
         drnNewRow("Total") = 0
         DTDeliveryNoteDetails.Rows.Add(drnNewRow)
-        ' After Rows.Add the bound grid has at least one row, so CurrentRow is set.
+        ' The new line's Description becomes the current cell, so the next code typed goes there.
+        grdDetails.CurrentCell = grdDetails.Rows(grdDetails.RowCount - 1).Cells("Description")
         grdDetails.CurrentRow.Cells("Description").Selected = True
     End Sub
     Private Sub ArrangeColumns()
@@ -1188,6 +1190,7 @@ Public Class DeliveryNote
         End If
         grdDetails.Focus()
         If grdDetails.RowCount <> 0 Then
+            grdDetails.CurrentCell = grdDetails.Rows(0).Cells("Description")
             grdDetails.Rows(0).Cells("Description").Selected = True
         End If
 
