@@ -103,7 +103,6 @@ Partial Class UserPassword
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.btnClose
-        Me.ClientSize = New System.Drawing.Size(300, 166)
         Me.ControlBox = False
         Me.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.btnOK)
@@ -116,6 +115,8 @@ Partial Class UserPassword
         Me.Name = "UserPassword"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Login"
+        ' Set after the border style and the text, whose title bar and border Mono else takes from the client area.
+        Me.ClientSize = New System.Drawing.Size(300, 166)
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()

@@ -601,8 +601,10 @@ Public Class DialogTests
                                              ClickOn(d.btnSave)
                                          End Sub)
             ui.OnForm(Of UserPassword)(Sub(d)
+                                           ' The Confirm User dialog's OK and Close lie whole in it too.
+                                           Assert.True(d.ClientRectangle.Contains(d.btnOK.Bounds) AndAlso d.ClientRectangle.Contains(d.btnClose.Bounds))
                                            d.txtUserName.Text = "super9591" : d.txtPassword.Text = "pw9591"
-                                           d.btnOK.PerformClick()
+                                           ClickOn(d.btnOK)
                                        End Sub)
             Click(cash, "btnCloseShift_Click")
             ui.Finish()
