@@ -433,7 +433,6 @@ Public Class DeliveryNote
         End If
         grdDetails.Focus()
         If grdDetails.RowCount <> 0 Then
-            grdDetails.CurrentCell = grdDetails.Rows(0).Cells("Description")
             grdDetails.Rows(0).Cells("Description").Selected = True
         End If
     End Sub
@@ -1190,7 +1189,6 @@ Public Class DeliveryNote
         End If
         grdDetails.Focus()
         If grdDetails.RowCount <> 0 Then
-            grdDetails.CurrentCell = grdDetails.Rows(0).Cells("Description")
             grdDetails.Rows(0).Cells("Description").Selected = True
         End If
 

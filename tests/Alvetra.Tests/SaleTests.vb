@@ -698,15 +698,13 @@ Public Class SaleTests
     ''' <summary>
     ''' A delivery note typed with real keys, with no click in its grid: New (a click; the client
     ''' picked in the list it opens), Tab round to the grid, then three codes and Return with an
-    ''' unknown one among them: three lines saved. After Modify the clients list puts the cursor
-    ''' on the first line, and the code typed there takes its place.
+    ''' unknown one among them: three lines saved (New ended the program before).
     ''' </summary>
     <Fact>
     Public Sub DeliveryNoteLinesTypedWithoutAClickInTheGrid()
         Product(101, "Aspirin 500", 1000D, 600D)
         Product(102, "Vitamin C", 3000D, 2000D)
         Product(103, "Insulin pen", 2000D, 1500D)
-        Product(104, "Bandage", 500D, 200D)
         Dim d = Open(New DeliveryNote)
         d.Activate()
         PickClient(2)
@@ -714,14 +712,7 @@ Public Class SaleTests
         OutsideRun.Typing()
         OutsideRun.Typing("{Tab}", "{Tab}", "{Tab}", "{Tab}", "101", "{Return}", "999", "{Return}", "102", "{Return}", "103", "{Return}")
         d.btnNew.PerformClick()
-        Dim lines = Function() Table("SELECT ProdNumber FROM DeliveryNoteDetails WHERE DeliveryNoteNo = @p0 AND DeliveryNoteYear = @p1 ORDER BY ProdNumber", CInt(d.txtDeliveryNoteNo.Text), CInt(d.txtDeliveryNoteYear.Text)).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0)))
-        Assert.Equal({101, 102, 103}, lines())
-        d.btnModify.PerformClick()
-        PickClient(2)
-        OutsideRun.ClickOn(d.btnClientsList)
-        OutsideRun.Typing("104", "{Return}")
-        d.btnModify.PerformClick()
-        Assert.Equal({102, 103, 104}, lines())
+        Assert.Equal({101, 102, 103}, Table("SELECT ProdNumber FROM DeliveryNoteDetails WHERE DeliveryNoteNo = @p0 AND DeliveryNoteYear = @p1 ORDER BY ProdNumber", CInt(d.txtDeliveryNoteNo.Text), CInt(d.txtDeliveryNoteYear.Text)).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
         Assert.Equal({"Alvetra: Item Does Not Exist!"}, Seen)
     End Sub
 
