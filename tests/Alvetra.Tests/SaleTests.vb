@@ -312,8 +312,9 @@ Public Class SaleTests
 
     ''' <summary>
     ''' Codes typed with keys only after New, Hold and Back To Sale, and after Modify (real clicks),
-    ''' one of them unknown: Back To Sale and Modify left the cursor on the first line's Stock
-    ''' button, where the codes were lost.
+    ''' one Return each, one of them unknown: Back To Sale and Modify left the cursor on the first
+    ''' line's Stock button, where the codes were lost, and the Enter that opens the next blank line
+    ''' was lost in the commit, so the next code went on the filled line.
     ''' </summary>
     <Fact>
     Public Sub SaleLinesTypedWithKeysOnlyAfterNewAndModify()
@@ -322,7 +323,7 @@ Public Class SaleTests
         Next
         Dim s = Open(New Sale)
         OutsideRun.ClickOn(s.btnNew)
-        OutsideRun.Typing("121 {Return} {Return} 999 {Return} 122 {Return} {Return}".Split(" "c))
+        OutsideRun.Typing("121 {Return} 999 {Return} 122 {Return}".Split(" "c))
         OutsideRun.ClickOn(s.btnHold)
         OutsideRun.Typing()
         OutsideRun.ClickOn(s.btnHold)
@@ -331,7 +332,7 @@ Public Class SaleTests
         Dim no = CInt(s.txtInvNo.Text), year = CInt(s.txtInvYear.Text)
         Assert.Equal({121, 122, 123}, Table("SELECT ProdNumber FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1 ORDER BY ProdNumber", no, year).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
         OutsideRun.ClickOn(s.btnModify)
-        OutsideRun.Typing("124 {Return} {Return} 999 {Return} 125 {Return} {Return} 126 {Return}".Split(" "c))
+        OutsideRun.Typing("124 {Return} 999 {Return} 125 {Return} 126 {Return}".Split(" "c))
         s.btnModify.PerformClick()
         Assert.Equal("&Modify", s.btnModify.Text)
         Assert.Equal({121, 122, 123, 124, 125, 126}, Table("SELECT ProdNumber FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1 ORDER BY ProdNumber", no, year).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
