@@ -582,7 +582,7 @@ Public Class DocumentTests
         con.Activate()
         ' The click on New is handled in Typing's message loop.
         OutsideRun.ClickOn(con.btnNew)
-        Answering(Sub() Typing("98599", "{Return}", "985", "{Return}", "986", "{Return}", "987", "{Return}"))
+        Answering(Sub() Typing("985", "{Return}", "986", "{Return}", "98599", "{Return}", "987", "{Return}"))
         Assert.Equal(4, con.grdConsDetails.RowCount)
         OutsideRun.TypeInto(con.grdConsDetails.Rows(1).Cells("Qty"), "")
         OutsideRun.TypeInto(con.grdConsDetails.Rows(1).Cells("grdBtnDelete"), "")
