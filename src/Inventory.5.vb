@@ -156,12 +156,13 @@ Partial Public Class Inventory
 
 
         ' Focus moves on only when the last row has a quantity. Type 1 steps right to the next
-        ' cell, and type 2 sends Enter.
+        ' cell, and type 2 sends Enter, each once the commit is over (sent inside it, Mono gives
+        ' the key to the closing editor and loses it).
         If grdDetails.Rows(grdDetails.RowCount - 1).Cells("Qty").Value <> 0 Then
             If txtInvTypeNo.Text = "1" Then
-                SendKeys.Send("{RIGHT}")
+                BeginInvoke(New MethodInvoker(Sub() SendKeys.Send("{RIGHT}")))
             ElseIf txtInvTypeNo.Text = "2" Then
-                SendKeys.Send("{ENTER}")
+                BeginInvoke(New MethodInvoker(Sub() SendKeys.Send("{ENTER}")))
             End If
         End If
 

@@ -416,9 +416,10 @@ Public Class StockTests
 
     ''' <summary>
     ''' Returns > New clicked, then keys only: the supplier from the list, Return on the date and the
-    ''' currency to the grid, codes with Return (a second Return opens the next line), one of them
-    ''' unknown; the same after Modify clicked (under Mono the cursor stayed on the first line's Code,
-    ''' the Description of the blank line only looked chosen, and the codes typed went nowhere).
+    ''' currency to the grid, codes with one Return each, one of them unknown; the same after Modify
+    ''' clicked (under Mono the cursor stayed on the first line's Code, the Description of the blank
+    ''' line only looked chosen, and the codes typed went nowhere; the Enter the code sends for the
+    ''' next line was lost, so every second code went onto the filled line).
     ''' </summary>
     <Fact>
     Public Sub SupplierReturnOfCodesTypedAfterNewAndModify()
@@ -434,11 +435,11 @@ Public Class StockTests
         Dim msgs = Answering(Sub()
                                  OutsideRun.ClickOn(ret.btnNew)
                                  Do : Application.DoEvents() : Loop Until ret.btnNew.Text = "&Save"
-                                 OutsideRun.Typing("{Return}", "{Return}", "611", "{Return}", "{Return}", "699", "{Return}", "612", "{Return}", "{Return}", "613", "{Return}", "{Return}")
+                                 OutsideRun.Typing("{Return}", "{Return}", "611", "{Return}", "699", "{Return}", "612", "{Return}", "613", "{Return}")
                                  ret.btnNew.PerformClick()
                                  OutsideRun.ClickOn(ret.btnModify)
                                  Do : Application.DoEvents() : Loop Until ret.btnModify.Text = "&Save"
-                                 OutsideRun.Typing("614", "{Return}", "{Return}", "699", "{Return}", "615", "{Return}", "{Return}")
+                                 OutsideRun.Typing("614", "{Return}", "699", "{Return}", "615", "{Return}")
                                  ret.btnModify.PerformClick()
                              End Sub)
         Assert.True("&Modify" = ret.btnModify.Text, String.Join(" | ", msgs))
@@ -489,6 +490,49 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
+    ''' Inventory > New, then the Description clicked and codes typed with one Return each, one of
+    ''' them unknown: on a counting session (type 2) each code is a line; on a purchase count
+    ''' (type 1) the code steps right and the quantity found is typed there (under Mono the key the
+    ''' code sends for that was lost, and the next code or quantity with it).
+    ''' </summary>
+    <Fact>
+    Public Sub InventoryCodesTypedOneReturnEach()
+        Execute("DELETE FROM Inventory WHERE InvNo IN (702, 703); DELETE FROM InvItems WHERE InventoryNo IN (702, 703); " &
+                "INSERT INTO Inventory (InvNo, InvName, InvLocked, InvTypeNo) VALUES (702, 'Count Keyed', 0, 2); " &
+                "INSERT INTO Inventory (InvNo, InvName, InvLocked, InvTypeNo) VALUES (703, 'Purchase Keyed', 0, 1)")
+        For Each no In {631, 632, 633}
+            Execute("DELETE FROM Stock WHERE ProdNumber = @p0; DELETE FROM Items WHERE IteNo = @p0; " &
+                    "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (@p0, 'Keyed Item', 1, 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                    "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (@p0, 10, NULL, 1, 1, 1, 2, 0, 2)", no)
+        Next
+        Dim inv = Forms.Inventory
+        inv.Show()
+        Dim saved As New List(Of String)
+        Dim msgs = Answering(Sub()
+                                 PickSupplierWhenShown(702)
+                                 OutsideRun.ClickOn(inv.btnNew)
+                                 Do : Application.DoEvents() : Loop Until inv.btnNew.Text = "&Save"
+                                 OutsideRun.Typing("Shelf K")
+                                 OutsideRun.TypeInto(inv.grdDetails.Rows(0).Cells("Description"), "631 {Return} 699 {Return} 632 {Return} 633 {Return}")
+                                 inv.btnNew.PerformClick()
+                                 saved.Add(inv.txtInvNo.Text)
+                                 PickSupplierWhenShown(703)
+                                 OutsideRun.ClickOn(inv.btnNew)
+                                 Do : Application.DoEvents() : Loop Until inv.btnNew.Text = "&Save"
+                                 OutsideRun.Typing("Shelf P")
+                                 OutsideRun.TypeInto(inv.grdDetails.Rows(0).Cells("Description"), "631 {Return} 5 {Return} {Return} 632 {Return}")
+                                 inv.btnNew.PerformClick()
+                                 saved.Add(inv.txtInvNo.Text)
+                             End Sub)
+        Assert.True("&New" = inv.btnNew.Text, String.Join(" | ", msgs))
+        Assert.Contains("Item Does Not Exist or Qty is Out of Stock", msgs)
+        Dim lines = Function(no As String) Table("SELECT ProdNumber, Quantity FROM InvDetails WHERE InvNo = @p0 AND InvYear = @p1 ORDER BY ProdNumber", CInt(no), Now.Year).Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray()
+        Assert.Equal({"631|1.00", "632|1.00", "633|1.00"}, lines(saved(0)))
+        Assert.Equal({"631|5.00", "632|1.00"}, lines(saved(1)))
+        inv.Close()
+    End Sub
+
+    ''' <summary>
     ''' Warehouse Transfer > New: the second warehouse picked, a line entered by code with its
     ''' quantity, Save. The transfer is written (TrsTitle, TrsDetails) and the quantity moves from the
     ''' first warehouse to the second.
@@ -517,6 +561,34 @@ Public Class StockTests
         Assert.Equal(3D, CDec(Scalar("SELECT SUM(Quantity) FROM TrsDetails WHERE TrsNo = @p0 AND TrsYear = @p1 AND ProdNumber = 606", trsNo, Now.Year)))
         Assert.Equal(5D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 606 AND IteWare = 1")))
         Assert.Equal(3D, CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 606 AND IteWare = 3")))
+        trs.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Warehouse Transfer > New clicked, then codes typed with keys only and one Return each, one of
+    ''' them unknown: three lines saved (under Mono the Enter the code sends for the next line was
+    ''' lost, so every second code went onto the filled line).
+    ''' </summary>
+    <Fact>
+    Public Sub TransferOfCodesTypedOneReturnEach()
+        Execute("DELETE FROM Warehouse WHERE WareNo = 3; INSERT INTO Warehouse (WareNo, WareName) VALUES (3, 'Branch Test')")
+        For Each no In {621, 622, 623}
+            Execute("DELETE FROM Stock WHERE ProdNumber = @p0; DELETE FROM Items WHERE IteNo = @p0; " &
+                    "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (@p0, 'Keyed Item', 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                    "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (@p0, 10, NULL, 1, 1, 1, 2, 0, 2)", no)
+        Next
+        Dim trs = Forms.WTransfer
+        trs.Show()
+        Dim msgs = Answering(Sub()
+                                 OutsideRun.ClickOn(trs.btnNew)
+                                 Do : Application.DoEvents() : Loop Until trs.btnNew.Text = "&Save"
+                                 trs.cboWare2.SelectedIndex = trs.cboWare2.Items.Cast(Of Object).ToList().FindIndex(Function(o) trs.cboWare2.GetItemText(o) = "Branch Test")
+                                 OutsideRun.Typing("621", "{Return}", "699", "{Return}", "622", "{Return}", "623", "{Return}")
+                                 trs.btnNew.PerformClick()
+                             End Sub)
+        Assert.True("&New" = trs.btnNew.Text, String.Join(" | ", msgs))
+        Assert.Contains("Item Does Not Exist or Qty is Out of Stock", msgs)
+        Assert.Equal({"621|1.00", "622|1.00", "623|1.00"}, Table("SELECT ProdNumber, Quantity FROM TrsDetails WHERE TrsNo = @p0 AND TrsYear = @p1 ORDER BY ProdNumber", CInt(trs.txtInvNo.Text), CInt(trs.txtInvYear.Text)).Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
         trs.Close()
     End Sub
 
