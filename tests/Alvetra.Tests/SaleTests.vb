@@ -398,11 +398,11 @@ Public Class SaleTests
         Assert.Equal(2, Seen.Count)
     End Sub
 
-    Private Const ThreeCodesTyped As String = "101 {Return} {Return} 102 {Return} {Return} 103 {Return}"
+    Private Const ThreeCodesTyped As String = "101 {Return} 999 {Return} 102 {Return} 103 {Return}"
 
     ''' <summary>
-    ''' Three proforma lines typed with real keys: a code and Return fill the line, Return again
-    ''' adds the next blank line with the cursor on its Description.
+    ''' Three proforma lines typed with real keys: a code and one Return fill the line and add the
+    ''' next blank line with the cursor on its Description; an unknown code is refused.
     ''' </summary>
     <Fact>
     Public Sub ProformaLinesTypedWithRealKeys()
@@ -413,9 +413,9 @@ Public Class SaleTests
         Dim p = Open(New Proforma)
         p.btnNew.PerformClick()
         OutsideRun.TypeInto(p.grdDetails.Rows(0).Cells("Description"), ThreeCodesTyped)
-        Assert.Equal({101, 102, 103}, p.grdDetails.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("Code").Value)))
+        Assert.Equal({101, 102, 103, 0}, p.grdDetails.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("Code").Value)))
         Assert.Equal(6000D, CDec(p.txtTotalTTC.Text))
-        Assert.Empty(Seen)
+        Assert.Equal({"Alvetra: Item Does Not Exist!"}, Seen)
     End Sub
 
     ''' <summary>
@@ -605,9 +605,9 @@ Public Class SaleTests
         Dim t = Open(New LabTest)
         t.btnNew.PerformClick()
         OutsideRun.TypeInto(t.grdDetails.Rows(0).Cells("Description"), ThreeCodesTyped)
-        Assert.Equal({101, 102, 103}, t.grdDetails.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("Code").Value)))
+        Assert.Equal({101, 102, 103, 0}, t.grdDetails.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("Code").Value)))
         Assert.Equal(6000D, CDec(t.txtTotalTTC.Text))
-        Assert.Empty(Seen)
+        Assert.Equal({"Alvetra: Test Does Not Exist!"}, Seen)
     End Sub
 
     ''' <summary>Saved, the proforma is printed when asked, on the delivery note layout.</summary>
