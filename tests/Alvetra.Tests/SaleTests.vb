@@ -402,8 +402,9 @@ Public Class SaleTests
     Private Const ThreeCodesTyped As String = "101 {Return} 999 {Return} 102 {Return} 103 {Return}"
 
     ''' <summary>
-    ''' Three proforma lines typed with real keys: a code and one Return fill the line and add the
-    ''' next blank line with the cursor on its Description; an unknown code is refused.
+    ''' Three proforma lines typed with real keys, New clicked and Tab round to the grid, with no
+    ''' click in it: a code and one Return fill the line and add the next blank line with the cursor
+    ''' on its Description; an unknown code is refused.
     ''' </summary>
     <Fact>
     Public Sub ProformaLinesTypedWithRealKeys()
@@ -412,8 +413,9 @@ Public Class SaleTests
         Product(103, "Insulin pen", 2000D, 1500D)
         NumberProformasFrom100()
         Dim p = Open(New Proforma)
-        p.btnNew.PerformClick()
-        OutsideRun.TypeInto(p.grdDetails.Rows(0).Cells("Description"), ThreeCodesTyped)
+        OutsideRun.ClickOn(p.btnNew)
+        OutsideRun.Typing()
+        OutsideRun.Typing(("{Tab} {Tab} {Tab} {Tab} " & ThreeCodesTyped).Split(" "c))
         Assert.Equal({101, 102, 103, 0}, p.grdDetails.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("Code").Value)))
         Assert.Equal(6000D, CDec(p.txtTotalTTC.Text))
         Assert.Equal({"Alvetra: Item Does Not Exist!"}, Seen)
@@ -597,15 +599,21 @@ Public Class SaleTests
         Assert.Empty(Seen)
     End Sub
 
-    ''' <summary>Three lab test lines typed with real keys, as the proforma's are.</summary>
+    ''' <summary>
+    ''' Three lab test lines typed with real keys, as the proforma's are: New clicked, then the client
+    ''' picked in the list, which gives the grid the focus; no click in the grid.
+    ''' </summary>
     <Fact>
     Public Sub LabTestLinesTypedWithRealKeys()
         Product(101, "Aspirin 500", 1000D, 600D)
         Product(102, "Vitamin C", 3000D, 2000D)
         Product(103, "Insulin pen", 2000D, 1500D)
         Dim t = Open(New LabTest)
-        t.btnNew.PerformClick()
-        OutsideRun.TypeInto(t.grdDetails.Rows(0).Cells("Description"), ThreeCodesTyped)
+        OutsideRun.ClickOn(t.btnNew)
+        OutsideRun.Typing()
+        PickClient(2)
+        OutsideRun.ClickOn(t.btnClientsList)
+        OutsideRun.Typing(ThreeCodesTyped.Split(" "c))
         Assert.Equal({101, 102, 103, 0}, t.grdDetails.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("Code").Value)))
         Assert.Equal(6000D, CDec(t.txtTotalTTC.Text))
         Assert.Equal({"Alvetra: Test Does Not Exist!"}, Seen)
