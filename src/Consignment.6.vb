@@ -318,13 +318,11 @@ Partial Public Class Consignment
 
             MsgBox("Item Does Not Exist or Qty is Out of Stock")
 
-            ' The Down keys are sent once the cell's commit is over: under Mono the editing control
-            ' still has the focus here.
             If grdConsDetails.Item("Qty", grdConsDetails.CurrentRow.Index).Value.ToString = "" Then
                 If Not grdConsDetails.CurrentRow.IsNewRow Then
                     RemoveRowInGrd(grdConsDetails.CurrentRow)
                 End If
-                BeginInvoke(New MethodInvoker(Sub() SendKeys.Send("{DOWN}")))
+                SendKeysAfterCommit(Me, "{DOWN}")
             Else
                 Code = grdConsDetails.Item("Code", grdConsDetails.CurrentRow.Index).Value
                 RetrieveOldValues()
@@ -333,7 +331,7 @@ Partial Public Class Consignment
                 UpdateDataGridView = True
             End If
 
-            BeginInvoke(New MethodInvoker(Sub() SendKeys.Send("{DOWN}")))
+            SendKeysAfterCommit(Me, "{DOWN}")
         Else
             pWareNo = cboWare1.SelectedItem("WareNo")
 

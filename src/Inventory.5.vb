@@ -156,13 +156,12 @@ Partial Public Class Inventory
 
 
         ' Focus moves on only when the last row has a quantity. Type 1 steps right to the next
-        ' cell, and type 2 sends Enter, each once the commit is over (sent inside it, Mono gives
-        ' the key to the closing editor and loses it).
+        ' cell, and type 2 sends Enter.
         If grdDetails.Rows(grdDetails.RowCount - 1).Cells("Qty").Value <> 0 Then
             If txtInvTypeNo.Text = "1" Then
-                BeginInvoke(New MethodInvoker(Sub() SendKeys.Send("{RIGHT}")))
+                SendKeysAfterCommit(Me, "{RIGHT}")
             ElseIf txtInvTypeNo.Text = "2" Then
-                BeginInvoke(New MethodInvoker(Sub() SendKeys.Send("{ENTER}")))
+                SendKeysAfterCommit(Me, "{ENTER}")
             End If
         End If
 

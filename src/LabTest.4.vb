@@ -188,9 +188,8 @@ Partial Public Class LabTest
                 End If
             End With
             UpdateGrid = True
-            ' Down brings the next blank line through grdDetails_KeyDown, as in DeliveryNote; it is sent
-            ' once the cell's commit is over (sent inside it, the key was lost under Mono).
-            BeginInvoke(New MethodInvoker(Sub() SendKeys.Send("{DOWN}")))
+            ' Down brings the next blank line through grdDetails_KeyDown, as in DeliveryNote.
+            SendKeysAfterCommit(Me, "{DOWN}")
         End If
         CalculateTotals(False)
     End Sub

@@ -543,6 +543,14 @@ Partial Module Module1
     End Sub
 
     ''' <summary>
+    ''' Sends the keys once the commit of the cell typed is over: sent inside it, under Mono they go
+    ''' to the editing control that is closing and are lost.
+    ''' </summary>
+    Public Sub SendKeysAfterCommit(ByVal ctl As Control, ByVal strKeys As String)
+        ctl.BeginInvoke(New MethodInvoker(Sub() SendKeys.Send(strKeys)))
+    End Sub
+
+    ''' <summary>
     ''' The Id of this station's line holding the stock row of pDTStockItems (row 0) with the same
     ''' direction (strTypeOut when pQtyOut, else strTypeIn), so that a repeated pick adds to it; 0
     ''' when there is none.

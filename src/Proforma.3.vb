@@ -481,9 +481,8 @@ Partial Public Class Proforma
                 End If
                 UpdateGrid = True
             End With
-            ' Down brings the next blank line through grdDetails_KeyDown, as in DeliveryNote; it is sent
-            ' once the cell's commit is over (sent inside it, the key was lost under Mono).
-            BeginInvoke(New MethodInvoker(Sub() SendKeys.Send("{DOWN}")))
+            ' Down brings the next blank line through grdDetails_KeyDown, as in DeliveryNote.
+            SendKeysAfterCommit(Me, "{DOWN}")
         End If
         CalculateTotals(False)
     End Sub

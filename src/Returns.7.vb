@@ -151,10 +151,9 @@ Partial Public Class Returns
         UpdateDataGridView = True
         CalculateTotals()
         CheckExpiryDate()
-        ' Enter is simulated only when the last grid row holds a non-zero quantity, once the
-        ' commit is over (sent inside it, Mono gives the key to the closing editor and loses it).
+        ' Enter is simulated only when the last grid row holds a non-zero quantity.
         If grdDetails.Rows(grdDetails.RowCount - 1).Cells("Qty").Value <> 0 Then
-            BeginInvoke(New MethodInvoker(Sub() SendKeys.Send("{ENTER}")))
+            SendKeysAfterCommit(Me, "{ENTER}")
         End If
         ' Emptied so the next scan starts fresh. An empty table makes the next call exit at the
         ' top.

@@ -633,10 +633,9 @@ Partial Public Class Sale
         CheckOrgStockCovered(intRowIndex)
         pFillCustemerDisplay(grdDetails.Rows(intRowIndex).Cells("Description").Value.ToString, CDec(grdDetails.Rows(intRowIndex).Cells("Net Total").Value).ToString("n2"))
 
-        ' Enter on a filled last line makes grdDetails_KeyDown add the next blank line. It is sent
-        ' once the cell's commit is over: under Mono the editing control still has the focus here.
+        ' Enter on a filled last line makes grdDetails_KeyDown add the next blank line.
         If grdDetails.Rows(grdDetails.RowCount - 1).Cells("Qty").Value <> 0 Then
-            BeginInvoke(New MethodInvoker(Sub() SendKeys.Send("{ENTER}")))
+            SendKeysAfterCommit(Me, "{ENTER}")
         End If
         pDTStockItems.Clear()
     End Sub

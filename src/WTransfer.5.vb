@@ -153,12 +153,11 @@ Partial Public Class WTransfer
         End With
         UpdateDataGridView = True
         CalculateTotals()
-        ' The simulated Enter goes to the focused control once the commit is over (sent inside
-        ' it, Mono gives it to the closing editor and loses it). With the grid focused it runs
+        ' The simulated Enter goes to the focused control. With the grid focused it runs
         ' grdDetails_KeyDown, which calls AddGrdDataRowMod. A row still at quantity 0 gets no
         ' Enter.
         If grdDetails.Rows(grdDetails.RowCount - 1).Cells("Qty").Value <> 0 Then
-            BeginInvoke(New MethodInvoker(Sub() SendKeys.Send("{ENTER}")))
+            SendKeysAfterCommit(Me, "{ENTER}")
         End If
 
         ' Cleared so the next pick starts empty; the check at the top of this routine then exits
