@@ -58,6 +58,15 @@ Public Class DocumentTests
         If qty <> 0 Then Query("INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol, PriceId) VALUES (@p0, @p1, 1, 1, 1, 0)", no, qty)
     End Sub
 
+    ''' <summary>Formulas shown on the formula of product no, in Modify.</summary>
+    Private Shared Function FormulaModified(no As Integer) As Formulas
+        Dim frm = Forms.Formulas
+        frm.Show()
+        frm.cboFormula.SelectedValue = no
+        frm.btnModify.PerformClick()
+        Return frm
+    End Function
+
     Private Shared Function StockQty(no As Integer) As Decimal
         Return CDec(Scalar("SELECT COALESCE(SUM(IteQty), 0) FROM Items WHERE IteNo = @p0", no))
     End Function
@@ -111,10 +120,7 @@ Public Class DocumentTests
         NewProduct(911, "Flour", 1, 2, 50)
         NewProduct(912, "Sugar", 2, 3, 20)
         NewProduct(913, "Cake", 0, 10, 0, production:=True)
-        Dim frm = Forms.Formulas
-        frm.Show()
-        frm.cboFormula.SelectedValue = 913
-        frm.btnModify.PerformClick()
+        Dim frm = FormulaModified(913)
         Enter(frm.grdDetails, 0, "Description", "911")
         Enter(frm.grdDetails, 0, "Qty", 2)
         Enter(frm.grdDetails, 1, "Description", "912")
@@ -604,10 +610,7 @@ Public Class DocumentTests
         NewProduct(914, "Yeast", 1, 2, 5)
         Query("INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol, PriceId, Price) VALUES (914, 7, 1, 1, 1, 1, 2.5)")
         NewProduct(915, "Bread", 0, 4, 0, production:=True)
-        Dim frm = Forms.Formulas
-        frm.Show()
-        frm.cboFormula.SelectedValue = 915
-        frm.btnModify.PerformClick()
+        Dim frm = FormulaModified(915)
         WhenShown(Of Items)(Sub(f)
                                 f.grdItemsList.Refresh()
                                 Process.Start("xdotool", "key Return").WaitForExit()
@@ -625,10 +628,7 @@ Public Class DocumentTests
         NewProduct(917, "Hops", 1, 2, 5)
         NewProduct(918, "Water", 1, 2, 5)
         NewProduct(919, "Beer", 0, 4, 0, production:=True)
-        Dim frm = Forms.Formulas
-        frm.Show()
-        frm.cboFormula.SelectedValue = 919
-        frm.btnModify.PerformClick()
+        Dim frm = FormulaModified(919)
         OutsideRun.TypeInto(frm.grdDetails.Rows(0).Cells("Description"), "916 {Return} 917 {Return} 918 {Return}")
         frm.btnModify.PerformClick()
         Assert.Equal({916, 917, 918}, Query("SELECT ProdNumber FROM TFormulas WHERE FormulaNo = 919 ORDER BY ProdNumber").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray())

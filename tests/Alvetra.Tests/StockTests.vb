@@ -508,21 +508,18 @@ Public Class StockTests
         Dim inv = Forms.Inventory
         inv.Show()
         Dim saved As New List(Of String)
+        Dim count = Sub(session As Integer, reference As String, keys As String)
+                        PickSupplierWhenShown(session)
+                        OutsideRun.ClickOn(inv.btnNew)
+                        Do : Application.DoEvents() : Loop Until inv.btnNew.Text = "&Save"
+                        OutsideRun.Typing(reference)
+                        OutsideRun.TypeInto(inv.grdDetails.Rows(0).Cells("Description"), keys)
+                        inv.btnNew.PerformClick()
+                        saved.Add(inv.txtInvNo.Text)
+                    End Sub
         Dim msgs = Answering(Sub()
-                                 PickSupplierWhenShown(702)
-                                 OutsideRun.ClickOn(inv.btnNew)
-                                 Do : Application.DoEvents() : Loop Until inv.btnNew.Text = "&Save"
-                                 OutsideRun.Typing("Shelf K")
-                                 OutsideRun.TypeInto(inv.grdDetails.Rows(0).Cells("Description"), "631 {Return} 699 {Return} 632 {Return} 633 {Return}")
-                                 inv.btnNew.PerformClick()
-                                 saved.Add(inv.txtInvNo.Text)
-                                 PickSupplierWhenShown(703)
-                                 OutsideRun.ClickOn(inv.btnNew)
-                                 Do : Application.DoEvents() : Loop Until inv.btnNew.Text = "&Save"
-                                 OutsideRun.Typing("Shelf P")
-                                 OutsideRun.TypeInto(inv.grdDetails.Rows(0).Cells("Description"), "631 {Return} 5 {Return} {Return} 632 {Return}")
-                                 inv.btnNew.PerformClick()
-                                 saved.Add(inv.txtInvNo.Text)
+                                 count(702, "Shelf K", "631 {Return} 699 {Return} 632 {Return} 633 {Return}")
+                                 count(703, "Shelf P", "631 {Return} 5 {Return} {Return} 632 {Return}")
                              End Sub)
         Assert.True("&New" = inv.btnNew.Text, String.Join(" | ", msgs))
         Assert.Contains("Item Does Not Exist or Qty is Out of Stock", msgs)
