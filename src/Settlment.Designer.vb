@@ -97,6 +97,7 @@ Partial Class Settlment
         Me.grdSett.RowHeadersVisible = False
         DataGridViewCellStyle2.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.grdSett.RowsDefaultCellStyle = DataGridViewCellStyle2
+        Me.grdSett.RowTemplate.Height = 28
         Me.grdSett.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
         Me.grdSett.Size = New System.Drawing.Size(603, 270)
         Me.grdSett.TabIndex = 0

@@ -342,7 +342,8 @@ Public Class SaleTests
     ''' <summary>
     ''' A receipt's settlement counted with keys: Down from the change box goes to the first return
     ''' note, Up from the paid box to the last paid note, and Return counts that note alone (the
-    ''' first paid note stayed current under Mono and was counted instead or as well).
+    ''' first paid note stayed current under Mono and was counted instead or as well), and the
+    ''' note's text is painted in its cell.
     ''' </summary>
     <Fact>
     Public Sub SettlementNoteCountedWithKeys()
@@ -357,18 +358,23 @@ Public Class SaleTests
         PickClient(2)
         r.btnNew.PerformClick()
         r.btnPaidAll.PerformClick()
-        Dim counts As Object() = Nothing
+        Dim counts As Object() = Nothing, inked As Boolean
         WhenShown(Of Settlment)(Sub(f)
                                     OutsideRun.ClickOn(f.txtTotRet)
                                     OutsideRun.Typing("{Down}", "{Return}")
                                     OutsideRun.ClickOn(f.txtTotSett)
                                     OutsideRun.Typing()
                                     OutsideRun.Typing("{Up}", "{Return}")
+                                    Dim bmp As New Bitmap(f.grdSett.Width, f.grdSett.Height)
+                                    f.grdSett.DrawToBitmap(bmp, New Rectangle(Point.Empty, bmp.Size))
+                                    Dim rc = f.grdSett.GetCellDisplayRectangle(2, 0, False)
+                                    inked = Enumerable.Range(rc.Left, rc.Width).Any(Function(x) Enumerable.Range(rc.Top, rc.Height).Any(Function(y) bmp.GetPixel(x, y).GetBrightness() < 0.3))
                                     counts = {f.grdSett(5, 0).Value, f.grdSett(9, 0).Value, f.grdSett(5, f.grdSett.RowCount - 1).Value}
                                     f.Close()
                                 End Sub)
         r.btnSettlement.PerformClick()
         Assert.Equal({0, 1, 1}, counts.Select(Function(c) CInt(c)))
+        Assert.True(inked)
         Assert.Empty(Seen)
     End Sub
 
