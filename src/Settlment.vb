@@ -333,6 +333,9 @@ Public Class Settlment
             e.Handled = True
             InsertAmount()
             CalculateTotals()
+            ' Under Mono the grid moves down after the KeyDown however handled: back to the note counted.
+            Dim cellCounted As DataGridViewCell = grdSett.CurrentCell
+            grdSett.BeginInvoke(New MethodInvoker(Sub() grdSett.CurrentCell = cellCounted))
         ElseIf e.KeyCode = Keys.Back Then
             e.Handled = True
             DeleteAmount()

@@ -342,8 +342,8 @@ Public Class SaleTests
     ''' <summary>
     ''' A receipt's settlement counted with keys: Down from the change box goes to the first return
     ''' note, Up from the paid box to the last paid note, and Return counts that note alone (the
-    ''' first paid note stayed current under Mono and was counted instead or as well), and the
-    ''' note's text is painted in its cell.
+    ''' first paid note stayed current under Mono and was counted instead or as well); a second
+    ''' Return counts the same note again, and the note's text is painted in its cell.
     ''' </summary>
     <Fact>
     Public Sub SettlementNoteCountedWithKeys()
@@ -361,7 +361,7 @@ Public Class SaleTests
         Dim counts As Object() = Nothing, inked As Boolean
         WhenShown(Of Settlment)(Sub(f)
                                     OutsideRun.ClickOn(f.txtTotRet)
-                                    OutsideRun.Typing("{Down}", "{Return}")
+                                    OutsideRun.Typing("{Down}", "{Return}", "{Return}")
                                     OutsideRun.ClickOn(f.txtTotSett)
                                     OutsideRun.Typing()
                                     OutsideRun.Typing("{Up}", "{Return}")
@@ -373,7 +373,7 @@ Public Class SaleTests
                                     f.Close()
                                 End Sub)
         r.btnSettlement.PerformClick()
-        Assert.Equal({0, 1, 1}, counts.Select(Function(c) CInt(c)))
+        Assert.Equal({0, 2, 1}, counts.Select(Function(c) CInt(c)))
         Assert.True(inked)
         Assert.Empty(Seen)
     End Sub
