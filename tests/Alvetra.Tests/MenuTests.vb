@@ -214,7 +214,7 @@ Public Class MenuTests
         Try
             OutsideRun.Answering(Sub() menu.Show())
             Answer("New Company", "Cedar 9901")
-            Assert.Empty(OutsideRun.Answering(Sub() menu.NewCompanyToolStripMenuItem.PerformClick()))
+            Assert.Empty(OutsideRun.Answering(Sub() menu.NewCompanyToolStripMenuItem.PerformClick(), mine:="New Company"))
             Assert.Equal({"Cedar 9901", "Cedar 9901", "Cedar 9901"}, {Module1.pDatabaseName, CStr(key.GetValue("Data")), menu.ToolStripTxtYear.Text})
             Assert.Equal("Lebanese Pound", Run("SELECT CurrName FROM Currencys WHERE CurrNo = 1").Rows(0)(0))
             Assert.Equal(1, Run("SELECT StationId FROM Configure WHERE StationId = @p0", Module1.PcName).Rows.Count)

@@ -15,10 +15,10 @@ Public Module OutsideRun
 
     ''' <summary>
     ''' Runs act, closing every message box it shows with OK (or the answer given), accepting every
-    ''' InputBox as filled in and every file dialog with the name the code gave it; returns the
-    ''' message texts.
+    ''' InputBox as filled in (but the one titled mine, which the caller answers) and every file
+    ''' dialog with the name the code gave it; returns the message texts.
     ''' </summary>
-    Public Function Answering(act As Action, Optional answer As DialogResult = DialogResult.None) As List(Of String)
+    Public Function Answering(act As Action, Optional answer As DialogResult = DialogResult.None, Optional mine As String = Nothing) As List(Of String)
         Dim texts As New List(Of String)
         Dim seen As Integer = 0
         Dim tmr As New Windows.Forms.Timer With {.Interval = 50}
@@ -27,7 +27,7 @@ Public Module OutsideRun
                                      If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
                                          texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                                          If answer = DialogResult.None Then f.Close() Else f.DialogResult = answer
-                                     ElseIf f.GetType() Is GetType(Form) AndAlso f.Modal AndAlso f.Visible Then
+                                     ElseIf f.GetType() Is GetType(Form) AndAlso f.Modal AndAlso f.Visible AndAlso Not String.Equals(f.Text, mine) Then
                                          CType(f.AcceptButton, Button).PerformClick()
                                      ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
                                          ' Mono lists the folder on a thread of its own; let it finish first.
