@@ -396,17 +396,16 @@ Public Class Settlment
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        Dim grd As New DataGridView
+        Dim grd As New DataGridView With {.AllowUserToAddRows = False}
         Dim TotalPaid As Decimal
         Dim TotalReturn As Decimal
         Dim TotReturnDisc As Decimal
         Dim PayType As Decimal
-        ' For any other pFormName, grd stays a new unattached grid. The lines then go nowhere,
-        ' while pDiscount is still updated.
+        ' For any other pFormName, grd stays a new unattached grid. A receipt's lines go from it
+        ' into the receipt's own table below; any other's go nowhere, while pDiscount is still
+        ' updated.
         If pFormName = "Sale" Then
             grd = Sale.grdSettlment
-        ElseIf pFormName = "Receipt" Then
-            grd = Receipts.grdSettlment
         End If
 
         With grd
@@ -477,6 +476,15 @@ Public Class Settlment
 
             If txtTotDisc.Text <> 0 Then .Rows.Add("Discount", txtTotDisc.Text & " " & "L.L.", "4", txtTotDisc.Text, "1")
         End With
+        ' Receipts keeps its lines in DTRecSettl, bound to its grid, and saves them from there: rate
+        ' 1 on an L.L. line and LowRate on any other, the cheque's fields on the cheque line.
+        If pFormName = "Receipt" Then
+            Receipts.DTRecSettl.Clear()
+            For Each r As DataGridViewRow In grd.Rows
+                Dim chk As Boolean = r.Cells(2).Value = "5"
+                Receipts.SettlAddRow(r.Cells(0).Value, r.Cells(2).Value, r.Cells(3).Value, DT7.Select("CurrNo = " & r.Cells(4).Value)(0)("CurrSymb"), r.Cells(4).Value, IIf(r.Cells(4).Value = 1, 1, DT1.Rows(0)("LowRate")), 0, 0, IIf(chk, txtChkNo.Text, Nothing), IIf(chk, txtChkDate.Value, Nothing), IIf(chk, txtChkFrom.Text, Nothing), IIf(chk, txtChkBank.Text, Nothing))
+            Next
+        End If
         ' pDiscount is replaced with the discount shown on this form.
         pDiscount = CDec(txtTotDisc.Text)
         Me.Close()

@@ -163,8 +163,8 @@ Public Class SaleTests
                                     End Sub)
     End Sub
 
-    Private Shared Function Settlement(no As Integer, year As Integer) As String()
-        Return Table("SELECT Type, Amount, CurrNo, Rate FROM BillSettl WHERE BillNo = @p0 AND BillYear = @p1 ORDER BY Type, CurrNo", no, year).Rows.Cast(Of DataRow)() _
+    Private Shared Function Settlement(no As Integer, year As Integer, Optional doc As String = "Bill") As String()
+        Return Table("SELECT Type, Amount, CurrNo, Rate FROM " & doc & "Settl WHERE " & doc & "No = @p0 AND " & doc & "Year = @p1 ORDER BY Type, CurrNo", no, year).Rows.Cast(Of DataRow)() _
             .Select(Function(r) String.Format("{0} {1:0.00} {2} {3:0.##}", r("Type"), r("Amount"), r("CurrNo"), r("Rate"))).ToArray()
     End Function
 
@@ -307,6 +307,46 @@ Public Class SaleTests
         Assert.Equal(2000D, CDec(Scalar("SELECT RecTotal FROM RecTitle WHERE RecNo = @p0 AND RecYear = @p1 AND ClientNo = 2", recNo, recYear)))
         Assert.Equal(2000D, CDec(Scalar("SELECT BillPaid FROM RecDetails WHERE RecNo = @p0 AND RecYear = @p1 AND BillNo = @p2 AND BillYear = @p3", recNo, recYear, billNo, billYear)))
         Assert.Contains(2000D, Table("SELECT Amount FROM RecSettl WHERE RecNo = @p0 AND RecYear = @p1 AND Type = 1", recNo, recYear).Rows.Cast(Of DataRow)().Select(Function(x) CDec(x(0))))
+        Assert.Empty(Seen)
+    End Sub
+
+    ''' <summary>
+    ''' A credit bill of 5,000 paid through the receipt's Settlement dialog, notes counted with a
+    ''' click and Return (5,000 and 1,000 paid, 1,000 back), the dialog saved, then the receipt:
+    ''' the dialog rebuilt the receipt's bound grid, and the receipt's Save threw.
+    ''' </summary>
+    <Fact>
+    Public Sub ReceiptSettledThroughTheSettlementDialog()
+        Product(131, "Nebulizer", 5000D, 3000D)
+        If Scalar("SELECT COUNT(*) FROM Clients WHERE ClientNo = 3") = 0 Then
+            Exec("INSERT INTO Clients (ClientNo, ClientName, OrgNo, Discount, MaxLimit, Days, Points, IsInactive) VALUES (3, N'Nadia Khoury', 0, 0, 0, 0, 0, 0)")
+        End If
+        Dim s = Open(New Sale)
+        s.btnNew.PerformClick()
+        PickClient(3)
+        s.btnClientsList.PerformClick()
+        TypeCode(s.grdDetails, 131)
+        s.btnNew.PerformClick()
+        s.Close()
+        Alvetra.My.MyProject.Forms.MainMenu.Show()
+        Alvetra.My.MyProject.Forms.Receipts.MdiParent = Alvetra.My.MyProject.Forms.MainMenu
+        Dim r = Open(Alvetra.My.MyProject.Forms.Receipts)
+        PickClient(3)
+        r.btnNew.PerformClick()
+        r.btnPaidAll.PerformClick()
+        WhenShown(Of Settlment)(Sub(f)
+                                    OutsideRun.TypeInto(f.grdSett(0, 4), "{Return}")
+                                    OutsideRun.TypeInto(f.grdSett(0, 5), "{Return}")
+                                    OutsideRun.TypeInto(f.grdSett(2, 5), "{Return}")
+                                    OutsideRun.ClickOn(f.btnSave)
+                                End Sub)
+        r.btnSettlement.PerformClick()
+        r.btnNew.PerformClick()
+        Assert.Equal({"1 5000.00 1 1", "2 6000.00 1 1", "3 1000.00 1 1"}, Settlement(CInt(r.txtInvNo.Text), CInt(r.txtInvYear.Text), "Rec"))
+        ' Nothing is left to pay: a new receipt of the client lists no invoice.
+        PickClient(3)
+        r.btnNew.PerformClick()
+        Assert.Equal(0, r.grdRecDetails.RowCount)
         Assert.Empty(Seen)
     End Sub
 
