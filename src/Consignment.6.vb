@@ -375,15 +375,14 @@ Partial Public Class Consignment
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
             If e.KeyChar = Chr(13) Then
                 e.Handled = True
-                If grdConsDetails.CurrentRow.IsNewRow And grdConsDetails.CurrentRow.Index <> 0 Then
+                If grdConsDetails.CurrentRow.Cells("Code").Value.ToString = "" And grdConsDetails.CurrentRow.Index <> 0 Then
                     If grdConsDetails.Item("Description", grdConsDetails.SelectedCells(0).RowIndex).Selected Then
                         Dim Desc As String = CStr(grdConsDetails.Item("Description", grdConsDetails.SelectedCells(0).RowIndex - 1).Value)
                         If Not Desc.IndexOf(" ") = -1 Then
-                            SendKeys.Send(Desc.Substring(0, Desc.IndexOf(" ")))
+                            EnterTextAfterKey(grdConsDetails.CurrentRow.Cells("Description"), Desc.Substring(0, Desc.IndexOf(" ")))
                         Else
-                            SendKeys.Send(Desc)
+                            EnterTextAfterKey(grdConsDetails.CurrentRow.Cells("Description"), Desc)
                         End If
-                        SendKeys.Send("{DOWN}")
                     End If
                 End If
             End If

@@ -551,6 +551,22 @@ Partial Module Module1
     End Sub
 
     ''' <summary>
+    ''' Once the key is over, puts the text into the cell as if it were typed there and entered, so
+    ''' that the form's own lookup runs on it, then gives the grid the focus back on its last line,
+    ''' where the next is typed: under Mono the key-downs of one SendKeys come before its characters
+    ''' (the Enter sent after a word ended the edit on its first letter), and after a pick in the list
+    ''' the lookup opens, the keys the form sends went to no window.
+    ''' </summary>
+    Public Sub EnterTextAfterKey(ByVal cell As DataGridViewCell, ByVal strText As String)
+        Dim grd As DataGridView = cell.DataGridView
+        grd.BeginInvoke(New MethodInvoker(Sub()
+                                              cell.Value = strText
+                                              grd.Focus()
+                                              grd.CurrentCell = grd.Rows(grd.RowCount - 1).Cells(cell.ColumnIndex)
+                                          End Sub))
+    End Sub
+
+    ''' <summary>
     ''' The Id of this station's line holding the stock row of pDTStockItems (row 0) with the same
     ''' direction (strTypeOut when pQtyOut, else strTypeIn), so that a repeated pick adds to it; 0
     ''' when there is none.

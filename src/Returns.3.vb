@@ -32,17 +32,13 @@ Partial Public Class Returns
                         If grdDetails.CurrentRow.Cells("Description").Selected = True Then
                             If grdDetails.CurrentRow.Index > 0 Then
                                 ' Repeats the previous row's description into the selected cell.
-                                ' Only its first word is typed, then Enter: "Blue Shirt" sends
-                                ' "Blue". Keys go to whichever control has focus.
+                                ' Only its first word is entered: "Blue Shirt" enters "Blue".
                                 Str = grdDetails.Rows(grdDetails.CurrentRow.Index - 1).Cells("Description").Value
                                 If Str.IndexOf(" ") <> -1 Then
-                                    ' SendKeys treats characters such as + ^ % ~ ( ) { } as key
-                                    ' codes, not literal text.
-                                    SendKeys.Send(Str.Substring(0, Str.IndexOf(" ")))
+                                    EnterTextAfterKey(grdDetails.CurrentRow.Cells("Description"), Str.Substring(0, Str.IndexOf(" ")))
                                 Else
-                                    SendKeys.Send(Str)
+                                    EnterTextAfterKey(grdDetails.CurrentRow.Cells("Description"), Str)
                                 End If
-                                SendKeys.Send("{ENTER}")
                             End If
                         End If
                     End If

@@ -491,11 +491,10 @@ Partial Public Class Sale
                             If grdDetails.CurrentRow.Index > 0 Then
                                 Str = grdDetails.Rows(grdDetails.CurrentRow.Index - 1).Cells("Description").Value
                                 If Str.IndexOf(" ") <> -1 Then
-                                    SendKeys.Send(Str.Substring(0, Str.IndexOf(" ")))
+                                    EnterTextAfterKey(grdDetails.CurrentRow.Cells("Description"), Str.Substring(0, Str.IndexOf(" ")))
                                 Else
-                                    SendKeys.Send(Str)
+                                    EnterTextAfterKey(grdDetails.CurrentRow.Cells("Description"), Str)
                                 End If
-                                SendKeys.Send("{ENTER}")
                             End If
                         End If
                     End If

@@ -312,10 +312,9 @@ Partial Public Class WTransfer
                         If grdDetails.CurrentRow.Cells("Description").Selected = True AndAlso grdDetails.CurrentRow.Index > 0 Then
                             Dim Txt As String
                             Txt = grdDetails.Rows(grdDetails.CurrentRow.Index - 1).Cells("Description").Value
-                            ' Only the text before the first space is retyped.
+                            ' Only the text before the first space is entered again.
                             If Txt.IndexOf(" ") <> -1 Then Txt = Txt.Substring(0, Txt.IndexOf(" "))
-                            SendKeys.Send(Txt)
-                            SendKeys.Send("{ENTER}")
+                            EnterTextAfterKey(grdDetails.CurrentRow.Cells("Description"), Txt)
                         End If
                     End If
                 End If

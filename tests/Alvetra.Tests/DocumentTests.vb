@@ -536,7 +536,8 @@ Public Class DocumentTests
     ''' <summary>
     ''' A consignment's line typed with real keys, on the blank line the form adds itself: after a
     ''' code not found (its line is taken out and a blank one added); the blank line's x leaves one;
-    ''' a code typed again adds 1 to its line, and the next is typed on the blank line.
+    ''' a code typed again adds 1 to its line, and the next is typed on the blank line; Return on the
+    ''' blank line adds 1 to the line above, through the list on its name (nothing happened).
     ''' </summary>
     <Fact>
     Public Sub ConsignmentOfATypedLineSaved()
@@ -560,13 +561,14 @@ Public Class DocumentTests
                       ' (Mono typed the form's {PGDN} as an apostrophe into the line, and 984 after it).
                       OutsideRun.TypeInto(con.grdConsDetails.Rows(1).Cells("Description"), "983 {Return}")
                       Assert.Equal(1, con.grdConsDetails.CurrentCell.RowIndex)
-                      Typing("984", "{Return}")
+                      OutsideRun.PickWhenListed(984)
+                      Typing("984", "{Return}", "{Return}")
                       Assert.Equal(3, con.grdConsDetails.RowCount)
                       con.btnNew.PerformClick()
                   End Sub)
         Assert.Equal("&New", con.btnNew.Text)
         Assert.Equal(6D, CDec(Scalar("SELECT Quantity FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1 AND ProdNumber = 983", CInt(con.txtConsNo.Text), CInt(con.txtConsYear.Text))))
-        Assert.Equal(1D, CDec(Scalar("SELECT Quantity FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1 AND ProdNumber = 984", CInt(con.txtConsNo.Text), CInt(con.txtConsYear.Text))))
+        Assert.Equal(2D, CDec(Scalar("SELECT Quantity FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1 AND ProdNumber = 984", CInt(con.txtConsNo.Text), CInt(con.txtConsYear.Text))))
         con.Close()
     End Sub
 

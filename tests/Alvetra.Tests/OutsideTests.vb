@@ -76,6 +76,15 @@ Public Module OutsideRun
         tmr.Start()
     End Sub
 
+    ''' <summary>Picks product no with a real Return in the stock list as soon as a caller shows it.</summary>
+    Public Sub PickWhenListed(no As Integer)
+        WhenShown(Of StockList)(Sub(f)
+                                    f.grdStockList.CurrentCell = f.grdStockList.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("Code").Value) = no).Cells("Description")
+                                    f.grdStockList.Refresh()
+                                    Process.Start("xdotool", "key Return").WaitForExit()
+                                End Sub)
+    End Sub
+
     ''' <summary>
     ''' Clicks the cell with the mouse, then types with real keys as Typing does: the words of keys
     ''' are typed, those in braces pressed ("101 {Return}").

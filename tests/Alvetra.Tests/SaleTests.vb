@@ -314,7 +314,9 @@ Public Class SaleTests
     ''' Codes typed with keys only after New, Hold and Back To Sale, and after Modify (real clicks),
     ''' one Return each, one of them unknown: Back To Sale and Modify left the cursor on the first
     ''' line's Stock button, where the codes were lost, and the Enter that opens the next blank line
-    ''' was lost in the commit, so the next code went on the filled line.
+    ''' was lost in the commit, so the next code went on the filled line. Return on the blank line
+    ''' enters the line above's item again, through the list on its first word (only its first
+    ''' letter came, left in the line, and the next code was lost).
     ''' </summary>
     <Fact>
     Public Sub SaleLinesTypedWithKeysOnlyAfterNewAndModify()
@@ -332,10 +334,12 @@ Public Class SaleTests
         Dim no = CInt(s.txtInvNo.Text), year = CInt(s.txtInvYear.Text)
         Assert.Equal({121, 122, 123}, Table("SELECT ProdNumber FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1 ORDER BY ProdNumber", no, year).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
         OutsideRun.ClickOn(s.btnModify)
-        OutsideRun.Typing("124 {Return} 999 {Return} 125 {Return} 126 {Return}".Split(" "c))
+        OutsideRun.PickWhenListed(124)
+        OutsideRun.Typing("124 {Return} {Return} 999 {Return} 125 {Return} 126 {Return}".Split(" "c))
         s.btnModify.PerformClick()
         Assert.Equal("&Modify", s.btnModify.Text)
         Assert.Equal({121, 122, 123, 124, 125, 126}, Table("SELECT ProdNumber FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1 ORDER BY ProdNumber", no, year).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
+        Assert.Equal(2D, CDec(Scalar("SELECT Quantity FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1 AND ProdNumber = 124", no, year)))
         Assert.Equal({"Attention: Item Does Not Exist or Qty is Out of Stock", "Attention: Item Does Not Exist or Qty is Out of Stock"}, Seen)
     End Sub
 

@@ -419,7 +419,9 @@ Public Class StockTests
     ''' currency to the grid, codes with one Return each, one of them unknown; the same after Modify
     ''' clicked (under Mono the cursor stayed on the first line's Code, the Description of the blank
     ''' line only looked chosen, and the codes typed went nowhere; the Enter the code sends for the
-    ''' next line was lost, so every second code went onto the filled line).
+    ''' next line was lost, so every second code went onto the filled line). Return on the blank line
+    ''' enters the line above's item again, through the list on its first word (only its first letter
+    ''' came, left in the line, and the next code was lost).
     ''' </summary>
     <Fact>
     Public Sub SupplierReturnOfCodesTypedAfterNewAndModify()
@@ -435,7 +437,8 @@ Public Class StockTests
         Dim msgs = Answering(Sub()
                                  OutsideRun.ClickOn(ret.btnNew)
                                  Do : Application.DoEvents() : Loop Until ret.btnNew.Text = "&Save"
-                                 OutsideRun.Typing("{Return}", "{Return}", "611", "{Return}", "699", "{Return}", "612", "{Return}", "613", "{Return}")
+                                 OutsideRun.PickWhenListed(611)
+                                 OutsideRun.Typing("{Return}", "{Return}", "611", "{Return}", "{Return}", "612", "{Return}", "699", "{Return}", "613", "{Return}")
                                  ret.btnNew.PerformClick()
                                  OutsideRun.ClickOn(ret.btnModify)
                                  Do : Application.DoEvents() : Loop Until ret.btnModify.Text = "&Save"
@@ -444,7 +447,7 @@ Public Class StockTests
                              End Sub)
         Assert.True("&Modify" = ret.btnModify.Text, String.Join(" | ", msgs))
         Assert.Contains("Item Does Not Exist or Qty is Out of Stock", msgs)
-        Assert.Equal({"611|1.00", "612|1.00", "613|1.00", "614|1.00", "615|1.00"}, Table("SELECT ProdNumber, Quantity FROM RetDetails WHERE RetNo = @p0 AND RetYear = @p1 ORDER BY ProdNumber", CInt(ret.txtInvNo.Text), CInt(ret.txtInvYear.Text)).Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
+        Assert.Equal({"611|2.00", "612|1.00", "613|1.00", "614|1.00", "615|1.00"}, Table("SELECT ProdNumber, Quantity FROM RetDetails WHERE RetNo = @p0 AND RetYear = @p1 ORDER BY ProdNumber", CInt(ret.txtInvNo.Text), CInt(ret.txtInvYear.Text)).Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
         ret.Close()
     End Sub
 
@@ -564,7 +567,8 @@ Public Class StockTests
     ''' <summary>
     ''' Warehouse Transfer > New clicked, then codes typed with keys only and one Return each, one of
     ''' them unknown: three lines saved (under Mono the Enter the code sends for the next line was
-    ''' lost, so every second code went onto the filled line).
+    ''' lost, so every second code went onto the filled line); Return on the blank line enters the
+    ''' line above's item again through the list on its first word, as a line of its own.
     ''' </summary>
     <Fact>
     Public Sub TransferOfCodesTypedOneReturnEach()
@@ -580,12 +584,13 @@ Public Class StockTests
                                  OutsideRun.ClickOn(trs.btnNew)
                                  Do : Application.DoEvents() : Loop Until trs.btnNew.Text = "&Save"
                                  trs.cboWare2.SelectedIndex = trs.cboWare2.Items.Cast(Of Object).ToList().FindIndex(Function(o) trs.cboWare2.GetItemText(o) = "Branch Test")
-                                 OutsideRun.Typing("621", "{Return}", "699", "{Return}", "622", "{Return}", "623", "{Return}")
+                                 OutsideRun.PickWhenListed(621)
+                                 OutsideRun.Typing("621", "{Return}", "{Return}", "699", "{Return}", "622", "{Return}", "623", "{Return}")
                                  trs.btnNew.PerformClick()
                              End Sub)
         Assert.True("&New" = trs.btnNew.Text, String.Join(" | ", msgs))
         Assert.Contains("Item Does Not Exist or Qty is Out of Stock", msgs)
-        Assert.Equal({"621|1.00", "622|1.00", "623|1.00"}, Table("SELECT ProdNumber, Quantity FROM TrsDetails WHERE TrsNo = @p0 AND TrsYear = @p1 ORDER BY ProdNumber", CInt(trs.txtInvNo.Text), CInt(trs.txtInvYear.Text)).Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
+        Assert.Equal({"621|1.00", "621|1.00", "622|1.00", "623|1.00"}, Table("SELECT ProdNumber, Quantity FROM TrsDetails WHERE TrsNo = @p0 AND TrsYear = @p1 ORDER BY ProdNumber", CInt(trs.txtInvNo.Text), CInt(trs.txtInvYear.Text)).Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
         trs.Close()
     End Sub
 
