@@ -566,9 +566,9 @@ Public Class StockTests
 
     ''' <summary>
     ''' Warehouse Transfer > New clicked, then codes typed with keys only and one Return each, one of
-    ''' them unknown: three lines saved (under Mono the Enter the code sends for the next line was
-    ''' lost, so every second code went onto the filled line); Return on the blank line enters the
-    ''' line above's item again through the list on its first word, as a line of its own.
+    ''' them unknown: a line saved for each known code (under Mono the Enter the code sends for the
+    ''' next line was lost, so every second code went onto the filled line); Return on the blank line
+    ''' enters the line above's item again through the list on its first word, as a line of its own.
     ''' </summary>
     <Fact>
     Public Sub TransferOfCodesTypedOneReturnEach()
