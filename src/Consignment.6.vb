@@ -416,10 +416,9 @@ Partial Public Class Consignment
                         If pProdNumber = vbNullString Then
                             Exit Sub
                         Else
-                            .Focus()
-                            .CurrentRow.Cells("Description").Selected = True
-                            SendKeys.Send(pProdNumber)
-                            SendKeys.Send("{TAB}")
+                            FocusCellAfterList(.CurrentRow.Cells("Description"))
+                            .CurrentCell = .CurrentRow.Cells("Description")
+                            .CurrentCell.Value = pProdNumber
                         End If
 
                     ElseIf temp = "grdBtnDelete" Then

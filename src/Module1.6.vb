@@ -551,6 +551,18 @@ Partial Module Module1
     End Sub
 
     ''' <summary>
+    ''' Once the list opened from a line has closed, gives the grid the focus back on the cell given:
+    ''' under Mono the cursor stayed on the button clicked, where typing starts no edit.
+    ''' </summary>
+    Public Sub FocusCellAfterList(ByVal cell As DataGridViewCell)
+        Dim grd As DataGridView = cell.DataGridView
+        grd.BeginInvoke(New MethodInvoker(Sub()
+                                              grd.Focus()
+                                              grd.CurrentCell = cell
+                                          End Sub))
+    End Sub
+
+    ''' <summary>
     ''' The Id of this station's line holding the stock row of pDTStockItems (row 0) with the same
     ''' direction (strTypeOut when pQtyOut, else strTypeIn), so that a repeated pick adds to it; 0
     ''' when there is none.

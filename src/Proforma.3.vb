@@ -511,6 +511,7 @@ Partial Public Class Proforma
                         pProdNumber = ""
                         StockList.ShowDialog(Me)
                         StockList.Dispose()
+                        FocusCellAfterList(.CurrentRow.Cells("Description"))
                         SelectAndInsertValuesFromStock()
                     ElseIf .Columns(.CurrentCell.ColumnIndex).Name = "grdBtnDel" Then
                         If .CurrentRow.IsNewRow = False Then RemoveRowInGrd(.CurrentRow)

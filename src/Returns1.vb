@@ -34,7 +34,7 @@ Partial Public Class Returns
                             End With
                             If pProdNumber = Nothing Then
                             Else
-                                grdDetails.CurrentRow.Cells("Description").Selected = True 'Setting Focus
+                                FocusCellAfterList(grdDetails.CurrentRow.Cells("Description")) 'Setting Focus
 
                                 ' pQtyOut is refreshed from RbtnOut on every lookup, before
                                 ' pSearchForStockValues runs.

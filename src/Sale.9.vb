@@ -208,7 +208,7 @@ Partial Public Class Sale
                     End With
                     If pProdNumber = Nothing Then
                     Else
-                        grdDetails.CurrentRow.Cells("Description").Selected = True
+                        FocusCellAfterList(grdDetails.CurrentRow.Cells("Description"))
                         If RbtnSale.Checked = True Then
                             ' The sale radio button decides whether the looked-up quantity counts
                             ' as going out.

@@ -368,7 +368,7 @@ Partial Public Class WTransfer
                                 .Dispose()
                                 ' Nothing means the picker was closed without choosing an item.
                                 If pProdNumber = Nothing Then Exit Sub
-                                grdDetails.CurrentRow.Cells("Description").Selected = True
+                                FocusCellAfterList(grdDetails.CurrentRow.Cells("Description"))
                                 pQtyOut = True
                                 pWareNo = cboWare1.SelectedValue
                                 pSearchForStockValues(Me, "Transfer", grdDetails, txtRate.Text, _

@@ -575,7 +575,8 @@ Public Class DocumentTests
     ''' unknown one among them, keep three lines (no cell was current: the first Return threw and Mono
     ''' ended the program; later the next code went on the line just filled and replaced it). A line's
     ''' x, clicked with the cursor on its Qty, deletes it at once. After Modify, a code typed at once
-    ''' goes on the blank line (the cursor stayed on the first line's Stock button and the code was lost).
+    ''' goes on the blank line (the cursor stayed on the first line's Stock button and the code was lost);
+    ''' then an item picked in the blank line's Stock list and a code at once: the picked item was lost.
     ''' </summary>
     <Fact>
     Public Sub ConsignmentOfThreeTypedCodesAndALineDeletedWithItsX()
@@ -583,6 +584,8 @@ Public Class DocumentTests
         NewProduct(985, "Towel", 1, 2, 30)
         NewProduct(986, "Comb", 1, 2, 30)
         NewProduct(987, "Brush", 1, 2, 30)
+        NewProduct(988, "Hairpin", 1, 2, 30)
+        NewProduct(989, "Razor", 1, 2, 30)
         Dim con = Forms.Consignment
         con.Show()
         con.Activate()
@@ -599,8 +602,9 @@ Public Class DocumentTests
         Assert.Equal({985, 987}, lines())
         OutsideRun.ClickOn(con.btnModify)
         Typing("986", "{Return}")
+        Answering(Sub() OutsideRun.TypeInto(con.grdConsDetails.Rows(con.grdConsDetails.RowCount - 1).Cells("grdBtnStock"), "Hairpin {Return} 989 {Return}"))
         con.btnModify.PerformClick()
-        Assert.Equal({985, 986, 987}, lines())
+        Assert.Equal({985, 986, 987, 988, 989}, lines())
         con.Close()
     End Sub
 

@@ -314,7 +314,8 @@ Public Class SaleTests
     ''' Codes typed with keys only after New, Hold and Back To Sale, and after Modify (real clicks),
     ''' one Return each, one of them unknown: Back To Sale and Modify left the cursor on the first
     ''' line's Stock button, where the codes were lost, and the Enter that opens the next blank line
-    ''' was lost in the commit, so the next code went on the filled line.
+    ''' was lost in the commit, so the next code went on the filled line. A code typed at once after
+    ''' an item picked in the blank line's Stock list was lost (the cursor stayed on the button).
     ''' </summary>
     <Fact>
     Public Sub SaleLinesTypedWithKeysOnlyAfterNewAndModify()
@@ -332,7 +333,8 @@ Public Class SaleTests
         Dim no = CInt(s.txtInvNo.Text), year = CInt(s.txtInvYear.Text)
         Assert.Equal({121, 122, 123}, Table("SELECT ProdNumber FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1 ORDER BY ProdNumber", no, year).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
         OutsideRun.ClickOn(s.btnModify)
-        OutsideRun.Typing("124 {Return} 999 {Return} 125 {Return} 126 {Return}".Split(" "c))
+        OutsideRun.Typing("124 {Return} 999 {Return}".Split(" "c))
+        OutsideRun.TypeInto(s.grdDetails.Rows(s.grdDetails.RowCount - 1).Cells("grdbtnStock"), "Syrup {space} 125 {Return} 126 {Return}")
         s.btnModify.PerformClick()
         Assert.Equal("&Modify", s.btnModify.Text)
         Assert.Equal({121, 122, 123, 124, 125, 126}, Table("SELECT ProdNumber FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1 ORDER BY ProdNumber", no, year).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
@@ -404,7 +406,8 @@ Public Class SaleTests
     ''' <summary>
     ''' Three proforma lines typed with real keys, New clicked and Tab round to the grid, with no
     ''' click in it: a code and one Return fill the line and add the next blank line with the cursor
-    ''' on its Description; an unknown code is refused.
+    ''' on its Description; an unknown code is refused; a code typed at once after an item picked in
+    ''' the blank line's Stock list gets its own line (it was lost).
     ''' </summary>
     <Fact>
     Public Sub ProformaLinesTypedWithRealKeys()
@@ -415,8 +418,9 @@ Public Class SaleTests
         Dim p = Open(New Proforma)
         OutsideRun.ClickOn(p.btnNew)
         OutsideRun.Typing()
-        OutsideRun.Typing(("{Tab} {Tab} {Tab} {Tab} " & ThreeCodesTyped).Split(" "c))
-        Assert.Equal({101, 102, 103, 0}, p.grdDetails.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("Code").Value)))
+        OutsideRun.Typing("{Tab} {Tab} {Tab} {Tab} 101 {Return} 999 {Return}".Split(" "c))
+        OutsideRun.TypeInto(p.grdDetails.Rows(p.grdDetails.RowCount - 1).Cells("grdBtnStock"), "Insulin {Return} 102 {Return}")
+        Assert.Equal({101, 103, 102, 0}, p.grdDetails.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("Code").Value)))
         Assert.Equal(6000D, CDec(p.txtTotalTTC.Text))
         Assert.Equal({"Alvetra: Item Does Not Exist!"}, Seen)
     End Sub

@@ -419,15 +419,16 @@ Public Class StockTests
     ''' currency to the grid, codes with one Return each, one of them unknown; the same after Modify
     ''' clicked (under Mono the cursor stayed on the first line's Code, the Description of the blank
     ''' line only looked chosen, and the codes typed went nowhere; the Enter the code sends for the
-    ''' next line was lost, so every second code went onto the filled line).
+    ''' next line was lost, so every second code went onto the filled line); the last code typed at
+    ''' once after an item picked in the blank line's Stock list (it was lost).
     ''' </summary>
     <Fact>
     Public Sub SupplierReturnOfCodesTypedAfterNewAndModify()
         Execute("DELETE FROM Suppliers WHERE SupNo = 504; INSERT INTO Suppliers (SupNo, SupName, Drugstore, IsInactive) VALUES (504, 'Keyed Depot', 1, 0)")
-        For Each no In {611, 612, 613, 614, 615}
+        For Each no In {611, 612, 613, 614, 615, 616}
             Execute("DELETE FROM Stock WHERE ProdNumber = @p0; DELETE FROM Items WHERE IteNo = @p0; " &
-                    "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (@p0, 'Keyed Item', 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
-                    "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (@p0, 10, NULL, 1, 1, 1, 2, 0, 2)", no)
+                    "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (@p0, @p1, 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                    "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (@p0, 10, NULL, 1, 1, 1, 2, 0, 2)", no, "Item " & no)
         Next
         Dim ret = Forms.Returns
         ret.Show()
@@ -439,12 +440,13 @@ Public Class StockTests
                                  ret.btnNew.PerformClick()
                                  OutsideRun.ClickOn(ret.btnModify)
                                  Do : Application.DoEvents() : Loop Until ret.btnModify.Text = "&Save"
-                                 OutsideRun.Typing("614", "{Return}", "699", "{Return}", "615", "{Return}")
+                                 OutsideRun.Typing("614", "{Return}", "699", "{Return}")
+                                 OutsideRun.TypeInto(ret.grdDetails.Rows(ret.grdDetails.RowCount - 1).Cells("grdbtnStock"), "Item {space} 615 {Return} 616 {Return}")
                                  ret.btnModify.PerformClick()
                              End Sub)
         Assert.True("&Modify" = ret.btnModify.Text, String.Join(" | ", msgs))
         Assert.Contains("Item Does Not Exist or Qty is Out of Stock", msgs)
-        Assert.Equal({"611|1.00", "612|1.00", "613|1.00", "614|1.00", "615|1.00"}, Table("SELECT ProdNumber, Quantity FROM RetDetails WHERE RetNo = @p0 AND RetYear = @p1 ORDER BY ProdNumber", CInt(ret.txtInvNo.Text), CInt(ret.txtInvYear.Text)).Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
+        Assert.Equal({"611|1.00", "612|1.00", "613|1.00", "614|1.00", "615|1.00", "616|1.00"}, Table("SELECT ProdNumber, Quantity FROM RetDetails WHERE RetNo = @p0 AND RetYear = @p1 ORDER BY ProdNumber", CInt(ret.txtInvNo.Text), CInt(ret.txtInvYear.Text)).Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
         ret.Close()
     End Sub
 
@@ -564,15 +566,16 @@ Public Class StockTests
     ''' <summary>
     ''' Warehouse Transfer > New clicked, then codes typed with keys only and one Return each, one of
     ''' them unknown: three lines saved (under Mono the Enter the code sends for the next line was
-    ''' lost, so every second code went onto the filled line).
+    ''' lost, so every second code went onto the filled line); the second one picked in the blank
+    ''' line's Stock list, and the last typed at once after it (it was lost).
     ''' </summary>
     <Fact>
     Public Sub TransferOfCodesTypedOneReturnEach()
         Execute("DELETE FROM Warehouse WHERE WareNo = 3; INSERT INTO Warehouse (WareNo, WareName) VALUES (3, 'Branch Test')")
         For Each no In {621, 622, 623}
             Execute("DELETE FROM Stock WHERE ProdNumber = @p0; DELETE FROM Items WHERE IteNo = @p0; " &
-                    "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (@p0, 'Keyed Item', 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
-                    "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (@p0, 10, NULL, 1, 1, 1, 2, 0, 2)", no)
+                    "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (@p0, @p1, 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                    "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (@p0, 10, NULL, 1, 1, 1, 2, 0, 2)", no, "Item " & no)
         Next
         Dim trs = Forms.WTransfer
         trs.Show()
@@ -580,7 +583,8 @@ Public Class StockTests
                                  OutsideRun.ClickOn(trs.btnNew)
                                  Do : Application.DoEvents() : Loop Until trs.btnNew.Text = "&Save"
                                  trs.cboWare2.SelectedIndex = trs.cboWare2.Items.Cast(Of Object).ToList().FindIndex(Function(o) trs.cboWare2.GetItemText(o) = "Branch Test")
-                                 OutsideRun.Typing("621", "{Return}", "699", "{Return}", "622", "{Return}", "623", "{Return}")
+                                 OutsideRun.Typing("621", "{Return}", "699", "{Return}")
+                                 OutsideRun.TypeInto(trs.grdDetails.Rows(trs.grdDetails.RowCount - 1).Cells("grdbtnStock"), "Item {space} 622 {Return} 623 {Return}")
                                  trs.btnNew.PerformClick()
                              End Sub)
         Assert.True("&New" = trs.btnNew.Text, String.Join(" | ", msgs))
