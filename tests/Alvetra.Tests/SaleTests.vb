@@ -356,7 +356,8 @@ Public Class SaleTests
     ''' line's Stock button, where the codes were lost, and the Enter that opens the next blank line
     ''' was lost in the commit, so the next code went on the filled line. Return on the blank line
     ''' enters the line above's item again, through the list on its first word (only its first
-    ''' letter came, left in the line, and the next code was lost).
+    ''' letter came, left in the line, and the next code was lost). A code typed at once after an
+    ''' item picked in the blank line's Stock list was lost (the cursor stayed on the button).
     ''' </summary>
     <Fact>
     Public Sub SaleLinesTypedWithKeysOnlyAfterNewAndModify()
@@ -375,7 +376,8 @@ Public Class SaleTests
         Assert.Equal({121, 122, 123}, Table("SELECT ProdNumber FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1 ORDER BY ProdNumber", no, year).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
         OutsideRun.ClickOn(s.btnModify)
         OutsideRun.PickWhenListed(124)
-        OutsideRun.Typing("124 {Return} {Return} 999 {Return} 125 {Return} 126 {Return}".Split(" "c))
+        OutsideRun.Typing("124 {Return} {Return} 999 {Return}".Split(" "c))
+        OutsideRun.TypeInto(s.grdDetails.Rows(s.grdDetails.RowCount - 1).Cells("grdbtnStock"), "Syrup {space} 125 {Return} 126 {Return}")
         s.btnModify.PerformClick()
         Assert.Equal("&Modify", s.btnModify.Text)
         Assert.Equal({121, 122, 123, 124, 125, 126}, Table("SELECT ProdNumber FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1 ORDER BY ProdNumber", no, year).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
@@ -454,7 +456,8 @@ Public Class SaleTests
     ''' <summary>
     ''' Three proforma lines typed with real keys, New clicked and Tab round to the grid, with no
     ''' click in it: a code and one Return fill the line and add the next blank line with the cursor
-    ''' on its Description; an unknown code is refused.
+    ''' on its Description; an unknown code is refused; a code typed at once after an item picked in
+    ''' the blank line's Stock list gets its own line (it was lost).
     ''' </summary>
     <Fact>
     Public Sub ProformaLinesTypedWithRealKeys()
@@ -465,8 +468,9 @@ Public Class SaleTests
         Dim p = Open(New Proforma)
         OutsideRun.ClickOn(p.btnNew)
         OutsideRun.Typing()
-        OutsideRun.Typing(("{Tab} {Tab} {Tab} {Tab} " & ThreeCodesTyped).Split(" "c))
-        Assert.Equal({101, 102, 103, 0}, p.grdDetails.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("Code").Value)))
+        OutsideRun.Typing("{Tab} {Tab} {Tab} {Tab} 101 {Return} 999 {Return}".Split(" "c))
+        OutsideRun.TypeInto(p.grdDetails.Rows(p.grdDetails.RowCount - 1).Cells("grdBtnStock"), "Insulin {Return} 102 {Return}")
+        Assert.Equal({101, 103, 102, 0}, p.grdDetails.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("Code").Value)))
         Assert.Equal(6000D, CDec(p.txtTotalTTC.Text))
         Assert.Equal({"Alvetra: Item Does Not Exist!"}, Seen)
     End Sub
