@@ -322,7 +322,7 @@ Partial Public Class Consignment
                 If Not grdConsDetails.CurrentRow.IsNewRow Then
                     RemoveRowInGrd(grdConsDetails.CurrentRow)
                 End If
-                SendKeysAfterCommit(Me, "{DOWN}")
+                If grdConsDetails.CurrentCell IsNot Nothing Then GoToNewLineAfterCommit(grdConsDetails.CurrentCell, "Description")
             Else
                 Code = grdConsDetails.Item("Code", grdConsDetails.CurrentRow.Index).Value
                 RetrieveOldValues()
