@@ -174,7 +174,7 @@ Module Module1
     ''' </summary>
     Public pDACompany As New SqlClient.SqlDataAdapter("SELECT * FROM Company", objConn)
     Public pDTCompany As New DataTable
-    Public pDTStockItems As DataTable
+    Public pDTStockItems As New DataTable
     Public tempForm1 As Form
     Public DtSynch As New DataTable
     Public pDTArchiveYears As New DataTable
