@@ -618,16 +618,16 @@ Public Class DocumentTests
     <Fact>
     Public Sub ConsignmentLotPickedFromTheLotList()
         If Scalar("SELECT WareNo FROM Warehouse WHERE WareNo = 2") Is Nothing Then Query("INSERT INTO Warehouse (WareNo, WareName) VALUES (2, N'Branch')")
-        NewProduct(988, "Shampoo", 1, 2, 5)
-        Query("INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol, PriceId, IteExpdate) VALUES (988, 7, 1, 1, 1, 0, '2028-06-30')")
+        NewProduct(978, "Shampoo", 1, 2, 5)
+        Query("INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol, PriceId, IteExpdate) VALUES (978, 7, 1, 1, 1, 0, '2028-06-30')")
         Forms.MainMenu.Show()
         Forms.MainMenu.ConsignmentToolStripMenuItem.PerformClick()
         Dim con = Forms.Consignment
         OutsideRun.ClickOn(con.btnNew)
-        Typing("988", "{Return}", "{Down}", "{Return}")
+        Typing("978", "{Return}", "{Down}", "{Return}")
         con.cboWare2.SelectedValue = 2
         con.btnNew.PerformClick()
-        Assert.Equal(New Date(2028, 6, 30), CDate(Scalar("SELECT ExpDate FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1 AND ProdNumber = 988", CInt(con.txtConsNo.Text), CInt(con.txtConsYear.Text))))
+        Assert.Equal(New Date(2028, 6, 30), CDate(Scalar("SELECT ExpDate FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1 AND ProdNumber = 978", CInt(con.txtConsNo.Text), CInt(con.txtConsYear.Text))))
         con.Close()
     End Sub
 
