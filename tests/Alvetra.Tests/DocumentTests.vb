@@ -611,7 +611,7 @@ Public Class DocumentTests
     End Sub
 
     ''' <summary>
-    ''' Consignment opened from the menu, a code of two lots typed with real keys: the lot list opens
+    ''' Consignment, New clicked, a code of two lots typed with real keys: the lot list opens
     ''' (first after the start it threw, its stock table not made yet), the second lot is picked with
     ''' Down and Return and saved.
     ''' </summary>
@@ -620,9 +620,9 @@ Public Class DocumentTests
         If Scalar("SELECT WareNo FROM Warehouse WHERE WareNo = 2") Is Nothing Then Query("INSERT INTO Warehouse (WareNo, WareName) VALUES (2, N'Branch')")
         NewProduct(978, "Shampoo", 1, 2, 5)
         Query("INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol, PriceId, IteExpdate) VALUES (978, 7, 1, 1, 1, 0, '2028-06-30')")
-        Forms.MainMenu.Show()
-        Forms.MainMenu.ConsignmentToolStripMenuItem.PerformClick()
         Dim con = Forms.Consignment
+        con.Show()
+        con.Activate()
         OutsideRun.ClickOn(con.btnNew)
         Typing("978", "{Return}", "{Down}", "{Return}")
         con.cboWare2.SelectedValue = 2
