@@ -310,6 +310,17 @@ Public Class SaleTests
         Assert.Empty(Seen)
     End Sub
 
+    ''' <summary>A bill of product code for client no, saved: on credit, since nothing is paid.</summary>
+    Private Sub CreditBill(client As Integer, code As Integer)
+        Dim s = Open(New Sale)
+        s.btnNew.PerformClick()
+        PickClient(client)
+        s.btnClientsList.PerformClick()
+        TypeCode(s.grdDetails, code)
+        s.btnNew.PerformClick()
+        s.Close()
+    End Sub
+
     ''' <summary>
     ''' A credit bill of 5,000 paid through the receipt's Settlement dialog, notes counted with a
     ''' click and Return (5,000 and 1,000 paid, 1,000 back), the dialog saved, then the receipt:
@@ -321,13 +332,7 @@ Public Class SaleTests
         If Scalar("SELECT COUNT(*) FROM Clients WHERE ClientNo = 3") = 0 Then
             Exec("INSERT INTO Clients (ClientNo, ClientName, OrgNo, Discount, MaxLimit, Days, Points, IsInactive) VALUES (3, N'Nadia Khoury', 0, 0, 0, 0, 0, 0)")
         End If
-        Dim s = Open(New Sale)
-        s.btnNew.PerformClick()
-        PickClient(3)
-        s.btnClientsList.PerformClick()
-        TypeCode(s.grdDetails, 131)
-        s.btnNew.PerformClick()
-        s.Close()
+        CreditBill(3, 131)
         Alvetra.My.MyProject.Forms.MainMenu.Show()
         Alvetra.My.MyProject.Forms.Receipts.MdiParent = Alvetra.My.MyProject.Forms.MainMenu
         Dim r = Open(Alvetra.My.MyProject.Forms.Receipts)
@@ -394,12 +399,7 @@ Public Class SaleTests
     <Fact>
     Public Sub SettlementNoteCountedWithKeys()
         Product(103, "Insulin pen", 2000D, 1500D)
-        Dim s = Open(New Sale)
-        s.btnNew.PerformClick()
-        PickClient(2)
-        s.btnClientsList.PerformClick()
-        TypeCode(s.grdDetails, 103)
-        s.btnNew.PerformClick()
+        CreditBill(2, 103)
         Dim r = Open(Alvetra.My.MyProject.Forms.Receipts)
         PickClient(2)
         r.btnNew.PerformClick()
