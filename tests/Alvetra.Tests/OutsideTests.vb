@@ -85,6 +85,14 @@ Public Module OutsideRun
                                 End Sub)
     End Sub
 
+    ''' <summary>Takes the lot under the cursor with a real Return in the lot list (Items) as soon as a caller shows it.</summary>
+    Public Sub PickLotWhenListed()
+        WhenShown(Of Items)(Sub(f)
+                                f.grdItemsList.Refresh()
+                                Process.Start("xdotool", "key Return").WaitForExit()
+                            End Sub)
+    End Sub
+
     ''' <summary>
     ''' Clicks the cell with the mouse, then types with real keys as Typing does: the words of keys
     ''' are typed, those in braces pressed ("101 {Return}").
