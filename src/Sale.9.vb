@@ -208,7 +208,6 @@ Partial Public Class Sale
                     End With
                     If pProdNumber = Nothing Then
                     Else
-                        FocusCellAfterList(grdDetails.CurrentRow.Cells("Description"))
                         If RbtnSale.Checked = True Then
                             ' The sale radio button decides whether the looked-up quantity counts
                             ' as going out.
@@ -218,6 +217,7 @@ Partial Public Class Sale
                         End If
                         'FIND STOCK ITEM AND OUTPUT TO GRID
                         Call pSearchForStockValues(Me, "Sale", grdDetails, CDec(txtRate.Text), pProdNumber, ckBxWSale.Checked, StockList.txtSearch, Me, Items, StockList)
+                        FocusCellAfterList(grdDetails.CurrentRow.Cells("Description"))
                         ' A row is added only when the lookup resolved to exactly one stock row.
                         If pDTStockItems.Rows.Count = 1 Then Call InsertRowToTableAndGrid()
                     End If

@@ -362,13 +362,15 @@ Public Class SaleTests
     ''' was lost in the commit, so the next code went on the filled line. Return on the blank line
     ''' enters the line above's item again, through the list on its first word (only its first
     ''' letter came, left in the line, and the next code was lost). A code typed at once after an
-    ''' item picked in the blank line's Stock list was lost (the cursor stayed on the button).
+    ''' item picked in the blank line's Stock list was lost (the cursor stayed on the button), and
+    ''' so was it after an item of two lots picked there and its lot taken in the lot list.
     ''' </summary>
     <Fact>
     Public Sub SaleLinesTypedWithKeysOnlyAfterNewAndModify()
         For code = 121 To 126
             Product(code, "Syrup " & code, 1000D, 500D)
         Next
+        Exec("INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol, PriceId, IteExpdate) VALUES (125, 7, 1, 1, 1, 0, '2028-06-30')")
         Dim s = Open(New Sale)
         OutsideRun.ClickOn(s.btnNew)
         OutsideRun.Typing("121 {Return} 999 {Return} 122 {Return}".Split(" "c))
@@ -382,6 +384,7 @@ Public Class SaleTests
         OutsideRun.ClickOn(s.btnModify)
         OutsideRun.PickWhenListed(124)
         OutsideRun.Typing("124 {Return} {Return} 999 {Return}".Split(" "c))
+        OutsideRun.PickLotWhenListed()
         OutsideRun.TypeInto(s.grdDetails.Rows(s.grdDetails.RowCount - 1).Cells("grdbtnStock"), "Syrup {space} 125 {Return} 126 {Return}")
         s.btnModify.PerformClick()
         Assert.Equal("&Modify", s.btnModify.Text)
