@@ -34,8 +34,6 @@ Partial Public Class Returns
                             End With
                             If pProdNumber = Nothing Then
                             Else
-                                FocusCellAfterList(grdDetails.CurrentRow.Cells("Description")) 'Setting Focus
-
                                 ' pQtyOut is refreshed from RbtnOut on every lookup, before
                                 ' pSearchForStockValues runs.
                                 If RbtnOut.Checked = True Then
@@ -44,6 +42,7 @@ Partial Public Class Returns
                                     pQtyOut = False
                                 End If
                                 pSearchForStockValues(Me, "Return", grdDetails, txtRate.Text, pProdNumber, Sale.ckBxWSale.Checked, StockList.txtSearch, Sale, Items, StockList)
+                                FocusCellAfterList(grdDetails.CurrentRow.Cells("Description")) 'Setting Focus
 
                                 ' Only an exact single match is inserted. No match or several
                                 ' matches add nothing.

@@ -422,7 +422,7 @@ Public Class StockTests
     ''' next line was lost, so every second code went onto the filled line). Return on the blank line
     ''' enters the line above's item again, through the list on its first word (only its first letter
     ''' came, left in the line, and the next code was lost); the last code typed at once after an item
-    ''' picked in the blank line's Stock list (it was lost).
+    ''' of two lots picked in the blank line's Stock list and its lot in the lot list (it was lost).
     ''' </summary>
     <Fact>
     Public Sub SupplierReturnOfCodesTypedAfterNewAndModify()
@@ -432,6 +432,7 @@ Public Class StockTests
                     "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (@p0, @p1, 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
                     "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (@p0, 10, NULL, 1, 1, 1, 2, 0, 2)", no, "Item " & no)
         Next
+        Execute("INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (615, 5, '2028-06-30', 1, 1, 1, 2, 0, 2)")
         Dim ret = Forms.Returns
         ret.Show()
         OutsideRun.WhenShown(Of SuppliersList)(Sub(f) OutsideRun.Typing("Keyed", "{Next}", "{Return}"))
@@ -444,6 +445,7 @@ Public Class StockTests
                                  OutsideRun.ClickOn(ret.btnModify)
                                  Do : Application.DoEvents() : Loop Until ret.btnModify.Text = "&Save"
                                  OutsideRun.Typing("614", "{Return}", "699", "{Return}")
+                                 OutsideRun.PickLotWhenListed()
                                  OutsideRun.TypeInto(ret.grdDetails.Rows(ret.grdDetails.RowCount - 1).Cells("grdbtnStock"), "Item {space} 615 {Return} 616 {Return}")
                                  ret.btnModify.PerformClick()
                              End Sub)
