@@ -368,12 +368,12 @@ Partial Public Class WTransfer
                                 .Dispose()
                                 ' Nothing means the picker was closed without choosing an item.
                                 If pProdNumber = Nothing Then Exit Sub
-                                FocusCellAfterList(grdDetails.CurrentRow.Cells("Description"))
                                 pQtyOut = True
                                 pWareNo = cboWare1.SelectedValue
                                 pSearchForStockValues(Me, "Transfer", grdDetails, txtRate.Text, _
                                                       pProdNumber, Sale.ckBxWSale.Checked, _
                                                       StockList.txtSearch, Sale, Items, StockList)
+                                FocusCellAfterList(grdDetails.CurrentRow.Cells("Description"))
                                 ' Unlike a typed search, a pick is inserted only when exactly one
                                 ' stock row comes back.
                                 If pDTStockItems.Rows.Count = 1 Then InsertRowToTableAndGrid()

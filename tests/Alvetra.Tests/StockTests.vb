@@ -571,7 +571,8 @@ Public Class StockTests
     ''' them unknown: a line saved for each known code (under Mono the Enter the code sends for the
     ''' next line was lost, so every second code went onto the filled line); Return on the blank line
     ''' enters the line above's item again through the list on its first word, as a line of its own;
-    ''' one picked in the blank line's Stock list, and the last typed at once after it (it was lost).
+    ''' one picked in the blank line's Stock list, its lot taken in the lot list, and the last typed
+    ''' at once after it (it was lost).
     ''' </summary>
     <Fact>
     Public Sub TransferOfCodesTypedOneReturnEach()
@@ -581,6 +582,7 @@ Public Class StockTests
                     "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (@p0, @p1, 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
                     "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (@p0, 10, NULL, 1, 1, 1, 2, 0, 2)", no, "Item " & no)
         Next
+        Execute("INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (622, 10, '2028-06-30', 1, 1, 1, 2, 0, 2)")
         Dim trs = Forms.WTransfer
         trs.Show()
         Dim msgs = Answering(Sub()
@@ -589,6 +591,7 @@ Public Class StockTests
                                  trs.cboWare2.SelectedIndex = trs.cboWare2.Items.Cast(Of Object).ToList().FindIndex(Function(o) trs.cboWare2.GetItemText(o) = "Branch Test")
                                  OutsideRun.PickWhenListed(621)
                                  OutsideRun.Typing("621", "{Return}", "{Return}", "699", "{Return}")
+                                 OutsideRun.PickLotWhenListed()
                                  OutsideRun.TypeInto(trs.grdDetails.Rows(trs.grdDetails.RowCount - 1).Cells("grdbtnStock"), "Item {space} 622 {Return} 623 {Return}")
                                  trs.btnNew.PerformClick()
                              End Sub)
