@@ -480,12 +480,14 @@ Public Class Settlment
             If txtTotDisc.Text <> 0 Then .Rows.Add("Discount", txtTotDisc.Text & " " & "L.L.", "4", txtTotDisc.Text, "1")
         End With
         ' Receipts keeps its lines in DTRecSettl, bound to its grid, and saves them from there: rate
-        ' 1 on an L.L. line and LowRate on any other, the cheque's fields on the cheque line.
+        ' 1 on an L.L. line and LowRate on any other, a cheque or card line's L.L. amount divided by
+        ' that rate into its own currency, the cheque's fields on the cheque line.
         If pFormName = "Receipt" Then
             Receipts.DTRecSettl.Clear()
             For Each r As DataGridViewRow In grd.Rows
                 Dim chk As Boolean = r.Cells(2).Value = "5"
-                Receipts.SettlAddRow(r.Cells(0).Value, r.Cells(2).Value, r.Cells(3).Value, DT7.Select("CurrNo = " & r.Cells(4).Value)(0)("CurrSymb"), r.Cells(4).Value, IIf(r.Cells(4).Value = 1, 1, DT1.Rows(0)("LowRate")), 0, 0, IIf(chk, txtChkNo.Text, Nothing), IIf(chk, txtChkDate.Value, Nothing), IIf(chk, txtChkFrom.Text, Nothing), IIf(chk, txtChkBank.Text, Nothing))
+                Dim LineRate As Decimal = IIf(r.Cells(4).Value = 1, 1, DT1.Rows(0)("LowRate"))
+                Receipts.SettlAddRow(r.Cells(0).Value, r.Cells(2).Value, IIf(chk Or r.Cells(2).Value = "6", r.Cells(3).Value / LineRate, r.Cells(3).Value), DT7.Select("CurrNo = " & r.Cells(4).Value)(0)("CurrSymb"), r.Cells(4).Value, LineRate, 0, 0, IIf(chk, txtChkNo.Text, Nothing), IIf(chk, txtChkDate.Value, Nothing), IIf(chk, txtChkFrom.Text, Nothing), IIf(chk, txtChkBank.Text, Nothing))
             Next
         End If
         ' pDiscount is replaced with the discount shown on this form.

@@ -324,7 +324,8 @@ Public Class SaleTests
     ''' <summary>
     ''' A credit bill of 5,000 paid through the receipt's Settlement dialog, notes counted with a
     ''' click and Return (5,000 and 1,000 paid, 1,000 back), the dialog saved, then the receipt:
-    ''' the dialog rebuilt the receipt's bound grid, and the receipt's Save threw.
+    ''' the dialog rebuilt the receipt's bound grid, and the receipt's Save threw. A second by a
+    ''' cheque in $: its 5,000 L.L. went in as 5,000 $ (a discount of -7,495,000), not 3.33 $.
     ''' </summary>
     <Fact>
     Public Sub ReceiptSettledThroughTheSettlementDialog()
@@ -348,6 +349,20 @@ Public Class SaleTests
         r.btnSettlement.PerformClick()
         r.btnNew.PerformClick()
         Assert.Equal({"1 5000.00 1 1", "2 6000.00 1 1", "3 1000.00 1 1"}, Settlement(CInt(r.txtInvNo.Text), CInt(r.txtInvYear.Text), "Rec"))
+        CreditBill(3, 131)
+        PickClient(3)
+        r.btnNew.PerformClick()
+        r.btnPaidAll.PerformClick()
+        WhenShown(Of Settlment)(Sub(f)
+                                    f.RbtnCheck.Checked = True
+                                    f.txtChkNo.Text = "3801"
+                                    f.cboChkCurrency.SelectedValue = 2
+                                    f.btnSave.PerformClick()
+                                End Sub)
+        r.btnSettlement.PerformClick()
+        r.btnNew.PerformClick()
+        Assert.Equal({"4 5.00 1 1", "5 3.33 2 1500"}, Settlement(CInt(r.txtInvNo.Text), CInt(r.txtInvYear.Text), "Rec"))
+        Assert.Equal("3.33 2", Table("SELECT Amount, Currency FROM Checks WHERE CheckNo = '3801'").Rows.Cast(Of DataRow)().Select(Function(x) String.Format("{0:0.00} {1}", x(0), x(1))).Single())
         ' Nothing is left to pay: a new receipt of the client lists no invoice.
         PickClient(3)
         r.btnNew.PerformClick()
