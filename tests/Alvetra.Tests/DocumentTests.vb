@@ -579,6 +579,7 @@ Public Class DocumentTests
     ''' x, clicked with the cursor on its Qty, deletes it at once. After Modify, a code typed at once
     ''' goes on the blank line (the cursor stayed on the first line's Stock button and the code was lost);
     ''' then an item picked in the blank line's Stock list and a code at once: the picked item was lost.
+    ''' Escape in the lot list of an item picked there, then a code: the code went onto the line above.
     ''' </summary>
     <Fact>
     Public Sub ConsignmentOfThreeTypedCodesAndALineDeletedWithItsX()
@@ -588,6 +589,9 @@ Public Class DocumentTests
         NewProduct(987, "Brush", 1, 2, 30)
         NewProduct(988, "Hairpin", 1, 2, 30)
         NewProduct(989, "Razor", 1, 2, 30)
+        NewProduct(976, "Loofah", 1, 2, 30)
+        Query("INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol, PriceId, IteExpdate) VALUES (976, 7, 1, 1, 1, 0, '2028-06-30')")
+        NewProduct(977, "Pumice", 1, 2, 30)
         Dim con = Forms.Consignment
         con.Show()
         con.Activate()
@@ -605,8 +609,10 @@ Public Class DocumentTests
         OutsideRun.ClickOn(con.btnModify)
         Typing("986", "{Return}")
         Answering(Sub() OutsideRun.TypeInto(con.grdConsDetails.Rows(con.grdConsDetails.RowCount - 1).Cells("grdBtnStock"), "Hairpin {Return} 989 {Return}"))
+        OutsideRun.WhenShown(Of Items)(Sub(f) Process.Start("xdotool", "key Escape").WaitForExit())
+        Answering(Sub() OutsideRun.TypeInto(con.grdConsDetails.Rows(con.grdConsDetails.RowCount - 1).Cells("grdBtnStock"), "Loofah {Return} 977 {Return}"))
         con.btnModify.PerformClick()
-        Assert.Equal({985, 986, 987, 988, 989}, lines())
+        Assert.Equal({977, 985, 986, 987, 988, 989}, lines())
         con.Close()
     End Sub
 
