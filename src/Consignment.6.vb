@@ -263,7 +263,7 @@ Partial Public Class Consignment
                         If Not grdConsDetails.CurrentRow.IsNewRow Then
                             RemoveRowInGrd(grdConsDetails.CurrentRow)
                         End If
-                        GoToNewLineAfterCommit(grdConsDetails.CurrentCell, "Description")
+                        If grdConsDetails.CurrentCell IsNot Nothing Then GoToNewLineAfterCommit(grdConsDetails.CurrentCell, "Description")
                     Else
                         Code = grdConsDetails.Item("Code", grdConsDetails.SelectedCells(0).RowIndex).Value
                         RetrieveOldValues()

@@ -618,8 +618,9 @@ Public Class DocumentTests
 
     ''' <summary>
     ''' Consignment, New clicked, a code of two lots typed with real keys: the lot list opens
-    ''' (first after the start it threw, its stock table not made yet), the second lot is picked with
-    ''' Down and Return and saved.
+    ''' (first after the start it threw, its stock table not made yet). Escape there takes the only
+    ''' line out, and the code is typed again (the move to the new line, made from no cell, threw);
+    ''' the second lot is picked with Down and Return and saved.
     ''' </summary>
     <Fact>
     Public Sub ConsignmentLotPickedFromTheLotList()
@@ -630,7 +631,7 @@ Public Class DocumentTests
         con.Show()
         con.Activate()
         OutsideRun.ClickOn(con.btnNew)
-        Typing("978", "{Return}", "{Down}", "{Return}")
+        Typing("978", "{Return}", "{Escape}", "978", "{Return}", "{Down}", "{Return}")
         con.cboWare2.SelectedValue = 2
         con.btnNew.PerformClick()
         Assert.Equal(New Date(2028, 6, 30), CDate(Scalar("SELECT ExpDate FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1 AND ProdNumber = 978", CInt(con.txtConsNo.Text), CInt(con.txtConsYear.Text))))
