@@ -52,9 +52,13 @@ Partial Public Class Consignment
                         Case "Description"
                             SearchForBarcode()
                             ' A code not found takes its blank line out: the next is typed on a new one, which is
-                            ' the current cell where there was none left (Mono's commit goes on with it).
+                            ' the current cell where there was none left (Mono's commit goes on with it), and is
+                            ' selected again once a Stock button's click is over (Mono selects the button clicked).
                             AddGrdDataRowNew()
-                            If .CurrentCell Is Nothing Then .CurrentCell = .Rows(.RowCount - 1).Cells("Description")
+                            If .CurrentCell Is Nothing Then
+                                .CurrentCell = .Rows(.RowCount - 1).Cells("Description")
+                                FocusCellAfterList(.CurrentCell)
+                            End If
                         Case "Qty"
                             Code = .CurrentRow.Cells("Code").Value
                             If .CurrentRow.Cells("Qty").Value <= 0 Then

@@ -620,20 +620,24 @@ Public Class DocumentTests
     ''' Consignment, New clicked, a code of two lots typed with real keys: the lot list opens
     ''' (first after the start it threw, its stock table not made yet). Escape there takes the only
     ''' line out, and the code is typed again (the move to the new line, made from no cell, threw);
-    ''' the second lot is picked with Down and Return and saved.
+    ''' the second lot is picked with Down and Return and saved. The same Escape after the item is
+    ''' picked in the only line's Stock list, then the code: it was left as text, not looked up.
     ''' </summary>
     <Fact>
     Public Sub ConsignmentLotPickedFromTheLotList()
         If Scalar("SELECT WareNo FROM Warehouse WHERE WareNo = 2") Is Nothing Then Query("INSERT INTO Warehouse (WareNo, WareName) VALUES (2, N'Branch')")
         NewProduct(978, "Shampoo", 1, 2, 5)
         Query("INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol, PriceId, IteExpdate) VALUES (978, 7, 1, 1, 1, 0, '2028-06-30')")
+        NewProduct(979, "Conditioner", 1, 2, 5)
         Dim con = Forms.Consignment
         con.Show()
         con.Activate()
         OutsideRun.ClickOn(con.btnNew)
-        Typing("978", "{Return}", "{Escape}", "978", "{Return}", "{Down}", "{Return}")
+        Typing("978", "{Return}", "{Escape}")
+        OutsideRun.WhenShown(Of Items)(Sub(f) Process.Start("xdotool", "key Escape").WaitForExit())
+        OutsideRun.TypeInto(con.grdConsDetails.Rows(0).Cells("grdBtnStock"), "Shampoo {Return} 978 {Return} {Down} {Return}")
         con.cboWare2.SelectedValue = 2
-        con.btnNew.PerformClick()
+        Answering(Sub() con.btnNew.PerformClick())
         Assert.Equal(New Date(2028, 6, 30), CDate(Scalar("SELECT ExpDate FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1 AND ProdNumber = 978", CInt(con.txtConsNo.Text), CInt(con.txtConsYear.Text))))
         con.Close()
     End Sub
