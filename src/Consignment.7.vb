@@ -51,9 +51,10 @@ Partial Public Class Consignment
                     Select Case strCurrCol
                         Case "Description"
                             SearchForBarcode()
-                            ' A code not found takes its blank line out: the next is typed on a new one, which is
-                            ' the current cell where there was none left (Mono's commit goes on with it), and is
-                            ' selected again once a Stock button's click is over (Mono selects the button clicked).
+                            ' A code not found, or Escape in its lot list, takes the line out: the next is typed on a
+                            ' new one, which is the current cell where there was none left (Mono's commit goes on
+                            ' with it), and is selected again once a Stock button's click is over (Mono selects the
+                            ' button clicked).
                             AddGrdDataRowNew()
                             If .CurrentCell Is Nothing Then
                                 .CurrentCell = .Rows(.RowCount - 1).Cells("Description")
