@@ -29,8 +29,8 @@ Partial Public Class AccStatement
             ' range compare as whole days, inclusive.
             stFilter = "AND CAST(CONVERT(char, e.JnvDate, 112) AS DateTime) >= @Date1 AND CAST(CONVERT(char, e.JnvDate, 112) AS DateTime) <= @Date2 "
         ElseIf rbtnYear.Checked = True Then
-            ' The year choice replaces the date range for the listed rows, but the opening balance
-            ' still sums entries before @Date1.
+            ' The year choice replaces the date range for the listed rows, and the opening balance
+            ' then sums entries before that year.
             stFilter = "AND YEAR(e.JnvDate) = @Year "
         End If
 
@@ -40,21 +40,21 @@ Partial Public Class AccStatement
             stFilter += "AND a.AmountCurr = @CurrNo2 "
         End If
 
-        ' Only the debit or credit choice carries into the opening balance. Currency and the
-        ' sub-account choice do not, so the opening row always covers the account map prefix in
-        ' every currency.
-        Dim stFilterOld As String = ""
+        ' The debit or credit choice, the currency and the sub-account choice all carry into the
+        ' opening balance, so the opening row covers the same accounts and currency as the
+        ' listed rows.
+        Dim stFilterOld As String = IIf(rBtnCurrency.Checked = True AndAlso cboCurrency.Items.Count > 0, "AND a.AmountCurr = @CurrNo2 ", "")
         If rBtnDebit.Checked = True Then
             stFilter += "AND a.TypeNo = 1 "
-            stFilterOld = "AND a.TypeNo = 1 "
+            stFilterOld += "AND a.TypeNo = 1 "
         ElseIf rBtnCredit.Checked = True Then
             stFilter += "AND a.TypeNo = 2 "
-            stFilterOld = "AND a.TypeNo = 2 "
+            stFilterOld += "AND a.TypeNo = 2 "
         End If
 
         SQLstatOld = ""
         If ckBxWithOldBalance.Checked = True Then
-            ' One opening row per converted currency, dated at the last entry before @Date1, so
+            ' One opening row per converted currency, dated at the last entry before the period, so
             ' the date sort puts it ahead of the period rows. X-(X*2) is -X, so a negative net
             ' shows as C with a positive amount: debit 100 and credit 250 give D/C C, Amount 150,
             ' Credit 150. With no earlier entries the grouping returns no row. Its columns must
@@ -73,8 +73,8 @@ Partial Public Class AccStatement
 "                          LEFT OUTER JOIN JnvTitle e ON a.JnvNo = e.JnvNo AND a.JnvYear = e.JnvYear AND a.JnvRef = e.JnvRef " & _
 "                          LEFT OUTER JOIN @tblInvType f ON e.JnvType = f.TypeNo " & _
 "                          LEFT OUTER JOIN (SELECT * FROM ViewCurrToCurrRate WHERE CurrNo = @CurrNo) g ON a.AmountCurr = g.CurrNo2 " & _
-"      WHERE SUBSTRING(b.SubAccMap,1,LEN(@AccNo)) = @AccNo " & _
-" AND CAST(CONVERT(char, e.JnvDate, 112) AS DateTime) < @Date1 " & stFilterOld & _
+"      WHERE " & IIf(ckWithoutSubAcc.Checked = True, "b.AccId = @AccId", "SUBSTRING(b.SubAccMap,1,LEN(@AccNo)) = @AccNo") & " " & _
+" AND " & IIf(rbtnYear.Checked = True, "YEAR(e.JnvDate) < @Year", "CAST(CONVERT(char, e.JnvDate, 112) AS DateTime) < @Date1") & " " & stFilterOld & _
 "      GROUP BY g.CurrSymb) a    " & _
 " UNION ALL "
         End If
@@ -125,18 +125,18 @@ stFilter & " " & _
 IIf(ckDivisionByMonth.Checked = False, _
 "SELECT Date, Type, [Account No], Name, [D/C], Amount, OCurrency, ORate, Debit, Credit, Balance, Currency, Rate, JnvNo, JnvYear, JnvRef FROM v1 ORDER BY Date, Debit DESC ", _
 " SELECT LTRIM(STR(YEAR(Date)))+'-'+LTRIM(STR(MONTH(Date))) AS Date, '' AS Type, [Account No], '' AS Name, '' AS [D/C], 0.00 AS Amount, '' AS OCurrency, 1 AS ORate, " & _
-"       SUM(Debit) AS Debit, SUM(Credit) AS Credit, Balance, Currency, Rate, 0 AS JnvNo, 0 AS JnvYear, 0 AS JnvRef FROM v1 GROUP BY YEAR(Date), MONTH(Date), [Account No], Balance, Currency, Rate ORDER BY Date, Debit DESC ") & _
+"       SUM(Debit) AS Debit, SUM(Credit) AS Credit, Balance, Currency, Rate, 0 AS JnvNo, 0 AS JnvYear, 0 AS JnvRef FROM v1 GROUP BY YEAR(Date), MONTH(Date), [Account No], Balance, Currency, Rate ORDER BY YEAR(Date), MONTH(Date), Debit DESC ") & _
 ""
 
                 ' Every parameter is added whichever filters are on, and SQL Server ignores the
                 ' ones the text does not reference. @AccId is used only when sub-accounts are
-                ' excluded; otherwise @AccNo is used, and the opening balance always uses @AccNo.
+                ' excluded, in the opening balance too; otherwise @AccNo is used.
                 .Parameters.AddWithValue("@AccId", txtAccId.Text)
                 .Parameters.AddWithValue("@AccNo", txtAccMap.Text)
                 .Parameters.AddWithValue("@Date1", DateTimePicker1.Value.Date)
                 .Parameters.AddWithValue("@Date2", DateTimePicker2.Value.Date)
-                .Parameters.AddWithValue("@CurrNo", cboCurr.SelectedValue)
-                .Parameters.AddWithValue("@CurrNo2", cboCurrency.SelectedValue)
+                .Parameters.AddWithValue("@CurrNo", If(cboCurr.SelectedValue, DBNull.Value))
+                .Parameters.AddWithValue("@CurrNo2", If(cboCurrency.SelectedValue, DBNull.Value))
                 .Parameters.AddWithValue("@Year", nupYear.Value)
             End With
             ' On a SQL error DTAcc is already a new empty table, while the grid stays bound to the
@@ -303,7 +303,7 @@ IIf(ckDivisionByMonth.Checked = False, _
 " SELECT a.Month, a.Year, [John Carter], (SELECT SUM([John Carter]) FROM v3 b WHERE b.id <= a.id) AS MBalance, " & _
 "                      [Paul Baker], (SELECT SUM([Paul Baker]) FROM v3 b WHERE b.id <= a.id) AS WBalance, a.Currency FROM v3 a  "
 
-                .Parameters.AddWithValue("@CurrNo", cboCurr.SelectedValue)
+                .Parameters.AddWithValue("@CurrNo", If(cboCurr.SelectedValue, DBNull.Value))
             End With
             Try
                 .Fill(DTAcc)

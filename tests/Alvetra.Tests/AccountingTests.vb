@@ -257,6 +257,65 @@ Public Class AccountingTests
         tb.Close()
     End Sub
 
+    ''' <summary>
+    ''' The statement of a safe (1310) with a drawer under it (1311), in 2034: the opening row
+    ''' covers the same accounts and currency as the listed rows, and the months are listed in
+    ''' their order, September before October, with the running balance in that order.
+    ''' </summary>
+    <Fact>
+    Public Sub StatementOpeningAndMonthsFollowTheChoices()
+        If Run("SELECT CurrNo FROM Currencys WHERE CurrNo = 2").Rows.Count = 0 Then
+            ' As SaleTests makes it: the dollar at 1500.
+            Run("INSERT INTO Currencys (CurrNo, CurrName, CurrSymb, CurrActive, LowRate, HighRate, CurrRate, UpdateRate) VALUES (2, N'US Dollar', N'$', 1, 1500, 1500, 1500, 0); " &
+                "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (2, '2000-01-01', 1500, 1500)")
+        End If
+        If Run("SELECT AccId FROM ChartAcc WHERE AccId = 1310").Rows.Count = 0 Then
+            Run("INSERT INTO ChartAcc (AccId, AccNo, AccName, AccTypeNo, AccCurrNo, IsSubAcc, SubAccNo) VALUES (1310, '1310', 'Safe', 1, 1, 0, NULL); " &
+                "INSERT INTO ChartAcc (AccId, AccNo, AccName, AccTypeNo, AccCurrNo, IsSubAcc, SubAccNo) VALUES (1311, '1311', 'Safe Drawer', 1, 1, 1, 1310); " &
+                "UPDATE ChartAcc SET SubAccMap = dbo.fnGetAccIdTreeMap(AccId) WHERE AccId IN (1310, 1311)")
+            ' Safe: 100 L.L. and 2 $ (3000 L.L.) in January, 30 in February, 70 in September,
+            ' 20 out in October; the drawer: 40 in January.
+            For Each l In {New Object() {1, "2034-01-10", 1310, 1, 100D, 1}, New Object() {2, "2034-01-11", 1311, 1, 40D, 1},
+                           New Object() {3, "2034-01-12", 1310, 1, 2D, 2}, New Object() {4, "2034-02-10", 1310, 1, 30D, 1},
+                           New Object() {5, "2034-09-05", 1310, 1, 70D, 1}, New Object() {6, "2034-10-05", 1310, 2, 20D, 1}}
+                ' As Journal saves a voucher.
+                Run("INSERT INTO JnvTitle (JnvNo, JnvYear, JnvMonth, JnvDate, JnvType, JnvReference, JnvRemark, JnvCurrNo, JnvRate, Posted, JnvRef) VALUES (@p0, 2034, MONTH(@p1), @p1, 1, 'ST-2034', '', 1, 1, 0, 0); " &
+                    "INSERT INTO JnvDetails (JnvNo, JnvYear, AccId, TypeNo, AccDesc, Amount, AmountCurr, AmountRate, Id, JnvRef, Exchange) VALUES (@p0, 2034, @p2, @p3, '', @p4, @p5, 1, 0, 0, 0); " &
+                    "INSERT INTO JnvDetails (JnvNo, JnvYear, AccId, TypeNo, AccDesc, Amount, AmountCurr, AmountRate, Id, JnvRef, Exchange) VALUES (@p0, 2034, @p6, 3 - @p3, '', @p4, @p5, 1, 1, 0, 0)",
+                    l(0), CDate(l(1)), l(2), l(3), l(4), l(5), Revenue)
+            Next
+        End If
+
+        Dim st = Forms.AccStatement
+        st.Show()
+        st.txtAccId.Text = "1310"
+        st.txtAccMap.Text = CStr(Run("SELECT SubAccMap FROM ChartAcc WHERE AccId = 1310").Rows(0)(0))
+        st.cboCurr.SelectedValue = 1
+        st.rBtnFromDates.Checked = True
+        st.DateTimePicker1.Value = #2/1/2034#
+        st.DateTimePicker2.Value = #2/28/2034#
+        st.ckBxWithOldBalance.Checked = True
+        ' Without the drawer: the safe's 100 and 3000 before February, and its 30.
+        st.ckWithoutSubAcc.Checked = True
+        st.btnView.PerformClick()
+        Assert.Equal("Total Debit: " & 3130D.ToString("n2"), st.lblTotalDebit.Text)
+        ' In L.L. only, with the drawer: 100 and 40 before February, and 30.
+        st.ckWithoutSubAcc.Checked = False
+        st.rBtnCurrency.Checked = True
+        st.cboCurrency.SelectedValue = 1
+        st.btnView.PerformClick()
+        Assert.Equal("Total Debit: " & 170D.ToString("n2"), st.lblTotalDebit.Text)
+
+        st.rBtnAllCurr.Checked = True
+        st.ckBxWithOldBalance.Checked = False
+        st.ckDivisionByMonth.Checked = True
+        st.DateTimePicker1.Value = #9/1/2034#
+        st.DateTimePicker2.Value = #10/31/2034#
+        st.btnView.PerformClick()
+        Assert.Equal({"2034-9 70.00", "2034-10 50.00"}, st.grd.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Format("{0} {1:0.00}", r.Cells("Date").Value, r.Cells("Balance").Value)))
+        st.btnClose.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub ExpensePaidByChequeAndPostedToTheJournal()
         Dim exp = Forms.Expenses
