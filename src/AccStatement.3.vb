@@ -76,7 +76,7 @@ Partial Public Class AccStatement
         ' Opening balances need every earlier year. So the date, currency and side filters are
         ' dropped, each year is grouped separately through DateYear, and rates are taken as of
         ' @Year instead of from ViewCurrToCurrRate.
-        If ckBxWithOldBalance.Checked And rbtnYear.Checked Then
+        If ckBxWithOldBalance.Checked And rbtnYear.Checked And rbtnDetails.Checked Then
             ACCSUM = ", a.DateYear "
             strWhereD = ""
             strViewLL = "ViewCurrToCurrRateByDate"
@@ -144,7 +144,7 @@ Partial Public Class AccStatement
                         ' BalanceCredit 800, which becomes BalanceCredit 300.
                         .CommandText = fullString & " " & _
                                       ",v1 AS ( " & _
-                                      "SELECT a.AccId, dbo.fnGetAccNoTreeMap(b.AccId)+COALESCE(LTRIM(STR(a.AmountCurr)),'')+': '+COALESCE(b.AccName,'') AS 'Account', " & _
+                                      "SELECT a.AccId, a.AmountCurr, dbo.fnGetAccNoTreeMap(b.AccId)+COALESCE(LTRIM(STR(a.AmountCurr)),'')+': '+COALESCE(b.AccName,'') AS 'Account', " & _
                                       "       a.Debit, a.Credit, " & _
                                       "       (CASE WHEN (a.Debit-a.Credit) >= 0 THEN (a.Debit-a.Credit) ELSE 0.00 END) AS BalanceDebit, " & _
                                       "       (CASE WHEN (a.Debit-a.Credit) < 0 THEN ABS(a.Debit-a.Credit) ELSE 0.00 END) AS BalanceCredit, " & _
@@ -152,12 +152,12 @@ Partial Public Class AccStatement
                                       "       (CASE WHEN (a.DebitLL-a.CreditLL) >= 0 THEN (a.DebitLL-a.CreditLL) ELSE 0.00 END) AS DebitLL, " & _
                                       "       (CASE WHEN (a.DebitLL-a.CreditLL) < 0 THEN ABS(a.DebitLL-a.CreditLL) ELSE 0.00 END) AS CreditLL, " & _
                                       "       d.CurrSymb AS Currency " & _
-                                      "FROM vTrial2 a LEFT OUTER JOIN ChartAcc b ON a.AccId = b.AccId " & _
+                                      "FROM (SELECT AccId, AmountCurr, SUM(Debit) AS Debit, SUM(Credit) AS Credit, SUM(DebitLL) AS DebitLL, SUM(CreditLL) AS CreditLL FROM vTrial2 WHERE DateYear < @Year GROUP BY AccId, AmountCurr) a LEFT OUTER JOIN ChartAcc b ON a.AccId = b.AccId " & _
                                       "               LEFT OUTER JOIN (SELECT * FROM ViewCurrToCurrRateByDate WHERE CurrNo = @CurrNo) d ON a.AmountCurr = d.CurrNo2 " & _
-                                      "WHERE a.AccId Is Not NULL AND a.DateYear < @Year " & strWhere & " " & IIf(ClosingYear, "AND b.AccTypeNo NOT IN (11,13,14,15)", "") & ") " & _
+                                      "WHERE a.AccId Is Not NULL " & strWhere & " " & IIf(ClosingYear, "AND b.AccTypeNo NOT IN (11,13,14,15)", "") & ") " & _
                                       " " & _
                                       ",v2 AS ( " & _
-                                      "SELECT a.AccId, dbo.fnGetAccNoTreeMap(b.AccId)+COALESCE(LTRIM(STR(a.AmountCurr)),'')+': '+COALESCE(b.AccName,'') AS 'Account', " & _
+                                      "SELECT a.AccId, a.AmountCurr, dbo.fnGetAccNoTreeMap(b.AccId)+COALESCE(LTRIM(STR(a.AmountCurr)),'')+': '+COALESCE(b.AccName,'') AS 'Account', " & _
                                       "       a.Debit, a.Credit, " & _
                                       "       (CASE WHEN (a.Debit-a.Credit) >= 0 THEN (a.Debit-a.Credit) ELSE 0.00 END) AS BalanceDebit, " & _
                                       "       (CASE WHEN (a.Debit-a.Credit) < 0 THEN ABS(a.Debit-a.Credit) ELSE 0.00 END) AS BalanceCredit, " & _
@@ -179,7 +179,7 @@ Partial Public Class AccStatement
                                       "       COALESCE(a.DebitLL,0.00)+COALESCE(b.DebitLL,0.00) AS DebitLL, " & _
                                       "       COALESCE(a.CreditLL,0.00)+COALESCE(b.CreditLL,0.00) AS CreditLL, " & _
                                       "       COALESCE(a.Currency,b.Currency) AS Currency " & _
-                                      "FROM v1 a FULL OUTER JOIN v2 b ON a.AccId = b.AccId) " & _
+                                      "FROM v1 a FULL OUTER JOIN v2 b ON a.AccId = b.AccId AND a.AmountCurr = b.AmountCurr) " & _
                                       " " & _
                                       "SELECT AccId, Account, ODebit, OCredit, Debit, Credit, " & _
                                       "       (CASE WHEN (BalanceDebit-BalanceCredit) >= 0 THEN (BalanceDebit-BalanceCredit) ELSE 0.00 END) AS BalanceDebit, " & _
@@ -280,13 +280,12 @@ Partial Public Class AccStatement
                 End If
 
                 ' Every parameter is sent whatever the mode, so each control must hold a
-                ' convertible value. Non-numeric text in txtRate makes CType throw here, and that
-                ' exception is not a SqlException, so the handler below does not catch it.
+                ' convertible value. Non-numeric text in txtRate is sent as 0.
                 With .Parameters
                     .AddWithValue("@Date1", DateTimePicker1.Value.Date)
                     .AddWithValue("@Date2", DateTimePicker2.Value.Date)
                     .AddWithValue("@CurrencyNo", IIf(cboCurrency.Items.Count > 0, cboCurrency.SelectedValue, 0))
-                    .AddWithValue("@Rate", CType(txtRate.Text, Decimal))
+                    .AddWithValue("@Rate", If(IsNumeric(txtRate.Text), CType(txtRate.Text, Decimal), 0D))
                     .AddWithValue("@CurrNo", cboCurr.SelectedValue)
                     .AddWithValue("@CurrSymb", cboCurr.Text)
                     .AddWithValue("@AccDigitNo", Convert.ToInt32(nupAccDigitNo.Value)) '08/12/2006
