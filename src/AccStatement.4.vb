@@ -46,7 +46,8 @@ Partial Public Class AccStatement
                         Dim CmdMinDate As New SqlCommand(Journal.ViewJnvBill() & " SELECT MIN(JnvDate) AS MinDate FROM vJnvDetails ", AlvetraClass.objConn)
                         AlvetraClass.objConn.Open()
                         Try
-                            DateTimePicker1.Value = CmdMinDate.ExecuteScalar
+                            Dim MinDate As Object = CmdMinDate.ExecuteScalar
+                            If Not IsDBNull(MinDate) AndAlso MinDate IsNot Nothing Then DateTimePicker1.Value = MinDate
                         Catch SQLexc As SqlException
                             MsgBox(SQLexc.Message)
                         End Try
@@ -218,6 +219,7 @@ Partial Public Class AccStatement
                 DV = New DataView(DT)
             Catch SQLexc As SqlException
                 MsgBox(SQLexc.Message)
+                Call AlvetraClass.setMyCursor(Me, False)
                 Exit Sub
             End Try
         End With
