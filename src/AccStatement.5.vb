@@ -63,7 +63,8 @@ Partial Public Class AccStatement
                         objConn)
                         objConn.Open()
                         Try
-                            DateTimePicker1.Value = CDate(mySqlCmd.ExecuteScalar)
+                            Dim objMinDate As Object = mySqlCmd.ExecuteScalar
+                            If objMinDate IsNot Nothing AndAlso Not IsDBNull(objMinDate) Then DateTimePicker1.Value = CDate(objMinDate)
                         Catch myerror As SqlException
                             MsgBox(myerror.Message)
                         End Try
@@ -213,8 +214,16 @@ Partial Public Class AccStatement
                 ' not reference.
                 .Parameters.AddWithValue("@AccId", txtAccId.Text)
                 ' CDec throws if txtStockAmount does not hold a number, including when it is
-                ' empty.
-                .Parameters.AddWithValue("@StockAmount", CDec(txtStockAmount.Text))
+                ' empty; the load then stops with a message.
+                Dim decStockAmount As Decimal
+                Try
+                    decStockAmount = CDec(txtStockAmount.Text)
+                Catch myerror As Exception
+                    MsgBox(myerror.Message)
+                    setMyCursor(Me, False)
+                    Exit Sub
+                End Try
+                .Parameters.AddWithValue("@StockAmount", decStockAmount)
                 .Parameters.AddWithValue("@Date1", DateTimePicker1.Value.Date)
                 .Parameters.AddWithValue("@Date2", DateTimePicker2.Value.Date)
                 .Parameters.AddWithValue("@CurrNo", cboCurr.SelectedValue)
@@ -227,6 +236,7 @@ Partial Public Class AccStatement
             Catch myerror As SqlException
                 MsgBox(myerror.Message)
                 ' dvBalance is unset after a failed Fill, so the method must stop here.
+                setMyCursor(Me, False)
                 Exit Sub
             End Try
         End With
@@ -284,9 +294,9 @@ Partial Public Class AccStatement
                         Else
                             .Rows.Item(J).Cells.Item(ColumnName).Style.ForeColor = Color.Blue
                         End If
-                        ' This sums every row. The Total row still holds its 0.00 placeholder
-                        ' here, so it adds nothing.
-                        SumColumn += .Rows.Item(J).Cells.Item(ColumnName).Value
+                        ' Rows flagged as sub-accounts are left out, as in TotalAmount. The Total
+                        ' row still holds its 0.00 placeholder here, so it adds nothing.
+                        If Not (.Rows.Item(J).Cells.Item("IsSubAcc").Value = "True") Then SumColumn += .Rows.Item(J).Cells.Item(ColumnName).Value
                     Next
                     If .RowCount <> 0 Then
                         ' Overwrites the placeholder in the last row, which is the Total row after
