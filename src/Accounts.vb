@@ -279,6 +279,8 @@ Public Class Accounts
                             .ExecuteNonQuery()
                         Catch sqlex As SqlException
                             Windows.Forms.MessageBox.Show(sqlex.Message)
+                            objConn.Close()
+                            Exit Sub
                         End Try
                         objConn.Close()
                     End With
@@ -369,6 +371,8 @@ Public Class Accounts
                             .ExecuteNonQuery()
                         Catch sqlex As SqlException
                             MessageBox.Show(sqlex.Message)
+                            objConn.Close()
+                            Exit Sub
                         End Try
                         objConn.Close()
                     End With
@@ -433,6 +437,11 @@ Public Class Accounts
                     .ExecuteNonQuery()
                 Catch sqlex As Exception
                     MsgBox(sqlex.Message)
+                    objConn.Close()
+                    ' The BankAcc row is still there, so its ledger mirror is saved again.
+                    ModuleConfigure.SaveSupCliEmpAsAccount("BankAcc", "AccNo", "AccNumber", 5, 18, _
+                                            "DebitAccId", txtAccNo.Text, "", False, Currency.txtCurrNo.Text)
+                    Exit Sub
                 End Try
                 objConn.Close()
             End With
