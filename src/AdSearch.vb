@@ -52,10 +52,15 @@ Public Class AdSearch
     Private Sub txtSearch_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged
         Dim IntSearch As Integer
         Dim SingSearch As Decimal
-        ' Before any cell is clicked ColnType is Nothing, and text that does not convert to a
-        ' number throws; either way the Catch leaves the previous filter in place.
+        ' Empty text clears the filter. Otherwise, before any cell is clicked ColnType is Nothing,
+        ' and text that does not convert to a number throws; either way the Catch leaves the
+        ' previous filter in place.
         Try
             DV.Sort = ColnName
+            If txtSearch.Text = "" Then
+                DV.RowFilter = ""
+                Exit Try
+            End If
             Select Case ColnType.Name
                 Case "Int32"
                     IntSearch = txtSearch.Text
@@ -68,16 +73,16 @@ Public Class AdSearch
                 Case "Decimal"
                     SingSearch = txtSearch.Text
                     DV.RowFilter = "[" & ColnName & "] = " & SingSearch
-                Case "Date Time"
-                    DV.RowFilter = "[" & ColnName & "] LIKE '" & txtSearch.Text.Replace("'", "''") & "*'"
+                Case "DateTime"
+                    DV.RowFilter = "Convert([" & ColnName & "], 'System.String') LIKE '" & txtSearch.Text.Replace("'", "''") & "*'"
             End Select
         Catch exp As Exception
         End Try
         lblTotItems.Text = grd.RowCount
     End Sub
     Private Sub grd_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grd.CellClick
-        ' Clearing the text raises TextChanged before the new column is read, so that pass still
-        ' filters on the previous column.
+        ' Clearing the text raises TextChanged before the new column is read, so that pass clears
+        ' the filter and still sorts on the previous column.
         txtSearch.Text = ""
         Try
             ColnType = grd.Columns.Item(grd.SelectedCells(0).ColumnIndex).ValueType
