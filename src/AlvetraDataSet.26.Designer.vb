@@ -238,7 +238,7 @@ Partial Public Class AlvetraDataSet
             MyBase.Columns.Add(Me.columnAmount)
             Me.columnNo.ReadOnly = true
             Me.columnDate.ReadOnly = true
-            Me.columnDate.MaxLength = 1
+            Me.columnDate.MaxLength = -1
             Me.columnAmount.ReadOnly = true
         End Sub
         
