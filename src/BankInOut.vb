@@ -963,10 +963,10 @@ Public Class BankInOut
             Next
             InsertLog(Name, "Edit Bank Transaction: " & txtInvNo.Text & "/" & txtInvYear.Text & " Date: " & txtDateSent.Value.Date & _
                       " Bank: " & cboBank.Text.Replace("'", "") & " Account: " & cboAccount.Text.Replace("'", "") & " Total: " & CDec(pTrsAmount).ToString("n2") & "  " & pCurrSymb, False)
+            EnableControls(False)
             FillTrsTitle()
             objCurrencyManager.Position = pRecPosition
             ShowPosition()
-            EnableControls(False)
         End If
     End Sub
 
@@ -1272,8 +1272,9 @@ Public Class BankInOut
     End Sub
 
     ''' <summary>
-    ''' Renumbers every bank transaction within each calendar year of CheckDate, in CheckDate order,
-    ''' so three transactions in one year become 1, 2 and 3. TrsYear follows YEAR(CheckDate), which
+    ''' Renumbers every bank transaction within each calendar year of its earliest CheckDate, in the
+    ''' order of that date, then of the old TrsYear and TrsNo, so three transactions in one year
+    ''' become 1, 2 and 3. TrsYear follows YEAR(CheckDate), which
     ''' can differ from the old TrsYear. JnvTitle and JnvDetails are updated first because they are
     ''' matched on the old TrsNo/TrsYear still held in Checks. Only journal refs starting with '210'
     ''' are touched.
@@ -1288,11 +1289,11 @@ Public Class BankInOut
                                "JnvYear = b.NewYear, " & _
                                "JnvRef = CONVERT(bigint, '210'+SUBSTRING(LTRIM(STR(b.NewYear)),3,2)+LTRIM(STR(b.NewNo))) " & _
                                "FROM JnvTitle a INNER JOIN " & _
-                               "         (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(CheckDate) ORDER BY CheckDate) AS NewNo, YEAR(CheckDate) AS NewYear, TrsNo, TrsYear " & _
+                               "         (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(CheckDate) ORDER BY CheckDate, TrsYear, TrsNo) AS NewNo, YEAR(CheckDate) AS NewYear, TrsNo, TrsYear " & _
                                "          FROM (SELECT * ,ROW_NUMBER() OVER(PARTITION BY YEAR(CheckDate) ORDER BY CheckDate) AS NewNo, YEAR(CheckDate) AS NewYear " & _
-                               "                FROM (SELECT DISTINCT TrsNo, TrsYear, CheckDate " & _
+                               "                FROM (SELECT TrsNo, TrsYear, MIN(CheckDate) AS CheckDate " & _
                                "                      FROM Checks " & _
-                               "                      WHERE COALESCE(TrsNo,0) <> 0 AND COALESCE(TrsYear,0) <> 0) a) a) b " & _
+                               "                      WHERE COALESCE(TrsNo,0) <> 0 AND COALESCE(TrsYear,0) <> 0 GROUP BY TrsNo, TrsYear) a) a) b " & _
                                "     ON a.JnvNo = b.TrsNo AND a.JnvYear = b.TrsYear " & _
                                "WHERE COALESCE(SUBSTRING(LTRIM(STR(a.JnvRef)),1,3),0) = '210'; " & _
                                " " & _
@@ -1301,11 +1302,11 @@ Public Class BankInOut
                                "JnvYear = b.NewYear, " & _
                                "JnvRef = CONVERT(bigint, '210'+SUBSTRING(LTRIM(STR(b.NewYear)),3,2)+LTRIM(STR(b.NewNo))) " & _
                                "FROM JnvDetails a INNER JOIN " & _
-                               "         (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(CheckDate) ORDER BY CheckDate) AS NewNo, YEAR(CheckDate) AS NewYear, TrsNo, TrsYear " & _
+                               "         (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(CheckDate) ORDER BY CheckDate, TrsYear, TrsNo) AS NewNo, YEAR(CheckDate) AS NewYear, TrsNo, TrsYear " & _
                                "          FROM (SELECT * ,ROW_NUMBER() OVER(PARTITION BY YEAR(CheckDate) ORDER BY CheckDate) AS NewNo, YEAR(CheckDate) AS NewYear " & _
-                               "                FROM (SELECT DISTINCT TrsNo, TrsYear, CheckDate " & _
+                               "                FROM (SELECT TrsNo, TrsYear, MIN(CheckDate) AS CheckDate " & _
                                "                      FROM Checks " & _
-                               "                      WHERE COALESCE(TrsNo,0) <> 0 AND COALESCE(TrsYear,0) <> 0) a) a) b " & _
+                               "                      WHERE COALESCE(TrsNo,0) <> 0 AND COALESCE(TrsYear,0) <> 0 GROUP BY TrsNo, TrsYear) a) a) b " & _
                                "     ON a.JnvNo = b.TrsNo AND a.JnvYear = b.TrsYear " & _
                                "WHERE COALESCE(SUBSTRING(LTRIM(STR(a.JnvRef)),1,3),0) = '210'; " & _
                                " " & _
@@ -1313,11 +1314,11 @@ Public Class BankInOut
                                "SET TrsNo = b.NewNo, " & _
                                "TrsYear = b.NewYear " & _
                                "FROM Checks a INNER JOIN " & _
-                               "         (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(CheckDate) ORDER BY CheckDate) AS NewNo, YEAR(CheckDate) AS NewYear, TrsNo, TrsYear " & _
+                               "         (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(CheckDate) ORDER BY CheckDate, TrsYear, TrsNo) AS NewNo, YEAR(CheckDate) AS NewYear, TrsNo, TrsYear " & _
                                "          FROM (SELECT * ,ROW_NUMBER() OVER(PARTITION BY YEAR(CheckDate) ORDER BY CheckDate) AS NewNo, YEAR(CheckDate) AS NewYear " & _
-                               "                FROM (SELECT DISTINCT TrsNo, TrsYear, CheckDate " & _
+                               "                FROM (SELECT TrsNo, TrsYear, MIN(CheckDate) AS CheckDate " & _
                                "                      FROM Checks " & _
-                               "                      WHERE COALESCE(TrsNo,0) <> 0 AND COALESCE(TrsYear,0) <> 0) a) a) b " & _
+                               "                      WHERE COALESCE(TrsNo,0) <> 0 AND COALESCE(TrsYear,0) <> 0 GROUP BY TrsNo, TrsYear) a) a) b " & _
                                "     ON a.TrsNo = b.TrsNo AND a.TrsYear = b.TrsYear;"
                 objConn.Open()
                 Try
