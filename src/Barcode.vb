@@ -951,7 +951,7 @@ Public Class Barcode
                        "    SELECT @BillNo =  COALESCE(MAX(BillNo),0)+1 FROM BillTitle WHERE BillYear = LTRIM(STR(YEAR(GETDATE()))) " & _
                        "    INSERT INTO BillTitle " & _
                        "           (BillNo, BillYear, ClientNo, EmpNo, BillDate, BillCurrency, BillLowRate, BillTotalTtc, BillTotalVat, BillTotal, BillTotalWithVat, BillGlobalDisc, BillProfit, BillRealTotal, ClientName, Credit, OrgNo, BillRef, TWareNo, Sent, ManNo, TInvNo, TInvYear) " & _
-                       "    VALUES (@BillNo, @BillYear, @ClientNo, @EmpNo, @BillDate, @BillCurrency, @BillLowRate, @BillTotalTtc, @BillTotalVat, @BillTotal, @BillTotalWithVat, @BillGlobalDisc, @BillProfit, @BillRealTotal, @ClientName, @Credit, @OrgNo, @BillRef, @TWareNo, 0, @ManNo, @BillNo, @BillYear);  " & _
+                       "    VALUES (@BillNo, @BillYear, @ClientNo, @EmpNo, @BillDate, @BillCurrency, @BillLowRate, @BillTotalTtc, @BillTotalVat, @BillTotal, @BillTotalWithVat, @BillGlobalDisc, @BillProfit, @BillRealTotal, @ClientName, @Credit, @OrgNo, @BillRef + LTRIM(STR(@BillNo)) + '/' + LTRIM(STR(@BillYear)), @TWareNo, 0, @ManNo, @BillNo, @BillYear);  " & _
                        "SELECT BillNo FROM BillTitle WHERE ClientNo = @ClientNo AND " & _
                        "CAST(CONVERT(char, BillDate, 112) AS DateTime) = CAST(CONVERT(char, GETDATE(), 112) AS DateTime) ORDER BY BillDate DESC " & _
                        "END"
@@ -971,7 +971,7 @@ Public Class Barcode
             .Parameters.AddWithValue("@ClientName", DBNull.Value)
             .Parameters.AddWithValue("@Credit", DTProdConfig.Rows(0)("Credit"))
             .Parameters.AddWithValue("@OrgNo", 0)
-            .Parameters.AddWithValue("@BillRef", pDTConfig.Rows(0)("WareNo") & "-" & intBillNo & "/" & Now.Year)
+            .Parameters.AddWithValue("@BillRef", pDTConfig.Rows(0)("WareNo") & "-")
             .Parameters.AddWithValue("@TWareNo", pDTConfig.Rows(0)("WareNo"))
             .Parameters.AddWithValue("@ManNo", 0)
             Try
@@ -1212,6 +1212,7 @@ Public Class Barcode
 
         If intComNo <> 0 Then
             objConn.Open()
+            Try
             For intQ As Integer = 0 To grdBarcode.RowCount - 1
 
                 If grdBarcode.Rows(intQ).Cells("Qty").Value > 0 Then
@@ -1332,7 +1333,9 @@ Public Class Barcode
 
             Next
 
-            objConn.Close()
+            Finally
+                objConn.Close()
+            End Try
 
 
             Dim DA3 As New SqlDataAdapter
