@@ -72,6 +72,8 @@ Public Class BelbenorReports
                         .Fill(DT)
                     Catch ex As SqlException
                         MsgBox(ex.Message)
+                        btnPrint.Enabled = False
+                        Exit Sub
                     End Try
                 End With
             End If
