@@ -32,7 +32,7 @@ Public Class Cash
     If keyData = Keys.Escape Then
       btnClose.PerformClick()
     Else
-      MyBase.ProcessDialogKey(keyData)
+      Return MyBase.ProcessDialogKey(keyData)
     End If
   End Function
 
@@ -141,6 +141,7 @@ Public Class Cash
     ' today), MAX(Date) is today and this call finds no days to fill.
     If Not (pLocType = 2 Or pLocType = 3) Then
       SelectPrevEndDateAmount()
+      FillGrdCash()
     End If
 
     ' pCurrentConfig must be at least 80 characters long with digits at indexes 24 and 79, or
@@ -397,9 +398,10 @@ Public Class Cash
                       & "SELECT   COALESCE(ViewAllSrtDwPay.Amount, 0) - COALESCE(ViewBank.Amount, 0) AS Amount, COALESCE(ViewAllSrtDwPay.CurrNo, ViewBank.CurrNo) AS CurrNo " _
                       & "FROM     ViewAllSrtDwPay FULL OUTER JOIN ViewBank ON ViewAllSrtDwPay.CurrNo = ViewBank.CurrNo), " _
                       & "ViewStartDay AS ( " _
-                      & "SELECT   COALESCE(CashStartEnd.Amount,0) AS Amount, Currencys.CurrNo " _
+                      & "SELECT   SUM(COALESCE(CashStartEnd.Amount,0)) AS Amount, Currencys.CurrNo " _
                       & "FROM     CashStartEnd INNER JOIN Currencys ON CashStartEnd.CurrNo = Currencys.CurrNo " _
-                      & "WHERE    CAST(CONVERT(char(8), CashStartEnd.Date, 112) AS DateTime) = @Date AND CashStartEnd.Type = 1 " & ToTypeP & "), " _
+                      & "WHERE    CAST(CONVERT(char(8), CashStartEnd.Date, 112) AS DateTime) = @Date AND CashStartEnd.Type = 1 " & ToTypeP & " " _
+                      & "GROUP BY Currencys.CurrNo), " _
                       & "ViewAllSrtDwPayBnkSDay AS ( " _
                       & "SELECT   COALESCE(ViewAllSrtDwPayBnk.Amount, 0) + COALESCE(ViewStartDay.Amount, 0) AS Amount, COALESCE(ViewAllSrtDwPayBnk.CurrNo, ViewStartDay.CurrNo) AS CurrNo " _
                       & "FROM     ViewAllSrtDwPayBnk FULL OUTER JOIN ViewStartDay ON ViewAllSrtDwPayBnk.CurrNo = ViewStartDay.CurrNo) " _
@@ -745,17 +747,19 @@ Public Class Cash
     Dim cmd As New SqlCommand ' Delete from CashMov
     With cmd
       .Connection = objConn
-      ' Rows are matched by type, day, amount, differences and description, with no key or
-      ' warehouse condition. Every CashMov row equal in those fields on that day is removed
-      ' together.
-      .CommandText = "DELETE FROM CashMov " &
+      ' Rows are matched by type, date and time, amount, differences, description and currency,
+      ' with no key or warehouse condition. Only one CashMov row equal in those fields is removed.
+      .CommandText = "DELETE TOP (1) FROM CashMov " &
         "WHERE Type = @Type AND CAST(CONVERT(char(8), Date, 112) AS DateTime) = @Date  " &
-        " AND Amount = @Amount AND Differences = @Differences AND Description LIKE @Description "
+        " AND Amount = @Amount AND Differences = @Differences AND Description LIKE @Description " &
+        " AND Date = @DateTime AND CurrNo IN (SELECT CurrNo FROM Currencys WHERE CurrSymb = @Currency) "
       .Parameters.AddWithValue("@Type", grdShift.CurrentRow.Cells("Transaction").Value)
       .Parameters.AddWithValue("@Date", DateTimePicker1.Value.Date)
       .Parameters.AddWithValue("@Amount", grdShift.CurrentRow.Cells("Amount").Value)
       .Parameters.AddWithValue("@Differences", grdShift.CurrentRow.Cells("Differences").Value)
       .Parameters.AddWithValue("@Description", grdShift.CurrentRow.Cells("Description").Value)
+      .Parameters.AddWithValue("@DateTime", grdShift.CurrentRow.Cells("Date and Time").Value)
+      .Parameters.AddWithValue("@Currency", grdShift.CurrentRow.Cells("Currency").Value)
       objConn.Open()
       Try
         .ExecuteNonQuery()
@@ -837,6 +841,7 @@ Public Class Cash
           .CommandText = "SELECT Date, Type, Amount, CurrNo FROM   CashStartEnd " &
                          "WHERE  CAST(CONVERT(char(8), Date, 112) AS DateTime) = DATEADD(dd, -1, @Date) AND Type = 2 "
         End With
+        DTRel2.Clear()
         .Fill(DTRel2)
       End With
       If DTRel2.Rows.Count = 0 Then

@@ -471,6 +471,55 @@ Public Class AccountingTests
     End Sub
 
     ''' <summary>
+    ''' Cash Movements with past days to carry forward: each day's cash, all of its start rows
+    ''' (two warehouses) and movements, starts the next day in one row, and the form opens on
+    ''' today's totals, as they show when the day is picked again.
+    ''' </summary>
+    <Fact>
+    Public Sub CashOpensOnTodaysTotalsAfterCarryingPastDaysForward()
+        Dim today = Now.Date
+        Run("DELETE FROM CashStartEnd; INSERT INTO CashStartEnd (Date, Type, Amount, CurrNo, WareNo) VALUES (@p0, 1, 1000, 1, 1), (@p0, 1, 500, 1, 2); " &
+            "INSERT INTO CashMov (Type, Date, EmpNo1, EmpNo2, Amount, CurrNo, Differences, Description, WareNo) VALUES ('Cash Deposit', @p1, 9, 9, 200, 1, 0, 'carried', 1)",
+            today.AddDays(-2), today.AddDays(-1).AddHours(10))
+        Dim totals = Function(c As Cash) String.Join(" | ", c.grdTotal.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Format("{0} {1:0.00} {2}", r.Cells("Type").Value, r.Cells("Amount").Value, r.Cells("CurrNo").Value)))
+        Dim cash = Forms.Cash
+        cash.Show()
+        Dim shown = totals(cash)
+        cash.btnMoveNext.PerformClick()
+        cash.btnMovePrevious.PerformClick()
+        Dim again = totals(cash)
+        Dim rowsLL = cash.grdTotal.Rows.Cast(Of DataGridViewRow)().Count(Function(r) CInt(r.Cells("CurrNo").Value) = 1)
+        cash.btnClose.PerformClick()
+        Dim startToday = Run("SELECT SUM(Amount) FROM CashStartEnd WHERE Date = @p0 AND Type = 1 AND CurrNo = 1", today).Rows(0)(0)
+        Run("DELETE FROM CashStartEnd; DELETE FROM CashMov WHERE Description = 'carried'")
+
+        Assert.Equal(1700D, CDec(startToday))
+        Assert.Equal(1, rowsLL)
+        Assert.Equal(again, shown)
+    End Sub
+
+    ''' <summary>
+    ''' Cash Movements: of two deposits of one amount and description made the same day, the one
+    ''' double-clicked (and confirmed) is deleted, the other stays.
+    ''' </summary>
+    <Fact>
+    Public Sub CashMovementDeletedWithoutItsTwin()
+        Dim first = Now.Date.AddHours(9)
+        Run("INSERT INTO CashMov (Type, Date, EmpNo1, EmpNo2, Amount, CurrNo, Differences, Description, WareNo) " &
+            "VALUES ('Cash Deposit', @p0, 9, 9, 75, 1, 0, 'twin', 1), ('Cash Deposit', @p1, 9, 9, 75, 1, 0, 'twin', 1)", first, first.AddMinutes(5))
+        Dim cash = Forms.Cash
+        cash.Show()
+        Dim row = cash.grdShift.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Description").Value) = "twin")
+        cash.grdShift.CurrentCell = row.Cells("Amount")
+        Answering(Sub() Raise(cash.grdShift, "OnCellDoubleClick", New DataGridViewCellEventArgs(row.Cells("Amount").ColumnIndex, row.Index)))
+        cash.btnClose.PerformClick()
+        Dim left = Run("SELECT Date FROM CashMov WHERE Description = 'twin'").Rows.Cast(Of DataRow)().Select(Function(r) CDate(r(0))).ToArray()
+        Run("DELETE FROM CashMov WHERE Description = 'twin'")
+
+        Assert.Equal({first.AddMinutes(5)}, left)
+    End Sub
+
+    ''' <summary>
     ''' Payments > New: a supplier's purchase paid in part, the amount typed with the keys on its
     ''' line. Under Mono the line's Rest set in CellValueChanged raised it again without end; the
     ''' amount paid is saved in PayDetails as the amount it is.
