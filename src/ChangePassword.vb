@@ -15,7 +15,14 @@ Public Class ChangePassword
             Exit Sub
         End If
 
-        If CheckPassword(CInt(pCurrentUser), txtOldPassword.Text) = False Then
+        Dim blnPasswordOk As Boolean = False
+        Try
+            blnPasswordOk = CheckPassword(CInt(pCurrentUser), txtOldPassword.Text)
+        Catch ex As SqlException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Attention!")
+            Exit Sub
+        End Try
+        If blnPasswordOk = False Then
             MsgBox("Current password is not correct!", MsgBoxStyle.Critical, "Attention!")
             txtOldPassword.Focus()
             txtOldPassword.SelectAll()
@@ -108,7 +115,7 @@ Public Class ChangePassword
             Try
                 .Fill(dt)
             Catch ex As SqlException
-                result = False
+                Throw
             End Try
         End With
         If dt.Rows.Count > 0 Then
