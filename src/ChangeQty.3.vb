@@ -185,6 +185,12 @@ Partial Public Class ChangeQty
             End If
         End If
 
+        If ckBxWarehouse.Checked = True Then
+            If txtWarehouseNo.Text <> "" Then
+                strCon = strCon & " AND IteWare = @IteWare "
+            End If
+        End If
+
         DSChangeQtysPrices = New DataSet()
         DAChangeQtysPrices = New SqlDataAdapter
 
@@ -219,7 +225,7 @@ Partial Public Class ChangeQty
                     .AddWithValue("@IteWare", txtWarehouseNo.Text)
                 End With
 
-                ' Size and colour filters apply to Items rows after the Stock subquery. All other
+                ' Size, colour and warehouse filters apply to Items rows after the Stock subquery. All other
                 ' filters narrow which product numbers qualify through Stock. The ORDER BY can use
                 ' the Description alias because SQL Server resolves select-list aliases there.
                 .CommandText = "SELECT IteNo, dbo.fnGetStockProdName(IteNo) AS Description, IteQty, IteExpDate, Price, PriceNew, IteWare, IteCol, IteSiz, dbo.fnGetWarehouseName(IteWare) AS Warehouse, PriceId " & _
