@@ -113,7 +113,7 @@ Partial Public Class ChangeQty
         If ckBxCateg.Checked Then
             strWhere = strWhere & " AND CategoryNo = " & cboCategory.SelectedValue
         End If
-        If ckBxCateg.Checked And txtGenericNo.Text <> "" Then
+        If ckBxCateg.Checked And txtGenericNo.Text <> "" And Not ckBxGeneric.Checked Then
             strLeftJoinTypes += " INNER JOIN ProdGen ON Stock.ProdNumber = ProdGen.ProdNumber "
             strWhere = strWhere & " AND GenerNo = @GenerNo "
         End If
@@ -285,7 +285,7 @@ Partial Public Class ChangeQty
             .ReadOnly = False
 
             ' intWdth starts as the grid width minus 20. Each visible fixed-width column is
-            ' subtracted, and what remains goes to Description.
+            ' subtracted, and what remains, at least 100, goes to Description.
             Dim intWdth As Integer = .Width - 20
 
             With .Columns("Select")
@@ -423,7 +423,7 @@ Partial Public Class ChangeQty
                     .ReadOnly = True
                     .Visible = True
                     .Width = 120
-                    intWdth -= 20
+                    intWdth -= 120
                 End With
             End If
 
@@ -433,7 +433,7 @@ Partial Public Class ChangeQty
                     .ReadOnly = True
                     .Visible = True
                     .Width = 120
-                    intWdth -= 20
+                    intWdth -= 120
                 End With
             End If
 
@@ -443,7 +443,7 @@ Partial Public Class ChangeQty
                     .ReadOnly = True
                     .Visible = True
                     .Width = 120
-                    intWdth -= 20
+                    intWdth -= 120
                 End With
             End If
 
@@ -474,6 +474,7 @@ Partial Public Class ChangeQty
                     .Visible = False
                 End If
             End With
+            If intWdth < 100 Then intWdth = 100
             With .Columns("Description")
                 .Width = intWdth
                 .ReadOnly = True
