@@ -183,7 +183,7 @@ Partial Public Class ChangeQty
                         .ReadOnly = True
                         .Visible = True
                         .Width = 120
-                        grdWidth -= 20
+                        grdWidth -= 120
                     End With
                 End If
 
@@ -192,7 +192,7 @@ Partial Public Class ChangeQty
                         .ReadOnly = True
                         .Visible = True
                         .Width = 120
-                        grdWidth -= 20
+                        grdWidth -= 120
                     End With
                 End If
 
@@ -201,7 +201,7 @@ Partial Public Class ChangeQty
                         .ReadOnly = True
                         .Visible = True
                         .Width = 120
-                        grdWidth -= 20
+                        grdWidth -= 120
                     End With
                 End If
 
@@ -242,7 +242,8 @@ Partial Public Class ChangeQty
                 End If
 
                 ' Description must be set up last so that it receives whatever width the columns
-                ' above left over.
+                ' above left over, at least 100.
+                If grdWidth < 100 Then grdWidth = 100
                 With .Columns("Description")
                     .Width = grdWidth
                     .ReadOnly = True
