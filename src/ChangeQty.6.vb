@@ -61,10 +61,11 @@ Partial Public Class ChangeQty
                                 Dim dblSale As Double = grdListStock.Rows(i).Cells("Sale").Value
                                 Dim dblDiscount As Double = grdListStock.Rows(i).Cells("Disc%").Value
                                 Dim dblVAT As Double = grdListStock.Rows(i).Cells("VAT").Value
-                                strSqlString &= "INSERT INTO @tbStock VALUES(" & intCode & ", " & dblSale & ", " & dblDiscount & ", " & dblVAT & "); "
+                                strSqlString &= "INSERT INTO @tbStock VALUES(" & intCode & ", " & dblSale.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & dblDiscount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & dblVAT.ToString(System.Globalization.CultureInfo.InvariantCulture) & "); "
                                 int = int + 1
                             Catch ex As Exception
-
+                                MsgBox(ex.Message)
+                                Exit Sub
                             End Try
                         End If
                     Next
@@ -159,7 +160,7 @@ Partial Public Class ChangeQty
                                 Dim intSaleCurr As Integer = grdListStock.Rows(i).Cells("SaleCurr").Value
                                 Dim dblDiscount As Double = grdListStock.Rows(i).Cells("Disc%").Value
                                 Dim dblVAT As Double = grdListStock.Rows(i).Cells("VAT").Value
-                                strSqlString &= "INSERT INTO @tbStock VALUES(" & intCode & ", " & dblSale & ", " & intSaleCurr & ", " & dblDiscount & ", " & dblVAT & "); "
+                                strSqlString &= "INSERT INTO @tbStock VALUES(" & intCode & ", " & dblSale.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & intSaleCurr & ", " & dblDiscount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & dblVAT.ToString(System.Globalization.CultureInfo.InvariantCulture) & "); "
                                 int = int + 1
                             Catch ex As Exception
                                 MsgBox(ex.Message)
@@ -223,7 +224,11 @@ Partial Public Class ChangeQty
                     End If
                 End If
             Next
-            If strItems <> "" Then strItems = strItems.Substring(1, strItems.Length - 1)
+            If strItems = "" Then
+                MsgBox("You need to select Item first!", MsgBoxStyle.Information, "Attention!")
+                Exit Sub
+            End If
+            strItems = strItems.Substring(1, strItems.Length - 1)
             If strWhereStock.Length > 0 Then
                 strQryStockUpdate &= " UPDATE Stock SET " & strWhereStock & " WHERE ProdNumber IN (" & strItems & ") ; "
                 'Save to DB
@@ -252,10 +257,13 @@ Partial Public Class ChangeQty
                     .Connection = objConn
                     .CommandText = strDelete
                     objConn.Open()
+                    Dim objTrans As SqlClient.SqlTransaction = objConn.BeginTransaction()
+                    .Transaction = objTrans
                     Dim Result As Integer
                     Try
                         Result = .ExecuteNonQuery
                     Catch Exp As SqlClient.SqlException
+                        objTrans.Rollback()
                         objConn.Close()
                         MsgBox(Exp.Message)
                         Exit Sub
@@ -264,10 +272,12 @@ Partial Public Class ChangeQty
                     Try
                         Result = .ExecuteNonQuery
                     Catch Exp As SqlClient.SqlException
+                        objTrans.Rollback()
                         objConn.Close()
                         MsgBox(Exp.Message)
                         Exit Sub
                     End Try
+                    objTrans.Commit()
                     objConn.Close()
                 End With
             End If

@@ -604,6 +604,63 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
+    ''' Stock > Change Quantities/Prices: Stock Adjustment with the warehouse filter on warehouse 2
+    ''' lists and totals that warehouse's lot only (every warehouse's were); Transfer, Modify, a
+    ''' price with a fraction on a ticked line and Save under a comma-decimal culture store the
+    ''' price (the statement got "12,5" and failed, so no price was saved).
+    ''' </summary>
+    <Fact>
+    Public Sub ChangeQtyListsTheChosenWarehouseAndSavesAFractionalPrice()
+        Execute("DELETE FROM Warehouse WHERE WareNo = 2; INSERT INTO Warehouse (WareNo, WareName) VALUES (2, 'Back Store')")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 8351; DELETE FROM Items WHERE IteNo = 8351; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (8351, 'Split Shelf Gauze', 1, 1, 1, 1, 1, 10, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (8351, 4, NULL, 1, 1, 1, 10, 0, 10); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (8351, 9, NULL, 2, 1, 1, 10, 0, 10)")
+        ' Switch 1 shows the warehouse filter; the captions come from the Interface table at login.
+        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(1, 1).Insert(1, "1")
+        ModuleConfigure.pInterface = ModuleConfigure.FillInterfaceConfigure()
+        Dim chg = Forms.ChangeQty
+        chg.Show()
+        chg.rbtnStockAdjustment.Checked = True
+        PickSupplierWhenShown(2)
+        chg.ckBxWarehouse.Checked = True
+        Assert.Equal("2", chg.txtWarehouseNo.Text)
+        chg.txtSearch.Text = "Split Shelf Gauze"
+        chg.btnViewDetails.PerformClick()
+        Dim g = chg.grdListStock
+        Assert.Equal({"2|9"}, g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("IteWare").Value & "|" & CInt(r.Cells("IteQty").Value)).ToArray())
+        Assert.Equal("Total Qty: " & 9D.ToString("n"), chg.txtTotQty.Text)
+
+        chg.ckBxWarehouse.Checked = False
+        chg.rbtnTransfer.Checked = True
+        chg.txtSearch.Text = "Split Shelf Gauze"
+        chg.btnViewDetails.PerformClick()
+        chg.btnModify.PerformClick()
+        g.Rows(0).Cells("Select").Value = True
+        g.Rows(0).Cells("Sale").Value = 12.5D
+        ' The save starts the website's stock update, which reports back through the forms' context.
+        Dim context = Threading.SynchronizationContext.Current
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Dim msgs As New List(Of String)
+        Try
+            msgs = Answering(Sub()
+                                 chg.btnModify.PerformClick()
+                                 While Forms.MainMenu.BWorkerUpdate.IsBusy
+                                     Application.DoEvents()
+                                 End While
+                             End Sub)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            Threading.SynchronizationContext.SetSynchronizationContext(context)
+        End Try
+        Assert.True("&Modify" = chg.btnModify.Text, String.Join(" | ", msgs))
+        Assert.Equal(12.5D, CDec(Scalar("SELECT Sale FROM Stock WHERE ProdNumber = 8351")))
+        chg.Close()
+    End Sub
+
+    ''' <summary>
     ''' Stock > Barcode on an item with two lots: the label list shows each lot with its number
     ''' (product, month and year of expiry or 0000, the price line), and Print writes one
     ''' label per piece with the number completed by its UPC-A check digit (RepComBarcode).
