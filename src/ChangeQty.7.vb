@@ -130,7 +130,7 @@ Partial Public Class ChangeQty
 
     Private Sub grdListStock_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grdListStock.KeyPress
 
-        If grdListStock.Columns.Count > 0 Then
+        If grdListStock.Columns.Count > 0 AndAlso grdListStock.CurrentCell IsNot Nothing Then
             ' Typing in the Description column is redirected to the search box, so type-ahead
             ' works from the grid.
             If grdListStock.Columns(grdListStock.CurrentCell.ColumnIndex).Name = "Description" Then
