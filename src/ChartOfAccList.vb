@@ -12,7 +12,7 @@ Public Class ChartOfAccList
         If keyData = Keys.Escape Then
             btnClose.PerformClick()
         Else
-            MyBase.ProcessDialogKey(keyData)
+            Return MyBase.ProcessDialogKey(keyData)
         End If
     End Function
 #End Region
@@ -57,6 +57,7 @@ Public Class ChartOfAccList
             DA.Fill(DT)
         Catch ex As SqlException
             MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         With grd
@@ -157,6 +158,7 @@ Public Class ChartOfAccList
         ' When nothing matches, index stays 0 and the first row is selected.
         Dim index As Integer = 0
         Dim n As Integer
+        Try
         For n = 0 To grd.RowCount - 1
             If RBtnNo.Checked = True Then
                 ' Like with a trailing "*" is a case-insensitive prefix match here. Typed *, ?, #
@@ -172,6 +174,9 @@ Public Class ChartOfAccList
                 End If
             End If
         Next
+        Catch ex As ArgumentException
+            Exit Sub
+        End Try
 
         grd.Focus()
         grd.CurrentCell = grd.Rows(index).Cells("Account No")

@@ -205,6 +205,21 @@ Public Class AccountingTests
         Assert.Equal({"1101 1 250.00", "4101 2 250.00", "6101 1 80.00", "1101 2 80.00"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) String.Format("{0} {1} {2:0.00}", r(0), r(1), r(2))))
     End Sub
 
+    ''' <summary>
+    ''' The account list's search box takes any text, an opening bracket too.
+    ''' </summary>
+    <Fact>
+    Public Sub AccountListSearchTakesABracket()
+        Module1.pStrCode = ""
+        Using f As New ChartOfAccList
+            f.Show()
+            f.RBtnNo.Checked = True
+            f.txtSearch.Text = "["
+            f.txtSearch.Text = "11"
+            Assert.StartsWith("11", CStr(f.grd.CurrentRow.Cells("Account No").Value))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub TrialBalanceAndProfitAndLossOfAFewVouchers()
         PostVoucher(New Date(2031, 3, 5), "TB-1", Cash, Revenue, 1000D)
