@@ -90,14 +90,15 @@ Public Class CheckStat
                 With .Parameters
                     .AddWithValue("@Date1", Me.DateTimePicker1.Value.Date)
                     .AddWithValue("@Date2", Me.DateTimePicker2.Value.Date)
-                    .AddWithValue("@BankNo", cboBank.SelectedItem("BankNo"))
-                    .AddWithValue("@AccNo", cboAccount.SelectedItem("AccNo"))
+                    .AddWithValue("@BankNo", If(cboBank.SelectedItem Is Nothing, DBNull.Value, cboBank.SelectedItem("BankNo")))
+                    .AddWithValue("@AccNo", If(cboAccount.SelectedItem Is Nothing, DBNull.Value, cboAccount.SelectedItem("AccNo")))
                 End With
             End With
             Try
                 .Fill(DT)
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
             ' A new view drops any earlier RowFilter, so the grid shows every fetched row even if
             ' the search box still holds text.
@@ -195,6 +196,7 @@ Public Class CheckStat
                 .Fill(DT2)
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
             With cboAccount
                 .DataSource = DT2
@@ -242,24 +244,25 @@ Public Class CheckStat
         ' Doubling quotes keeps the typed text inside the filter's string literal. The trailing *
         ' makes the other fields prefix matches.
         Dim searchText As String = txtSearch.Text.Replace("'", "''")
+        Dim likeText As String = EscapeLike(searchText)
         ' Until a View has returned rows there is no view to filter, and the text is ignored.
         If DT.Rows.Count <> 0 Then
             If RbtnType.Checked Then
-                DV.RowFilter = "Type LIKE '" & searchText & "*'"
+                DV.RowFilter = "Type LIKE '" & likeText & "*'"
             ElseIf RBtnName.Checked Then
-                DV.RowFilter = "Name LIKE '" & searchText & "*'"
+                DV.RowFilter = "Name LIKE '" & likeText & "*'"
             ElseIf RBtnChkNo.Checked Then
-                DV.RowFilter = "[Check Nbr] LIKE '" & searchText & "*'"
+                DV.RowFilter = "[Check Nbr] LIKE '" & likeText & "*'"
             ElseIf RBtnAmount.Checked Then
                 Try
                     ' Amount needs an exact match. Text that does not convert to the column's type
                     ' throws, and the previous filter stays.
-                    DV.RowFilter = "Amount = '" & searchText & "'"
+                    If searchText = "" Then DV.RowFilter = "" Else DV.RowFilter = "Amount = '" & searchText & "'"
                 Catch ex As Exception
 
                 End Try
             ElseIf RBtnCurr.Checked Then
-                DV.RowFilter = "Curr LIKE '" & searchText & "*'"
+                DV.RowFilter = "Curr LIKE '" & likeText & "*'"
             End If
         End If
         ' This recounts after every filter change, so the count and total follow the search.
@@ -276,6 +279,18 @@ Public Class CheckStat
             lbltot.Text = ""
         End If
     End Sub
+
+    Private Function EscapeLike(ByVal s As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In s
+            If c = "*"c OrElse c = "%"c OrElse c = "["c OrElse c = "]"c Then
+                sb.Append("[").Append(c).Append("]")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString()
+    End Function
 
     Private Sub btnViewAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewAll.Click
         ' Clearing the text fires TextChanged, which reapplies the filter with an empty search and

@@ -562,4 +562,36 @@ Public Class AccountingTests
         Run("DELETE FROM ComTitle WHERE ComNo = 9631 AND ComYear = 2030")
     End Sub
 
+
+    ''' <summary>
+    ''' Check Statement while no bank has accounts yet, so its bank list stays empty: View lists
+    ''' the checks, and with Requested Bank lists none, instead of failing; a wildcard typed inside
+    ''' the name searched for is taken as a letter.
+    ''' </summary>
+    <Fact>
+    Public Sub CheckStatementWithoutBankAccountsAndAWildcardSearch()
+        Run("INSERT INTO Checks (CheckId, CheckNo, ToOrder, InOut, Amount, Currency, CheckDate) VALUES (3401, '3401', 'Zaher Stores', 'In', 75, 1, '2033-05-02')")
+        ' The accounts of the banks are set aside meanwhile: the form lists only banks with accounts.
+        Run("UPDATE BankAcc SET BankNo = BankNo + 1000")
+        Dim cs = Forms.CheckStat
+        Try
+            cs.Show()
+            cs.btnView.PerformClick()
+            Assert.Contains(cs.grdStatement.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("Name").Value) = "Zaher Stores")
+            cs.RBtnBank.Checked = True
+            cs.btnView.PerformClick()
+            Assert.Equal(0, cs.grdStatement.RowCount)
+            cs.RadioButton1.Checked = True
+            cs.btnView.PerformClick()
+            cs.RBtnName.Checked = True
+            cs.txtSearch.Text = "Zah*r"
+            Assert.Equal(0, cs.grdStatement.RowCount)
+            cs.txtSearch.Text = "Zaher"
+            Assert.Equal(1, cs.grdStatement.RowCount)
+        Finally
+            Run("UPDATE BankAcc SET BankNo = BankNo - 1000")
+            cs.Close()
+        End Try
+    End Sub
+
 End Class
