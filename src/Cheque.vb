@@ -271,11 +271,11 @@ Public Class Cheque
             ' Only when the config character at index 88 is 1 is a partner picked. Otherwise the
             ' row goes to TrsNo 1 named "Owner".
             If pCurrentConfig.Substring(88, 1) = 1 Then
-                ' pFormName is changed before SuppliersList opens. The rest of this method does
-                ' not read it again.
+                ' pFormName is changed before SuppliersList opens and set back after it closes.
                 pFormName = "tbPartners"
                 SuppliersList.ShowDialog(Me)
                 SuppliersList.Dispose()
+                pFormName = "BankInOut"
                 ' An empty code means nothing was picked, so the dialog stays open and no row is
                 ' added.
                 If pStrCode = "" Then
@@ -655,7 +655,7 @@ Public Class Cheque
                 ' Same as SetAccountCurrNo: the connection is opened for ExecuteScalar and closed
                 ' after, even when the query fails.
                 objConn.Open()
-                strRep = CStr(.ExecuteScalar)
+                strRep = Convert.ToString(.ExecuteScalar)
             Catch ex As SqlException
                 MsgBox(ex.Message)
                 strRep = ""
