@@ -390,6 +390,7 @@ Public Class ClientInfo
     End Sub
 
     Private Sub grdSaleDetails_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdSaleDetails.CellDoubleClick
+        If grdSaleDetails.CurrentRow Is Nothing Then Exit Sub
         ' A Sale window left in credit-note mode is closed first, so the bill opens in the sale
         ' window.
         If Sale.blnIsCreditNote Then Sale.Close()
