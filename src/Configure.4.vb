@@ -206,6 +206,7 @@ Partial Public Class Configure
             cboLaserPrinter.Enabled = False
             cboBarcodePrinter.Enabled = False
             cboReceiptPrinter.Enabled = False
+            cboLabelPrinter.Enabled = False
             cboDrwSerialPort.Enabled = False
             cboDspSerialPort.Enabled = False
         End If
