@@ -58,7 +58,8 @@ Partial Public Class Configure
         Try
             da.Fill(dt)
         Catch ex As SqlException
-            Exit Sub
+            ' The rest of the load still runs; the account columns stay as the grids filled them.
+            MsgBox(ex.Message)
         End Try
 
         ' The blank row has a null AccId, so an account cell can be cleared to no account. It is
@@ -80,23 +81,25 @@ Partial Public Class Configure
         End If
 
         ' The number is the column position in the grid. It must match the grid's column layout
-        ' from the Fill method above.
-        AddComboBoxColumns(grdInvAccConfig, 3, "AccId", "Account Name", dt, "AccId", "AccNoName", 130)
+        ' from the Fill method above. Without the account list (its query failed) they are skipped.
+        If dt.Columns.Count <> 0 Then
+            AddComboBoxColumns(grdInvAccConfig, 3, "AccId", "Account Name", dt, "AccId", "AccNoName", 130)
 
-        AddComboBoxColumns(grdSettlAccConfig, 2, "AccId", "Debit Account", dt, "AccId", "AccNoName", 200)
-        AddComboBoxColumns(grdSettlAccConfig, 3, "AccIdPay", "Credit Account", dt, "AccId", "AccNoName", 200)
+            AddComboBoxColumns(grdSettlAccConfig, 2, "AccId", "Debit Account", dt, "AccId", "AccNoName", 200)
+            AddComboBoxColumns(grdSettlAccConfig, 3, "AccIdPay", "Credit Account", dt, "AccId", "AccNoName", 200)
 
-        AddComboBoxColumns(grdBankAccConfig, 7, "AccId", "Account Name", dt, "AccId", "AccNoName", 200)
-        AddComboBoxColumns(grdPartAccConfig, 3, "AccId", "Account Name", dt, "AccId", "AccNoName", 200)
+            AddComboBoxColumns(grdBankAccConfig, 7, "AccId", "Account Name", dt, "AccId", "AccNoName", 200)
+            AddComboBoxColumns(grdPartAccConfig, 3, "AccId", "Account Name", dt, "AccId", "AccNoName", 200)
 
-        AddComboBoxColumns(grdAccConfig, 2, "DebitAccId", "Debit Account Name", dt, "AccId", "AccNoName", 195)
-        AddComboBoxColumns(grdAccConfig, 3, "CreditAccId", "Credit Account Name", dt, "AccId", "AccNoName", 195)
+            AddComboBoxColumns(grdAccConfig, 2, "DebitAccId", "Debit Account Name", dt, "AccId", "AccNoName", 195)
+            AddComboBoxColumns(grdAccConfig, 3, "CreditAccId", "Credit Account Name", dt, "AccId", "AccNoName", 195)
 
-        AddComboBoxColumns(grdTypeAccConfig, 3, "SaleAccId", "Income Account", dt, "AccId", "AccNoName", 130)
-        AddComboBoxColumns(grdTypeAccConfig, 4, "CostAccId", "COGS Account", dt, "AccId", "AccNoName", 130)
-        AddComboBoxColumns(grdTypeAccConfig, 5, "StockAccId", "Curr. Asset Account", dt, "AccId", "AccNoName", 130)
-        AddComboBoxColumns(grdTypeAccConfig, 6, "TaxInAccId", "Tax IN Account", dt, "AccId", "AccNoName", 130)
-        AddComboBoxColumns(grdTypeAccConfig, 7, "TaxOutAccId", "Tax Out Account", dt, "AccId", "AccNoName", 130)
+            AddComboBoxColumns(grdTypeAccConfig, 3, "SaleAccId", "Income Account", dt, "AccId", "AccNoName", 130)
+            AddComboBoxColumns(grdTypeAccConfig, 4, "CostAccId", "COGS Account", dt, "AccId", "AccNoName", 130)
+            AddComboBoxColumns(grdTypeAccConfig, 5, "StockAccId", "Curr. Asset Account", dt, "AccId", "AccNoName", 130)
+            AddComboBoxColumns(grdTypeAccConfig, 6, "TaxInAccId", "Tax IN Account", dt, "AccId", "AccNoName", 130)
+            AddComboBoxColumns(grdTypeAccConfig, 7, "TaxOutAccId", "Tax Out Account", dt, "AccId", "AccNoName", 130)
+        End If
 
         ' Switches are set before they are hidden, so the settings code keeps fixed values for
         ' them. For example, ckCalculateProfitCost always writes 1 and ckShowProfitOnSale always
