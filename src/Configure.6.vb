@@ -79,9 +79,10 @@ Partial Public Class Configure
             Try
                 .ExecuteNonQuery()
             Catch ex As SqlClient.SqlException
-                ' A SQL error is only shown. The adapters and the email and password updates below
-                ' still run, and the form still closes.
+                ' A SQL error is shown and the save stops, leaving the form open with its entries.
                 MessageBox.Show(ex.Message)
+                objConn.Close()
+                Exit Sub
             End Try
             objConn.Close()
         End With
@@ -98,6 +99,7 @@ Partial Public Class Configure
             DAAccConfig.Update(DSAccConfig, "AccConfig")
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         '----------------Update EmailConfig---------------
@@ -155,7 +157,7 @@ Partial Public Class Configure
 
         '----------------Close after saving---------------
         MainMenu.ReconfigureSoftware(PcName)
-        ' The form closes whether or not each save step succeeded.
+        ' The form closes whether or not the email and password updates succeeded.
         Me.Close()
 
     End Sub
