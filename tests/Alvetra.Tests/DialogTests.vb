@@ -546,6 +546,34 @@ Public Class DialogTests
         Assert.Equal("9571:5/4/1/0 9572:3/0/3/0 9573:0/1/0/1", shown)
     End Sub
 
+    ''' <summary>
+    ''' Save All Transactions as Journal first puts the banks and their accounts into the chart of
+    ''' accounts: account 12 of bank 94 goes under bank 94, not under bank 941.
+    ''' </summary>
+    <Fact>
+    Public Sub SaveAllAsJournalPutsABankAccountUnderItsOwnBank()
+        Dim before = Run("SELECT AccId, SubAccNo, SubAccMap FROM ChartAcc")
+        Run("INSERT INTO Banks (BankNo, BankName) VALUES (94, 'Bank 94'), (941, 'Bank 941'); " &
+            "INSERT INTO BankAcc (BankNo, AccNo, AccNumber, AccCurrency) VALUES (94, 12, '94-12', 1)")
+        Module1.pUserAdmin = True
+        Try
+            Using ui As New UiDriver
+                ui.Answer("Yes")
+                Click(Caller(Of Configure)(), "btnSaveAllTrsAsJournal_Click")
+                ui.Finish()
+                Assert.Equal({"Are You Sure You Want To Save All Transactions AS Journal Voucher?", "Done"}, ui.Messages.ToArray())
+            End Using
+            Assert.Equal(Scalar("SELECT AccId FROM ChartAcc WHERE AccRef = 494"), Scalar("SELECT SubAccNo FROM ChartAcc WHERE AccRef = 59412"))
+        Finally
+            ' The chart as it was, for the accounting tests.
+            Run("DELETE FROM ChartAcc WHERE AccId > @p0; DELETE FROM BankAcc WHERE BankNo = 94; DELETE FROM Banks WHERE BankNo IN (94, 941)",
+                before.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("AccId"))).DefaultIfEmpty(0).Max())
+            For Each r As DataRow In before.Rows
+                Run("UPDATE ChartAcc SET SubAccNo = @p1, SubAccMap = @p2 WHERE AccId = @p0", r("AccId"), r("SubAccNo"), r("SubAccMap"))
+            Next
+        End Try
+    End Sub
+
     <Fact>
     Public Sub UpdateSaleRenumbersASaleWithItsLinesSettlementsAndJournal()
         Run("INSERT INTO BillTitle (BillNo, BillYear, IsReturn, BillDate, BillRef) VALUES (9581, 2026, 0, '2026-03-01', '1-9581-2026'), (9581, 2026, 1, '2026-03-01', 'credit note'); " &
