@@ -210,7 +210,9 @@ Partial Public Class Consignment
             key(0) = pConsYear
             key(1) = pConsNo
             ' DataView.Find returns -1 when no consignment has this number and year.
-            objCurrencyManager.Position = DV.Find(key)
+            Dim pos As Integer = DV.Find(key)
+            If pos = -1 Then Exit Sub
+            objCurrencyManager.Position = pos
             ShowPosition()
             FillDetails()
         End If
