@@ -67,6 +67,7 @@ Partial Public Class Consignment
                 .Step = 1
             End With
             PrgsBar.Visible = True
+            Dim Saved As Boolean = True
 
             Dim Cmd As New System.Data.SqlClient.SqlCommand
 
@@ -103,38 +104,39 @@ Partial Public Class Consignment
                   "WHERE ViewSumQtyConsD.ConsNo = @ConsNo AND ViewSumQtyConsD.ConsYear = @ConsYear AND " & _
                   "LTRIM(STR(ProdNumber, 15))+LTRIM(COALESCE(STR(MONTH(ExpDate)   , 2)+STR(YEAR(ExpDate)   ,4),0))+LTRIM(STR(WareNo)) +LTRIM(COALESCE(STR(Siz),'00'))+LTRIM(COALESCE(STR(Col),'00')) =   " & _
                   "LTRIM(STR(IteNo,      15))+LTRIM(COALESCE(STR(MONTH(IteExpDate), 2)+STR(YEAR(IteExpDate),4),0))+LTRIM(STR(IteWare))+LTRIM(COALESCE(STR(IteSiz),'00'))+LTRIM(COALESCE(STR(IteCol),'00')); "
-                ' Each step opens and closes the connection and commits on its own. A SqlException
-                ' shows a numbered message, and the later steps still run.
+                ' All steps share one open connection and one transaction. A SqlException shows a
+                ' numbered message, the later steps are skipped and the whole save is rolled back.
                 objConn.Open()
+                .Transaction = objConn.BeginTransaction()
                 Try
                     .ExecuteNonQuery()
                     PrgsBar.PerformStep()
                 Catch Ex As SqlException
                     MessageBox.Show("Error T2/4 " & Ex.Message)
+                    Saved = False
                 End Try
-                objConn.Close()
 
                 ' This takes the old quantities back out of the destination. The warehouse used is
-                ' IntWare2, the value selected in cboWare2 when Save was clicked, not the WareNo2
-                ' stored in ConsTitle.
+                ' the WareNo2 stored in ConsTitle, which still holds the old destination here, not
+                ' the value selected in cboWare2.
                 .CommandText = "UPDATE Items SET  " & _
                 "Items.IteQty = Items.IteQty - ViewSumQtyConsD.SumQuantity " & _
                 "FROM Items INNER JOIN ViewSumQtyConsD " & _
                 "ON Items.IteNo = ViewSumQtyConsD.ProdNumber AND  " & _
-                "LTRIM(STR(ProdNumber, 15))+LTRIM(COALESCE(STR(MONTH(ExpDate)   , 2)+STR(YEAR(ExpDate)   ,4),0))+LTRIM(STR(" & IntWare2 & ")) +LTRIM(COALESCE(STR(Siz),'00'))+LTRIM(COALESCE(STR(Col),'00'))    = " & _
+                "LTRIM(STR(ProdNumber, 15))+LTRIM(COALESCE(STR(MONTH(ExpDate)   , 2)+STR(YEAR(ExpDate)   ,4),0))+LTRIM(STR((SELECT CT.WareNo2 FROM ConsTitle CT WHERE CT.ConsNo = @ConsNo AND CT.ConsYear = @ConsYear))) +LTRIM(COALESCE(STR(Siz),'00'))+LTRIM(COALESCE(STR(Col),'00'))    = " & _
                 "LTRIM(STR(IteNo,      15))+LTRIM(COALESCE(STR(MONTH(IteExpDate), 2)+STR(YEAR(IteExpDate),4),0))+LTRIM(STR(IteWare))+LTRIM(COALESCE(STR(IteSiz),'00'))+LTRIM(COALESCE(STR(IteCol),'00')) " & _
                 "INNER JOIN ConsTitle " & _
                 "ON ViewSumQtyConsD.ConsNo = ConsTitle.ConsNo AND ViewSumQtyConsD.ConsYear = ConsTitle.ConsYear " & _
                 "WHERE ViewSumQtyConsD.ConsNo = @ConsNo AND ViewSumQtyConsD.ConsYear = @ConsYear "
 
-                objConn.Open()
                 Try
+                    If Not Saved Then Exit Try
                     .ExecuteNonQuery()
                     PrgsBar.PerformStep()
                 Catch Ex As SqlException
                     MessageBox.Show("Error T2/5 " & Ex.Message)
+                    Saved = False
                 End Try
-                objConn.Close()
 
 
                 ' ConsTitle gets the new WareNo2 here, and the final insert into Items reads it
@@ -142,25 +144,25 @@ Partial Public Class Consignment
                 .CommandText = "UPDATE ConsTitle SET ConsDate = @ConsDate, ConsCurrency = @ConsCurrency, ConsTotal = @ConsTotal, EmpNo = @EmpNo, WareNo1 = @WareNo1, WareNo2 = @WareNo2 " & _
                 "WHERE ConsNo = @ConsNo AND ConsYear = @ConsYear "
 
-                objConn.Open()
                 Try
+                    If Not Saved Then Exit Try
                     .ExecuteNonQuery()
                     PrgsBar.PerformStep()
                 Catch Ex As SqlException
                     MessageBox.Show("Error T2/6 " & Ex.Message)
+                    Saved = False
                 End Try
-                objConn.Close()
 
                 .CommandText = "DELETE FROM ConsDetails WHERE ConsNo = @ConsNo AND ConsYear = @ConsYear; "
 
-                objConn.Open()
                 Try
+                    If Not Saved Then Exit Try
                     .ExecuteNonQuery()
                     PrgsBar.PerformStep()
                 Catch Ex As SqlException
                     MessageBox.Show("Error T2/7 " & Ex.Message)
+                    Saved = False
                 End Try
-                objConn.Close()
 
                 ' The new detail lines are copied from this station's rows in BillDetailsTemp as
                 ' they stand.
@@ -168,14 +170,14 @@ Partial Public Class Consignment
                 "SELECT BillNo, BillYear, BillType, ProdNumber, Quantity, Discount, ExpDate, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col " & _
                 "FROM BillDetailsTemp WHERE StationId = @StationId; "
 
-                objConn.Open()
                 Try
+                    If Not Saved Then Exit Try
                     .ExecuteNonQuery()
                     PrgsBar.PerformStep()
                 Catch Ex As SqlException
                     MessageBox.Show("Error T2/8 " & Ex.Message)
+                    Saved = False
                 End Try
-                objConn.Close()
 
                 ' This applies the new transfer. It subtracts from the warehouse on each new
                 ' detail line, and the next update adds the same amounts to the destination.
@@ -186,14 +188,14 @@ Partial Public Class Consignment
                 "LTRIM(STR(ProdNumber, 15))+LTRIM(COALESCE(STR(MONTH(ExpDate)   , 2)+STR(YEAR(ExpDate)   ,4),0))+LTRIM(STR(WareNo)) +LTRIM(COALESCE(STR(Siz),'00'))+LTRIM(COALESCE(STR(Col),'00')) =   " & _
                 "LTRIM(STR(IteNo,      15))+LTRIM(COALESCE(STR(MONTH(IteExpDate), 2)+STR(YEAR(IteExpDate),4),0))+LTRIM(STR(IteWare))+LTRIM(COALESCE(STR(IteSiz),'00'))+LTRIM(COALESCE(STR(IteCol),'00')); "
 
-                objConn.Open()
                 Try
+                    If Not Saved Then Exit Try
                     .ExecuteNonQuery()
                     PrgsBar.PerformStep()
                 Catch Ex As SqlException
                     MessageBox.Show("Error T2/9 " & Ex.Message)
+                    Saved = False
                 End Try
-                objConn.Close()
 
                 .CommandText = "UPDATE Items SET  " & _
                 "Items.IteQty = Items.IteQty + ViewSumQtyConsD.SumQuantity " & _
@@ -205,14 +207,14 @@ Partial Public Class Consignment
                 "ON ViewSumQtyConsD.ConsNo = ConsTitle.ConsNo AND ViewSumQtyConsD.ConsYear = ConsTitle.ConsYear " & _
                 "WHERE ViewSumQtyConsD.ConsNo = @ConsNo AND ViewSumQtyConsD.ConsYear = @ConsYear "
 
-                objConn.Open()
                 Try
+                    If Not Saved Then Exit Try
                     .ExecuteNonQuery()
                     PrgsBar.PerformStep()
                 Catch Ex As SqlException
                     MessageBox.Show("Error T2/10 " & Ex.Message)
+                    Saved = False
                 End Try
-                objConn.Close()
 
                 ' This creates destination rows for combinations not yet in Items, each with the
                 ' full transferred quantity. It must run after the add above. That update only
@@ -226,31 +228,33 @@ Partial Public Class Consignment
                 " ON    ViewSumQtyConsD.ConsNo      = ConsTitle.ConsNo  AND   ViewSumQtyConsD.ConsYear    = ConsTitle.ConsYear " & _
                 "LEFT OUTER JOIN Items " & _
                 " ON    ConsTitle.WareNo2 = Items.IteWare  AND   ViewSumQtyConsD.ProdNumber = Items.IteNo  AND   COALESCE (ViewSumQtyConsD.ExpDate, 0) = COALESCE (Items.IteExpdate, 0) " & _
-                " AND   ViewSumQtyConsD.Siz      = Items.IteSiz " & _
-                " AND   ViewSumQtyConsD.Col      = Items.IteCol " & _
+                " AND   (ViewSumQtyConsD.Siz      = Items.IteSiz OR (ViewSumQtyConsD.Siz IS NULL AND Items.IteSiz IS NULL)) " & _
+                " AND   (ViewSumQtyConsD.Col      = Items.IteCol OR (ViewSumQtyConsD.Col IS NULL AND Items.IteCol IS NULL)) " & _
                 "WHERE  (ViewSumQtyConsD.ConsNo   = @ConsNo) " & _
                 " AND   (ViewSumQtyConsD.ConsYear = @ConsYear) " & _
                 " AND   (Items.IteNo IS NULL) "
-                objConn.Open()
                 Try
+                    If Not Saved Then Exit Try
                     .ExecuteNonQuery()
                     PrgsBar.PerformStep()
                 Catch Ex As SqlException
                     MessageBox.Show("Error T2/11 " & Ex.Message)
+                    Saved = False
                 End Try
-                objConn.Close()
 
                 ' Only the cleanup uses this parameter. It also clears this machine's
                 ' ConsignmentTemp rows.
                 .Parameters.AddWithValue("@StationIdTemp", PcName & "ConsignmentTemp")
                 .CommandText = "DELETE FROM BillDetailsTemp WHERE StationId = @StationId OR StationId = @StationIdTemp; "
-                objConn.Open()
                 Try
+                    If Not Saved Then Exit Try
                     .ExecuteNonQuery()
                     PrgsBar.PerformStep()
                 Catch Ex As SqlException
                     MessageBox.Show("Error T2/12 " & Ex.Message)
+                    Saved = False
                 End Try
+                If Saved Then .Transaction.Commit() Else .Transaction.Rollback()
                 objConn.Close()
 
             End With
@@ -345,12 +349,13 @@ Partial Public Class Consignment
                       "LTRIM(STR(IteNo,      15))+LTRIM(COALESCE(STR(MONTH(IteExpDate), 2)+STR(YEAR(IteExpDate),4),0))+LTRIM(STR(IteWare))+LTRIM(COALESCE(STR(IteSiz),'00'))+LTRIM(COALESCE(STR(IteCol),'00')); "
 
                     objConn.Open()
+                    .Transaction = objConn.BeginTransaction()
                     Try
                         .ExecuteNonQuery()
                     Catch Ex As SqlException
                         MessageBox.Show("Error T3/1 " & Ex.Message)
+                        Go = False
                     End Try
-                    objConn.Close()
 
                     .CommandText = "UPDATE Items SET  " & _
                     "Items.IteQty = Items.IteQty - ViewSumQtyConsD.SumQuantity " & _
@@ -362,25 +367,27 @@ Partial Public Class Consignment
                     "ON ViewSumQtyConsD.ConsNo = ConsTitle.ConsNo AND ViewSumQtyConsD.ConsYear = ConsTitle.ConsYear " & _
                     "WHERE ViewSumQtyConsD.ConsNo = @ConsNo AND ViewSumQtyConsD.ConsYear = @ConsYear "
 
-                    objConn.Open()
                     Try
+                        If Not Go Then Exit Try
                         .ExecuteNonQuery()
                     Catch Ex As SqlException
                         MessageBox.Show("Error T3/2 " & Ex.Message)
+                        Go = False
                     End Try
-                    objConn.Close()
 
                     ' These deletes run after both quantity updates, because ViewSumQtyConsD needs
                     ' these rows to compute them.
                     .CommandText = "DELETE FROM ConsTitle   WHERE ConsNo = @ConsNo AND ConsYear = @ConsYear; " & _
                     "DELETE FROM ConsDetails WHERE ConsNo = @ConsNo AND ConsYear = @ConsYear; "
 
-                    objConn.Open()
                     Try
+                        If Not Go Then Exit Try
                         .ExecuteNonQuery()
                     Catch Ex As SqlException
                         MessageBox.Show("Error T3/3 " & Ex.Message)
+                        Go = False
                     End Try
+                    If Go Then .Transaction.Commit() Else .Transaction.Rollback()
                     objConn.Close()
                 End With
 
@@ -388,7 +395,7 @@ Partial Public Class Consignment
 
                 FillTitles()
                 BindFields()
-                objCurrencyManager.Position = objCurrencyManager.Count - 1
+                objCurrencyManager.Position = Position
                 ShowPosition()
                 FillDetails()
             Else

@@ -893,4 +893,43 @@ Public Class StockTests
         Assert.Equal({0D, 0D}, qty(4))
     End Sub
 
+    ''' <summary>
+    ''' A stored consignment of a line without size or colour, from the main warehouse to one that
+    ''' already holds the item: Modify to another destination takes the quantity back out of the
+    ''' stored one, Modify back adds it to the row that is there instead of a second row, and Delete
+    ''' gives everything back.
+    ''' </summary>
+    <Fact>
+    Public Sub ConsignmentOfALineWithoutSizeOrColourMovedBetweenDestinations()
+        Execute("DELETE FROM Warehouse WHERE WareNo IN (4, 5); INSERT INTO Warehouse (WareNo, WareName) VALUES (4, 'Consign Shop'); INSERT INTO Warehouse (WareNo, WareName) VALUES (5, 'Second Shop')")
+        Dim consNo = 9610
+        Execute("DELETE FROM Stock WHERE ProdNumber = 610; DELETE FROM Items WHERE IteNo = 610; DELETE FROM ConsTitle WHERE ConsNo = @p0; DELETE FROM ConsDetails WHERE ConsNo = @p0; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (610, 'Face Mask', 1, 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (610, 7, NULL, 1, NULL, NULL, 0, 0, 0); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (610, 4, NULL, 4, NULL, NULL, 0, 0, 0); " &
+                "INSERT INTO ConsTitle (ConsNo, ConsYear, ConsDate, ConsCurrency, ConsLowRate, ConsTotal, EmpNo, WareNo1, WareNo2) VALUES (@p0, @p1, @p2, 1, 1, 3, 1, 1, 4); " &
+                "INSERT INTO ConsDetails (ConsNo, ConsYear, ConsType, ProdNumber, Quantity, ExpDate, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col) VALUES (@p0, @p1, 'Out', 610, 3, NULL, 0, 1, 1, 0, 1, 1, '', NULL, NULL)",
+                consNo, Now.Year, Now.Date)
+        ' Quantity and number of rows in each warehouse 1, 4 and 5.
+        Dim stock = Function() Table("SELECT IteWare, SUM(IteQty), COUNT(*) FROM Items WHERE IteNo = 610 GROUP BY IteWare ORDER BY IteWare").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & CDec(r(1)).ToString("0") & "x" & r(2)).ToArray()
+        Dim cons = Forms.Consignment
+        cons.Show()
+        cons.FindConsignment(consNo, Now.Year)
+        Assert.Equal(consNo.ToString(), cons.txtConsNo.Text)
+        Dim msgs As New List(Of String)
+        For Each ware In {5, 4}
+            msgs.AddRange(Answering(Sub() cons.btnModify.PerformClick()))
+            cons.cboWare2.SelectedValue = ware
+            msgs.AddRange(Answering(Sub() cons.btnModify.PerformClick()))
+            Assert.True("&Modify" = cons.btnModify.Text, String.Join(" | ", msgs))
+            Assert.Equal(ware, CInt(Scalar("SELECT WareNo2 FROM ConsTitle WHERE ConsNo = @p0 AND ConsYear = @p1", consNo, Now.Year)))
+            If ware = 5 Then Assert.Equal({"1:7x1", "4:1x1", "5:3x1"}, stock())
+        Next
+        Assert.Equal({"1:7x1", "4:4x1", "5:0x1"}, stock())
+        msgs.AddRange(Answering(Sub() cons.btnDelete.PerformClick()))
+        cons.Close()
+        Assert.Equal({"1:10x1", "4:1x1", "5:0x1"}, stock())
+        Assert.Equal({"Are You Sure You Want To Delete This Consignment?"}, msgs.ToArray())
+    End Sub
+
 End Class
