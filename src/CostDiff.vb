@@ -14,9 +14,9 @@ Public Class CostDiff
             ' Escape acts only while the Close button keeps its "&Close" caption.
             If btnClose.Text = "&Close" Then btnClose.PerformClick()
         Else
-            MyBase.ProcessDialogKey(keyData)
+            Return MyBase.ProcessDialogKey(keyData)
         End If
-        Return Nothing
+        Return True
     End Function
 
     Private Sub FillGrd(ByVal ProdNumber As Integer, ByVal IsSales As Boolean)
@@ -95,7 +95,7 @@ Public Class CostDiff
                                    "WHERE a.TypeNo = 2 " & _
                                    "GROUP BY a.Id, a.ProdNumber, a.Date, a.TypeNo, a.Type, a.Id, a.Debit, a.Credit, a.AvgCost)  " & _
                                "INSERT INTO @tableTemp1 (Id, ProdNumber, Date, Type, Qty, Cost, Stock, AvgCost) " & _
-                               "SELECT a.Idd, a.ProdNumber, a.Date, a.Type, a.Qty, a.Cost, COALESCE(b.Stock,0) AS Stock, 0.00 AS AvgCost " & _
+                               "SELECT a.Idd, a.ProdNumber, a.Date, a.Type, a.Qty, a.Cost, COALESCE(a.Stock - a.Qty,0) AS Stock, 0.00 AS AvgCost " & _
                                "FROM vAllBalance a LEFT OUTER JOIN vAllBalance b ON a.Idd = b.Idd+1  " & _
                                "DECLARE @id INT " & _
                                "SET @id = 1 " & _
@@ -116,12 +116,12 @@ Public Class CostDiff
                                "    UPDATE @tableTemp1 SET AvgCost = @AvgCost, ToDate = @ToDate WHERE Id = @id " & _
                                "    SET @id = @id + 1 " & _
                                "END  " & _
-                               IIf(IsSales = False, "SELECT Id, ProdNumber, Date, Type, Qty, Cost, Stock, AvgCost, (SELECT TOP 1 CurrSymb FROM Currencys WHERE CurrNo = 1) AS Curr FROM @tableTemp1 ", _
+                               IIf(IsSales = False, "SELECT Id, ProdNumber, Date, Type, Qty, Cost, Stock, AvgCost, (SELECT TOP 1 CurrSymb FROM Currencys WHERE CurrNo = 1) AS Curr FROM @tableTemp1 ORDER BY Id ", _
                                                       " SELECT CAST(CONVERT(char, b.BillDate, 112) AS DateTime) AS Date, a.ProdNumber, 'Sales' AS Type, " & _
                                                        "      AVG(a.Cost*b.BillLowRate) AS Cost, COALESCE(c.AvgCost,AVG(a.Cost*b.BillLowRate)) AS AvgCost, " & _
                                                        "	    AVG(a.Cost*b.BillLowRate) - COALESCE(c.AvgCost,AVG(a.Cost*b.BillLowRate)) AS Diff, (SELECT TOP 1 CurrSymb FROM Currencys WHERE CurrNo = 1) AS Curr " & _
                                                        "FROM " & GetAllArchivedYears("BillDetails") & " a LEFT OUTER JOIN " & GetAllArchivedYears("BillTitle") & " b ON a.BillNo = b.BillNo AND a.BillYear = b.BillYear " & _
-                                                       "				    LEFT OUTER JOIN @tableTemp1 c ON CAST(CONVERT(char, b.BillDate, 112) AS DateTime) BETWEEN c.Date AND c.ToDate  " & _
+                                                       "				    LEFT OUTER JOIN @tableTemp1 c ON CAST(CONVERT(char, b.BillDate, 112) AS DateTime) BETWEEN c.Date AND COALESCE(c.ToDate, CAST(CONVERT(char, b.BillDate, 112) AS DateTime))  " & _
                                                        "WHERE a.Prodnumber = @Code " & _
                                                        "GROUP BY CAST(CONVERT(char, b.BillDate, 112) AS DateTime), a.ProdNumber, c.AvgCost ") & ""
             End With
@@ -154,7 +154,7 @@ Public Class CostDiff
             lblLastAvgCost.Text = LastAvgCost.ToString("n2") & " " & DT.Rows(DT.Rows.Count - 1)("Curr")
 
             ' Fix to is enabled here only for a positive average.
-            If LastAvgCost > 0 Then btnFix.Enabled = True
+            btnFix.Enabled = (LastAvgCost > 0)
 
         Else
             btnFix.Enabled = False
@@ -336,7 +336,9 @@ Public Class CostDiff
             Try
                 .ExecuteNonQuery()
             Catch ex As SqlException
-                Return True
+                objConn.Close()
+                MsgBox(ex.Message)
+                Return False
             End Try
             objConn.Close()
         End With
