@@ -39,6 +39,7 @@ Public Class Dashboard
             sqlData.Fill(dataData)
         Catch SqlExcept As SqlClient.SqlException
             MsgBox(SqlExcept.Message)
+            Exit Sub
         End Try
 
         With grdTasks
