@@ -216,7 +216,9 @@ Partial Public Class Delivery
                                "   WHERE a.DelNo = @DelNo AND a.DelYear = @DelYear) " & _
                                " " & _
                                " " & _
-                               "INSERT INTO JnvDetails (JnvNo, JnvYear, AccId, TypeNo, AccDesc, Amount, AmountCurr, AmountRate, Id, JnvRef, Exchange) " & _
+                               IIf(pDeleteJnv = False, _
+                                   "INSERT INTO JnvDetails (JnvNo, JnvYear, AccId, TypeNo, AccDesc, Amount, AmountCurr, AmountRate, Id, JnvRef, Exchange) ", _
+                                   " ") & _
                                "SELECT JnvNo, JnvYear, AccId, TypeNo, AccDesc, Amount, AmountCurr, AmountRate, ROW_NUMBER() OVER (ORDER BY TypeNo) AS Id, JnvRef, (Amount*AmountRate) AS Exchange " & _
                                "FROM vDetails " & _
                                "WHERE Amount <> 0 AND AccId IS NOT NULL"

@@ -797,4 +797,40 @@ Public Class SaleTests
         Assert.Equal({"Alvetra: Item Does Not Exist!"}, Seen)
     End Sub
 
+    ''' <summary>
+    ''' A delivery paid in cash, posted to the journal (switch 91) and deleted: its journal goes
+    ''' with it, lines and all (the lines were written again, with no journal above them).
+    ''' </summary>
+    <Fact>
+    Public Sub DeliveryDeletedTakesItsJournalLines()
+        If Scalar("SELECT COUNT(*) FROM Employees WHERE EmpNo = 1") = 0 Then Exec("INSERT INTO Employees (EmpNo, EmpName) VALUES (1, N'Admin Clerk')")
+        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(91, 1).Insert(91, "1")
+        Exec("UPDATE AccConfig SET CreditAccId = 4101 WHERE TrsNo = 4")
+        Try
+            Dim d = Open(New Delivery)
+            d.btnNew.PerformClick()
+            d.txtClientName1.Text = "Sender"
+            d.txtClientName2.Text = "Recipient"
+            d.rbtnSender.Checked = True
+            d.rbtnValue.Checked = True
+            d.rbtnCash.Checked = True
+            d.txtPrice.Text = "100.00"
+            d.txtVat.Text = "0.00"
+            d.txtTTC.Text = "100.00"
+            d.btnNew.PerformClick()
+            Assert.Equal("&New", d.btnNew.Text)
+            Dim delNo = CInt(d.txtNo.Text), delYear = CInt(d.txtYear.Text)
+            Dim jnvRef = CLng("202" & (delYear Mod 100).ToString("00") & delNo)
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM JnvDetails WHERE JnvRef = @p0", jnvRef)))
+            Answers.Enqueue(DialogResult.Yes)
+            d.btnDelete.PerformClick()
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM DelTitle WHERE DelNo = @p0 AND DelYear = @p1", delNo, delYear)))
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM JnvTitle WHERE JnvRef = @p0", jnvRef)))
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM JnvDetails WHERE JnvRef = @p0", jnvRef)))
+            Assert.Equal({"Delete: Are You Sure You Want To Delete This Record?"}, Seen)
+        Finally
+            Exec("UPDATE AccConfig SET CreditAccId = NULL WHERE TrsNo = 4")
+        End Try
+    End Sub
+
 End Class
