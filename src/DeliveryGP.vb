@@ -157,9 +157,11 @@ Partial Public Class Delivery
                 Try
                     .ExecuteNonQuery()
                 Catch ex As SqlException
-                    ' A caught error is only reported. Execution carries on, so the log entry and
-                    ' the journal posting below run whether or not the row was written.
+                    ' A caught error is reported and the form stays in entry mode, so the log entry
+                    ' and the journal posting below run only when the row was written.
                     MessageBox.Show("Error C1/1 " & ex.Message)
+                    objConn.Close()
+                    Exit Sub
                 End Try
                 objConn.Close()
             End With
@@ -258,6 +260,8 @@ Partial Public Class Delivery
                     .ExecuteNonQuery()
                 Catch ex As SqlException
                     MessageBox.Show("Error C1/1 " & ex.Message)
+                    objConn.Close()
+                    Exit Sub
                 End Try
                 objConn.Close()
             End With
@@ -299,6 +303,9 @@ Partial Public Class Delivery
                     .ExecuteNonQuery()
                 Catch ex As SqlException
                     MessageBox.Show("Error C1/1 " & ex.Message)
+                    objConn.Close()
+                    SaveDelieveryASJournal(False)
+                    Exit Sub
                 End Try
                 objConn.Close()
             End With
@@ -353,6 +360,7 @@ Partial Public Class Delivery
                 .Fill(DTP)
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End With
 
