@@ -15,6 +15,7 @@ Public Class DeliveryNote
     Private Const ColBtnStock As Integer = 0
     Public SaleNewQty As Integer = 0
     Public strTreatment As String = ""
+    Private blnSaveFailed As Boolean = False
 
     Private Sub DeliveryNote_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Location = New Point(0, 0)
@@ -175,9 +176,9 @@ Public Class DeliveryNote
         ' Buttons are re-enabled only where the matching pCurrentSecurity flag is 1. When the list
         ' is empty they stay disabled.
         If DTDeliveryNoteTitle.Rows.Count > 0 Then
-            If pCurrentSecurity.Substring(42, 1) = 1 Then btnNew.Enabled = True
-            If pCurrentSecurity.Substring(43, 1) = 1 Then btnModify.Enabled = True
-            If pCurrentSecurity.Substring(44, 1) = 1 Then btnDelete.Enabled = True
+            If pCurrentSecurity.Substring(137, 1) = 1 Then btnNew.Enabled = True
+            If pCurrentSecurity.Substring(138, 1) = 1 Then btnModify.Enabled = True
+            If pCurrentSecurity.Substring(139, 1) = 1 Then btnDelete.Enabled = True
         End If
 
     End Sub
@@ -302,6 +303,12 @@ Public Class DeliveryNote
                 ' at save time rather than when New was pressed.
                 txtDeliveryNoteNo.Text = FillInvAutoNbr("DeliveryNoteTitle", "DeliveryNoteNo", "DeliveryNoteYear", txtDeliveryNoteDate.Value.Year, objConn, "")
                 SaveDeliveryNotes(False)
+                If blnSaveFailed Then
+                    btnNew.Text = "&Save"
+                    btnNew.Image = My.Resources.Save
+                    btnModify.Enabled = False
+                    Exit Sub
+                End If
                 InsertLog(Me.Name, "New Delivery Note: " & txtDeliveryNoteNo.Text & "/" & txtDeliveryNoteYear.Text & " Date: " & _
                           txtDeliveryNoteDate.Value.Date & " Client: " & txtClientName.Text.Replace("'", "") & " Total: " & txtTotalTTC.Text & "  " & cboCurrency.Text, False, "", 0)
                 DisableControls()
@@ -339,6 +346,13 @@ Public Class DeliveryNote
                 btnNew.Enabled = True
                 DisableControls()
                 SaveDeliveryNotes(True)
+                If blnSaveFailed Then
+                    btnModify.Text = "&Save"
+                    btnModify.Image = My.Resources.Save
+                    btnNew.Enabled = False
+                    EnableControls()
+                    Exit Sub
+                End If
                 InsertLog(Me.Name, "Edit Delivery Note: " & txtDeliveryNoteNo.Text & "/" & txtDeliveryNoteYear.Text & " Date: " & _
                           txtDeliveryNoteDate.Value.Date & " Client: " & txtClientName.Text.Replace("'", "") & " Total: " & txtTotalTTC.Text & "  " & cboCurrency.Text, False, "", 0)
 
@@ -458,14 +472,18 @@ Public Class DeliveryNote
     End Sub
     ''' <summary>
     ''' blnIsModify selects INSERT or DELETE-lines-plus-UPDATE for the title. In both cases the grid
-    ''' lines are then inserted. objConn is opened here and closed on title failure or at the end.
+    ''' lines are then inserted. objConn is opened here and closed on a failure or at the end.
     ''' </summary>
     Private Sub SaveDeliveryNotes(ByVal blnIsModify As Boolean)
         Dim cmdTitle As New SqlCommand, cmdDetails As SqlCommand
+        Dim trnSave As SqlTransaction
+        blnSaveFailed = False
 
         With cmdTitle
             .Connection = objConn
             objConn.Open()
+            trnSave = objConn.BeginTransaction()
+            .Transaction = trnSave
             If blnIsModify = False Then
                 .CommandText = "INSERT INTO DeliveryNoteTitle " & _
                                "       (DeliveryNoteNo, DeliveryNoteYear, DeliveryNoteDate, ClientNo, ClientName, SalesmanNo, EmpNo, DeliveryNoteCurrency, " & _
@@ -509,7 +527,9 @@ Public Class DeliveryNote
             cmdTitle.ExecuteNonQuery()
         Catch ex As SqlException
             MsgBox(ex.Message)
+            trnSave.Rollback()
             objConn.Close()
+            blnSaveFailed = True
             Exit Sub
         End Try
 
@@ -524,6 +544,7 @@ Public Class DeliveryNote
             If DTDeliveryNoteDetails.Rows(i).Item("Qty") <> 0 Then
                 With cmdDetails
                     .Connection = objConn
+                    .Transaction = trnSave
                     .CommandText = "INSERT INTO DeliveryNoteDetails (DeliveryNoteNo, DeliveryNoteYear, ProdNumber, Quantity, Discount, Cost, Sale, VAT, " & _
                                    "Treatment) " & _
                                    "VALUES (@DeliveryNoteNo, @DeliveryNoteYear, @ProdNumber, @Quantity, @Discount, @Cost, @Sale, @VAT, @Treatment) "
@@ -547,9 +568,14 @@ Public Class DeliveryNote
                     cmdDetails.ExecuteNonQuery()
                 Catch ex As SqlException
                     MsgBox(ex.Message)
+                    trnSave.Rollback()
+                    objConn.Close()
+                    blnSaveFailed = True
+                    Exit Sub
                 End Try
             End If
         Next
+        trnSave.Commit()
         objConn.Close()
     End Sub
     Private Sub btnViewList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewList.Click
@@ -1263,7 +1289,7 @@ Public Class DeliveryNote
                     txtClientName.Text = .Rows(0).Item("ClientName")
                     txtAddress.Text = .Rows(0).Item("Address")
                     txtPhoneNo.Text = .Rows(0).Item("PhoneNo")
-                    txtSalesmanNo.Text = .Rows(0).Item("ManNo")
+                    txtSalesmanNo.Text = If(IsDBNull(.Rows(0).Item("ManNo")), "0", .Rows(0).Item("ManNo").ToString)
                     txtSalesmanName.Text = .Rows(0).Item("ManName")
                     ' In edit mode this raises SelectedValueChanged, which loads the latest rate
                     ' for the currency rather than BillLowRate.

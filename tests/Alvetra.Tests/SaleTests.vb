@@ -798,6 +798,38 @@ Public Class SaleTests
     End Sub
 
     ''' <summary>
+    ''' A sale made without a salesman imported into a new delivery note: the client and the line
+    ''' come over, the salesman stays 0 and the note is saved with the line (the import ended in an
+    ''' exception before).
+    ''' </summary>
+    <Fact>
+    Public Sub DeliveryNoteImportsASaleWithoutASalesman()
+        Product(104, "Bandage", 500D, 200D)
+        Dim year = Date.Today.Year
+        Exec("DELETE FROM BillTitle WHERE BillNo = 9631 AND BillYear = @p0; DELETE FROM BillDetails WHERE BillNo = 9631 AND BillYear = @p0", year)
+        Exec("INSERT INTO BillTitle (BillNo, BillYear, ClientNo, BillDate, BillCurrency, BillLowRate, ManNo) VALUES (9631, @p0, 2, @p1, 1, 1, NULL); " &
+             "INSERT INTO BillDetails (BillNo, BillYear, BillType, ProdNumber, Quantity, Discount, Cost, Sale, Vat, WareNo, Id) VALUES (9631, @p0, 'Sale', 104, 2, 0, 200, 500, 0, 1, 1)", year, Now)
+        Try
+            Dim d = Open(New DeliveryNote)
+            PickClient(2)
+            d.btnNew.PerformClick()
+            d.txtSaleNo.Text = "9631"
+            d.txtSaleYear.Text = year.ToString()
+            Answers.Enqueue(DialogResult.Yes)
+            d.btnImportSale.PerformClick()
+            Assert.Equal("Rana Haddad", d.txtClientName.Text.Trim())
+            Assert.Equal("0", d.txtSalesmanNo.Text)
+            d.btnNew.PerformClick()
+            Assert.Equal("&New", d.btnNew.Text)
+            Assert.Equal({"104 2.00"}, Table("SELECT ProdNumber, Quantity FROM DeliveryNoteDetails WHERE DeliveryNoteNo = @p0 AND DeliveryNoteYear = @p1", CInt(d.txtDeliveryNoteNo.Text), CInt(d.txtDeliveryNoteYear.Text)).Rows.Cast(Of DataRow)().Select(Function(r) r(0) & " " & CDec(r(1)).ToString("0.00")))
+            Assert.Equal({"Import: Are You Sure You Want To Import Sale No: 9631/" & year & "?"}, Seen)
+        Finally
+            ' The bare sale is taken away again, out of the way of the tests that open Sale.
+            Exec("DELETE FROM BillTitle WHERE BillNo = 9631 AND BillYear = @p0; DELETE FROM BillDetails WHERE BillNo = 9631 AND BillYear = @p0", year)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A delivery paid in cash, posted to the journal (switch 91) and deleted: its journal goes
     ''' with it, lines and all (the lines were written again, with no journal above them).
     ''' </summary>
