@@ -30,6 +30,7 @@ Public Class Email
                 .Fill(dt)
             Catch exSql As SqlException
                 MsgBox(exSql.Message)
+                Exit Sub
             End Try
         End With
 
