@@ -465,22 +465,22 @@ Partial Public Class EventsDataSet
             Me.columnTypeName = New Global.System.Data.DataColumn("TypeName", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTypeName)
             Me.columnSale_No.ReadOnly = True
-            Me.columnSale_No.MaxLength = 1
+            Me.columnSale_No.MaxLength = -1
             Me.columnDate.ReadOnly = True
             Me.columnDescription.ReadOnly = True
-            Me.columnDescription.MaxLength = 1
+            Me.columnDescription.MaxLength = -1
             Me.columnClient_Name.ReadOnly = True
-            Me.columnClient_Name.MaxLength = 1
+            Me.columnClient_Name.MaxLength = -1
             Me.columnPhone.ReadOnly = True
-            Me.columnPhone.MaxLength = 1
+            Me.columnPhone.MaxLength = -1
             Me.columnEmail.ReadOnly = True
-            Me.columnEmail.MaxLength = 1
+            Me.columnEmail.MaxLength = -1
             Me.columnAddress.ReadOnly = True
-            Me.columnAddress.MaxLength = 1
+            Me.columnAddress.MaxLength = -1
             Me.columnRemarks.ReadOnly = True
-            Me.columnRemarks.MaxLength = 1
+            Me.columnRemarks.MaxLength = -1
             Me.columnTypeName.ReadOnly = True
-            Me.columnTypeName.MaxLength = 1
+            Me.columnTypeName.MaxLength = -1
         End Sub
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
