@@ -146,11 +146,13 @@ Partial Public Class Expenses
 
                     .CommandText = "INSERT INTO ExpTitle (ExpNo, ExpYear, CategNo, SelectNo, SelectName, ExpDate, ExpReference, ExpCurrency, ExpLowRate, ExpTotal, ExpTotalVat, EmpNo, ExpNote, ExpRef, TWareNo, ExpTypeNo)               VALUES (@ExpNo, @ExpYear, @CategNo, @SelectNo, @SelectName, @ExpDate, @ExpReference, @ExpCurrency, @ExpLowRate, @ExpTotal, @ExpTotalVat, @EmpNo, @ExpNote, @ExpRef, @TWareNo, @ExpTypeNo); "
                     Try
-                        ' An SqlException is only shown. The details, payments, journal and log
-                        ' below still run.
+                        ' An SqlException is shown and the save stops before the details,
+                        ' payments, journal and log below.
                         .ExecuteNonQuery()
                     Catch ex As SqlException
                         MessageBox.Show("Error C1/1 " & ex.Message)
+                        objConn.Close()
+                        Exit Sub
                     End Try
 
                     objConn.Close()
@@ -265,6 +267,8 @@ Partial Public Class Expenses
                         .ExecuteNonQuery()
                     Catch ex As SqlException
                         MessageBox.Show("Error C2/5 " & ex.Message)
+                        objConn.Close()
+                        Exit Sub
                     End Try
                     objConn.Close()
                 End With
@@ -312,12 +316,15 @@ Partial Public Class Expenses
                     .ExecuteNonQuery()
                 Catch ex As SqlException
                     MessageBox.Show("Error C3/3 " & ex.Message)
+                    objConn.Close()
+                    SaveInvAsJournal(txtExpNo.Text, txtExpYear.Text, cboType.SelectedValue, False)
+                    Exit Sub
                 End Try
                 objConn.Close()
             End With
             InsertLog(Me.Name, "Delete Expenses: " & txtExpNo.Text & "/" & txtExpYear.Text & " Date: " & txtDate.Value.Date & " Name: " & txtCompName.Text.Replace("'", "") & " Total: " & txtTotal.Text & "  " & cboCurrency.Text, False)
 
-            DTNoYear.Rows(Me.BindingContext(DV).Position).Delete()
+            DV.Delete(Me.BindingContext(DV).Position)
             ' AcceptChanges takes the deleted row out of DTNoYear so DV.Count reflects it. An
             ' empty view closes the form.
             DTNoYear.AcceptChanges()
