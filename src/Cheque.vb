@@ -164,7 +164,7 @@ Public Class Cheque
 
         Try
             ' If the rate lookup fails, the rate defaults to 1.00.
-            txtCheckAmRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("n2")
+            txtCheckAmRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
         Catch ex As Exception
             txtCheckAmRate.Text = "1.00"
         End Try
@@ -496,7 +496,7 @@ Public Class Cheque
     Private Sub cboAmountCurr_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAmountCurr.SelectedValueChanged
         If FormFinishLoading = False Then Exit Sub
         Try
-            txtCheckAmRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("n2")
+            txtCheckAmRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
             txtSumOf.Text = NToEnglish(Convert.ToDecimal(txtCheckAmount.Text), cboAmountCurr.SelectedValue)
         Catch ex As Exception
             txtCheckAmRate.Text = "1.00"
@@ -527,7 +527,7 @@ Public Class Cheque
         If FormFinishLoading = False Then Exit Sub
 
         Try
-            txtCheckAmRate.Text = CDec(txtCheckAmRate.Text).ToString("n2")
+            txtCheckAmRate.Text = CDec(txtCheckAmRate.Text).ToString("#,##0.00####")
             ' A zero rate is never kept. It falls back to 1.00, as text that is not a number does.
             If txtCheckAmRate.Text = 0 Then txtCheckAmRate.Text = "1.00"
         Catch ex As Exception

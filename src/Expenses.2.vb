@@ -52,7 +52,7 @@ Partial Public Class Expenses
                 .txtExpYear.Text = Now.Year
                 ' This number is only shown. It is drawn again when the record is saved.
                 .txtExpNo.Text = FillInvAutoNbr("ExpTitle", "ExpNo", "ExpYear", Now.Year, objConn, "")
-                .txtRate.Text = CType(SelectLastRate(.cboCurrency.SelectedValue), Decimal).ToString("n2")
+                .txtRate.Text = CType(SelectLastRate(.cboCurrency.SelectedValue), Decimal).ToString("#,##0.00####")
                 .txtReference.Text = ""
                 .txtExpNote.Text = ""
                 .txtTotal.Text = "0.00"

@@ -62,9 +62,9 @@ Partial Public Class Expenses
             lblLL1.Text = Me.cboCurrency.Text
             lblLL2.Text = Me.cboCurrency.Text
             lblLL3.Text = Me.cboCurrency.Text
-            ' The rate is rounded to two decimals for display, and later code reads this rounded
-            ' text back with CDec.
-            txtRate.Text = CDec(SelectLastRate(cboCurrency.SelectedValue)).ToString("n2")
+            ' The rate is shown at full precision, because later code reads this text back with
+            ' CDec.
+            txtRate.Text = CDec(SelectLastRate(cboCurrency.SelectedValue)).ToString("#,##0.00####")
             ' Setting the payment currency raises its SelectedValueChanged when the value changes.
             ' That refreshes the payment rate and the amount still to pay.
             cboAmountCurr.SelectedValue = cboCurrency.SelectedValue
@@ -86,7 +86,7 @@ Partial Public Class Expenses
     Private Sub cboAmountCurr_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAmountCurr.SelectedValueChanged
 
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
-            txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("n2")
+            txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
             txtAmount.Text = CDec(RestAmountToPay()).ToString("n2")
         End If
 
@@ -97,16 +97,16 @@ Partial Public Class Expenses
                         ByVal sFromCash As Integer, ByVal sCheckNo As String, ByVal sCheckDate As Date, _
                         ByVal sToOrder As String, ByVal sBankNo As Integer, ByVal sAccNo As Integer, ByVal sPartNo As Integer)
 
-        ' The column positions 0 to 14 must match the order of DTExpPayment's columns. Amounts and
-        ' rates are stored as "n2" text, so 1234.5 becomes "1,234.50" with the current culture's
-        ' separators.
+        ' The column positions 0 to 14 must match the order of DTExpPayment's columns. Amounts are
+        ' stored as "n2" text, so 1234.5 becomes "1,234.50" with the current culture's separators.
+        ' Rates are stored as they are.
         Dim _Row As DataRow = DTExpPayment.NewRow
         _Row(0) = sType
         _Row(1) = sTypeNo
         _Row(2) = sAmount.ToString("n2")
         _Row(3) = sCurrSymb
         _Row(4) = sCurrNo
-        _Row(5) = sRate.ToString("n2")
+        _Row(5) = sRate
         _Row(6) = sCheckId
         _Row(7) = sCardNo
         _Row(8) = sFromCash
@@ -222,7 +222,9 @@ Partial Public Class Expenses
 
                 End With
             ElseIf e.KeyCode = Keys.Delete Then
-                MsgBox("Are you sure you want to delete this row?")
+                If MsgBox("Are you sure you want to delete this row?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then
+                    e.Handled = True
+                End If
             End If
 
         End If
@@ -520,10 +522,12 @@ Partial Public Class Expenses
 
     ''' <summary>
     ''' Replaces the saved lines of this voucher (InvTypeNo 1) by deleting them and then inserting
-    ''' the grid rows. The delete and each insert run as separate commands. A failed insert shows
-    ''' its message and the loop goes on, so fewer lines than the grid holds can end up saved.
+    ''' the grid rows. The delete and the inserts run in one transaction. A failed insert shows
+    ''' its message and everything is rolled back, so the lines saved before stay as they were.
     ''' </summary>
     Private Sub SaveExpensesDetails()
+
+        Dim Trans As SqlTransaction
 
         With New SqlCommand
 
@@ -534,24 +538,24 @@ Partial Public Class Expenses
 
             ' objConn must be closed on entry; opening an already open connection throws.
             objConn.Open()
+            Trans = objConn.BeginTransaction()
+            .Transaction = Trans
             Try
                 .ExecuteNonQuery()
             Catch sx As SqlException
                 MsgBox(sx.Message)
+                Trans.Rollback()
                 objConn.Close()
                 ' If the delete fails, nothing is inserted, so the lines saved before stay as they
                 ' were.
                 Exit Sub
             End Try
 
-            objConn.Close()
         End With
 
         ' When the grid is hidden, only the delete runs, so the voucher is left with no lines of
         ' this type.
         If grdExpDetails.Visible Then
-
-            objConn.Open()
 
             With grdExpDetails
                 For i As Integer = 0 To grdExpDetails.RowCount - 1
@@ -562,6 +566,7 @@ Partial Public Class Expenses
                         With New SqlCommand
 
                             .Connection = objConn
+                            .Transaction = Trans
                             .CommandText = "INSERT INTO ExpDetails (ExpNo, ExpYear, AccId, TypeNo, AccDesc, Amount, " _
                                          & "CurrNo, LowRate, Id, InvTypeNo)                 " _
                                          & "VALUES (@ExpNo, @ExpYear, @AccId, @TypeNo, @AccDesc, @Amount, @CurrNo, @LowRate, @Id, @InvTypeNo) "
@@ -586,6 +591,9 @@ Partial Public Class Expenses
                                 .ExecuteNonQuery()
                             Catch sx As SqlException
                                 MsgBox(sx.Message)
+                                Trans.Rollback()
+                                objConn.Close()
+                                Exit Sub
                             End Try
 
                         End With
@@ -594,9 +602,10 @@ Partial Public Class Expenses
                 Next
             End With
 
-            objConn.Close()
-
         End If
+
+        Trans.Commit()
+        objConn.Close()
 
     End Sub
 

@@ -247,7 +247,7 @@ Partial Public Class Expenses
     Private Sub txtAmountRate_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAmountRate.Leave
 
         Try
-            Me.txtAmountRate.Text = CDec(Me.txtAmountRate.Text).ToString("n2")
+            Me.txtAmountRate.Text = CDec(Me.txtAmountRate.Text).ToString("#,##0.00####")
         Catch ex As Exception
             ' Text that cannot be parsed falls back to rate 1.00. The remainder is then
             ' recomputed, because it is expressed in this rate.

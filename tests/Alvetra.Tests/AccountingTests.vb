@@ -374,6 +374,39 @@ Public Class AccountingTests
     End Sub
 
     ''' <summary>
+    ''' An expense in a currency whose rate is below 0.005 (rates are stored to six places), paid
+    ''' in cash in that currency: the amount left to pay is counted, and the expense and its
+    ''' payment are saved, at that rate.
+    ''' </summary>
+    <Fact>
+    Public Sub ExpenseInACurrencyAtASmallRate()
+        Run("INSERT INTO Currencys (CurrNo, CurrName, CurrSymb, CurrActive, LowRate, HighRate, CurrRate, UpdateRate) VALUES (9703, 'Mil', 'ml', 1, 0.004, 0.004, 0.004, 0); " &
+            "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (9703, '2020-01-01', 0.004, 0.004)")
+        Dim exp = Forms.Expenses
+        exp.Show()
+        exp.btnNew.PerformClick()
+        exp.cboType.SelectedValue = 5
+        exp.txtCompNo.Text = "9"
+        exp.txtCompName.Text = "Walid"
+        exp.txtReference.Text = "Small rate"
+        exp.cboCurrency.SelectedValue = 9703
+        exp.txtTotal.Text = "10"
+        Raise(exp.txtTotal, "OnLeave", EventArgs.Empty)
+        Assert.Equal(10D.ToString("n2"), exp.txtAmount.Text)
+        Answering(Sub() exp.btnCash.PerformClick())
+        Assert.Equal(0D.ToString("n2"), exp.txtAmount.Text)
+        Dim msgs = Answering(Sub() exp.btnNew.PerformClick())
+        Dim no = CInt(exp.txtExpNo.Text), yr = CInt(exp.txtExpYear.Text)
+        exp.btnClose.PerformClick()
+        Dim saved = Run("SELECT a.ExpLowRate, b.Rate, b.Amount FROM ExpTitle a INNER JOIN ExpSettl b ON a.ExpNo = b.ExpNo AND a.ExpYear = b.ExpYear WHERE a.ExpNo = @p0 AND a.ExpYear = @p1", no, yr)
+        Run("DELETE FROM ExpSettl WHERE ExpNo = @p0 AND ExpYear = @p1; DELETE FROM ExpTitle WHERE ExpNo = @p0 AND ExpYear = @p1; " &
+            "DELETE FROM JnvDetails WHERE JnvRef = @p2; DELETE FROM JnvTitle WHERE JnvRef = @p2; DELETE FROM Rates WHERE CurrNo = 9703; DELETE FROM Currencys WHERE CurrNo = 9703",
+            no, yr, CLng("209" & CStr(yr).Substring(2, 2) & no))
+
+        Assert.Equal({"0.004000 0.004000 10.00"}, saved.Rows.Cast(Of DataRow)().Select(Function(r) String.Format("{0:0.000000} {1:0.000000} {2:0.00}", r(0), r(1), r(2))))
+    End Sub
+
+    ''' <summary>
     ''' Expenses > New of type Other, paid on lines by account, typed with real keys: the account
     ''' and Return open the account list (Return picks it), then the amount; Return adds the next
     ''' line. The amounts make the total, the rest goes on account. Saved with its lines
