@@ -54,6 +54,7 @@ Partial Public Class Expenses
                 .ExecuteNonQuery()
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                objConn.Close()
                 ' On a delete error nothing is inserted, so the stored settlements stay as they
                 ' were.
                 Exit Sub
@@ -107,6 +108,8 @@ Partial Public Class Expenses
                         .ExecuteNonQuery()
                     Catch ex As SqlException
                         MessageBox.Show(ex.Message & "Error 3,1")
+                        objConn.Close()
+                        Continue For
                     End Try
                     objConn.Close()
                 End If
@@ -411,8 +414,8 @@ Partial Public Class Expenses
 
     ''' <summary>
     ''' Gives every expense a number from 1 up within the calendar year of its ExpDate, in date
-    ''' order, and sets ExpYear to that year. Expenses with the same ExpDate get no fixed order
-    ''' among themselves.
+    ''' order, and sets ExpYear to that year. Expenses with the same ExpDate are ordered by their
+    ''' old year and number.
     ''' </summary>
     Private Sub RenumberingExpNoYear()
 
@@ -421,14 +424,15 @@ Partial Public Class Expenses
             Dim command As New SqlCommand
             With command
                 .Connection = objConn
-                .CommandText = "UPDATE ExpDetails " & _
+                .CommandText = "SET XACT_ABORT ON; BEGIN TRANSACTION; " & _
+                                   "UPDATE ExpDetails " & _
                                    "SET ExpNo = b.NewNo, " & _
                                    "ExpYear = b.NewYear " & _
                                    "FROM ExpDetails a " & _
                                    "INNER JOIN " & _
                                    "(" & _
                                    "SELECT " & _
-                                   "ROW_NUMBER() OVER(PARTITION BY YEAR(ExpDate) ORDER BY ExpDate) AS NewNo, " & _
+                                   "ROW_NUMBER() OVER(PARTITION BY YEAR(ExpDate) ORDER BY ExpDate, ExpYear, ExpNo) AS NewNo, " & _
                                    "YEAR(ExpDate) AS NewYear, " & _
                                    "ExpNo, " & _
                                    "ExpYear " & _
@@ -442,7 +446,7 @@ Partial Public Class Expenses
                                    "INNER JOIN " & _
                                    "(" & _
                                    "SELECT " & _
-                                   "ROW_NUMBER() OVER(PARTITION BY YEAR(ExpDate) ORDER BY ExpDate) AS NewNo, " & _
+                                   "ROW_NUMBER() OVER(PARTITION BY YEAR(ExpDate) ORDER BY ExpDate, ExpYear, ExpNo) AS NewNo, " & _
                                    "YEAR(ExpDate) AS NewYear, " & _
                                    "ExpNo, " & _
                                    "ExpYear " & _
@@ -458,7 +462,7 @@ Partial Public Class Expenses
                                    "INNER JOIN " & _
                                    "(" & _
                                    "SELECT " & _
-                                   "ROW_NUMBER() OVER(PARTITION BY YEAR(ExpDate) ORDER BY ExpDate) AS NewNo, " & _
+                                   "ROW_NUMBER() OVER(PARTITION BY YEAR(ExpDate) ORDER BY ExpDate, ExpYear, ExpNo) AS NewNo, " & _
                                    "YEAR(ExpDate) AS NewYear, " & _
                                    "ExpNo, " & _
                                    "ExpYear, " & _
@@ -475,7 +479,7 @@ Partial Public Class Expenses
                                    "INNER JOIN " & _
                                    "(" & _
                                    "SELECT " & _
-                                   "ROW_NUMBER() OVER(PARTITION BY YEAR(ExpDate) ORDER BY ExpDate) AS NewNo, " & _
+                                   "ROW_NUMBER() OVER(PARTITION BY YEAR(ExpDate) ORDER BY ExpDate, ExpYear, ExpNo) AS NewNo, " & _
                                    "YEAR(ExpDate) AS NewYear, " & _
                                    "ExpNo, " & _
                                    "ExpYear " & _
@@ -490,13 +494,14 @@ Partial Public Class Expenses
                                    "INNER JOIN " & _
                                    "(" & _
                                    "SELECT " & _
-                                   "ROW_NUMBER() OVER(PARTITION BY YEAR(ExpDate) ORDER BY ExpDate) AS NewNo, " & _
+                                   "ROW_NUMBER() OVER(PARTITION BY YEAR(ExpDate) ORDER BY ExpDate, ExpYear, ExpNo) AS NewNo, " & _
                                    "YEAR(ExpDate) AS NewYear, " & _
                                    "ExpNo, " & _
                                    "ExpYear " & _
                                    "FROM ExpTitle" & _
                                    ") b " & _
-                                   "ON a.ExpNo = b.ExpNo AND a.ExpYear = b.ExpYear; "
+                                   "ON a.ExpNo = b.ExpNo AND a.ExpYear = b.ExpYear; " & _
+                               " COMMIT TRANSACTION; "
 
                 objConn.Open()
                 Try
