@@ -522,10 +522,10 @@ Partial Public Class Expenses
         btnMoveLast.Enabled = True
         btnMoveNext.Enabled = True
         btnMovePrevious.Enabled = True
-        ' Here the rights at positions 13 and 14 can only withdraw Modify and Delete. Neither is
+        ' Here the rights at positions 83 and 84 can only withdraw Modify and Delete. Neither is
         ' turned back on here.
-        If AlvetraClass.pCurrentSecurity.Substring(13, 1) = 0 Then btnModify.Enabled = False
-        If AlvetraClass.pCurrentSecurity.Substring(14, 1) = 0 Then btnDelete.Enabled = False
+        If AlvetraClass.pCurrentSecurity.Substring(83, 1) = 0 Then btnModify.Enabled = False
+        If AlvetraClass.pCurrentSecurity.Substring(84, 1) = 0 Then btnDelete.Enabled = False
         txtReference.ReadOnly = True
         txtDate.Enabled = False
         cboCurrency.Enabled = False
