@@ -358,6 +358,9 @@ Public Class ExportAcc
     End Try
     FxConn.Close()
     FxConn.Open()
+    btnExport.Enabled = False
+    btnViewExported.Enabled = False
+    Button1.Enabled = False
     For r As Integer = 0 To DT.Rows.Count - 1 '----------------- number of rows in VaioDB
       With FxCmd
         .Connection = FxConn
@@ -438,11 +441,14 @@ Public Class ExportAcc
           MsgBox("Row " & CStr(r) & " : " & myException1.Message)
         End Try
       End With
-      ' DoEvents lets the progress bar repaint during a long export. It also lets the other
-      ' buttons on this form run their handlers while this loop is still using FxConn and DT.
+      ' DoEvents lets the progress bar repaint during a long export. The buttons that use FxConn
+      ' or DT are disabled until the loop ends, so their handlers cannot run meanwhile.
       Application.DoEvents()
     Next
     FxConn.Close()
+    btnExport.Enabled = True
+    btnViewExported.Enabled = True
+    Button1.Enabled = True
     PrgsBar.Visible = False
     ' The grid and label show what the file holds after the export, read back through the driver.
     ViewExported()
