@@ -18,6 +18,8 @@ Public Class ExportQuickBook
     Dim DTComDetails As New DataTable
 
     Dim ShowDetails As Boolean = True
+    Dim blnGridsLoaded As Boolean = False
+    Dim blnExportFailed As Boolean = False
 
     ''' <summary>
     ''' The progress bar belongs to the main menu form and is shared with it; each export hides it
@@ -193,18 +195,23 @@ Public Class ExportQuickBook
         DTComDetails.AcceptChanges()
     End Sub
     ''' <summary>
-    ''' Activated fires each time the form regains focus, not only when it is first shown. All grids
-    ''' therefore reload from the database, and any ticks already made are lost.
+    ''' Activated fires each time the form regains focus, not only when it is first shown. The grids
+    ''' therefore load only on the first activation after the form is shown, so ticks are kept.
     ''' </summary>
     Private Sub ExportQuickBook_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
 
         ' Pins the form to the top-left corner on every activation.
         Me.Location = New Point(0, 0)
+        If blnGridsLoaded = True Then Exit Sub
         ShowDetails = False
         FillGrdSalesCredit()
         FillGrdSalesGroupTitle(True)
         FillGrdCom()
+        blnGridsLoaded = True
 
+    End Sub
+    Private Sub ExportQuickBook_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+        If Me.Visible = False Then blnGridsLoaded = False
     End Sub
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnClose.Click
         Me.Close()
@@ -433,9 +440,10 @@ Public Class ExportQuickBook
     End Sub
     ''' <summary>
     ''' Fills DTSaleDetails with cost and sale totals per product type, with their accounts. With
-    ''' blnCash it covers all cash bills of one calendar day, otherwise one credit bill. With
-    ''' FillGrid True the parameters are replaced from the current grid rows and the result is shown
-    ''' in grdSalesD. With False the caller's values are used and only the export reads the table.
+    ''' blnCash it covers the cash bills of one calendar day that the view lists (exported or not),
+    ''' otherwise one credit bill. With FillGrid True the parameters are replaced from the current
+    ''' grid rows and the result is shown in grdSalesD. With False the caller's values are used and
+    ''' only the export reads the table.
     ''' </summary>
     Private Sub FillGrdSalesGroupDetails(ByVal FillGrid As Boolean, ByVal ParamDate As Date, ByVal ParamBillNo As Integer, ByVal ParamBillYear As Integer, ByVal blnCash As Boolean)
         ' This also returns on export calls and leaves DTSaleDetails as it was, so the export
@@ -483,7 +491,7 @@ Public Class ExportQuickBook
                         "                FROM    BillDetails a INNER JOIN BillTitle b " & _
                         "                        ON a.BillNo = b.BillNo AND a.BillYear = b.BillYear " & _
                         "                        INNER JOIN Stock s ON a.ProdNumber = s.ProdNumber " & _
-                        "                WHERE   (CAST(CONVERT(char, b.BillDate, 112) AS DateTime) = @Date) AND COALESCE(Credit,0) <> 1 ), " & _
+                        "                WHERE   (CAST(CONVERT(char, b.BillDate, 112) AS DateTime) = @Date) AND COALESCE(Credit,0) <> 1 " & If(RbtnExported.Checked = True, " AND COALESCE(b.ExprtAcc,0) = 1 ", " AND COALESCE(b.ExprtAcc,0) <> 1 ") & "), " & _
                         "VSumQtySale AS (SELECT Date, TypeNo, TypeName, SUM(TotCost) AS TotCost , SUM(TotSale) AS TotSale, " & _
                         "                (CASE WHEN COALESCE(CostAccNo, '') = '' THEN COALESCE(CostAccName, '') ELSE CostAccNo END) AS CostAccName, " & _
                         "                (CASE WHEN COALESCE(SaleAccNo, '') = '' THEN COALESCE(SaleAccName, '') ELSE SaleAccNo END) AS SaleAccName, " & _
@@ -730,6 +738,7 @@ Public Class ExportQuickBook
     ''' appends. i, IntD, intHT and k are InvTypeNo keys passed to GetAccountName.
     ''' </summary>
     Private Sub ExportTRNStoIIFfileNew()
+        blnExportFailed = False
         Dim i As Integer = 1
         Dim j As Integer
         Dim k As Integer = 6
@@ -761,6 +770,7 @@ Public Class ExportQuickBook
                 My.Computer.FileSystem.DeleteFile("C:\QuickBooks\Import\Import.iif")
             Catch ex As Exception
                 MsgBox("File Already Open")
+                blnExportFailed = True
                 Exit Sub
             End Try
         End If
@@ -776,6 +786,7 @@ Public Class ExportQuickBook
             My.Computer.FileSystem.WriteAllText("C:\QuickBooks\Import\Import.iif", strEntete, False)
         Catch ex As Exception
             MsgBox("Folder C:\QuickBooks\Import Does not Exist, you have to created first")
+            blnExportFailed = True
             Exit Sub
         End Try
 
@@ -797,16 +808,19 @@ Public Class ExportQuickBook
             Dim curPrice3 As Decimal
             Dim iCount4 As Integer
             Dim curPrice4 As Decimal
+            ' A day can take several grid rows (one per client and currency); it is written once.
+            Dim lstDatesDone As New System.Collections.Generic.List(Of Date)
 
             With grdSalesCash
                 For iCount = 0 To .RowCount - 1
-                    If .Rows(iCount).Cells("Export").Value = True Then
+                    If .Rows(iCount).Cells("Export").Value = True AndAlso Not lstDatesDone.Contains(CDate(.Rows(iCount).Cells("Date").Value).Date) Then
 
                         My.Computer.FileSystem.WriteAllText("C:\QuickBooks\Import\Import.iif", "!ENDTRNS,,,,,,,,,,,,,,,,,,,,,,,,,,,,,," & vbNewLine, True)
 
                         strInvNo = .Rows(iCount).Cells("Inv No").Value
                         dteDate = .Rows(iCount).Cells("Date").Value
-                        strClient = .Rows(iCount).Cells("Client").Value
+                        lstDatesDone.Add(dteDate.Date)
+                        strClient = Convert.ToString(.Rows(iCount).Cells("Client").Value)
 
 
                         FillGrdSalesSettl(False, dteDate, 0, 0, True, True)
@@ -820,7 +834,7 @@ Public Class ExportQuickBook
                             curPrice = Format(DTSaleSettl.Rows(ixy)("Total"), "0.00")
 
                             ' dteDate.Date is concatenated in the current culture's short date
-                            ' format, so dates in the file follow the machine settings. The day's
+                            ' format, which btnExport_Click sets to the invariant culture. The day's
                             ' highest bill number serves as both TRNSID and DOCNUM.
                             My.Computer.FileSystem.WriteAllText("C:\QuickBooks\Import\Import.iif", "TRNS," & strInvNo & "," & strTypeCashCredit _
                             & "," & dteDate.Date & "," & GetAccountName(i) & "," & strClient & ",," & curPrice & "," & strInvNo & ",,N,Y,N," _
@@ -890,10 +904,11 @@ Public Class ExportQuickBook
                 ' INVOICE, and the next pass takes negative totals as CREDIT MEMO. Each pass
                 ' writes its own '!' header even when none of its rows is ticked.
                 Try
-                    My.Computer.FileSystem.WriteAllText("C:\QuickBooks\Import\Import.iif", "!TRNS,TRNSID,TRNSTYPE,DATE,ACCNT,NAME,CLASS,AMOUNT,DOCNUM,MEMO,CLEAR,TOPRINT,ADDR1,ADDR2,ADDR3,ADDR4,ADDR5,DUEDATE,TERMS,PAID,SHIPDATE" & vbNewLine & "!SPL,SPLID,TRNSTYPE,DATE,ACCNT,NAME,CLASS,AMOUNT,DOCNUM,MEMO,CLEAR,QNTY,PRICE,INVITEM,PAYMETH,TAXABLE,REIMBEXP,EXTRA" & vbNewLine, True)
+                    My.Computer.FileSystem.WriteAllText("C:\QuickBooks\Import\Import.iif", "!TRNS,TRNSID,TRNSTYPE,DATE,ACCNT,NAME,CLASS,AMOUNT,DOCNUM,MEMO,CLEAR,TOPRINT,NAMEISTAXABLE,ADDR1,ADDR2,ADDR3,ADDR4,ADDR5,DUEDATE,TERMS,PAID,SHIPDATE" & vbNewLine & "!SPL,SPLID,TRNSTYPE,DATE,ACCNT,NAME,CLASS,AMOUNT,DOCNUM,MEMO,CLEAR,QNTY,PRICE,INVITEM,PAYMETH,TAXABLE,REIMBEXP,EXTRA" & vbNewLine, True)
 
                 Catch ex As Exception
                     MsgBox("Folder C:\QuickBooks\Import Does not Exist, you have to created first")
+                    blnExportFailed = True
                     Exit Sub
                 End Try
 
@@ -992,6 +1007,7 @@ Public Class ExportQuickBook
 
                 Catch ex As Exception
                     MsgBox("Folder C:\QuickBooks\Import Does not Exist, you have to created first")
+                    blnExportFailed = True
                     Exit Sub
                 End Try
 
@@ -1086,6 +1102,7 @@ Public Class ExportQuickBook
                     My.Computer.FileSystem.WriteAllText("C:\QuickBooks\Import\Import.iif", "!TRNS,TRNSID,TRNSTYPE,DATE,ACCNT,NAME,CLASS,AMOUNT,DOCNUM,MEMO,CLEAR,TOPRINT,ADDR5,DUEDATE,TERMS" & vbNewLine & "!SPL,SPLID,TRNSTYPE,DATE,ACCNT,NAME,CLASS,AMOUNT,DOCNUM,MEMO,CLEAR,QNTY,REIMBEXP,SERVICEDATE,OTHER2" & vbNewLine, True)
                 Catch ex As Exception
                     MsgBox("Folder C:\QuickBooks\Import Does not Exist, you have to created first")
+                    blnExportFailed = True
                     Exit Sub
                 End Try
 
@@ -1213,7 +1230,15 @@ Public Class ExportQuickBook
     Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport.Click
         If MessageBox.Show("Are You Sure You Want To Export Data?" & vbNewLine & "Note: When Invoice Exported, you can not Modify it anymore", "Attention", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             If CountSelectInvoices() = 0 Then Exit Sub
-            ExportTRNStoIIFfileNew()
+            ' The file is written with invariant number and date formats whatever the machine culture.
+            Dim ciSaved As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
+            System.Threading.Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.InvariantCulture
+            Try
+                ExportTRNStoIIFfileNew()
+            Finally
+                System.Threading.Thread.CurrentThread.CurrentCulture = ciSaved
+            End Try
+            If blnExportFailed = True Then Exit Sub
             If RbtnNotExported.Checked = True Then
                 UpdateSalesCash(1)
                 ' DTComTitle is passed twice because it holds both purchases and returns; the Type

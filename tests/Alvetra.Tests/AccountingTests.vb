@@ -597,6 +597,64 @@ Public Class AccountingTests
 
 
     ''' <summary>
+    ''' Export to QuickBooks, on a machine with a comma decimal separator and day-first dates: a
+    ''' day of cash sales, ticked on both its rows (two clients), one bill of it exported before,
+    ''' and a credit invoice. With the import folder missing nothing is marked exported; once it is
+    ''' there, a second Export writes the day once, its sales (of the bills not yet exported)
+    ''' balancing its payments, in the importer's number and date formats, and the invoice's fields
+    ''' under their own headers; then every bill is marked exported.
+    ''' </summary>
+    <Fact>
+    Public Sub QuickBooksExportWritesEachDayOnceAndBalanced()
+        Run("INSERT INTO [Type] (TypeNo, TypeName, SaleAccNo, CostAccNo, CostGoodsSoldNo) VALUES (33, 'Drugs', '4101', '1301', '5101'); " &
+            "INSERT INTO Stock (ProdNumber, ProdName, ProdType) VALUES (3301, 'Syrup', 33); " &
+            "INSERT INTO Clients (ClientNo, ClientName) VALUES (3301, 'Rami'); INSERT INTO Clients (ClientNo, ClientName) VALUES (3302, 'Nour')")
+        ' Bill, client, quantity, credit, exported: each line sells 100 plus 10% VAT, paid in full.
+        For Each b In {({3301, 3301, 1, 0, 1}), ({3302, 3301, 2, 0, 0}), ({3303, 3302, 3, 0, 0}), ({3304, 3302, 1, 1, 0})}
+            Run("INSERT INTO BillTitle (BillNo, BillYear, BillDate, ClientNo, Credit, ExprtAcc, BillCurrency, BillLowRate, BillGlobalDisc, BillTotalTtc) " &
+                "VALUES (@p0, 2033, '2033-04-10 09:30', @p1, @p2, @p3, 1, 1, 0, @p4); " &
+                "INSERT INTO BillDetails (BillNo, BillYear, ProdNumber, Quantity, Sale, Vat, Cost, Discount) VALUES (@p0, 2033, 3301, @p5, 100, 10, 40, 0); " &
+                "INSERT INTO BillSettl (BillNo, BillYear, Type, Amount, CurrNo) VALUES (@p0, 2033, @p6, @p4, 1)",
+                b(0), b(1), b(3), b(4), 110 * b(2), b(2), If(b(3) = 1, 9, 1))
+        Next
+        ' The program's C:\QuickBooks\Import is the folder C:/QuickBooks/Import of the working folder under Mono.
+        If IO.Directory.Exists("C:/QuickBooks") Then IO.Directory.Delete("C:/QuickBooks", True)
+        Dim saved = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Dim qb = Forms.ExportQuickBook
+        Try
+            qb.Show()
+            Application.DoEvents()
+            For Each r In qb.grdSalesCash.Rows.Cast(Of DataGridViewRow)().Where(Function(x) CDate(x.Cells("Date").Value) = New Date(2033, 4, 10))
+                r.Cells("Export").Value = True
+            Next
+            qb.grdSalesCredit.Rows.Cast(Of DataGridViewRow)().Single(Function(x) CInt(x.Cells("InvNo").Value) = 3304).Cells("Export").Value = True
+            Dim msgs = Answering(Sub() qb.btnExport.PerformClick())
+            Assert.Contains("Folder C:\QuickBooks\Import Does not Exist, you have to created first", msgs)
+            Assert.Equal(0, CInt(Run("SELECT COUNT(*) FROM BillTitle WHERE BillYear = 2033 AND BillNo > 3301 AND ExprtAcc = 1").Rows(0)(0)))
+            IO.Directory.CreateDirectory("C:/QuickBooks/Import")
+            msgs = Answering(Sub() qb.btnExport.PerformClick())
+            Assert.Equal("All Selected Invoices has been Exported Successfully", msgs.Last())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = saved
+            If Not qb.IsDisposed Then qb.Close()
+        End Try
+
+        Dim lines = IO.File.ReadAllLines("C:/QuickBooks/Import/Import.iif")
+        Dim day = lines.Where(Function(l) l.StartsWith("TRNS,3303/2033,CASH SALE,")).Select(Function(l) l.Split(","c)).ToList()
+        Assert.Single(day)
+        Assert.Equal({"04/10/2033", "550.00"}, {day(0)(3), day(0)(7)})
+        Dim sales = lines.Where(Function(l) l.StartsWith("SPL,3303/2033,CASH SALE,04/10/2033,4101,")).Select(Function(l) l.Split(","c)(7))
+        Assert.Equal({"-550.00"}, sales)
+        Dim at = Array.FindIndex(lines, Function(l) l.StartsWith("TRNS,3304/2033,INVOICE,"))
+        Dim head = lines.Take(at).Last(Function(l) l.StartsWith("!TRNS,")).Split(","c).ToList()
+        Dim inv = lines(at).Split(","c)
+        Assert.Equal({"Nour", "04/10/2033"}, {inv(head.IndexOf("ADDR1")), inv(head.IndexOf("DUEDATE"))})
+        Assert.Equal(4, CInt(Run("SELECT COUNT(*) FROM BillTitle WHERE BillYear = 2033 AND BillNo BETWEEN 3301 AND 3304 AND ExprtAcc = 1").Rows(0)(0)))
+        IO.Directory.Delete("C:/QuickBooks", True)
+    End Sub
+
+    ''' <summary>
     ''' Check Statement while no bank has accounts yet, so its bank list stays empty: View lists
     ''' the checks, and with Requested Bank lists none, instead of failing; a wildcard typed inside
     ''' the name searched for is taken as a letter.
