@@ -229,13 +229,13 @@ Partial Public Class FinancialStatement
             DateTimePicker1.Value = "01-01-" & nupYear.Value
             DateTimePicker2.Value = New Date(Convert.ToInt32(nupYear.Value), 3, Date.DaysInMonth(Convert.ToInt32(nupYear.Value), 3))
         ElseIf cboQuarter.SelectedIndex = 1 Then
-            DateTimePicker1.Value = "04-01-" & nupYear.Value
+            DateTimePicker1.Value = New Date(Convert.ToInt32(nupYear.Value), 4, 1)
             DateTimePicker2.Value = New Date(Convert.ToInt32(nupYear.Value), 6, Date.DaysInMonth(Convert.ToInt32(nupYear.Value), 6))
         ElseIf cboQuarter.SelectedIndex = 2 Then
-            DateTimePicker1.Value = "07-01-" & nupYear.Value
+            DateTimePicker1.Value = New Date(Convert.ToInt32(nupYear.Value), 7, 1)
             DateTimePicker2.Value = New Date(Convert.ToInt32(nupYear.Value), 9, Date.DaysInMonth(Convert.ToInt32(nupYear.Value), 9))
         ElseIf cboQuarter.SelectedIndex = 3 Then
-            DateTimePicker1.Value = "10-01-" & nupYear.Value
+            DateTimePicker1.Value = New Date(Convert.ToInt32(nupYear.Value), 10, 1)
             DateTimePicker2.Value = New Date(Convert.ToInt32(nupYear.Value), 12, Date.DaysInMonth(Convert.ToInt32(nupYear.Value), 12))
         ElseIf cboQuarter.SelectedIndex = 4 Then
             DateTimePicker1.Value = "01-01-" & nupYear.Value
@@ -478,7 +478,7 @@ Partial Public Class FinancialStatement
             ' the picker format.
             objDateFromTo.Text = "Statement from " & DateTimePicker1.Value.Day & "/" & DateTimePicker1.Value.Month & "/" & DateTimePicker1.Value.Year & " to " & DateTimePicker2.Value.Day & "/" & DateTimePicker2.Value.Month & "/" & DateTimePicker2.Value.Year
         Else
-            objDateFromTo.Text = "Statement of Date: " & DateTimePicker1.Value.Day & "/" & DateTimePicker1.Value.Month & "/" & DateTimePicker1.Value.Year
+            objDateFromTo.Text = "Statement of Date: " & DateTimePicker0.Value.Day & "/" & DateTimePicker0.Value.Month & "/" & DateTimePicker0.Value.Year
         End If
         Dim objTotDisc As TextObject = CType(pReport.ReportDefinition.ReportObjects("txtTotDisc"), TextObject)
         objTotDisc.Text = txtTotalProfit.Text

@@ -220,6 +220,31 @@ Public Class AccountingTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Financial Statement's quarters start on 1 April, 1 July and 1 October on a machine that
+    ''' writes the day first, as the form shows its dates.
+    ''' </summary>
+    <Fact>
+    Public Sub FinancialStatementQuartersOnADayFirstMachine()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Dim fs = Forms.FinancialStatement
+            fs.Show()
+            fs.rbtnSelectedYear.Checked = True
+            fs.nupYear.Value = 2034
+            Dim starts As New List(Of Date)
+            For q As Integer = 0 To 3
+                fs.cboQuarter.SelectedIndex = q
+                starts.Add(fs.DateTimePicker1.Value.Date)
+            Next
+            fs.Close()
+            Assert.Equal({#1/1/2034#, #4/1/2034#, #7/1/2034#, #10/1/2034#}, starts)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
     <Fact>
     Public Sub TrialBalanceAndProfitAndLossOfAFewVouchers()
         PostVoucher(New Date(2031, 3, 5), "TB-1", Cash, Revenue, 1000D)
