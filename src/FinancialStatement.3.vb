@@ -218,9 +218,9 @@ Partial Public Class FinancialStatement
 
                 ElseIf .Columns.Contains("Year") And .Columns.Contains("Month") Then
                     ' Both the month and year flags are passed. Month 3 and Year 2024 become the
-                    ' text "3-1-2024", which is converted to the SelectedDate parameter
-                    ' implicitly.
-                    FillGrdDetails(.CurrentRow.Cells("CategoryId").Value, , True, True, grd.CurrentRow.Cells("Month").Value & "-1-" & grd.CurrentRow.Cells("Year").Value)
+                    ' date 1 March 2024, built directly from the numbers and passed as the
+                    ' SelectedDate parameter.
+                    FillGrdDetails(.CurrentRow.Cells("CategoryId").Value, , True, True, New Date(CInt(grd.CurrentRow.Cells("Year").Value), CInt(grd.CurrentRow.Cells("Month").Value), 1))
 
                 ' A year summary has no Month column. This is what separates it from the monthly
                 ' branch above. Year 2024 becomes "1-1-2024".
