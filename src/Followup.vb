@@ -163,7 +163,7 @@ Public Class Followup
             If pBelbeNor = True Then
                 .Columns("FollowUpDate").Visible = False
                 .Columns("FollowUpEmpName").Visible = False
-                .Columns("Days").Width = 0
+                .Columns("Days").Visible = False
             End If
         End With
 

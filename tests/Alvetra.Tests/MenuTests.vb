@@ -79,6 +79,30 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
+    ''' The clinic's (BelbeNor) Follow up screen lays out its remarks grid with the days column
+    ''' hidden (its width was set to 0, below the column's minimum, which threw).
+    ''' </summary>
+    <Fact>
+    Public Sub ClinicFollowupLaysOutItsRemarksWithoutTheDays()
+        Dim errs As New List(Of String)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) errs.Add(e.Exception.ToString())
+        AddHandler Application.ThreadException, onError
+        Module1.pBelbeNor = True
+        Try
+            Dim f = Forms.Followup
+            f.Show()
+            Application.DoEvents()
+            f.ResizeForm()
+            Assert.False(f.grdRemarks.Columns("Days").Visible)
+            f.Close()
+        Finally
+            Module1.pBelbeNor = False
+            RemoveHandler Application.ThreadException, onError
+        End Try
+        Assert.True(errs.Count = 0, String.Join(vbLf, errs))
+    End Sub
+
+    ''' <summary>
     ''' Attendance > Time Report shows the first employee's punches of this month: the day, the
     ''' date, the start and end times, the hidden key, employee and hours, and the note column.
     ''' </summary>
