@@ -27,8 +27,9 @@ Partial Public Class Form1
                 Me.txtSQL.SelectAll()
 
             Case Else ' If you press any other key, the default behavior (and base class) should handle this.
-                MyBase.ProcessDialogKey(keyData)
+                Return MyBase.ProcessDialogKey(keyData)
         End Select
+        Return True
 
     End Function
 
@@ -52,6 +53,7 @@ Partial Public Class Form1
                 .Fill(objTable)
             Catch eX As System.Data.SqlClient.SqlException
                 MsgBox(eX.Message)
+                Exit Sub
             End Try
         End With
 
@@ -92,6 +94,7 @@ Partial Public Class Form1
                 .Fill(objTable)
             Catch eX As System.Data.SqlClient.SqlException
                 MsgBox(eX.Message)
+                Exit Sub
             End Try
 
             With Me.grdColumns
@@ -122,6 +125,7 @@ Partial Public Class Form1
                 .Fill(objTable)
             Catch eX As System.Data.SqlClient.SqlException
                 MsgBox(eX.Message)
+                Exit Sub
             End Try
         End With
 
@@ -151,6 +155,7 @@ Partial Public Class Form1
                 .Fill(objTable)
             Catch eX As System.Data.SqlClient.SqlException
                 MsgBox(eX.Message)
+                Exit Sub
             End Try
         End With
 
