@@ -140,10 +140,10 @@ Partial Public Class Form1
                     Dim strSQL3 As String
                     Dim strSQL4 As String
 
-                    ' Reads the target's own rowversions as bigint. A failure here ends the whole
+                    ' Reads the source's own rowversions as bigint. A failure here ends the whole
                     ' run, so tables after this one in the grid are not processed.
                     command = New SqlDataAdapter("SELECT CONVERT(BIGINT, TsPrimary) AS TsPrimary FROM " & strTable & " " & _
-                        "WHERE TsPrimary IS NOT NULL ORDER BY TsPrimary", SynchConncetion2)
+                        "WHERE TsPrimary IS NOT NULL ORDER BY TsPrimary", SynchConncetion1)
 
                     Try
                         command.Fill(table)
@@ -152,11 +152,13 @@ Partial Public Class Form1
                     End Try
                     STotalRowCount = table.Rows.Count
 
+                    Dim strCopyError As String = ""
                     EmptyTable("SynchTsTemp", SynchConncetion1)
-                    CopyDataToSQLTable(table, "SynchTsTemp", SynchConncetion1)
+                    CopyDataToSQLTable(table, "SynchTsTemp", SynchConncetion1, strCopyError)
+                    If strCopyError <> "" Then MsgBox(strCopyError) : Exit Sub
 
 
-                    ' Lists the target TsPrimary values staged in SynchTsTemp that no source row
+                    ' Lists the source TsPrimary values staged in SynchTsTemp that no source row
                     ' carries in TsForeign. The DELETE below keeps only target rows whose
                     ' TsForeign is in this set.
                     strSQL3 = "SELECT CONVERT(BIGINT, a.TsPrimary) AS TsPrimary FROM " & _
@@ -168,15 +170,18 @@ Partial Public Class Form1
                     Try
                         command2.Fill(table3)
                     Catch SqlEx2 As SqlException
+                        MsgBox(SqlEx2.Message)
+                        Exit Sub
                     End Try
 
                     EmptyTable("SynchTsTemp", SynchConncetion2)
-                    CopyDataToSQLTable(table3, "SynchTsTemp", SynchConncetion2)
+                    CopyDataToSQLTable(table3, "SynchTsTemp", SynchConncetion2, strCopyError)
+                    If strCopyError <> "" Then MsgBox(strCopyError) : Exit Sub
 
                     ' Removes every target row whose TsForeign, read as bigint, is not in
                     ' SynchTsTemp. Rows with a NULL TsForeign never match, so rows added on the
-                    ' target directly are deleted too. If SynchTsTemp is empty, for instance
-                    ' because the copy above failed, the whole table is emptied.
+                    ' target directly are deleted too. If SynchTsTemp is empty, because the
+                    ' source table has no rows, the whole table is emptied.
                     Dim SqlCommand2 As SqlCommand = New SqlCommand("DELETE FROM " & strTable & " " & _
                         "FROM " & strTable & " a LEFT OUTER JOIN SynchTsTemp b " & _
                         "     ON CONVERT(BIGINT, a.TsForeign) = b.TsPrimary  " & _
@@ -290,8 +295,11 @@ Partial Public Class Form1
         ' Application.DoEvents runs throughout the sync, so the button is disabled to stop a
         ' second click from starting a nested run on the same shared connections.
         btnSynch.Enabled = False
-        SynchDataOld()
-        btnSynch.Enabled = True
+        Try
+            SynchDataOld()
+        Finally
+            btnSynch.Enabled = True
+        End Try
     End Sub
 
     ''' <summary>
@@ -314,10 +322,12 @@ Partial Public Class Form1
         ' is attached once per copy.
         ss.NotifyAfter = 1
         Try
+            TempSqlConnection.Open()
             ss.WriteToServer(dt)
         Catch ex As Exception
             strError = ex.Message
         Finally
+            TempSqlConnection.Close()
             dt.Dispose()
         End Try
     End Sub
@@ -385,11 +395,11 @@ Partial Public Class Form1
         Dim text As String = My.Computer.FileSystem.ReadAllText(txtTextFilePath.Text)
 
         mytable = New DataTable
+        Dim MyStreamReader As StreamReader = Nothing
         Try
 
-            Dim MyStreamReader As StreamReader
             Dim MyTimeString As String
-            MyStreamReader = New StreamReader(txtFoxProwFilePath.Text)
+            MyStreamReader = New StreamReader(txtTextFilePath.Text)
 
             With mytable
                 If .Columns.Count = 0 Then
@@ -464,6 +474,8 @@ Partial Public Class Form1
 
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            If MyStreamReader IsNot Nothing Then MyStreamReader.Close()
         End Try
 
         ' Clearing DataSource first makes the grid drop the previous table's columns before
@@ -480,17 +492,16 @@ Partial Public Class Form1
     Private Sub ReadYahooTextFile()
         Dim myrow As DataRow
         Dim mytable As New DataTable
+        Dim MyStreamReader As StreamReader = Nothing
 
         Try
-
-            Dim MyStreamReader As StreamReader
 
             Dim MyTimeString As String
             Dim MyPerson As String
             Dim MyMessage As String
             Dim MyDateString As String
             Dim MyTimeOnly As String
-            MyStreamReader = New StreamReader("D:\Desktop\archive.txt")
+            MyStreamReader = New StreamReader(txtTextFilePath.Text)
 
             With mytable
                 If .Columns.Count = 0 Then
@@ -571,6 +582,8 @@ Partial Public Class Form1
 
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            If MyStreamReader IsNot Nothing Then MyStreamReader.Close()
         End Try
 
         grdResult.DataSource = Nothing

@@ -409,6 +409,48 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
+    ''' Synchronise copies a ticked table to another database, 300 rows a run: a second run keeps
+    ''' the rows the first one copied and brings the rest.
+    ''' </summary>
+    <Fact>
+    Public Sub SynchroniseKeepsTheCopiedRowsAndBringsTheRest()
+        Run("CREATE DATABASE SynchTarget9903")
+        Run("CREATE TABLE SynchTest9903 (Id int NOT NULL)")
+        Using conn As New SqlConnection(Fx.ConnectionString("SynchTarget9903"))
+            conn.Open()
+            Call New SqlCommand("CREATE TABLE SynchTest9903 (Id int NOT NULL)", conn).ExecuteNonQuery()
+        End Using
+        Run(String.Join("; ", Enumerable.Range(1, 350).Select(Function(n) "INSERT INTO SynchTest9903 (Id) VALUES (" & n & ")")))
+        Using f As New Form1
+            f.Show()
+            f.TabControl1.SelectedTab = f.TabPage2
+            Dim servers As New DataTable
+            servers.Columns.Add("ServerName") : servers.Columns.Add("DataSource")
+            servers.Rows.Add("Local9903", "127.0.0.1," & Fx.Port)
+            For Each cbo In {f.cboFromServer, f.cboToServer}
+                cbo.DataSource = servers.Copy()
+                cbo.DisplayMember = "ServerName" : cbo.ValueMember = "DataSource"
+            Next
+            f.txtUserName.Text = Fx.Login : f.txtPassword.Text = Fx.Password
+            f.btnShowFromDatabase.PerformClick()
+            f.btnShowToDatabase.PerformClick()
+            f.cboFromDatabase.SelectedValue = SqlServerFixture.DatabaseName
+            f.cboToDatabase.SelectedValue = "SynchTarget9903"
+            f.btnShowTables.PerformClick()
+            Dim target = Function() CInt(Run("SELECT COUNT(*) FROM SynchTarget9903.dbo.SynchTest9903").Rows(0)(0))
+            f.grdTables2.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("TableName").Value) = "SynchTest9903").Cells("Select").Value = True
+            Try
+                Assert.Empty(OutsideRun.Answering(Sub() f.btnSynch.PerformClick()))
+                Assert.Equal(300, target())
+                Assert.Empty(OutsideRun.Answering(Sub() f.btnSynch.PerformClick()))
+                Assert.Equal(350, target())
+            Finally
+                Run("DROP TABLE SynchTest9903")
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' External Ip Address writes what the service of the program's setting answers (here the
     ''' HTTP server of stubs/Servers, from a file).
     ''' </summary>
