@@ -166,15 +166,17 @@ Partial Public Class Form1
             .Dispose()
         End With
 
-        dlg.FileName = Application.ExecutablePath
         If dlg.FileName = Nothing Then Exit Sub
-        Dim FilePath As String = Application.ExecutablePath
+        Dim FilePath As String = dlg.FileName
         Dim DirInfo As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(FilePath)
         Try
-            Dim fi As New System.IO.FileStream(FilePath, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Read)
-            Dim reader As New System.IO.BinaryReader(fi)
-            ' Read the data
-            Dim data() As Byte = reader.ReadBytes(CInt(reader.BaseStream.Length))
+            Dim data() As Byte
+            Using fi As New System.IO.FileStream(FilePath, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Read)
+                Using reader As New System.IO.BinaryReader(fi)
+                    ' Read the data
+                    data = reader.ReadBytes(CInt(reader.BaseStream.Length))
+                End Using
+            End Using
             System.IO.File.WriteAllBytes(FilePath, data)
 
             Dim app As Object = shObj.NameSpace(FilePath)
