@@ -69,9 +69,9 @@ Public Class FtpServer
                 newNode.Tag = 1
 
             Else
-                Dim intSize As Integer
-                ' This is an implicit String-to-Integer conversion. A blank or non-numeric size
-                ' column, or a size above Integer.MaxValue, throws.
+                Dim intSize As Long
+                ' This is an implicit String-to-Long conversion. A blank or non-numeric size
+                ' column, or a size above Long.MaxValue, throws.
                 intSize = file.Substring(17, 22)
                 Dim newNode As TreeNode = WebsiteTree.Nodes.Add(FileSize, FileSize & "          " & ConvertFromBytes(intSize) & "     " & DateTime, 2, 2)
                 newNode.Tag = 0
@@ -89,9 +89,11 @@ Public Class FtpServer
                 ' FullPath joins node texts with "\". The last segment is swapped for the key so
                 ' the size and date text drop out: "Dir\a.zip   1.50 KB ..." becomes "Dir/a.zip".
                 filePath = filePath.Substring(0, filePath.LastIndexOf("/")) & "/" & WebsiteTree.SelectedNode.Name
+            Else
+                filePath = WebsiteTree.SelectedNode.Name
             End If
             txtLink.Text = txtServerIP.Text & txtFtpLink.Text & "/" & filePath
-            txtLink.Text = txtLink.Text.Replace("ftp.", "")
+            txtLink.Text = txtServerIP.Text.Replace("ftp.", "") & txtLink.Text.Substring(txtServerIP.Text.Length)
 
         Catch ex As Exception
 
@@ -117,7 +119,7 @@ Public Class FtpServer
                 newNode.Tag = 1
 
             Else
-                Dim intSize As Integer
+                Dim intSize As Long
                 intSize = file.Substring(17, 22)
                 Dim newNode As TreeNode = WebsiteTree.SelectedNode.Nodes.Add(FileSize, FileSize & "          " & ConvertFromBytes(intSize) & "     " & DateTime, 2, 2)
                 newNode.Tag = 0
@@ -130,6 +132,7 @@ Public Class FtpServer
         WebsiteTree.SelectedNode.ExpandAll()
     End Sub
     Private Sub btnDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDownload.Click
+        If WebsiteTree.SelectedNode Is Nothing Then Exit Sub
         Dim str As String
         str = "Would You Like To Decompress The File After Download it?"
         Dim Response = MessageBox.Show(str, "Download", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
@@ -142,6 +145,7 @@ Public Class FtpServer
 
     End Sub
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+        If WebsiteTree.SelectedNode Is Nothing Then Exit Sub
         If MessageBox.Show("Are you sure you want to Delete The File " & WebsiteTree.SelectedNode.Text & "?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes Then
             AlvetraClass.setMyCursor(Me, True)
             AlvetraClass.DeleteFTPFile(txtLink.Text, strFtpUser, strFtpPassword)
@@ -149,6 +153,7 @@ Public Class FtpServer
         End If
     End Sub
     Private Sub btnCreateDirectory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreateDirectory.Click
+        If WebsiteTree.SelectedNode Is Nothing Then Exit Sub
         If MessageBox.Show("Are you sure you want to Create Directory?" & WebsiteTree.SelectedNode.Text & "?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes Then
             Dim str = InputBox("Please enter Directory name", "Directory Name")
             ' Cancel in InputBox also returns "", so it ends here.

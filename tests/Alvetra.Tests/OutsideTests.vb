@@ -361,20 +361,33 @@ Public Class OutsideTests
 
     ''' <summary>
     ''' The FTP Server form lists the server's folder (stubs/Servers/start.sh) read by its fixed
-    ''' columns: folders by name, files with their size.
+    ''' columns: folders by name, files with their size, a backup of 2.5 GB too. A file picked at
+    ''' the top of the tree is linked by its name, without the size and date shown beside it.
     ''' </summary>
     <Fact>
     Public Sub FtpServerFormListsTheServerFolder()
         Dim folder = Path.Combine(ServersDir, "www", "Software_Updates")
         Directory.CreateDirectory(Path.Combine(folder, "Alvetra"))
         File.WriteAllText(Path.Combine(folder, "notes.txt"), "twelve bytes")
-        Using f As New FtpServer
-            f.Show()
-            f.btnView.PerformClick()
-            Dim nodes = f.WebsiteTree.Nodes.Cast(Of TreeNode)().ToDictionary(Function(n) n.Name, Function(n) n.Text)
-            Assert.Equal("Alvetra", nodes("Alvetra"))
-            Assert.StartsWith("notes.txt          12 Bytes", nodes("notes.txt"))
+        ' A sparse file: its size is listed, no disk is used.
+        Dim big = Path.Combine(folder, "full-backup.zip")
+        Using fs As New FileStream(big, FileMode.Create)
+            fs.SetLength(2684354560L)
         End Using
+        Try
+            Using f As New FtpServer
+                f.Show()
+                f.btnView.PerformClick()
+                Dim nodes = f.WebsiteTree.Nodes.Cast(Of TreeNode)().ToDictionary(Function(n) n.Name, Function(n) n.Text)
+                Assert.Equal("Alvetra", nodes("Alvetra"))
+                Assert.StartsWith("notes.txt          12 Bytes", nodes("notes.txt"))
+                Assert.StartsWith("full-backup.zip          " & 2.5D.ToString("n2") & " GB", nodes("full-backup.zip"))
+                f.WebsiteTree.SelectedNode = f.WebsiteTree.Nodes("notes.txt")
+                Assert.EndsWith("/Software_Updates/notes.txt", f.txtLink.Text)
+            End Using
+        Finally
+            File.Delete(big)
+        End Try
     End Sub
 
     ''' <summary>An announcement sent with the program's mail settings reaches the SMTP server.</summary>
