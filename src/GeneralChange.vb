@@ -399,11 +399,21 @@ Public Class GeneralChange
 
         If ckBxVAT.Checked Then
             ' No trailing space is needed here, because the next fragment starts with a comma.
-            ChangeQty.strWhereStock += ",VAT = " & CDec(txtVat.Text)
+            ChangeQty.strWhereStock += ",VAT = " & CDec(txtVat.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
         End If
 
         If ckCDiscount.Checked Then
-            ChangeQty.strWhereStock += ",CDiscount = " & CDec(txtCDiscount.Text)
+            Dim decCDiscount As Decimal
+            If Not Decimal.TryParse(txtCDiscount.Text, decCDiscount) Then
+                MsgBox("You need To enter a valid Customer Discount before Save!", vbCritical, "Attention")
+
+                ChangeQty.strWhereStock = ""
+                ChangeQty.strWhereWarehouse = ""
+                ChangeQty.strWhereZoneBin = ""
+
+                Exit Sub
+            End If
+            ChangeQty.strWhereStock += ",CDiscount = " & decCDiscount.ToString(System.Globalization.CultureInfo.InvariantCulture)
         End If
 
         If ckBxDisc.Checked Then
@@ -420,11 +430,11 @@ Public Class GeneralChange
 
             If rbtnAddToPriceAmount.Checked Then
                 ' Adds a fixed amount. For example, Sale 200 with 5.00 becomes 205.
-                ChangeQty.strWhereStock += ",Sale = Sale + " & CDec(txtAddToPrice.Text) & " "
+                ChangeQty.strWhereStock += ",Sale = Sale + " & CDec(txtAddToPrice.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
             ElseIf rbtnAddToPricePrecentage.Checked Then
                 ' Raises by a percentage. For example, Sale 200 with 10.00 becomes 200 +
                 ' (200*10)/100 = 220.
-                ChangeQty.strWhereStock += ",Sale = Sale + ((Sale*" & CDec(txtAddToPrice.Text) & ")/100) "
+                ChangeQty.strWhereStock += ",Sale = Sale + ((Sale*" & CDec(txtAddToPrice.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")/100) "
             End If
 
         End If

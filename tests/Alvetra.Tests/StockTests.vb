@@ -932,4 +932,20 @@ Public Class StockTests
         Assert.Equal({"Are You Sure You Want To Delete This Consignment?"}, msgs.ToArray())
     End Sub
 
+    ''' <summary>
+    ''' The bulk change of the selected items (Change Qty > Transfer) with Customer Discount ticked
+    ''' and its box left empty asks for the discount and builds no change, instead of failing.
+    ''' </summary>
+    <Fact>
+    Public Sub BulkChangeAsksForAnEmptyCustomerDiscount()
+        If ModuleConfigure.pInterface Is Nothing Then ModuleConfigure.pInterface = ModuleConfigure.FillInterfaceConfigure()
+        Using f As New GeneralChange
+            f.Show()
+            f.ckCDiscount.Checked = True
+            f.txtCDiscount.Text = ""
+            Assert.Equal({"You need To enter a valid Customer Discount before Save!"}, Answering(Sub() f.btnSave.PerformClick()))
+            Assert.Equal("", Forms.ChangeQty.strWhereStock)
+        End Using
+    End Sub
+
 End Class
