@@ -865,6 +865,7 @@ Public Class GeneralLedger
             txtTotItems.Text = .RowCount.ToString("n0")
             btnPrint.Enabled = False
             btnExport.Enabled = False
+            PanelSearch.Visible = False
 
             If DTDetails.Rows.Count <> 0 Then
                 ' Print is enabled only in this view; the other views switch it off.
@@ -1201,7 +1202,7 @@ Public Class GeneralLedger
                             DV.RowFilter = sSearchBy & " = " & recNumber
                         End If
                     ElseIf ColType = "System.DateTime" Then
-                        DV.RowFilter = sSearchBy & " LIKE '" & txtSearch.Text.Replace("'", "''") & "%'"
+                        DV.RowFilter = "CONVERT(" & sSearchBy & ", 'System.String') LIKE '" & txtSearch.Text.Replace("'", "''") & "%'"
                     End If
                     ' Empty text removes the filter for every column type.
                     If txtSearch.TextLength = 0 Then DV.RowFilter = Nothing
