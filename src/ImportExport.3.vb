@@ -72,7 +72,7 @@ Partial Public Class ImportExport
         End Try
 
         ''BillDetails ''''''''''''''''''''''''''''''''''''''''''''''''''
-        Cmd2.CommandText = "ALTER TABLE BillDetails ADD ProdBarcode VARCHAR(50) NOT NULL; "
+        Cmd2.CommandText = "ALTER TABLE BillDetails ADD ProdBarcode VARCHAR(50) NULL; "
         ' ProdBarcode is a temporary column that carries each line's barcode until it is mapped to
         ' ProdNumber. Errors are ignored so that a column left by an earlier run does not stop the
         ' import.
@@ -83,8 +83,8 @@ Partial Public Class ImportExport
         End Try
         If RBtnApothicaire.Checked = True Or RBtnPhoenix.Checked = True Then
             Cmd2.CommandText = "DELETE FROM BillDetails "
-            ' Null source values get fixed defaults. ProdBarcode falls back to 1 so that the NOT
-            ' NULL column is always filled.
+            ' Null source values get fixed defaults. ProdBarcode falls back to 1 so that the
+            ' column is always filled.
             Cmd.CommandText = "INSERT INTO BillDetails IN '' " & SQlConn & " SELECT BILL_PRD.FACT_NO AS BillNo, (BILL_PRD.FACT_YEAR+2000) AS BillYear, IIf(BILL_PRD.TYP_MV IS NULL,1,BILL_PRD.TYP_MV) AS BillType, 0 AS ProdNumber, IIf(BILL_PRD.QTY IS NULL,1,BILL_PRD.QTY) AS Quantity, BILL_PRD.EXP_DATE AS ExpDate, IIf(BILL_PRD.DISC IS NULL,0,BILL_PRD.DISC) AS Discount, IIf(BILL_PRD.ACHAT IS NULL,0,BILL_PRD.ACHAT) AS Cost, IIf(BILL_PRD.VENTE IS NULL,0,BILL_PRD.VENTE) AS Sale, IIf(BILL_PRD.VAT IS NULL,0,BILL_PRD.VAT) AS Vat, IIf(BILL_PRD.ITE_WARE IS NULL,1,BILL_PRD.ITE_WARE) AS WareNo, 0 AS Id, 'PcSale' AS StationId, IIf(BILL_PRD.PROD_NO IS NULL,1,BILL_PRD.PROD_NO) AS ProdBarcode FROM BILL_PRD;"
         ElseIf RBtnData.Checked = True Then
             Cmd2.CommandText = "DELETE FROM BillDetails "
@@ -191,7 +191,7 @@ Partial Public Class ImportExport
 
 
         ''ComDetails '''''''''''''''''''''''''''''''''''''''''
-        Cmd2.CommandText = "ALTER TABLE ComDetails ADD ProdBarcode VARCHAR(50) NOT NULL; "
+        Cmd2.CommandText = "ALTER TABLE ComDetails ADD ProdBarcode VARCHAR(50) NULL; "
         Try
             Cmd2.ExecuteNonQuery()
         Catch ex As SqlException
@@ -200,7 +200,7 @@ Partial Public Class ImportExport
 
         Cmd2.CommandText = "DELETE FROM ComDetails"
         ' The inner join on five columns drops order lines that have no matching COM_ITEM row.
-        ' Null PROD_NO lines are excluded because ProdBarcode is NOT NULL.
+        ' Null PROD_NO lines are excluded because they cannot be matched to a Stock barcode.
         Cmd.CommandText = "INSERT INTO ComDetails IN '' " & SQlConn & " SELECT COM_PRD.COM_NO AS ComNo, (COM_PRD.YEAR_COM+2000) AS ComYear, 0 AS ProdNumber, COM_PRD.QTY AS Quantity, IIf(COM_PRD.OFFER <> 0,1,0) AS Offer, COM_ITEM.EXP_DATE AS ExpDate, COM_PRD.DISC AS Discount, COM_PRD.PUBLIC AS Cost, COM_PRD.DEVISE_COM AS CostCurr, COM_PRD.VENTE AS Sale, COM_PRD.DEVISE_VNT AS SaleCurr, COM_PRD.VAT AS Vat, COM_ITEM.WAREHOUSE AS WareNo, 0 AS Id, 'Pc' AS StationId, 10 AS Siz, 10 AS Col, 0 AS Initial, COM_PRD.PROD_NO AS ProdBarcode FROM COM_PRD INNER JOIN COM_ITEM ON (COM_PRD.OFFER = COM_ITEM.OFFER) AND (COM_PRD.QTY = COM_ITEM.QTY_COM) AND (COM_PRD.PROD_NO = COM_ITEM.PROD_NO) AND (COM_PRD.COM_NO = COM_ITEM.COM_NO) AND (COM_PRD.YEAR_COM = COM_ITEM.YEAR_COM) WHERE (((COM_PRD.PROD_NO) Is Not Null));"
         Call processBar()
         Try
