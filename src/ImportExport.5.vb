@@ -248,14 +248,12 @@ Partial Public Class ImportExport
                         "   OR YEAR(date_Fac) < " & To_Year & _
                         "    OR YEAR(date_Fac) > " & After_Year & _
                         "    OR Client_No = 0 " & _
-                        "   OR Fact_YEAR < " & CInt(To_Year.Substring(2, 2)) & _
-                        "    OR Fact_YEAR > " & CInt(After_Year.Substring(2, 2)) & _
+                        "   OR " & YearOutside("Fact_YEAR", To_Year, After_Year) & _
                         "    OR Fact_Year IS NULL " & _
                         "   OR Fact_NO = 0"
             ' Lines are tested on their own columns only. A line whose header was removed by the
             ' previous statement stays unless it fails a test here. Only ITE_WARE 1 is kept.
-            FixSQL(2) = "DELETE FROM Bill_prd WHERE(Fact_YEAR < " & CInt(To_Year.Substring(2, 2)) & ")" & _
-                        "    OR Fact_YEAR > " & CInt(After_Year.Substring(2, 2)) & _
+            FixSQL(2) = "DELETE FROM Bill_prd WHERE " & YearOutside("Fact_YEAR", To_Year, After_Year) & _
                         "    OR Fact_Year IS NULL " & _
                         "   OR Fact_No IS NULL " & _
                         "   OR Prod_No IS NULL " & _
@@ -264,8 +262,7 @@ Partial Public Class ImportExport
                         "   OR ITE_WARE <> 1"
             ' Removes rows with DEVISE_VER outside 1 to 2, and rows with a zero receipt number or
             ' payment type.
-            FixSQL(3) = "DELETE FROM Recu_prd WHERE YEAR_REC < " & CInt(To_Year.Substring(2, 2)) & _
-                        "    OR YEAR_REC > " & CInt(After_Year.Substring(2, 2)) & _
+            FixSQL(3) = "DELETE FROM Recu_prd WHERE " & YearOutside("YEAR_REC", To_Year, After_Year) & _
                         "    OR Year_REC IS NULL " & _
                         "   OR RECU_No IS NULL " & _
                         "   OR RECU_No = 0 " & _
@@ -292,14 +289,12 @@ Partial Public Class ImportExport
             FixSQL(6) = "DELETE FROM Com_tit WHERE date_Com Is NULL " & _
                         "   OR YEAR(date_Com) < " & To_Year & _
                         "    OR YEAR(date_Com) > " & After_Year & _
-                        "    OR YEAR_Com < " & CInt(To_Year.Substring(2, 2)) & _
-                        "    OR YEAR_Com > " & CInt(After_Year.Substring(2, 2)) & _
+                        "    OR " & YearOutside("YEAR_Com", To_Year, After_Year) & _
                         "    OR YEAR_Com IS NULL " & _
                         "   OR Com_NO = 0 "
             ' Both currency columns must lie between 1 and 2. As with Bill_prd, lines are filtered
             ' without reference to the header table.
-            FixSQL(7) = "DELETE FROM Com_prd WHERE(YEAR_Com < " & CInt(To_Year.Substring(2, 2)) & ")" & _
-                        "    OR YEAR_Com > " & CInt(After_Year.Substring(2, 2)) & _
+            FixSQL(7) = "DELETE FROM Com_prd WHERE " & YearOutside("YEAR_Com", To_Year, After_Year) & _
                         "    OR YEAR_Com IS NULL " & _
                         "   OR Com_No IS NULL " & _
                         "   OR Com_No < 1 " & _
@@ -329,5 +324,18 @@ Partial Public Class ImportExport
             myConn.Close()
         End With
     End Sub
+
+    ''' <summary>
+    ''' Builds the test for a two-digit year column lying outside the range. When the range
+    ''' crosses a century, the two-digit bounds wrap and both tests must hold.
+    ''' </summary>
+    Private Function YearOutside(ByVal col As String, ByVal fromYear As String, ByVal toYear As String) As String
+        Dim lo As Integer = CInt(fromYear.Substring(2, 2))
+        Dim hi As Integer = CInt(toYear.Substring(2, 2))
+        If lo > hi AndAlso CInt(fromYear) <= CInt(toYear) Then
+            Return "(" & col & " < " & lo & " AND " & col & " > " & hi & ")"
+        End If
+        Return "(" & col & " < " & lo & " OR " & col & " > " & hi & ")"
+    End Function
 
 End Class
