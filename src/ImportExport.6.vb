@@ -72,7 +72,8 @@ Partial Public Class ImportExport
     ''' Imports the dBASE pharmacy data in three phases: copy each source table into a ...Temp table
     ''' on SQL Server, empty the live tables, then fill them from the copies with the SQL in
     ''' strInsert. Steps are not grouped in a transaction. Each step catches its own error, logs it
-    ''' to txtErrors, and the run continues with the next step.
+    ''' to txtErrors, and the run continues with the next step; a failed Stock copy ends the run
+    ''' before any live table is emptied.
     ''' </summary>
     Private Sub ImportApothicairePharmaAllStock()
         'ProgressBar1---------------------
@@ -81,7 +82,7 @@ Partial Public Class ImportExport
             ' PerformStep runs only after a successful step. There are 23 copies, 1 delete and 31
             ' inserts, so up to 55 steps are taken from a start of 1, and the bar holds at Maximum
             ' once it gets there.
-            .Maximum = 40
+            .Maximum = 56
             .Value = 1
             .Step = 1
         End With
@@ -149,6 +150,10 @@ Partial Public Class ImportExport
             Catch ex As OdbcException
                 txtErrors.Text &= "Error: Create StockTemp Table : " & ex.Message & vbNewLine
                 Application.DoEvents()
+                ODBCConn.Close()
+                DeleteIfExistTempTables()
+                ProgressBar1.Visible = False
+                Exit Sub
             End Try
             'STOCK-------------------------------------
             'ITEMS-------------------------------------------------
@@ -461,7 +466,7 @@ Partial Public Class ImportExport
         With Cmd2
             .Connection = objConn
             ' This single batch empties every listed table, including many that nothing below
-            ' refills, and the whole list gets one log line. It runs whether or not the copies
+            ' refills, and the whole list gets one log line. It runs whether or not the other copies
             ' above succeeded. Currencys and Rates are not listed, so they keep their current
             ' rows.
             .CommandText = strDeleteAllData
