@@ -284,7 +284,7 @@ Public Class ImportSoftData
                 Case "Int32"
                     strCreateTableStructure &= ColName & " int NULL ,"
                 Case "Double"
-                    strCreateTableStructure &= ColName & " int NULL ,"
+                    strCreateTableStructure &= ColName & " float NULL ,"
                 Case "Decimal"
                     strCreateTableStructure &= ColName & " Decimal(18,4) NULL ,"
                 Case "Single"
@@ -383,6 +383,7 @@ Public Class ImportSoftData
         strQuery &= CreateTableStructure(grd, strTableName) & ""
         ' objConn must be closed on entry; this method opens it and closes it at the end.
         objConn.Open()
+        Try
 
         ' The drop and create run as one batch; if it fails, the message appears and the row
         ' inserts below are still attempted.
@@ -459,13 +460,16 @@ Public Class ImportSoftData
                     ElseIf bytValue.Length = 0 Then
                         strValue = "NULL"
                     Else
-                        strValue = String.Format("0x{0:X2}", FormatBytes(bytValue), BitConverter.ToInt32(bytValue, 4))
+                        strValue = String.Format("0x{0:X2}", FormatBytes(bytValue))
                     End If
                     value = strValue
 
                 Else
                     ' DBNull is written as an unquoted NULL.
-                    value = CStr(IIf(grd.Rows(Rw).Cells(cl).Value Is DBNull.Value, "NULL", grd.Rows(Rw).Cells(cl).Value))
+                    value = CStr(IIf(grd.Rows(Rw).Cells(cl).Value Is DBNull.Value, "NULL", Convert.ToString(grd.Rows(Rw).Cells(cl).Value, System.Globalization.CultureInfo.InvariantCulture)))
+                    If TypeOf grd.Rows(Rw).Cells(cl).Value Is DateTime Then
+                        value = CDate(grd.Rows(Rw).Cells(cl).Value).ToString("s", System.Globalization.CultureInfo.InvariantCulture)
+                    End If
                     ' Text and dates are quoted with inner quotes doubled and trailing spaces
                     ' trimmed, since FoxPro character fields are space-padded. For example,
                     ' "O'Neil   " becomes 'O''Neil'.
@@ -511,14 +515,16 @@ Public Class ImportSoftData
             End If
             Application.DoEvents()
         Next
-        ExecuteQuery(strInsertData, strTableName, 0, grd.RowCount)
+        If strInsertData.Length > 0 Then ExecuteQuery(strInsertData, strTableName, 0, grd.RowCount)
         strInsertData = ""
         ' NewCode is numbered only after every row is loaded, and the migration step uses it as
         ' the new key for every record (products, suppliers, clients, lookups). Each rerun of the
         ' import drops the table and renumbers it, so a migration should follow the import it
         ' belongs to.
         ExecuteQuery("ALTER TABLE " & QuoteIdentifier(strTableName) & " ADD NewCode int identity(1,1) NOT NULL;", strTableName, 0, grd.RowCount)
-        objConn.Close()
+        Finally
+            objConn.Close()
+        End Try
     End Sub
 
     Private Sub ExecuteQuery(ByVal strQueryText As String, ByVal strTableName As String, ByVal intRow As Integer, ByVal intRow2 As Integer)
@@ -599,8 +605,8 @@ Public Class ImportSoftData
 
         'Remove Duplicates  for Softcategory (COnverting Weight and Volumes)
         Dim strRemoveDuplicate2 As String = "IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'SoftCategory') AND type in (N'U')) BEGIN " _
-        & "DELETE FROM SoftCategory WHERE NewCode =  " _
-        & "(SELECT MAX(NewCode) AS NewCode  FROM SoftCategory  WHERE cat_cod IN ( " _
+        & "DELETE FROM SoftCategory WHERE NewCode IN  " _
+        & "(SELECT NewCode FROM SoftCategory  WHERE NewCode NOT IN (SELECT MIN(NewCode) FROM SoftCategory GROUP BY cat_cod) AND cat_cod IN ( " _
         & vbTab & "   SELECT cat_cod " _
         & vbTab & "   FROM SoftCategory " _
         & vbTab & "   GROUP BY cat_cod  " _
@@ -757,18 +763,18 @@ Public Class ImportSoftData
         Application.DoEvents()
 
         'Import Balances of Customers and Suppliers into PBalance
-        Dim strMigratePBalanceClient As String = "IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'SoftCus') OR object_id = OBJECT_ID(N'SoftSup') AND type in (N'U')) BEGIN " _
+        Dim strMigratePBalanceClient As String = "IF EXISTS (SELECT * FROM sys.objects WHERE (object_id = OBJECT_ID(N'SoftCus') OR object_id = OBJECT_ID(N'SoftSup')) AND type in (N'U')) BEGIN " _
          & "DELETE FROM PBalance; " _
-         & " INSERT INTO PBalance (SelectType, SelectNo, Date, Amount, CurrNo, Id, LowRate) " _
+         & " IF OBJECT_ID(N'SoftCus', N'U') IS NOT NULL INSERT INTO PBalance (SelectType, SelectNo, Date, Amount, CurrNo, Id, LowRate) " _
          & "SELECT 1 AS SelectType, NewCode+1 AS SelectNo, cus_last AS Date, ((cus_balll+cus_salll)-cus_paill) AS Amount, cus_cur AS CurrNo, " _
          & "       ROW_NUMBER() OVER (ORDER BY cus_last)+(SELECT COALESCE(MAX(Id),0) FROM PBalance) AS Id, (CASE WHEN cus_cur = 1 THEN 1 ELSE 1500 END) AS LowRate" _
          & " FROM   SoftCus WHERE ((cus_balll+cus_salll)-cus_paill) <> 0 " _
-         & " INSERT INTO PBalance (SelectType, SelectNo, Date, Amount, CurrNo, Id, LowRate) " _
+         & " IF OBJECT_ID(N'SoftSup', N'U') IS NOT NULL INSERT INTO PBalance (SelectType, SelectNo, Date, Amount, CurrNo, Id, LowRate) " _
          & " SELECT 3 AS SelectType, COALESCE(b.NewCode,0) AS SelectNo, a.supp_last AS Date, " _
                 & "       (CASE WHEN a.supp_cur = 1 THEN (a.supp_balll-(a.supp_balll*2)+(a.supp_prcll-a.supp_paill)) ELSE (a.supp_balus-(a.supp_balus*2)+(a.supp_prcus-a.supp_paius)) END) AS Amount, supp_cur AS CurrNo, " _
                 & "       ROW_NUMBER() OVER (ORDER BY a.supp_last)+(SELECT COALESCE(MAX(Id),0) FROM PBalance) AS Id, (CASE WHEN a.supp_cur = 1 THEN 1 ELSE 1500 END) AS LowRate " _
-                & " FROM   SoftSup a LEFT OUTER JOIN SoftMarque b" _
-                & " ON a.Supp_cod = b.mrq_supp WHERE ((a.supp_balll+a.supp_prcll)-a.supp_paill) <> 0 " _
+                & " FROM   SoftSup a LEFT OUTER JOIN (SELECT mrq_supp, MIN(NewCode) AS NewCode FROM SoftMarque GROUP BY mrq_supp) b" _
+                & " ON a.Supp_cod = b.mrq_supp WHERE (CASE WHEN a.supp_cur = 1 THEN ((a.supp_balll+a.supp_prcll)-a.supp_paill) ELSE ((a.supp_balus+a.supp_prcus)-a.supp_paius) END) <> 0 " _
          & "END; "
         ' A customer balance is cus_balll plus cus_salll minus cus_paill, so 100 + 50 - 30 gives
         ' 120. A supplier amount is (price - paid) - balance, so a balance of 100 with 300 priced

@@ -283,6 +283,86 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
+    ''' ImportSoftData's Import Data writes each FoxPro table, read into its hidden grid, into a
+    ''' Soft table by batches of 100 rows. The FoxPro ODBC driver is not here, so the grid is filled
+    ''' as SelectDBFData fills it. Prices keep their decimals and dates their day, on a machine
+    ''' with a comma decimal separator and day-first dates too, and a table whose last batch was
+    ''' already sent with row 101 is loaded without an error.
+    ''' </summary>
+    <Fact>
+    Public Sub SoftTableLoadKeepsPricesAndDatesInAnyCulture()
+        Dim dt As New DataTable
+        dt.Columns.Add("itm_cod", GetType(Integer))
+        dt.Columns.Add("itm_prcll", GetType(Double))
+        dt.Columns.Add("itm_dte", GetType(Date))
+        For i = 1 To 101
+            dt.Rows.Add(i, 12.5 + i, New Date(2015, 3, 14))
+        Next
+        Dim saved = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Dim msgs As List(Of String)
+        Try
+            Using f As New ImportSoftData
+                f.Show()
+                f.grdResult.DataSource = dt
+                msgs = Answering(Sub() GetType(ImportSoftData).GetMethod("ExportToSQL", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                                           .Invoke(f, {f.grdResult, "", "SoftPrices", 100}))
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = saved
+        End Try
+        Assert.Empty(msgs)
+        Assert.Equal(101, CInt(Scalar("SELECT COUNT(*) FROM SoftPrices")))
+        Assert.Equal(13.5D, CDec(Scalar("SELECT itm_prcll FROM SoftPrices WHERE itm_cod = 1")))
+        Assert.Equal(New Date(2015, 3, 14), CDate(Scalar("SELECT itm_dte FROM SoftPrices WHERE itm_cod = 101")))
+        Execute("DROP TABLE SoftPrices")
+    End Sub
+
+    ''' <summary>
+    ''' ImportSoftData's Migrate Data, on a database of its own as it replaces whole tables: a
+    ''' category code listed three times makes one size, so its item is migrated (once); with the
+    ''' suppliers' file the only balance file, a supplier in a foreign currency with two brands gets
+    ''' one opening balance, from its foreign-currency columns.
+    ''' </summary>
+    <Fact>
+    Public Sub SoftDataMigrationKeepsItemsAndSupplierBalances()
+        CreateDatabase("SoftMigrateDB")
+        Module1.ChangeConnection("127.0.0.1," & Fixture.Port, "SoftMigrateDB", Fixture.Login, Fixture.Password)
+        Try
+            Execute("CREATE TABLE SoftMarque (mrq_cod nvarchar(max) NULL, mrq_nam nvarchar(max) NULL, mrq_supp nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftSup (supp_cod nvarchar(max) NULL, supp_adr nvarchar(max) NULL, supp_cont nvarchar(max) NULL, supp_agent bit NULL, supp_last DateTime NULL, " &
+                    "  supp_cur int NULL, supp_balll float NULL, supp_prcll float NULL, supp_paill float NULL, supp_balus float NULL, supp_prcus float NULL, supp_paius float NULL, " &
+                    "  NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftLabo (lab_cod nvarchar(max) NULL, lab_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftFamily (fam_cod nvarchar(max) NULL, fam_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftCategory (cat_cod nvarchar(max) NULL, cat_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftMadein (mad_cod nvarchar(max) NULL, mad_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftItm (itm_cod int NULL, itm_nam nvarchar(max) NULL, itm_para bit NULL, itm_mrq nvarchar(max) NULL, itm_mad nvarchar(max) NULL, " &
+                    "  itm_lab nvarchar(max) NULL, itm_fam nvarchar(max) NULL, itm_cat nvarchar(max) NULL, itm_cnss bit NULL, itm_cur int NULL, itm_cstll float NULL, " &
+                    "  itm_cstus float NULL, itm_tvaprc float NULL, itm_prcll float NULL, itm_prcus float NULL, itm_mrg float NULL, " &
+                    "  itm_min int NULL, itm_max int NULL, itm_bar nvarchar(max) NULL, itm_dte DateTime NULL, itm_disc bit NULL, NewCode int identity(1,1) NOT NULL); ")
+            Execute("INSERT INTO SoftMarque VALUES ('M1', 'PHARMA DEPOT', 'S1'); INSERT INTO SoftMarque VALUES ('M2', 'DEPOT NORTH', 'S1'); " &
+                    "INSERT INTO SoftSup VALUES ('S1', 'Beirut', NULL, 0, '2015-03-01', 2, 0, 0, 0, 100, 300, 250); " &
+                    "INSERT INTO SoftCategory VALUES ('C1', '500 MG'); INSERT INTO SoftCategory VALUES ('C1', '500 MG'); " &
+                    "INSERT INTO SoftCategory VALUES ('C1', '500 MG'); INSERT INTO SoftCategory VALUES ('C2', '100 ML'); " &
+                    "INSERT INTO SoftItm VALUES (1, 'PANADOL EXTRA', 0, 'M1', NULL, NULL, NULL, 'C1', 1, 1, 5500, 0, 0, 8000, 0, 45, 2, 10, '6281000000011', '2015-03-01', 0); ")
+
+            Dim msgs As List(Of String)
+            Using f As New ImportSoftData
+                f.Show()
+                msgs = OutsideRun.Answering(Sub() f.btnMigrateData.PerformClick())
+            End Using
+            Assert.Equal({"Data Migration Complete!"}, msgs)
+            Assert.Equal(New Object() {100001, 1}, Table("SELECT ProdNumber, WtVolNo FROM Stock").Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) CObj(CInt(v))).ToArray())
+            Assert.Equal({"500 Mg", "100 Ml"}, Table("SELECT VolName FROM WeightVol ORDER BY VolNo").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+            Dim bal = Table("SELECT SelectType, SelectNo, Amount, CurrNo FROM PBalance").Rows.Cast(Of DataRow).Single()
+            Assert.Equal({3D, 1D, -50D, 2D}, bal.ItemArray.Select(Function(v) CDec(v)).ToArray())
+        Finally
+            Module1.ChangeConnection("127.0.0.1," & Fixture.Port, SqlServerFixture.DatabaseName, Fixture.Login, Fixture.Password)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Picks the supplier whose number is code in the suppliers list the caller opens, as a user
     ''' would: the row is highlighted (RowPrePaint hands it back) and Ok pressed.
     ''' </summary>
