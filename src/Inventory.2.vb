@@ -64,9 +64,8 @@ Partial Public Class Inventory
                 .CommandTimeout = 500
                 ' One open connection and one shared parameter set serve every statement below,
                 ' and there is no transaction. A failing step shows its error and the next steps
-                ' still run. R14.1 and R111 instead close and leave the routine, and earlier
+                ' still run. C1/1, R14.1 and R111 instead close and leave the routine, and earlier
                 ' writes stay in place.
-                objConn.Open()
                 With .Parameters
                     .AddWithValue("@InvNo", txtInvNo.Text)
                     .AddWithValue("@InvYear", txtInvYear.Text)
@@ -79,6 +78,7 @@ Partial Public Class Inventory
                     .AddWithValue("@EmpNo", pCurrentUser)
                     .AddWithValue("@StationId", PcName)
                 End With
+                objConn.Open()
                 ' @StationId is not used by this insert. It stays in the shared parameter set for
                 ' the temporary-line statements that follow.
                 .CommandText = "INSERT INTO InvTitle " & _
@@ -87,6 +87,7 @@ Partial Public Class Inventory
                 Try : .ExecuteNonQuery()
                 Catch ex As SqlException
                     MessageBox.Show("Error C1/1 " & ex.Message)
+                    objConn.Close() : Exit Sub
                 End Try
                 ' The temporary lines take the new number first, so the copy into InvDetails files
                 ' them under this count. StationId keeps other stations' lines out.
