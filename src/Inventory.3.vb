@@ -85,7 +85,6 @@ Partial Public Class Inventory
 
             With objCmd
                 .Connection = AlvetraClass.objConn
-                AlvetraClass.objConn.Open()
 
                 With .Parameters
                     .Clear()
@@ -100,6 +99,7 @@ Partial Public Class Inventory
                     .AddWithValue("@EmpNo", AlvetraClass.pCurrentUser)
                     .AddWithValue("@StationId", AlvetraClass.PcName)
                 End With
+                AlvetraClass.objConn.Open()
 
                 If txtInvTypeNo.Text = "1" Then
                     ' Runs while InvDetails still holds the saved lines, so this count's cost is
@@ -123,6 +123,7 @@ Partial Public Class Inventory
                         .ExecuteNonQuery()
                     Catch ex As SqlException
                         MessageBox.Show("Error R20.1 " & ex.Message)
+                        AlvetraClass.objConn.Close() : Exit Sub
                     End Try
 
                     ' Character 46 of the config decides how Sale is handled. When it is 1, Sale
@@ -151,7 +152,7 @@ Partial Public Class Inventory
                     ' they are stored.
                     InsertQtyIntoItems(txtInvNo.Text, txtInvYear.Text, True)
 
-                    UpdateQtyExistInItems(txtInvNo.Text, txtInvYear.Text, "- b.SumQuantity", "", "VInventoryD", "AND b.Sale = a.Price")
+                    UpdateQtyExistInItems(txtInvNo.Text, txtInvYear.Text, "- ABS(b.SumQuantity)", "", "VInventoryD", "AND b.Sale = a.Price")
 
                 ElseIf txtInvTypeNo.Text = "2" Then
 
@@ -176,6 +177,7 @@ Partial Public Class Inventory
                     .ExecuteNonQuery()
                 Catch ex As SqlException
                     MessageBox.Show("Error C2/6 " & ex.Message)
+                    AlvetraClass.objConn.Close() : Exit Sub
                 End Try
 
                 If AlvetraClass.pBelbeNor Then
@@ -200,6 +202,7 @@ Partial Public Class Inventory
                     .ExecuteNonQuery()
                 Catch ex As SqlException
                     MessageBox.Show("Error C2/7 " & ex.Message)
+                    AlvetraClass.objConn.Close() : Exit Sub
                 End Try
 
                 ' These updates read the newly inserted InvDetails rows, so they must follow the

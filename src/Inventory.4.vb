@@ -97,7 +97,7 @@ Partial Public Class Inventory
                             MessageBox.Show("Error R20.2 " & ex.Message)
                         End Try
                     End If
-                    UpdateQtyExistInItems(txtInvNo.Text, txtInvYear.Text, "- b.SumQuantity", "", "VInventoryD", "AND b.Sale = a.Price")
+                    UpdateQtyExistInItems(txtInvNo.Text, txtInvYear.Text, "- ABS(b.SumQuantity)", "", "VInventoryD", "AND b.Sale = a.Price")
                 ElseIf txtInvTypeNo.Text = "2" Then
                     UpdateQtyExistInInvItems(txtInvNo.Text, txtInvYear.Text, "-", txtInventoryNo.Text, False)
                 End If

@@ -617,6 +617,43 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
+    ''' Inventory > New on a purchase count (type 1) with a line of -5 adds the 5 to the stock, a
+    ''' Modify to -3 leaves 3 added and Delete none (the saves add the quantity without its sign and
+    ''' the reversal took it off with its sign, so every Modify and the Delete raised the stock).
+    ''' </summary>
+    <Fact>
+    Public Sub PurchaseCountWithANegativeLineModifiedAndDeleted()
+        Execute("DELETE FROM Inventory WHERE InvNo = 8314; DELETE FROM InvItems WHERE InventoryNo = 8314; " &
+                "INSERT INTO Inventory (InvNo, InvName, InvLocked, InvTypeNo) VALUES (8314, 'Negative Count', 0, 1)")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 8344; DELETE FROM Items WHERE IteNo = 8344; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (8344, 'Returned Splint', 1, 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (8344, 10, NULL, 1, 1, 1, 0, 0, 0)")
+        Dim stockQty = Function() CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 8344"))
+        Dim inv = Forms.Inventory
+        inv.Show()
+        PickSupplierWhenShown(8314)
+        Dim msgs = Answering(Sub() inv.btnNew.PerformClick())
+        Assert.Equal("1", inv.txtInvTypeNo.Text)
+        inv.txtReference.Text = "Shelf N"
+        Dim g = inv.grdDetails
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Description", "8344")))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Qty", -5)))
+        msgs.AddRange(Answering(Sub() inv.btnNew.PerformClick()))
+        Assert.True("&New" = inv.btnNew.Text, String.Join(" | ", msgs))
+        Assert.Equal(15D, stockQty())
+
+        msgs.AddRange(Answering(Sub() inv.btnModify.PerformClick()))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Qty", -3)))
+        msgs.AddRange(Answering(Sub() inv.btnModify.PerformClick()))
+        Assert.True("&Modify" = inv.btnModify.Text, String.Join(" | ", msgs))
+        Assert.Equal(13D, stockQty())
+
+        msgs.AddRange(Answering(Sub() inv.btnDelete.PerformClick()))
+        inv.Close()
+        Assert.Equal(10D, stockQty())
+    End Sub
+
+    ''' <summary>
     ''' Warehouse Transfer > New: the second warehouse picked, a line entered by code with its
     ''' quantity, Save. The transfer is written (TrsTitle, TrsDetails) and the quantity moves from the
     ''' first warehouse to the second.
