@@ -35,7 +35,7 @@ Partial Public Class Inventory
             With cmdUpd
                 .Connection = AlvetraClass.objConn
                 ' The connection is opened once here for every command in this block and closed
-                ' only after the delete.
+                ' after the delete, or earlier when a step fails.
                 AlvetraClass.objConn.Open()
 
                 .Parameters.AddWithValue("@InvNo", txtInvNo.Text)
@@ -67,11 +67,13 @@ Partial Public Class Inventory
                                    "WHERE b.InvNo = @InvNo AND b.InvYear = @InvYear AND (COALESCE(d.QtyTot,0)-b.SumQty) <> 0; "
                     ' Products whose remaining quantity would be zero are left out by the WHERE,
                     ' so they keep their old AvgCost instead of dividing by zero. A failure here
-                    ' is only reported, and the steps below still run.
+                    ' is reported and the delete stops before any of the steps below run.
                     Try
                         .ExecuteNonQuery()
                     Catch ex As SqlException
                         MessageBox.Show("Error R20.1 " & ex.Message)
+                        AlvetraClass.objConn.Close()
+                        Exit Sub
                     End Try
 
                     ' Character 46, the 47th, of the config string turns on sale price reversal.
@@ -110,6 +112,8 @@ Partial Public Class Inventory
                     .ExecuteNonQuery()
                 Catch ex As SqlException
                     MessageBox.Show("Error C3/3 " & ex.Message)
+                    AlvetraClass.objConn.Close()
+                    Exit Sub
                 End Try
 
                 AlvetraClass.objConn.Close()
@@ -148,15 +152,14 @@ Partial Public Class Inventory
                 .Connection = AlvetraClass.objConn
                 .Parameters.AddWithValue("@InvNo", txtInvNo.Text)
                 .Parameters.AddWithValue("@InvYear", txtInvYear.Text)
-                ' Cost is stored net of discount, so Cost*100/(100-Discount) restores the gross
-                ' amount, for example Cost 9 at Discount 25 gives 12. A line with Discount 100
-                ' gives a zero divisor. Vat is a percentage, so Vat 11 gives factors 0.11 and
-                ' 1.11. The per-line Total further down stays net of discount.
+                ' Cost is stored gross, so Cost*(100-Discount)/100 gives the net amount, for
+                ' example Cost 12 at Discount 25 gives 9. Vat is a percentage, so Vat 11 gives
+                ' factors 0.11 and 1.11. The per-line Total further down is also net of discount.
                 .CommandText = "WITH v1 AS ( " & _
                                "     SELECT InvNo, InvYear, " & _
-                               "        SUM(Quantity * ((Cost*100)/(100-Discount))) AS TotalCostTHT, " & _
-                               "        SUM((Quantity * ((Cost*100)/(100-Discount)))*(Vat/100)) AS TotalCostVAT, " & _
-                               "        SUM((Quantity * ((Cost*100)/(100-Discount)))*((Vat/100)+1)) AS TotalCostTTC, " & _
+                               "        SUM(Quantity * ((Cost*(100-Discount))/100)) AS TotalCostTHT, " & _
+                               "        SUM((Quantity * ((Cost*(100-Discount))/100))*(Vat/100)) AS TotalCostVAT, " & _
+                               "        SUM((Quantity * ((Cost*(100-Discount))/100))*((Vat/100)+1)) AS TotalCostTTC, " & _
                                "        SUM(Quantity * Sale) AS TotalSaleTHT, " & _
                                "        SUM((Quantity *Sale)*(Vat/100)) AS TotalSaleVAT, " & _
                                "        SUM((Quantity *Sale)*((Vat/100)+1)) AS TotalSaleTTC " & _

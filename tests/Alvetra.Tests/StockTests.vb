@@ -654,6 +654,37 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
+    ''' Inventory > Print of a count with a line of 2 at cost 12 and discount 25: the cost total is
+    ''' net of the discount, as the line total and the form's totals are, 18 (the discount was put
+    ''' on top of the cost, 32).
+    ''' </summary>
+    <Fact>
+    Public Sub CountPrintedWithItsCostTotalNetOfTheDiscount()
+        Dim strDir = IO.Path.Combine(IO.Path.GetTempPath(), "alvetra-printed-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("ALVETRA_PRINT_DIR", strDir)
+        Execute("DELETE FROM Inventory WHERE InvNo = 8315; INSERT INTO Inventory (InvNo, InvName, InvLocked, InvTypeNo) VALUES (8315, 'Printed Count', 0, 1); " &
+                "DELETE FROM Stock WHERE ProdNumber = 8345; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (8345, 'Printed Bandage', 1, 12, 1, 12, 1, 15, 1, 0, 0, 0, '')")
+        Dim invNo = CInt(Scalar("SELECT COALESCE(MAX(InvNo), 0) + 1 FROM InvTitle WHERE InvYear = @p0", Now.Year))
+        Execute("INSERT INTO InvTitle (InvNo, InvYear, InvDate, InventoryNo, InvWareNo, InvRef, InvCurrency, InvLowRate, EmpNo) VALUES (@p0, @p1, GETDATE(), 8315, 1, 'Shelf P', 1, 1, 1); " &
+                "INSERT INTO InvDetails (InvNo, InvYear, ProdNumber, Quantity, Discount, CDiscount, Cost, Sale, Vat, WareNo, Id, Siz, Col, Initial, VolNo, PriceId) VALUES (@p0, @p1, 8345, 2, 25, 0, 12, 15, 0, 1, 1, 1, 1, 12, 0, 0)", invNo, Now.Year)
+        Dim inv = Forms.Inventory
+        inv.Show()
+        Assert.Equal(CStr(invNo), inv.txtInvNo.Text)
+        Try
+            inv.btnPrint.PerformClick()
+        Finally
+            inv.Close()
+            Environment.SetEnvironmentVariable("ALVETRA_PRINT_DIR", Nothing)
+        End Try
+        Dim printed = IO.File.ReadAllLines(IO.Directory.GetFiles(strDir).Single())
+        IO.Directory.Delete(strDir, True)
+        Dim header = Array.FindIndex(printed, Function(l) l.StartsWith("InvNoYear"))
+        Dim col = Array.IndexOf(printed(header).Split("|"c).Select(Function(c) c.Trim()).ToArray(), "TotalCostTTC")
+        Assert.Equal(18D, Decimal.Parse(printed(header + 1).Split("|"c)(col).Trim(), Globalization.CultureInfo.InvariantCulture))
+    End Sub
+
+    ''' <summary>
     ''' Warehouse Transfer > New: the second warehouse picked, a line entered by code with its
     ''' quantity, Save. The transfer is written (TrsTitle, TrsDetails) and the quantity moves from the
     ''' first warehouse to the second.
