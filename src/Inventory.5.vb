@@ -230,7 +230,7 @@ Partial Public Class Inventory
                             With grdDetails.CurrentRow
                                 ' A zero quantity is refused and the cell is restored to the
                                 ' stored quantity.
-                                If .Cells("Qty").Value = 0 Then
+                                If IsDBNull(.Cells("Qty").Value) OrElse .Cells("Qty").Value = 0 Then
                                     MsgBox("Quantity Can't Be Zero")
                                     .Cells("Qty").Value = RetrieveOldInvValues("Quantity")
                                 Else
