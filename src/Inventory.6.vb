@@ -9,9 +9,9 @@ Partial Public Class Inventory
         ' Edit mode is recognised only by the "&Save" caption on either button, so changing that
         ' caption text turns off every action below.
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then             'We are in EDIT Mode
-            If Not grdDetails.RowCount = 0 Then
+            If Not grdDetails.RowCount = 0 AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
 
-                Select Case grdDetails.Columns(grdDetails.CurrentCell.ColumnIndex).Name
+                Select Case grdDetails.Columns(e.ColumnIndex).Name
 
                     Case "grdBtnStock"
                         ' The stock picker opens only on a line whose Qty is 0, the same test
