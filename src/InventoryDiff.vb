@@ -251,7 +251,7 @@ Public Class InventoryDiff
                            " GROUP BY IteNo, IteWare, IteExpDate, IteSiz, IteCol, PriceNew, Price, PriceId HAVING SUM(IteQty) <> 0) " & _
                            " ,v2 AS ( SELECT a.InventoryNo, b.ProdNumber, SUM(b.Quantity) AS Qty  " & _
                            " FROM InvTitle a LEFT OUTER JOIN InvDetails b ON a.InvNo = b.InvNo AND a.InvYear = b.InvYear WHERE a.InventoryNo = @InvNo GROUP BY a.InventoryNo, b.ProdNumber) " & _
-                           " ,V3 AS ( SELECT IteNo, IteExpDate, IteSiz, IteCol, COALESCE(PriceNew, Price) AS Price, PriceId, IteWare FROM InvItems) " & _
+                           " ,V3 AS ( SELECT DISTINCT IteNo, IteExpDate, IteSiz, IteCol, COALESCE(PriceNew, Price) AS Price, PriceId, IteWare FROM InvItems) " & _
                            " SELECT a.ProdNumber  AS 'Code', a.ProdName AS 'Description', b.IteQty AS 'Qty', b.IteExpDate AS 'Expiry', " & _
                            "       (a.AvgCost*((a.VAT)/100+1)) AS Cost, (a.Sale*((a.VAT)/100+1)) AS Price, " & _
                            "       0.00 AS TotCost, 0.00 AS TotSale, ((a.AvgCost*((a.VAT)/100+1))*b.IteQty) AS TotOldCost,  " & _
@@ -302,7 +302,7 @@ Public Class InventoryDiff
     End If
 
     ' Every path hides the transfer button except a non-empty, single-warehouse, Unprocessed plus
-    ' Details result, which leaves its visibility unchanged.
+    ' Details result, which shows it.
     If DT.Rows.Count = 0 Then
       btnTransferUprocessedInventory.Visible = False
     Else
@@ -310,6 +310,7 @@ Public Class InventoryDiff
         btnTransferUprocessedInventory.Visible = False
       Else
         If RBtnUnprocessed.Checked = True And RbtnDetails.Checked = True Then
+          btnTransferUprocessedInventory.Visible = True
         Else
           btnTransferUprocessedInventory.Visible = False
         End If
@@ -570,10 +571,14 @@ Public Class InventoryDiff
       For iRow = 0 To grdDetails.RowCount - 1
         ' A case-insensitive prefix match through Like, so characters such as ?, # and [ typed by
         ' the user act as patterns. With no match, the first row is selected.
-        If grdDetails.Rows(iRow).Cells("Description").Value.ToString.ToLower Like txtSearch.Text.ToLower & "*" Then
-          rowPos = iRow
+        Try
+          If grdDetails.Rows(iRow).Cells("Description").Value.ToString.ToLower Like txtSearch.Text.ToLower & "*" Then
+            rowPos = iRow
+            Exit For
+          End If
+        Catch ex As ArgumentException
           Exit For
-        End If
+        End Try
       Next
       grdDetails.Focus()
       grdDetails.CurrentCell = grdDetails.Rows(rowPos).Cells("Description")
@@ -607,6 +612,10 @@ Public Class InventoryDiff
   Private Sub rBtnFilter_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rBtnFilter.CheckedChanged
     ' Fires on both check and uncheck. Clearing the text reruns TextChanged, which resets the
     ' search position or the filter.
+    If DV IsNot Nothing AndAlso DV.RowFilter <> "" Then
+      DV.RowFilter = ""
+      CalculateTotals()
+    End If
     txtSearch.Text = ""
     txtSearch.Focus()
   End Sub
@@ -618,8 +627,8 @@ Public Class InventoryDiff
     Dim TransferMsg As String = "Are you sure you want to transfer all unprocessed products and consider " & txtTotQty.Text & " Quantity in Warehouse "
 
     If MessageBox.Show(TransferMsg & cboWarehouse.SelectedItem("WareName") & " as Missing?", "Transfer", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.Yes Then
-      ' The three statements below share these parameters. Each shows its own error and the next
-      ' still runs. The result is a title, its detail lines with Quantity 0, and InvItems rows
+      ' The three statements below share these parameters. Each shows its own error. A failed
+      ' title ends the transfer, otherwise the next still runs. The result is a title, its detail lines with Quantity 0, and InvItems rows
       ' with IteQty 0 and IteQtyOld set to the system quantity, so every such product counts as
       ' fully missing.
       Dim intIteration As Integer = FillInvAutoNbr("InvTitle", "InvNo", "InvYear", Now.Year, objConn, "")
@@ -644,12 +653,14 @@ Public Class InventoryDiff
           .ExecuteNonQuery()
         Catch ex As SqlException
           MsgBox(ex.Message)
+          objConn.Close()
+          Exit Sub
         End Try
 
         'Insert Missing Products details 
         '-------------------------------
         .CommandText = "WITH V1 AS ( SELECT IteNo, IteQty, IteExpDate, IteSiz, IteCol, COALESCE(PriceNew, Price) AS Price, PriceId, IteWare FROM Items) " & _
-                       ",  V2 AS ( SELECT IteNo, IteExpDate, IteSiz, IteCol, COALESCE(PriceNew, Price) AS Price, PriceId, IteWare FROM InvItems) " & _
+                       ",  V2 AS ( SELECT IteNo, IteExpDate, IteSiz, IteCol, COALESCE(PriceNew, Price) AS Price, PriceId, IteWare FROM InvItems WHERE InventoryNo = @InventoryNo) " & _
                        " INSERT INTO InvDetails (InvNo, InvYear, ProdNumber, Quantity, ExpDate, Discount, CDiscount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col, Initial, VolNo, PriceId) " & _
                        " SELECT @InvNo AS InvNo, @InvYear AS InvYear, a.IteNo AS ProdNumber, 0 AS Quantity, a.IteExpDate AS ExpDate, 0 AS Discount, 0 AS CDiscount, " & _
                        "       d.AvgCost AS Cost, a.Price AS Sale, d.Vat AS VAT, a.IteWare AS WareNo, ROW_NUMBER() OVER (ORDER BY a.IteNo) AS Id, @StationId AS StationId, " & _
@@ -674,7 +685,7 @@ Public Class InventoryDiff
         'Insert Missing Products Inventory
         '---------------------------------
         .CommandText = "WITH V1 AS ( SELECT IteNo, IteQty, IteExpDate, IteSiz, IteCol, COALESCE(PriceNew, Price) AS Price, PriceId, IteWare FROM Items) " & _
-                       ",  V2 AS ( SELECT IteNo, IteExpDate, IteSiz, IteCol, COALESCE(PriceNew, Price) AS Price, PriceId, IteWare FROM InvItems) " & _
+                       ",  V2 AS ( SELECT IteNo, IteExpDate, IteSiz, IteCol, COALESCE(PriceNew, Price) AS Price, PriceId, IteWare FROM InvItems WHERE InventoryNo = @InventoryNo) " & _
                        " INSERT INTO InvItems (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew, IteQtyOld, InventoryNo) " & _
                        "SELECT a.IteNo, 0 As IteQty, a.IteExpDate, a.IteWare, a.IteSiz, a.IteCol, a.Price, a.PriceId, " & _
                        "a.Price AS PriceNew, a.IteQty AS IteQtyOld, @InventoryNo AS InventoryNo" & _

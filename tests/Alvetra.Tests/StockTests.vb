@@ -1096,4 +1096,50 @@ Public Class StockTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Inventory Differences, Unprocessed Details of a session in warehouse 1: a lot that two other
+    ''' sessions hold is listed once (once per session holding it), a [ typed in Search and a filter
+    ''' left when Search is chosen again leave every line (the first threw, the second kept the
+    ''' filter), the transfer button shows (it never did), and the transfer records the lot as
+    ''' missing in this session (a lot any session held was left out).
+    ''' </summary>
+    <Fact>
+    Public Sub UnprocessedLotListedOnceAndTransferredAsMissing()
+        Execute("DELETE FROM Inventory WHERE InvNo IN (8311, 8312, 8313); DELETE FROM InvItems WHERE InventoryNo IN (8311, 8312, 8313); " &
+                "INSERT INTO Inventory (InvNo, InvName, InvLocked, InvTypeNo) VALUES (8311, 'Diff Session', 0, 2); " &
+                "INSERT INTO Inventory (InvNo, InvName, InvLocked, InvTypeNo) VALUES (8312, 'Diff Other A', 0, 2); " &
+                "INSERT INTO Inventory (InvNo, InvName, InvLocked, InvTypeNo) VALUES (8313, 'Diff Other B', 0, 2)")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 8341; DELETE FROM Items WHERE IteNo = 8341; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (8341, 'Diff Gloves', 1, 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (8341, 4, NULL, 1, 1, 1, 2, 0, 2); " &
+                "INSERT INTO InvItems (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew, IteQtyOld, InventoryNo) VALUES (8341, 4, NULL, 1, 1, 1, 2, 0, 2, 4, 8312); " &
+                "INSERT INTO InvItems (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew, IteQtyOld, InventoryNo) VALUES (8341, 4, NULL, 1, 1, 1, 2, 0, 2, 4, 8313)")
+        Dim diff = Forms.InventoryDiff
+        diff.Show()
+        diff.cboInventory.SelectedValue = 8311
+        diff.cboWarehouse.SelectedValue = 1
+        diff.RBtnUnprocessed.Checked = True
+        diff.RbtnDetails.Checked = True
+        diff.btnViewDetails.PerformClick()
+        Dim g = diff.grdDetails
+        Dim lots = Function() g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CInt(r.Cells("Code").Value) = 8341).Select(Function(r) CDec(r.Cells("Qty").Value)).ToArray()
+        Assert.Equal({4D}, lots())
+        Dim lines = g.RowCount
+
+        diff.RbtnSearch.Checked = True
+        diff.txtSearch.Text = "["
+        diff.rBtnFilter.Checked = True
+        diff.txtSearch.Text = "Diff Glo"
+        Assert.Equal(1, g.RowCount)
+        diff.RbtnSearch.Checked = True
+        Assert.Equal(lines, g.RowCount)
+
+        Assert.True(diff.btnTransferUprocessedInventory.Visible)
+        Dim msgs = Answering(Sub() diff.btnTransferUprocessedInventory.PerformClick())
+        Assert.True(msgs.Count = 1, String.Join(" | ", msgs))
+        Assert.Equal({"0.00|4.00"}, Table("SELECT IteQty, IteQtyOld FROM InvItems WHERE InventoryNo = 8311 AND IteNo = 8341").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
+        Assert.Empty(lots())
+        diff.Close()
+    End Sub
+
 End Class
