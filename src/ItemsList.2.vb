@@ -284,7 +284,7 @@ Partial Public Class ItemsList
                     .AddWithValue("@Price2", txtPrice2.Text)
                     ' The lower expiry bound is day 1 of the month picked, so picking any day
                     ' includes the whole month.
-                    .AddWithValue("@Date1", DateTimePicker1.Value.Month & "/01/" & DateTimePicker1.Value.Year)
+                    .AddWithValue("@Date1", New Date(DateTimePicker1.Value.Year, DateTimePicker1.Value.Month, 1))
                     ' The time part is dropped, so the upper bound is midnight at the start of the
                     ' picked day.
                     .AddWithValue("@Date2", DateTimePicker2.Value.Date)
@@ -421,6 +421,7 @@ Partial Public Class ItemsList
                 With .Columns("Location Warehouse")
                     .Visible = True
                     .Width = 70
+                    i = i - 70
                 End With
             End If
 
@@ -428,6 +429,7 @@ Partial Public Class ItemsList
                 With .Columns("Location Zone")
                     .Visible = True
                     .Width = 70
+                    i = i - 70
                 End With
             End If
 
@@ -435,6 +437,7 @@ Partial Public Class ItemsList
                 With .Columns("Warehouse")
                     .Visible = True
                     .Width = 70
+                    i = i - 70
                 End With
             End If
 
