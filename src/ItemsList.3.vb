@@ -282,7 +282,12 @@ Partial Public Class ItemsList
                     "SELECT dbo.fnGetStockProdName(Code) AS Description, * FROM VIte ORDER BY Description "
 
 
-                DAChangeQtysPrices.Fill(DSChangeQtysPrices, "ChangeQtysPrices")
+                Try
+                    DAChangeQtysPrices.Fill(DSChangeQtysPrices, "ChangeQtysPrices")
+                Catch ex As SqlException
+                    MsgBox(ex.Message)
+                    Exit Sub
+                End Try
             End With
         End With
         With grdListStock
@@ -579,7 +584,7 @@ Partial Public Class ItemsList
             ElseIf rBtnFilter.Checked Then
                 If RBtnName.Checked Then
                     ' LIKE 'x%' keeps rows whose Description starts with the typed text.
-                    DV.RowFilter = "Description LIKE '" & txtSearch.Text & "%'"
+                    DV.RowFilter = "Description LIKE '" & txtSearch.Text.Replace("'", "''") & "%'"
                 ElseIf RBtnNo.Checked Then
                     If txtSearch.TextLength <> 0 Then
                         ' Non-numeric text makes CInt throw, which the empty Catch swallows, so
