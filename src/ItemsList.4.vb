@@ -401,11 +401,11 @@ Partial Public Class ItemsList
                         If .CurrentCell.Value IsNot DBNull.Value Then
                             Try
                                 Da = CDate(.CurrentCell.Value)
-                                ' Expiry is kept as the first day of its month, written in
-                                ' month/day/year order. Assigning the value raises this event
+                                ' Expiry is kept as the first day of its month, stored as a
+                                ' date value. Assigning the value raises this event
                                 ' again, but Day is then 1, so it stops there.
                                 If Da.Day <> 1 Then
-                                    .CurrentCell.Value = Da.Month & "/01/" & Da.Year
+                                    .CurrentCell.Value = New Date(Da.Year, Da.Month, 1)
                                 End If
                             Catch ex As Exception
                                 ' Text that cannot be read as a date clears the cell rather than

@@ -1142,4 +1142,37 @@ Public Class StockTests
         diff.Close()
     End Sub
 
+    ''' <summary>
+    ''' Change Price on a system that writes dates day first (French): an expiry changed to the 15th
+    ''' of March goes into the line Save writes as the 1st of March (it was written back month first
+    ''' as "3/01/2030", read as the 3rd of January, and ended as the 1st of January).
+    ''' </summary>
+    <Fact>
+    Public Sub ExpiryChangedWhereDatesAreWrittenDayFirstKeepsItsMonth()
+        If CInt(Scalar("SELECT COUNT(*) FROM Stock WHERE ProdNumber = 9651")) = 0 Then
+            Execute("INSERT INTO Stock (ProdNumber, ProdName, Sale, SaleCurr, AvgCost, AvgCostCurr, Vat, QtyMin) VALUES (9651, N'Eye gel', 5000, 1, 3000, 1, 0, 0)")
+            Execute("INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol, PriceId, IteExpdate) VALUES (9651, 5, 1, 1, 1, 0, '2030-06-01')")
+        End If
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Module1.pFormName = "ChangeQtysPrices"
+        Dim f As New ItemsList
+        Try
+            f.Show()
+            f.OpenList = False
+            f.ckBxItem.Checked = True
+            f.txtItemNo.Text = "9651" : f.txtItemName.Text = "Eye gel"
+            f.btnViewDetails.PerformClick()
+            f.btnPrint.PerformClick()
+            With f.grdListStock
+                .CurrentCell = .Rows(0).Cells("Expiry")
+                .CurrentCell.Value = #3/15/2030#
+                Assert.Equal(#3/1/2030#, CDate(CType(.Rows(0).DataBoundItem, DataRowView)("Expiry")))
+            End With
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            f.Dispose()
+        End Try
+    End Sub
+
 End Class
