@@ -19,9 +19,10 @@ Partial Public Class Journal
             ' F5 recalculates whichever control has focus.
             RecalculateAmount()
         Else
-            MyBase.ProcessDialogKey(keyData)
+            Return MyBase.ProcessDialogKey(keyData)
         End If
 
+        Return True
     End Function
 
     Private Sub Journal_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
