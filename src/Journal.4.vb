@@ -70,15 +70,15 @@ Partial Public Class Journal
         & "                       LEFT OUTER JOIN ChartAcc e ON d.StockAccId = e.AccId " _
         & "   GROUP BY a.RetNo, a.RetYear, TypeName, d.TypeNo, d.StockAccId, b.RetCurrency, b.RetLowRate, b.RetDate, b.SupNo, e.SubAccMap), " _
         & " VRetVat AS( " _
-        & "   SELECT a.RetNo AS JnvNo, a.RetYear AS JnvYear, COALESCE(d.StockAccId, 0) AS AccId, d.TypeName AS AccDesc, " _
+        & "   SELECT a.RetNo AS JnvNo, a.RetYear AS JnvYear, COALESCE(d.TaxOutAccId, 0) AS AccId, d.TypeName AS AccDesc, " _
         & "  	       CONVERT(decimal(18,2),SUM((((a.Cost*Quantity)*(100-a.Discount)/100)*(100-b.RetGlobalDisc)/100)*(a.VAT)/100)) AS Amount, " _
         & "  	       b.RetCurrency AS AmountCurr, b.RetLowRate AS AmountRate, b.RetDate AS JnvDate, b.SupNo AS AgClNo, e.SubAccMap " _
         & "   FROM   RetDetails a INNER JOIN RetTitle b ON a.RetNo = b.RetNo AND a.RetYear = b.RetYear " _
         & "                       LEFT OUTER JOIN Stock c ON a.ProdNumber = c.ProdNumber   " _
         & "	                    LEFT OUTER JOIN Type d ON c.ProdType = d.TypeNo    " _
-        & "					LEFT OUTER JOIN ChartAcc e ON d.StockAccId = e.AccId " _
+        & "					LEFT OUTER JOIN ChartAcc e ON d.TaxOutAccId = e.AccId " _
         & "   WHERE a.Vat <> 0 " _
-        & "   GROUP BY a.RetNo, a.RetYear, TypeName, d.TypeNo, d.StockAccId, b.RetCurrency, b.RetLowRate, b.RetDate, b.SupNo, e.SubAccMap), " _
+        & "   GROUP BY a.RetNo, a.RetYear, TypeName, d.TypeNo, d.TaxOutAccId, b.RetCurrency, b.RetLowRate, b.RetDate, b.SupNo, e.SubAccMap), " _
         & " vRetTit AS ( " _
         & "   SELECT a.JnvNo, a.JnvYear, b.AccId, SupName AS AccDesc, SUM(a.Amount) AS Amount, a.AmountCurr, a.AmountRate, a.JnvDate, " _
         & "          a.AgClNo, b.SubAccMap+LTRIM(STR(a.AgClNo))+':' AS SubAccMap " _
