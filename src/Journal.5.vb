@@ -81,7 +81,7 @@ Partial Public Class Journal
         End With
 
         With dt
-            ' When no row matches, the controls keep the previous voucher's values.
+            ' When no row matches, the header shows the requested keys and its other fields are cleared.
             If .Rows.Count <> 0 Then
 
                 With .Rows(0)
@@ -92,15 +92,26 @@ Partial Public Class Journal
                     txtJnvRef.Text = .Item("JnvRef")
                     txtReference.Text = .Item("JnvReference")
                     txtDate.Value = .Item("JnvDate")
-                    ' The rate is shown with two decimals, and CalculateTotals divides by this
-                    ' rounded text, not by the stored rate.
-                    lblRate.Text = CDec(.Item("JnvRate")).ToString("n2")
+                    ' The rate is shown with at least two decimals and its full precision, and
+                    ' CalculateTotals divides by this text.
+                    lblRate.Text = CDec(.Item("JnvRate")).ToString("#,##0.00##########################")
                     txtRemark.Text = .Item("JnvRemark").ToString
                     cboCurrency.SelectedValue = .Item("JnvCurrNo")
                     cboVoucherType.SelectedValue = .Item("JnvType")
                     ckPosted.Checked = .Item("Posted")
 
                 End With
+
+            Else
+
+                txtInvNo.Text = pJnvNo.ToString
+                txtInvYear.Text = pJnvYear.ToString
+                txtJnvRef.Text = pJnvRef
+                txtReference.Text = ""
+                txtDate.Value = Date.Today
+                lblRate.Text = ""
+                txtRemark.Text = ""
+                ckPosted.Checked = False
 
             End If
         End With
@@ -229,8 +240,8 @@ Partial Public Class Journal
         ' against zero.
         txtDifferenceLL.Text = (CDec(TotalCreditLL.ToString("n2")) - CDec(TotalDebitLL.ToString("n2"))).ToString("n2")
 
-        ' Foreign totals are local totals divided by the voucher rate as shown, already rounded to
-        ' two places: 150,000 / 1,500 = 100.00.
+        ' Foreign totals are local totals divided by the voucher rate as shown: 150,000 / 1,500
+        ' = 100.00.
         txtTotDebitUS.Text = (TotalDebitLL / CDec(lblRate.Text)).ToString("n2")
         txtTotCreditUS.Text = (TotalCreditLL / CDec(lblRate.Text)).ToString("n2")
         txtDifferenceUS.Text = ((CDec(TotalCreditLL.ToString("n2")) - CDec(TotalDebitLL.ToString("n2"))) / _
@@ -279,9 +290,12 @@ Partial Public Class Journal
             Try
                 .Fill(DTView)
             Catch ex As Exception
-                ' Any failure of the query lands here, not only a missing rate. The debit and
-                ' credit boxes keep their previous values.
-                txtDiffOfExchTotal.Text = " No Rate Found For Year " & txtDate.Value.Year
+                ' Any failure of the query lands here. The error is shown and the exchange boxes
+                ' are cleared.
+                MsgBox(ex.Message)
+                txtDiffOfExchDebit.Text = ""
+                txtDiffOfExchCredit.Text = ""
+                txtDiffOfExchTotal.Text = ""
                 objConn.Close()
                 Exit Sub
             End Try
@@ -340,6 +354,7 @@ Partial Public Class Journal
             btnNew.Enabled = False
             btnModify.Enabled = False
             btnDelete.Enabled = False
+            btnEdit.Visible = False
         Else
             ' Modify and Delete stay open when the ref is "0" or when both differences are
             ' nonzero; otherwise only Edit is offered.

@@ -245,6 +245,28 @@ Public Class AccountingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A voucher at a rate below 0.005 (stored to six places) shows its totals in the voucher's
+    ''' currency divided by that rate, and keeps the rate when it is modified and saved.
+    ''' </summary>
+    <Fact>
+    Public Sub JournalVoucherAtASmallRateShowsAndKeepsIt()
+        Run("INSERT INTO JnvTitle (JnvNo, JnvYear, JnvRef, JnvDate, JnvMonth, JnvReference, JnvRemark, JnvRate, JnvCurrNo, JnvType, Posted) " &
+            "VALUES (9702, 2034, 0, '2034-02-01', 2, 'RATE', '', 0.004, 1, 1, 0); " &
+            "INSERT INTO JnvDetails (JnvNo, JnvYear, AccId, TypeNo, AccDesc, Amount, AmountCurr, AmountRate, Id, JnvRef, Exchange) " &
+            "VALUES (9702, 2034, @p0, 1, '', 100, 1, 1, 0, 0, 100), (9702, 2034, @p1, 2, '', 100, 1, 1, 1, 0, 100)", Cash, Revenue)
+        Dim jnv = Forms.Journal
+        jnv.Show()
+        jnv.FindJournal(9702, 2034)
+        Assert.Equal({25000D.ToString("n2"), 25000D.ToString("n2")}, {jnv.txtTotDebitUS.Text, jnv.txtTotCreditUS.Text})
+        jnv.btnModify.PerformClick()
+        Dim msgs = Answering(Sub() jnv.btnModify.PerformClick())
+        jnv.Close()
+        Dim rate = Run("SELECT JnvRate FROM JnvTitle WHERE JnvNo = 9702 AND JnvYear = 2034").Rows(0)(0)
+        Run("DELETE FROM JnvDetails WHERE JnvNo = 9702 AND JnvYear = 2034; DELETE FROM JnvTitle WHERE JnvNo = 9702 AND JnvYear = 2034")
+        Assert.True(0.004D = CDec(rate), String.Join(" | ", msgs))
+    End Sub
+
     <Fact>
     Public Sub TrialBalanceAndProfitAndLossOfAFewVouchers()
         PostVoucher(New Date(2031, 3, 5), "TB-1", Cash, Revenue, 1000D)
