@@ -7,6 +7,8 @@ Partial Public Class Journal
 
 #Region "Save Vouchers"
 
+    Private JournalSaved As Boolean
+
     ''' <summary>
     ''' Writes the voucher header and then its lines as separate commands. On update the old lines
     ''' are deleted and every grid line is inserted again. The key is JnvNo, JnvYear and JnvRef,
@@ -51,7 +53,10 @@ Partial Public Class Journal
                 .AddWithValue("@JnvRef", txtJnvRef.Text)
             End With
 
+            JournalSaved = False
             AlvetraClass.objConn.Open()
+            Dim objTrans As SqlTransaction = AlvetraClass.objConn.BeginTransaction()
+            .Transaction = objTrans
 
             ' Insert master details : Title
             Try
@@ -61,6 +66,7 @@ Partial Public Class Journal
             Catch ex As SqlException
                 Dim myerror As SqlException = ex
                 MsgBox(myerror.Message)
+                objTrans.Rollback()
                 AlvetraClass.objConn.Close()
                 Return
             End Try
@@ -92,9 +98,9 @@ Partial Public Class Journal
                             .AddWithValue("@Id", k)
                             .AddWithValue("@JnvRef", txtJnvRef.Text)
                         End With
+                        .Transaction = objTrans
 
-                        ' A failing line is reported and the loop goes on with the next line.
-                        ' Lines already written stay in the table.
+                        ' A failing line is reported and the whole voucher is rolled back.
                         Try
                             ' Insert details data
                             .ExecuteNonQuery()
@@ -102,12 +108,17 @@ Partial Public Class Journal
                         Catch ex As SqlException
                             Dim myerror As SqlException = ex
                             MsgBox(myerror.Message)
+                            objTrans.Rollback()
+                            AlvetraClass.objConn.Close()
+                            Return
                         End Try
 
                     End With
                 End If
             Next
 
+            objTrans.Commit()
+            JournalSaved = True
             AlvetraClass.objConn.Close()
         End With
 
@@ -158,7 +169,7 @@ Partial Public Class Journal
             ' The number is looked up within the year of the date and only among vouchers whose
             ' JnvRef is 0 or NULL.
             txtInvNo.Text = AlvetraClass.FillInvAutoNbr("JnvTitle", "JnvNo", "JnvYear", CInt(txtDate.Value.Year), AlvetraClass.objConn, " AND COALESCE(JnvRef,0) = 0 ")
-            txtInvYear.Text = Now.Year
+            txtInvYear.Text = txtDate.Value.Year
 
             If ckCopyJournal.Checked = False Then
                 nupPeriod.Value = Now.Month
@@ -208,7 +219,9 @@ Partial Public Class Journal
             ' The number is fetched again just before saving, so it follows the year of the date
             ' finally chosen.
             txtInvNo.Text = AlvetraClass.FillInvAutoNbr("JnvTitle", "JnvNo", "JnvYear", CInt(txtDate.Value.Year), AlvetraClass.objConn, " AND COALESCE(JnvRef,0) = 0 ")
+            txtInvYear.Text = txtDate.Value.Year
             SaveJournal(True)
+            If Not JournalSaved Then Exit Sub
 
             grdDetails.ReadOnly = True
 
@@ -303,6 +316,7 @@ Partial Public Class Journal
             If ValidateBeforeSave() = False Then Exit Sub
 
             SaveJournal(False)
+            If Not JournalSaved Then Exit Sub
 
             grdDetails.ReadOnly = True
 
@@ -363,6 +377,8 @@ Partial Public Class Journal
                 Catch ex As SqlException
                     Dim myerror As SqlException = ex
                     MsgBox(myerror.Message)
+                    AlvetraClass.objConn.Close()
+                    Exit Sub
                 End Try
 
                 AlvetraClass.objConn.Close()
@@ -596,7 +612,9 @@ Partial Public Class Journal
                 End With
 
             ElseIf e.KeyCode = Keys.Delete Then
-                MsgBox("Are you sure you want to delete this row?")
+                If MessageBox.Show("Are you sure you want to delete this row?", "Attention", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
+                    e.Handled = True
+                End If
 
             End If
 

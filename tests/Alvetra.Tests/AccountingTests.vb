@@ -246,6 +246,28 @@ Public Class AccountingTests
     End Sub
 
     ''' <summary>
+    ''' A voucher of another year copied (Copy, New, Save) is saved in the year of its date, under
+    ''' that year's next number, with its lines.
+    ''' </summary>
+    <Fact>
+    Public Sub JournalVoucherCopiedIntoTheYearOfItsDate()
+        PostVoucher(New Date(2033, 4, 2), "CP-SRC", Cash, Revenue, 70D)
+        Dim src = Run("SELECT JnvNo, JnvYear FROM JnvTitle WHERE JnvReference = 'CP-SRC'").Rows(0)
+        Dim jnv = Forms.Journal
+        jnv.Show()
+        jnv.FindJournal(CInt(src("JnvNo")), CInt(src("JnvYear")))
+        jnv.ckCopyJournal.Checked = True
+        jnv.btnNew.PerformClick()
+        jnv.txtReference.Text = "CP-COPY"
+        Dim msgs = Answering(Sub() jnv.btnNew.PerformClick())
+        jnv.Close()
+        Dim copy = Run("SELECT JnvNo, JnvYear, (SELECT COUNT(*) FROM JnvDetails b WHERE b.JnvNo = a.JnvNo AND b.JnvYear = a.JnvYear AND b.JnvRef = 0) AS Lines " &
+                       "FROM JnvTitle a WHERE JnvReference = 'CP-COPY'")
+        Assert.True(copy.Rows.Count = 1, String.Join(" | ", msgs))
+        Assert.Equal({CInt(src("JnvNo")) + 1, 2033, 2}, {CInt(copy.Rows(0)("JnvNo")), CInt(copy.Rows(0)("JnvYear")), CInt(copy.Rows(0)("Lines"))})
+    End Sub
+
+    ''' <summary>
     ''' A voucher at a rate below 0.005 (stored to six places) shows its totals in the voucher's
     ''' currency divided by that rate, and keeps the rate when it is modified and saved.
     ''' </summary>
