@@ -26,12 +26,15 @@ Partial Public Class Journal
                     UpdateGrid = True
                 ElseIf .Columns(.CurrentCell.ColumnIndex).Name = "Amount" Then
                     UpdateGrid = False
-                    ' The round trip through "n2" rounds to two places, for example 1234.567
-                    ' becomes "1,234.57" and then 1234.57.
-                    .CurrentRow.Cells("Amount").Value = CDec(CDec(.CurrentRow.Cells("Amount").Value).ToString("n2"))
-                    ' Exchange is Amount times Rate, for example 100 × 1.50 = 150.00.
-                    .CurrentRow.Cells("Exchange").Value = CDec(CDec(.CurrentRow.Cells("Amount").Value * .CurrentRow.Cells("Rate").Value).ToString("n2"))
-                    UpdateGrid = True
+                    Try
+                        ' The round trip through "n2" rounds to two places, for example 1234.567
+                        ' becomes "1,234.57" and then 1234.57.
+                        .CurrentRow.Cells("Amount").Value = CDec(CDec(.CurrentRow.Cells("Amount").Value).ToString("n2"))
+                        ' Exchange is Amount times Rate, for example 100 × 1.50 = 150.00.
+                        .CurrentRow.Cells("Exchange").Value = CDec(CDec(.CurrentRow.Cells("Amount").Value * .CurrentRow.Cells("Rate").Value).ToString("n2"))
+                    Finally
+                        UpdateGrid = True
+                    End Try
                 ElseIf .Columns(.CurrentCell.ColumnIndex).Name = "Exchange" Then
                     UpdateGrid = False
                     .CurrentRow.Cells("Exchange").Value = CDec(CDec(.CurrentRow.Cells("Exchange").Value).ToString("n2"))
@@ -362,6 +365,7 @@ Partial Public Class Journal
                 .Fill(dtPrint)
             Catch ex As SqlClient.SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End With
         pReport = New CrJournal
