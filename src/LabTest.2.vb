@@ -228,7 +228,8 @@ Partial Public Class LabTest
             btnDelete.Enabled = False
         End If
         ' A date on or before the lock date disables all three buttons whatever the rights.
-        ' Otherwise only the granted ones are turned back on.
+        ' Otherwise only the granted ones are turned back on, Modify and Delete only when there
+        ' is a test.
         If txtDate.Value.Date <= pLockDate Then
             btnNew.Enabled = False
             btnModify.Enabled = False
@@ -237,10 +238,10 @@ Partial Public Class LabTest
             If pCurrentSecurity.Substring(42, 1) = 1 Then
                 btnNew.Enabled = True
             End If
-            If pCurrentSecurity.Substring(43, 1) = 1 Then
+            If pCurrentSecurity.Substring(43, 1) = 1 And objCurrencyManager.Count <> 0 Then
                 btnModify.Enabled = True
             End If
-            If pCurrentSecurity.Substring(44, 1) = 1 Then
+            If pCurrentSecurity.Substring(44, 1) = 1 And objCurrencyManager.Count <> 0 Then
                 btnDelete.Enabled = True
             End If
         End If
