@@ -164,6 +164,7 @@ Partial Public Class LabTest
             Catch ex As SqlException
                 MsgBox(ex.Message)
                 ' If the title insert fails, nothing below runs, so no detail rows are written.
+                objConn.Close()
                 Exit Sub
             End Try
 
