@@ -92,6 +92,6 @@ Public Class List
 
     Private Sub grd_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grd.CellClick
         ' Clicking any cell ticks that row. It never unticks.
-        If grd.RowCount > 0 Then grd.Rows(grd.CurrentRow.Index).Cells("Select").Value = 1
+        If grd.RowCount > 0 AndAlso e.RowIndex >= 0 Then grd.Rows(grd.CurrentRow.Index).Cells("Select").Value = 1
     End Sub
 End Class
