@@ -81,7 +81,7 @@ Public Class ListofCollect
         End If
 
         SQLDap = New SqlDataAdapter
-        DTDetails = New DataTable
+        Dim DTNew As New DataTable
         With SQLDap
             .SelectCommand = New SqlCommand
             With .SelectCommand
@@ -169,7 +169,7 @@ Public Class ListofCollect
                     "FROM PayTitle a LEFT OUTER JOIN Suppliers b ON a.SelectNo = b.SupNo " & _
                     vbTab & vbTab & vbTab & "     LEFT OUTER JOIN PaySettl d ON a.PayNo = d.PayNo AND a.PayYear = d.PayYear " & _
                     vbTab & vbTab & vbTab & vbTab & " LEFT OUTER JOIN SettlType f ON d.Type = f.TypeNo" & _
-                    " WHERE d.Type NOT IN (2,3) " & StrFilter & _
+                    " WHERE a.SelectType = 3 AND d.Type NOT IN (2,3) " & StrFilter & _
                     "), " & _
                     " v2 AS ( " & _
                 "SELECT 0 AS M, 0 AS Y, Name, '' AS Date, Type, Sum(Amount*Rate) AS Total FROM v1 GROUP BY Name, Type), " & _
@@ -230,7 +230,8 @@ Public Class ListofCollect
             ' On a SqlException the message is shown and the method returns, leaving the grid, the
             ' record count and btnPrint unchanged.
             Try
-                .Fill(DTDetails)
+                .Fill(DTNew)
+                DTDetails = DTNew
                 DV = New DataView(DTDetails)
             Catch sqlExcept As SqlException
                 MsgBox(sqlExcept.Message)
@@ -384,7 +385,7 @@ Public Class ListofCollect
         End If
 
         SQLDap = New SqlDataAdapter
-        DTSett = New DataTable
+        Dim DTNew As New DataTable
         With SQLDap
             .SelectCommand = New SqlCommand
             With .SelectCommand
@@ -409,7 +410,7 @@ Public Class ListofCollect
                     " FROM PayTitle a INNER JOIN PaySettl d ON a.PayNo = d.PayNo AND a.PayYear = d.PayYear " & _
                     "                LEFT OUTER JOIN Currencys e ON d.CurrNo = e.CurrNo " & _
                     vbTab & vbTab & vbTab & vbTab & "LEFT OUTER JOIN SettlType f ON d.Type = f.TypeNo " & _
-                    "                LEFT OUTER JOIN (SELECT * FROM ViewCurrToCurrRate WHERE CurrNo = @CurrNo) j ON d.CurrNo = j.CurrNo2 WHERE d.Type NOT IN (2,3) " & StrFilter & _
+                    "                LEFT OUTER JOIN (SELECT * FROM ViewCurrToCurrRate WHERE CurrNo = @CurrNo) j ON d.CurrNo = j.CurrNo2 WHERE a.SelectType = 3 AND d.Type NOT IN (2,3) " & StrFilter & _
                     " GROUP BY f.TypeNo, f.TypeName, e.CurrSymb, d.CurrNo ORDER BY f.TypeNo, f.TypeName, d.CurrNo"
                 ElseIf rBtnExpenses.Checked Or rbtnPayTo.Checked Then
                     .CommandText = "SELECT f.TypeNo, f.TypeName AS 'Type', COALESCE(SUM(d.Amount),0.00) AS Total, e.CurrSymb AS Currency, " & _
@@ -441,7 +442,8 @@ Public Class ListofCollect
                 End With
             End With
             Try
-                .Fill(DTSett)
+                .Fill(DTNew)
+                DTSett = DTNew
             Catch sqlExcept As SqlException
                 MsgBox(sqlExcept.Message)
                 Exit Sub
@@ -842,7 +844,7 @@ Public Class ListofCollect
         ' v3 divides by @Rate. v3 spreads each InvType into its own column, and the outer query
         ' sums them into one row per month. STR pads month 3 to " 3", the replace makes it "03",
         ' and LTRIM strips the year's padding, so YearMonth sorts in month order.
-        Dim SQLSelect As String = "DECLARE @Rate DECIMAL(18,2) SET @Rate = 1500 " & _
+        Dim SQLSelect As String = "DECLARE @Rate DECIMAL(18,2) SET @Rate = @SelectedRate " & _
         " ;WITH v1 AS ( " & _
         "SELECT 'Sales' AS InvType, LTRIM(STR(a.BillNo)) +'/'+LTRIM(STR(a.BillYear)) AS 'InvNo', COALESCE(b.ClientName,c.OrgName) AS Name, a.BillDate AS 'Date', " & _
         "                                TypeName AS 'Type', COALESCE(d.Amount,0.00) AS Total, e.CurrSymb AS Currency, COALESCE(d.Rate,1.00) AS LowRate, a.BillNo, a.BillYear " & _
@@ -877,7 +879,7 @@ Public Class ListofCollect
         "                        FROM ExpTitle a LEFT OUTER JOIN ExpSettl d ON a.ExpNo = d.ExpNo AND a.ExpYear = d.ExpYear " & _
         "                                        LEFT OUTER JOIN Currencys e ON d.CurrNo = e.CurrNo " & _
         "                        " & vbTab & vbTab & vbTab & vbTab & "LEFT OUTER JOIN SettlType f ON d.Type = f.TypeNo " & _
-        "                        WHERE d.Type NOT IN (2,3) AND a.ExpTypeNo = 1 " & _
+        "                        WHERE d.Type NOT IN (2,3) AND a.ExpTypeNo <> 0 " & _
         "                       UNION ALL " & _
         "                        " & _
         "SELECT 'PayTo' AS InvType, LTRIM(STR(a.ExpNo)) +'/'+LTRIM(STR(a.ExpYear)) AS 'InvNo', a.SelectName AS Name, a.ExpDate AS 'Date', " & _
@@ -885,7 +887,7 @@ Public Class ListofCollect
         "                        FROM ExpTitle a LEFT OUTER JOIN ExpSettl d ON a.ExpNo = d.ExpNo AND a.ExpYear = d.ExpYear " & _
         "                                        LEFT OUTER JOIN Currencys e ON d.CurrNo = e.CurrNo " & _
         "                        " & vbTab & vbTab & vbTab & vbTab & "LEFT OUTER JOIN SettlType f ON d.Type = f.TypeNo " & _
-        "                        WHERE d.Type NOT IN (2,3) AND a.ExpTypeNo = 2 )  " & _
+        "                        WHERE d.Type NOT IN (2,3) AND a.ExpTypeNo = 0 )  " & _
         "                        ," & _
         "v2 AS ( " & _
         "SELECT InvType, Type, YEAR(Date) AS Year, MONTH(Date) AS Month, SUM(Total*LowRate) AS TotalLBP, 1 AS CurrNo  FROM v1 WHERE Type <> 'Discount' GROUP BY InvType, Type, YEAR(Date), MONTH(Date) ) " & _
@@ -908,6 +910,7 @@ Public Class ListofCollect
                 .CommandText = SQLSelect
 
                 .Parameters.AddWithValue("@Year", DateTimePicker0.Value.Year)
+                .Parameters.AddWithValue("@SelectedRate", CDec(txtRate.Text))
             End With
             ' On an error the message is shown and the report is still built from whatever rows
             ' were filled.
@@ -929,8 +932,8 @@ Public Class ListofCollect
     Private Sub btnViewEmployeesHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewEmployeesHistory.Click
         Dim SQLDap As SqlDataAdapter
         Dim DTDetails As DataTable
-        ' Months is a recursive CTE of first days. Under SQL Server's default limit of 100
-        ' recursions, a span of more than about 100 months stops with an error. LastDay steps a
+        ' Months is a recursive CTE of first days. MAXRECURSION 0 lifts SQL Server's default
+        ' limit of 100 recursions, so any span of months is listed. LastDay steps a
         ' month ahead and back by that date's day number, landing on the month's last day. An
         ' employee appears in each month from the hire month on, while the month-end of the
         ' termination date, or of today, is not before that month's end. Hired and termination
@@ -948,7 +951,7 @@ Public Class ListofCollect
         " SELECT YEAR(FirstDay) AS Year, MonthName AS 'Month', EmpName AS 'Employee', ROW_NUMBER() OVER (PARTITION BY YEAR(FirstDay), MonthName ORDER BY Id, HiredDate, EmpName) AS 'Count', " & _
         "        (CASE WHEN HiredDate >= FirstDay THEN HiredDate ELSE NULL END) AS 'Hired Date', (CASE WHEN TermDate <= LastDay THEN TermDate ELSE NULL END) AS 'Termination Date' " & _
         "FROM vMonth a LEFT OUTER JOIN Employees b ON DATEADD(m,0,DATEADD(mm, DATEDIFF(m,0,b.HiredDate), 0)) <= FirstDay " & _
-        "                                         WHERE EmpTypeNo <> 7 AND dateadd(d,-(day(dateadd(m,1,COALESCE(TermDate,GETDATE())))),dateadd(m,1,COALESCE(TermDate,GETDATE()))) >= LastDay ORDER BY Id, HiredDate, EmpName; "
+        "                                         WHERE EmpTypeNo <> 7 AND dateadd(d,-(day(dateadd(m,1,COALESCE(TermDate,GETDATE())))),dateadd(m,1,COALESCE(TermDate,GETDATE()))) >= LastDay ORDER BY Id, HiredDate, EmpName OPTION (MAXRECURSION 0); "
 
         SQLDap = New SqlDataAdapter
         DTDetails = New DataTable
@@ -963,6 +966,7 @@ Public Class ListofCollect
                 .Fill(DTDetails)
             Catch sqlExcept As SqlException
                 MsgBox(sqlExcept.Message)
+                Exit Sub
             End Try
         End With
 

@@ -754,4 +754,37 @@ Public Class AccountingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The graph of a year with an expense of category 3 and a Pay To expense in April: the expenses
+    ''' column counts every category, the partners' payouts the Pay To rows, at the chosen currency's
+    ''' rate, here L.L. at 1 (it took category 1 only, category 2 as payouts, and divided everything
+    ''' by 1,500).
+    ''' </summary>
+    <Fact>
+    Public Sub GraphOfTheYearCountsEveryExpenseAtTheChosenRate()
+        Dim day = #4/5/2007#
+        If Run("SELECT ExpNo FROM ExpTitle WHERE ExpNo = 9711 AND ExpYear = 2007").Rows.Count = 0 Then
+            For Each x In {New Object() {9711, 3, 500, "Stationery"}, New Object() {9712, 0, 200, "Walid"}}
+                Run("INSERT INTO ExpTitle (ExpNo, ExpYear, CategNo, SelectNo, SelectName, ExpDate, ExpReference, ExpCurrency, ExpLowRate, ExpTotal, ExpTotalVat, EmpNo, ExpNote, ExpRef, TWareNo, ExpTypeNo) " &
+                    "VALUES (@p0, 2007, 1, 0, @p3, @p4, 'R-' + LTRIM(STR(@p0)), 1, 1, @p2, 0, 9, '', '', 1, @p1)", x(0), x(1), x(2), x(3), day)
+                Run("INSERT INTO ExpSettl (Amount, CardNo, CheckId, CurrNo, ExpNo, ExpYear, FromCash, PartNo, Rate, Type) VALUES (@p0, 0, 0, 1, @p1, 2007, 1, 0, 1, 1)", x(2), x(0))
+            Next
+        End If
+        Dim l As New ListofCollect
+        Dim strDir = IO.Path.Combine(IO.Path.GetTempPath(), "alvetra-printed-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("ALVETRA_PRINT_DIR", strDir)
+        Try
+            l.Show()
+            l.DateTimePicker0.Value = day
+            l.cboCurr.SelectedValue = 1
+            Assert.Empty(Answering(Sub() l.btnGraph.PerformClick()))
+            Dim printed = IO.File.ReadAllText(IO.Directory.GetFiles(strDir).Single())
+            Assert.Matches("(?m)^2007-04 +[|][^|]+[|][^|]+[|] 500(\.0*)? +[|] 200(\.0*)?$", printed)
+        Finally
+            l.Close()
+            l.Dispose()
+            If IO.Directory.Exists(strDir) Then IO.Directory.Delete(strDir, True)
+        End Try
+    End Sub
+
 End Class
