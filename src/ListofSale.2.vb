@@ -34,7 +34,7 @@ Partial Public Class ListofSale
         ' matched or the SQL would reference an undeclared @Station.
         If DT7.Rows.Count <> 0 Then
             If ckBxStation.Checked = True And cboStation.Enabled = True Then
-                strStation = " AND Station = @Station "
+                strStation = " AND EXISTS (SELECT 1 FROM BillDetails d WHERE d.BillNo = a.BillNo AND d.BillYear = a.BillYear AND d.StationId = @Station) "
             End If
         End If
 
@@ -82,7 +82,7 @@ Partial Public Class ListofSale
             strDisc = "WHERE b.BillNo IS NOT NULL"
         End If
 
-        DT = New DataTable
+        Dim DTNew As New DataTable
         With DA
 
             .SelectCommand = New SqlCommand
@@ -100,9 +100,9 @@ Partial Public Class ListofSale
                     .CommandText = _
                         "WITH  vDetails AS " & _
                             "( " & _
-                        "	SELECT BillNo, BillYear, SUM(Quantity*Cost) AS Cost, SUM(Quantity*Sale) AS Sale, StationId " & _
+                        "	SELECT BillNo, BillYear, SUM(Quantity*Cost) AS Cost, SUM(Quantity*Sale) AS Sale, MIN(StationId) AS StationId " & _
                         "	FROM BillDetails  " & strCostSales & _
-                        " 	GROUP BY BillNo, BillYear, StationId)" & _
+                        " 	GROUP BY BillNo, BillYear)" & _
                         " ,vDisc AS " & _
                             "( " & _
                         "	SELECT BillNo, BillYear, SUM(Amount) AS Amount, CurrNo " & _
@@ -160,11 +160,11 @@ Partial Public Class ListofSale
                         strDate_ = " 'Summary of all Clients' AS Client, YEAR(BillDate) AS Y, 0 AS M, LTRIM(STR(YEAR(BillDate))) "
                     End If
 
-                    ' BillTitle is joined to BillDetails only to get a Station column, so the
-                    ' shared strStation filter works in this query too.
+                    ' BillTitle is joined to one row per bill of BillDetails, with its lowest
+                    ' station, so a bill of lines from two stations is counted once.
                     .CommandText = "WITH VSaleT AS " & _
                                  "(SELECT DISTINCT a.*, b.StationId AS Station " & _
-                                 "                 FROM   BillTitle a LEFT OUTER JOIN BillDetails b " & _
+                                 "                 FROM   BillTitle a LEFT OUTER JOIN (SELECT BillNo, BillYear, MIN(StationId) AS StationId FROM BillDetails GROUP BY BillNo, BillYear) b " & _
                                  "                 ON a.BillNo = b.BillNo AND a.BillYear = b.BillYear), " & _
                                 "VAll AS  (SELECT LTRIM(STR(BillNo)) + '/' + LTRIM(STR(BillYear)) AS 'Sale Number', " & _
                                  "                 " & strDate_ & " AS BillDate, BillTotalTtc, BillTotal AS TotalTht, BillLowRate AS LowRate, Currencys.CurrSymb AS Currency, BillNo, BillYear, Station " & _
@@ -210,13 +210,15 @@ Partial Public Class ListofSale
                 End With
             End With
             Try
-                ' On a SqlException the message is shown and the method returns, so the grid keeps
-                ' its previous data.
-                .Fill(DT)                                                 'filling Data Table
+                ' On a SqlException the message is shown and the method returns, so the grid and DT
+                ' keep their previous data.
+                .Fill(DTNew)                                              'filling Data Table
+                DT = DTNew
                 DV = New Data.DataView(DT)
 
             Catch myerror As SqlException
                 MsgBox(myerror.Message)
+                setMyCursor(Me, False)
                 Exit Sub
             End Try
         End With
