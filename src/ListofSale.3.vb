@@ -86,8 +86,8 @@ Partial Public Class ListofSale
             strConditionStatus &= " AND Qty < 0 "
         End If
 
-        ' DT is replaced on every call. DV is replaced only after a successful Fill.
-        DT = New DataTable
+        ' DT and DV are replaced only after a successful Fill, so Print reads the rows shown.
+        Dim DTNew As New DataTable
         With DA
             .SelectCommand = New SqlCommand
             With .SelectCommand
@@ -183,12 +183,11 @@ Partial Public Class ListofSale
                                 "       (CASE WHEN TotSale = 0 THEN 0.00 ELSE ((TotProfit * 100) / TotSale) END) AS 'Profit%' " & _
                                 "FROM   VSumQtySale WHERE TypeName LIKE @Search " & strConditionStatus & " ORDER BY " & strOrderBy & " TypeNo "
                         ElseIf RBtnSup.Checked Then
-                            ' Unlike the type grouping, this TotSale does not apply
-                            ' BillGlobalDisc. Supplier totals therefore can differ from type
-                            ' totals for the same bills.
+                            ' Like the type grouping, this TotSale applies BillGlobalDisc.
+                            ' Supplier totals therefore match type totals for the same bills.
                             .CommandText = "WITH VDetails    AS (SELECT " & strColumnDate & " s.SupNo, a.BillType, a.ProdNumber, a.Quantity, " & _
                                 "                (((a.Cost*b.BillLowRate)*a.Quantity)/@CurrRate) AS TotCost, " & _
-                                "                ((((a.Sale*b.BillLowRate)*(100-a.Discount)/100)*a.Quantity)/@CurrRate) AS TotSale " & _
+                                "                ((((((a.Sale*b.BillLowRate)*(100-a.Discount)/100)*a.Quantity)/100)*(100-b.BillGlobalDisc))/@CurrRate) AS TotSale " & _
                                 "                FROM    BillDetails a INNER JOIN BillTitle b " & _
                                 "                        ON a.BillNo = b.BillNo AND a.BillYear = b.BillYear " & _
                                 "                        INNER JOIN Stock s ON a.ProdNumber = s.ProdNumber " & _
@@ -199,13 +198,13 @@ Partial Public Class ListofSale
                                 "                GROUP BY " & strHeaderDate & " SupName, Suppliers.SupNo ) " & _
                                 "SELECT " & strHeaderDate & " SupName AS 'Name', Qty AS 'Sold Qty', TotCost AS 'Total Cost', TotSale AS 'Total Sale', 0.00 AS 'Sales%', TotProfit AS 'Total Profit', " & _
                                 "       (CASE WHEN TotSale = 0 THEN 0.00 ELSE ((TotProfit * 100) / TotSale) END) AS 'Profit%' " & _
-                                "FROM   VSumQtySale WHERE SupName LIKE @Search " & strConditionStatus & " ORDER BY SupName "
+                                "FROM   VSumQtySale WHERE SupName LIKE @Search " & strConditionStatus & " ORDER BY SupName, " & strOrderBy & " SupNo "
                         ElseIf RBtnStock.Checked Then
-                            ' TotSale here also leaves out BillGlobalDisc. Only the type grouping
+                            ' TotSale here also applies BillGlobalDisc, as the other groupings
                             ' and the undivided list apply the bill-wide discount.
                             .CommandText = "WITH VDetails    AS (SELECT " & strColumnDate & " s.SupNo, s.ProdName, a.BillType, a.ProdNumber, a.Quantity, " & _
                                 "                (((a.Cost*b.BillLowRate)*a.Quantity)/@CurrRate) AS TotCost, " & _
-                                "                ((((a.Sale*b.BillLowRate)*(100-a.Discount)/100)*a.Quantity)/@CurrRate) AS TotSale " & _
+                                "                ((((((a.Sale*b.BillLowRate)*(100-a.Discount)/100)*a.Quantity)/100)*(100-b.BillGlobalDisc))/@CurrRate) AS TotSale " & _
                                 "                FROM    BillDetails a INNER JOIN BillTitle b " & _
                                 "                        ON a.BillNo = b.BillNo AND a.BillYear = b.BillYear " & _
                                 "                        INNER JOIN Stock s ON a.ProdNumber = s.ProdNumber " & _
@@ -216,7 +215,7 @@ Partial Public Class ListofSale
                                 "                GROUP BY " & strHeaderDate & " SupName, Suppliers.SupNo, ProdNumber, ProdName ) " & _
                                 "SELECT ProdNumber AS Code, " & strHeaderDate & " SupName AS 'Name', ProdName AS Item, Qty AS 'Sold Qty', TotCost AS 'Total Cost', TotSale AS 'Total Sale', 0.00 AS 'Sales%', TotProfit AS 'Total Profit', " & _
                                 "       (CASE WHEN TotSale = 0 THEN 0.00 ELSE ((TotProfit*100)/TotSale) END) AS 'Profit%' " & _
-                                "FROM   VSumQtySale WHERE ProdName LIKE @Search " & strConditionStatus & " ORDER BY SupName, ProdName "
+                                "FROM   VSumQtySale WHERE ProdName LIKE @Search " & strConditionStatus & " ORDER BY SupName, ProdName, " & strOrderBy & " ProdNumber "
                         End If
                     End If
                 Else
@@ -264,20 +263,30 @@ Partial Public Class ListofSale
                     ' time uses seconds 59 so that the whole last minute is included.
                     .AddWithValue("@Time1", Time1.Value.Hour & ":" & Time1.Value.Minute & ":00")
                     .AddWithValue("@Time2", Time2.Value.Hour & ":" & Time2.Value.Minute & ":59")
-                    ' CDec runs before the Try and throws on non-numeric text, and that exception
-                    ' is not caught here. A rate of 0 makes the SQL division fail, which surfaces
+                    ' CDec throws on non-numeric text. The message is shown and the cursor reset
+                    ' before returning. A rate of 0 makes the SQL division fail, which surfaces
                     ' as the SqlException handled below.
-                    .AddWithValue("@CurrRate", CDec(txtRate.Text))
+                    Dim decRate As Decimal
+                    Try
+                        decRate = CDec(txtRate.Text)
+                    Catch ex As InvalidCastException
+                        MsgBox(ex.Message)
+                        AlvetraClass.setMyCursor(Me, False)
+                        Exit Sub
+                    End Try
+                    .AddWithValue("@CurrRate", decRate)
                 End With
             End With
 
             ' Only SqlException is handled. On failure the message is shown and the method returns
             ' before rebinding, so the grid keeps its previous data.
             Try
-                .Fill(DT)
+                .Fill(DTNew)
+                DT = DTNew
                 DV = New DataView(DT)
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                AlvetraClass.setMyCursor(Me, False)
                 Exit Sub
             End Try
         End With
