@@ -45,7 +45,7 @@ Partial Public Class ListofSale
         ' parameter that was never declared.
         If DT7.Rows.Count <> 0 Then
             If ckBxStation.Checked = True And cboStation.Enabled = True Then
-                SSQL += " AND Station = @Station "
+                SSQL += " AND EXISTS (SELECT 1 FROM BillDetails d WHERE d.BillNo = b.BillNo AND d.BillYear = b.BillYear AND d.StationId = @Station) "
             End If
         End If
 
@@ -102,12 +102,12 @@ Partial Public Class ListofSale
 
                 ' Each SettlType row becomes TypeNo 1 for sales, 2 for collections and 3 for cash
                 ' paid out. Payments and expenses both map to TypeNo 3, and only rows with Type 1
-                ' and FromCash 1 are counted. vBillD returns one row per bill and station. The
+                ' and FromCash 1 are counted. vBillD returns one row per bill, with its lowest station. The
                 ' LEFT JOIN keeps bills that have no details, and their Station is NULL. Receipts,
                 ' payments and expenses get fixed Credit, ExprtAcc and Station columns so their
                 ' views line up with the bill view. TypeOrder 9 sends cash-paid rows after the
                 ' other types. Any Type 9 row is labelled Creditors, whatever its TypeNo.
-                .CommandText = "WITH vBillD AS (SELECT BillNo, BillYear, StationId FROM BillDetails GROUP BY BillNo, BillYear, StationId), " & _
+                .CommandText = "WITH vBillD AS (SELECT BillNo, BillYear, MIN(StationId) AS StationId FROM BillDetails GROUP BY BillNo, BillYear), " & _
                                         "vBillT AS (SELECT a.BillNo, a.BillYear, a.ClientNo, a.EmpNo, a.ManNo, a.BillDate, a.Credit, a.TWareNo, a.ExprtAcc, b.StationId AS Station " & _
                                            "FROM   BillTitle a LEFT OUTER JOIN vBillD b ON a.BillNo = b.BillNo AND a.BillYear = b.BillYear), " & _
                                       " vRecT  AS (SELECT a.RecNo, a.RecYear, a.ClientNo, a.EmpNo, a.ManNo, a.RecDate, 1 AS Credit, a.TWareNo, 0 AS ExprtAcc, '' AS Station " & _
@@ -170,6 +170,7 @@ Partial Public Class ListofSale
                 ' On a SQL error, DTSett stays empty and the totals and grid setup below are
                 ' skipped.
                 MsgBox(ex.Message)
+                Call AlvetraClass.setMyCursor(Me, False)
                 Exit Sub
             End Try
 
@@ -288,7 +289,7 @@ Partial Public Class ListofSale
         ' Keep this check in step with the @Station parameter added below.
         If DT7.Rows.Count <> 0 Then
             If ckBxStation.Checked = True And cboStation.Enabled = True Then
-                SSQL += " AND Station = @Station "
+                SSQL += " AND EXISTS (SELECT 1 FROM BillDetails d WHERE d.BillNo = b.BillNo AND d.BillYear = b.BillYear AND d.StationId = @Station) "
             End If
         End If
 
@@ -327,7 +328,7 @@ Partial Public Class ListofSale
                 .Connection = AlvetraClass.objConn
                 .CommandTimeout = 600
 
-                .CommandText = "WITH vBillD AS (SELECT BillNo, BillYear, StationId FROM BillDetails GROUP BY BillNo, BillYear, StationId), " & _
+                .CommandText = "WITH vBillD AS (SELECT BillNo, BillYear, MIN(StationId) AS StationId FROM BillDetails GROUP BY BillNo, BillYear), " & _
                                         "vBillT AS (SELECT a.BillNo, a.BillYear, a.ClientNo, a.EmpNo, a.ManNo, a.BillDate, a.Credit, a.TWareNo, a.ExprtAcc, b.StationId AS Station " & _
                                            "FROM   BillTitle a LEFT OUTER JOIN vBillD b ON a.BillNo = b.BillNo AND a.BillYear = b.BillYear), " & _
                                       " vRecT  AS (SELECT a.RecNo, a.RecYear, a.ClientNo, a.EmpNo, a.ManNo, a.RecDate, 1 AS Credit, a.TWareNo, 0 AS ExprtAcc, '' AS Station " & _
@@ -370,6 +371,7 @@ Partial Public Class ListofSale
 
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                Call AlvetraClass.setMyCursor(Me, False)
                 Exit Sub
             End Try
 
