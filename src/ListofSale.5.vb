@@ -129,14 +129,17 @@ Partial Public Class ListofSale
 
         If RbtnSearch.Checked Then
             Dim Row As Integer = 0
-            For i As Integer = 0 To grdListSale.RowCount - 1
-                ' The text is compared case-insensitively as a prefix. Characters such as *, ?, #
-                ' or [ typed into the search act as Like wildcards.
-                If grdListSale.Rows(i).Cells("Description").Value.ToString.ToLower Like txtSearch.Text.ToLower + "*" Then
-                    Row = i
-                    Exit For
-                End If
-            Next
+            Try
+                For i As Integer = 0 To grdListSale.RowCount - 1
+                    ' The text is compared case-insensitively as a prefix. Characters such as *, ?, #
+                    ' or [ typed into the search act as Like wildcards.
+                    If grdListSale.Rows(i).Cells("Description").Value.ToString.ToLower Like txtSearch.Text.ToLower + "*" Then
+                        Row = i
+                        Exit For
+                    End If
+                Next
+            Catch ex As ArgumentException
+            End Try
 
             ' If no description matches, the cursor lands on the first row.
             grdListSale.Focus()
