@@ -373,6 +373,13 @@ Partial Public Class ListofSale
             lblTotItems.Text = "Invoices"
             ' Here each grid row counts as one invoice.
             txtTotItems.Text = CDec(grdListSale.RowCount).ToString("n0")
+            For i = 0 To grdListSale.RowCount - 1
+                If grdListSale.Rows(i).Cells("Total").Value < 0 Then
+                    grdListSale.Rows(i).DefaultCellStyle.ForeColor = Color.Red
+                Else
+                    grdListSale.Rows(i).DefaultCellStyle.ForeColor = Color.Blue
+                End If
+            Next
 
             If pBelbeNor Then
                 lblTotItems.Text = "Transaction"
