@@ -115,7 +115,7 @@ Partial Public Class ListofSale
             txtTopItems.Text = 0
         End Try
 
-        If txtTopItems.Text > grdListSale.RowCount Then
+        If txtTopItems.Text > grdListSale.RowCount OrElse txtTopItems.Text < 0 Then
             txtTopItems.Text = 0
         End If
 

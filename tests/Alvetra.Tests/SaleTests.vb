@@ -865,4 +865,43 @@ Public Class SaleTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The sales list of a day with one bill of two lines rung up at two tills and 10% off the whole
+    ''' bill: the bill is listed and its cash counted once (each till made a row of its own), the
+    ''' list divided by supplier takes the bill's discount off as the one divided by type does, and
+    ''' a negative number of top items leaves the list whole (it emptied the list and threw).
+    ''' </summary>
+    <Fact>
+    Public Sub SalesListOfABillRungUpAtTwoTills()
+        If Scalar("SELECT COUNT(*) FROM BillTitle WHERE BillNo = 9001 AND BillYear = 2006") = 0 Then
+            Exec("IF NOT EXISTS (SELECT SupNo FROM Suppliers WHERE SupNo = 641) INSERT INTO Suppliers (SupNo, SupName) VALUES (641, N'Levant Labs')")
+            For Each p In {New Object() {141, "Eye drops", 600D, 300D, "TILL1Sale"}, New Object() {142, "Ear drops", 400D, 200D, "TILL2Sale"}}
+                Product(CInt(p(0)), CStr(p(1)), CDec(p(2)), CDec(p(3)))
+                Exec("UPDATE Stock SET SupNo = 641 WHERE ProdNumber = @p0", p(0))
+                Exec("INSERT INTO BillDetails (BillNo, BillYear, Id, BillType, ProdNumber, Quantity, Sale, Cost, Discount, Vat, WareNo, StationId) VALUES (9001, 2006, @p0, 'Sale', @p0, 1, @p1, @p2, 0, 0, 1, @p3)", p(0), p(2), p(3), p(4))
+            Next
+            Exec("INSERT INTO BillTitle (BillNo, BillYear, BillDate, BillCurrency, BillLowRate, BillGlobalDisc, BillRealTotal, BillTotal, BillTotalWithVat, BillTotalVat, BillTotalTtc, BillProfit, ClientNo, OrgNo, Credit, EmpNo, ManNo, TWareNo) " &
+                 "VALUES (9001, 2006, '2006-03-10 10:00', 1, 1, 10, 1000, 900, 900, 0, 900, 400, 1, 0, 0, 1, 0, 1)")
+            Exec("INSERT INTO BillSettl (Amount, BillNo, BillYear, CurrNo, Rate, Type) VALUES (900, 9001, 2006, 1, 1, 1)")
+        End If
+        Dim l = Open(New ListofSale)
+        l.DateTimePicker0.Value = #3/10/2006#
+        l.btnViewDetails.PerformClick()
+        Assert.Equal({"9001/2006"}, l.grdListSale.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Sale Number").Value)))
+        Assert.Equal({"Sale Cash 900.00"}, l.grdSettl.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Format("{0} {1:0.00}", r.Cells("Type").Value, r.Cells("Total").Value)))
+
+        l.RbtnDetails.Checked = True
+        l.ckBxDivisionBy.Checked = True
+        l.RBtnSup.Checked = True
+        l.btnViewDetails.PerformClick()
+        Assert.Equal({"Levant Labs 900.00"}, l.grdListSale.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Format("{0} {1:0.00}", r.Cells("Name").Value, r.Cells("Total Sale").Value)))
+
+        l.ckBxDivisionBy.Checked = False
+        l.btnViewDetails.PerformClick()
+        l.txtTopItems.Text = "-1"
+        l.GetType().GetMethod("txtTopItems_Leave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, {l.txtTopItems, EventArgs.Empty})
+        Assert.Equal(2, l.grdListSale.RowCount)
+        Assert.Empty(Seen)
+    End Sub
+
 End Class
