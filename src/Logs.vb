@@ -54,6 +54,10 @@ Public Class Logs
 
             Catch Err
                 MsgBox(Err.Message)
+                DataGridView1.DataSource = Nothing
+                btnPrint.Enabled = False
+                lblCount.Text = "Count: 0"
+                Exit Sub
             End Try
 
         End With
@@ -119,7 +123,7 @@ Public Class Logs
             End With
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
