@@ -22,7 +22,7 @@ Partial Public Class MainMenu
                     dirF = New DirectoryInfo(s)
                     dr = .NewRow
                     dr(0) = dirF.Name
-                    dr(1) = dirF.Root
+                    dr(1) = dirF.FullName
                     .Rows.Add(dr)
                 Next
             End If
@@ -136,7 +136,7 @@ Partial Public Class MainMenu
                 ' later. A NULL ExpDate yields the literal NULL, because concatenating NULL gives
                 ' NULL. Otherwise the day is forced to 01 and the month is zero-padded, so month 3
                 ' becomes "03".
-                .CommandText = "SELECT  'SELECT 0, 0, '+ LTRIM(STR(Code))+ ', '+ LTRIM(STR(Quantity))+', '         +COALESCE(+''''+LTRIM(STR(DATEPART(yy,ExpDate)))+'-'+REPLACE(STR(DATEPART(mm,ExpDate),2),' ','0')+'-01''','NULL')+', ' " & vbTab & vbTab & "+ LTRIM(STR(Discount))+', 0, '+ LTRIM(STR(Cost))+', '+ LTRIM(STR(Sale))+', ' " & vbTab & vbTab & "+ LTRIM(STR(Vat))+', '+ LTRIM(STR(WareNo))+', '+ LTRIM(STR(Id))+', ''" & Replace(PcName, "'", "''''") & "'', 1, 1, 0, 1, 0 UNION ALL ' FROM InvDetails "
+                .CommandText = "SELECT  'SELECT 0, 0, '+ LTRIM(STR(Code))+ ', '+ LTRIM(STR(Quantity, 20, 2))+', '         +COALESCE(+''''+LTRIM(STR(DATEPART(yy,ExpDate)))+'-'+REPLACE(STR(DATEPART(mm,ExpDate),2),' ','0')+'-01''','NULL')+', ' " & vbTab & vbTab & "+ LTRIM(STR(Discount, 20, 2))+', 0, '+ LTRIM(STR(Cost, 20, 2))+', '+ LTRIM(STR(Sale, 20, 2))+', ' " & vbTab & vbTab & "+ LTRIM(STR(Vat, 20, 2))+', '+ LTRIM(STR(WareNo))+', '+ LTRIM(STR(Id))+', ''" & Replace(PcName, "'", "''''") & "'', 1, 1, 0, 1, 0 UNION ALL ' FROM InvDetails "
             End With
             Try
                 .Fill(dtCei)
@@ -162,6 +162,9 @@ Partial Public Class MainMenu
                 .ExecuteNonQuery()
             Catch ex As SqlException
                 MessageBox.Show("Error C1/12 " & ex.Message)
+                objConn.Close()
+                blnError = True
+                Exit Sub
             End Try
             objConn.Close()
         End With
@@ -201,21 +204,10 @@ Partial Public Class MainMenu
             End If
         Next
         objConn.Close()
-        ' The collector's rows are deleted only when every batch reached InvDetailsTemp.
+        ' The collector's rows are deleted only after every batch reached InvDetailsTemp and the
+        ' inventory was saved. Leftover staging rows are cleared by the next import.
         If blnError = False Then
             Try
-                Dim cmd2 As New SqlCeCommand
-                With cmd2
-                    .Connection = conn
-                    .CommandText = "DELETE FROM InvDetails "
-                    Try
-                        conn.Open()
-                        .ExecuteNonQuery()
-                    Catch ex As SqlCeException
-                        MsgBox(ex.Message)
-                    End Try
-                    conn.Close()
-                End With
                 Dim invNo As Integer = 0
                 invNo = FillInvAutoNbr("InvTitle", "InvNo", "InvYear", Now.Year, objConn, "")
                 Dim cmd3 As New SqlCommand
@@ -242,6 +234,9 @@ Partial Public Class MainMenu
                         .ExecuteNonQuery()
                     Catch ex As SqlException
                         MessageBox.Show("Error C1/1 " & ex.Message)
+                        objConn.Close()
+                        blnError = True
+                        Exit Sub
                     End Try
                     ' Stamps the staged rows, inserted with InvNo 0 and InvYear 0, with the new
                     ' inventory number.
@@ -250,6 +245,9 @@ Partial Public Class MainMenu
                         .ExecuteNonQuery()
                     Catch ex As SqlException
                         MessageBox.Show("Error C1/2 " & ex.Message)
+                        objConn.Close()
+                        blnError = True
+                        Exit Sub
                     End Try
 
                     ' ExpDate is rewritten as M/01/YYYY text. A NULL ExpDate stays NULL, and a
@@ -261,6 +259,7 @@ Partial Public Class MainMenu
                         .ExecuteNonQuery()
                     Catch ex As SqlException
                         MessageBox.Show("Error C1/3 " & ex.Message)
+                        blnError = True
                     End Try
                     Dim intPartility As Integer = 0
                     .CommandText = "SELECT InvDetailsType FROM Inventory WHERE InvNo = @InventoryNo ;"
@@ -287,14 +286,28 @@ Partial Public Class MainMenu
                         .ExecuteNonQuery()
                     Catch ex As SqlException
                         MessageBox.Show("Error C1/12 " & ex.Message)
-                        blnError = True
                     End Try
 
                     objConn.Close()
                 End With
+                If blnError = False Then
+                    Dim cmd2 As New SqlCeCommand
+                    With cmd2
+                        .Connection = conn
+                        .CommandText = "DELETE FROM InvDetails "
+                        Try
+                            conn.Open()
+                            .ExecuteNonQuery()
+                        Catch ex As SqlCeException
+                            MsgBox(ex.Message)
+                        End Try
+                        conn.Close()
+                    End With
+                End If
             Catch exp As Exception
                 ' Catches any non-SQL failure in this block, including opening the collector file.
                 MsgBox("Error while importing Data!, The file in use", MsgBoxStyle.Critical, "Attention")
+                objConn.Close()
                 blnError = True
                 Exit Sub
             End Try

@@ -221,8 +221,9 @@ Public Class OutsideDatabaseTests
         WhenShown(Of SelectDataCollector)(Sub(f) f.btnOk.PerformClick())
         msgs = Answering(Sub() menu.ImportToolStripMenuItem.PerformClick())
         Assert.Equal({"Import Data Complete!"}, msgs)
-        Dim counted = Table("SELECT Quantity, WareNo, ExpDate FROM InvDetails WHERE ProdNumber = 801")
+        Dim counted = Table("SELECT Quantity, WareNo, ExpDate, Cost, Sale FROM InvDetails WHERE ProdNumber = 801")
         Assert.Equal(5D, CDec(counted.Rows(0)("Quantity")))
+        Assert.Equal({1.25D, 2.5D}, {CDec(counted.Rows(0)("Cost")), CDec(counted.Rows(0)("Sale"))})
         Assert.Equal(New Date(2027, 3, 1), CDate(counted.Rows(0)("ExpDate")))
         Assert.False(File.Exists(collector))
     End Sub
