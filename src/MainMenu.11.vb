@@ -37,6 +37,8 @@ Partial Public Class MainMenu
             dataAdapter1.Fill(table1)
         Catch myException As SqlCeException
             MsgBox(myException.Message)
+            blnError = True
+            Exit Sub
         End Try
         Dim strTSQL As String = ""
         Dim strTVALUES As String = ""
@@ -68,6 +70,19 @@ Partial Public Class MainMenu
             End If
         Next
         objConn.Close()
+        If blnError Then
+            Dim cmdUndo As New SqlCommand("DELETE FROM TrsDetails WHERE TrsNo = @TrsNo AND TrsYear = @TrsYear", objConn)
+            cmdUndo.Parameters.AddWithValue("@TrsNo", intCurrTrsNo)
+            cmdUndo.Parameters.AddWithValue("@TrsYear", Now.Year)
+            Try
+                objConn.Open()
+                cmdUndo.ExecuteNonQuery()
+            Catch ex As SqlException
+                MsgBox(ex.Message)
+            End Try
+            objConn.Close()
+            Exit Sub
+        End If
         '---------------------------'
         Dim dataAdapter2 As New SqlDataAdapter
         Dim table2 As New DataTable
@@ -137,12 +152,23 @@ Partial Public Class MainMenu
                 .ExecuteNonQuery()
             Catch exSQL As SqlException
                 MessageBox.Show("Error T1/1 " & exSQL.Message)
+                blnError = True
+                ' The details are taken back, so a new import can use this transfer number again.
+                .CommandText = "DELETE FROM TrsDetails WHERE TrsNo = @TrsNo AND TrsYear = @TrsYear "
+                Try
+                    .ExecuteNonQuery()
+                Catch ex As SqlException
+                    MsgBox(ex.Message)
+                End Try
+                objConn.Close()
+                Exit Sub
             End Try
             TrsUpdateQtyExistInItems(intCurrTrsNo, Now.Year, "-", True)
             .CommandText = "UPDATE TrsDetails SET WareNo = @WareNo2 WHERE TrsNo = @TrsNo AND TrsYear = @TrsYear "
             Try
                 .ExecuteNonQuery()
             Catch exSQL As SqlException
+                blnError = True
                 MessageBox.Show("Error T1/5 " & exSQL.Message)
             End Try
             TrsUpdateQtyExistInItems(intCurrTrsNo, Now.Year, "+", True)
@@ -185,6 +211,8 @@ Partial Public Class MainMenu
             dataAdapter1.Fill(table1)
         Catch myException As SqlCeException
             MsgBox(myException.Message)
+            blnError = True
+            Exit Sub
         End Try
         Dim sql1 As String = "DECLARE @TempTrsWareZone table(Code int, WareNo int, ZoneNo int, BinNo int) "
         Dim sql2 As String = " UPDATE ProdZone SET ZoneNo = b.ZoneNo, BinNo = b.BinNo FROM ProdZone a INNER JOIN @TempTrsWareZone b " & _
