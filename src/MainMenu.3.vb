@@ -22,15 +22,17 @@ Partial Class MainMenu
                     pHideDiscount = True
                     ToolStripTxtEmpName.Visible = False
                 End If
+                Return True
             Else
                 ' The scanner handler sees each key before the base class does.
                 GetBarcodeFromScaner(keyData)
-                MyBase.ProcessDialogKey(keyData)
+                Return MyBase.ProcessDialogKey(keyData)
             End If
         Else
             ' With the option off, Alt+Z does nothing special and goes to the scanner handler like
             ' any other key.
             GetBarcodeFromScaner(keyData)
+            Return MyBase.ProcessDialogKey(keyData)
         End If
 
     End Function
