@@ -67,7 +67,8 @@ Public Class CustomReport
                         Dim Cmd As New SqlClient.SqlCommand(Journal.ViewJnvBill & " SELECT MIN(JnvDate) AS MinDate FROM vJnvDetails ", objConn)
                         objConn.Open()
                         Try
-                            DateTimePicker1.Value = Cmd.ExecuteScalar
+                            Dim objMinDate As Object = Cmd.ExecuteScalar
+                            If objMinDate IsNot Nothing AndAlso Not IsDBNull(objMinDate) Then DateTimePicker1.Value = objMinDate
                         Catch ex As SqlClient.SqlException
                             MsgBox(ex.Message)
                         End Try

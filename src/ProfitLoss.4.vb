@@ -61,7 +61,8 @@ Partial Public Class ProfitLoss
                 Dim oCmd As New SqlCommand(My.Forms.Journal.ViewJnvBill() & " SELECT MIN(JnvDate) AS MinDate FROM vJnvDetails ", objConn)
                 objConn.Open()
                 Try
-                    DateTimePicker1.Value = CDate(oCmd.ExecuteScalar)
+                    Dim objMinDate As Object = oCmd.ExecuteScalar
+                    If objMinDate IsNot Nothing AndAlso Not IsDBNull(objMinDate) Then DateTimePicker1.Value = CDate(objMinDate)
                 Catch ex As SqlException
                     MsgBox(ex.Message)
                 End Try
@@ -249,6 +250,7 @@ Partial Public Class ProfitLoss
                 DtView = New DataView(DtProfitloss1)
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                Call setMyCursor(Me, False)
                 Exit Sub
             End Try
         End With
