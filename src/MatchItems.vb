@@ -499,6 +499,7 @@ Public Class MatchItems
     Private Sub txtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged
         If btnStartMatching.Enabled = True Then
             If txtSearch.Text.Length > 0 Then
+                Try
                 For i As Integer = 0 To grdStockMOPH.RowCount - 1
                     ' Selects every row whose description starts with the typed text, ignoring
                     ' case. Typed characters are part of a Like pattern, so *, ?, # and [ work as
@@ -507,6 +508,9 @@ Public Class MatchItems
                         grdStockMOPH.Item(grdStockMOPH.Columns("MOPHDescription").Index, i).Selected = True
                     End If
                 Next
+                Catch ex As ArgumentException
+                    Exit Sub
+                End Try
             Else
                 ' Empty search text puts the selection back on the first row.
                 grdStockMOPH.Item(grdStockMOPH.Columns("MOPHDescription").Index, 0).Selected = True

@@ -435,6 +435,7 @@ Public Class PBalance
 
         If RbtnSearch.Checked = True Then
             Dim strIndex As Integer = 0
+            Try
             For i As Integer = 0 To grd.RowCount - 1
 
                 ' Like matches case-insensitively on names that start with the typed text.
@@ -445,6 +446,9 @@ Public Class PBalance
                     Exit For
                 End If
             Next
+            Catch ex As ArgumentException
+                Exit Sub
+            End Try
             grd.Focus()
             grd.CurrentCell = grd.Rows(strIndex).Cells("Name")
         ElseIf rBtnFilter.Checked = True Then

@@ -446,12 +446,16 @@ Public Class RecommendList
         ' row, and with no match the first row is selected. Characters such as *, ?, # and [ in
         ' the search text act as Like wildcards.
         Dim rowIndex As Integer = 0
+        Try
         For i As Integer = 0 To grdRecomList.RowCount - 1
             If grdRecomList.Rows(i).Cells("Description").Value.ToString.ToLower Like txtSearch.Text.ToLower & "*" Then
                 rowIndex = i
                 Exit For
             End If
         Next i
+        Catch ex As ArgumentException
+            Exit Sub
+        End Try
 
         grdRecomList.Focus()
         grdRecomList.CurrentCell = grdRecomList.Rows(rowIndex).Cells("Description")

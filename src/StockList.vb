@@ -482,6 +482,7 @@ Public Class StockList
     Private Sub SearchForStockItem()
         If Not StockListFinishLoad Then Exit Sub
 
+        Try
         If RbtnDesc.Checked = True Then
             If InternetConn Then
                 FillStockList(True)
@@ -606,9 +607,16 @@ Public Class StockList
                 End With
 
             Else
-                DV.RowFilter = "Code LIKE '" & txtSearch.Text.Replace("'", "") & "*'"
+                Try
+                    DV.RowFilter = "Code LIKE '" & txtSearch.Text.Replace("'", "") & "*'"
+                Catch ex As Exception
+                End Try
             End If
         End If
+        Catch ex As ArgumentException
+            ' A [ typed without its ] is no valid Like pattern; the current row stays.
+            Exit Sub
+        End Try
         lblTotItems.Text = "Total Items: " & CDec(grdStockList.RowCount).ToString("n0")
     End Sub
 
