@@ -22,10 +22,9 @@ Partial Public Class MainMenu
             .Show()
             .ckBxGroup.Checked = True
             .RbtnYear.Checked = True
-            ' The range runs from 01/01/2000 to December 31 of the current year. The end is built
-            ' as a string and converted with the current culture, which must read it month first.
+            ' The range runs from 01/01/2000 to December 31 of the current year.
             .DateTimePicker1.Value = CDate("01/01/2000")
-            .DateTimePicker2.Value = "12/31/" & CStr(Now.Date.Year)
+            .DateTimePicker2.Value = New Date(Now.Date.Year, 12, 31)
             .btnViewDetails.PerformClick()
         End With
     End Sub

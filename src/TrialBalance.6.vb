@@ -132,7 +132,7 @@ Partial Public Class TrialBalance
                     .AddWithValue("@JnvMonth", 12)
                     ' The closing entry is always dated 31 December of the selected year, in month
                     ' 12.
-                    .AddWithValue("@JnvDate", CDate("12/31/" & Me.nupYear.Value))
+                    .AddWithValue("@JnvDate", New Date(CInt(Me.nupYear.Value), 12, 31))
                     .AddWithValue("@JnvType", 1)
                     .AddWithValue("@JnvReference", "Closing Year " & Me.nupYear.Value)
                     .AddWithValue("@JnvRemark", "Closing Year " & Me.nupYear.Value)
