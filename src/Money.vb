@@ -18,7 +18,7 @@ Public Class Money
             ' Close the Form
             btnClose.PerformClick()
         Else
-            MyBase.ProcessDialogKey(keyData)
+            Return MyBase.ProcessDialogKey(keyData)
         End If
     End Function
     Private Sub Money_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -19,7 +19,7 @@ Public Class PriceDiff
                 ' Escape closes the form only while the button still shows its normal caption.
                 If btnClose.Text = "&Close" Then btnClose.PerformClick()
             Case Else
-                MyBase.ProcessDialogKey(keyData)
+                Return MyBase.ProcessDialogKey(keyData)
         End Select
 
     End Function

@@ -6,7 +6,7 @@ Public Class PayType
         If keyData = Keys.Escape Then
             Me.Close()
         Else
-            MyBase.ProcessDialogKey(keyData)
+            Return MyBase.ProcessDialogKey(keyData)
         End If
     End Function
 

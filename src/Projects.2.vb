@@ -69,7 +69,7 @@ Partial Public Class Projects
         If keyData = Keys.Escape Then
             btnClose.PerformClick()
         Else
-            MyBase.ProcessDialogKey(keyData)
+            Return MyBase.ProcessDialogKey(keyData)
         End If
     End Function
 

@@ -18,7 +18,7 @@ Partial Public Class Purchase
         Case Else
             ' All other keys go to the standard dialog-key processing, which keeps things like Tab
             ' navigation working.
-            MyBase.ProcessDialogKey(keyData)
+            Return MyBase.ProcessDialogKey(keyData)
     End Select
     End Function
 

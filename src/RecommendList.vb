@@ -18,7 +18,7 @@ Public Class RecommendList
                 btnClose.PerformClick()
             End If
         Else
-            MyBase.ProcessDialogKey(keyData)
+            Return MyBase.ProcessDialogKey(keyData)
         End If
     End Function
 

@@ -22,7 +22,7 @@ Public Class Settlment
         If keyData = Keys.Escape Then
             Me.Close()
         Else
-            MyBase.ProcessDialogKey(keyData)
+            Return MyBase.ProcessDialogKey(keyData)
         End If
     End Function
 

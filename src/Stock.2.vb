@@ -19,7 +19,7 @@ Partial Public Class Stock
             Case Keys.W
 
             Case Else
-                MyBase.ProcessDialogKey(keyData)
+                Return MyBase.ProcessDialogKey(keyData)
         End Select
         Return False
     End Function

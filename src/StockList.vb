@@ -29,7 +29,7 @@ Public Class StockList
                 btnOk.PerformClick()
 
             Case Else
-                MyBase.ProcessDialogKey(keyData)
+                Return MyBase.ProcessDialogKey(keyData)
         End Select
 
     End Function

@@ -39,7 +39,7 @@ Public Class Task
         If keyData = Keys.Escape Then
             btnClose.PerformClick()
         Else
-            MyBase.ProcessDialogKey(keyData)
+            Return MyBase.ProcessDialogKey(keyData)
         End If
     End Function
 #End Region

@@ -19,7 +19,7 @@ Public Class TestList
             ' Escape goes through Close, so the caller receives an empty list.
             Me.btnClose.PerformClick()
         Else
-            MyBase.ProcessDialogKey(keyData)
+            Return MyBase.ProcessDialogKey(keyData)
         End If
     End Function
 

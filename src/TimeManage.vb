@@ -491,7 +491,7 @@ Public Class TimeManage
     ''' </summary>
     Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
         If keyData <> Keys.Escape Then
-            MyBase.ProcessDialogKey(keyData)
+            Return MyBase.ProcessDialogKey(keyData)
         End If
     End Function
 
