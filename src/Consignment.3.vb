@@ -342,8 +342,10 @@ Partial Public Class Consignment
                         .Step = 1
                     End With
                     PrgsBar.Visible = True
-                    ' Each statement runs on its own connection open. A SqlException shows its
-                    ' T1/n code, and the remaining steps still run.
+                    Dim Saved As Boolean = True
+                    ' All statements share one open connection and one transaction. A
+                    ' SqlException shows its T1/n code, the remaining steps are skipped and the
+                    ' whole save is rolled back.
                     Scmd = New SqlCommand  ' FOR InsertDefaultData
                     With Scmd
                         .Connection = objConn
@@ -363,22 +365,23 @@ Partial Public Class Consignment
                                        "(ConsNo, ConsYear, ConsDate, ConsCurrency, ConsLowRate, ConsTotal, EmpNo, WareNo1, WareNo2) " & _
                                        "VALUES (@ConsNo, @ConsYear, @ConsDate, @ConsCurrency, @ConsLowRate, @ConsTotal, @EmpNo, @WareNo1, @WareNo2); "
                         objConn.Open()
+                        .Transaction = objConn.BeginTransaction()
                         Try
                             .ExecuteNonQuery()
                             PrgsBar.PerformStep()
                         Catch ex0 As SqlException
                             MessageBox.Show("Error T1/1 " & ex0.Message)
+                            Saved = False
                         End Try
-                        objConn.Close()
                         .CommandText = "UPDATE BillDetailsTemp SET BillNo = @ConsNo, BillYear = @ConsYear WHERE StationId = @StationId ; "
-                        objConn.Open()
                         Try
+                            If Not Saved Then Exit Try
                             .ExecuteNonQuery()
                             PrgsBar.PerformStep()
                         Catch ex0 As SqlException
                             MessageBox.Show("Error T1/2 " & ex0.Message)
+                            Saved = False
                         End Try
-                        objConn.Close()
                         ' Copies all of this station's temp lines into ConsDetails. This must
                         ' happen before the temp delete below.
                         .CommandText = "INSERT INTO ConsDetails " & _
@@ -387,24 +390,24 @@ Partial Public Class Consignment
                                        "SELECT BillNo, BillYear, BillType, ProdNumber, Quantity, ExpDate, " & _
                                        "Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col FROM BillDetailsTemp " & _
                                        "WHERE StationId = @StationId; "
-                        objConn.Open()
                         Try
+                            If Not Saved Then Exit Try
                             .ExecuteNonQuery()
                             PrgsBar.PerformStep()
                         Catch ex0 As SqlException
                             MessageBox.Show("Error T1/3 " & ex0.Message)
+                            Saved = False
                         End Try
-                        objConn.Close()
                         .CommandText = "Delete FROM BillDetailsTemp " & _
                                         "WHERE StationId = @StationId "
-                        objConn.Open()
                         Try
+                            If Not Saved Then Exit Try
                             .ExecuteNonQuery()
                             PrgsBar.PerformStep()
                         Catch ex0 As SqlException
                             MessageBox.Show("Error T1/4 " & ex0.Message)
+                            Saved = False
                         End Try
-                        objConn.Close()
                         ' Lowers stock at the line's own warehouse. Rows match on a text key made
                         ' of product number, expiry month and year (0 without expiry), warehouse,
                         ' size and color ('00' when null). For example, product 125 with no expiry
@@ -417,14 +420,14 @@ Partial Public Class Consignment
                                             "WHERE ViewSumQtyConsD.ConsNo = @ConsNo AND ViewSumQtyConsD.ConsYear = @ConsYear " & _
                                             "AND LTRIM(STR(ProdNumber, 15))+LTRIM(COALESCE(STR(MONTH(ExpDate)   , 2)+STR(YEAR(ExpDate)   ,4),0))+LTRIM(STR(WareNo)) +LTRIM(COALESCE(STR(Siz),'00'))+LTRIM(COALESCE(STR(Col),'00')) = " & _
                                                 "  LTRIM(STR(IteNo,      15))+LTRIM(COALESCE(STR(MONTH(IteExpDate), 2)+STR(YEAR(IteExpDate),4),0))+LTRIM(STR(IteWare))+LTRIM(COALESCE(STR(IteSiz),'00'))+LTRIM(COALESCE(STR(IteCol),'00')); "
-                        objConn.Open()
                         Try
+                            If Not Saved Then Exit Try
                             .ExecuteNonQuery()
                             PrgsBar.PerformStep()
                         Catch ex0 As SqlException
                             MessageBox.Show("Error T1/5 " & ex0.Message)
+                            Saved = False
                         End Try
-                        objConn.Close()
                         ' Raises stock at the target warehouse. The key is the same, but it uses
                         ' @WareNo2 in place of the line's warehouse, so it matches target rows.
                         .CommandText = "UPDATE Items " & _
@@ -432,14 +435,14 @@ Partial Public Class Consignment
                                         "FROM Items INNER JOIN ViewSumQtyConsD ON Items.IteNo = ViewSumQtyConsD.ProdNumber AND  LTRIM(STR(ProdNumber, 15))+LTRIM(COALESCE(STR(MONTH(ExpDate)   , 2)+STR(YEAR(ExpDate)   ,4),0))+LTRIM(STR(@WareNo2)) +LTRIM(COALESCE(STR(Siz),'00'))+LTRIM(COALESCE(STR(Col),'00'))    = LTRIM(STR(IteNo,      15))+LTRIM(COALESCE(STR(MONTH(IteExpDate), 2)+STR(YEAR(IteExpDate),4),0))+LTRIM(STR(IteWare))+LTRIM(COALESCE(STR(IteSiz),'00'))+LTRIM(COALESCE(STR(IteCol),'00')) " & _
                                         "INNER JOIN ConsTitle ON ViewSumQtyConsD.ConsNo = ConsTitle.ConsNo AND ViewSumQtyConsD.ConsYear = ConsTitle.ConsYear " & _
                                         "WHERE ViewSumQtyConsD.ConsNo = @ConsNo AND ViewSumQtyConsD.ConsYear = @ConsYear "
-                        objConn.Open()
                         Try
+                            If Not Saved Then Exit Try
                             .ExecuteNonQuery()
                             PrgsBar.PerformStep()
                         Catch ex0 As SqlException
                             MessageBox.Show("Error T1/6 " & ex0.Message)
+                            Saved = False
                         End Try
-                        objConn.Close()
                         ' Adds a target stock row only for lines with no matching row in warehouse
                         ' 2. Expiry matches through COALESCE, so lines without expiry match rows
                         ' without expiry. This step must come after the increase above; if it ran
@@ -454,18 +457,20 @@ Partial Public Class Consignment
                                 "ON    ConsTitle.WareNo2 = Items.IteWare  AND " & _
                                 "   ViewSumQtyConsD.ProdNumber = Items.IteNo  AND " & _
                                 "   COALESCE (ViewSumQtyConsD.ExpDate, 0) = COALESCE (Items.IteExpdate, 0)  AND " & _
-                                "   ViewSumQtyConsD.Siz      = Items.IteSiz  AND " & _
-                                "   ViewSumQtyConsD.Col      = Items.IteCol " & _
+                                "   (ViewSumQtyConsD.Siz      = Items.IteSiz OR (ViewSumQtyConsD.Siz IS NULL AND Items.IteSiz IS NULL))  AND " & _
+                                "   (ViewSumQtyConsD.Col      = Items.IteCol OR (ViewSumQtyConsD.Col IS NULL AND Items.IteCol IS NULL)) " & _
                                 "WHERE  (ViewSumQtyConsD.ConsNo   = @ConsNo)  AND " & _
                                 "   (ViewSumQtyConsD.ConsYear = @ConsYear)  AND " & _
                                 "   (Items.IteNo IS NULL) "
-                        objConn.Open()
                         Try
+                            If Not Saved Then Exit Try
                             .ExecuteNonQuery()
                             PrgsBar.PerformStep()
                         Catch ex0 As SqlException
                             MessageBox.Show("Error T1/7 " & ex0.Message)
+                            Saved = False
                         End Try
+                        If Saved Then .Transaction.Commit() Else .Transaction.Rollback()
                         objConn.Close()
                         PrgsBar.visible = False
                         'Initial row handling "Equal Manipulation with New Lines"
