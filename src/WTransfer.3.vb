@@ -361,8 +361,8 @@ Partial Public Class WTransfer
                                 " ON    TrsTitle.WareNo2 = Items.IteWare " & _
                                 " AND   ViewSumQtyTrsD.ProdNumber = Items.IteNo " & _
                                 " AND   COALESCE (ViewSumQtyTrsD.ExpDate, 0) = COALESCE (Items.IteExpdate, 0) " & _
-                                " AND   ViewSumQtyTrsD.Siz      = Items.IteSiz " & _
-                                " AND   ViewSumQtyTrsD.Col      = Items.IteCol " & _
+                                " AND   (ViewSumQtyTrsD.Siz      = Items.IteSiz OR (ViewSumQtyTrsD.Siz IS NULL AND Items.IteSiz IS NULL)) " & _
+                                " AND   (ViewSumQtyTrsD.Col      = Items.IteCol OR (ViewSumQtyTrsD.Col IS NULL AND Items.IteCol IS NULL)) " & _
                                 "WHERE  (ViewSumQtyTrsD.TrsNo   = @TrsNo) " & _
                                 " AND   (ViewSumQtyTrsD.TrsYear = @TrsYear) " & _
                                 " AND   (Items.IteNo IS NULL) "
