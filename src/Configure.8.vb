@@ -126,10 +126,10 @@ Partial Public Class Configure
                                "SET SubAccNo = b.SubAccNo " & _
                                "FROM ChartAcc a INNER JOIN " & _
                                "     (SELECT a.AccId, b.AccId AS SubAccNo " & _
-                               "      FROM (SELECT a.AccId, a.AccRef FROM ChartAcc a INNER JOIN (SELECT CONVERT(bigint,LTRIM(STR(5))+LTRIM(STR(BankNo))+LTRIM(STR(AccNo))) AS AccRef FROM BankAcc) b ON a.AccRef = b.AccRef) a " & _
+                               "      FROM (SELECT a.AccId, a.AccRef, b.BankNo FROM ChartAcc a INNER JOIN (SELECT CONVERT(bigint,LTRIM(STR(5))+LTRIM(STR(BankNo))+LTRIM(STR(AccNo))) AS AccRef, BankNo FROM BankAcc) b ON a.AccRef = b.AccRef) a " & _
                                "      INNER JOIN " & _
                                "           (SELECT a.AccId, a.AccRef FROM ChartAcc a INNER JOIN (SELECT CONVERT(bigint,LTRIM(STR(4))+LTRIM(STR(BankNo))) AS AccRef FROM Banks) b ON a.AccRef = b.AccRef) b " & _
-                               "      ON '4'+SUBSTRING(LTRIM(STR(a.AccRef)),2,LEN(a.AccRef)-2) = b.AccRef) b " & _
+                               "      ON CONVERT(bigint,LTRIM(STR(4))+LTRIM(STR(a.BankNo))) = b.AccRef) b " & _
                                "ON a.AccId = b.AccId; " & _
                                " " & _
                                "UPDATE ChartAcc " & _
