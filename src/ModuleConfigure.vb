@@ -164,10 +164,10 @@ Module ModuleConfigure
                 IIf(pTblName = "BankAcc", "UPDATE ChartAcc SET SubAccNo = b.SubAccNo " & _
                 "FROM ChartAcc a INNER JOIN " & _
                 "     (SELECT a.AccId, b.AccId AS SubAccNo " & _
-                "      FROM (SELECT a.AccId, a.AccRef FROM ChartAcc a INNER JOIN (SELECT CONVERT(bigint,LTRIM(STR(5))+LTRIM(STR(BankNo))+LTRIM(STR(AccNo))) AS AccRef FROM BankAcc) b ON a.AccRef = b.AccRef) a " & _
+                "      FROM (SELECT a.AccId, a.AccRef, b.BankNo FROM ChartAcc a INNER JOIN (SELECT CONVERT(bigint,LTRIM(STR(5))+LTRIM(STR(BankNo))+LTRIM(STR(AccNo))) AS AccRef, BankNo FROM BankAcc) b ON a.AccRef = b.AccRef) a " & _
                 "      INNER JOIN " & _
                 "           (SELECT a.AccId, a.AccRef FROM ChartAcc a INNER JOIN (SELECT CONVERT(bigint,LTRIM(STR(4))+LTRIM(STR(BankNo))) AS AccRef FROM Banks) b ON a.AccRef = b.AccRef) b " & _
-                "      ON '14'+SUBSTRING(LTRIM(STR(a.AccRef)),3,LEN(a.AccRef)-3) = b.AccRef) b ON a.AccId = b.AccId; ", "") & " " & _
+                "      ON CONVERT(bigint,LTRIM(STR(4))+LTRIM(STR(a.BankNo))) = b.AccRef) b ON a.AccId = b.AccId; ", "") & " " & _
                 "UPDATE ChartAcc SET SubAccMap = b.SubAccMap " & _
                 "FROM ChartAcc a LEFT OUTER JOIN (SELECT AccId, dbo.fnGetAccIdTreeMap(AccId) AS SubAccMap FROM ChartAcc) b ON a.AccId = b.AccId " & _
                 "WHERE AccRef = CONVERT(bigint,@RefTypeNo+LTRIM(STR(@strNo))) " & _
