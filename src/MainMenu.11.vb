@@ -27,10 +27,10 @@ Partial Public Class MainMenu
         dataAdapter1.SelectCommand = New SqlCeCommand
         With dataAdapter1.SelectCommand
             .Connection = conn
-            .CommandText = "SELECT 'SELECT " & intCurrTrsNo & ", " & Now.Year & ", ''Out'', '+ LTRIM(STR(Code))+ ', '+ LTRIM(STR(Quantity))+', '        " _
+            .CommandText = "SELECT 'SELECT " & intCurrTrsNo & ", " & Now.Year & ", ''Out'', '+ LTRIM(STR(Code))+ ', '+ LTRIM(STR(Quantity, 20, 2))+', '        " _
                 & "+COALESCE(+''''+LTRIM(STR(DATEPART(yy,ExpDate)))+'-'+REPLACE(STR(DATEPART(mm,ExpDate),2),' ','0')+'-01''','NULL')+', ' " & vbTab & vbTab _
-                & "+ LTRIM(STR(Cost))+', '+ LTRIM(STR(Sale))+', ' " & vbTab & vbTab _
-                & "+ LTRIM(STR(Vat))+', '+ LTRIM(STR(WareNo))+', '+ LTRIM(STR(WareNo2))+', '+ LTRIM(STR(Id))+', '''+ REPLACE(StationId,'''','''''')+'Transfer'','+        " _
+                & "+ LTRIM(STR(Cost, 20, 2))+', '+ LTRIM(STR(Sale, 20, 2))+', ' " & vbTab & vbTab _
+                & "+ LTRIM(STR(Vat, 20, 2))+', '+ LTRIM(STR(WareNo))+', '+ LTRIM(STR(WareNo2))+', '+ LTRIM(STR(Id))+', '''+ REPLACE(StationId,'''','''''')+'Transfer'','+        " _
                 & "+' 1, 1, 1, 0, 0, '+ LTRIM(STR(WareNo)) + ', " & intCurrTrsNo & ", " & Now.Year & " UNION ALL ' FROM TrsDetails "
         End With
         Try
