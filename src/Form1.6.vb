@@ -71,6 +71,7 @@ Partial Public Class Form1
                 daServers.Fill(dtServers)
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
             cbo.DataSource = dtServers
             cbo.DisplayMember = "ServerName"
@@ -98,6 +99,7 @@ Partial Public Class Form1
                 daDatabases.Fill(dtDatabases)
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End Using
         cboDatabase.DataSource = dtDatabases
@@ -119,6 +121,7 @@ Partial Public Class Form1
             daTables.Fill(dtTables)
         Catch ex As SqlException
             MsgBox(ex.Message)
+            Exit Sub
         End Try
         With grdTables2
             .DataSource = dtTables
