@@ -163,7 +163,12 @@ Public Class SaleList
     Private Sub txtSearch_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged
         If DV Is Nothing Then Exit Sub
         Dim strText As String = txtSearch.Text.Replace("'", "''")
-        DV.RowFilter = "CONVERT(No, 'System.String') LIKE '" & strText & "%' OR Name LIKE '%" & strText & "%' OR Reference LIKE '%" & strText & "%'"
+        ' A wildcard or bracket typed inside the text makes the filter invalid; it is ignored and the
+        ' previous filter stays.
+        Try
+            DV.RowFilter = "CONVERT(No, 'System.String') LIKE '" & strText & "%' OR Name LIKE '%" & strText & "%' OR Reference LIKE '%" & strText & "%'"
+        Catch ex As Exception
+        End Try
         lblTotItems.Text = "Total Items: " & grd.RowCount.ToString("n0")
     End Sub
 
