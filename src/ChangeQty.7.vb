@@ -193,30 +193,33 @@ Partial Public Class ChangeQty
             If (.RowCount <> 0) Then
                 Dim intRow As Integer = 0
                 Dim blnFound As Boolean = False
-                For i As Integer = 0 To (.RowCount - 1)
-                    If RBtnStarting.Checked Then
-                        If .Rows(i).Cells("Description").Value.ToString.ToLower Like txtSearch.Text.ToLower & "*" Then
-                            intRow = i
-                            blnFound = True
-                            Exit For
+                Try
+                    For i As Integer = 0 To (.RowCount - 1)
+                        If RBtnStarting.Checked Then
+                            If .Rows(i).Cells("Description").Value.ToString.ToLower Like txtSearch.Text.ToLower & "*" Then
+                                intRow = i
+                                blnFound = True
+                                Exit For
 
-                        End If
-                    ElseIf RBtnIncluding.Checked Then
-                        If .Rows(i).Cells("Description").Value.ToString.ToLower Like "*" & txtSearch.Text.ToLower & "*" Then
-                            intRow = i
-                            blnFound = True
-                            Exit For
+                            End If
+                        ElseIf RBtnIncluding.Checked Then
+                            If .Rows(i).Cells("Description").Value.ToString.ToLower Like "*" & txtSearch.Text.ToLower & "*" Then
+                                intRow = i
+                                blnFound = True
+                                Exit For
 
-                        End If
-                    ElseIf RBtnEnding.Checked Then
-                        If .Rows(i).Cells("Description").Value.ToString.ToLower Like "*" & txtSearch.Text.ToLower Then
-                            intRow = i
-                            blnFound = True
-                            Exit For
+                            End If
+                        ElseIf RBtnEnding.Checked Then
+                            If .Rows(i).Cells("Description").Value.ToString.ToLower Like "*" & txtSearch.Text.ToLower Then
+                                intRow = i
+                                blnFound = True
+                                Exit For
 
+                            End If
                         End If
-                    End If
-                Next
+                    Next
+                Catch ex As ArgumentException
+                End Try
 
                 If blnFound Then
                     ' Setting CurrentCell also scrolls the found row into view.
