@@ -164,7 +164,7 @@ Public Class Cheque
 
         Try
             ' If the rate lookup fails, the rate defaults to 1.00.
-            txtCheckAmRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("n2")
+            txtCheckAmRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
         Catch ex As Exception
             txtCheckAmRate.Text = "1.00"
         End Try
@@ -271,11 +271,11 @@ Public Class Cheque
             ' Only when the config character at index 88 is 1 is a partner picked. Otherwise the
             ' row goes to TrsNo 1 named "Owner".
             If pCurrentConfig.Substring(88, 1) = 1 Then
-                ' pFormName is changed before SuppliersList opens. The rest of this method does
-                ' not read it again.
+                ' pFormName is changed before SuppliersList opens and set back after it closes.
                 pFormName = "tbPartners"
                 SuppliersList.ShowDialog(Me)
                 SuppliersList.Dispose()
+                pFormName = "BankInOut"
                 ' An empty code means nothing was picked, so the dialog stays open and no row is
                 ' added.
                 If pStrCode = "" Then
@@ -496,7 +496,7 @@ Public Class Cheque
     Private Sub cboAmountCurr_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAmountCurr.SelectedValueChanged
         If FormFinishLoading = False Then Exit Sub
         Try
-            txtCheckAmRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("n2")
+            txtCheckAmRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
             txtSumOf.Text = NToEnglish(Convert.ToDecimal(txtCheckAmount.Text), cboAmountCurr.SelectedValue)
         Catch ex As Exception
             txtCheckAmRate.Text = "1.00"
@@ -527,7 +527,7 @@ Public Class Cheque
         If FormFinishLoading = False Then Exit Sub
 
         Try
-            txtCheckAmRate.Text = CDec(txtCheckAmRate.Text).ToString("n2")
+            txtCheckAmRate.Text = CDec(txtCheckAmRate.Text).ToString("#,##0.00####")
             ' A zero rate is never kept. It falls back to 1.00, as text that is not a number does.
             If txtCheckAmRate.Text = 0 Then txtCheckAmRate.Text = "1.00"
         Catch ex As Exception
@@ -655,7 +655,7 @@ Public Class Cheque
                 ' Same as SetAccountCurrNo: the connection is opened for ExecuteScalar and closed
                 ' after, even when the query fails.
                 objConn.Open()
-                strRep = CStr(.ExecuteScalar)
+                strRep = Convert.ToString(.ExecuteScalar)
             Catch ex As SqlException
                 MsgBox(ex.Message)
                 strRep = ""

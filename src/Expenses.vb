@@ -29,7 +29,7 @@ Partial Public Class Expenses
         ' The list is sorted by year, then number, so the last position opens the latest expense.
         objCurrencyManager.Position = objCurrencyManager.Count - 1
         ShowPosition()
-        txtAmountRate.Text = CDec(AlvetraClass.SelectLastRate(cboAmountCurr.SelectedValue)).ToString("n2")
+        txtAmountRate.Text = CDec(AlvetraClass.SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
         If AlvetraClass.pUserAdmin = True Then
             btnRenumbering.Visible = True
         End If
@@ -522,10 +522,10 @@ Partial Public Class Expenses
         btnMoveLast.Enabled = True
         btnMoveNext.Enabled = True
         btnMovePrevious.Enabled = True
-        ' Here the rights at positions 13 and 14 can only withdraw Modify and Delete. Neither is
+        ' Here the rights at positions 83 and 84 can only withdraw Modify and Delete. Neither is
         ' turned back on here.
-        If AlvetraClass.pCurrentSecurity.Substring(13, 1) = 0 Then btnModify.Enabled = False
-        If AlvetraClass.pCurrentSecurity.Substring(14, 1) = 0 Then btnDelete.Enabled = False
+        If AlvetraClass.pCurrentSecurity.Substring(83, 1) = 0 Then btnModify.Enabled = False
+        If AlvetraClass.pCurrentSecurity.Substring(84, 1) = 0 Then btnDelete.Enabled = False
         txtReference.ReadOnly = True
         txtDate.Enabled = False
         cboCurrency.Enabled = False

@@ -205,6 +205,90 @@ Public Class AccountingTests
         Assert.Equal({"1101 1 250.00", "4101 2 250.00", "6101 1 80.00", "1101 2 80.00"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) String.Format("{0} {1} {2:0.00}", r(0), r(1), r(2))))
     End Sub
 
+    ''' <summary>
+    ''' The account list's search box takes any text, an opening bracket too.
+    ''' </summary>
+    <Fact>
+    Public Sub AccountListSearchTakesABracket()
+        Module1.pStrCode = ""
+        Using f As New ChartOfAccList
+            f.Show()
+            f.RBtnNo.Checked = True
+            f.txtSearch.Text = "["
+            f.txtSearch.Text = "11"
+            Assert.StartsWith("11", CStr(f.grd.CurrentRow.Cells("Account No").Value))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Financial Statement's quarters start on 1 April, 1 July and 1 October on a machine that
+    ''' writes the day first, as the form shows its dates.
+    ''' </summary>
+    <Fact>
+    Public Sub FinancialStatementQuartersOnADayFirstMachine()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Dim fs = Forms.FinancialStatement
+            fs.Show()
+            fs.rbtnSelectedYear.Checked = True
+            fs.nupYear.Value = 2034
+            Dim starts As New List(Of Date)
+            For q As Integer = 0 To 3
+                fs.cboQuarter.SelectedIndex = q
+                starts.Add(fs.DateTimePicker1.Value.Date)
+            Next
+            fs.Close()
+            Assert.Equal({#1/1/2034#, #4/1/2034#, #7/1/2034#, #10/1/2034#}, starts)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A voucher of another year copied (Copy, New, Save) is saved in the year of its date, under
+    ''' that year's next number, with its lines.
+    ''' </summary>
+    <Fact>
+    Public Sub JournalVoucherCopiedIntoTheYearOfItsDate()
+        PostVoucher(New Date(2033, 4, 2), "CP-SRC", Cash, Revenue, 70D)
+        Dim src = Run("SELECT JnvNo, JnvYear FROM JnvTitle WHERE JnvReference = 'CP-SRC'").Rows(0)
+        Dim jnv = Forms.Journal
+        jnv.Show()
+        jnv.FindJournal(CInt(src("JnvNo")), CInt(src("JnvYear")))
+        jnv.ckCopyJournal.Checked = True
+        jnv.btnNew.PerformClick()
+        jnv.txtReference.Text = "CP-COPY"
+        Dim msgs = Answering(Sub() jnv.btnNew.PerformClick())
+        jnv.Close()
+        Dim copy = Run("SELECT JnvNo, JnvYear, (SELECT COUNT(*) FROM JnvDetails b WHERE b.JnvNo = a.JnvNo AND b.JnvYear = a.JnvYear AND b.JnvRef = 0) AS Lines " &
+                       "FROM JnvTitle a WHERE JnvReference = 'CP-COPY'")
+        Assert.True(copy.Rows.Count = 1, String.Join(" | ", msgs))
+        Assert.Equal({CInt(src("JnvNo")) + 1, 2033, 2}, {CInt(copy.Rows(0)("JnvNo")), CInt(copy.Rows(0)("JnvYear")), CInt(copy.Rows(0)("Lines"))})
+    End Sub
+
+    ''' <summary>
+    ''' A voucher at a rate below 0.005 (stored to six places) shows its totals in the voucher's
+    ''' currency divided by that rate, and keeps the rate when it is modified and saved.
+    ''' </summary>
+    <Fact>
+    Public Sub JournalVoucherAtASmallRateShowsAndKeepsIt()
+        Run("INSERT INTO JnvTitle (JnvNo, JnvYear, JnvRef, JnvDate, JnvMonth, JnvReference, JnvRemark, JnvRate, JnvCurrNo, JnvType, Posted) " &
+            "VALUES (9702, 2034, 0, '2034-02-01', 2, 'RATE', '', 0.004, 1, 1, 0); " &
+            "INSERT INTO JnvDetails (JnvNo, JnvYear, AccId, TypeNo, AccDesc, Amount, AmountCurr, AmountRate, Id, JnvRef, Exchange) " &
+            "VALUES (9702, 2034, @p0, 1, '', 100, 1, 1, 0, 0, 100), (9702, 2034, @p1, 2, '', 100, 1, 1, 1, 0, 100)", Cash, Revenue)
+        Dim jnv = Forms.Journal
+        jnv.Show()
+        jnv.FindJournal(9702, 2034)
+        Assert.Equal({25000D.ToString("n2"), 25000D.ToString("n2")}, {jnv.txtTotDebitUS.Text, jnv.txtTotCreditUS.Text})
+        jnv.btnModify.PerformClick()
+        Dim msgs = Answering(Sub() jnv.btnModify.PerformClick())
+        jnv.Close()
+        Dim rate = Run("SELECT JnvRate FROM JnvTitle WHERE JnvNo = 9702 AND JnvYear = 2034").Rows(0)(0)
+        Run("DELETE FROM JnvDetails WHERE JnvNo = 9702 AND JnvYear = 2034; DELETE FROM JnvTitle WHERE JnvNo = 9702 AND JnvYear = 2034")
+        Assert.True(0.004D = CDec(rate), String.Join(" | ", msgs))
+    End Sub
+
     <Fact>
     Public Sub TrialBalanceAndProfitAndLossOfAFewVouchers()
         PostVoucher(New Date(2031, 3, 5), "TB-1", Cash, Revenue, 1000D)
@@ -257,6 +341,65 @@ Public Class AccountingTests
         tb.Close()
     End Sub
 
+    ''' <summary>
+    ''' The statement of a safe (1310) with a drawer under it (1311), in 2034: the opening row
+    ''' covers the same accounts and currency as the listed rows, and the months are listed in
+    ''' their order, September before October, with the running balance in that order.
+    ''' </summary>
+    <Fact>
+    Public Sub StatementOpeningAndMonthsFollowTheChoices()
+        If Run("SELECT CurrNo FROM Currencys WHERE CurrNo = 2").Rows.Count = 0 Then
+            ' As SaleTests makes it: the dollar at 1500.
+            Run("INSERT INTO Currencys (CurrNo, CurrName, CurrSymb, CurrActive, LowRate, HighRate, CurrRate, UpdateRate) VALUES (2, N'US Dollar', N'$', 1, 1500, 1500, 1500, 0); " &
+                "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (2, '2000-01-01', 1500, 1500)")
+        End If
+        If Run("SELECT AccId FROM ChartAcc WHERE AccId = 1310").Rows.Count = 0 Then
+            Run("INSERT INTO ChartAcc (AccId, AccNo, AccName, AccTypeNo, AccCurrNo, IsSubAcc, SubAccNo) VALUES (1310, '1310', 'Safe', 1, 1, 0, NULL); " &
+                "INSERT INTO ChartAcc (AccId, AccNo, AccName, AccTypeNo, AccCurrNo, IsSubAcc, SubAccNo) VALUES (1311, '1311', 'Safe Drawer', 1, 1, 1, 1310); " &
+                "UPDATE ChartAcc SET SubAccMap = dbo.fnGetAccIdTreeMap(AccId) WHERE AccId IN (1310, 1311)")
+            ' Safe: 100 L.L. and 2 $ (3000 L.L.) in January, 30 in February, 70 in September,
+            ' 20 out in October; the drawer: 40 in January.
+            For Each l In {New Object() {1, "2034-01-10", 1310, 1, 100D, 1}, New Object() {2, "2034-01-11", 1311, 1, 40D, 1},
+                           New Object() {3, "2034-01-12", 1310, 1, 2D, 2}, New Object() {4, "2034-02-10", 1310, 1, 30D, 1},
+                           New Object() {5, "2034-09-05", 1310, 1, 70D, 1}, New Object() {6, "2034-10-05", 1310, 2, 20D, 1}}
+                ' As Journal saves a voucher.
+                Run("INSERT INTO JnvTitle (JnvNo, JnvYear, JnvMonth, JnvDate, JnvType, JnvReference, JnvRemark, JnvCurrNo, JnvRate, Posted, JnvRef) VALUES (@p0, 2034, MONTH(@p1), @p1, 1, 'ST-2034', '', 1, 1, 0, 0); " &
+                    "INSERT INTO JnvDetails (JnvNo, JnvYear, AccId, TypeNo, AccDesc, Amount, AmountCurr, AmountRate, Id, JnvRef, Exchange) VALUES (@p0, 2034, @p2, @p3, '', @p4, @p5, 1, 0, 0, 0); " &
+                    "INSERT INTO JnvDetails (JnvNo, JnvYear, AccId, TypeNo, AccDesc, Amount, AmountCurr, AmountRate, Id, JnvRef, Exchange) VALUES (@p0, 2034, @p6, 3 - @p3, '', @p4, @p5, 1, 1, 0, 0)",
+                    l(0), CDate(l(1)), l(2), l(3), l(4), l(5), Revenue)
+            Next
+        End If
+
+        Dim st = Forms.AccStatement
+        st.Show()
+        st.txtAccId.Text = "1310"
+        st.txtAccMap.Text = CStr(Run("SELECT SubAccMap FROM ChartAcc WHERE AccId = 1310").Rows(0)(0))
+        st.cboCurr.SelectedValue = 1
+        st.rBtnFromDates.Checked = True
+        st.DateTimePicker1.Value = #2/1/2034#
+        st.DateTimePicker2.Value = #2/28/2034#
+        st.ckBxWithOldBalance.Checked = True
+        ' Without the drawer: the safe's 100 and 3000 before February, and its 30.
+        st.ckWithoutSubAcc.Checked = True
+        st.btnView.PerformClick()
+        Assert.Equal("Total Debit: " & 3130D.ToString("n2"), st.lblTotalDebit.Text)
+        ' In L.L. only, with the drawer: 100 and 40 before February, and 30.
+        st.ckWithoutSubAcc.Checked = False
+        st.rBtnCurrency.Checked = True
+        st.cboCurrency.SelectedValue = 1
+        st.btnView.PerformClick()
+        Assert.Equal("Total Debit: " & 170D.ToString("n2"), st.lblTotalDebit.Text)
+
+        st.rBtnAllCurr.Checked = True
+        st.ckBxWithOldBalance.Checked = False
+        st.ckDivisionByMonth.Checked = True
+        st.DateTimePicker1.Value = #9/1/2034#
+        st.DateTimePicker2.Value = #10/31/2034#
+        st.btnView.PerformClick()
+        Assert.Equal({"2034-9 70.00", "2034-10 50.00"}, st.grd.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Format("{0} {1:0.00}", r.Cells("Date").Value, r.Cells("Balance").Value)))
+        st.btnClose.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub ExpensePaidByChequeAndPostedToTheJournal()
         Dim exp = Forms.Expenses
@@ -297,6 +440,39 @@ Public Class AccountingTests
         Assert.Equal(Bank, CInt(lines.Rows(1)("AccId")))
         Assert.Equal(2, CInt(lines.Rows(1)("TypeNo")))
         Assert.Equal(1, Run("SELECT JnvType FROM JnvTitle WHERE JnvRef = @p0", jnvRef).Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' An expense in a currency whose rate is below 0.005 (rates are stored to six places), paid
+    ''' in cash in that currency: the amount left to pay is counted, and the expense and its
+    ''' payment are saved, at that rate.
+    ''' </summary>
+    <Fact>
+    Public Sub ExpenseInACurrencyAtASmallRate()
+        Run("INSERT INTO Currencys (CurrNo, CurrName, CurrSymb, CurrActive, LowRate, HighRate, CurrRate, UpdateRate) VALUES (9703, 'Mil', 'ml', 1, 0.004, 0.004, 0.004, 0); " &
+            "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (9703, '2020-01-01', 0.004, 0.004)")
+        Dim exp = Forms.Expenses
+        exp.Show()
+        exp.btnNew.PerformClick()
+        exp.cboType.SelectedValue = 5
+        exp.txtCompNo.Text = "9"
+        exp.txtCompName.Text = "Walid"
+        exp.txtReference.Text = "Small rate"
+        exp.cboCurrency.SelectedValue = 9703
+        exp.txtTotal.Text = "10"
+        Raise(exp.txtTotal, "OnLeave", EventArgs.Empty)
+        Assert.Equal(10D.ToString("n2"), exp.txtAmount.Text)
+        Answering(Sub() exp.btnCash.PerformClick())
+        Assert.Equal(0D.ToString("n2"), exp.txtAmount.Text)
+        Dim msgs = Answering(Sub() exp.btnNew.PerformClick())
+        Dim no = CInt(exp.txtExpNo.Text), yr = CInt(exp.txtExpYear.Text)
+        exp.btnClose.PerformClick()
+        Dim saved = Run("SELECT a.ExpLowRate, b.Rate, b.Amount FROM ExpTitle a INNER JOIN ExpSettl b ON a.ExpNo = b.ExpNo AND a.ExpYear = b.ExpYear WHERE a.ExpNo = @p0 AND a.ExpYear = @p1", no, yr)
+        Run("DELETE FROM ExpSettl WHERE ExpNo = @p0 AND ExpYear = @p1; DELETE FROM ExpTitle WHERE ExpNo = @p0 AND ExpYear = @p1; " &
+            "DELETE FROM JnvDetails WHERE JnvRef = @p2; DELETE FROM JnvTitle WHERE JnvRef = @p2; DELETE FROM Rates WHERE CurrNo = 9703; DELETE FROM Currencys WHERE CurrNo = 9703",
+            no, yr, CLng("209" & CStr(yr).Substring(2, 2) & no))
+
+        Assert.Equal({"0.004000 0.004000 10.00"}, saved.Rows.Cast(Of DataRow)().Select(Function(r) String.Format("{0:0.000000} {1:0.000000} {2:0.00}", r(0), r(1), r(2))))
     End Sub
 
     ''' <summary>
@@ -412,6 +588,55 @@ Public Class AccountingTests
     End Sub
 
     ''' <summary>
+    ''' Cash Movements with past days to carry forward: each day's cash, all of its start rows
+    ''' (two warehouses) and movements, starts the next day in one row, and the form opens on
+    ''' today's totals, as they show when the day is picked again.
+    ''' </summary>
+    <Fact>
+    Public Sub CashOpensOnTodaysTotalsAfterCarryingPastDaysForward()
+        Dim today = Now.Date
+        Run("DELETE FROM CashStartEnd; INSERT INTO CashStartEnd (Date, Type, Amount, CurrNo, WareNo) VALUES (@p0, 1, 1000, 1, 1), (@p0, 1, 500, 1, 2); " &
+            "INSERT INTO CashMov (Type, Date, EmpNo1, EmpNo2, Amount, CurrNo, Differences, Description, WareNo) VALUES ('Cash Deposit', @p1, 9, 9, 200, 1, 0, 'carried', 1)",
+            today.AddDays(-2), today.AddDays(-1).AddHours(10))
+        Dim totals = Function(c As Cash) String.Join(" | ", c.grdTotal.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Format("{0} {1:0.00} {2}", r.Cells("Type").Value, r.Cells("Amount").Value, r.Cells("CurrNo").Value)))
+        Dim cash = Forms.Cash
+        cash.Show()
+        Dim shown = totals(cash)
+        cash.btnMoveNext.PerformClick()
+        cash.btnMovePrevious.PerformClick()
+        Dim again = totals(cash)
+        Dim rowsLL = cash.grdTotal.Rows.Cast(Of DataGridViewRow)().Count(Function(r) CInt(r.Cells("CurrNo").Value) = 1)
+        cash.btnClose.PerformClick()
+        Dim startToday = Run("SELECT SUM(Amount) FROM CashStartEnd WHERE Date = @p0 AND Type = 1 AND CurrNo = 1", today).Rows(0)(0)
+        Run("DELETE FROM CashStartEnd; DELETE FROM CashMov WHERE Description = 'carried'")
+
+        Assert.Equal(1700D, CDec(startToday))
+        Assert.Equal(1, rowsLL)
+        Assert.Equal(again, shown)
+    End Sub
+
+    ''' <summary>
+    ''' Cash Movements: of two deposits of one amount and description made the same day, the one
+    ''' double-clicked (and confirmed) is deleted, the other stays.
+    ''' </summary>
+    <Fact>
+    Public Sub CashMovementDeletedWithoutItsTwin()
+        Dim first = Now.Date.AddHours(9)
+        Run("INSERT INTO CashMov (Type, Date, EmpNo1, EmpNo2, Amount, CurrNo, Differences, Description, WareNo) " &
+            "VALUES ('Cash Deposit', @p0, 9, 9, 75, 1, 0, 'twin', 1), ('Cash Deposit', @p1, 9, 9, 75, 1, 0, 'twin', 1)", first, first.AddMinutes(5))
+        Dim cash = Forms.Cash
+        cash.Show()
+        Dim row = cash.grdShift.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Description").Value) = "twin")
+        cash.grdShift.CurrentCell = row.Cells("Amount")
+        Answering(Sub() Raise(cash.grdShift, "OnCellDoubleClick", New DataGridViewCellEventArgs(row.Cells("Amount").ColumnIndex, row.Index)))
+        cash.btnClose.PerformClick()
+        Dim left = Run("SELECT Date FROM CashMov WHERE Description = 'twin'").Rows.Cast(Of DataRow)().Select(Function(r) CDate(r(0))).ToArray()
+        Run("DELETE FROM CashMov WHERE Description = 'twin'")
+
+        Assert.Equal({first.AddMinutes(5)}, left)
+    End Sub
+
+    ''' <summary>
     ''' Payments > New: a supplier's purchase paid in part, the amount typed with the keys on its
     ''' line. Under Mono the line's Rest set in CellValueChanged raised it again without end; the
     ''' amount paid is saved in PayDetails as the amount it is.
@@ -437,6 +662,129 @@ Public Class AccountingTests
         pay.Close()
         Assert.Equal(2500.5D, CDec(Run("SELECT InvPaid FROM PayDetails WHERE InvNo = 9631 AND InvYear = 2030 AND InvType = 'PR'").Rows(0)(0)))
         Run("DELETE FROM ComTitle WHERE ComNo = 9631 AND ComYear = 2030")
+    End Sub
+
+
+    ''' <summary>
+    ''' Export to QuickBooks, on a machine with a comma decimal separator and day-first dates: a
+    ''' day of cash sales, ticked on both its rows (two clients), one bill of it exported before,
+    ''' and a credit invoice. With the import folder missing nothing is marked exported; once it is
+    ''' there, a second Export writes the day once, its sales (of the bills not yet exported)
+    ''' balancing its payments, in the importer's number and date formats, and the invoice's fields
+    ''' under their own headers; then every bill is marked exported.
+    ''' </summary>
+    <Fact>
+    Public Sub QuickBooksExportWritesEachDayOnceAndBalanced()
+        Run("INSERT INTO [Type] (TypeNo, TypeName, SaleAccNo, CostAccNo, CostGoodsSoldNo) VALUES (33, 'Drugs', '4101', '1301', '5101'); " &
+            "INSERT INTO Stock (ProdNumber, ProdName, ProdType) VALUES (3301, 'Syrup', 33); " &
+            "INSERT INTO Clients (ClientNo, ClientName) VALUES (3301, 'Rami'); INSERT INTO Clients (ClientNo, ClientName) VALUES (3302, 'Nour')")
+        ' Bill, client, quantity, credit, exported: each line sells 100 plus 10% VAT, paid in full.
+        For Each b In {({3301, 3301, 1, 0, 1}), ({3302, 3301, 2, 0, 0}), ({3303, 3302, 3, 0, 0}), ({3304, 3302, 1, 1, 0})}
+            Run("INSERT INTO BillTitle (BillNo, BillYear, BillDate, ClientNo, Credit, ExprtAcc, BillCurrency, BillLowRate, BillGlobalDisc, BillTotalTtc) " &
+                "VALUES (@p0, 2033, '2033-04-10 09:30', @p1, @p2, @p3, 1, 1, 0, @p4); " &
+                "INSERT INTO BillDetails (BillNo, BillYear, ProdNumber, Quantity, Sale, Vat, Cost, Discount) VALUES (@p0, 2033, 3301, @p5, 100, 10, 40, 0); " &
+                "INSERT INTO BillSettl (BillNo, BillYear, Type, Amount, CurrNo) VALUES (@p0, 2033, @p6, @p4, 1)",
+                b(0), b(1), b(3), b(4), 110 * b(2), b(2), If(b(3) = 1, 9, 1))
+        Next
+        ' The program's C:\QuickBooks\Import is the folder C:/QuickBooks/Import of the working folder under Mono.
+        If IO.Directory.Exists("C:/QuickBooks") Then IO.Directory.Delete("C:/QuickBooks", True)
+        Dim saved = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Dim qb = Forms.ExportQuickBook
+        Try
+            qb.Show()
+            Application.DoEvents()
+            For Each r In qb.grdSalesCash.Rows.Cast(Of DataGridViewRow)().Where(Function(x) CDate(x.Cells("Date").Value) = New Date(2033, 4, 10))
+                r.Cells("Export").Value = True
+            Next
+            qb.grdSalesCredit.Rows.Cast(Of DataGridViewRow)().Single(Function(x) CInt(x.Cells("InvNo").Value) = 3304).Cells("Export").Value = True
+            Dim msgs = Answering(Sub() qb.btnExport.PerformClick())
+            Assert.Contains("Folder C:\QuickBooks\Import Does not Exist, you have to created first", msgs)
+            Assert.Equal(0, CInt(Run("SELECT COUNT(*) FROM BillTitle WHERE BillYear = 2033 AND BillNo > 3301 AND ExprtAcc = 1").Rows(0)(0)))
+            IO.Directory.CreateDirectory("C:/QuickBooks/Import")
+            msgs = Answering(Sub() qb.btnExport.PerformClick())
+            Assert.Equal("All Selected Invoices has been Exported Successfully", msgs.Last())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = saved
+            If Not qb.IsDisposed Then qb.Close()
+        End Try
+
+        Dim lines = IO.File.ReadAllLines("C:/QuickBooks/Import/Import.iif")
+        Dim day = lines.Where(Function(l) l.StartsWith("TRNS,3303/2033,CASH SALE,")).Select(Function(l) l.Split(","c)).ToList()
+        Assert.Single(day)
+        Assert.Equal({"04/10/2033", "550.00"}, {day(0)(3), day(0)(7)})
+        Dim sales = lines.Where(Function(l) l.StartsWith("SPL,3303/2033,CASH SALE,04/10/2033,4101,")).Select(Function(l) l.Split(","c)(7))
+        Assert.Equal({"-550.00"}, sales)
+        Dim at = Array.FindIndex(lines, Function(l) l.StartsWith("TRNS,3304/2033,INVOICE,"))
+        Dim head = lines.Take(at).Last(Function(l) l.StartsWith("!TRNS,")).Split(","c).ToList()
+        Dim inv = lines(at).Split(","c)
+        Assert.Equal({"Nour", "04/10/2033"}, {inv(head.IndexOf("ADDR1")), inv(head.IndexOf("DUEDATE"))})
+        Assert.Equal(4, CInt(Run("SELECT COUNT(*) FROM BillTitle WHERE BillYear = 2033 AND BillNo BETWEEN 3301 AND 3304 AND ExprtAcc = 1").Rows(0)(0)))
+        IO.Directory.Delete("C:/QuickBooks", True)
+    End Sub
+
+    ''' <summary>
+    ''' Check Statement while no bank has accounts yet, so its bank list stays empty: View lists
+    ''' the checks, and with Requested Bank lists none, instead of failing; a wildcard typed inside
+    ''' the name searched for is taken as a letter.
+    ''' </summary>
+    <Fact>
+    Public Sub CheckStatementWithoutBankAccountsAndAWildcardSearch()
+        Run("INSERT INTO Checks (CheckId, CheckNo, ToOrder, InOut, Amount, Currency, CheckDate) VALUES (3401, '3401', 'Zaher Stores', 'In', 75, 1, '2033-05-02')")
+        ' The accounts of the banks are set aside meanwhile: the form lists only banks with accounts.
+        Run("UPDATE BankAcc SET BankNo = BankNo + 1000")
+        Dim cs = Forms.CheckStat
+        Try
+            cs.Show()
+            cs.btnView.PerformClick()
+            Assert.Contains(cs.grdStatement.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("Name").Value) = "Zaher Stores")
+            cs.RBtnBank.Checked = True
+            cs.btnView.PerformClick()
+            Assert.Equal(0, cs.grdStatement.RowCount)
+            cs.RadioButton1.Checked = True
+            cs.btnView.PerformClick()
+            cs.RBtnName.Checked = True
+            cs.txtSearch.Text = "Zah*r"
+            Assert.Equal(0, cs.grdStatement.RowCount)
+            cs.txtSearch.Text = "Zaher"
+            Assert.Equal(1, cs.grdStatement.RowCount)
+        Finally
+            Run("UPDATE BankAcc SET BankNo = BankNo - 1000")
+            cs.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The graph of a year with an expense of category 3 and a Pay To expense in April: the expenses
+    ''' column counts every category, the partners' payouts the Pay To rows, at the chosen currency's
+    ''' rate, here L.L. at 1 (it took category 1 only, category 2 as payouts, and divided everything
+    ''' by 1,500).
+    ''' </summary>
+    <Fact>
+    Public Sub GraphOfTheYearCountsEveryExpenseAtTheChosenRate()
+        Dim day = #4/5/2007#
+        If Run("SELECT ExpNo FROM ExpTitle WHERE ExpNo = 9711 AND ExpYear = 2007").Rows.Count = 0 Then
+            For Each x In {New Object() {9711, 3, 500, "Stationery"}, New Object() {9712, 0, 200, "Walid"}}
+                Run("INSERT INTO ExpTitle (ExpNo, ExpYear, CategNo, SelectNo, SelectName, ExpDate, ExpReference, ExpCurrency, ExpLowRate, ExpTotal, ExpTotalVat, EmpNo, ExpNote, ExpRef, TWareNo, ExpTypeNo) " &
+                    "VALUES (@p0, 2007, 1, 0, @p3, @p4, 'R-' + LTRIM(STR(@p0)), 1, 1, @p2, 0, 9, '', '', 1, @p1)", x(0), x(1), x(2), x(3), day)
+                Run("INSERT INTO ExpSettl (Amount, CardNo, CheckId, CurrNo, ExpNo, ExpYear, FromCash, PartNo, Rate, Type) VALUES (@p0, 0, 0, 1, @p1, 2007, 1, 0, 1, 1)", x(2), x(0))
+            Next
+        End If
+        Dim l As New ListofCollect
+        Dim strDir = IO.Path.Combine(IO.Path.GetTempPath(), "alvetra-printed-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("ALVETRA_PRINT_DIR", strDir)
+        Try
+            l.Show()
+            l.DateTimePicker0.Value = day
+            l.cboCurr.SelectedValue = 1
+            Assert.Empty(Answering(Sub() l.btnGraph.PerformClick()))
+            Dim printed = IO.File.ReadAllText(IO.Directory.GetFiles(strDir).Single())
+            Assert.Matches("(?m)^2007-04 +[|][^|]+[|][^|]+[|] 500(\.0*)? +[|] 200(\.0*)?$", printed)
+        Finally
+            l.Close()
+            l.Dispose()
+            If IO.Directory.Exists(strDir) Then IO.Directory.Delete(strDir, True)
+        End Try
     End Sub
 
 End Class

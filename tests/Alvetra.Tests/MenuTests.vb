@@ -79,6 +79,30 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
+    ''' The clinic's (BelbeNor) Follow up screen lays out its remarks grid with the days column
+    ''' hidden (its width was set to 0, below the column's minimum, which threw).
+    ''' </summary>
+    <Fact>
+    Public Sub ClinicFollowupLaysOutItsRemarksWithoutTheDays()
+        Dim errs As New List(Of String)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) errs.Add(e.Exception.ToString())
+        AddHandler Application.ThreadException, onError
+        Module1.pBelbeNor = True
+        Try
+            Dim f = Forms.Followup
+            f.Show()
+            Application.DoEvents()
+            f.ResizeForm()
+            Assert.False(f.grdRemarks.Columns("Days").Visible)
+            f.Close()
+        Finally
+            Module1.pBelbeNor = False
+            RemoveHandler Application.ThreadException, onError
+        End Try
+        Assert.True(errs.Count = 0, String.Join(vbLf, errs))
+    End Sub
+
+    ''' <summary>
     ''' Attendance > Time Report shows the first employee's punches of this month: the day, the
     ''' date, the start and end times, the hidden key, employee and hours, and the note column.
     ''' </summary>
@@ -381,6 +405,48 @@ Public Class MenuTests
             Assert.Equal({"Id"}, columns())
             Assert.Equal({"Command completed successfully."}, OutsideRun.Answering(Sub() f.btnAddTimestamp.PerformClick()))
             Assert.Equal({"Id", "TsPrimary", "TsForeign"}, columns())
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Synchronise copies a ticked table to another database, 300 rows a run: a second run keeps
+    ''' the rows the first one copied and brings the rest.
+    ''' </summary>
+    <Fact>
+    Public Sub SynchroniseKeepsTheCopiedRowsAndBringsTheRest()
+        Run("CREATE DATABASE SynchTarget9903")
+        Run("CREATE TABLE SynchTest9903 (Id int NOT NULL)")
+        Using conn As New SqlConnection(Fx.ConnectionString("SynchTarget9903"))
+            conn.Open()
+            Call New SqlCommand("CREATE TABLE SynchTest9903 (Id int NOT NULL)", conn).ExecuteNonQuery()
+        End Using
+        Run(String.Join("; ", Enumerable.Range(1, 350).Select(Function(n) "INSERT INTO SynchTest9903 (Id) VALUES (" & n & ")")))
+        Using f As New Form1
+            f.Show()
+            f.TabControl1.SelectedTab = f.TabPage2
+            Dim servers As New DataTable
+            servers.Columns.Add("ServerName") : servers.Columns.Add("DataSource")
+            servers.Rows.Add("Local9903", "127.0.0.1," & Fx.Port)
+            For Each cbo In {f.cboFromServer, f.cboToServer}
+                cbo.DataSource = servers.Copy()
+                cbo.DisplayMember = "ServerName" : cbo.ValueMember = "DataSource"
+            Next
+            f.txtUserName.Text = Fx.Login : f.txtPassword.Text = Fx.Password
+            f.btnShowFromDatabase.PerformClick()
+            f.btnShowToDatabase.PerformClick()
+            f.cboFromDatabase.SelectedValue = SqlServerFixture.DatabaseName
+            f.cboToDatabase.SelectedValue = "SynchTarget9903"
+            f.btnShowTables.PerformClick()
+            Dim target = Function() CInt(Run("SELECT COUNT(*) FROM SynchTarget9903.dbo.SynchTest9903").Rows(0)(0))
+            f.grdTables2.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("TableName").Value) = "SynchTest9903").Cells("Select").Value = True
+            Try
+                Assert.Empty(OutsideRun.Answering(Sub() f.btnSynch.PerformClick()))
+                Assert.Equal(300, target())
+                Assert.Empty(OutsideRun.Answering(Sub() f.btnSynch.PerformClick()))
+                Assert.Equal(350, target())
+            Finally
+                Run("DROP TABLE SynchTest9903")
+            End Try
         End Using
     End Sub
 

@@ -797,4 +797,111 @@ Public Class SaleTests
         Assert.Equal({"Alvetra: Item Does Not Exist!"}, Seen)
     End Sub
 
+    ''' <summary>
+    ''' A sale made without a salesman imported into a new delivery note: the client and the line
+    ''' come over, the salesman stays 0 and the note is saved with the line (the import ended in an
+    ''' exception before).
+    ''' </summary>
+    <Fact>
+    Public Sub DeliveryNoteImportsASaleWithoutASalesman()
+        Product(104, "Bandage", 500D, 200D)
+        Dim year = Date.Today.Year
+        Exec("DELETE FROM BillTitle WHERE BillNo = 9631 AND BillYear = @p0; DELETE FROM BillDetails WHERE BillNo = 9631 AND BillYear = @p0", year)
+        Exec("INSERT INTO BillTitle (BillNo, BillYear, ClientNo, BillDate, BillCurrency, BillLowRate, ManNo) VALUES (9631, @p0, 2, @p1, 1, 1, NULL); " &
+             "INSERT INTO BillDetails (BillNo, BillYear, BillType, ProdNumber, Quantity, Discount, Cost, Sale, Vat, WareNo, Id) VALUES (9631, @p0, 'Sale', 104, 2, 0, 200, 500, 0, 1, 1)", year, Now)
+        Try
+            Dim d = Open(New DeliveryNote)
+            PickClient(2)
+            d.btnNew.PerformClick()
+            d.txtSaleNo.Text = "9631"
+            d.txtSaleYear.Text = year.ToString()
+            Answers.Enqueue(DialogResult.Yes)
+            d.btnImportSale.PerformClick()
+            Assert.Equal("Rana Haddad", d.txtClientName.Text.Trim())
+            Assert.Equal("0", d.txtSalesmanNo.Text)
+            d.btnNew.PerformClick()
+            Assert.Equal("&New", d.btnNew.Text)
+            Assert.Equal({"104 2.00"}, Table("SELECT ProdNumber, Quantity FROM DeliveryNoteDetails WHERE DeliveryNoteNo = @p0 AND DeliveryNoteYear = @p1", CInt(d.txtDeliveryNoteNo.Text), CInt(d.txtDeliveryNoteYear.Text)).Rows.Cast(Of DataRow)().Select(Function(r) r(0) & " " & CDec(r(1)).ToString("0.00")))
+            Assert.Equal({"Import: Are You Sure You Want To Import Sale No: 9631/" & year & "?"}, Seen)
+        Finally
+            ' The bare sale is taken away again, out of the way of the tests that open Sale.
+            Exec("DELETE FROM BillTitle WHERE BillNo = 9631 AND BillYear = @p0; DELETE FROM BillDetails WHERE BillNo = 9631 AND BillYear = @p0", year)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A delivery paid in cash, posted to the journal (switch 91) and deleted: its journal goes
+    ''' with it, lines and all (the lines were written again, with no journal above them).
+    ''' </summary>
+    <Fact>
+    Public Sub DeliveryDeletedTakesItsJournalLines()
+        If Scalar("SELECT COUNT(*) FROM Employees WHERE EmpNo = 1") = 0 Then Exec("INSERT INTO Employees (EmpNo, EmpName) VALUES (1, N'Admin Clerk')")
+        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(91, 1).Insert(91, "1")
+        Exec("UPDATE AccConfig SET CreditAccId = 4101 WHERE TrsNo = 4")
+        Try
+            Dim d = Open(New Delivery)
+            d.btnNew.PerformClick()
+            d.txtClientName1.Text = "Sender"
+            d.txtClientName2.Text = "Recipient"
+            d.rbtnSender.Checked = True
+            d.rbtnValue.Checked = True
+            d.rbtnCash.Checked = True
+            d.txtPrice.Text = "100.00"
+            d.txtVat.Text = "0.00"
+            d.txtTTC.Text = "100.00"
+            d.btnNew.PerformClick()
+            Assert.Equal("&New", d.btnNew.Text)
+            Dim delNo = CInt(d.txtNo.Text), delYear = CInt(d.txtYear.Text)
+            Dim jnvRef = CLng("202" & (delYear Mod 100).ToString("00") & delNo)
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM JnvDetails WHERE JnvRef = @p0", jnvRef)))
+            Answers.Enqueue(DialogResult.Yes)
+            d.btnDelete.PerformClick()
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM DelTitle WHERE DelNo = @p0 AND DelYear = @p1", delNo, delYear)))
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM JnvTitle WHERE JnvRef = @p0", jnvRef)))
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM JnvDetails WHERE JnvRef = @p0", jnvRef)))
+            Assert.Equal({"Delete: Are You Sure You Want To Delete This Record?"}, Seen)
+        Finally
+            Exec("UPDATE AccConfig SET CreditAccId = NULL WHERE TrsNo = 4")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The sales list of a day with one bill of two lines rung up at two tills and 10% off the whole
+    ''' bill: the bill is listed and its cash counted once (each till made a row of its own), the
+    ''' list divided by supplier takes the bill's discount off as the one divided by type does, and
+    ''' a negative number of top items leaves the list whole (it emptied the list and threw).
+    ''' </summary>
+    <Fact>
+    Public Sub SalesListOfABillRungUpAtTwoTills()
+        If Scalar("SELECT COUNT(*) FROM BillTitle WHERE BillNo = 9001 AND BillYear = 2006") = 0 Then
+            Exec("IF NOT EXISTS (SELECT SupNo FROM Suppliers WHERE SupNo = 641) INSERT INTO Suppliers (SupNo, SupName) VALUES (641, N'Levant Labs')")
+            For Each p In {New Object() {141, "Eye drops", 600D, 300D, "TILL1Sale"}, New Object() {142, "Ear drops", 400D, 200D, "TILL2Sale"}}
+                Product(CInt(p(0)), CStr(p(1)), CDec(p(2)), CDec(p(3)))
+                Exec("UPDATE Stock SET SupNo = 641 WHERE ProdNumber = @p0", p(0))
+                Exec("INSERT INTO BillDetails (BillNo, BillYear, Id, BillType, ProdNumber, Quantity, Sale, Cost, Discount, Vat, WareNo, StationId) VALUES (9001, 2006, @p0, 'Sale', @p0, 1, @p1, @p2, 0, 0, 1, @p3)", p(0), p(2), p(3), p(4))
+            Next
+            Exec("INSERT INTO BillTitle (BillNo, BillYear, BillDate, BillCurrency, BillLowRate, BillGlobalDisc, BillRealTotal, BillTotal, BillTotalWithVat, BillTotalVat, BillTotalTtc, BillProfit, ClientNo, OrgNo, Credit, EmpNo, ManNo, TWareNo) " &
+                 "VALUES (9001, 2006, '2006-03-10 10:00', 1, 1, 10, 1000, 900, 900, 0, 900, 400, 1, 0, 0, 1, 0, 1)")
+            Exec("INSERT INTO BillSettl (Amount, BillNo, BillYear, CurrNo, Rate, Type) VALUES (900, 9001, 2006, 1, 1, 1)")
+        End If
+        Dim l = Open(New ListofSale)
+        l.DateTimePicker0.Value = #3/10/2006#
+        l.btnViewDetails.PerformClick()
+        Assert.Equal({"9001/2006"}, l.grdListSale.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Sale Number").Value)))
+        Assert.Equal({"Sale Cash 900.00"}, l.grdSettl.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Format("{0} {1:0.00}", r.Cells("Type").Value, r.Cells("Total").Value)))
+
+        l.RbtnDetails.Checked = True
+        l.ckBxDivisionBy.Checked = True
+        l.RBtnSup.Checked = True
+        l.btnViewDetails.PerformClick()
+        Assert.Equal({"Levant Labs 900.00"}, l.grdListSale.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Format("{0} {1:0.00}", r.Cells("Name").Value, r.Cells("Total Sale").Value)))
+
+        l.ckBxDivisionBy.Checked = False
+        l.btnViewDetails.PerformClick()
+        l.txtTopItems.Text = "-1"
+        l.GetType().GetMethod("txtTopItems_Leave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, {l.txtTopItems, EventArgs.Empty})
+        Assert.Equal(2, l.grdListSale.RowCount)
+        Assert.Empty(Seen)
+    End Sub
+
 End Class

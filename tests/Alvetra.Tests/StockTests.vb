@@ -283,6 +283,86 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
+    ''' ImportSoftData's Import Data writes each FoxPro table, read into its hidden grid, into a
+    ''' Soft table by batches of 100 rows. The FoxPro ODBC driver is not here, so the grid is filled
+    ''' as SelectDBFData fills it. Prices keep their decimals and dates their day, on a machine
+    ''' with a comma decimal separator and day-first dates too, and a table whose last batch was
+    ''' already sent with row 101 is loaded without an error.
+    ''' </summary>
+    <Fact>
+    Public Sub SoftTableLoadKeepsPricesAndDatesInAnyCulture()
+        Dim dt As New DataTable
+        dt.Columns.Add("itm_cod", GetType(Integer))
+        dt.Columns.Add("itm_prcll", GetType(Double))
+        dt.Columns.Add("itm_dte", GetType(Date))
+        For i = 1 To 101
+            dt.Rows.Add(i, 12.5 + i, New Date(2015, 3, 14))
+        Next
+        Dim saved = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Dim msgs As List(Of String)
+        Try
+            Using f As New ImportSoftData
+                f.Show()
+                f.grdResult.DataSource = dt
+                msgs = Answering(Sub() GetType(ImportSoftData).GetMethod("ExportToSQL", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                                           .Invoke(f, {f.grdResult, "", "SoftPrices", 100}))
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = saved
+        End Try
+        Assert.Empty(msgs)
+        Assert.Equal(101, CInt(Scalar("SELECT COUNT(*) FROM SoftPrices")))
+        Assert.Equal(13.5D, CDec(Scalar("SELECT itm_prcll FROM SoftPrices WHERE itm_cod = 1")))
+        Assert.Equal(New Date(2015, 3, 14), CDate(Scalar("SELECT itm_dte FROM SoftPrices WHERE itm_cod = 101")))
+        Execute("DROP TABLE SoftPrices")
+    End Sub
+
+    ''' <summary>
+    ''' ImportSoftData's Migrate Data, on a database of its own as it replaces whole tables: a
+    ''' category code listed three times makes one size, so its item is migrated (once); with the
+    ''' suppliers' file the only balance file, a supplier in a foreign currency with two brands gets
+    ''' one opening balance, from its foreign-currency columns.
+    ''' </summary>
+    <Fact>
+    Public Sub SoftDataMigrationKeepsItemsAndSupplierBalances()
+        CreateDatabase("SoftMigrateDB")
+        Module1.ChangeConnection("127.0.0.1," & Fixture.Port, "SoftMigrateDB", Fixture.Login, Fixture.Password)
+        Try
+            Execute("CREATE TABLE SoftMarque (mrq_cod nvarchar(max) NULL, mrq_nam nvarchar(max) NULL, mrq_supp nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftSup (supp_cod nvarchar(max) NULL, supp_adr nvarchar(max) NULL, supp_cont nvarchar(max) NULL, supp_agent bit NULL, supp_last DateTime NULL, " &
+                    "  supp_cur int NULL, supp_balll float NULL, supp_prcll float NULL, supp_paill float NULL, supp_balus float NULL, supp_prcus float NULL, supp_paius float NULL, " &
+                    "  NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftLabo (lab_cod nvarchar(max) NULL, lab_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftFamily (fam_cod nvarchar(max) NULL, fam_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftCategory (cat_cod nvarchar(max) NULL, cat_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftMadein (mad_cod nvarchar(max) NULL, mad_nam nvarchar(max) NULL, NewCode int identity(1,1) NOT NULL); " &
+                    "CREATE TABLE SoftItm (itm_cod int NULL, itm_nam nvarchar(max) NULL, itm_para bit NULL, itm_mrq nvarchar(max) NULL, itm_mad nvarchar(max) NULL, " &
+                    "  itm_lab nvarchar(max) NULL, itm_fam nvarchar(max) NULL, itm_cat nvarchar(max) NULL, itm_cnss bit NULL, itm_cur int NULL, itm_cstll float NULL, " &
+                    "  itm_cstus float NULL, itm_tvaprc float NULL, itm_prcll float NULL, itm_prcus float NULL, itm_mrg float NULL, " &
+                    "  itm_min int NULL, itm_max int NULL, itm_bar nvarchar(max) NULL, itm_dte DateTime NULL, itm_disc bit NULL, NewCode int identity(1,1) NOT NULL); ")
+            Execute("INSERT INTO SoftMarque VALUES ('M1', 'PHARMA DEPOT', 'S1'); INSERT INTO SoftMarque VALUES ('M2', 'DEPOT NORTH', 'S1'); " &
+                    "INSERT INTO SoftSup VALUES ('S1', 'Beirut', NULL, 0, '2015-03-01', 2, 0, 0, 0, 100, 300, 250); " &
+                    "INSERT INTO SoftCategory VALUES ('C1', '500 MG'); INSERT INTO SoftCategory VALUES ('C1', '500 MG'); " &
+                    "INSERT INTO SoftCategory VALUES ('C1', '500 MG'); INSERT INTO SoftCategory VALUES ('C2', '100 ML'); " &
+                    "INSERT INTO SoftItm VALUES (1, 'PANADOL EXTRA', 0, 'M1', NULL, NULL, NULL, 'C1', 1, 1, 5500, 0, 0, 8000, 0, 45, 2, 10, '6281000000011', '2015-03-01', 0); ")
+
+            Dim msgs As List(Of String)
+            Using f As New ImportSoftData
+                f.Show()
+                msgs = OutsideRun.Answering(Sub() f.btnMigrateData.PerformClick())
+            End Using
+            Assert.Equal({"Data Migration Complete!"}, msgs)
+            Assert.Equal(New Object() {100001, 1}, Table("SELECT ProdNumber, WtVolNo FROM Stock").Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) CObj(CInt(v))).ToArray())
+            Assert.Equal({"500 Mg", "100 Ml"}, Table("SELECT VolName FROM WeightVol ORDER BY VolNo").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+            Dim bal = Table("SELECT SelectType, SelectNo, Amount, CurrNo FROM PBalance").Rows.Cast(Of DataRow).Single()
+            Assert.Equal({3D, 1D, -50D, 2D}, bal.ItemArray.Select(Function(v) CDec(v)).ToArray())
+        Finally
+            Module1.ChangeConnection("127.0.0.1," & Fixture.Port, SqlServerFixture.DatabaseName, Fixture.Login, Fixture.Password)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Picks the supplier whose number is code in the suppliers list the caller opens, as a user
     ''' would: the row is highlighted (RowPrePaint hands it back) and Ok pressed.
     ''' </summary>
@@ -537,6 +617,74 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
+    ''' Inventory > New on a purchase count (type 1) with a line of -5 adds the 5 to the stock, a
+    ''' Modify to -3 leaves 3 added and Delete none (the saves add the quantity without its sign and
+    ''' the reversal took it off with its sign, so every Modify and the Delete raised the stock).
+    ''' </summary>
+    <Fact>
+    Public Sub PurchaseCountWithANegativeLineModifiedAndDeleted()
+        Execute("DELETE FROM Inventory WHERE InvNo = 8314; DELETE FROM InvItems WHERE InventoryNo = 8314; " &
+                "INSERT INTO Inventory (InvNo, InvName, InvLocked, InvTypeNo) VALUES (8314, 'Negative Count', 0, 1)")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 8344; DELETE FROM Items WHERE IteNo = 8344; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (8344, 'Returned Splint', 1, 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (8344, 10, NULL, 1, 1, 1, 0, 0, 0)")
+        Dim stockQty = Function() CDec(Scalar("SELECT SUM(IteQty) FROM Items WHERE IteNo = 8344"))
+        Dim inv = Forms.Inventory
+        inv.Show()
+        PickSupplierWhenShown(8314)
+        Dim msgs = Answering(Sub() inv.btnNew.PerformClick())
+        Assert.Equal("1", inv.txtInvTypeNo.Text)
+        inv.txtReference.Text = "Shelf N"
+        Dim g = inv.grdDetails
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Description", "8344")))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Qty", -5)))
+        msgs.AddRange(Answering(Sub() inv.btnNew.PerformClick()))
+        Assert.True("&New" = inv.btnNew.Text, String.Join(" | ", msgs))
+        Assert.Equal(15D, stockQty())
+
+        msgs.AddRange(Answering(Sub() inv.btnModify.PerformClick()))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Qty", -3)))
+        msgs.AddRange(Answering(Sub() inv.btnModify.PerformClick()))
+        Assert.True("&Modify" = inv.btnModify.Text, String.Join(" | ", msgs))
+        Assert.Equal(13D, stockQty())
+
+        msgs.AddRange(Answering(Sub() inv.btnDelete.PerformClick()))
+        inv.Close()
+        Assert.Equal(10D, stockQty())
+    End Sub
+
+    ''' <summary>
+    ''' Inventory > Print of a count with a line of 2 at cost 12 and discount 25: the cost total is
+    ''' net of the discount, as the line total and the form's totals are, 18 (the discount was put
+    ''' on top of the cost, 32).
+    ''' </summary>
+    <Fact>
+    Public Sub CountPrintedWithItsCostTotalNetOfTheDiscount()
+        Dim strDir = IO.Path.Combine(IO.Path.GetTempPath(), "alvetra-printed-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("ALVETRA_PRINT_DIR", strDir)
+        Execute("DELETE FROM Inventory WHERE InvNo = 8315; INSERT INTO Inventory (InvNo, InvName, InvLocked, InvTypeNo) VALUES (8315, 'Printed Count', 0, 1); " &
+                "DELETE FROM Stock WHERE ProdNumber = 8345; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (8345, 'Printed Bandage', 1, 12, 1, 12, 1, 15, 1, 0, 0, 0, '')")
+        Dim invNo = CInt(Scalar("SELECT COALESCE(MAX(InvNo), 0) + 1 FROM InvTitle WHERE InvYear = @p0", Now.Year))
+        Execute("INSERT INTO InvTitle (InvNo, InvYear, InvDate, InventoryNo, InvWareNo, InvRef, InvCurrency, InvLowRate, EmpNo) VALUES (@p0, @p1, GETDATE(), 8315, 1, 'Shelf P', 1, 1, 1); " &
+                "INSERT INTO InvDetails (InvNo, InvYear, ProdNumber, Quantity, Discount, CDiscount, Cost, Sale, Vat, WareNo, Id, Siz, Col, Initial, VolNo, PriceId) VALUES (@p0, @p1, 8345, 2, 25, 0, 12, 15, 0, 1, 1, 1, 1, 12, 0, 0)", invNo, Now.Year)
+        Dim inv = Forms.Inventory
+        inv.Show()
+        Assert.Equal(CStr(invNo), inv.txtInvNo.Text)
+        Try
+            inv.btnPrint.PerformClick()
+        Finally
+            inv.Close()
+            Environment.SetEnvironmentVariable("ALVETRA_PRINT_DIR", Nothing)
+        End Try
+        Dim printed = IO.File.ReadAllLines(IO.Directory.GetFiles(strDir).Single())
+        IO.Directory.Delete(strDir, True)
+        Dim header = Array.FindIndex(printed, Function(l) l.StartsWith("InvNoYear"))
+        Dim col = Array.IndexOf(printed(header).Split("|"c).Select(Function(c) c.Trim()).ToArray(), "TotalCostTTC")
+        Assert.Equal(18D, Decimal.Parse(printed(header + 1).Split("|"c)(col).Trim(), Globalization.CultureInfo.InvariantCulture))
+    End Sub
+
+    ''' <summary>
     ''' Warehouse Transfer > New: the second warehouse picked, a line entered by code with its
     ''' quantity, Save. The transfer is written (TrsTitle, TrsDetails) and the quantity moves from the
     ''' first warehouse to the second.
@@ -601,6 +749,63 @@ Public Class StockTests
         Assert.Contains("Item Does Not Exist or Qty is Out of Stock", msgs)
         Assert.Equal({"621|1.00", "621|1.00", "622|1.00", "623|1.00"}, Table("SELECT ProdNumber, Quantity FROM TrsDetails WHERE TrsNo = @p0 AND TrsYear = @p1 ORDER BY ProdNumber", CInt(trs.txtInvNo.Text), CInt(trs.txtInvYear.Text)).Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
         trs.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Stock > Change Quantities/Prices: Stock Adjustment with the warehouse filter on warehouse 2
+    ''' lists and totals that warehouse's lot only (every warehouse's were); Transfer, Modify, a
+    ''' price with a fraction on a ticked line and Save under a comma-decimal culture store the
+    ''' price (the statement got "12,5" and failed, so no price was saved).
+    ''' </summary>
+    <Fact>
+    Public Sub ChangeQtyListsTheChosenWarehouseAndSavesAFractionalPrice()
+        Execute("DELETE FROM Warehouse WHERE WareNo = 2; INSERT INTO Warehouse (WareNo, WareName) VALUES (2, 'Back Store')")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 8351; DELETE FROM Items WHERE IteNo = 8351; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (8351, 'Split Shelf Gauze', 1, 1, 1, 1, 1, 10, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (8351, 4, NULL, 1, 1, 1, 10, 0, 10); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (8351, 9, NULL, 2, 1, 1, 10, 0, 10)")
+        ' Switch 1 shows the warehouse filter; the captions come from the Interface table at login.
+        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(1, 1).Insert(1, "1")
+        ModuleConfigure.pInterface = ModuleConfigure.FillInterfaceConfigure()
+        Dim chg = Forms.ChangeQty
+        chg.Show()
+        chg.rbtnStockAdjustment.Checked = True
+        PickSupplierWhenShown(2)
+        chg.ckBxWarehouse.Checked = True
+        Assert.Equal("2", chg.txtWarehouseNo.Text)
+        chg.txtSearch.Text = "Split Shelf Gauze"
+        chg.btnViewDetails.PerformClick()
+        Dim g = chg.grdListStock
+        Assert.Equal({"2|9"}, g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("IteWare").Value & "|" & CInt(r.Cells("IteQty").Value)).ToArray())
+        Assert.Equal("Total Qty: " & 9D.ToString("n"), chg.txtTotQty.Text)
+
+        chg.ckBxWarehouse.Checked = False
+        chg.rbtnTransfer.Checked = True
+        chg.txtSearch.Text = "Split Shelf Gauze"
+        chg.btnViewDetails.PerformClick()
+        chg.btnModify.PerformClick()
+        g.Rows(0).Cells("Select").Value = True
+        g.Rows(0).Cells("Sale").Value = 12.5D
+        ' The save starts the website's stock update, which reports back through the forms' context.
+        Dim context = Threading.SynchronizationContext.Current
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Dim msgs As New List(Of String)
+        Try
+            msgs = Answering(Sub()
+                                 chg.btnModify.PerformClick()
+                                 While Forms.MainMenu.BWorkerUpdate.IsBusy
+                                     Application.DoEvents()
+                                 End While
+                             End Sub)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            Threading.SynchronizationContext.SetSynchronizationContext(context)
+        End Try
+        Assert.True("&Modify" = chg.btnModify.Text, String.Join(" | ", msgs))
+        Assert.Equal(12.5D, CDec(Scalar("SELECT Sale FROM Stock WHERE ProdNumber = 8351")))
+        chg.Close()
     End Sub
 
     ''' <summary>
@@ -834,6 +1039,140 @@ Public Class StockTests
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM ConsDetails WHERE ConsNo = @p0 AND ConsYear = @p1", consNo, Now.Year)))
         Assert.Equal({10D, 6D}, qty(1))
         Assert.Equal({0D, 0D}, qty(4))
+    End Sub
+
+    ''' <summary>
+    ''' A stored consignment of a line without size or colour, from the main warehouse to one that
+    ''' already holds the item: Modify to another destination takes the quantity back out of the
+    ''' stored one, Modify back adds it to the row that is there instead of a second row, and Delete
+    ''' gives everything back.
+    ''' </summary>
+    <Fact>
+    Public Sub ConsignmentOfALineWithoutSizeOrColourMovedBetweenDestinations()
+        Execute("DELETE FROM Warehouse WHERE WareNo IN (4, 5); INSERT INTO Warehouse (WareNo, WareName) VALUES (4, 'Consign Shop'); INSERT INTO Warehouse (WareNo, WareName) VALUES (5, 'Second Shop')")
+        Dim consNo = 9610
+        Execute("DELETE FROM Stock WHERE ProdNumber = 610; DELETE FROM Items WHERE IteNo = 610; DELETE FROM ConsTitle WHERE ConsNo = @p0; DELETE FROM ConsDetails WHERE ConsNo = @p0; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (610, 'Face Mask', 1, 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (610, 7, NULL, 1, NULL, NULL, 0, 0, 0); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (610, 4, NULL, 4, NULL, NULL, 0, 0, 0); " &
+                "INSERT INTO ConsTitle (ConsNo, ConsYear, ConsDate, ConsCurrency, ConsLowRate, ConsTotal, EmpNo, WareNo1, WareNo2) VALUES (@p0, @p1, @p2, 1, 1, 3, 1, 1, 4); " &
+                "INSERT INTO ConsDetails (ConsNo, ConsYear, ConsType, ProdNumber, Quantity, ExpDate, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col) VALUES (@p0, @p1, 'Out', 610, 3, NULL, 0, 1, 1, 0, 1, 1, '', NULL, NULL)",
+                consNo, Now.Year, Now.Date)
+        ' Quantity and number of rows in each warehouse 1, 4 and 5.
+        Dim stock = Function() Table("SELECT IteWare, SUM(IteQty), COUNT(*) FROM Items WHERE IteNo = 610 GROUP BY IteWare ORDER BY IteWare").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & CDec(r(1)).ToString("0") & "x" & r(2)).ToArray()
+        Dim cons = Forms.Consignment
+        cons.Show()
+        cons.FindConsignment(consNo, Now.Year)
+        Assert.Equal(consNo.ToString(), cons.txtConsNo.Text)
+        Dim msgs As New List(Of String)
+        For Each ware In {5, 4}
+            msgs.AddRange(Answering(Sub() cons.btnModify.PerformClick()))
+            cons.cboWare2.SelectedValue = ware
+            msgs.AddRange(Answering(Sub() cons.btnModify.PerformClick()))
+            Assert.True("&Modify" = cons.btnModify.Text, String.Join(" | ", msgs))
+            Assert.Equal(ware, CInt(Scalar("SELECT WareNo2 FROM ConsTitle WHERE ConsNo = @p0 AND ConsYear = @p1", consNo, Now.Year)))
+            If ware = 5 Then Assert.Equal({"1:7x1", "4:1x1", "5:3x1"}, stock())
+        Next
+        Assert.Equal({"1:7x1", "4:4x1", "5:0x1"}, stock())
+        msgs.AddRange(Answering(Sub() cons.btnDelete.PerformClick()))
+        cons.Close()
+        Assert.Equal({"1:10x1", "4:1x1", "5:0x1"}, stock())
+        Assert.Equal({"Are You Sure You Want To Delete This Consignment?"}, msgs.ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' The bulk change of the selected items (Change Qty > Transfer) with Customer Discount ticked
+    ''' and its box left empty asks for the discount and builds no change, instead of failing.
+    ''' </summary>
+    <Fact>
+    Public Sub BulkChangeAsksForAnEmptyCustomerDiscount()
+        If ModuleConfigure.pInterface Is Nothing Then ModuleConfigure.pInterface = ModuleConfigure.FillInterfaceConfigure()
+        Using f As New GeneralChange
+            f.Show()
+            f.ckCDiscount.Checked = True
+            f.txtCDiscount.Text = ""
+            Assert.Equal({"You need To enter a valid Customer Discount before Save!"}, Answering(Sub() f.btnSave.PerformClick()))
+            Assert.Equal("", Forms.ChangeQty.strWhereStock)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Inventory Differences, Unprocessed Details of a session in warehouse 1: a lot that two other
+    ''' sessions hold is listed once (once per session holding it), a [ typed in Search and a filter
+    ''' left when Search is chosen again leave every line (the first threw, the second kept the
+    ''' filter), the transfer button shows (it never did), and the transfer records the lot as
+    ''' missing in this session (a lot any session held was left out).
+    ''' </summary>
+    <Fact>
+    Public Sub UnprocessedLotListedOnceAndTransferredAsMissing()
+        Execute("DELETE FROM Inventory WHERE InvNo IN (8311, 8312, 8313); DELETE FROM InvItems WHERE InventoryNo IN (8311, 8312, 8313); " &
+                "INSERT INTO Inventory (InvNo, InvName, InvLocked, InvTypeNo) VALUES (8311, 'Diff Session', 0, 2); " &
+                "INSERT INTO Inventory (InvNo, InvName, InvLocked, InvTypeNo) VALUES (8312, 'Diff Other A', 0, 2); " &
+                "INSERT INTO Inventory (InvNo, InvName, InvLocked, InvTypeNo) VALUES (8313, 'Diff Other B', 0, 2)")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 8341; DELETE FROM Items WHERE IteNo = 8341; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (8341, 'Diff Gloves', 1, 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (8341, 4, NULL, 1, 1, 1, 2, 0, 2); " &
+                "INSERT INTO InvItems (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew, IteQtyOld, InventoryNo) VALUES (8341, 4, NULL, 1, 1, 1, 2, 0, 2, 4, 8312); " &
+                "INSERT INTO InvItems (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew, IteQtyOld, InventoryNo) VALUES (8341, 4, NULL, 1, 1, 1, 2, 0, 2, 4, 8313)")
+        Dim diff = Forms.InventoryDiff
+        diff.Show()
+        diff.cboInventory.SelectedValue = 8311
+        diff.cboWarehouse.SelectedValue = 1
+        diff.RBtnUnprocessed.Checked = True
+        diff.RbtnDetails.Checked = True
+        diff.btnViewDetails.PerformClick()
+        Dim g = diff.grdDetails
+        Dim lots = Function() g.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CInt(r.Cells("Code").Value) = 8341).Select(Function(r) CDec(r.Cells("Qty").Value)).ToArray()
+        Assert.Equal({4D}, lots())
+        Dim lines = g.RowCount
+
+        diff.RbtnSearch.Checked = True
+        diff.txtSearch.Text = "["
+        diff.rBtnFilter.Checked = True
+        diff.txtSearch.Text = "Diff Glo"
+        Assert.Equal(1, g.RowCount)
+        diff.RbtnSearch.Checked = True
+        Assert.Equal(lines, g.RowCount)
+
+        Assert.True(diff.btnTransferUprocessedInventory.Visible)
+        Dim msgs = Answering(Sub() diff.btnTransferUprocessedInventory.PerformClick())
+        Assert.True(msgs.Count = 1, String.Join(" | ", msgs))
+        Assert.Equal({"0.00|4.00"}, Table("SELECT IteQty, IteQtyOld FROM InvItems WHERE InventoryNo = 8311 AND IteNo = 8341").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
+        Assert.Empty(lots())
+        diff.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Change Price on a system that writes dates day first (French): an expiry changed to the 15th
+    ''' of March goes into the line Save writes as the 1st of March (it was written back month first
+    ''' as "3/01/2030", read as the 3rd of January, and ended as the 1st of January).
+    ''' </summary>
+    <Fact>
+    Public Sub ExpiryChangedWhereDatesAreWrittenDayFirstKeepsItsMonth()
+        If CInt(Scalar("SELECT COUNT(*) FROM Stock WHERE ProdNumber = 9651")) = 0 Then
+            Execute("INSERT INTO Stock (ProdNumber, ProdName, Sale, SaleCurr, AvgCost, AvgCostCurr, Vat, QtyMin) VALUES (9651, N'Eye gel', 5000, 1, 3000, 1, 0, 0)")
+            Execute("INSERT INTO Items (IteNo, IteQty, IteWare, IteSiz, IteCol, PriceId, IteExpdate) VALUES (9651, 5, 1, 1, 1, 0, '2030-06-01')")
+        End If
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Module1.pFormName = "ChangeQtysPrices"
+        Dim f As New ItemsList
+        Try
+            f.Show()
+            f.OpenList = False
+            f.ckBxItem.Checked = True
+            f.txtItemNo.Text = "9651" : f.txtItemName.Text = "Eye gel"
+            f.btnViewDetails.PerformClick()
+            f.btnPrint.PerformClick()
+            With f.grdListStock
+                .CurrentCell = .Rows(0).Cells("Expiry")
+                .CurrentCell.Value = #3/15/2030#
+                Assert.Equal(#3/1/2030#, CDate(CType(.Rows(0).DataBoundItem, DataRowView)("Expiry")))
+            End With
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            f.Dispose()
+        End Try
     End Sub
 
 End Class
