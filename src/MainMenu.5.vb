@@ -37,6 +37,7 @@ Partial Public Class MainMenu
                     .Fill(DT)
                 Catch ex As SqlClient.SqlException
                     MsgBox(ex.Message)
+                    Return False
                 End Try
             End With
             If DT.Rows.Count Then
