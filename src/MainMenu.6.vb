@@ -25,12 +25,12 @@ Partial Public Class MainMenu
                 .CommandText = "SELECT StationId AS StationNo, StationId AS StationName FROM Configure "
             End With
             Try
-                ' On a SqlException the table stays empty, so a failed read is handled exactly
-                ' like an empty Configure table and a first row gets inserted.
+                ' On a SqlException the error is shown and the method ends, so a failed read
+                ' never inserts a first row.
                 .Fill(pDataTable)
             Catch myex1 As SqlException
                 MsgBox(myex1.Message)
-                Exit Try
+                Exit Sub
             End Try
         End With
 
@@ -637,7 +637,7 @@ Partial Public Class MainMenu
             End If
         End If
 
-        ' Runs on every path, including the exit prompt and the forced reconfiguration.
+        ' Runs on every path once the station table is read, including the exit prompt and the forced reconfiguration.
         ToolStripTxtYear.ForeColor = Color.Blue
 
         Company.FillCompanyData()

@@ -256,6 +256,27 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
+    ''' File > Change Company to a database of the server without the program's tables shows the
+    ''' failed read of its stations once and inserts no first row.
+    ''' </summary>
+    <Fact>
+    Public Sub ChangeCompanyToADatabaseWithoutTheTablesShowsTheErrorOnce()
+        Dim key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Velvolix\Alvetra\Key")
+        Dim data = key.GetValue("Data")
+        Dim menu = Forms.MainMenu
+        Run("CREATE DATABASE Other9904")
+        Try
+            OutsideRun.Answering(Sub() menu.Show())
+            Answer("Change Company", "Other9904")
+            Assert.StartsWith("Invalid object name 'Configure'.", OutsideRun.Answering(Sub() menu.ChangeCompanyToolStripMenuItem.PerformClick(), mine:="Change Company").Single())
+        Finally
+            If data Is Nothing Then key.DeleteValue("Data", False) Else key.SetValue("Data", data)
+            Module1.ChangeConnection(Module1.pServerName, SqlServerFixture.DatabaseName, Fx.Login, Fx.Password)
+            Fx.ConfigureStation(New String("0"c, 120))
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Help > Publish and Upload puts this program on the update server, where Help > Check for
     ''' update then finds a newer version and installs nothing.
     ''' </summary>
