@@ -41,6 +41,7 @@ Partial Public Class MainMenu
 					rdr = .ExecuteReader()
 				Catch ex As SqlException
 					MsgBox(ex.Message)
+					AlvetraClass.objConn.Close()
 					Exit Sub
 				End Try
 
@@ -191,9 +192,9 @@ Partial Public Class MainMenu
 				hght = My.Computer.Screen.Bounds.Height
 				wdth = My.Computer.Screen.Bounds.Width
 
-				' The resolution is changed only when both the height and the width differ from
-				' Rheight and Rwidth. It is set at a 60 Hz refresh.
-				If Not (Rheight = hght) And Not (Rwidth = wdth) Then Resolution.ResolutionChanger.ChangeResolution(Rwidth, Rheight, 60)
+				' The resolution is changed when the height or the width differs from
+				' Rheight or Rwidth. It is set at a 60 Hz refresh.
+				If Not (Rheight = hght) Or Not (Rwidth = wdth) Then Resolution.ResolutionChanger.ChangeResolution(Rwidth, Rheight, 60)
 
 			End If
 
@@ -565,7 +566,7 @@ Partial Public Class MainMenu
 		Movements.MdiParent = Me
 		Movements.Show()
 		Movements.Select()
-		Movements.DateTimePicker1.Value = CDate(CStr(Now.Month) & "/01/" & CStr(Now.Year))
+		Movements.DateTimePicker1.Value = New Date(Now.Year, Now.Month, 1)
 		Movements.RBtnOffers.Checked = True
 		Movements.btnViewDetails.PerformClick()
 	End Sub
