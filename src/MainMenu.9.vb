@@ -203,10 +203,9 @@ Partial Public Class MainMenu
         End If
         Dim fPath As String
         Dim fName As String
-        ' This path is relative to the working directory, while the folders above are created
-        ' under Application.StartupPath. The two agree only when the program runs from its startup
-        ' folder.
-        fPath = "Data Collector\Export\Stock"
+        ' This path is built under Application.StartupPath, where the folders above are created,
+        ' so it does not depend on the working directory.
+        fPath = Application.StartupPath & "\Data Collector\Export\Stock"
         ' SqlCeEngine.CreateDatabase fails on an existing file, so the previous export is deleted
         ' first. The new export always starts from an empty database.
         If System.IO.File.Exists(fPath & ".sdf") Then
@@ -323,7 +322,7 @@ Partial Public Class MainMenu
 
         Dim tfPath As String
         Dim tName As String
-        tfPath = "Data Collector\Export\Inventory"
+        tfPath = Application.StartupPath & "\Data Collector\Export\Inventory"
         If System.IO.File.Exists(tfPath & ".sdf") Then
             Try
                 System.IO.File.Delete(tfPath & ".sdf")
@@ -420,10 +419,9 @@ Partial Public Class MainMenu
                         ' stay valid literals inside the generated SQL.
                         .CommandText = "SELECT 'SELECT '+ LTRIM(STR(WareNo))+ ', '''+REPLACE(WareName,'''','''''')+''' UNION ALL ' FROM Warehouse; "
                     ElseIf tbn2 = "Stock" Then
-                        ' STR called without a decimals argument rounds to a whole number in a
-                        ' field 10 wide. So Sale and VAT reach the file as whole numbers, and a
-                        ' value longer than 10 characters comes out as asterisks.
-                        .CommandText = "SELECT 'SELECT '+ LTRIM(STR(ProdNumber))+ ', '''+REPLACE(ProdName,'''','''''')+''', '+''''+ REPLACE(ProdBarcode,'''','''''')+''', '+ LTRIM(STR(Sale))+', '+ LTRIM(STR(SaleCurr))+', '+ LTRIM(STR(VAT))+' UNION ALL ' FROM Stock; "
+                        ' Sale and VAT go through STR with a width of 20 and two decimals, so they
+                        ' keep the two decimal places of the numeric(18,2) Price and VAT columns.
+                        .CommandText = "SELECT 'SELECT '+ LTRIM(STR(ProdNumber))+ ', '''+REPLACE(ProdName,'''','''''')+''', '+''''+ REPLACE(ProdBarcode,'''','''''')+''', '+ LTRIM(STR(Sale,20,2))+', '+ LTRIM(STR(SaleCurr))+', '+ LTRIM(STR(VAT,20,2))+' UNION ALL ' FROM Stock; "
                     ElseIf tbn2 = "Barcode" Then
                         .CommandText = "SELECT 'SELECT '+ LTRIM(STR(ProdNumber))+ ', '''+ REPLACE(Barcode,'''','''''')+''' UNION ALL ' FROM Barcode; "
                     ElseIf tbn2 = "Items" Then

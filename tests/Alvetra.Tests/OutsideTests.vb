@@ -198,13 +198,16 @@ Public Class OutsideDatabaseTests
 
         Dim msgs = Answering(Sub() menu.ExportToolStripMenuItem.PerformClick())
         Assert.Equal({"Export Data Complete!"}, msgs)
-        Dim stock As New DataTable, items As New DataTable
+        Dim stock As New DataTable, items As New DataTable, price As New DataTable
         Dim sdf As New SqlCeConnection("Data Source='" & Path.Combine(dc, "Export", "Stock.sdf") & "';")
         Dim da As New SqlCeDataAdapter With {.SelectCommand = New SqlCeCommand With {.Connection = sdf, .CommandText = "SELECT Code, Description, Barcode FROM Stock WHERE Code = 801"}}
         da.Fill(stock)
         da.SelectCommand.CommandText = "SELECT Code, Quantity, WareNo FROM Items WHERE Code = 801"
         da.Fill(items)
+        da.SelectCommand.CommandText = "SELECT Price FROM Stock WHERE Code = 801"
+        da.Fill(price)
         Assert.Equal({801L, "Tea O'Brien", "5000801"}, stock.Rows(0).ItemArray)
+        Assert.Equal(2.5D, CDec(price.Rows(0)("Price")))
         Assert.Equal(7, CInt(items.Rows(0)("Quantity")))
 
         Dim collector = Path.Combine(dc, "Import", "PDA1", "Inventory.sdf")
