@@ -59,6 +59,7 @@ Public Class MatchItems
                 .Fill(DtTable)
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
 
         End With
@@ -422,6 +423,7 @@ Public Class MatchItems
     End Sub
 
     Private Sub grdStockMOPH_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdStockMOPH.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Links can only be changed by hand while auto-linking is not running.
         If btnStartMatching.Enabled = True Then
             With grdStockMOPH
@@ -451,6 +453,8 @@ Public Class MatchItems
 
                     ' The link is written only when the product picker has left a product number.
                     If pProdNumber <> "" Then
+                        Dim OldProdNumber As Integer = grdStockMOPH.CurrentRow.Cells("ProdNumber").Value
+                        If OldProdNumber <> 0 And OldProdNumber <> pProdNumber Then UpdateMOPHCode(0, OldProdNumber, False)
                         grdStockMOPH.CurrentRow.Cells("ProdNumber").Value = pProdNumber
                         grdStockMOPH.CurrentRow.Cells("ProdName").Value = pProdName
                         grdStockMOPH.CurrentRow.Cells("Price").Value = pProdPrice
@@ -617,7 +621,7 @@ Public Class MatchItems
             Dim FileData As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(strFilePath)
 
             ' Only .xls and .xlsx files go on, whatever filter the dialog used.
-            If FileData.Extension = ".xls" Or FileData.Extension = ".xlsx" Then
+            If FileData.Extension.ToLower = ".xls" Or FileData.Extension.ToLower = ".xlsx" Then
 
                 Dim strSheetName As String = InputBox("Enter Sheet Name", "Security Code", "Sheet1")
 
@@ -688,6 +692,7 @@ Public Class MatchItems
                             ProgressBar1.Maximum = arrImportCmds.Count
                             blnStop = False
                             btnStop.Visible = True
+                            btnStop.Enabled = True
 
                             ' One connection stays open for all batches. Stop or an SQL error ends
                             ' the import, and the batches already run stay in the temp table.
@@ -727,6 +732,7 @@ Public Class MatchItems
 
 
                             objConn.Close()
+                            btnStop.Visible = False
 
                             ' Shows the temp table straight away so the import can be checked
                             ' before Update List.
@@ -768,9 +774,9 @@ Public Class MatchItems
                         CreateTableCmd &= ColumnName & " varchar(1000) NULL ,"
                     Case "Int16", "Int64", "Int32"
                         CreateTableCmd &= ColumnName & " int NULL ,"
-                    Case "Double", "Decimal"
+                    Case "Double", "Decimal", "Single"
                         CreateTableCmd &= ColumnName & " Decimal(18,4) NULL ,"
-                    Case "Single", "Byte"
+                    Case "Byte"
                         CreateTableCmd &= ColumnName & " int NULL ,"
                     Case "Byte[]"
                         CreateTableCmd &= ColumnName & " nvarchar(max) NULL ,"
@@ -870,7 +876,13 @@ Public Class MatchItems
                     strValue = strBinary
 
                 Else
-                    strValue = IIf(dt.Rows(iRow)(iCol) Is DBNull.Value, "NULL", dt.Rows(iRow)(iCol))
+                    If dt.Rows(iRow)(iCol) Is DBNull.Value Then
+                        strValue = "NULL"
+                    ElseIf TypeOf dt.Rows(iRow)(iCol) Is DateTime Then
+                        strValue = CType(dt.Rows(iRow)(iCol), DateTime).ToString("yyyy-MM-ddTHH:mm:ss.fff", System.Globalization.CultureInfo.InvariantCulture)
+                    Else
+                        strValue = Convert.ToString(dt.Rows(iRow)(iCol), System.Globalization.CultureInfo.InvariantCulture)
+                    End If
                     If QuoteNeeded And strValue <> "NULL" Then
                         If strValue.Contains("'") Then
                             strValue = strValue.Replace("'", "''")
@@ -1032,6 +1044,7 @@ Public Class MatchItems
         With grdStockMOPH
             ' Clearing the columns removes the button columns and the matching layout. From here
             ' on the grid shows the temp table's own columns.
+            FormFinishLoading = False
             .Columns.Clear()
             .DataSource = Nothing
             .DataSource = DtTable
