@@ -180,6 +180,8 @@ Partial Module Module1
                 File.Delete(strFilePath)
             Catch ex As Exception
                 MsgBox(ex.Message, vbCritical, "Attention")
+                book.Close(False)
+                app.Quit()
                 Exit Sub
             End Try
         End If
@@ -190,6 +192,8 @@ Partial Module Module1
             app.Visible = True
         Catch ex As Exception
             MsgBox(ex.Message, vbCritical, "Attention")
+            book.Close(False)
+            app.Quit()
             Exit Sub
         End Try
     End Sub
@@ -252,19 +256,21 @@ Partial Module Module1
         request.Credentials = New NetworkCredential(strFtpUser, strFtpPass) 'ALWAYS NEED TO SET CREDENTIALS
         request.Method = WebRequestMethods.Ftp.ListDirectoryDetails ' LIST 
         Try
-            Dim responseStream As Stream = request.GetResponse().GetResponseStream()
-            Dim responseReader As New StreamReader(responseStream)
-            Dim sLine As String = responseReader.ReadLine()
+            Using response As WebResponse = request.GetResponse()
+                Using responseReader As New StreamReader(response.GetResponseStream())
+                    Dim sLine As String = responseReader.ReadLine()
 
-            Do While Not sLine Is Nothing
+                    Do While Not sLine Is Nothing
 
-                Listing.Add(sLine)
-                sLine = responseReader.ReadLine
-            Loop
-            responseReader.Close()
+                        Listing.Add(sLine)
+                        sLine = responseReader.ReadLine
+                    Loop
+                End Using
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Listing.Clear()
         End Try
         request = Nothing
         Return Listing
@@ -280,6 +286,7 @@ Partial Module Module1
             postResponse.Close()
             DeleteRequest = Nothing
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Public Sub CreateDirectoryFTP(ByVal strDirectoryPath As String, ByVal strFtpUser As String, ByVal strFtpPass As String)
@@ -308,7 +315,9 @@ Partial Module Module1
             Exit Function
         End Try
 
-        Return postResponse.LastModified
+        Dim lastModified As Date = postResponse.LastModified
+        postResponse.Close()
+        Return lastModified
     End Function
     '***************************************************************
     Public Function GetEmpName(ByVal intEmpNo As Integer) As String
@@ -324,7 +333,7 @@ Partial Module Module1
 
             Try
                 objConn.Open()
-                GetEmpName = .ExecuteScalar
+                GetEmpName = Convert.ToString(.ExecuteScalar)
             Catch ex As SqlException
                 MsgBox(ex.Message)
                 GetEmpName = ""
