@@ -17,6 +17,7 @@ Partial Module Module1
                                     , Optional ByRef pProgressBar As ProgressBar = Nothing _
                                     , Optional ByRef strErrorMessage As String = "") As DataTable
         Dim strMessage As String
+        Dim bConnected As Boolean = False
         Dim pPop3 As POP3
         Dim pEmailMessage As EmailMessage
         Dim intMsgCount As Integer
@@ -45,6 +46,7 @@ Partial Module Module1
             If strErrorMessage <> "" Then
                 Return dt
             End If
+            bConnected = True
 
             intMsgCount = pPop3.GetMailStat(strErrorMessage)
             If strErrorMessage <> "" Then
@@ -79,7 +81,9 @@ Partial Module Module1
                     i += 1
                     pProgressBar.Value = i
                     strProgress = "Preparing " + i.ToString
-                    pGraphics.DrawString(strProgress, New Font("Segoe UI", 8, FontStyle.Regular), New SolidBrush(Color.Black), pProgressBar.Width / 2 - 40, 0)
+                    Using pFont As New Font("Segoe UI", 8, FontStyle.Regular), pBrush As New SolidBrush(Color.Black)
+                        pGraphics.DrawString(strProgress, pFont, pBrush, pProgressBar.Width / 2 - 40, 0)
+                    End Using
 
                     Dim strMsgUniqueID As String = pPop3.GetMsgUniqueID(intMsgNo, strErrorMessage)
                     If strErrorMessage <> "" Then
@@ -89,13 +93,17 @@ Partial Module Module1
                     Dim drwUID As DataRow = dtUIDs.NewRow
                     drwUID.Item(0) = intMsgNo
                     drwUID.Item(1) = strMsgUniqueID
-                    dtUIDs.Rows.Add(drwUID)
+                    If IsMsgUIDAtOrBelow(strLastMsgUID, strMsgUniqueID) Then
+                        strGetLastMsgUID = strMsgUniqueID
+                    Else
+                        dtUIDs.Rows.Add(drwUID)
+                    End If
 
                     ' Stops at the first message whose UID is not above the last synced one, or
-                    ' once intMaxMessagesCount UIDs are collected. UIDs are compared as text, so
-                    ' "9" ranks above "10". The stopping message is already in dtUIDs, so it is
-                    ' read again below.
-                    If strLastMsgUID >= strMsgUniqueID Or i = intMaxMessagesCount Then
+                    ' once intMaxMessagesCount UIDs are collected. Numeric UIDs are compared as
+                    ' numbers. The stopping message is kept in dtUIDs only when it is newer than
+                    ' the last synced one.
+                    If IsMsgUIDAtOrBelow(strLastMsgUID, strMsgUniqueID) Or i = intMaxMessagesCount Then
                         strMinID = intMsgNo
                         Exit For
                     End If
@@ -124,7 +132,9 @@ Partial Module Module1
                     ' Maximum equals the number of collected UIDs, which is at least one whenever
                     ' this loop runs, so the division cannot be by zero.
                     strProgress = (pProgressBar.Value * 100 \ pProgressBar.Maximum).ToString + "%"
-                    pGraphics.DrawString(strProgress, New Font("Segoe UI", 8, FontStyle.Regular), New SolidBrush(Color.Black), pProgressBar.Width / 2 - 17, 0)
+                    Using pFont As New Font("Segoe UI", 8, FontStyle.Regular), pBrush As New SolidBrush(Color.Black)
+                        pGraphics.DrawString(strProgress, pFont, pBrush, pProgressBar.Width / 2 - 17, 0)
+                    End Using
 
                     Dim CurrentMeeting As New POP3.VCalendar
                     Dim strMessageTopLines As String = pPop3.GetMailTopLinesMessage(dtUIDs.Rows(intMsgNo)("No"), 2, strErrorMessage)
@@ -174,13 +184,26 @@ Partial Module Module1
 
             End If
 
+            bConnected = False
             pPop3.CloseConn("")
         Catch ex As Exception
             strErrorMessage = ex.Message
+        Finally
+            If bConnected Then pPop3.CloseConn("")
         End Try
 
         Return dt
 
+    End Function
+
+    Private Function IsMsgUIDAtOrBelow(ByVal strLast As String, ByVal strUID As String) As Boolean
+        Dim decLast As Decimal
+        Dim decUID As Decimal
+        If Decimal.TryParse(strLast, System.Globalization.NumberStyles.None, System.Globalization.CultureInfo.InvariantCulture, decLast) _
+            AndAlso Decimal.TryParse(strUID, System.Globalization.NumberStyles.None, System.Globalization.CultureInfo.InvariantCulture, decUID) Then
+            Return decLast >= decUID
+        End If
+        Return strLast >= strUID
     End Function
 
     Public Function GetEmailAddresses(ByVal strMailServer As String _
@@ -192,6 +215,7 @@ Partial Module Module1
                                     , Optional ByRef pProgressBar As ProgressBar = Nothing _
                                     , Optional ByRef strErrorMessage As String = "") As DataTable
         Dim strMessage As String
+        Dim bConnected As Boolean = False
         Dim pPop3 As POP3
         Dim pEmailMessage As EmailMessage
         Dim intMsgCount As Integer
@@ -211,6 +235,7 @@ Partial Module Module1
             If strErrorMessage <> "" Then
                 Return dt
             End If
+            bConnected = True
 
             intMsgCount = pPop3.GetMailStat(strErrorMessage)
             If strErrorMessage <> "" Then
@@ -243,7 +268,9 @@ Partial Module Module1
                     ' An intMaxMessagesCount of zero makes this integer division throw, and the
                     ' message ends up in strErrorMessage.
                     strProgress = (pProgressBar.Value * 100 \ pProgressBar.Maximum).ToString + "%"
-                    pGraphics.DrawString(strProgress, New Font("Segoe UI", 8, FontStyle.Regular), New SolidBrush(Color.Black), pProgressBar.Width / 2 - 17, 0)
+                    Using pFont As New Font("Segoe UI", 8, FontStyle.Regular), pBrush As New SolidBrush(Color.Black)
+                        pGraphics.DrawString(strProgress, pFont, pBrush, pProgressBar.Width / 2 - 17, 0)
+                    End Using
 
                     Dim strMessageTopLines As String = pPop3.GetMailTopLinesMessage(intMsgNo, 2, strErrorMessage)
                     If strErrorMessage <> "" Then
@@ -289,9 +316,12 @@ Partial Module Module1
 
             End If
 
+            bConnected = False
             pPop3.CloseConn("")
         Catch ex As Exception
             strErrorMessage = ex.Message
+        Finally
+            If bConnected Then pPop3.CloseConn("")
         End Try
 
         Return dt
@@ -308,6 +338,7 @@ Partial Module Module1
         Dim strMessage As String = ""
         Dim strMessageTopLines As String = ""
 
+        Dim bConnected As Boolean = False
         Dim pPop3 As POP3
         Dim pEmailMessage As EmailMessage
         Dim intMsgCount As Integer
@@ -322,6 +353,7 @@ Partial Module Module1
             If strErrorMessage <> "" Then
                 Return ""
             End If
+            bConnected = True
 
             intMsgCount = pPop3.GetMailStat(strErrorMessage)
             If strErrorMessage <> "" Then
@@ -348,7 +380,9 @@ Partial Module Module1
                     i += 1
                     pProgressBar.Value = i
                     strProgress = "Searching... " + i.ToString
-                    pGraphics.DrawString(strProgress, New Font("Segoe UI", 8, FontStyle.Regular), New SolidBrush(Color.Black), pProgressBar.Width / 2 - 40, 0)
+                    Using pFont As New Font("Segoe UI", 8, FontStyle.Regular), pBrush As New SolidBrush(Color.Black)
+                        pGraphics.DrawString(strProgress, pFont, pBrush, pProgressBar.Width / 2 - 40, 0)
+                    End Using
 
                     strMessageTopLines = pPop3.GetMailTopLinesMessage(intMsgNo, 2, strErrorMessage)
                     ' Matches the subject text anywhere in the header lines, case-sensitively. The
@@ -378,9 +412,12 @@ Partial Module Module1
 
             End If
 
+            bConnected = False
             pPop3.CloseConn("")
         Catch ex As Exception
             strErrorMessage = ex.Message
+        Finally
+            If bConnected Then pPop3.CloseConn("")
         End Try
 
         ' Later failures also return this text, while connection and mailbox-count errors return
@@ -409,12 +446,13 @@ Partial Module Module1
             Dim b1 As [Byte]() = System.Text.ASCIIEncoding.ASCII.GetBytes(data)
             responseArray = oWeb.UploadData(strUrl, "post", b1)
             result = System.Text.ASCIIEncoding.ASCII.GetString(responseArray)
-            oWeb.Dispose()
             ' WebClient raises an exception on an error status, so reaching here means the POST
             ' was accepted. The response body is not inspected.
             bDone = True
         Catch ex As Exception
             Dim strError As String = ex.Message
+        Finally
+            oWeb.Dispose()
         End Try
 
 
