@@ -15,10 +15,11 @@ Partial Module Module1
             ' Any failure, including an HTTP error status, falls into the empty Catch and yields
             ' False; the downloaded body is discarded.
             objWC.DownloadData(strUrl)
-            objWC.Dispose()
             blnDummy = True
         Catch ex As Exception
 
+        Finally
+            objWC.Dispose()
         End Try
         Return blnDummy
     End Function
