@@ -542,8 +542,11 @@ Module Module1
         Dim cmd As New SqlClient.SqlCommand("SELECT data_source AS SvrCount FROM sys.servers WHERE LOWER(name) = @Name", objConn)
         cmd.Parameters.AddWithValue("@Name", pLinkSrvName.ToLower)
         objConn.Open()
-        pGetDataSource = cmd.ExecuteScalar
-        objConn.Close()
+        Try
+            pGetDataSource = cmd.ExecuteScalar
+        Finally
+            objConn.Close()
+        End Try
         Return pGetDataSource
     End Function
 
@@ -555,8 +558,11 @@ Module Module1
         Dim cmd As New SqlClient.SqlCommand("SELECT DatabaseName FROM Warehouse WHERE LOWER(ServerName) = @Name AND Connected = 1", objConn)
         cmd.Parameters.AddWithValue("@Name", pLinkSrvName.ToLower)
         objConn.Open()
-        pGetDatabaseName = cmd.ExecuteScalar
-        objConn.Close()
+        Try
+            pGetDatabaseName = cmd.ExecuteScalar
+        Finally
+            objConn.Close()
+        End Try
         Return pGetDatabaseName
     End Function
 

@@ -246,6 +246,28 @@ Public Class LookupTests
         Assert.Equal(strConfig, strNow)
     End Sub
 
+    ''' <summary>
+    ''' A connected warehouse saved without a database (Warehouse form, Database left empty) stops
+    ''' ImportSettings' Load on that server; the program's connection is closed again for the next job.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportSettingsOnAWarehouseWithoutDatabaseLeavesTheConnectionClosed()
+        Dim server = Scalar("SELECT name FROM sys.servers WHERE server_id = 0")
+        Scalar("INSERT INTO Warehouse (WareNo, WareName, ServerName, Connected) VALUES (9390, 'Lookup No Database', @p0, 1)", server)
+        Try
+            ' The exception goes to the program's error box (Mono, with none, would end the program).
+            AddHandler Application.ThreadException, AddressOf Unhandled
+            Using f As New ImportSettings
+                Open(f)
+            End Using
+            Assert.Equal(ConnectionState.Closed, Module1.objConn.State)
+        Finally
+            RemoveHandler Application.ThreadException, AddressOf Unhandled
+            Module1.objConn.Close()
+            Scalar("DELETE FROM Warehouse WHERE WareNo = 9390")
+        End Try
+    End Sub
+
     ''' <summary>The TCP server shows what a peer sends.</summary>
     <Fact>
     Public Sub TcpServerShowsWhatIsSent()
@@ -302,6 +324,9 @@ Public Class LookupTests
 
     Private Shared Sub Open(f As Form)
         OutsideRun.Answering(Sub() f.Show())
+    End Sub
+
+    Private Shared Sub Unhandled(sender As Object, e As Threading.ThreadExceptionEventArgs)
     End Sub
 
     Private Shared Function FreePort() As Integer
