@@ -14,17 +14,19 @@ Module ModuleEmail
     Public Sub SendEmail(ByVal toAddress As String, ByVal BccAddress As String, ByVal msgSubject As String, _
                          ByVal msgBody As String, ByVal AttachmentFileName As List(Of String), ByRef blnEmaiSentSuccessfully As Boolean, _
                          ByRef strErrorMessage As String, ByVal blnShowErrorMessage As Boolean)
+        Dim Smtp_Server As Net.Mail.SmtpClient = Nothing
+        Dim objMailMessage As Net.Mail.MailMessage = Nothing
         Try
             strErrorMessage = ""
             'address to
-            Dim Smtp_Server As New Net.Mail.SmtpClient(SmtpServerHost, SmtpServerPort)
+            Smtp_Server = New Net.Mail.SmtpClient(SmtpServerHost, SmtpServerPort)
             Smtp_Server.UseDefaultCredentials = False
             Dim SMTPUserInfo As New System.Net.NetworkCredential(SmtpEmailUserName, SmtpEmailPassword)
             Smtp_Server.Credentials = SMTPUserInfo
             Smtp_Server.EnableSsl = SmtpEmailIsSSL
             Dim objFromAddress As New Net.Mail.MailAddress(SmtpEmailAddress, SmtpEmailName)
 
-            Dim objMailMessage As New Net.Mail.MailMessage()
+            objMailMessage = New Net.Mail.MailMessage()
             objMailMessage.From = objFromAddress
             objMailMessage.Subject = msgSubject
             ' Semicolons and carriage returns become spaces so that one Split handles all
@@ -97,6 +99,9 @@ Module ModuleEmail
                 MsgBox("Operation failed" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Attention!")
             End If
 
+        Finally
+            If objMailMessage IsNot Nothing Then objMailMessage.Dispose()
+            If Smtp_Server IsNot Nothing Then Smtp_Server.Dispose()
         End Try
     End Sub
 
