@@ -62,8 +62,9 @@ Module ModuleEncryptDecrypt
             ' Create the stream.  
             Dim ms As New System.IO.MemoryStream
             ' Create the encoder to write to the stream.  
-            Dim encStream As New CryptoStream(ms, _
-                TripleDes.CreateEncryptor(), _
+            Using encryptor As ICryptoTransform = TripleDes.CreateEncryptor(), _
+                encStream As New CryptoStream(ms, _
+                encryptor, _
                 System.Security.Cryptography.CryptoStreamMode.Write)
 
             ' Use the crypto stream to write the byte array to the stream.
@@ -72,6 +73,7 @@ Module ModuleEncryptDecrypt
 
             ' Convert the encrypted stream to a printable string.
             Return Convert.ToBase64String(ms.ToArray)
+            End Using
         End Function
 
         Public Function DecryptData( _
@@ -84,8 +86,9 @@ Module ModuleEncryptDecrypt
                 ' Create the stream.  
                 Dim ms As New System.IO.MemoryStream
                 ' Create the decoder to write to the stream.  
-                Dim decStream As New CryptoStream(ms, _
-                    TripleDes.CreateDecryptor(), _
+                Using decryptor As ICryptoTransform = TripleDes.CreateDecryptor(), _
+                    decStream As New CryptoStream(ms, _
+                    decryptor, _
                     System.Security.Cryptography.CryptoStreamMode.Write)
 
                 ' Use the crypto stream to write the byte array to the stream.  
@@ -95,6 +98,7 @@ Module ModuleEncryptDecrypt
 
                 ' Convert the plaintext stream to a string.
                 Return System.Text.Encoding.Unicode.GetString(ms.ToArray)
+                End Using
             Catch
                 Return Nothing
             End Try
