@@ -35,7 +35,10 @@ Public Class Monitor
                 .Fill(dtb)
             Catch ex As SqlException
                 ' On failure the grid is bound to the empty table and clears.
+                Dim timerWasEnabled As Boolean = Timer1.Enabled
+                Timer1.Enabled = False
                 MsgBox(ex.Message)
+                Timer1.Enabled = timerWasEnabled
             End Try
         End With
 
