@@ -38,10 +38,10 @@ Partial Public Class Movements
         ' list holds it, and the rate below is looked up for this selection.
         cboCurr.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")
 
-        ' The rate is stored rounded to two decimals, and the details totals divide by this text,
-        ' so a rate of 1.2345 converts as 1.23. It is filled even when the rate box is hidden
+        ' The rate is kept at full precision, and the details totals divide by this text.
+        ' It is filled even when the rate box is hidden
         ' below, and it is still used then.
-        txtRate.Text = CDec(SelectLastRate(cboCurr.SelectedValue)).ToString("n2")
+        txtRate.Text = CDec(SelectLastRate(cboCurr.SelectedValue)).ToString("#,##0.00####")
         ' pCurrentConfig is read one character per setting and each character is compared as a
         ' single digit, so the string must be at least 66 characters long or Substring throws.
         ' Position 0 set to 0 hides the currency and rate controls, and CalculateItemQty then
@@ -227,6 +227,7 @@ Partial Public Class Movements
                 txtTotReturnsQty.Text = "Returns: " & String.Format("{0:n0}", TotReturnsQty)
                 txtTotDestructionsQty.Text = "Destructions: " & String.Format("{0:n0}", TotDestroQty)
                 txtTotProformasQty.Text = ckBxProforma.Text & ": " & String.Format("{0:n0}", TotProformaQty)
+                txtTotTransfersQty.Text = "Transfers: " & String.Format("{0:n0}", TotTransfQty)
             End If
         End If
         ' Counts every grid row, including rows of movement types not summed above.
@@ -245,8 +246,10 @@ Partial Public Class Movements
             txtTotReturnsSale.Text = ""
             txtTotDestructionsCost.Text = CDec(TotDestroCost).ToString("n2") & Curr
             txtTotDestructionsSale.Text = ""
-            txtTotProformasCost.Text = CDec(TotProformaCost).ToString("n2") & " " & cboCurr.Text
+            txtTotProformasCost.Text = CDec(TotProformaCost).ToString("n2") & Curr
             txtTotProformasSale.Text = ""
+            txtTotTransfersCost.Text = CDec(TotTransfCost).ToString("n2") & Curr
+            txtTotTransfersSale.Text = ""
         ElseIf RbtnDetails.Checked Then
             If RBtnInventory.Checked Then
                 txtTotPurchasesCost.Text = String.Format("{0:n2}", TotPurchasesCost / txtRate.Text) & Curr
@@ -263,6 +266,8 @@ Partial Public Class Movements
                 txtTotDestructionsSale.Text = String.Format("{0:n2}", TotDestroSale / txtRate.Text) & Curr
                 txtTotProformasCost.Text = String.Format("{0:n2}", TotProformaCost / txtRate.Text) & Curr
                 txtTotProformasSale.Text = String.Format("{0:n2}", TotProformaSale / txtRate.Text) & Curr
+                txtTotTransfersCost.Text = String.Format("{0:n2}", TotTransfCost / txtRate.Text) & Curr
+                txtTotTransfersSale.Text = String.Format("{0:n2}", TotTransfSale / txtRate.Text) & Curr
                 ' Here the cost boxes carry the sale totals and the sale boxes are hidden. Nothing
                 ' in this form makes them visible again.
                 If pBelbeNor Then

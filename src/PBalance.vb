@@ -490,7 +490,7 @@ Public Class PBalance
     Private Sub cboCurrency_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboCurrency.SelectedIndexChanged
         If FormFinishLoad = False Then Exit Sub
         'Current currency rate selection
-        txtRate.Text = CDec(SelectLastRate(CInt(cboCurrency.SelectedValue))).ToString("n2")
+        txtRate.Text = CDec(SelectLastRate(CInt(cboCurrency.SelectedValue))).ToString("#,##0.00####")
 
 
     End Sub
