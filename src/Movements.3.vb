@@ -349,6 +349,7 @@ Partial Public Class Movements
         ' ------------------
         ' Edit Columns Grid
         ' ------------------
+        If DT.Columns.Count <> 0 Then
         With grdListMove
             ' Indexes follow the SELECT order: 0 Transaction, 1 Number, 2 counterparty, 3 Date, 4
             ' Total, 5 Currency, 6 Rate, 7 InvNo, 8 InvYear, 9 Amount.
@@ -371,6 +372,7 @@ Partial Public Class Movements
             myDataGridViewCellStyle.BackColor = Color.LightCyan
             grdListMove.AlternatingRowsDefaultCellStyle = myDataGridViewCellStyle
         End With
+        End If
 
         ' ---------------------
         '  totals by transaction type

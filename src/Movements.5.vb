@@ -396,6 +396,7 @@ Partial Public Class Movements
         End If
 
         ' Define Cols Styles
+        If DT.Columns.Count <> 0 Then
         With grdListMove
             .Columns.Item("Transaction").Width = 200
 
@@ -435,6 +436,7 @@ Partial Public Class Movements
             End With
             .AlternatingRowsDefaultCellStyle = objStyle
         End With
+        End If
 
         ' Total
         ' -------------------------------------------------------------

@@ -1175,4 +1175,27 @@ Public Class StockTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Stock movements grouped by month with only Transfers ticked, which the grouped view has no
+    ''' query for: an empty list, where the column layout met no columns and ended the program.
+    ''' </summary>
+    <Fact>
+    Public Sub MovementsGroupedWithOnlyTransfersShowAnEmptyList()
+        Dim f As New Movements
+        Try
+            f.Show()
+            f.RbtnSummary.Checked = True
+            f.ckBxGroup.Checked = True
+            f.RbtnMonth.Checked = True
+            f.ckBxAllMove.Checked = False
+            f.ckBxTransfers.Checked = True
+            f.btnViewDetails.PerformClick()
+            Assert.Equal(0, f.grdListMove.RowCount)
+            Assert.False(f.btnExport.Enabled)
+        Finally
+            f.btnClose.PerformClick()
+            f.Dispose()
+        End Try
+    End Sub
+
 End Class
