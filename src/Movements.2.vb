@@ -254,6 +254,7 @@ Partial Public Class Movements
             If RBtnInventory.Checked Then
                 txtTotPurchasesCost.Text = String.Format("{0:n2}", TotPurchasesCost / txtRate.Text) & Curr
                 txtTotPurchasesSale.Text = String.Format("{0:n2}", TotPurchasesSale / txtRate.Text) & Curr
+                If pBelbeNor Then txtTotPurchasesCost.Text = String.Format("{0:n2}", TotPurchasesSale / txtRate.Text) & Curr
                 If pBelbeNor Then txtTotPurchasesSale.Visible = False
             Else
                 txtTotSalesCost.Text = String.Format("{0:n2}", TotSalesCost / txtRate.Text) & Curr
@@ -272,12 +273,17 @@ Partial Public Class Movements
                 ' in this form makes them visible again.
                 If pBelbeNor Then
                     txtTotSalesCost.Text = String.Format("{0:n2}", TotSalesSale / txtRate.Text) & Curr
+                    txtTotPurchasesCost.Text = String.Format("{0:n2}", TotPurchasesSale / txtRate.Text) & Curr
+                    txtTotReturnsCost.Text = String.Format("{0:n2}", TotReturnsSale / txtRate.Text) & Curr
+                    txtTotDestructionsCost.Text = String.Format("{0:n2}", TotDestroSale / txtRate.Text) & Curr
                     txtTotProformasCost.Text = String.Format("{0:n2}", TotProformaSale / txtRate.Text) & Curr
+                    txtTotTransfersCost.Text = String.Format("{0:n2}", TotTransfSale / txtRate.Text) & Curr
                     txtTotSalesSale.Visible = False
                     txtTotPurchasesSale.Visible = False
                     txtTotReturnsSale.Visible = False
                     txtTotDestructionsSale.Visible = False
                     txtTotProformasSale.Visible = False
+                    txtTotTransfersSale.Visible = False
                 End If
             End If
         End If

@@ -116,10 +116,11 @@ Partial Public Class Movements
         End If
 
         ' The warehouse condition names a.WareNo. It is not added for inventory, whose outer query
-        ' has no alias a, or when proforma is ticked. Because strAll is shared, ticking proforma
+        ' has no alias a, for offers, whose alias a has no WareNo, or when proforma is ticked.
+        ' Because strAll is shared, ticking proforma
         ' drops the warehouse filter from every query in this run, not just the proforma one.
         If ckBxWarehouse.Checked = True And txtWarehouse.Text <> "" And txtWarehouseNo IsNot Nothing Then
-            If RBtnInventory.Checked = False And ckBxProforma.Checked = False Then
+            If RBtnInventory.Checked = False And RBtnOffers.Checked = False And ckBxProforma.Checked = False Then
                 strAll = strAll & " AND a.WareNo = @WareNo"
                 filterValues("@WareNo") = txtWarehouseNo.Text
             End If
@@ -308,12 +309,12 @@ Partial Public Class Movements
                             ' are doubled to keep it one string. It matches a text key such as
                             ' "Purchase: 12/" followed by the year.
                             strDate2 &= " AND 'Purchase: '+LTRIM(STR(a.ComNo))+'/'+LTRIM(STR(a.ComYear)) = '" & txtSearch.Text.Replace("'", "''") & "'"
-                            strAll &= strDate2
+
                         End If
 
                         ' strAll2 is a copy, so the supplier change below touches only this
                         ' query's filter text.
-                        Dim strAll2 As String = strAll
+                        Dim strAll2 As String = strAll & strDate2
                         'Fournisseur
                         If ckBxPurchases.Checked = True And ckBxSupplierPurchase.Checked = True Then
                             ' With supplier-of-purchase ticked, the supplier filter uses SupNo on
@@ -742,8 +743,8 @@ Partial Public Class Movements
                         "  ,v1 AS ( " & _
                         "SELECT a.ComNo, a.ComYear, CAST(CONVERT(char, c.ComDate, 112) AS DateTime) AS ComDate, c.EmpNo, a.ProdNumber, " & _
                         "SUM(a.Quantity) AS Quantity, a.Offer, " & _
-                        "       AVG((CASE WHEN @CurrNo = 1 THEN (a.Cost*(100-a.Discount)/100)*d.CurrRate2 ELSE (a.Cost*(100-a.Discount)/100)/d.CurrRate2 END)) AS Cost, " & _
-                        "       AVG((CASE WHEN @CurrNo = 1 THEN (a.Sale*b.CurrRate2) ELSE (a.Sale/b.CurrRate2) END)) AS Sale, @CurrNo AS CurrNo " & _
+                        "       AVG((CASE WHEN @CurrNo = 1 THEN (a.Cost*(100-a.Discount)/100)*COALESCE(d.CurrRate2,1) ELSE (a.Cost*(100-a.Discount)/100)/COALESCE(d.CurrRate2,1) END)) AS Cost, " & _
+                        "       AVG((CASE WHEN @CurrNo = 1 THEN (a.Sale*COALESCE(b.CurrRate2,1)) ELSE (a.Sale/COALESCE(b.CurrRate2,1)) END)) AS Sale, @CurrNo AS CurrNo " & _
                         "FROM ComDetails a LEFT OUTER JOIN (SELECT * FROM ViewCurrToCurrRate WHERE CurrNo = @CurrNo) b ON a.SaleCurr = b.CurrNo2 " & _
                         "                  LEFT OUTER JOIN ComTitle c ON a.ComNo = c.ComNo AND a.ComYear = c.ComYear " & _
                         "                  LEFT OUTER JOIN (SELECT * FROM ViewCurrToCurrRate WHERE CurrNo = @CurrNo) d ON c.ComCurrency = d.CurrNo2 " & _
@@ -1135,7 +1136,7 @@ Partial Public Class Movements
             txtTotPurchasesSale.Text = CDec(SumPurchasesSale).ToString("n2") & " " & Currency
 
             txtTotReturnsCost.Text = CDec(SumReturnsCost).ToString("n2") & " " & Currency
-            txtTotReturnsSale.Text = CDec(SumReturnsCost).ToString("n2") & " " & Currency
+            txtTotReturnsSale.Text = CDec(SumReturnsSale).ToString("n2") & " " & Currency
 
             txtTotDestructionsCost.Text = CDec(SumDestructionsCost).ToString("n2") & " " & Currency
             txtTotDestructionsSale.Text = CDec(SumDestructionsSale).ToString("n2") & " " & Currency
@@ -1157,7 +1158,7 @@ Partial Public Class Movements
                 txtTotPurchasesCost.Text = CDec(SumPurchasesSale).ToString("n2") & " " & Currency
                 txtTotPurchasesSale.Text = ""
 
-                txtTotReturnsCost.Text = CDec(SumReturnsCost).ToString("n2") & " " & Currency
+                txtTotReturnsCost.Text = CDec(SumReturnsSale).ToString("n2") & " " & Currency
                 txtTotReturnsSale.Text = ""
 
                 txtTotDestructionsCost.Text = CDec(SumDestructionsSale).ToString("n2") & " " & Currency
