@@ -392,7 +392,13 @@ Partial Public Class Movements
         ' Rows arrive grouped by category in query order. This sort interleaves them by Date, and
         ' it is skipped when there are no rows.
         If grdListMove.RowCount <> 0 Then
-            grdListMove.Sort(grdListMove.Columns.Item("Date"), System.ComponentModel.ListSortDirection.Ascending)
+            If RbtnMonth.Checked = True Then
+                DV.Sort = "Year ASC, Month ASC"
+                ' A view sort raises no Sorted event, so the rows are coloured here.
+                grdListMove_Sorted(grdListMove, EventArgs.Empty)
+            Else
+                grdListMove.Sort(grdListMove.Columns.Item("Date"), System.ComponentModel.ListSortDirection.Ascending)
+            End If
         End If
 
         ' Define Cols Styles
