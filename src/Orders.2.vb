@@ -302,9 +302,9 @@ Partial Public Class Orders
             End With
 
             'Cor` das colunas prontos para ser mostrados
-            If DT3.Rows.Count <> 0 Then
+            If DT3.Columns.Count <> 0 Then
 
-                cboCurrentWarehouse.SelectedValue = DT3.Rows(0).Item("TWareNo")
+                If DT3.Rows.Count <> 0 Then cboCurrentWarehouse.SelectedValue = DT3.Rows(0).Item("TWareNo")
                 With grdList
                     .DataSource = Nothing
                     .DataSource = DV
@@ -381,6 +381,8 @@ Partial Public Class Orders
                     grdList.AlternatingRowsDefaultCellStyle = StyleGRDHDR
 
                 End With
+            Else
+                grdList.DataSource = Nothing
             End If
 
             Dim TotQty As Double

@@ -571,6 +571,30 @@ Public Class SaleTests
     End Sub
 
     ''' <summary>
+    ''' An order whose only item has left the stock list shows no lines: moving to it from an order
+    ''' with lines leaves none of those on screen, and Modify then Save keeps them out of it.
+    ''' </summary>
+    <Fact>
+    Public Sub OrderWithoutListedItemsShowsNoLinesOfThePreviousOrder()
+        Exec("IF NOT EXISTS (SELECT SupNo FROM Suppliers WHERE SupNo = 601) INSERT INTO Suppliers (SupNo, SupName) VALUES (601, 'Order Depot')")
+        Product(104, "Bandage", 500D, 200D)
+        Dim no = CInt(Scalar("SELECT COALESCE(MAX(OrderNo),0) + 1 FROM Orders"))
+        Exec("INSERT INTO Orders (OrderNo, Date, ProdNumber, Qty, Offer, SupNo, TWareNo, TrsConfirm, EmpNo, IsInternal) VALUES (@p0, @p1, 104, 4, 0, 601, 1, 0, 1, 0), (@p0 + 1, @p1, 9104, 3, 0, 601, 1, 0, 1, 0)", no, Date.Today)
+        Dim o = Open(New Orders)
+        o.btnMovePrevious.PerformClick()
+        Assert.Equal(no.ToString(), o.txtNo.Text)
+        Assert.Equal(1, o.grdList.RowCount)
+        o.btnMoveNext.PerformClick()
+        Assert.Equal((no + 1).ToString(), o.txtNo.Text)
+        Assert.Equal(0, o.grdList.RowCount)
+        Assert.Equal("Items: 0", o.lblTotItems.Text)
+        o.btnModify.PerformClick()
+        o.btnModify.PerformClick()
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Orders WHERE OrderNo = @p0 AND ProdNumber = 104", no + 1)))
+        Assert.Equal({"Alvetra: You Should Add Order First"}, Seen)
+    End Sub
+
+    ''' <summary>
     ''' Quantities typed with the keys into a line's Order column and a supplier's column: under
     ''' Mono the key that begins the edit reached the grid's search too, which took the focus.
     ''' </summary>
