@@ -177,7 +177,7 @@ Partial Public Class Orders
                                         "       0 AS 'Order', 0 AS 'Offer', " & strColumnSum & " 0 AS TotalQty, Stock.ProdNumber, Stock.SupNo " & _
                                    "FROM   Stock LEFT OUTER JOIN ViewItems ON Stock.ProdNumber = ViewItems.IteNo " & _
                                              "             LEFT OUTER JOIN Suppliers c ON Stock.SupNo = c.SupNo" & _
-                                   " WHERE  Stock.ProdNumber <> 0 " & strAll & _
+                                   " WHERE  Stock.ProdNumber <> 0 " & strAll.Replace("c.ProdType", "Stock.ProdType") & _
                                    " ORDER BY Description "
                 End If
 
@@ -197,6 +197,8 @@ Partial Public Class Orders
                 .Fill(DT)
             Catch ex As Exception
                 MsgBox(ex.Message)
+                FillingGridDetails = False
+                Exit Sub
             End Try
 
             DV = New DataView(DT)
@@ -436,7 +438,7 @@ Partial Public Class Orders
                 ' The first selected cell decides the row. Any failure, such as no selection or an
                 ' empty ProdNumber, is swallowed, so the history is simply not refreshed.
                 Dim intProdNumber As Integer = _
-                    grdList.Rows(grdList.SelectedCells(0).RowIndex).Cells("ProdNumber").Value
+                    grdList.Rows(e.RowIndex).Cells("ProdNumber").Value
                 FillGrdPurchaseD(intProdNumber)
             Catch ex As Exception
             End Try
@@ -552,9 +554,9 @@ Partial Public Class Orders
         For intRow = 0 To grdList.RowCount - 1
 
             ' Like with a trailing "*" makes this a case-insensitive prefix match. Characters such
-            ' as "?", "#" and "[" in the search text act as Like wildcards.
+            ' as "?" and "#" in the search text act as Like wildcards, while "[" is matched literally.
             If grdList.Rows(intRow).Cells("Description").Value.ToString.ToLower Like _
-                txtSearch.Text.ToLower + "*" Then
+                txtSearch.Text.ToLower.Replace("[", "[[]") + "*" Then
                 intGridRow = intRow
                 Exit For
             End If
