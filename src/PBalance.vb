@@ -77,6 +77,7 @@ Public Class PBalance
                 DV = New DataView(DT)
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
 
         End With
@@ -94,6 +95,11 @@ Public Class PBalance
 
         Call AlvetraClass.FillCboCurrency(cboCurrency, False)
         FillGrdBalance()
+        If DV Is Nothing Then
+            MainMenu.StatusStrip1.Items.Remove(MainMenu.MPBal)
+            Me.Close()
+            Exit Sub
+        End If
 
         ' This is added after the first fill so it comes after the data columns. It is not part of
         ' DV, so later refills leave it in place.
@@ -420,6 +426,8 @@ Public Class PBalance
             txtSearch.Text = ""
         Else
             PanelAdd.Enabled = True
+            txtSelectName.Text = ""
+            txtSelectNo.Text = ""
             txtSearch.Text = ""
         End If
     End Sub
@@ -483,6 +491,7 @@ Public Class PBalance
     ''' way clears the search text.
     ''' </summary>
     Private Sub rBtnFilter_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles rBtnFilter.CheckedChanged
+        If DV IsNot Nothing Then DV.RowFilter = ""
         txtSearch.Text = ""
         txtSearch.Focus()
     End Sub

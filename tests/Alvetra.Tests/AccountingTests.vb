@@ -787,4 +787,42 @@ Public Class AccountingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Previous Balance: a client picked, then Suppliers chosen and Add clicked. The name picked for
+    ''' the clients does not go with the supplier type: Add asks for a name again and no supplier
+    ''' balance is written with the client's number.
+    ''' </summary>
+    <Fact>
+    Public Sub PreviousBalanceAsksForTheNameAgainAfterTheTypeChanges()
+        If Run("SELECT ClientNo FROM Clients WHERE ClientNo = 731").Rows.Count = 0 Then
+            Run("INSERT INTO Clients (ClientNo, ClientName, OrgNo, Discount, MaxLimit, Days, Points, IsInactive) VALUES (731, 'Maya Khoury', 0, 0, 0, 0, 0, 0)")
+        End If
+        ' The list of the Name button: the client is highlighted (painting hands him back) and Ok
+        ' pressed; a list without him is closed.
+        Dim pick As Action(Of SuppliersList) = Sub(f)
+                                                   Dim row = f.grdSupList.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) CStr(r.Cells("No").Value) = "731")
+                                                   If row Is Nothing Then f.Close() : Return
+                                                   f.grdSupList.CurrentCell = row.Cells("Name")
+                                                   row.Selected = True
+                                                   f.grdSupList.Refresh()
+                                                   f.btnOk.PerformClick()
+                                               End Sub
+        Dim p As New PBalance
+        Try
+            p.Show()
+            p.rBtnClients.Checked = True
+            WhenShown(pick)
+            p.btnName.PerformClick()
+            Assert.Equal("731", p.txtSelectNo.Text)
+            p.rBtnSupp.Checked = True
+            p.txtAmount.Text = "100.00"
+            WhenShown(pick)
+            Assert.Contains("Select name first", Answering(Sub() p.btnAdd.PerformClick()))
+            Assert.Equal(0, Run("SELECT Id FROM PBalance WHERE SelectType = 3 AND SelectNo = 731").Rows.Count)
+        Finally
+            p.btnClose.PerformClick()
+            p.Dispose()
+        End Try
+    End Sub
+
 End Class
