@@ -20,6 +20,7 @@ Public Class PayTerms
     Dim DTDetails As New DataTable
 
     Dim UpdateGrid As Boolean = True
+    Dim SaveOk As Boolean = False
 
     Public Const PurchaseId = 1
     Public Const SaleId = 2
@@ -61,10 +62,10 @@ Public Class PayTerms
         newRow = DTDetails.NewRow()
         newRow("Description") = ""
         newRow("Percent") = 0
-        ' A new row starts with today's date and zero days; CurrNo comes from the invoice
-        ' currency.
+        ' A new row starts with today's date and the days from the invoice date; CurrNo comes
+        ' from the invoice currency.
         newRow("Date") = Now.Date
-        newRow("Days") = 0
+        newRow("Days") = DateDiff(DateInterval.Day, InvDate, Now.Date)
         newRow("Amount") = 0
         newRow("CurrNo") = InvCurrNo
         newRow("Currency") = ""
@@ -165,12 +166,16 @@ Public Class PayTerms
         Dim i As Integer
 
         Dim DCpayterms As New SqlCommand
+        Dim trans As SqlTransaction
+        SaveOk = False
 
         ' Delete Payterms
 
         With DCpayterms
             .Connection = AlvetraClass.objConn
             AlvetraClass.objConn.Open()
+            trans = AlvetraClass.objConn.BeginTransaction()
+            .Transaction = trans
             .CommandText = "DELETE FROM PayTerms " & _
                            "WHERE InvNo = @InvNo AND InvYear = @InvYear AND InvTypeNo = @InvTypeNo; "
             With .Parameters
@@ -184,6 +189,7 @@ Public Class PayTerms
             Catch ex As SqlException
                 MsgBox(ex.Message)
                 ' If the delete fails, nothing is inserted.
+                AlvetraClass.objConn.Close()
                 Exit Sub
             End Try
         End With
@@ -198,6 +204,7 @@ Public Class PayTerms
                 If .Rows(i).Item("Description") <> "" Then
                     With DCitems
                         .Connection = AlvetraClass.objConn
+                        .Transaction = trans
                         .CommandText = "INSERT INTO PayTerms (InvNo, InvYear, InvTypeNo, PayDesc, PayPer, PayDate, " & _
                                        "PayAmount, CurrNo) " & _
                                        "              VALUES (@InvNo, @InvYear, @InvTypeNo, @PayDesc, @PayPer, @PayDate, " & _
@@ -217,16 +224,20 @@ Public Class PayTerms
                         Try
                             .ExecuteNonQuery()
                         Catch ex As SqlException
-                            ' A failed insert is reported and the loop goes on with the next row,
-                            ' so the saved set can be partial.
+                            ' A failed insert is reported and closing the connection rolls back
+                            ' the whole save, so the stored terms are kept as they were.
                             MsgBox(ex.Message)
+                            AlvetraClass.objConn.Close()
+                            Exit Sub
                         End Try
                     End With
                 End If
             Next
         End With
 
+        trans.Commit()
         AlvetraClass.objConn.Close()
+        SaveOk = True
     End Sub
 
     Private Sub btnModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModify.Click
@@ -250,6 +261,7 @@ Public Class PayTerms
             If Not ValidateSave() Then Exit Sub
 
             Call SaveData()
+            If Not SaveOk Then Exit Sub
 
             btnModify.Text = "&Modify"
             btnModify.Image = My.Resources.Resources.Modif
@@ -339,22 +351,17 @@ Public Class PayTerms
                     End If
 
                 ElseIf .Columns(.CurrentCell.ColumnIndex).Name = "Date" Then
-                    ' Date and Days are kept in step only when InvAmount is not zero, the same
-                    ' guard the percent and amount cells use.
-                    If InvAmount <> 0 Then
-                        UpdateGrid = False
-                        ' Days count from InvDate, matching the datediff the load query uses, so a
-                        ' date before the invoice gives a negative number.
-                        .CurrentRow.Cells("Days").Value = DateDiff(DateInterval.Day, InvDate, .CurrentRow.Cells("Date").Value)
-                        UpdateGrid = True
-                    End If
+                    ' Date and Days are kept in step whatever InvAmount is.
+                    UpdateGrid = False
+                    ' Days count from InvDate, matching the datediff the load query uses, so a
+                    ' date before the invoice gives a negative number.
+                    .CurrentRow.Cells("Days").Value = DateDiff(DateInterval.Day, InvDate, .CurrentRow.Cells("Date").Value)
+                    UpdateGrid = True
 
                 ElseIf .Columns(.CurrentCell.ColumnIndex).Name = "Days" Then
-                    If InvAmount <> 0 Then
-                        UpdateGrid = False
-                        .CurrentRow.Cells("Date").Value = DateAdd(DateInterval.Day, .CurrentRow.Cells("Days").Value, InvDate)
-                        UpdateGrid = True
-                    End If
+                    UpdateGrid = False
+                    .CurrentRow.Cells("Date").Value = DateAdd(DateInterval.Day, .CurrentRow.Cells("Days").Value, InvDate)
+                    UpdateGrid = True
                 End If
 
                 Call CalculateTotals()
@@ -369,6 +376,10 @@ Public Class PayTerms
         ' FillDetails must run first: the column names ArrangeColumns sets up come from the schema
         ' the fill gives DTDetails.
         Call FillDetails()
+        If DTDetails.Columns.Count = 0 Then
+            btnModify.Enabled = False
+            Exit Sub
+        End If
         Call ArrangeColumns()
     End Sub
 
