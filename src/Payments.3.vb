@@ -75,23 +75,27 @@ Partial Public Class Payments
         End Try
 
         ' If no header matches, the fields keep whatever they showed before.
-        If objDR.Read Then
+        Try
+            If objDR.Read Then
 
-            lblEmpName.Text = "User: " & objDR("EmpName")
+                lblEmpName.Text = "User: " & objDR("EmpName")
 
-            txtPayDate.Value = objDR("PayDate")
+                txtPayDate.Value = objDR("PayDate")
 
-            txtRate.Text = (CDec(objDR("PayLowRate"))).ToString("n2")
-            txtCompName.Text = objDR("PayTo")
-            txtCompNo.Text = objDR("SelectNo")
-            txtTotal.Text = (CDec(objDR("PayTotal"))).ToString("n2")
-            txtVat.Text = (CDec(objDR("PayVat"))).ToString("n2")
-            txtReference.Text = objDR("PayReference")
-            txtPayNote.Text = objDR("PayNote")
+                txtRate.Text = (CDec(objDR("PayLowRate"))).ToString("n2")
+                txtCompName.Text = objDR("PayTo")
+                txtCompNo.Text = objDR("SelectNo")
+                txtTotal.Text = (CDec(objDR("PayTotal"))).ToString("n2")
+                txtVat.Text = (CDec(objDR("PayVat"))).ToString("n2")
+                txtReference.Text = objDR("PayReference")
+                txtPayNote.Text = objDR("PayNote")
 
-            cboPayCurrency.SelectedValue = objDR("PayCurrency")
-        End If
-        objCommand.Connection.Close()
+                cboPayCurrency.SelectedValue = objDR("PayCurrency")
+            End If
+        Finally
+            objDR.Close()
+            objCommand.Connection.Close()
+        End Try
         ' Read after SelectedValue is set, so the label shows the loaded currency's text.
         lblLL1.Text = cboPayCurrency.Text
     End Sub
