@@ -165,7 +165,9 @@ Partial Public Class Payments
             DV.Sort = "PayYear, PayNo"
             ' Find takes its keys in the same order as the Sort above (year first, then number).
             ' Changing one without the other breaks the lookup.
-            objCurrencyManager.Position = DV.Find(New Object() {pPayYear, pPayNo})
+            Dim FoundPos As Integer = DV.Find(New Object() {pPayYear, pPayNo})
+            If FoundPos < 0 Then Exit Sub
+            objCurrencyManager.Position = FoundPos
             ShowPosition()
         End If
     End Sub
@@ -255,7 +257,7 @@ Partial Public Class Payments
                 With .Columns("Rest%")
                     .ReadOnly = True
                     .Width = 40
-                    ColSize = ColSize - 30
+                    ColSize = ColSize - 40
                     .DefaultCellStyle.Format = "n0"
                     .DefaultCellStyle.NullValue = 0
                     .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -374,7 +376,7 @@ Partial Public Class Payments
             For index = 0 To .RowCount - 1
                 If CalcTotals Then
                     TotalAmount += .Rows(index).Cells("Amount").Value
-                    TotalPaid += .Rows(index).Cells("Paid").Value
+                    If Not IsDBNull(.Rows(index).Cells("Paid").Value) Then TotalPaid += .Rows(index).Cells("Paid").Value
                 End If
 
                 ' Red marks a fully paid row (Rest 0) and blue a partly paid one. A row whose Rest
@@ -485,6 +487,7 @@ Partial Public Class Payments
                 .ExecuteNonQuery()
             Catch SQLexc As SqlException
                 MsgBox(SQLexc.Message)
+                objConn.Close()
                 Exit Sub
             End Try
         End With
@@ -534,6 +537,8 @@ Partial Public Class Payments
                         .ExecuteNonQuery()
                     Catch SQLexc As SqlException
                         MessageBox.Show(SQLexc.Message & "Error 3,1")
+                        objConn.Close()
+                        Continue For
                     End Try
                     objConn.Close()
                 End If
