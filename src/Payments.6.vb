@@ -266,7 +266,7 @@ Partial Public Class Payments
         End If
     End Sub
     Private Sub grdDate_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grdDate.MouseClick
-        If btnNew.Text = "&Save" And Not grdDate.RowCount = 0 Then
+        If (btnNew.Text = "&Save" Or btnModify.Text = "&Save") And Not grdDate.RowCount = 0 Then
 
             grdDetailsUnpaid.Visible = False
             grdDetailsPaid.Visible = True
