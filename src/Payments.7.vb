@@ -276,22 +276,24 @@ Partial Public Class Payments
                 ' would leave the child rows unmatched. Journal rows are limited to refs starting
                 ' with "208" so that other journal types with the same numbers are left alone.
                 ' Their refs are rebuilt in the same form SaveInvAsJournal uses.
-                .CommandText = "UPDATE PayDetails SET PayNo = b.NewNo, PayYear = b.NewYear " & _
-                               "FROM PayDetails a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(PayDate) ORDER BY PayDate) AS NewNo, YEAR(PayDate) AS NewYear, PayNo, PayYear FROM PayTitle) b ON a.PayNo = b.PayNo AND a.PayYear = b.PayYear; " & _
+                .CommandText = "SET XACT_ABORT ON; BEGIN TRANSACTION; " & _
+                               "UPDATE PayDetails SET PayNo = b.NewNo, PayYear = b.NewYear " & _
+                               "FROM PayDetails a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(PayDate) ORDER BY PayDate, PayYear, PayNo) AS NewNo, YEAR(PayDate) AS NewYear, PayNo, PayYear FROM PayTitle) b ON a.PayNo = b.PayNo AND a.PayYear = b.PayYear; " & _
                                " " & _
                                "UPDATE PaySettl SET PayNo = b.NewNo, PayYear = b.NewYear " & _
-                               "FROM PaySettl a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(PayDate) ORDER BY PayDate) AS NewNo, YEAR(PayDate) AS NewYear, PayNo, PayYear FROM PayTitle) b ON a.PayNo = b.PayNo AND a.PayYear = b.PayYear; " & _
+                               "FROM PaySettl a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(PayDate) ORDER BY PayDate, PayYear, PayNo) AS NewNo, YEAR(PayDate) AS NewYear, PayNo, PayYear FROM PayTitle) b ON a.PayNo = b.PayNo AND a.PayYear = b.PayYear; " & _
                                " " & _
                                "UPDATE JnvTitle SET JnvNo = b.NewNo, JnvYear = b.NewYear, JnvRef = CONVERT(bigint, '208'+SUBSTRING(LTRIM(STR(b.NewYear)),3,2)+LTRIM(STR(b.NewNo))), JnvReference = b.PayRef " & _
-                               "FROM JnvTitle a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(PayDate) ORDER BY PayDate) AS NewNo, YEAR(PayDate) AS NewYear, PayNo, PayYear, PayRef FROM PayTitle) b ON a.JnvNo = b.PayNo AND a.JnvYear = b.PayYear " & _
+                               "FROM JnvTitle a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(PayDate) ORDER BY PayDate, PayYear, PayNo) AS NewNo, YEAR(PayDate) AS NewYear, PayNo, PayYear, PayRef FROM PayTitle) b ON a.JnvNo = b.PayNo AND a.JnvYear = b.PayYear " & _
                                "WHERE COALESCE(SUBSTRING(LTRIM(STR(a.JnvRef)),1,3),0) = '208'; " & _
                                " " & _
                                "UPDATE JnvDetails SET JnvNo = b.NewNo, JnvYear = b.NewYear, JnvRef = CONVERT(bigint, '208'+SUBSTRING(LTRIM(STR(b.NewYear)),3,2)+LTRIM(STR(b.NewNo))) " & _
-                               "FROM JnvDetails a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(PayDate) ORDER BY PayDate) AS NewNo, YEAR(PayDate) AS NewYear, PayNo, PayYear FROM PayTitle) b ON a.JnvNo = b.PayNo AND a.JnvYear = b.PayYear " & _
+                               "FROM JnvDetails a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(PayDate) ORDER BY PayDate, PayYear, PayNo) AS NewNo, YEAR(PayDate) AS NewYear, PayNo, PayYear FROM PayTitle) b ON a.JnvNo = b.PayNo AND a.JnvYear = b.PayYear " & _
                                "WHERE COALESCE(SUBSTRING(LTRIM(STR(a.JnvRef)),1,3),0) = '208'; " & _
                                " " & _
                                "UPDATE PayTitle SET PayNo = b.NewNo, PayYear = b.NewYear " & _
-                               "FROM PayTitle a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(PayDate) ORDER BY PayDate) AS NewNo, YEAR(PayDate) AS NewYear, PayNo, PayYear FROM PayTitle) b ON a.PayNo = b.PayNo AND a.PayYear = b.PayYear; "
+                               "FROM PayTitle a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(PayDate) ORDER BY PayDate, PayYear, PayNo) AS NewNo, YEAR(PayDate) AS NewYear, PayNo, PayYear FROM PayTitle) b ON a.PayNo = b.PayNo AND a.PayYear = b.PayYear; " & _
+                               "COMMIT TRANSACTION; "
                 AlvetraClass.objConn.Open()
                 Try
                     .ExecuteNonQuery()
