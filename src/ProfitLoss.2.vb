@@ -51,9 +51,10 @@ Partial Public Class ProfitLoss
 
         'If Old Balance.
         strOldBalance = ""
-        If ckBxWithOldBalance.Checked Then
-            ' The opening row nets every matching line dated before @Date1, whichever date mode is
-            ' selected. A positive net goes to Debit and a negative net to Credit as its absolute
+        If ckBxWithOldBalance.Checked AndAlso (rBtnFromDates.Checked OrElse rbtnYear.Checked) Then
+            ' The opening row nets every matching line dated before @Date1, or before @Year in year
+            ' mode, and is left out when all dates are shown.
+            ' A positive net goes to Debit and a negative net to Credit as its absolute
             ' value, since x-(x*2) = -x. For example, debit 100 and credit 250 give D/C 'C',
             ' Amount 150 and Credit 150. The rows are grouped by g.CurrSymb, so lines with no rate
             ' match form their own NULL-symbol row. Its columns must match the main SELECT in
@@ -82,7 +83,7 @@ Partial Public Class ProfitLoss
                             "                          LEFT OUTER JOIN JnvTitle e ON a.JnvNo = e.JnvNo AND a.JnvYear = e.JnvYear AND a.JnvRef = e.JnvRef " & _
                             "                          LEFT OUTER JOIN @tblInvType f ON e.JnvType = f.TypeNo " & _
                             "                          LEFT OUTER JOIN (SELECT * FROM ViewCurrToCurrRate WHERE CurrNo = @CurrNo) g ON a.AmountCurr = g.CurrNo2 " & _
-                            "      WHERE SUBSTRING(b.SubAccMap,1,LEN(@AccNo)) = @AccNo  AND CAST(CONVERT(char, e.JnvDate, 112) AS DateTime) < @Date1 " & strChoice & _
+                            "      WHERE " & IIf(ckWithoutSubAcc.Checked, "b.AccId = @AccId", "SUBSTRING(b.SubAccMap,1,LEN(@AccNo)) = @AccNo") & "  AND " & IIf(rbtnYear.Checked, "YEAR(e.JnvDate) < @Year", "CAST(CONVERT(char, e.JnvDate, 112) AS DateTime) < @Date1") & " " & strChoice & _
                             "      GROUP BY g.CurrSymb) a" & _
                             "     UNION ALL "
         End If
@@ -120,8 +121,8 @@ Partial Public Class ProfitLoss
             .Parameters.AddWithValue("@AccNo", txtAccMap.Text)
             .Parameters.AddWithValue("@Date1", DateTimePicker1.Value.Date())
             .Parameters.AddWithValue("@Date2", DateTimePicker2.Value.Date())
-            .Parameters.AddWithValue("@CurrNo", cboCurr.SelectedValue)
-            .Parameters.AddWithValue("@CurrNo2", cboCurrency.SelectedValue)
+            .Parameters.AddWithValue("@CurrNo", If(cboCurr.SelectedValue, DBNull.Value))
+            .Parameters.AddWithValue("@CurrNo2", If(cboCurrency.SelectedValue, DBNull.Value))
             .Parameters.AddWithValue("@Year", nupYear.Value)
         End With
 
