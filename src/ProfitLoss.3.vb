@@ -145,14 +145,14 @@ Partial Public Class ProfitLoss
         If rbtnDetails.Checked Then
 
             If ckBxWithOldBalance.Checked = True And rbtnYear.Checked Then
-                ' v1 nets all years before @Year into one opening side per account, and v2 holds
-                ' the movements of @Year. v3 joins them on AccId, so an account with only one of
-                ' the two still appears. The opening side is added to the matching movement and
-                ' the final select nets again: an opening credit of 40 with debit 100 and credit
-                ' 30 gives 100 against 70, shown as a balance debit of 30.
+                ' v1 nets all years before @Year into one opening side per account and currency,
+                ' and v2 holds the movements of @Year. v3 joins them on AccId and currency, so an
+                ' account with only one of the two still appears. The opening side is added to the
+                ' matching movement and the final select nets again: an opening credit of 40 with
+                ' debit 100 and credit 30 gives 100 against 70, shown as a balance debit of 30.
                 DaAcc.SelectCommand.CommandText = strSql2 & " " &
                    ",v1 AS ( " &
-                                "SELECT a.AccId, dbo.fnGetAccNoTreeMap(b.AccId)+COALESCE(LTRIM(STR(a.AmountCurr)),'')+': '+COALESCE(b.AccName,'') AS 'Account', " &
+                                "SELECT a.AccId, a.AmountCurr, dbo.fnGetAccNoTreeMap(b.AccId)+COALESCE(LTRIM(STR(a.AmountCurr)),'')+': '+COALESCE(b.AccName,'') AS 'Account', " &
                                 "       a.Debit, a.Credit, " &
                                 "       (CASE WHEN (a.Debit-a.Credit) >= 0 THEN (a.Debit-a.Credit) ELSE 0.00 END) AS BalanceDebit, " &
                                 "       (CASE WHEN (a.Debit-a.Credit) < 0 THEN ABS(a.Debit-a.Credit) ELSE 0.00 END) AS BalanceCredit, " &
@@ -160,11 +160,11 @@ Partial Public Class ProfitLoss
                                 "       (CASE WHEN (a.DebitLL-a.CreditLL) >= 0 THEN (a.DebitLL-a.CreditLL) ELSE 0.00 END) AS DebitLL, " &
                                 "       (CASE WHEN (a.DebitLL-a.CreditLL) < 0 THEN ABS(a.DebitLL-a.CreditLL) ELSE 0.00 END) AS CreditLL, " &
                                 "       d.CurrSymb AS Currency " &
-                                "FROM vTrial2 a LEFT OUTER JOIN ChartAcc b ON a.AccId = b.AccId " &
+                                "FROM (SELECT AccId, AmountCurr, SUM(Debit) AS Debit, SUM(Credit) AS Credit, SUM(DebitLL) AS DebitLL, SUM(CreditLL) AS CreditLL FROM vTrial2 WHERE DateYear < @Year GROUP BY AccId, AmountCurr) a LEFT OUTER JOIN ChartAcc b ON a.AccId = b.AccId " &
                                 "               LEFT OUTER JOIN (SELECT * FROM ViewCurrToCurrRateByDate WHERE CurrNo = @CurrNo) d ON a.AmountCurr = d.CurrNo2 " &
-                                "WHERE a.AccId Is Not NULL AND a.DateYear < @Year " & sWhereAcc & " " & IIf(ClosingYear = True, "AND b.AccTypeNo NOT IN (11,13,14,15)", "") & ") " & " " &
+                                "WHERE a.AccId Is Not NULL " & sWhereAcc & " " & IIf(ClosingYear = True, "AND b.AccTypeNo NOT IN (11,13,14,15)", "") & ") " & " " &
                                 ",v2 AS ( " &
-                                "SELECT a.AccId, dbo.fnGetAccNoTreeMap(b.AccId)+COALESCE(LTRIM(STR(a.AmountCurr)),'')+': '+COALESCE(b.AccName,'') AS 'Account', " &
+                                "SELECT a.AccId, a.AmountCurr, dbo.fnGetAccNoTreeMap(b.AccId)+COALESCE(LTRIM(STR(a.AmountCurr)),'')+': '+COALESCE(b.AccName,'') AS 'Account', " &
                                 "       a.Debit, a.Credit, " &
                                 "       (CASE WHEN (a.Debit-a.Credit) >= 0 THEN (a.Debit-a.Credit) ELSE 0.00 END) AS BalanceDebit, " &
                                 "       (CASE WHEN (a.Debit-a.Credit) < 0 THEN ABS(a.Debit-a.Credit) ELSE 0.00 END) AS BalanceCredit, " &
@@ -185,7 +185,7 @@ Partial Public Class ProfitLoss
                                 "       COALESCE(a.DebitLL,0.00)+COALESCE(b.DebitLL,0.00) AS DebitLL, " &
                                 "       COALESCE(a.CreditLL,0.00)+COALESCE(b.CreditLL,0.00) AS CreditLL, " &
                                 "       COALESCE(a.Currency,b.Currency) AS Currency " &
-                                "FROM v1 a FULL OUTER JOIN v2 b ON a.AccId = b.AccId) " & " " &
+                                "FROM v1 a FULL OUTER JOIN v2 b ON a.AccId = b.AccId AND a.AmountCurr = b.AmountCurr) " & " " &
                                 "SELECT AccId, Account, ODebit, OCredit, Debit, Credit, " &
                                 "       (CASE WHEN (BalanceDebit-BalanceCredit) >= 0 THEN (BalanceDebit-BalanceCredit) ELSE 0.00 END) AS BalanceDebit, " &
                                 "       (CASE WHEN (BalanceDebit-BalanceCredit) < 0 THEN ABS(BalanceDebit-BalanceCredit) ELSE 0.00 END) AS BalanceCredit, " &
