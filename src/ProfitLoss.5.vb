@@ -50,7 +50,9 @@ Partial Public Class ProfitLoss
                     If rBtnAllDates.Checked = True Then
                         Dim sqlCmd1 As New SqlCommand(Journal.ViewJnvBill & " SELECT MIN(JnvDate) AS MinDate FROM vJnvDetails ", objConn)
                         objConn.Open()
-                        Try : DateTimePicker1.Value = CDate(sqlCmd1.ExecuteScalar)
+                        Try
+                            Dim objMinDate As Object = sqlCmd1.ExecuteScalar
+                            If Not IsDBNull(objMinDate) Then DateTimePicker1.Value = CDate(objMinDate)
                         Catch ex As SqlException : MsgBox(ex.Message)
                         End Try
                         objConn.Close()
@@ -211,8 +213,12 @@ Partial Public Class ProfitLoss
                 End If
 
                 .Parameters.AddWithValue("@AccId", txtAccId.Text)
-                ' CDec throws on empty or non-numeric text before the query runs.
-                .Parameters.AddWithValue("@StockAmount", CDec(txtStockAmount.Text))
+                ' Empty text counts as 0; other non-numeric text stops the report before the query runs.
+                Dim decStockAmount As Decimal = 0
+                If Not ckDivisionByMonth.Checked AndAlso txtStockAmount.Text.Trim <> "" AndAlso Not Decimal.TryParse(txtStockAmount.Text, decStockAmount) Then
+                    MsgBox("The stock amount is not a valid number.") : setMyCursor(Me, False) : Exit Sub
+                End If
+                .Parameters.AddWithValue("@StockAmount", decStockAmount)
 
                 .Parameters.AddWithValue("@Date1", DateTimePicker1.Value.Date)
                 .Parameters.AddWithValue("@Date2", DateTimePicker2.Value.Date)
@@ -303,7 +309,7 @@ Partial Public Class ProfitLoss
                         Else
                             .Rows(intRCount).Cells(colName).Style.ForeColor = Color.Blue
                         End If
-                        CTotal += .Rows(intRCount).Cells(colName).Value
+                        If .Rows(intRCount).Cells("IsSubAcc").Value <> "True" Then CTotal += .Rows(intRCount).Cells(colName).Value
                     Next
 
                     'Check the rowcount on the grid control there is a row, if so total the column in grid row
