@@ -38,9 +38,9 @@ Partial Public Class Proforma
         ShowPosition()
         ArrangeColumns()
 
-        ' PerformClick does nothing on a disabled button, so with no records only the ShowPosition
-        ' call above runs.
-        btnMoveLast.PerformClick()
+        ' The handler is called directly only while the button is enabled, so with no records only
+        ' the ShowPosition call above runs.
+        If btnMoveLast.Enabled Then btnMoveLast_Click(btnMoveLast, EventArgs.Empty)
 
         If pCurrentConfig.Substring(83, 1) = 1 Then
             btnSalesman.Visible = True
@@ -92,15 +92,15 @@ Partial Public Class Proforma
             With .SelectCommand
                 .Connection = objConn
                 ' A name stored on the proforma wins over the client file name. Tot is TotTtc
-                ' minus TotVat, never a stored total. DATEDIFF(YEAR) counts year boundaries, not
-                ' birthdays, so someone born in December and viewed the next January shows Age 1.
+                ' minus TotVat, never a stored total. Age counts whole years, taking one off while
+                ' this year's birthday has not yet come.
                 ' Ordering by year then number makes the last position the newest proforma.
                 .CommandText = "SELECT ProformaNo, ProformaYear, ProformaDate, a.ProformaCurrency, a.ProformaLowRate, a.ClientNo, " & _
                        "       (CASE WHEN a.ClientName IS NULL THEN b.ClientName ELSE a.ClientName END) AS ClientName, a.ProformaGlobalDisc, " & _
                        "       a.ProformaTotalVat AS TotVat, a.ProformaTotalTtc AS TotTtc, (a.ProformaTotalTtc - a.ProformaTotalVat) AS Tot, " & _
                        "       c.EmpName, COALESCE(a.SalesmanNo,0) AS SalesmanNo, COALESCE(d.ManName,'') AS ManName, " & _
                        "       COALESCE(d.PcUserId,'') AS PcUserId, COALESCE(a.Remarks,'') AS Remarks, " & _
-                       "       COALESCE(b.Address,'') AS Address, COALESCE(b.Ph1,'') AS Ph1, DATEDIFF(YEAR,b.DOB,GETDATE()) AS Age, b.FinancialNo " & _
+                       "       COALESCE(b.Address,'') AS Address, COALESCE(b.Ph1,'') AS Ph1, DATEDIFF(YEAR,b.DOB,GETDATE()) - (CASE WHEN DATEADD(YEAR,DATEDIFF(YEAR,b.DOB,GETDATE()),b.DOB) > GETDATE() THEN 1 ELSE 0 END) AS Age, b.FinancialNo " & _
                               "FROM ProformaTitle a LEFT OUTER JOIN Clients b ON a.ClientNo = b.ClientNo " & _
                        "                     LEFT OUTER JOIN Employees c ON a.EmpNo = c.EmpNo " & _
                        "                     LEFT OUTER JOIN Salesmen d ON a.SalesmanNo = d.ManNo " & _
@@ -207,15 +207,15 @@ Partial Public Class Proforma
 
         ' This block runs after the rights checks, so a record dated on or before pLockDate blocks
         ' New, Modify and Delete even for users with rights. Otherwise only buttons the rights
-        ' allow are turned back on.
+        ' allow are turned back on, and Modify and Delete only while a record is shown.
         If txtProformaDate.Value.Date <= pLockDate Then
             btnNew.Enabled = False
             btnModify.Enabled = False
             btnDelete.Enabled = False
         Else
             If pCurrentSecurity.Substring(42, 1) = 1 Then btnNew.Enabled = True
-            If pCurrentSecurity.Substring(43, 1) = 1 Then btnModify.Enabled = True
-            If pCurrentSecurity.Substring(44, 1) = 1 Then btnDelete.Enabled = True
+            If objCurrencyManager.Count <> 0 AndAlso pCurrentSecurity.Substring(43, 1) = 1 Then btnModify.Enabled = True
+            If objCurrencyManager.Count <> 0 AndAlso pCurrentSecurity.Substring(44, 1) = 1 Then btnDelete.Enabled = True
         End If
 
     End Sub
