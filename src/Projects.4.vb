@@ -123,7 +123,7 @@ Partial Public Class Projects
                                 "SELECT DISTINCT a.SelectNo, b.PartName AS 'Partner', " & _
                                 "CAST(CONVERT(char, a.ExpDate, 112) AS DateTime) AS Date, " & _
                                 "       (a.ExpTotal+a.ExpTotalVat) AS 'Amount', " & _
-                                "(CASE WHEN (a.ExpTotal+a.ExpTotalVat) < 0 THEN (a.ExpTotal+a.ExpTotalVat) ELSE 0.00 END) AS 'Debit', " & _
+                                "(CASE WHEN (a.ExpTotal+a.ExpTotalVat) < 0 THEN ABS(a.ExpTotal+a.ExpTotalVat) ELSE 0.00 END) AS 'Debit', " & _
                                 "(CASE WHEN (a.ExpTotal+a.ExpTotalVat) < 0 THEN 0.00 ELSE ABS(a.ExpTotal+a.ExpTotalVat) END) AS 'Credit', " & _
                                 "(CASE WHEN a.ExpTypeNo = 1 THEN 'Expense' ELSE 'Pay To' END) AS Type, " & _
                                 "       a.ExpNote AS 'Description', a.ExpCurrency, " & _
@@ -157,7 +157,7 @@ Partial Public Class Projects
                                 " " & _
                                 "v4 AS ( " & _
                                 "SELECT PartNo, Partner, PartShare AS 'Share%', Paid, Received, Balance, (SELECT SUM(Balance) FROM v3) AS 'Capital', " & _
-                                "       CONVERT(decimal(18,2),((((SELECT SUM(Balance) FROM v3)*PartShare)/100)-Balance)/((CASE WHEN (SELECT SUM(Balance) FROM v3) = 0 THEN 1 ELSE (SELECT SUM(Balance) FROM v3) END)/100) +PartShare) AS 'Invest%', " & _
+                                "       CONVERT(decimal(18,2),PartShare-(((((SELECT SUM(Balance) FROM v3)*PartShare)/100)-Balance)/((CASE WHEN (SELECT SUM(Balance) FROM v3) = 0 THEN 1 ELSE (SELECT SUM(Balance) FROM v3) END)/100))) AS 'Invest%', " & _
                                 "       CONVERT(decimal(18,2),(((SELECT SUM(Balance) FROM v3)*PartShare)/100)) AS 'Investment', " & _
                                 "       ((((SELECT SUM(Balance) FROM v3)*PartShare)/100)-Balance) AS 'Difference' " & _
                                 "FROM v3) "
@@ -226,11 +226,13 @@ Partial Public Class Projects
 
         Try
             ' Fill appends, so the previous result is cleared first. On a SQL error the message is
-            ' shown and the grid is bound to the emptied table.
+            ' shown and the method stops: a failed first fill leaves the table without columns.
             DTPartner.Clear()
             DA_Partner.Fill(DTPartner)
         Catch ex As SqlException
             MsgBox(ex.Message)
+            btnPrint.Enabled = False
+            Exit Sub
         End Try
 
         ' Printing is only offered when the filtered list has rows.
