@@ -20,7 +20,7 @@ Partial Public Class Projects
         Dim strSelect3 As String = ""
         Dim strWhere As String = ""
         ' strSelect names the CTE the final SELECT reads. v5 groups every category by description.
-        ' v4 groups by product type and v3 by item, and both keep only Id 2 rows.
+        ' v4 groups by product type and v3 by item, and both keep only Id 1 and Id 2 rows.
         If rbtnAllProj.Checked Then
             strSelect = "v5"
         ElseIf rbtnType.Checked Then
@@ -107,13 +107,13 @@ Partial Public Class Projects
                   "              @CurrSymb AS Currency, @ProjName AS ProjName " & _
                   "       FROM v2 a LEFT OUTER JOIN Stock b ON a.Code = b.ProdNumber LEFT OUTER JOIN Type c ON b.ProdType = c.TypeNo " & _
                   "                 LEFT OUTER JOIN (SELECT * FROM ViewCurrToCurrRate WHERE CurrNo = @CurrNo) d ON a.CurrNo = d.CurrNo2 " & _
-                  "       WHERE a.Id = 2 " & strSelect3 & "        GROUP BY a.Id, a.Type, a.Code, b.ProdName, c.TypeNo, c.TypeName), " & _
+                  "       WHERE a.Id IN (1,2) " & strSelect3 & "        GROUP BY a.Id, a.Type, a.Code, b.ProdName, c.TypeNo, c.TypeName), " & _
                   " v4 AS (SELECT a.Id, Type, 0 AS Code, Description, COALESCE(a.TypeNo,0) AS TypeNo, COALESCE(b.TypeName,'Expenses') AS TypeName, SUM(a.Qty) AS Qty, " & _
                   "		  	   SUM((CASE WHEN @CurrNo = 1 THEN a.Amount*COALESCE(c.CurrRate2,1) ELSE (a.Amount/(CASE WHEN COALESCE(c.CurrRate2,1) = 0 THEN 1 ELSE COALESCE(c.CurrRate2,1) END)) END)) AS Amount, " & _
                   "              @CurrSymb AS Currency, @ProjName AS ProjName " & _
                   "       FROM v2 a LEFT OUTER JOIN Type b ON a.TypeNo = b.TypeNo " & _
                   "                 LEFT OUTER JOIN (SELECT * FROM ViewCurrToCurrRate WHERE CurrNo = @CurrNo) c ON a.CurrNo = c.CurrNo2 " & _
-                  "       WHERE a.Id = 2 " & _
+                  "       WHERE a.Id IN (1,2) " & _
                   "       GROUP BY Id, Type, a.TypeNo, b.TypeName, Description), " & _
                   " v5 AS (SELECT a.Id, a.Type, 0 AS Code, Description, 0 AS TypeNo, a.Type AS TypeName, SUM(a.Qty) AS Qty, " & _
                   "              SUM((CASE WHEN @CurrNo = 1 THEN a.Amount*COALESCE(b.CurrRate2,1) ELSE (a.Amount/(CASE WHEN COALESCE(b.CurrRate2,1) = 0 THEN 1 ELSE COALESCE(b.CurrRate2,1) END)) END)) AS Amount, " & _
@@ -158,18 +158,19 @@ Partial Public Class Projects
                     .AddWithValue("@ProjNo", txtProjectNo.Text)
                     .AddWithValue("@CurrNo", cboCurrAnalysis.SelectedValue)
                     .AddWithValue("@CurrSymb", cboCurrAnalysis.Text)
-                    ' CDec throws on empty or non-numeric rate text before the query runs.
-                    .AddWithValue("@LowRate", CDec(txtRateAnalysis.Text))
+                    ' Rate text that is empty or not a number is sent as 0.
+                    .AddWithValue("@LowRate", If(IsNumeric(txtRateAnalysis.Text), CDec(txtRateAnalysis.Text), 0D))
                     .AddWithValue("@TypNo2", txtTypNo2.Text)
                 End With
 
             End With
-            ' Only SQL errors are caught; the message is shown and the grid is bound to whatever
-            ' DtaGrd holds.
+            ' Only SQL errors are caught; the message is shown and the method returns without
+            ' binding the grid.
             Try
                 .Fill(DtaGrd)
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End With
         With grdDashboard

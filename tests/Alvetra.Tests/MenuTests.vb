@@ -182,6 +182,27 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
+    ''' The Dashboard of Projects shows with its rate box emptied, a rate that neither of its queries
+    ''' uses.
+    ''' </summary>
+    <Fact>
+    Public Sub ProjectsDashboardShowsWithItsRateBoxEmptied()
+        NewProject(9831, "Harbour 9831")
+        Try
+            Forms.MainMenu.Show()
+            Forms.MainMenu.ToolStripBtnProject.PerformClick()
+            Dim p = Forms.Projects
+            p.TabControl1.SelectedTab = p.TabPageAnalysis
+            p.txtRateAnalysis.Text = ""
+            p.btnViewAnalysis.PerformClick()
+            Assert.True(p.grdDashboard.Columns.Contains("Type"))
+            p.Close()
+        Finally
+            Run("DELETE FROM tbProjects WHERE ProjNo = 9831")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' On the Items tab, Search after a Filter looks through every line again, not only the filtered ones.
     ''' </summary>
     <Fact>
