@@ -70,7 +70,7 @@ Partial Public Class ProjectsOld
                             & "WHERE a.Type = 1 AND c.ExpTypeNo = 2 " _
                             & "   UNION ALL " _
                             & "SELECT DISTINCT a.SelectNo, b.PartName AS 'Partner', CAST(CONVERT(char, a.ExpDate, 112) AS DateTime) AS Date," _
-                            & "        (a.ExpTotal+a.ExpTotalVat) AS 'Amount', (CASE WHEN (a.ExpTotal+a.ExpTotalVat) < 0 THEN (a.ExpTotal+a.ExpTotalVat) ELSE 0.00 END) AS 'Debit', (CASE WHEN (a.ExpTotal+a.ExpTotalVat) < 0 THEN 0.00 ELSE ABS(a.ExpTotal+a.ExpTotalVat) END) AS 'Credit', (CASE WHEN a.ExpTypeNo = 1 THEN 'Expense' ELSE 'Pay To' END) AS Type," _
+                            & "        (a.ExpTotal+a.ExpTotalVat) AS 'Amount', (CASE WHEN (a.ExpTotal+a.ExpTotalVat) < 0 THEN ABS(a.ExpTotal+a.ExpTotalVat) ELSE 0.00 END) AS 'Debit', (CASE WHEN (a.ExpTotal+a.ExpTotalVat) < 0 THEN 0.00 ELSE ABS(a.ExpTotal+a.ExpTotalVat) END) AS 'Credit', (CASE WHEN a.ExpTypeNo = 1 THEN 'Expense' ELSE 'Pay To' END) AS Type," _
                             & "        a.ExpNote AS 'Description', a.ExpCurrency, 0 AS BankNo, 0 AS AccNo, a.ExpNo AS InvNo, a.ExpYear AS InvYear, 0 AS Id, 5 AS InvType " _
                             & "FROM ExpTitle a LEFT OUTER JOIN tbPartners b ON a.SelectNo = b.PartNo " _
                             & "                LEFT OUTER JOIN ExpSettl c ON a.ExpNo = c.ExpNo AND a.ExpYear = c.ExpYear " _
@@ -91,7 +91,7 @@ Partial Public Class ProjectsOld
                             & " " _
                             & "v4 AS ( " _
                             & "SELECT PartNo, Partner, PartShare AS 'Share%', Paid, Received, Balance, (SELECT SUM(Balance) FROM v3) AS 'Capital', " _
-                            & "       CONVERT(decimal(18,2),((((SELECT SUM(Balance) FROM v3)*PartShare)/100)-Balance)/((CASE WHEN (SELECT SUM(Balance) FROM v3) = 0 THEN 1 ELSE (SELECT SUM(Balance) FROM v3) END)/100) +PartShare) AS 'Invest%', " _
+                            & "       CONVERT(decimal(18,2),PartShare-(((((SELECT SUM(Balance) FROM v3)*PartShare)/100)-Balance)/((CASE WHEN (SELECT SUM(Balance) FROM v3) = 0 THEN 1 ELSE (SELECT SUM(Balance) FROM v3) END)/100))) AS 'Invest%', " _
                             & "       CONVERT(decimal(18,2),(((SELECT SUM(Balance) FROM v3)*PartShare)/100)) AS 'Investment', " _
                             & "       ((((SELECT SUM(Balance) FROM v3)*PartShare)/100)-Balance) AS 'Difference' " _
                             & "FROM v3) "
@@ -147,6 +147,8 @@ Partial Public Class ProjectsOld
             da.Fill(DTPartner)
         Catch myerror As SqlException
             MsgBox(myerror.Message)
+            btnPrint.Enabled = False
+            Exit Sub
         End Try
         ' After a failed fill the table stays empty, so printing is disabled as well.
         If DTPartner.Rows.Count <> 0 Then
