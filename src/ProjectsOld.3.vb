@@ -109,7 +109,7 @@ Partial Public Class ProjectsOld
                         "              @CurrSymb AS Currency, @ProjName AS ProjName " &
                         "    FROM v2 a LEFT OUTER JOIN Stock b ON a.Code = b.ProdNumber LEFT OUTER JOIN Type c ON b.ProdType = c.TypeNo " &
                         "                 LEFT OUTER JOIN (SELECT * FROM ViewCurrToCurrRate WHERE CurrNo = @CurrNo) d ON a.CurrNo = d.CurrNo2 " &
-                        "    WHERE a.Id = 2 " & strJoinWheres &
+                        "    WHERE a.Id IN (1, 2) " & strJoinWheres &
                         "    GROUP BY a.Id, a.Type, a.Code, b.ProdName, c.TypeNo, c.TypeName), " &
                         " v4 AS " &
                         "(SELECT a.Id, Type, 0 AS Code, Description, COALESCE(a.TypeNo,0) AS TypeNo, COALESCE(b.TypeName,'Expenses') AS TypeName, SUM(a.Qty) AS Qty, " &
@@ -117,7 +117,7 @@ Partial Public Class ProjectsOld
                         "              @CurrSymb AS Currency, @ProjName AS ProjName " &
                         "    FROM v2 a LEFT OUTER JOIN Type b ON a.TypeNo = b.TypeNo " &
                         "                 LEFT OUTER JOIN (SELECT * FROM ViewCurrToCurrRate WHERE CurrNo = @CurrNo) c ON a.CurrNo = c.CurrNo2 " &
-                        "    WHERE a.Id = 2 " &
+                        "    WHERE a.Id IN (1, 2) " &
                         "    GROUP BY Id, Type, a.TypeNo, b.TypeName, Description), " &
                         " v5 AS " &
                         "(SELECT a.Id, a.Type, 0 AS Code, Description, 0 AS TypeNo, a.Type AS TypeName, SUM(a.Qty) AS Qty, " &
@@ -161,9 +161,8 @@ Partial Public Class ProjectsOld
                     .AddWithValue("@ProjNo", txtNo.Text)
                     .AddWithValue("@CurrNo", cboCurrAnalysis.SelectedValue)
                     .AddWithValue("@CurrSymb", cboCurrAnalysis.Text)
-                    ' CDec raises an exception on text that is not a number. This happens before
-                    ' the Try, so the query never runs.
-                    .AddWithValue("@LowRate", CDec(txtRateAnalysis.Text))
+                    ' Val reads text that is not a number as 0, so the refresh still goes on.
+                    .AddWithValue("@LowRate", Val(txtRateAnalysis.Text))
                     .AddWithValue("@TypNo2", txtTypNo2.Text)
                 End With
             End With
@@ -173,6 +172,7 @@ Partial Public Class ProjectsOld
             Catch SqlErr
 
                 MsgBox(SqlErr.Message)
+                Exit Sub
 
             End Try
 
