@@ -24,8 +24,16 @@ Partial Public Class ProjectsOld
 
         Dim sqlDA As SqlDataAdapter
         Dim VolValue, strFilter, strVatFilter As String
+        Dim decRate As Decimal
         strFilter = ""
         strVatFilter = ""
+
+        ' The rate must be a number, as CalculateTotals divides by it after every view; other text
+        ' stops the view here.
+        If Not Decimal.TryParse(txtRate.Text, decRate) Then
+            MsgBox("The rate is not a valid number.")
+            Exit Sub
+        End If
 
         ' Each filter applies only when its box is checked and its number is filled in.
         If ckBxTyp.Checked = True And txtTypNo.Text <> "" Then
@@ -112,13 +120,13 @@ Partial Public Class ProjectsOld
                                                               "WHERE b.ProjNo = @ProjNo " & strVatFilter & " GROUP BY b.ProjNo, " & _
                                                               "a.ProdNumber, a.VolNo, a.VolValue, a.VAT) " & _
                                   " SELECT 2 AS Id, '' AS 'Ref', 0 AS InvNo, 0 AS InvYear, a.ProdNumber AS 'Code', b.ProdName AS 'Description', a.SumQty AS 'Qty', " & _
-                                                              "       d.VolName AS Volume, ((a.SumTotCost/a.SumQty)/@LowRate) AS 'Cost', f.CurrSymb AS 'Curr', " & _
+                                                              "       d.VolName AS Volume, ((a.SumTotCost/a.SumQty)/@LowRate)" & VolValue & " AS 'Cost', f.CurrSymb AS 'Curr', " & _
                                                               "       a.VAT, a.VolValue, COALESCE(d.VolCat,0) AS VolCat, " & _
                                                               "       (SumTotCost/@LowRate)+ (((SumTotCost/@LowRate)*a.VAT)/100) AS 'Total', @LowRate AS LowRate " & _
                                                               "FROM   vEstProjDetails a LEFT OUTER JOIN Stock b ON a.ProdNumber = b.ProdNumber  " & _
                                                               "                         LEFT OUTER JOIN WeightVol d ON a.VolNo = d.VolNo " & _
                                                               "                         LEFT OUTER JOIN Currencys f ON f.CurrNo = @CurrNo " & _
-                                                              "WHERE  a.ProjNo = @ProjNo " & strFilter & " ORDER BY Description "
+                                                              "WHERE  a.ProjNo = @ProjNo " & Replace(Replace(strFilter, "a.Quantity", "a.SumQty"), "a.Cost", "((a.SumTotCost/a.SumQty)/@LowRate)") & " ORDER BY Description "
                     End If
 
                 ElseIf rBtnGlobal.Checked = True Then
@@ -139,11 +147,10 @@ Partial Public Class ProjectsOld
 
                 End If
                 ' Every parameter is added whatever the chosen query, so each query text may
-                ' reference any of them. CDec throws on an empty or non-numeric rate before the
-                ' query runs.
+                ' reference any of them.
                 .Parameters.AddWithValue("@ProjNo", txtNo.Text)
                 .Parameters.AddWithValue("@CurrNo", cboCurr.SelectedValue)
-                .Parameters.AddWithValue("@LowRate", CDec(txtRate.Text))
+                .Parameters.AddWithValue("@LowRate", decRate)
                 .Parameters.AddWithValue("@TypNo", txtTypNo.Text)
                 .Parameters.AddWithValue("@SupNo", txtSupNo.Text)
                 .Parameters.AddWithValue("@BrandNo", txtBrandNo.Text)
@@ -472,10 +479,10 @@ Partial Public Class ProjectsOld
 
 
             btnClose.Text = "&Close"
-            txtName.ReadOnly = False
-            txtAddress.ReadOnly = False
-            cboType.Enabled = True
-            cboClass.Enabled = True
+            txtName.ReadOnly = True
+            txtAddress.ReadOnly = True
+            cboType.Enabled = False
+            cboClass.Enabled = False
             txtSpaceM2.ReadOnly = True
             txtUnits.ReadOnly = True
             txtFloors.ReadOnly = True
