@@ -83,11 +83,13 @@ Partial Public Class ProjectsOld
                 End With
                 objConn.Open()
                 Try
-                    ' Only SqlException is caught. After it the message is shown and the steps
-                    ' below still run.
+                    ' Only SqlException is caught. After it the message is shown and the save
+                    ' stops.
                     .ExecuteNonQuery()
                 Catch ex As SqlException
                     MessageBox.Show(ex.Message)
+                    objConn.Close()
+                    Return
                 End Try
                 objConn.Close()
             End With
@@ -168,6 +170,8 @@ Partial Public Class ProjectsOld
                     .ExecuteNonQuery()
                 Catch ex As SqlException
                     MessageBox.Show(ex.Message)
+                    objConn.Close()
+                    Return
                 End Try
                 objConn.Close()
             End With
@@ -202,6 +206,8 @@ Partial Public Class ProjectsOld
                     .ExecuteNonQuery()
                 Catch ex As SqlException
                     MessageBox.Show(ex.Message)
+                    objConn.Close()
+                    Return
                 End Try
                 objConn.Close()
             End With
@@ -362,7 +368,7 @@ Partial Public Class ProjectsOld
         ' so no file is read.
         If OpenFileDailog.FileName = Nothing Then Exit Sub
 
-        particularFile = New FileStream(OpenFileDailog.FileName, FileMode.Open)
+        particularFile = New FileStream(OpenFileDailog.FileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
         particularReader = New BinaryReader(particularFile)
 
         Dim picId As Integer = 0
@@ -394,6 +400,7 @@ Partial Public Class ProjectsOld
                     .ExecuteNonQuery()
                 Catch ex As SqlException
                     MessageBox.Show(ex.Message)
+                    picId = 0
                 End Try
                 objConn.Close()
             End With
