@@ -165,8 +165,8 @@ Partial Public Class ProjectsOld
             End If
         End With
 
-        txtTotItems.Text = 0
-        txtTotQty.Text = 0
+        txtTotItems.Text = TotalItems
+        txtTotQty.Text = TotalQty
 
         ' txtRate must hold a nonzero number, since the converted cost is divided by it.
         txtTotal.Text = CDec(TotalCost / CDec(txtRate.Text)).ToString("n2")
@@ -308,7 +308,7 @@ Partial Public Class ProjectsOld
     End Sub
     Private Sub btnType2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnType2.Click
         PFormName = "Type"
-        PProdNumber = txtTypNo.Text
+        PProdNumber = txtTypNo2.Text
         SuppliersList.ShowDialog(Me)
         SuppliersList.Dispose()
         If pStrCode <> "" Then
@@ -378,6 +378,7 @@ Partial Public Class ProjectsOld
 
     Private Sub btnPartnerList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPartnerList.Click
         PFormName = "tbPartners"
+        PProdNumber = txtPartnerNo.Text
         SuppliersList.ShowDialog(Me)
         SuppliersList.Dispose()
         If pStrCode <> "" Then
