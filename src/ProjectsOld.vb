@@ -43,7 +43,7 @@ Partial Public Class ProjectsOld
     Protected Overrides Function ProcessDialogKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
         ' Escape goes through btnClose's click handler, so closing from the keyboard runs the same
         ' code as the button.
-        If keyData = Keys.Escape Then btnClose.PerformClick() Else MyBase.ProcessDialogKey(keyData)
+        If keyData = Keys.Escape Then btnClose.PerformClick() : Return True Else Return MyBase.ProcessDialogKey(keyData)
 
     End Function
 
