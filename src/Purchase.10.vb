@@ -265,7 +265,7 @@ Partial Public Class Purchase
                     & "WHERE OrderNo IN (" & String.Join(",", OrderParams) & ") " _
                     & "GROUP BY ProdNumber), " _
                     & " VAll AS " _
-                    & "( SELECT a.ProdNumber, a.Qty AS Qty1, a.Offer AS Offer1, b.Qty AS Qty2, b.Offer AS Offer2, (a.Qty - b.Qty) AS QtyDiff, (a.Offer - b.Offer) AS OfferDiff " _
+                    & "( SELECT a.ProdNumber, a.Qty AS Qty1, a.Offer AS Offer1, b.Qty AS Qty2, b.Offer AS Offer2, (a.Qty - COALESCE(b.Qty,0)) AS QtyDiff, (a.Offer - COALESCE(b.Offer,0)) AS OfferDiff " _
                     & "FROM VOrdersSumQty a LEFT OUTER JOIN VComTemp b ON a.ProdNumber = b.ProdNumber) " _
                     & " SELECT CONVERT(bit,0) AS 'Select', ProdNumber, dbo.fnGetStockProdName(ProdNumber) AS Description, " _
                     & "       Qty1 AS 'Qty Order', Offer1 AS 'Offer Order', Qty2 AS 'Qty Purch.', Offer2 AS 'Offer Purch.', " _
@@ -368,7 +368,7 @@ BehindEND:
 
     Private Sub grdComDetails_CellLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdItemDetails.CellLeave
         'ComboBox on cell leave
-        If btnNew.Text = "&Save" Or btnModify.Text = "&Save" AndAlso Not Me.grdItemDetails.CommitEdit(DataGridViewDataErrorContexts.Commit) Then
+        If (btnNew.Text = "&Save" Or btnModify.Text = "&Save") AndAlso Me.grdItemDetails.IsCurrentCellDirty AndAlso Not Me.grdItemDetails.CommitEdit(DataGridViewDataErrorContexts.Commit) Then
             Me.grdItemDetails.CancelEdit()
         End If
     End Sub
@@ -431,7 +431,7 @@ BehindEND:
     End Sub
 
     Private Sub btnChangeTotals_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChangeTotals.MouseEnter
-        Dim ToolTip1 As New System.Windows.Forms.ToolTip()
+        Static ToolTip1 As New System.Windows.Forms.ToolTip()
         ToolTip1.SetToolTip(Me.btnChangeTotals, "Change Purchase Totals")
     End Sub
 
