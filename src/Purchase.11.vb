@@ -249,7 +249,7 @@ Partial Public Class Purchase
 
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
 
-            With grdExpDetails.CurrentRow
+            With grdExpDetails.Rows(e.RowIndex)
 
                 ' Until a row has an account, only the account cell can be edited. Currency always
                 ' stays read-only because it follows the form's currency.
@@ -339,12 +339,15 @@ Partial Public Class Purchase
 
             ' Every path after this point closes the connection again.
             objConn.Open()
+            Dim SQLTrans As SqlTransaction = objConn.BeginTransaction()
+            .Transaction = SQLTrans
 
             Try
                 .ExecuteNonQuery()
 
             Catch SQLEx
                 MsgBox(SQLEx.Message)
+                SQLTrans.Rollback()
                 objConn.Close()
                 Exit Sub
             End Try
@@ -386,9 +389,11 @@ Partial Public Class Purchase
 
             Try
                 .ExecuteNonQuery()
+                SQLTrans.Commit()
 
             Catch SQLExDet
                 MsgBox(SQLExDet.Message)
+                SQLTrans.Rollback()
 
             End Try
 
