@@ -51,7 +51,7 @@ Partial Public Class Purchase
                             "   WHERE ComNo = @ComNo AND ComYear = @ComYear " & _
                             " UNION ALL " & _
                             "   SELECT ComNo AS JnvNo, ComYear AS JnvYear, @CreditAccId AS AccId, (CASE WHEN (ComTotal+ComTotalVat) < 0 THEN 1 ELSE 2 END) AS TypeNo, " & _
-                            "          '' AS AccDesc, (CASE WHEN ComTotal < 0 THEN ((ComTotal+ComTotalVat)-((ComTotal+ComTotalVat)*2)) ELSE (ComTotal+ComTotalVat) END) AS Amount, " & _
+                            "          '' AS AccDesc, (CASE WHEN (ComTotal+ComTotalVat) < 0 THEN ((ComTotal+ComTotalVat)-((ComTotal+ComTotalVat)*2)) ELSE (ComTotal+ComTotalVat) END) AS Amount, " & _
                             "          ComCurrency AS AmountCurr, ComLowRate AS AmountRate, " & _
                             "          CONVERT(bigint, LTRIM(STR(2))+LTRIM(STR(@JnvType))+SUBSTRING(LTRIM(STR(ComYear)),3,2)+LTRIM(STR(ComNo))) AS JnvRef " & _
                             "   FROM ComTitle " & _
@@ -84,37 +84,41 @@ Partial Public Class Purchase
             With objCom
                 .Connection = objConn
                 ' Each invoice is renumbered 1, 2, 3… within the year of its ComDate, in date
-                ' order. Invoices sharing a date have no fixed order between them. Every child
+                ' order. Invoices sharing a date keep their old year and number order. Every child
                 ' table is joined on the old ComNo/ComYear, so ComTitle must be updated last;
                 ' moving it earlier breaks the links.
                 .CommandText = "UPDATE ComDetails SET ComNo = b.NewNo, ComYear = b.NewYear " & _
                                 "FROM ComDetails a " & _
-                                "INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(ComDate) ORDER BY ComDate) AS NewNo, YEAR(ComDate) AS NewYear, ComNo, ComYear FROM ComTitle) b ON a.ComNo = b.ComNo AND a.ComYear = b.ComYear; " & _
+                                "INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(ComDate) ORDER BY ComDate, ComYear, ComNo) AS NewNo, YEAR(ComDate) AS NewYear, ComNo, ComYear FROM ComTitle) b ON a.ComNo = b.ComNo AND a.ComYear = b.ComYear; " & _
                                 " " & _
                                 "UPDATE ExpDetails SET ExpNo = b.NewNo, ExpYear = b.NewYear " & _
                                 "FROM ExpDetails a " & _
-                                "INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(ComDate) ORDER BY ComDate) AS NewNo, YEAR(ComDate) AS NewYear, ComNo, ComYear FROM ComTitle) b ON a.ExpNo = b.ComNo AND a.ExpYear = b.ComYear WHERE a.InvTypeNo = 2; " & _
+                                "INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(ComDate) ORDER BY ComDate, ComYear, ComNo) AS NewNo, YEAR(ComDate) AS NewYear, ComNo, ComYear FROM ComTitle) b ON a.ExpNo = b.ComNo AND a.ExpYear = b.ComYear WHERE a.InvTypeNo = 2; " & _
                                 " " & _
                                 "UPDATE PayDetails SET InvNo = b.NewNo, InvYear = b.NewYear " & _
                                 "FROM PayDetails a " & _
-                                "INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(ComDate) ORDER BY ComDate) AS NewNo, YEAR(ComDate) AS NewYear, ComNo, ComYear FROM ComTitle) b ON a.InvNo = b.ComNo AND a.InvYear = b.ComYear WHERE InvType = 'PR'; " & _
+                                "INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(ComDate) ORDER BY ComDate, ComYear, ComNo) AS NewNo, YEAR(ComDate) AS NewYear, ComNo, ComYear FROM ComTitle) b ON a.InvNo = b.ComNo AND a.InvYear = b.ComYear WHERE InvType = 'PR'; " & _
                                 " " & _
                                 "UPDATE JnvTitle SET JnvNo = b.NewNo, JnvYear = b.NewYear, JnvRef = CONVERT(bigint, '206'+SUBSTRING(LTRIM(STR(b.NewYear)),3,2)+LTRIM(STR(b.NewNo))) " & _
                                 "FROM JnvTitle a " & _
-                                "INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(ComDate) ORDER BY ComDate) AS NewNo, YEAR(ComDate) AS NewYear, ComNo, ComYear FROM ComTitle) b ON a.JnvNo = b.ComNo AND a.JnvYear = b.ComYear WHERE COALESCE(SUBSTRING(LTRIM(STR(a.JnvRef)),1,3),0) = '206'; " & _
+                                "INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(ComDate) ORDER BY ComDate, ComYear, ComNo) AS NewNo, YEAR(ComDate) AS NewYear, ComNo, ComYear FROM ComTitle) b ON a.JnvNo = b.ComNo AND a.JnvYear = b.ComYear WHERE COALESCE(SUBSTRING(LTRIM(STR(a.JnvRef)),1,3),0) = '206'; " & _
                                 " " & _
                                 "UPDATE JnvDetails SET JnvNo = b.NewNo, JnvYear = b.NewYear, JnvRef = CONVERT(bigint, '206'+SUBSTRING(LTRIM(STR(b.NewYear)),3,2)+LTRIM(STR(b.NewNo))) " & _
                                 "FROM JnvDetails a " & _
-                                "INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(ComDate) ORDER BY ComDate) AS NewNo, YEAR(ComDate) AS NewYear, ComNo, ComYear FROM ComTitle) b ON a.JnvNo = b.ComNo AND a.JnvYear = b.ComYear WHERE COALESCE(SUBSTRING(LTRIM(STR(a.JnvRef)),1,3),0) = '206'; " & _
+                                "INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(ComDate) ORDER BY ComDate, ComYear, ComNo) AS NewNo, YEAR(ComDate) AS NewYear, ComNo, ComYear FROM ComTitle) b ON a.JnvNo = b.ComNo AND a.JnvYear = b.ComYear WHERE COALESCE(SUBSTRING(LTRIM(STR(a.JnvRef)),1,3),0) = '206'; " & _
                                 " " & _
                                 "UPDATE ComTitle SET ComNo = b.NewNo, ComYear = b.NewYear " & _
                                 "FROM ComTitle a " & _
-                                "INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(ComDate) ORDER BY ComDate) AS NewNo, YEAR(ComDate) AS NewYear, ComNo, ComYear FROM ComTitle) b ON a.ComNo = b.ComNo AND a.ComYear = b.ComYear; "
+                                "INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(ComDate) ORDER BY ComDate, ComYear, ComNo) AS NewNo, YEAR(ComDate) AS NewYear, ComNo, ComYear FROM ComTitle) b ON a.ComNo = b.ComNo AND a.ComYear = b.ComYear; "
                 objConn.Open()
+                Dim SQLTrans As SqlTransaction = objConn.BeginTransaction()
+                .Transaction = SQLTrans
                 Try
                     .ExecuteNonQuery()
+                    SQLTrans.Commit()
                     MsgBox("Renumbering Complete", MsgBoxStyle.Information, "Renumbering")
                 Catch ex As SqlException
+                    If SQLTrans.Connection IsNot Nothing Then SQLTrans.Rollback()
                     MsgBox(ex.Message)
                 End Try
                 objConn.Close()
