@@ -220,6 +220,7 @@ Partial Public Class Purchase
         End With
 
         ' When no row matches, the controls keep the previous invoice's values.
+        Try
         If DR.Read Then
             lblEmpName.Text = "User: " & DR.Item("EmpName")
 
@@ -263,7 +264,10 @@ Partial Public Class Purchase
             End If
 
         End If
-        AlvetraClass.objConn.Close()
+        Finally
+            DR.Close()
+            AlvetraClass.objConn.Close()
+        End Try
         ' Copied after the combo has its value so the currency labels match the loaded invoice.
         lblLL1.Text = cboComCurrency.Text
         lblLL2.Text = cboComCurrency.Text
