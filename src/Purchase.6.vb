@@ -63,14 +63,18 @@ Partial Public Class Purchase
                            "     LEFT OUTER JOIN ViewSumQtyItems d ON a.ProdNumber = d.IteNo " & _
                            "WHERE b.ComNo = @ComNo AND b.ComYear = @ComYear " & _
                            "AND (COALESCE(d.QtyTot, 0) - b.SumQty) > 0; "          '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
-            ' One open connection serves both batches. A failed recalculation only shows its
-            ' message, and the deletion below still runs.
+            ' One open connection serves both batches. A failed recalculation shows its
+            ' message and stops the deletion below; the journal removed above is posted again.
             objConn.Open()
             Try
                 cmd.ExecuteNonQuery()
                 PrgsBar.PerformStep()
             Catch ex As SqlException
                 MessageBox.Show("Error C3/1 " & ex.Message)
+                objConn.Close()
+                Me.PrgsBar.Visible = False
+                SaveInvAsJournal(CInt(txtComNo.Text), CInt(txtComYear.Text))
+                Exit Sub
             End Try
 
 
@@ -444,6 +448,7 @@ Partial Public Class Purchase
             Try
                 .Fill(DT20)
             Catch ex As SqlException
+                MsgBox(ex.Message)
 
             End Try
         End With
