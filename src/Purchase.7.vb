@@ -174,7 +174,7 @@ Partial Public Class Purchase
                         End If
                         UpdateDataGridView = True
                     Catch
-
+                        UpdateDataGridView = True
                     End Try
 
                 End If
@@ -289,7 +289,7 @@ Partial Public Class Purchase
                                     End If
                                 End With
                             Catch
-
+                                UpdateDataGridView = True
                             End Try
                         End If
 
