@@ -262,7 +262,7 @@ Partial Public Class Purchase
         If grdItemDetails.CurrentRow.Cells("Qty").Style.ForeColor = Color.Red Then
             MsgBox("You Can Not Delete This Record!")
         Else
-            If grdItemDetails.CurrentRow.Cells("Description").Value <> "" Then
+            If grdItemDetails.CurrentRow.Cells("Description").Value <> "" OrElse grdItemDetails.CurrentRow.Cells("Qty").Value <> 0 Then
                 Dim CommandDelete As SqlCommand
                 CommandDelete = New SqlCommand
                 With CommandDelete
@@ -280,6 +280,8 @@ Partial Public Class Purchase
                         .ExecuteNonQuery()
                     Catch ex As SqlException
                         MsgBox(ex.Message)
+                        objConn.Close()
+                        Exit Sub
                     End Try
                     objConn.Close()
                 End With
@@ -343,9 +345,8 @@ Partial Public Class Purchase
             lblLL1.Text = cboComCurrency.Text
             lblLL2.Text = cboComCurrency.Text
             lblLL3.Text = cboComCurrency.Text
-            ' The rate is shown with two decimals and later read back from this text. A stored
-            ' rate of 1.23456 is used as 1.23.
-            txtRate.Text = CDec(SelectLastRate(cboComCurrency.SelectedValue)).ToString("n2")
+            ' The rate is shown in full and later read back from this text.
+            txtRate.Text = CDec(SelectLastRate(cboComCurrency.SelectedValue)).ToString()
 
             Dim CommandUpdateCostCurr As SqlCommand
             CommandUpdateCostCurr = New SqlCommand

@@ -459,6 +459,39 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
+    ''' Purchase > New with two lines; the first line's Description cleared takes the line out
+    ''' (its temp row stayed and Save bought it unseen), so Save buys the second line only.
+    ''' </summary>
+    <Fact>
+    Public Sub PurchaseLineWithItsDescriptionClearedIsNotBought()
+        Execute("DELETE FROM Suppliers WHERE SupNo = 506; INSERT INTO Suppliers (SupNo, SupName, Drugstore, IsInactive) VALUES (506, 'Clear Depot', 1, 0)")
+        Execute("DELETE FROM Stock WHERE ProdNumber IN (641, 642); DELETE FROM Items WHERE IteNo IN (641, 642); " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (641, 'Cotton', 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (642, 'Tape', 1, 1, 1, 1, 2, 1, 0, 0, 0, '')")
+        Dim pur = Forms.Purchase
+        pur.Show()
+        PickSupplierWhenShown(506)
+        Dim msgs = Answering(Sub() pur.btnNew.PerformClick())
+        Dim comNo = CInt(pur.txtComNo.Text)
+        pur.txtReference.Text = "INV-80"
+        Dim g = pur.grdItemDetails
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Description", "641")))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Qty", 3)))
+        PressKey(g, Keys.Enter)
+        msgs.AddRange(Answering(Sub() TypeInto(g, 1, "Description", "642")))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 1, "Qty", 2)))
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Description", "")))
+        Assert.Equal("2", pur.txtTotQty.Text)
+
+        msgs.AddRange(Answering(Sub() pur.btnNew.PerformClick()))
+        Assert.True("&New" = pur.btnNew.Text, String.Join(" | ", msgs))
+        Assert.Equal(642, CInt(Scalar("SELECT ProdNumber FROM ComDetails WHERE ComNo = @p0 AND ComYear = @p1", comNo, Now.Year)))
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM ComDetails WHERE ComNo = @p0 AND ComYear = @p1", comNo, Now.Year)))
+        Assert.Null(Scalar("SELECT IteQty FROM Items WHERE IteNo = 641"))
+        pur.Close()
+    End Sub
+
+    ''' <summary>
     ''' Returns > New: supplier from the list, a line entered by code with its quantity, Save. The
     ''' return is written (RetTitle, RetDetails) and the stock on hand falls by the quantity sent
     ''' back.
