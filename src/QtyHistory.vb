@@ -7,6 +7,7 @@ Public Class QtyHistory
     Dim DT As New DataTable
     Dim FormFinishLoad As Boolean = False
     Dim FillQtyDiff As Boolean = False
+    Dim FixFailed As Boolean = False
 
     ''' <summary>
     ''' Escape closes the form only while the close button still carries its "&amp;Close" caption.
@@ -15,7 +16,7 @@ Public Class QtyHistory
         If keyData = Keys.Escape Then
             If btnClose.Text = "&Close" Then btnClose.PerformClick()
         Else
-            Call MyBase.ProcessDialogKey(keyData)
+            Return MyBase.ProcessDialogKey(keyData)
         End If
     End Function
 
@@ -90,12 +91,14 @@ Public Class QtyHistory
             " SELECT * FROM vQtyInOut WHERE TypeNo IN (" & str & ") ORDER BY Date, TypeNo "
             .SelectCommand.Parameters.AddWithValue("@Code", pProdNumber)
             Try
-                ' DT is reused. Clearing it keeps the previous product's or filter's rows out of
-                ' the new result.
-                DT.Clear()
-                .Fill(DT)
+                ' DT is replaced by a new table, which keeps the previous product's or filter's
+                ' rows and columns out of the new result.
+                Dim NewDT As New DataTable
+                .Fill(NewDT)
+                DT = NewDT
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End With
 
@@ -348,13 +351,15 @@ Public Class QtyHistory
             Try
                 ' A new table rather than Clear, because the column set differs from the history
                 ' view. The grid is unbound first so that it rebuilds its columns.
-                DT = New DataTable
-                .Fill(DT)
+                Dim NewDT As New DataTable
+                .Fill(NewDT)
+                DT = NewDT
                 ' Set only after a successful fill. It stays set and enables double-click
                 ' navigation to Stock.
                 FillQtyDiff = True
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End With
 
@@ -475,13 +480,19 @@ Public Class QtyHistory
             "   FROM vAll  " & _
             "   GROUP BY ProdNumber, ExpDate, WareNo "
             .Parameters.AddWithValue("@Code", strCode)
+            Dim tr As SqlTransaction = Nothing
             Try
                 ' objConn must be closed on entry, since Open throws on an open connection and
                 ' only SqlException is caught here. It is closed again whether or not the batch
                 ' fails.
                 objConn.Open()
+                tr = objConn.BeginTransaction()
+                .Transaction = tr
                 .ExecuteNonQuery()
+                tr.Commit()
             Catch ex As SqlException
+                If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
+                FixFailed = True
                 MsgBox(ex.Message)
             End Try
             objConn.Close()
@@ -524,15 +535,17 @@ Public Class QtyHistory
         Dim intResult As Integer = MessageBox.Show("Are you sure you want to fix all the quantities difference?", "Attention", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If intResult = Windows.Forms.DialogResult.Yes Then
             Dim i As Integer
-            ' Every listed product is rebuilt, whatever the grid's sort order. The list is then
-            ' re-queried, so products that now match drop out. FixItemsPriceId runs after all
-            ' rebuilds, which left PriceId at 0.
+            ' Every listed product is rebuilt in turn, whatever the grid's sort order, until one
+            ' fails. The list is then re-queried, so products that now match drop out.
+            ' FixItemsPriceId runs after all rebuilds, which left PriceId at 0.
+            FixFailed = False
             For i = 0 To grd.RowCount - 1
                 FixQuantity(grd.Rows(i).Cells("ProdNumber").Value)
+                If FixFailed Then Exit For
             Next
             Call FillGrdDiffQty()
             FixItemsPriceId()
-            MsgBox("Done")
+            If Not FixFailed Then MsgBox("Done")
         End If
     End Sub
 End Class
