@@ -149,6 +149,7 @@ Partial Public Class Receipts
                 .Fill(DT)
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End With
         With grdDate
