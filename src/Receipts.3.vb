@@ -218,9 +218,11 @@ Partial Public Class Receipts
                         .ExecuteNonQuery()
 
                     Catch ex As SqlException
-                        ' A SQL error is only shown; the loop goes on and the RecSettl row is
-                        ' still written with this CheckId.
+                        ' A SQL error is shown and passed on to the caller, so no RecSettl row is
+                        ' written with this CheckId.
                         MessageBox.Show(ex.Message & "Error 3,1")
+                        objConn.Close()
+                        Throw
                     End Try
                     objConn.Close()
 
@@ -300,6 +302,8 @@ Partial Public Class Receipts
 
                         Catch ex As SqlException
                             MessageBox.Show(ex.Message)
+                            objConn.Close()
+                            Throw
                         End Try
                     End If
                 Next
