@@ -94,13 +94,20 @@ Partial Public Class Receipts
                     objCommand.ExecuteNonQuery()
                 Catch ex As SqlException
                     MessageBox.Show(ex.Message & "Error 1")
+                    objConn.Close()
+                    Exit Sub
                 End Try
                 objConn.Close()
 
                 ' The title row goes in first, then the steps that follow it; the journal receives
                 ' the same number and year.
-                InsertDataToDetails()
-                InsertDataToSettl()
+                Try
+                    InsertDataToDetails()
+                    InsertDataToSettl()
+                Catch ex As SqlException
+                    ' The error was shown where it happened; the save stops there.
+                    Exit Sub
+                End Try
                 AddPoint()
                 GiftCard()
                 SaveInvAsJournal(txtInvNo.Text, txtInvYear.Text, False)
@@ -203,11 +210,17 @@ Partial Public Class Receipts
                     .Parameters.AddWithValue("@Remarks", txtNote.Text)
                     .Parameters.AddWithValue("@ClientName", IIf(txtClientName2.TextLength = 0, DBNull.Value, txtClientName2.Text))
                 End With
+                Dim objOldClient As New SqlCommand("SELECT ClientNo FROM RecTitle WHERE RecNo = @RecNo AND RecYear = @RecYear", objConn)
+                objOldClient.Parameters.AddWithValue("@RecNo", txtInvNo.Text)
+                objOldClient.Parameters.AddWithValue("@RecYear", txtInvYear.Text)
                 objConn.Open()
                 Try
+                    objCommand.Parameters.AddWithValue("@OldClientNo", objOldClient.ExecuteScalar())
                     objCommand.ExecuteNonQuery()
                 Catch ex As SqlException
                     MessageBox.Show(ex.Message)
+                    objConn.Close()
+                    Exit Sub
                 End Try
                 objConn.Close()
 
@@ -217,7 +230,7 @@ Partial Public Class Receipts
                                          "     FROM RecSettl " & _
                                          "     GROUP BY RecNo, RecYear, Type, CardNo " & _
                                          "     HAVING (Type = 7) AND (RecNo = @RecNo) AND (RecYear = @RecYear)) " & _
-                                         "UPDATE Clients SET Points = COALESCE(Points,0) + ((SELECT COALESCE(Amount,0) AS Amount From ViewPCard) / (SELECT COALESCE(PointValue,1) AS PointValue FROM LCard)) WHERE ClientNo = @ClientNo; " & _
+                                         "UPDATE Clients SET Points = COALESCE(Points,0) + COALESCE(((SELECT SUM(Amount) From ViewPCard) / (SELECT COALESCE(PointValue,1) AS PointValue FROM LCard)),0) WHERE ClientNo = @OldClientNo; " & _
                                          "WITH ViewGCard AS " & _
                                          "    (SELECT RecNo, RecYear, Type, SUM(Amount) AS Amount, CardNo " & _
                                          "     FROM RecSettl " & _
@@ -228,8 +241,8 @@ Partial Public Class Receipts
                                          "DELETE FROM RecDetails WHERE RecNo = @RecNo AND RecYear = @RecYear; " & _
                                          "DELETE FROM Checks FROM RecSettl a INNER JOIN Checks b ON a.CheckId = b.CheckId        WHERE a.CheckId <> 0 AND b.TrsNo IS NULL AND b.TrsYear IS NULL AND a.RecNo = @RecNo AND a.RecYear = @RecYear AND a.Type = 5; " & _
                                          "DELETE FROM RecSettl WHERE RecNo = @RecNo AND RecYear = @RecYear; "
-                ' This batch reuses the parameters added for the UPDATE, so @ClientNo is the
-                ' client now on screen. It reverses the old settlement before deleting it. Type 7
+                ' This batch reuses the parameters added for the UPDATE; points go back to
+                ' @OldClientNo, the client saved before the edit. It reverses the old settlement before deleting it. Type 7
                 ' rows add Amount / PointValue back to Clients.Points: 50 paid at a PointValue of
                 ' 0.5 restores 100 points, and a null PointValue divides by 1. Type 8 rows add
                 ' their sum back to GCard.PayAmount per CardNo. Both steps read RecSettl, so they
@@ -240,13 +253,20 @@ Partial Public Class Receipts
                     objCommand.ExecuteNonQuery()
                 Catch ex As SqlException
                     MessageBox.Show(ex.Message)
+                    objConn.Close()
+                    Exit Sub
                 End Try
                 objConn.Close()
 
                 ' The receipt is rebuilt from the grid and settlement table as they stand now; the
                 ' batch above has already removed the old rows.
-                InsertDataToDetails()
-                InsertDataToSettl()
+                Try
+                    InsertDataToDetails()
+                    InsertDataToSettl()
+                Catch ex As SqlException
+                    ' The error was shown where it happened; the save stops there.
+                    Exit Sub
+                End Try
                 AddPoint()
                 GiftCard()
                 SaveInvAsJournal(txtInvNo.Text, txtInvYear.Text, False)
@@ -291,7 +311,7 @@ Partial Public Class Receipts
                                          "     FROM RecSettl " & _
                                          "     GROUP BY RecNo, RecYear, Type, CardNo " & _
                                          "     HAVING (Type = 7) AND (RecNo = @RecNo) AND (RecYear = @RecYear)) " & _
-                                         "UPDATE Clients SET Points = COALESCE(Points,0) + ((SELECT COALESCE(Amount,0) AS Amount From ViewPCard) / (SELECT COALESCE(PointValue,1) AS PointValue FROM LCard)) WHERE ClientNo = @ClientNo; " & _
+                                         "UPDATE Clients SET Points = COALESCE(Points,0) + COALESCE(((SELECT SUM(Amount) From ViewPCard) / (SELECT COALESCE(PointValue,1) AS PointValue FROM LCard)),0) WHERE ClientNo = @ClientNo; " & _
                                          "WITH ViewGCard AS " & _
                                          "    (SELECT RecNo, RecYear, Type, SUM(Amount) AS Amount, CardNo " & _
                                          "     FROM RecSettl " & _
@@ -316,13 +336,16 @@ Partial Public Class Receipts
                 objCommand.ExecuteNonQuery()
             Catch ex As SqlException
                 MessageBox.Show(ex.Message)
+                objConn.Close()
+                SaveInvAsJournal(txtInvNo.Text, txtInvYear.Text, False)
+                Exit Sub
             End Try
             objConn.Close()
             InsertLog(Me.Name, "Delete Receipt: " & txtInvNo.Text & "/" & txtInvYear.Text & " Date: " & txtRecDate.Value.Date & " Client: " & txtClientName.Text.Replace("'", "") & " Total: " & txtTotal.Text & "  " & cboCurrency.Text, False)
             Me.BindingContext(DVTitle).Position = CurrentRec
             FillReceiptTitles()
             BindFields()
-            objCurrencyManager.Position = objCurrencyManager.Count - 1
+            Me.BindingContext(DVTitle).Position = CurrentRec
             ShowPosition()
             FillgrdRecDetails()
             FillgrdDate()

@@ -754,6 +754,29 @@ Public Class SaleTests
         Assert.Empty(Seen)
     End Sub
 
+    ''' <summary>
+    ''' A receipt paid in cash, the middle one of three, deleted: the client keeps his points (the
+    ''' reversal of points paid, none here, set them to NULL) and the receipt before it is shown
+    ''' (the form jumped to the last one).
+    ''' </summary>
+    <Fact>
+    Public Sub ReceiptDeletedKeepsTheClientsPoints()
+        Exec("DELETE FROM Clients WHERE ClientNo = 6; INSERT INTO Clients (ClientNo, ClientName, OrgNo, Discount, MaxLimit, Days, Points, IsInactive) VALUES (6, N'Samir Aoun', 0, 0, 0, 0, 40, 0)")
+        Dim year = Date.Today.Year, no = CInt(Scalar("SELECT COALESCE(MAX(RecNo),0) + 1 FROM RecTitle WHERE RecYear = @p0", year))
+        For n = no To no + 2
+            Exec("INSERT INTO RecTitle (RecNo, RecYear, RecDate, RecCurrency, RecLowRate, ClientNo, OrgNo, RecTotal, RecGlobalDisc, EmpNo, TWareNo) VALUES (@p0, @p1, @p2, 1, 1, 6, 0, 700, 0, 1, 1); " &
+                 "INSERT INTO RecSettl (Amount, CardNo, CheckId, CurrNo, Rate, RecNo, RecYear, Type) VALUES (700, 0, 0, 1, 1, @p0, @p1, 1)", n, year, Now)
+        Next
+        Dim r = Open(New Receipts)
+        r.FindReceipt(no + 1, year)
+        Answers.Enqueue(DialogResult.Yes)
+        r.btnDelete.PerformClick()
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM RecTitle WHERE RecNo = @p0 AND RecYear = @p1", no + 1, year)))
+        Assert.Equal(40D, CDec(Scalar("SELECT COALESCE(Points, -1) FROM Clients WHERE ClientNo = 6")))
+        Assert.Equal(CStr(no), r.txtInvNo.Text)
+        Assert.Equal({"Delete: Are You Sure You Want To Delete This Record?"}, Seen)
+    End Sub
+
     <Fact>
     Public Sub ReceiptPrintedWithItsPayment()
         If Scalar("SELECT COUNT(*) FROM Clients WHERE ClientNo = 5") = 0 Then
