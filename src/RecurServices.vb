@@ -34,6 +34,7 @@ Public Class RecurServices
             DVTitle = New DataView(objDataTable)
         Catch thisException As SqlException
             MsgBox(thisException.Message)
+            DVTitle = New DataView(objDataTable)
         End Try
 
         ' BindingContext keeps one CurrencyManager per data source. FillTitle builds a new DVTitle
@@ -494,6 +495,8 @@ Public Class RecurServices
                     .ExecuteNonQuery()
                 Catch thisException As SqlException
                     MessageBox.Show(thisException.Message)
+                    objConn.Close()
+                    Exit Sub
                 End Try
                 objConn.Close()
             End With
@@ -527,6 +530,8 @@ Public Class RecurServices
                     .ExecuteNonQuery()
                 Catch thisException As SqlException
                     MsgBox(thisException.Message)
+                    objConn.Close()
+                    Exit Sub
                 End Try
                 objConn.Close()
             End With
@@ -683,6 +688,7 @@ Public Class RecurServices
                 Try
                     .ExecuteNonQuery()
                 Catch thisException As SqlException
+                    MessageBox.Show(thisException.Message)
                 End Try
                 objConn.Close()
             End With
