@@ -325,8 +325,8 @@ Public Class Remarks
             btnDelete.Enabled = False
             btnPrint.Enabled = False
         Else
-            btnModify.Enabled = True
-            btnDelete.Enabled = True
+            btnModify.Enabled = CDbl(pCurrentSecurity.Substring(101, 1)) <> 0
+            btnDelete.Enabled = CDbl(pCurrentSecurity.Substring(102, 1)) <> 0
             btnPrint.Enabled = True
         End If
     End Sub
@@ -553,8 +553,8 @@ Public Class Remarks
             btnModify.Text = "&Modify"
             btnModify.Image = My.Resources.Modif
             btnClose.Text = "&Close"
-            btnNew.Enabled = True
-            btnDelete.Enabled = True
+            btnNew.Enabled = CDbl(pCurrentSecurity.Substring(100, 1)) <> 0
+            btnDelete.Enabled = CDbl(pCurrentSecurity.Substring(102, 1)) <> 0
             btnPrint.Enabled = True
             cboStatus.Enabled = False
             txtRemark.ReadOnly = True
@@ -581,9 +581,9 @@ Public Class Remarks
                 btnModify.Text = "&Modify"
                 btnModify.Image = My.Resources.Modif
                 btnClose.Text = "&Close"
-                btnNew.Enabled = True
-                btnModify.Enabled = True
-                btnDelete.Enabled = True
+                btnNew.Enabled = CDbl(pCurrentSecurity.Substring(100, 1)) <> 0
+                btnModify.Enabled = CDbl(pCurrentSecurity.Substring(101, 1)) <> 0
+                btnDelete.Enabled = CDbl(pCurrentSecurity.Substring(102, 1)) <> 0
                 btnPrint.Enabled = True
                 cboStatus.Enabled = False
                 txtRemark.ReadOnly = True
@@ -860,7 +860,7 @@ Public Class Remarks
 
         If dt.Rows.Count > 0 Then
             txtClientName.Text = dt.Rows(0).Item("ClientName")
-            txtSalesmanName.Text = dt.Rows(0).Item("ManName")
+            txtSalesmanName.Text = dt.Rows(0).Item("ManName").ToString()
             txtFinancialNo.Text = dt.Rows(0).Item("FinancialNo")
         Else
             txtClientName.Text = ""
