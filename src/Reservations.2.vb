@@ -77,6 +77,8 @@ Partial Public Class Reservations
                 MsgBox(ex.Message.ToString)
                 setMyCursor(Me, False)
                 Me.btnStop.Visible = False
+                Me.btnRefresh.Enabled = True
+                pPanel.AutoScroll = True
                 Exit Sub
             End Try
         End With
