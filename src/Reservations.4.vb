@@ -23,7 +23,9 @@ Partial Public Class Reservations
 
             ' Paints straight onto the panel surface. Nothing keeps this, so the next repaint of
             ' the panel replaces it.
-            PanelAllMap.CreateGraphics.Clear(Color.White)
+            Using g As Graphics = PanelAllMap.CreateGraphics
+                g.Clear(Color.White)
+            End Using
 
             'One way to do the selection
             For Each ctrl In PanelAllMap.Controls
@@ -250,8 +252,8 @@ Partial Public Class Reservations
         MaxH = CInt(AreaSizeX / SeatSizeX)
         MaxV = CInt(AreaSizeY / SeatSizeY)
 
-        NewButtonSizeH = CInt((PanelTest.Size.Width - MaxV) / MaxV)
-        NewButtonSizeV = CInt((PanelTest.Size.Height - MaxH) / MaxH)
+        NewButtonSizeH = CInt((PanelTest.Size.Width - MaxH) / MaxH)
+        NewButtonSizeV = CInt((PanelTest.Size.Height - MaxV) / MaxV)
         ' Each seat is capped at 40 pixels in either direction.
         If NewButtonSizeH > 40 Then NewButtonSizeH = 40
         If NewButtonSizeV > 40 Then NewButtonSizeV = 40
@@ -314,7 +316,8 @@ Partial Public Class Reservations
 
     Private Sub DeleteAllSeats(ByRef pPanel As Panel)
         Dim btn As Button
-        For Each btn In pPanel.Controls
+        For i As Integer = pPanel.Controls.Count - 1 To 0 Step -1
+            btn = CType(pPanel.Controls(i), Button)
             If btn.BackColor = Color.Blue Then
                 pPanel.Controls.Remove(btn)
             End If
@@ -322,7 +325,7 @@ Partial Public Class Reservations
 
     End Sub
 
-    Private Sub SaveBtnLocations2(ByRef pPanel As Panel, ByVal pParaCatNo As Integer)
+    Private Sub SaveBtnLocations2(ByRef pPanel As Panel, ByVal pParaCatNo As Integer, ByVal pParaSectorNo As Integer)
         Dim strSql As String
         Dim btn As Button
         Dim comm As SqlClient.SqlCommand
@@ -345,7 +348,7 @@ Partial Public Class Reservations
                     "VALUES('" & btn.Text.Replace("'", "''") & "'," & _
                     btn.Location.X.ToString & "," & _
                     btn.Location.Y.ToString & "," & _
-                    CStr(pParaCatNo) & "); "
+                    CStr(pParaCatNo) & "," & CStr(pParaSectorNo) & "); "
 
 
             End If
@@ -365,7 +368,7 @@ Partial Public Class Reservations
             "INNER JOIN SeatLocation b" & _
             "      ON a.Seat = b.Seat AND a.CategNo = b.CategNo AND a.SectorNo = b.SectorNo " & _
             " INSERT INTO SeatLocation (Seat, LocatX, LocatY, CategNo, SectorNo) " & _
-            "SELECT a.Seat, a.LocatX, a.LocatY, a.CategNo " & _
+            "SELECT a.Seat, a.LocatX, a.LocatY, a.CategNo, a.SectorNo " & _
             "FROM @SeatLocationTemp a " & _
             "LEFT OUTER JOIN SeatLocation b" & _
             "      ON a.Seat = b.Seat AND a.CategNo = b.CategNo AND a.SectorNo = b.SectorNo " & _
