@@ -52,7 +52,7 @@ Partial Public Class Reservations
     ''' The list is cleared first, so selecting all twice never adds a seat twice.
     ''' </summary>
     Private Sub btnSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectAll.Click
-        Dim btn As Button
+        Dim btn As Control
         SelectedButtonToMove.Clear()
         For Each btn In PanelAllMap.Controls
             If TypeOf btn Is Button Then

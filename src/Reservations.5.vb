@@ -57,8 +57,8 @@ Partial Public Class Reservations
         ' Seats are matched to buttons by Name, so button names must equal the Seat text. Only the
         ' first button with that name is coloured: cyan for unsold, orange for sold.
         For i As Integer = 0 To objTable.Rows.Count - 1
-            For Each B As Button In pPanel.Controls
-                If B.Name = objTable.Rows(i)("Seat") Then
+            For Each B As Control In pPanel.Controls
+                If TypeOf B Is Button AndAlso B.Name = objTable.Rows(i)("Seat") Then
                     If pNotSold Then B.BackColor = Color.Cyan Else B.BackColor = Color.Orange
                     Exit For
                 End If
@@ -79,8 +79,8 @@ Partial Public Class Reservations
             btnReserve.Enabled = False : btnConfirm.Enabled = False
             btnCancel.Enabled = False : btnRefresh.Enabled = False : btnModify.Enabled = False
             PanelTitle.Enabled = False
-            For Each SeatButton As Button In PanelAllMap.Controls
-                If SeatButton.Visible = False Then
+            For Each SeatButton As Control In PanelAllMap.Controls
+                If TypeOf SeatButton Is Button AndAlso SeatButton.Visible = False Then
                     ' Tag 7 and pink mark the buttons that were hidden when edit mode began.
                     SeatButton.Visible = True : SeatButton.Tag = 7 : SeatButton.BackColor = Color.Pink
                 End If
