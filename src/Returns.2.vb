@@ -76,6 +76,8 @@ Partial Public Class Returns
         Catch myException As SqlException
             MsgBox(myException.Message)
             objConn.Close()
+            DV = New DataView(DT)
+            objCurrencyManager = CType(Me.BindingContext(DV), CurrencyManager)
             Exit Sub
         End Try
 
@@ -159,10 +161,10 @@ Partial Public Class Returns
         objCommand = New SqlCommand
         With objCommand
             .Connection = objConn
-            .CommandText = "SELECT Count(*) AS Nbr FROM " & strTbName & _
+            .CommandText = "SELECT COALESCE(SUM(Nbr), 0) AS Nbr FROM (SELECT Count(*) AS Nbr FROM " & strTbName & _
             " GROUP BY ProdNumber, StationId, " & strColName & "No, " & strColName & "Year" & _
             " HAVING   " & strColName & "No = @InvNo AND " & strColName & _
-            "Year = @InvYear " & strSqlStationId
+            "Year = @InvYear " & strSqlStationId & ") g"
 
             .Parameters.AddWithValue("@InvNo", Me.txtInvNo.Text)
             .Parameters.AddWithValue("@InvYear", Me.txtInvYear.Text)
@@ -173,7 +175,7 @@ Partial Public Class Returns
 
         objConn.Close()
 
-        ' ExecuteScalar returns nothing when no group matches, which leaves the text empty. The
+        ' If ExecuteScalar returns nothing, the text is left empty. The
         ' empty text is shown as 0.
         If txtTotItems.Text.Length = 0 Then txtTotItems.Text = 0
 
@@ -210,7 +212,7 @@ Partial Public Class Returns
             Me.txtReference.Text = DT.Rows(objCurrencyManager.Position).Item("RetRef")
             Me.txtDate.Value = DT.Rows(objCurrencyManager.Position).Item("RetDate")
             Me.txtRate.Text = DT.Rows(objCurrencyManager.Position).Item("RetLowRate")
-            Me.txtSupName.Text = DT.Rows(objCurrencyManager.Position).Item("SupName")
+            Me.txtSupName.Text = DT.Rows(objCurrencyManager.Position).Item("SupName").ToString
             txtSupNoHiden.Text = DT.Rows(objCurrencyManager.Position).Item("SupNo")
             Me.txtTotal.Text = CDec(DT.Rows(objCurrencyManager.Position).Item("RetTotal")).ToString("n2")
             txtTotalVAT.Text = CDec(DT.Rows(objCurrencyManager.Position).Item("RetTotalVat")).ToString("n2")
@@ -255,6 +257,7 @@ Partial Public Class Returns
             ' The key order (year, number) must match the sort set just above. Find returns -1
             ' when there is no match.
             RowIndex = DV.Find(New Object() {pRetYear, pRetNo})
+            If RowIndex = -1 Then Exit Sub
             objCurrencyManager.Position = RowIndex 'Move the Currency Manager to the row specified by RowIndex
 
             Call ShowPosition()
