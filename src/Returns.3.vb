@@ -108,11 +108,12 @@ Partial Public Class Returns
                 ' Per line, Total = Cost*Qty*(100-Discount)/100*(100-glbDisc)/100. The leading
                 ' /100 takes the place of the missing final /100. Example: Cost 10, Qty 3,
                 ' Discount 10, glbDisc 5 gives 0.3*90/100*95 = 25.65, which is 30 * 0.90 * 0.95.
-                ' TotalVAT applies Vat% on top of that: with Vat 11 it is 2.8215. COALESCE turns
-                ' an empty sum into 0.
+                ' TotalVAT applies Vat% on top of that: with Vat 11 it is 2.8215. TotalWithVAT is
+                ' the Total of the lines that carry VAT, whatever the rate: the journal and the VAT
+                ' report take it as the taxed part of Total. COALESCE turns an empty sum into 0.
                 .CommandText = "SELECT " & _
                                "  COALESCE(SUM(((Cost * Quantity / 100) * (100 - Discount) / 100) * (100 - @glbDisc)), 0) AS Total, " & _
-                               "  COALESCE(SUM(((Cost * Quantity / 100) * (100 - Discount) * Vat / 10 / 100) * (100 - @glbDisc)), 0) AS TotalWithVAT, " & _
+                               "  COALESCE(SUM(((Cost * Quantity / 100) * (100 - Discount) * (CASE WHEN Vat <> 0 THEN 1 ELSE 0 END) / 100) * (100 - @glbDisc)), 0) AS TotalWithVAT, " & _
                                "  COALESCE(SUM(((Cost * Quantity / 100) * (100 - Discount) * Vat / 100 / 100) * (100 - @glbDisc)), 0) AS TotalVAT, " & _
                                "  COALESCE(SUM((((Cost + (Cost / 100 * Vat)) * Quantity / 100) * (100 - Discount) / 100) * (100 - @glbDisc)), 0) AS TotalTTC, " & _
                                "  COALESCE(SUM((Cost * Quantity / 100) * (100 - Discount)), 0) AS TotalProfit, " & _
@@ -211,7 +212,7 @@ Partial Public Class Returns
         If pCurrentSecurity.Substring(17, 1) = 0 Then btnDelete.Enabled = False
 
         txtDate.Enabled = False
-        txtReference.ReadOnly = False
+        txtReference.ReadOnly = True
         cboCurrency.Enabled = False
         GroupBox1.Enabled = False
 
