@@ -160,9 +160,10 @@ Partial Public Class Returns
                     .AddWithValue("@ComYear", txtComYear.Text)
                     .AddWithValue("@ComRef", txtComRef.Text)
                 End With
-                ' The statements below run on one open connection without a transaction, so if one
-                ' fails and exits, the ones before it stay applied.
+                ' The statements below run in one transaction on one open connection, so if one
+                ' fails and exits, closing the connection rolls back the ones before it.
                 objConn.Open()
+                .Transaction = objConn.BeginTransaction()
                 .CommandText = "INSERT INTO RetTitle " & _
                 " (RetNo, RetYear, RetRef, SupNo, RetDate, RetCurrency, RetLowRate, RetTotalTtc," & _
                 " RetTotalVat, RetTotal, RetTotalWithVat, RetGlobalDisc, EmpNo, Note," & _
@@ -295,6 +296,8 @@ Partial Public Class Returns
                         MessageBox.Show("Error R14.3 " & ex.Message)
                     End Try
                 End If
+
+                .Transaction.Commit()
 
                 ' The SQL fragments are passed as text. Out lines reduce the quantity on hand and
                 ' In lines add the absolute quantity. Both read this return by number and year, so
