@@ -484,20 +484,24 @@ Partial Public Class Returns
 
                 ' Update Qty to exist in Items Less Qty in Return
                 UpdateQtyExistInItems(txtInvNo.Text, txtInvYear.Text, "+ b.SumQuantity", "AND b.RetType = 'Out'", "VReturnD", "")
-                ' Takes away the quantity effect of the lines before they are deleted. Nothing
-                ' re-adds it afterwards.
+                ' Takes away the quantity effect of the lines before they are deleted. Only a
+                ' failed delete re-adds it.
                 UpdateQtyExistInItems(txtInvNo.Text, txtInvYear.Text, "- ABS(b.SumQuantity)", "AND b.RetType = 'In'", "VReturnD", "")
 
                 ' Delete Invoice
                 .CommandText = "DELETE FROM RetTitle   WHERE RetNo = @RetNo AND RetYear = @RetYear; " & _
                                "DELETE FROM RetDetails WHERE RetNo = @RetNo AND RetYear = @RetYear; "
-                ' The title and the lines are deleted in one batch. A failure is reported, and the
-                ' connection is still closed below.
+                ' The title and the lines are deleted in one batch. A failure is reported, the
+                ' quantity effect is applied again and the connection is closed.
                 Try
                     .ExecuteNonQuery()
                     PrgsBar.PerformStep()
                 Catch sqlExc As SqlException
                     MessageBox.Show("Error R1/5 " & sqlExc.Message)
+                    UpdateQtyExistInItems(txtInvNo.Text, txtInvYear.Text, "- b.SumQuantity", "AND b.RetType = 'Out'", "VReturnD", "")
+                    UpdateQtyExistInItems(txtInvNo.Text, txtInvYear.Text, "+ ABS(b.SumQuantity)", "AND b.RetType = 'In'", "VReturnD", "")
+                    objConn.Close()
+                    Exit Sub
                 End Try
                 objConn.Close()
             End With
