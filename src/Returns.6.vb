@@ -267,7 +267,7 @@ Partial Public Class Returns
                 "GROUP BY RetTitle.RetNo, RetTitle.RetYear, Suppliers.SupName, STR(DAY(RetTitle.RetDate), 2) + '/' + STR(MONTH(RetTitle.RetDate), 2) " &
                 "         + '/' + STR(YEAR(RetTitle.RetDate), 4), Currencys.CurrSymb, RetTitle.RetTotal, RetTitle.RetTotalVat, RetTitle.RetTotalTtc, Stock.ProdName, " &
                 "         STR(MONTH(RetDetails.ExpDate), 2) + '/' + STR(YEAR(RetDetails.ExpDate), 4), RetDetails.Discount, RetDetails.Cost, RetDetails.Vat, " &
-                "         ROUND((RetDetails.Cost * RetDetails.Quantity / 100) * (100 - RetDetails.Discount), 4), RetDetails.ProdNumber, " &
+                "         RetDetails.ProdNumber, " &
                 "         COALESCE (Form.FormName + '-' + SUBSTRING(WeightVol.VolName, 0, 2), 'N\A') + '' + LTRIM(SUBSTRING(STR(YEAR(Stock.IntroDate), 4), 3, 2)), RetTitle.RetGlobalDisc, RetTitle.ComRef " &
                 "HAVING      RetTitle.RetNo = @RetNo AND RetTitle.RetYear = @RetYear " &
                 "ORDER BY RetDetails.ProdNumber "
@@ -279,7 +279,9 @@ Partial Public Class Returns
             DA2.Fill(DT2)
         Catch ex As SqlException
             MsgBox(ex.Message)
+            Exit Sub
         End Try
+        If DT2.Rows.Count = 0 Then Exit Sub
 
 
         pReport = New CrReturn
@@ -371,6 +373,7 @@ Partial Public Class Returns
                             .ExecuteNonQuery()
                         Catch Err As OleDb.OleDbException
                             MessageBox.Show(Err.Message & " 2.2")
+                            DoExport = False
                         End Try
                         AccessConnExport.Close()
                     Else
