@@ -93,6 +93,8 @@ Partial Public Class Returns
                 .ExecuteNonQuery()
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                objConn.Close()
+                Exit Sub
             End Try
             objConn.Close()
         End With
@@ -306,7 +308,7 @@ Partial Public Class Returns
     End Sub
 
     Private Sub btnChangeTotals_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnChangeTotals.MouseEnter
-        Dim ToolTip As New ToolTip()
+        Static ToolTip As New ToolTip()
         ToolTip.SetToolTip(btnChangeTotals, "Change Return Totals")
     End Sub
 
