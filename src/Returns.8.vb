@@ -192,10 +192,18 @@ Partial Public Class Returns
                 ' the message box. objConn must be closed on entry, because SqlConnection.Open
                 ' throws on a connection that is already open.
                 objConn.Open()
+                Dim objTrans As SqlTransaction = objConn.BeginTransaction()
+                .Transaction = objTrans
                 Try
                     ' In delete mode, the rows returned by the trailing SELECTs are discarded.
                     .ExecuteNonQuery()
+                    objTrans.Commit()
                 Catch ex As SqlException
+                    Try
+                        objTrans.Rollback()
+                    Catch
+                        ' The server may already have ended the transaction.
+                    End Try
                     ' A SqlException is shown to the user, for example "Error in Return 45/2023:"
                     ' with the server message on the next line. It is not rethrown, so the method
                     ' returns normally.
