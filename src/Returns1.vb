@@ -15,7 +15,7 @@ Partial Public Class Returns
         'SelectedRows.Item(0)Cells("Code").Value        =>      Item This Is The "SelectedRow Index" Always 0 For  "Selected Cell" 
 
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
-            If grdDetails.RowCount <> 0 Then
+            If grdDetails.RowCount <> 0 AndAlso e.RowIndex >= 0 Then
                 Select Case grdDetails.Columns.Item(grdDetails.CurrentCell.ColumnIndex).Name
                     Case "grdbtnStock"
                         ' With BelbeNor and a company reference set, stock picking is blocked.
