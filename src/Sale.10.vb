@@ -58,13 +58,17 @@ Partial Public Class Sale
                             ' the value pRetrieveOldValues returns and nothing is saved.
                             If DRow.Cells("Type").Value = "Sale" And DRow.Cells("Qty").Value <= 0 Then
                                 MsgBox("Quantity Can Not Be Less Than or Equal To Zero", MsgBoxStyle.Information, "Attention")
+                                UpdateDataGridView = False
                                 DRow.Cells("Qty").Value = pRetrieveOldValues(grdDetails, "Sale", "Quantity")
+                                UpdateDataGridView = True
                                 DRow.Cells("Qty").Selected = True
                                 grdDetails.Focus()
                                 CalculateTotals(False)
                             ElseIf DRow.Cells("Type").Value = "Return" And DRow.Cells("Qty").Value >= 0 Then
                                 MsgBox("Quantity Can Not Be More Than or Equal To Zero", MsgBoxStyle.Information, "Attention")
+                                UpdateDataGridView = False
                                 DRow.Cells("Qty").Value = pRetrieveOldValues(grdDetails, "Sale", "Quantity")
+                                UpdateDataGridView = True
                                 DRow.Cells("Qty").Selected = True
                                 grdDetails.Focus()
                                 CalculateTotals(False)
@@ -130,6 +134,8 @@ Partial Public Class Sale
                             .ExecuteNonQuery()
                         Catch sqlErr As SqlException
                             MessageBox.Show(sqlErr.Message)
+                            objConn.Close()
+                            Exit Sub
                         End Try
                         objConn.Close()
                     End With
