@@ -84,15 +84,15 @@ Partial Public Class Sale
                                        " b.BrandNo, c.BrandName, d.PriceType FROM BillDetails a LEFT OUTER JOIN Stock b ON a.ProdNumber = b.ProdNumber " & _
                                        "                    LEFT OUTER JOIN Brands c ON b.BrandNo = c.BrandNo " & _
                                        "                   LEFT OUTER JOIN TestTitle d ON LTRIM(STR(a.BillYear))+LTRIM(STR(a.BillNo)) = d.InvRef" & _
-                                       " WHERE b.Production = 1 AND a.BillNo = @BillNo AND a.BillYear = @BillYear) " & _
+                                       " WHERE b.Production = 1 AND a.BillNo = @BillNo AND a.BillYear = @BillYear AND a.IsReturn = @IsReturn) " & _
                                        " ,v3 AS" & _
                                        " ( SELECT DISTINCT (CASE WHEN b.BrandNo IS NULL THEN a.BrandNo ELSE 0 END) AS BrandNo FROM v1 a LEFT OUTER JOIN v2 b ON a.ProdNumber = b.ProdNumber) " & _
                                        " ,v4 AS" & _
                                        " ( SELECT a.BillNo, a.BillYear, (CASE WHEN b.BrandNo IS NULL THEN a.BrandName ELSE a.ProdName END) AS ProdName, SUM(a.Quantity) AS Quantity, " & _
-                                       "       SUM((a.Sale*(100-a.Discount)/100)*a.Quantity) AS Sale, (CASE WHEN PriceType = 1 THEN 'Regular' ELSE 'NSSF' END) AS PriceType, 0 AS IsReturn FROM v2 a" & _
+                                       "       SUM((a.Sale*(100-a.Discount)/100)*a.Quantity) AS Sale, (CASE WHEN PriceType = 1 THEN 'Regular' ELSE 'NSSF' END) AS PriceType, @IsReturn AS IsReturn FROM v2 a" & _
                                        " LEFT OUTER JOIN v3 b ON a.BrandNo = b.BrandNo GROUP BY a.BillNo, a.BillYear, b.BrandNo, a.PriceType, (CASE WHEN b.BrandNo IS NULL THEN a.BrandName ELSE a.ProdName END))" & _
                                        " " & _
-                                       " SELECT LTRIM(STR(a.BillNo)) + '/' + LTRIM(STR(a.BillYear)) AS InvNo, COALESCE(a.ClientName, c.ClientName) AS ClientName, " & _
+                                       " SELECT " & strBillRef & " AS InvNo, COALESCE(a.ClientName, c.ClientName) AS ClientName, " & _
                                        " 		CONVERT(VARCHAR(max),c.Address) AS Address, LTRIM(c.Ph1 + ' ' + c.Ph2) AS Phone, a.BillDate AS Date, " & _
                                        " 		d.CurrSymb, a.BillRealTotal AS Total, a.BillTotal, a.BillTotalVat, a.BillTotalTtc, " & _
                                        " 		b.ProdName, b.Quantity AS Quantity, NULL AS Expiry, 0.00 AS Discount, b.Sale, " & _
@@ -119,6 +119,7 @@ Partial Public Class Sale
 
                 Catch se As SqlException
                     MsgBox(se.Message)
+                    Exit Sub
                 End Try
 
             End With
