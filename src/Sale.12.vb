@@ -142,7 +142,7 @@ Partial Public Class Sale
                         & "       AND COALESCE(a.IsReturn,0) = " & IIf(IsReturn = False, "0", "1") & " "
 
             With .Parameters
-                .AddWithValue("@Rate", txtRate.Text)
+                .AddWithValue("@Rate", CDec(txtRate.Text))
                 .AddWithValue("@BillNo", txtInvNo.Text)
                 .AddWithValue("@BillYear", txtInvYear.Text)
                 .AddWithValue("@StationId", PcName & "Sale")
