@@ -20,6 +20,7 @@ Partial Public Class Sale
                 Dim TotSales As Double = 0
                 Dim PointsSetl As Double = 0
                 Dim PointsSettlPrv As Double = 0
+                Dim blnTotalsOk As Boolean = True
 
                 Dim objDAClientSales As New SqlClient.SqlDataAdapter
                 Dim objDAClientSetl As New SqlClient.SqlDataAdapter
@@ -47,6 +48,7 @@ Partial Public Class Sale
                         .Fill(objDTClientSales)
                     Catch objException As SqlClient.SqlException
                         MsgBox(objException.Message)
+                        blnTotalsOk = False
                     End Try
                 End With
                 ' With no bills this year there is no row, and TotSales stays 0.
@@ -76,6 +78,7 @@ Partial Public Class Sale
                         .Fill(objDTClientSetl)
                     Catch objException As SqlClient.SqlException
                         MsgBox(objException.Message)
+                        blnTotalsOk = False
                     End Try
                 End With
                 If objDTClientSetl.Rows.Count Then
@@ -102,6 +105,7 @@ Partial Public Class Sale
                         .Fill(objDTClientSetlPrv)
                     Catch objException As SqlClient.SqlException
                         MsgBox(objException.Message)
+                        blnTotalsOk = False
                     End Try
                 End With
                 If objDTClientSetlPrv.Rows.Count Then
@@ -142,6 +146,9 @@ Partial Public Class Sale
                             TextDisc = ", Discount = " & .Rows(0).Item("Discount2")
                         ElseIf TotSales >= .Rows(0).Item("PointDisc3") Then
                             TextDisc = ", Discount = " & .Rows(0).Item("Discount3")
+                        End If
+                        If Not blnTotalsOk Then
+                            TextDisc = ""
                         End If
 
                         Dim PointSet As Double = 0
@@ -386,7 +393,7 @@ Partial Public Class Sale
                     With .SelectCommand
                         .Connection = objConn
                         ' Rest is the part of the card not yet spent.
-                        .CommandText = "SELECT (Amount - PayAmount) AS Rest " & _
+                        .CommandText = "SELECT (Amount - COALESCE(PayAmount, 0)) AS Rest " & _
                                        "FROM GCard WHERE CardNo = @CardNo"
                         .Parameters.AddWithValue("@CardNo", AlvetraClass.pStrLCard)
                     End With
