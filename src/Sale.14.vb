@@ -161,7 +161,7 @@ Partial Public Class Sale
             Dim intRow As Integer = 0
             ' On a zero-quantity row, when other rows exist, the Qty cell of the row above is
             ' selected.
-            If Me.grdDetails.CurrentRow.Cells("Qty").Value = 0 AndAlso Me.grdDetails.RowCount > 1 Then
+            If Me.grdDetails.CurrentRow.Cells("Qty").Value = 0 AndAlso Me.grdDetails.RowCount > 1 AndAlso Me.grdDetails.CurrentRow.Index > 0 Then
                 Me.grdDetails.CurrentCell = Me.grdDetails.Rows(Me.grdDetails.CurrentRow.Index - 1).Cells("Qty")
             End If
             intRow = Me.grdDetails.CurrentRow.Index
@@ -199,13 +199,14 @@ Partial Public Class Sale
             Dim intUnits As Integer = 0
             With cmd
                 .Connection = objConn
-                .CommandText = "SELECT Units FROM Stock WHERE ProdNumber = @ProdNumber "
+                .CommandText = "SELECT COALESCE(Units, 0) FROM Stock WHERE ProdNumber = @ProdNumber "
                 .Parameters.AddWithValue("@ProdNumber", Me.grdDetails.CurrentRow.Cells("Code").Value)
                 Try
                     objConn.Open()
-                    ' CInt of Nothing is 0, so a product missing from Stock shows no unit dialog.
+                    ' CInt of Nothing is 0, so a product missing from Stock, like one with no
+                    ' Units, shows no unit dialog.
                     intUnits = CInt(.ExecuteScalar)
-                Catch ex As SqlException
+                Catch ex As Exception
                     ' Close on a closed connection does nothing, so the second Close below has no
                     ' effect after an error.
                     objConn.Close()
@@ -244,12 +245,12 @@ Partial Public Class Sale
             .Connection = objConn
             ' The new Id is one above the current maximum, or 1 on an empty table, computed in the
             ' same batch as the insert. TInvNo and TInvYear repeat the bill number and year.
-            .CommandText = "DECLARE @IntId int " & _
-                           "BEGIN SET @IntId = (SELECT COALESCE(MAX(Id), 0)+1 AS Id From BillDetailsTemp) " & _
+            .CommandText = "SET XACT_ABORT ON DECLARE @IntId int " & _
+                           "BEGIN BEGIN TRAN SET @IntId = (SELECT COALESCE(MAX(Id), 0)+1 AS Id From BillDetailsTemp WITH (UPDLOCK, HOLDLOCK)) " & _
                            "INSERT INTO BillDetailsTemp " & _
                            "      (BillNo, BillYear, BillType, ProdNumber, Quantity, ExpDate, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col, PriceId, TWareNo, TInvNo, TInvYear, IsReturn) "
             .CommandText += "VALUES(@BillNo, @BillYear, @BillType, @ProdNumber, @Quantity, @ExpDate, @Discount, @Cost, @Sale, @Vat, @WareNo, @IntId, @StationId, @Siz, @Col, @PriceId, @TWareNo, @BillNo, @BillYear, @IsReturn) " & _
-                           "END "
+                           "COMMIT TRAN END "
             With .Parameters
                 .Clear()
                 .AddWithValue("@BillNo", txtInvNo.Text)
@@ -307,7 +308,7 @@ Partial Public Class Sale
                        "       AND Items.IteSiz = ViewSumQtyBillDTemp.Siz " & _
                        "       AND Items.IteCol = ViewSumQtyBillDTemp.Col " & _
                        "       AND Items.PriceId = ViewSumQtyBillDTemp.PriceId " & _
-                       "WHERE Items.IteNo = @Code AND (COALESCE(Items.IteQty, 0) - COALESCE(ViewSumQtyBillDTemp.SumQty, 0)) <> 0 ORDER BY ExpDate "
+                       "WHERE Items.IteNo = @Code AND (COALESCE(Items.IteQty, 0) - COALESCE(ViewSumQtyBillDTemp.SumQty, 0)) > 0 ORDER BY ExpDate "
 
             dad = New SqlDataAdapter
             dt = New DataTable
@@ -389,7 +390,7 @@ Partial Public Class Sale
     End Sub
 
     Private Sub btnAddClient_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddClient.MouseEnter
-        Dim MyToolTip As New ToolTip()
+        Static MyToolTip As New ToolTip()
         If Me.txtClientNo.Text = 1 Then
             MyToolTip.SetToolTip(Me.btnAddClient, "Edit Client Name")
         Else
