@@ -169,7 +169,7 @@ Partial Public Class Sale
             "   " & _
             ", vDetails2 AS (   " & _
             "SELECT a.JnvNo, a.JnvYear, a.JnvDate, a.IsReturn, a.ClientNo, a.AccId, a.TypeNo, a.AccDesc, a.Amount, a.AmountCurr, a.AmountRate, a.JnvRef   " & _
-            "FROM vDetails a LEFT OUTER JOIN vDetailSum b ON a.JnvNo = b.JnvNo AND a.JnvYear = b.JnvYear AND a.IsReturn = b.IsReturn  " & _
+            "FROM vDetails a LEFT OUTER JOIN (SELECT DISTINCT JnvNo, JnvYear, IsReturn FROM vDetailSum) b ON a.JnvNo = b.JnvNo AND a.JnvYear = b.JnvYear AND a.IsReturn = b.IsReturn  " & _
             "WHERE a.Amount <> 0 AND a.AccId IS NOT NULL  " & _
             "  " & _
             "UNION ALL  " & _
@@ -192,14 +192,21 @@ Partial Public Class Sale
                 ' exactly one bill in every part of the batch.
                 .Parameters.AddWithValue("@IsReturn", blnIsCreditNote)
                 cn.Open()
+                .Transaction = cn.BeginTransaction()
                 Try
                     ' When pDeleteJnv is True, both INSERT clauses become a space. The SELECTs
                     ' then only return rows, which ExecuteNonQuery discards, so only the deletes
                     ' take effect.
                     .ExecuteNonQuery()
+                    .Transaction.Commit()
                 Catch SQLexc As SqlException
+                    ' On the journal worker's thread the error goes on to RunWorkerCompleted.
+                    If Me.InvokeRequired Then Throw
+                    MsgBox("Error in Sale " & strInvNo & "/" & strInvYear & ": " & vbCrLf & SQLexc.Message)
+                Finally
+                    ' Closing without a commit rolls back the pending transaction.
+                    cn.Close()
                 End Try
-                cn.Close()
             End With
         End If
     End Sub

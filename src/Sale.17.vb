@@ -388,6 +388,7 @@ Partial Public Class Sale
     End Sub
 
     Private Sub BackgroundWorkerSaveAsJournal_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorkerSaveAsJournal.RunWorkerCompleted
+        If e.Error IsNot Nothing Then MsgBox(e.Error.Message)
         BackgroundWorkerComplete = True
     End Sub
 

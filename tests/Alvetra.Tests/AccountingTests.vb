@@ -443,6 +443,32 @@ Public Class AccountingTests
     End Sub
 
     ''' <summary>
+    ''' A cash sale paid half in cash and half by a cheque in dollars, posted to the journal with
+    ''' Save As Journal: each line is written once (each was written once per currency paid in).
+    ''' </summary>
+    <Fact>
+    Public Sub SalePaidInTwoCurrenciesPostsEachJournalLineOnce()
+        Run("UPDATE AccConfig SET CreditAccId = @p0 WHERE TrsNo = 9; UPDATE SettlType SET AccId = @p1 WHERE TypeNo = 1; UPDATE SettlType SET AccId = @p2 WHERE TypeNo = 5", Revenue, Cash, Bank)
+        Run("INSERT INTO BillTitle (BillNo, BillYear, IsReturn, ClientNo, BillDate, BillCurrency, BillLowRate, BillTotal, BillTotalVat, BillTotalWithVat, BillTotalTtc, BillRealTotal, BillRef, TWareNo) " &
+            "VALUES (9711, 2035, 0, 1, '2035-03-01', 1, 1, 3000, 0, 0, 3000, 3000, '1-9711-2035', 1); " &
+            "INSERT INTO BillSettl (BillNo, BillYear, IsReturn, Type, Amount, CurrNo, Rate, CheckId, CardNo) VALUES (9711, 2035, 0, 1, 1500, 1, 1, 0, 0), (9711, 2035, 0, 5, 1, 2, 1500, 0, 0)")
+        Try
+            Dim s As New Sale
+            s.Show()
+            s.FindSale(#3/1/2035#, 9711, 2035)
+            Assert.Equal("9711", s.txtInvNo.Text)
+            s.GetType().GetMethod("btnSaveAsJournal_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(s, {s.btnSaveAsJournal, EventArgs.Empty})
+            s.Close()
+            Dim lines = Run("SELECT AccId, TypeNo, Amount FROM JnvDetails WHERE JnvNo = 9711 AND JnvYear = 2035 ORDER BY AccId")
+            Assert.Equal({"1101 1 1500.00", "1201 1 1.00", "4101 2 3000.00"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) String.Format("{0} {1} {2:0.00}", r(0), r(1), r(2))))
+        Finally
+            Run("UPDATE AccConfig SET CreditAccId = NULL WHERE TrsNo = 9; UPDATE SettlType SET AccId = NULL WHERE TypeNo IN (1, 5); " &
+                "DELETE FROM JnvDetails WHERE JnvNo = 9711 AND JnvYear = 2035; DELETE FROM JnvTitle WHERE JnvNo = 9711 AND JnvYear = 2035; " &
+                "DELETE FROM BillSettl WHERE BillNo = 9711 AND BillYear = 2035; DELETE FROM BillTitle WHERE BillNo = 9711 AND BillYear = 2035")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' An expense in a currency whose rate is below 0.005 (rates are stored to six places), paid
     ''' in cash in that currency: the amount left to pay is counted, and the expense and its
     ''' payment are saved, at that rate.
