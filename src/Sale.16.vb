@@ -86,13 +86,13 @@ Partial Public Class Sale
                            "SELECT @CreditTaxAccId = CreditAccId FROM AccConfig WHERE TrsNo = " & CreditTaxAccId & " " & _
                            "SELECT @DebitCostAccIdNonTaxable = DebitAccId, @CreditCostAccIdNonTaxable = CreditAccId FROM AccConfig WHERE TrsNo = 6 " & _
                            "SELECT @DebitCostAccIdTaxable = DebitAccId, @CreditCostAccIdTaxable = CreditAccId FROM AccConfig WHERE TrsNo = 7 " & _
-                           "IF (SELECT ClientNo FROM BillTitle WHERE BillNo = @BillNo AND BillYear = @BillYear) <> 1 " & _
+                           "IF (SELECT ClientNo FROM BillTitle WHERE BillNo = @BillNo AND BillYear = @BillYear AND IsReturn = @IsReturn) <> 1 " & _
                            "   BEGIN " & _
                            "	    SELECT @TaxAccId = AccId " & _
                            "	    FROM ChartAcc " & _
                            "	    WHERE AccRef = (SELECT CONVERT(bigint,LTRIM(STR(8))+LTRIM(STR(ClientNo))) AS AccRef " & _
                            "	    				FROM BillTitle " & _
-                           "		    			WHERE BillNo = @BillNo AND BillYear = @BillYear) " & _
+                           "		    			WHERE BillNo = @BillNo AND BillYear = @BillYear AND IsReturn = @IsReturn) " & _
                            "   END " & _
                            "ELSE " & _
                            "	BEGIN " & _
