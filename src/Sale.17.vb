@@ -42,30 +42,34 @@ Partial Public Class Sale
             ' BillYear. If it were renumbered first, those joins would miss and the detail,
             ' receipt, settlement and journal rows would keep their old numbers.
             .CommandText = "UPDATE BillDetails SET BillNo = b.NewNo, BillYear = b.NewYear " &
-                    "FROM BillDetails a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(BillDate) ORDER BY BillDate) AS NewNo, YEAR(BillDate) AS NewYear, BillNo, BillYear " &
+                    "FROM BillDetails a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(BillDate) ORDER BY BillDate, BillYear, BillNo) AS NewNo, YEAR(BillDate) AS NewYear, BillNo, BillYear " &
                                                     "FROM BillTitle) b ON a.BillNo = b.BillNo AND a.BillYear = b.BillYear; " &
                     " UPDATE RecDetails SET BillNo = b.NewNo, BillYear = b.NewYear " &
-                    "FROM RecDetails a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(BillDate) ORDER BY BillDate) AS NewNo, YEAR(BillDate) AS NewYear, BillNo, BillYear " &
+                    "FROM RecDetails a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(BillDate) ORDER BY BillDate, BillYear, BillNo) AS NewNo, YEAR(BillDate) AS NewYear, BillNo, BillYear " &
                                                     "FROM BillTitle) b ON a.BillNo = b.BillNo AND a.BillYear = b.BillYear; " &
                     " UPDATE BillSettl SET BillNo = b.NewNo, BillYear = b.NewYear " &
-                    "FROM BillSettl a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(BillDate) ORDER BY BillDate) AS NewNo, YEAR(BillDate) AS NewYear, BillNo, BillYear " &
+                    "FROM BillSettl a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(BillDate) ORDER BY BillDate, BillYear, BillNo) AS NewNo, YEAR(BillDate) AS NewYear, BillNo, BillYear " &
                                                     "FROM BillTitle) b ON a.BillNo = b.BillNo AND a.BillYear = b.BillYear; " &
                     " UPDATE JnvTitle SET JnvNo = b.NewNo, JnvYear = b.NewYear, JnvRef = CONVERT(bigint, '202'+SUBSTRING(LTRIM(STR(b.NewYear)),3,2)+LTRIM(STR(b.NewNo))), JnvReference = LTRIM(STR(b.TWareNo))+'-'+LTRIM(STR(b.NewNo))+'-'+LTRIM(STR(b.NewYear)) " &
-                    "FROM JnvTitle a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(BillDate) ORDER BY BillDate) AS NewNo, YEAR(BillDate) AS NewYear, BillNo, BillYear, BillRef, TWareNo                             " &
+                    "FROM JnvTitle a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(BillDate) ORDER BY BillDate, BillYear, BillNo) AS NewNo, YEAR(BillDate) AS NewYear, BillNo, BillYear, BillRef, TWareNo                             " &
                                                     "FROM BillTitle) b ON a.JnvNo = b.BillNo AND a.JnvYear = b.BillYear WHERE COALESCE(SUBSTRING(LTRIM(STR(a.JnvRef)),1,3),0) = '202'; " &
                     " UPDATE JnvDetails SET JnvNo = b.NewNo, JnvYear = b.NewYear, JnvRef = CONVERT(bigint, '202'+SUBSTRING(LTRIM(STR(b.NewYear)),3,2)+LTRIM(STR(b.NewNo))) " &
-                    "FROM JnvDetails a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(BillDate) ORDER BY BillDate) AS NewNo, YEAR(BillDate) AS NewYear, BillNo, BillYear                               " &
+                    "FROM JnvDetails a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(BillDate) ORDER BY BillDate, BillYear, BillNo) AS NewNo, YEAR(BillDate) AS NewYear, BillNo, BillYear                               " &
                                                     "FROM BillTitle) b ON a.JnvNo = b.BillNo AND a.JnvYear = b.BillYear WHERE COALESCE(SUBSTRING(LTRIM(STR(a.JnvRef)),1,3),0) = '202'; " &
                     " UPDATE BillTitle SET BillNo = b.NewNo, BillYear = b.NewYear, BillRef = LTRIM(STR(b.TWareNo))+'-'+LTRIM(STR(b.NewNo))+'-'+LTRIM(STR(b.NewYear)) " &
-                    "FROM BillTitle a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(BillDate) ORDER BY BillDate) AS NewNo, YEAR(BillDate) AS NewYear, BillNo, BillYear, TWareNo " &
+                    "FROM BillTitle a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(BillDate) ORDER BY BillDate, BillYear, BillNo) AS NewNo, YEAR(BillDate) AS NewYear, BillNo, BillYear, TWareNo " &
                                                     "FROM BillTitle) b ON a.BillNo = b.BillNo AND a.BillYear = b.BillYear;"
         End With
 
         AlvetraClass.objConn.Open()
+        Dim sqlTran As SqlTransaction = AlvetraClass.objConn.BeginTransaction()
+        sqlCmd.Transaction = sqlTran
         Try
             sqlCmd.ExecuteNonQuery()
+            sqlTran.Commit()
             MsgBox("Renumbering Complete", MsgBoxStyle.Information, "Renumbering")
         Catch Sqlex As SqlException
+            If sqlTran.Connection IsNot Nothing Then sqlTran.Rollback()
             MsgBox(Sqlex.Message)
         End Try
         AlvetraClass.objConn.Close()
