@@ -54,11 +54,14 @@ Partial Public Class Sale
             ' Only keys that are not Escape, Alt+D or Alt+X reach the base handler, so the form's
             ' own default key handling never sees those three.
             Call MyBase.ProcessDialogKey(keyData)
+            ' The base result is discarded and False is returned: the key was not consumed, so it
+            ' still reaches the focused control's KeyDown after the base navigation (Down on
+            ' Settlement or Up on Save moves into the settlement panel there).
+            Return False
         End If
-        ' Every key ends up here, so the base result is discarded and False is always returned. In
-        ' Windows Forms, False means the key was not consumed, so it still reaches normal key
-        ' handling.
-        Return False
+        ' Only Escape, Alt+D and Alt+X end up here, and True is returned. In Windows Forms, True
+        ' means the key was consumed, so it does not reach normal key handling.
+        Return True
     End Function
 
 
