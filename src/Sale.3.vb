@@ -6,14 +6,16 @@ Partial Public Class Sale
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Loads the client row and sets SpecialDisc and TotPoints. It then adds SpecialDisc to every
-    ''' pending line of this invoice at this station, and refills the lines, totals and settlement.
+    ''' Loads the client row and sets SpecialDisc and TotPoints. It then puts SpecialDisc in place
+    ''' of the previous one on every pending line of this invoice at this station, and refills the
+    ''' lines, totals and settlement.
     ''' </summary>
     Private Sub GetClientOrgInfo()
         FillDTClientEmp("Client")
 
         ' These are reset before the early exit, so a client with no row keeps nothing from the
         ' previous client and no line is changed.
+        Dim OldSpecialDisc As Double = SpecialDisc
         SpecialDisc = 0.0
         TotPoints = 0
         lblMessage.Text = ""
@@ -51,13 +53,15 @@ Partial Public Class Sale
         Dim Comm1 As New SqlCommand
         With Comm1
             .Connection = objConn
-            ' The discount is added to each line's current value, not put in its place, so every
-            ' run adds SpecialDisc again. Lines are matched on bill number, year and the station
-            ' key PcName & "Sale", the same key the grid query uses.
-            .CommandText = "UPDATE BillDetailsTemp SET Discount = Discount + @Discount " & _
+            ' The previous client's discount is taken off each line (never below 0) and the new
+            ' one added, so a repeated run does not add SpecialDisc again and the line's own
+            ' discount stays. Lines are matched on bill number, year and the station key PcName &
+            ' "Sale", the same key the grid query uses.
+            .CommandText = "UPDATE BillDetailsTemp SET Discount = (CASE WHEN Discount > @OldDiscount THEN Discount - @OldDiscount ELSE 0 END) + @Discount " & _
                            "WHERE BillNo = @BillNo AND BillYear = @BillYear AND StationId = @StationId "
             With .Parameters
                 .AddWithValue("@Discount", SpecialDisc)
+                .AddWithValue("@OldDiscount", OldSpecialDisc)
                 .AddWithValue("@BillNo", txtInvNo.Text)
                 .AddWithValue("@BillYear", txtInvYear.Text)
                 .AddWithValue("@StationId", PcName & "Sale")
@@ -66,6 +70,7 @@ Partial Public Class Sale
             Try
                 .ExecuteNonQuery()
             Catch ex As SqlException
+                MsgBox(ex.Message)
             End Try
             objConn.Close()
         End With

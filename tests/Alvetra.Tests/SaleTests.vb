@@ -258,6 +258,30 @@ Public Class SaleTests
         Assert.Empty(Seen)
     End Sub
 
+    ''' <summary>
+    ''' A client's special discount comes on top of the item's own once: a line of an item at 5%
+    ''' off, the client of 10% picked twice, bills 15% (each pick added the 10% again).
+    ''' </summary>
+    <Fact>
+    Public Sub ClientPickedTwiceDiscountsTheLineOnce()
+        Product(161, "Thermometer", 10000D, 6000D)
+        Exec("UPDATE Stock SET Discount = 5 WHERE ProdNumber = 161")
+        If Scalar("SELECT COUNT(*) FROM Clients WHERE ClientNo = 41") = 0 Then
+            Exec("INSERT INTO Clients (ClientNo, ClientName, OrgNo, Discount, MaxLimit, Days, Points, IsInactive) VALUES (41, N'Karim Saad', 0, 10, 0, 0, 0, 0)")
+        End If
+        Dim s = Open(New Sale)
+        s.btnNew.PerformClick()
+        TypeCode(s.grdDetails, 161)
+        For i = 1 To 2
+            PickClient(41)
+            s.btnClientsList.PerformClick()
+        Next
+        Assert.Equal("8,500.00", s.txtTotalTTC.Text)
+        s.btnNew.PerformClick()
+        Assert.Equal(15D, CDec(Scalar("SELECT Discount FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1", CInt(s.txtInvNo.Text), CInt(s.txtInvYear.Text))))
+        Assert.Empty(Seen)
+    End Sub
+
     <Fact>
     Public Sub SaleSettledInPoundsAndDollars()
         Product(102, "Vitamin C", 3000D, 2000D)
