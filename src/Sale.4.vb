@@ -34,10 +34,12 @@ Partial Public Class Sale
                 ' Products whose ProdIsDisc is 0 or NULL get the factor 100, so the global
                 ' discount leaves them unchanged. RealTotal adds VAT but ignores both discounts.
                 ' TotalTTCNoGlblDisc applies the line discount only, so the same line at VAT 10
-                ' gives 220/100*90 = 198.
+                ' gives 220/100*90 = 198. TotalWithVAT is the Total of the lines that carry VAT,
+                ' whatever the rate: the journal and the VAT report take it as the taxed part of
+                ' Total.
                 .CommandText = "SELECT COALESCE(SUM(((" & strItemNoBon & "/100)*(100-b.Discount)/100)* " _
                             & "(CASE WHEN COALESCE(ProdIsDisc,0) = 0 THEN 100 ELSE (100-@glbDisc) END)   ),0) AS Total, " _
-                            & " 	   COALESCE(SUM(((" & strItemNoBon & "/100)*(100-b.Discount)*b.Vat/10/100)*(CASE WHEN COALESCE(ProdIsDisc,0) = 0 THEN 100 ELSE (100-@glbDisc) END)),0) AS TotalWithVAT, " _
+                            & " 	   COALESCE(SUM(((" & strItemNoBon & "/100)*(100-b.Discount)*(CASE WHEN b.Vat <> 0 THEN 1 ELSE 0 END)/100)*(CASE WHEN COALESCE(ProdIsDisc,0) = 0 THEN 100 ELSE (100-@glbDisc) END)),0) AS TotalWithVAT, " _
                             & " 	   COALESCE(SUM(((" & strItemNoBon & "/100)*(100-b.Discount)*b.Vat/100/100)*(CASE WHEN COALESCE(ProdIsDisc,0) = 0 THEN 100 ELSE (100-@glbDisc) END)),0) AS TotalVAT, " _
                             & " 	   COALESCE(SUM((((" & strItemNoBon & "+(" & strItemNoBon & "/100*b.Vat))/100)*(100-b.Discount)/100)*(CASE WHEN COALESCE(ProdIsDisc,0) = 0 THEN 100 ELSE (100-@glbDisc) END)),0) AS TotalTTC, " _
                             & " 	   COALESCE(SUM(b.Cost*Quantity),0) AS TotalCost, " _
@@ -335,6 +337,7 @@ Partial Public Class Sale
         txtRetUS.ReadOnly = True
         txtRetLL.ReadOnly = True
         txtSettRate.ReadOnly = True
+        txtRetRate.ReadOnly = True
         txtSettLL.ReadOnly = True
         txtSettUS.ReadOnly = True
         txtRetUS.Text = "0.00"

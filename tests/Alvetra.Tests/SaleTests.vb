@@ -282,6 +282,27 @@ Public Class SaleTests
         Assert.Empty(Seen)
     End Sub
 
+    ''' <summary>
+    ''' The taxed part of a bill (BillTotalWithVat, which the journal and the VAT report set against
+    ''' BillTotal) is the total of its lines that carry VAT, at any rate: 1,000 at 11% VAT and
+    ''' 2,000 without give 1,000 (it was ten times the VAT, 1,100).
+    ''' </summary>
+    <Fact>
+    Public Sub TaxedPartOfABillAtElevenPercentVat()
+        Product(162, "Sunscreen", 1000D, 600D)
+        Product(163, "Cotton Wool", 2000D, 1500D)
+        Exec("UPDATE Stock SET Vat = 11 WHERE ProdNumber = 162")
+        Dim s = Open(New Sale)
+        s.btnNew.PerformClick()
+        TypeCode(s.grdDetails, 162)
+        TypeCode(s.grdDetails, 163)
+        Assert.Equal("1,000.00", s.txtTotalWithVat.Text)
+        s.btnNew.PerformClick()
+        Dim title = Table("SELECT BillTotal, BillTotalWithVat, BillTotalVat, BillTotalTtc FROM BillTitle WHERE BillNo = @p0 AND BillYear = @p1", CInt(s.txtInvNo.Text), CInt(s.txtInvYear.Text)).Rows(0)
+        Assert.Equal({3000D, 1000D, 110D, 3110D}, title.ItemArray.Select(Function(v) CDec(v)))
+        Assert.Empty(Seen)
+    End Sub
+
     <Fact>
     Public Sub SaleSettledInPoundsAndDollars()
         Product(102, "Vitamin C", 3000D, 2000D)
