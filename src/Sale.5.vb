@@ -153,9 +153,11 @@ Partial Public Class Sale
                 .Parameters.AddWithValue("@ClientNo", txtClientNo.Text)
             End With
             Try
-                ' Any failure here is ignored and treated the same as finding no disease.
+                ' A failure here is reported to the user, and the check stops without marking the line.
                 .Fill(DtCheckDiseases)
             Catch Exc As Exception
+                MsgBox(Exc.Message, MsgBoxStyle.Critical, "Attention")
+                Exit Sub
             End Try
         End With
 
@@ -333,14 +335,14 @@ Partial Public Class Sale
                           "      (BillNo, BillYear, ClientNo, EmpNo, BillDate, BillCurrency, BillLowRate, BillTotalTtc, BillTotalVat, BillTotal, BillTotalWithVat, BillGlobalDisc, BillProfit, BillRealTotal, ClientName, Credit, OrgNo, BillRef, TWareNo, Sent) " & _
                           "SELECT " & AutoNumberExport & " AS AutoNumber, " & _
                           "      BillYear, ClientNo, EmpNo, BillDate, BillCurrency, BillLowRate, BillTotalTtc, BillTotalVat, BillTotal, BillTotalWithVat, BillGlobalDisc, BillProfit, BillRealTotal, ClientName, Credit, OrgNo, BillRef, TWareNo, 1 AS sent " & _
-                          " FROM   BillTitle WHERE BillNo = @BillNo AND BillYear = @BillYear; " & _
-                          " Commit Transaction select Max(billno) from billtitle where billyear=--"
+                          " FROM   BillTitle WHERE BillNo = @BillNo AND BillYear = @BillYear; "
 
                     Try
                         .ExecuteNonQuery()
                         PrgsBar.PerformStep()
                     Catch komentExc As SqlException
                         MessageBox.Show("Error IN Export TX/1 " & komentExc.Message)
+                        objConn.Close()
                         ' Each step stops the export on failure, so later steps do not run. The
                         ' local Sent flag is set only after all of them succeed.
                         Exit Sub
@@ -356,6 +358,7 @@ Partial Public Class Sale
                         PrgsBar.PerformStep()
                     Catch komentExc As SqlException
                         MessageBox.Show("Error TX/2 " & komentExc.Message)
+                        objConn.Close()
                         Exit Sub
                     End Try
 
@@ -369,6 +372,7 @@ Partial Public Class Sale
                         PrgsBar.PerformStep()
                     Catch komentExc As SqlException
                         MessageBox.Show("Error TX/3 " & komentExc.Message)
+                        objConn.Close()
                         Exit Sub
                     End Try
 
@@ -394,6 +398,7 @@ Partial Public Class Sale
                         PrgsBar.PerformStep()
                     Catch komentExc As SqlException
                         MessageBox.Show("Error TX/3 " & komentExc.Message)
+                        objConn2.Close()
                         Exit Sub
                     End Try
 
@@ -408,6 +413,7 @@ Partial Public Class Sale
                         PrgsBar.PerformStep()
                     Catch komentExc As SqlException
                         MessageBox.Show("Error TX/4 " & komentExc.Message)
+                        objConn.Close()
                         Exit Sub
                     End Try
 
