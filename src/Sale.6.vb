@@ -308,13 +308,14 @@ Partial Public Class Sale
                         .AddWithValue("@IsReturn", blnIsCreditNote)
                     End With
                     objConn.Open()
+                    .Transaction = objConn.BeginTransaction()
 
                     Dim intIsert As Integer = 0
 
                     ' Bill Title
                     .CommandText = _
                     "DECLARE @MaxBillNo int " & _
-                    "SELECT @MaxBillNo = COALESCE(MAX(BillNo),0)+1 FROM BillTitle WHERE BillYear = @BillYear " & IIf(blnIsCreditNote = False, " AND COALESCE(IsReturn,0) = 0 ", " AND IsReturn = 1 ") & " " & _
+                    "SELECT @MaxBillNo = COALESCE(MAX(BillNo),0)+1 FROM BillTitle WITH (UPDLOCK, HOLDLOCK) WHERE BillYear = @BillYear " & IIf(blnIsCreditNote = False, " AND COALESCE(IsReturn,0) = 0 ", " AND IsReturn = 1 ") & " " & _
                     " " & _
                     "INSERT INTO BillTitle " & _
                     "       (BillNo, BillYear, ClientNo, EmpNo, BillDate, BillCurrency, BillLowRate, BillTotalTtc, BillTotalVat, BillTotal, BillTotalWithVat, " & _
@@ -338,8 +339,8 @@ Partial Public Class Sale
                     ' following statement on this command uses it.
                     cm.Parameters.AddWithValue("@BillNo", txtInvNo.Text)
 
-                    ' This is the only early exit after the connection is opened, so it must close
-                    ' the connection itself.
+                    ' An early exit after the connection is opened must close the connection
+                    ' itself; closing also rolls back the open transaction.
                     If txtInvNo.Text = "0" Then
                         objConn.Close()
                         MessageBox.Show("Can not Save invoice with number 0", "Attention")
@@ -384,9 +385,12 @@ Partial Public Class Sale
                         Try
                             .ExecuteNonQuery()
                         Catch ex As SqlException
+                            objConn.Close()
                             MessageBox.Show("Error B1/" & ii & ex.Message)
+                            Exit Sub
                         End Try
                     Next
+                    .Transaction.Commit()
                     objConn.Close()
                 End With
 
