@@ -125,6 +125,7 @@ Partial Public Class Sale
             With cmd
                 .Connection = objConn
                 objConn.Open()
+                .Transaction = objConn.BeginTransaction()
                 With .Parameters
                     .AddWithValue("@ClientNo", txtClientNo.Text)
                     .AddWithValue("@EmpNo", txtEmpNo.Text)
@@ -187,8 +188,9 @@ Partial Public Class Sale
                                     " AND b.BillYear = @BillYear" & _
                                     " AND b.IsReturn = @IsReturn " & _
                                     "; "
-                ' Each statement runs on its own with no transaction. An SQL error shows a
-                ' message, and the remaining statements still run.
+                ' Each statement runs inside one transaction. An SQL error shows a message, and
+                ' the remaining statements still run, except a failed insert of the new lines,
+                ' which rolls the batch back.
                 Try
                     .ExecuteNonQuery()
                 Catch ex As SqlClient.SqlException
@@ -237,7 +239,7 @@ Partial Public Class Sale
                        "     GROUP BY BillNo, BillYear, Type, CardNo " & _
                        "     HAVING (Type = 7) AND (BillNo = @BillNo) AND (BillYear = @BillYear)) " & _
                        "UPDATE Clients " & _
-                       "SET Points = COALESCE(Points,0) + ((SELECT COALESCE(Amount,0) AS Amount From ViewPCard) / (SELECT COALESCE(PointValue,1) AS PointValue FROM LCard)) " & _
+                       "SET Points = COALESCE(Points,0) + COALESCE(((SELECT SUM(Amount) From ViewPCard) / (SELECT COALESCE(PointValue,1) AS PointValue FROM LCard)),0) " & _
                        "WHERE ClientNo = @ClientNo" & _
                        "; "
 
@@ -286,6 +288,9 @@ Partial Public Class Sale
                     .ExecuteNonQuery()
                 Catch ex As SqlClient.SqlException
                     MsgBox(ex.Message)
+                    If .Transaction IsNot Nothing Then .Transaction.Rollback()
+                    objConn.Close()
+                    Exit Sub
                 End Try
 
                 ' BillDetails now holds the edited lines, so this subtracts the new quantities
@@ -347,6 +352,7 @@ Partial Public Class Sale
 
                 End Try
 
+                If .Transaction IsNot Nothing Then .Transaction.Commit()
             End With
             objConn.Close()
 
@@ -443,7 +449,7 @@ Partial Public Class Sale
                                         "    GROUP BY BillNo, BillYear, Type, CardNo " & _
                                         "    HAVING (Type = 7) AND (BillNo = @BillNo) AND (BillYear = @BillYear)) " & _
                                         "UPDATE Clients " & _
-                                        "SET Points = COALESCE(Points,0) + ((SELECT COALESCE(Amount,0) AS Amount From ViewPCard) / (SELECT COALESCE(PointValue,1) AS PointValue FROM LCard)) " & _
+                                        "SET Points = COALESCE(Points,0) + COALESCE(((SELECT SUM(Amount) From ViewPCard) / (SELECT COALESCE(PointValue,1) AS PointValue FROM LCard)),0) " & _
                                         "WHERE ClientNo = @ClientNo; " & _
                                         "WITH ViewGCard AS " & _
                                            "   (SELECT BillNo, BillYear, Type, SUM(Amount) AS Amount, CardNo " & _
@@ -468,11 +474,15 @@ Partial Public Class Sale
                 .Parameters.AddWithValue("@ClientNo", txtClientNo.Text)
                 .Parameters.AddWithValue("@IsReturn", blnIsCreditNote)
                 objConn.Open()
+                .Transaction = objConn.BeginTransaction()
                 Try
                     .ExecuteNonQuery()
+                    .Transaction.Commit()
                 Catch ex As SqlClient.SqlException
                     MessageBox.Show(ex.Message)
-
+                    If .Transaction IsNot Nothing Then .Transaction.Rollback()
+                    objConn.Close()
+                    Exit Sub
                 End Try
 
                 objConn.Close()
@@ -483,7 +493,7 @@ Partial Public Class Sale
             Me.BindingContext(DV).Position = CurrentPosition
 
             FillSaleTitles(blnIsCreditNote)
-            objCurrencyManager.Position = objCurrencyManager.Count - 1
+            objCurrencyManager.Position = CurrentPosition
             ShowPosition()
             ' The form closes when no invoices remain to show.
             If DT.Rows.Count = 0 Then

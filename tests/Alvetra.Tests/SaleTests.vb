@@ -355,6 +355,33 @@ Public Class SaleTests
         Assert.Empty(Seen)
     End Sub
 
+    ''' <summary>
+    ''' A client's bill paid without a loyalty card, with no card set up, modified and then
+    ''' deleted: the client's points stay (giving back the card's points, none here, made them
+    ''' NULL).
+    ''' </summary>
+    <Fact>
+    Public Sub BillWithoutLoyaltyCardModifiedAndDeletedKeepsThePoints()
+        Product(103, "Insulin pen", 2000D, 1500D)
+        Exec("UPDATE Clients SET Points = 5 WHERE ClientNo = 2")
+        Dim s = Open(New Sale)
+        s.btnNew.PerformClick()
+        PickClient(2)
+        s.btnClientsList.PerformClick()
+        TypeCode(s.grdDetails, 103)
+        s.btnNew.PerformClick()
+        Dim no = CInt(s.txtInvNo.Text), year = CInt(s.txtInvYear.Text)
+        s.btnModify.PerformClick()
+        s.btnModify.PerformClick()
+        Assert.Equal("&Modify", s.btnModify.Text)
+        Assert.Equal("5", Convert.ToString(Scalar("SELECT Points FROM Clients WHERE ClientNo = 2")))
+        Answers.Enqueue(DialogResult.Yes)
+        s.btnDelete.PerformClick()
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM BillTitle WHERE BillNo = @p0 AND BillYear = @p1 AND IsReturn = 0", no, year)))
+        Assert.Equal("5", Convert.ToString(Scalar("SELECT Points FROM Clients WHERE ClientNo = 2")))
+        Assert.Equal({"Attention: Are You Sure You Want To Delete This Sale?"}, Seen)
+    End Sub
+
     ''' <summary>A bill of product code for client no, saved: on credit, since nothing is paid.</summary>
     Private Sub CreditBill(client As Integer, code As Integer)
         Dim s = Open(New Sale)
