@@ -66,6 +66,7 @@ Partial Public Class Sale
                         Cmd.ExecuteNonQuery()
                     Catch er As OleDbException
                         MessageBox.Show(er.Message & " 2.2")
+                        CanExportSale = False
                     End Try
                     AccessConnExport.Close()
                 Else
@@ -77,7 +78,7 @@ Partial Public Class Sale
             With PrgsBar
                 .Minimum = 0
                 .Maximum = 1
-                .Value = 1
+                .Value = 0
                 .Step = 1
             End With
             PrgsBar.Visible = True
