@@ -91,18 +91,19 @@ Partial Public Class Sale
                 Dim blnProdDisc As Boolean = False
                 With New SqlCommand
                     .Connection = objConn
-                    .CommandText = "SELECT ProdIsDisc FROM Stock WHERE ProdNumber = @ProdNumber "
+                    .CommandText = "SELECT COALESCE(ProdIsDisc, 0) FROM Stock WHERE ProdNumber = @ProdNumber "
                     .Parameters.AddWithValue("@ProdNumber", intProductNumber)
                     objConn.Open()
                     Try
                         ' ExecuteScalar returns Nothing when the product has no Stock row.
-                        ' Convert.ToBoolean then gives False, so unknown products are also marked
-                        ' as allowing no discount.
+                        ' Convert.ToBoolean then gives False, so unknown products, like those
+                        ' with a NULL flag, are also marked as allowing no discount.
                         blnProdDisc = Convert.ToBoolean(.ExecuteScalar())
                     Catch ex As SqlException
                         MsgBox(ex.Message)
+                    Finally
+                        objConn.Close()
                     End Try
-                    objConn.Close()
                 End With
                 If blnProdDisc = False Then
                     grdDetails.Rows(intRowIndex).Cells("Disc%").Style.BackColor = Color.Yellow
