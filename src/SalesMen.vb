@@ -202,6 +202,7 @@ Public Class SalesMen
             DA.Fill(DT)
         Catch ex As SqlException
             MsgBox(ex.Message)
+            Return True
         End Try
 
         Dim strSQL As String = ""
@@ -212,6 +213,7 @@ Public Class SalesMen
             Next
             strSQL = strSQL & ") SELECT SUM(CountNo) AS CountNo FROM v1 "
         End If
+        If strSQL = "" Then Return False
 
         Dim cmd As New SqlCommand
         Dim intCount As Integer = 0
@@ -220,13 +222,15 @@ Public Class SalesMen
             .CommandText = strSQL
             .Parameters.AddWithValue("@No", txtNo.Text)
         End With
-        ' The shared connection is opened only around the command and closed after the Try, so a
-        ' caught SqlException still closes it.
+        ' The shared connection is opened only around the command and closed again whether or not
+        ' a SqlException is caught.
         objConn.Open()
         Try
             intCount = cmd.ExecuteScalar
         Catch ex As SqlException
             MsgBox(ex.Message)
+            objConn.Close()
+            Return True
         End Try
         objConn.Close()
 
@@ -296,7 +300,7 @@ Public Class SalesMen
 
             ' CheckedChanged does not fire when two records in a row share the same state, so the
             ' picker's visibility is set here as well.
-            If ckTerminationDate.Checked Then
+            If ckTerminationDate.Checked AndAlso CDbl(pCurrentConfig.Substring(104, 1)) <> 1 Then
                 dtpTermDate.Visible = True
             Else
                 dtpTermDate.Visible = False
@@ -385,6 +389,7 @@ Public Class SalesMen
         dtpTermDate.Enabled = False
         btnAddPicture.Visible = False
         btnDelPicture.Visible = False
+        btnRemarks.Visible = Not pBelbeNor
         GroupBoxActiveInactive.Enabled = True
     End Sub
 #End Region
@@ -487,6 +492,8 @@ Public Class SalesMen
                 cmd.ExecuteNonQuery()
             Catch ex As SqlException
                 MessageBox.Show(ex.Message)
+                objConn.Close()
+                Exit Sub
             End Try
             objConn.Close()
             cmd = Nothing
@@ -563,6 +570,8 @@ Public Class SalesMen
                 cmd.ExecuteNonQuery()
             Catch ex As SqlException
                 MessageBox.Show(ex.Message)
+                objConn.Close()
+                Exit Sub
             End Try
             objConn.Close()
             cmd = Nothing
@@ -600,6 +609,8 @@ Public Class SalesMen
                 cmd.ExecuteNonQuery()
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                objConn.Close()
+                Exit Sub
             End Try
             objConn.Close()
             cmd = Nothing
@@ -774,7 +785,7 @@ Public Class SalesMen
 
 #Region "CheckBox"
     Private Sub ckTerminationDate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckTerminationDate.CheckedChanged
-        If ckTerminationDate.Checked Then
+        If ckTerminationDate.Checked AndAlso CDbl(pCurrentConfig.Substring(104, 1)) <> 1 Then
             dtpTermDate.Visible = True
             lblWorkingMonths.Visible = True
         Else
@@ -927,11 +938,19 @@ Public Class SalesMen
         End With
         ' A cancelled dialog leaves FileName empty, and in VB an empty string equals Nothing.
         If pOpenFileDialog.FileName = Nothing Then Exit Sub
-        Dim pImgView As Image = Image.FromFile(pOpenFileDialog.FileName)
+        Dim pImgView As Image
+        Try
+            pImgView = Image.FromFile(pOpenFileDialog.FileName)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
 
         ' Only images larger than the 126 by 126 picture box are shrunk.
         If pImgView.Size.Height > ManPicture.Size.Height Or pImgView.Size.Width > ManPicture.Size.Width Then
+            Dim pOriginalImg As Image = pImgView
             pImgView = ResizeImage(pImgView, ManPicture.Size, True)
+            If pOriginalImg IsNot pImgView Then pOriginalImg.Dispose()
         End If
         Try
             ' ImageByte changes only if the conversion succeeds; it is what the next save writes.
