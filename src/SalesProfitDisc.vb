@@ -123,13 +123,13 @@ Public Class SalesProfitDisc
                 "       a.BillGlobalDisc, a.DiscNet, a.SaleNet, COALESCE(b.Discount,0.00) AS DiscNew, " & _
                 "               (CASE WHEN a.ClientNo = 1 THEN (Sale*(100-(CASE WHEN a.DiscNet > COALESCE(b.Discount,0.00) THEN a.DiscNet ELSE COALESCE(b.Discount,0.00) END))/100) ELSE a.SaleNet END) AS SaleNew, " & _
                 "              b.FromDate, b.ToDate " & _
-                "FROM v1 a LEFT OUTER JOIN SalesProfitDiscount b ON a.BillDate >= b.FromDate AND a.BillDate <= b.ToDate AND a.ProdType = b.ProdTypeNo AND a.Taxable = b.Taxable " & _
+                "FROM v1 a LEFT OUTER JOIN SalesProfitDiscount b ON CAST(CONVERT(char(8), a.BillDate, 112) AS DateTime) >= b.FromDate AND CAST(CONVERT(char(8), a.BillDate, 112) AS DateTime) <= b.ToDate AND a.ProdType = b.ProdTypeNo AND a.Taxable = b.Taxable " & _
                 ")  " & _
                 " " & _
                 ",vSummary AS ( " & _
                 "SELECT ProdType, TypeName, 'Taxable' AS VAT, SUM(Sale*Quantity) AS TotalSales, SUM(SaleNew*Quantity) AS TotalSalesNew, " & _
                 "(SUM(Sale*Quantity) - SUM(SaleNew*Quantity)) AS Diff, " & _
-                "(((SUM(Sale*Quantity) - SUM(SaleNew*Quantity))*100)/SUM(Sale*Quantity)) AS DiffPer FROM vDetails WHERE Vat > 0 " & _
+                "COALESCE((((SUM(Sale*Quantity) - SUM(SaleNew*Quantity))*100)/NULLIF(SUM(Sale*Quantity),0)),0.00) AS DiffPer FROM vDetails WHERE Vat > 0 " & _
                 "GROUP BY ProdType, TypeName  " & _
                 " " & _
                 "UNION ALL" & _
@@ -137,7 +137,7 @@ Public Class SalesProfitDisc
                 "SELECT ProdType, TypeName, 'None Taxable' AS VAT, " & _
                 " SUM(Sale*Quantity) AS TotalSales, SUM(SaleNew*Quantity) AS TotalSalesNew, " & _
                 "(SUM(Sale*Quantity) - SUM(SaleNew*Quantity)) AS Diff, " & _
-                "(((SUM(Sale*Quantity) - SUM(SaleNew*Quantity))*100)/SUM(Sale*Quantity)) AS DiffPer FROM vDetails WHERE Vat <= 0 " & _
+                "COALESCE((((SUM(Sale*Quantity) - SUM(SaleNew*Quantity))*100)/NULLIF(SUM(Sale*Quantity),0)),0.00) AS DiffPer FROM vDetails WHERE Vat <= 0 " & _
                 "GROUP BY ProdType, TypeName " & _
                 ") " & _
                 " " & _
