@@ -59,9 +59,10 @@ Partial Public Class Statements
 
 
             If ckBxExceedLimit.Checked Then
-                ' Accounts without a limit are skipped. Otherwise Debit - Credit for the range
-                ' must reach the limit: 1,200 against a limit of 1,000 is shown.
-                DateBalCond &= " AND COALESCE(c.MaxLimit,0) <> 0 AND (Debit - Credit) >= COALESCE(c.MaxLimit,0) "
+                ' Accounts without a limit are skipped. Otherwise the balance for the range
+                ' (Credit - Debit for creditors, else Debit - Credit) must reach the limit:
+                ' 1,200 against a limit of 1,000 is shown.
+                DateBalCond &= " AND COALESCE(c.MaxLimit,0) <> 0 AND " & IIf(rBtnCreditors.Checked, "(Credit - Debit)", "(Debit - Credit)") & " >= COALESCE(c.MaxLimit,0) "
             End If
 
             Dim sCond As String = ""
@@ -280,10 +281,10 @@ Partial Public Class Statements
                                            "              WHERE SelectType = 2 AND CurrNo = @CurrNo " & _
                                            "             GROUP BY SelectNo, CurrNo, SelectType, CAST(CONVERT(char(8), Date , 112) AS DateTime) " & IIf(CDbl(pCurrentConfig.Substring(98, 1)) = 1, "", "" & _
                                            "              UNION ALL " & _
-                                           "             SELECT SelectNo AS OrgNo, CAST(CONVERT(char(8), Date , 112) AS DateTime) AS Date, SUM(COALESCE(Amount, 0.00)) AS Debit, 0.00 AS Credit, CurrNo " & _
-                                           "              FROM PBalance " & _
-                                           "              WHERE SelectType = 1 AND CurrNo = @CurrNo AND SelectNo IN (SELECT ClientNo FROM Clients WHERE OrgNo <> 0) " & _
-                                           "             GROUP BY SelectNo, CurrNo, SelectType, CAST(CONVERT(char(8), Date , 112) AS DateTime) ") & _
+                                           "             SELECT cl.OrgNo AS OrgNo, CAST(CONVERT(char(8), p.Date , 112) AS DateTime) AS Date, SUM(COALESCE(p.Amount, 0.00)) AS Debit, 0.00 AS Credit, p.CurrNo " & _
+                                           "              FROM PBalance p INNER JOIN Clients cl ON p.SelectNo = cl.ClientNo " & _
+                                           "              WHERE p.SelectType = 1 AND p.CurrNo = @CurrNo AND cl.OrgNo <> 0 " & _
+                                           "             GROUP BY cl.OrgNo, p.CurrNo, p.SelectType, CAST(CONVERT(char(8), p.Date , 112) AS DateTime) ") & _
                                            " ), " & _
                                            "vDebitSa AS (SELECT OrgNo, CAST(CONVERT(char(8), BillDate , 112) AS DateTime) AS Date, SUM(BillTotalTtc) AS Debit, 0.00 AS Credit, BillCurrency AS CurrNo  " & _
                                            "             FROM BillTitle " & _
@@ -332,8 +333,8 @@ Partial Public Class Statements
 
                     ElseIf rBtnSuppliers.Checked Then
                         If rBtnStatment.Checked Then
-                            ' Supplier statement: previous balance, purchases and returns go to
-                            ' Credit, while payments and expenses go to Debit. Payments and
+                            ' Supplier statement: previous balance, purchases, returns and
+                            ' expenses go to Credit, while payments go to Debit. Payments and
                             ' expenses are inner-joined to Suppliers, so they need an existing
                             ' supplier row. vAll has no Balance column, which is added as 0.00 in
                             ' the final select.
@@ -384,8 +385,8 @@ Partial Public Class Statements
 
                         ElseIf rBtnCreditors.Checked Then
                             ' Creditors list: the signs are reversed from debtors. Previous
-                            ' balance, purchases and returns are summed into Credit, and payments
-                            ' and expenses into Debit. Balance is Credit - Debit, so Credit 500
+                            ' balance, purchases, returns and expenses are summed into Credit, and
+                            ' payments into Debit. Balance is Credit - Debit, so Credit 500
                             ' and Debit 200 show 300. "COALESCE(c.TypeNo,0) IS NOT NULL" is always
                             ' true and only gives the AND clauses after it something to attach to.
                             ' vUnpaid counts days from the last payment, else from the last
@@ -406,7 +407,7 @@ Partial Public Class Statements
                                            "                  FROM PayTitle 	" & _
                                            "               WHERE  SelectType = 3 AND PayCurrency = @CurrNo " & _
                                            "                  GROUP BY SelectNo, SelectType, PayCurrency, CAST(CONVERT(char(8), PayDate , 112) AS DateTime)), " & _
-                                           "   vCreditPay AS (SELECT SelectNo AS SupNo, CAST(CONVERT(char(8), ExpDate , 112) AS DateTime) AS Date, SUM(ExpTotal+ExpTotalVat) AS Debit, 0.00 AS Credit, ExpCurrency AS CurrNo " & _
+                                           "   vCreditPay AS (SELECT SelectNo AS SupNo, CAST(CONVERT(char(8), ExpDate , 112) AS DateTime) AS Date, 0.00 AS Debit, SUM(ExpTotal+ExpTotalVat) AS Credit, ExpCurrency AS CurrNo " & _
                                            "                  FROM ExpTitle 	" & _
                                            "               WHERE CategNo = 3 AND ExpCurrency = @CurrNo " & _
                                            "                  GROUP BY SelectNo, ExpCurrency, CAST(CONVERT(char(8), ExpDate , 112) AS DateTime)), " & _
