@@ -10,7 +10,7 @@ Partial Public Class Statements
         Where = ""
         ' In details mode rows are grouped by client name before date, so each client's running
         ' balance reads top to bottom.
-        Select2 = " a.Client, "
+        Select2 = " a.Client, a.ClientNo, "
         AddCase = ""
 
         ' This date filter is applied to the outer SELECT, after the balances are computed. A row
@@ -97,7 +97,7 @@ Partial Public Class Statements
                                     "               LEFT OUTER JOIN Currencys f ON a.CurrNo = f.CurrNo " & _
                                     "WHERE a.Id IS NOT NULL  " & _
                                     Where & " " & _
-                                    "ORDER BY " & Select2 & " a.Date, a.TypeId "
+                                    "ORDER BY " & Select2 & " a.Date, a.TypeId, a.Id "
 
                 ' Both parameters are always added, even when the date filter is not part of the
                 ' SQL.
@@ -446,8 +446,10 @@ Partial Public Class Statements
         btnBack.Tag = ""
         setMyCursor(Me, True)
         If pBelbeNor Then
-            ' txtNo must hold an integer here; CInt throws on empty or non-numeric text.
-            FillGrdSalesD(CInt(txtNo.Text))
+            ' The sales history is filled only when txtNo holds a number.
+            If IsNumeric(txtNo.Text) Then
+                FillGrdSalesD(CInt(txtNo.Text))
+            End If
         Else
             ' The three options are checked in this order. If none is checked, the grid is left
             ' unchanged.
