@@ -225,8 +225,10 @@ Partial Public Class Statements
             ckBxExceedLimit.Enabled = True
 
         ElseIf rbtnPayTerms.Checked Then
-            ' Payment terms apply to clients only, so the other account types are disabled. The
-            ' current account-type choice is left as it is.
+            ' Payment terms apply to clients only, so the other account types are disabled and
+            ' Clients is selected.
+            rBtnClients.Checked = True
+            rBtnClients.Enabled = True
             rBtnOrganizations.Enabled = False
             rBtnSuppliers.Enabled = False
             GrbxAllDebitCredit.Enabled = False
