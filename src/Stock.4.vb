@@ -272,6 +272,7 @@ Partial Public Class Stock
                 .Fill(DT)
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End With
 
@@ -334,6 +335,7 @@ Partial Public Class Stock
                     .Fill(DT)
                 Catch ex As SqlException
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End With
 
@@ -405,6 +407,7 @@ Partial Public Class Stock
                 .Fill(DT)
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End With
 
@@ -560,11 +563,13 @@ Partial Public Class Stock
             .SelectCommand.Connection = objConn
             .SelectCommand.CommandText = "SELECT Qty, Offer FROM   Offers WHERE  ProdNumber = @Code"
             .SelectCommand.Parameters.AddWithValue("@Code", txtProdNumber.Text)
-            ' A SqlException here is swallowed, so the grid shows no offers and no message, while
-            ' the other grids show one.
+            ' A SqlException here is shown as a message, like the other grids, and the layout is
+            ' skipped.
             Try
                 .Fill(DTOffers)
             Catch ex As SqlException
+                MsgBox(ex.Message)
+                Exit Sub
             End Try
             grdOffers.DataSource = DTOffers
         End With
