@@ -404,10 +404,11 @@ Partial Public Class Stock
 
             .SelectCommand.Parameters.AddWithValue("@Code", txtProdNumber.Text)
 
-            ' Errors are ignored here, so a failed query leaves DT18 empty and the total shows 0.
+            ' A failed query shows its message and leaves DT18 empty, so the total shows 0.
             Try
                 .Fill(DT18)
             Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End With
 
@@ -482,16 +483,16 @@ Partial Public Class Stock
 
         End With
 
-        Dim QtyExist As Integer = 0
+        Dim QtyExist As Decimal = 0
         If DT18.Rows.Count = 0 Then
             txtQtyExist.Text = CStr(QtyExist.ToString("n0"))
             Exit Sub
         End If
 
-        ' Each row's decimal Qty is added into an Integer, so the running total is rounded to a
-        ' whole number after every addition.
+        ' Each row's decimal Qty is added into a Decimal, so fractional quantities are kept in
+        ' the running total.
         For i As Integer = 0 To DT18.Rows.Count - 1
-            QtyExist += DT18.Rows(i)("Qty")
+            QtyExist += CDec(DT18.Rows(i)("Qty"))
         Next
 
         txtQtyExist.Text = CStr(QtyExist.ToString("n0"))
