@@ -281,8 +281,8 @@ Partial Public Class Stock
 
                 End With
                 ' Open is outside the Try, so objConn must be closed on entry or this throws. A
-                ' failed insert only shows a message; the barcode, log, picture, insurance and
-                ' offer steps below still run.
+                ' failed insert shows a message and leaves the form in its Save state; the
+                ' barcode, log, picture, insurance and offer steps below are skipped.
                 objConn.Open()
                 Try
                     .ExecuteNonQuery()
@@ -290,6 +290,8 @@ Partial Public Class Stock
                     SaveGrdFamilyGeneric()
                 Catch ex As SqlClient.SqlException
                     MessageBox.Show(ex.Message)
+                    objConn.Close()
+                    Exit Sub
                 End Try
                 objConn.Close()
 
@@ -339,7 +341,7 @@ Partial Public Class Stock
             ' keeps them.
             InsertLog(Me.Name, "New Item: " & txtProdNumber.Text & " Date: " & Now.Date & " Item: " & txtProdName.Text.Replace("'", ""), False)
 
-            ' These run after objConn is closed, whether or not the insert succeeded.
+            ' These run after objConn is closed, and only when the insert succeeded.
             SavePictures()
             If Me.TabControlAll.Contains(Me.TabPageInsurance) Then SaveGrdInsurance()
             If Me.TabControlAll.Contains(Me.TabPageOffers) Then SaveGrdOffers()
