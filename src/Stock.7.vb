@@ -217,12 +217,14 @@ Partial Public Class Stock
                     End If
                 Catch ex As SqlException
                     MessageBox.Show(ex.Message)
+                    objConn.Close()
+                    Exit Sub
                 End Try
                 objConn.Close()
                 objConn.Open()
                 ' The command keeps the UPDATE's parameters, so @ProdNumber is already bound here.
                 ' Barcodes are replaced wholesale: all rows for the product are deleted, then the
-                ' grid is reinserted. This runs even if the UPDATE above failed.
+                ' grid is reinserted. This runs only when the UPDATE above succeeded.
                 .CommandText = "DELETE FROM Barcode WHERE ProdNumber = @ProdNumber "
                 Try
                     .ExecuteNonQuery()
@@ -314,10 +316,12 @@ Partial Public Class Stock
                 End With
                 Try
                     ' All matches from every table accumulate in DT19. For example, 2 BillDetails
-                    ' rows plus 1 RetDetails row gives "There is 3 Record". A failing query is
-                    ' ignored and adds nothing.
+                    ' rows plus 1 RetDetails row gives "There is 3 Record". A failing query
+                    ' stops the deletion.
                     .Fill(DT19)
                 Catch ex As SqlException
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
                 End Try
             End With
         Next
@@ -382,6 +386,8 @@ Partial Public Class Stock
                 .ExecuteNonQuery()
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                objConn.Close()
+                Exit Sub
             End Try
             objConn.Close()
         End With
@@ -393,7 +399,7 @@ Partial Public Class Stock
         ShowPosition()
         ' When no products remain, the form closes, since there is nothing left to show.
         If IntCountAllRow = 0 Then
-            MainMenu.StatusStrip1.Items.Remove(MainMenu.MPurch)
+            MainMenu.StatusStrip1.Items.Remove(MainMenu.MStock)
             Me.Close()
         Else
             Formulas.Close()
