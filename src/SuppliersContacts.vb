@@ -13,10 +13,18 @@ Public Class SuppliersContacts
     Public blnSaveMode As Boolean = False
 
     Private dt As DataTable
+    Private blnSaved As Boolean = False
 
     Private Sub SuppliersContacts_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         FillGrd(intSuppNo)
+
+        ' FillGrd binds dt only when the query succeeded; otherwise the table has no columns to edit.
+        If grd.DataSource IsNot dt Then
+            grd.ReadOnly = True
+            btnSave.Visible = False
+            Exit Sub
+        End If
 
         ' Must follow FillGrd, because the grid's columns exist only once DataSource is set.
         AddBtnColumns(grd, 6, "grdBtnDel", "", "x", 20)
@@ -50,12 +58,19 @@ Public Class SuppliersContacts
 
             objConn.Open()
 
+            blnSaved = False
+
+            ' Delete and inserts run in one transaction, so a failed insert keeps the old contacts.
+            Dim trans As SqlTransaction = objConn.BeginTransaction()
+            .Transaction = trans
+
             ' Delete entries from database table
             .CommandText = "DELETE FROM SuppliersContacts WHERE SuppNo = @SuppNo"
             .Parameters.AddWithValue("@SuppNo", intSuppNo)
             Try
                 .ExecuteNonQuery()
             Catch ex As SqlException
+                trans.Rollback()
                 objConn.Close()
                 MessageBox.Show(ex.Message)
                 Exit Sub
@@ -65,7 +80,7 @@ Public Class SuppliersContacts
             Dim i As Integer
             For i = 0 To grd.RowCount - 1
                 ' Rows with an empty Name are skipped, so the trailing blank row is never stored.
-                If grd.Rows(i).Cells("Name").Value <> "" Then
+                If Convert.ToString(grd.Rows(i).Cells("Name").Value) <> "" Then
                     .CommandText = "INSERT INTO SuppliersContacts " & _
                             "(SuppNo, Name, Department, Occupation, Email, Phone) " & _
                             "VALUES    (@SuppNo, @Name, @Department, @Occupation, @Email, @Phone) "
@@ -83,12 +98,17 @@ Public Class SuppliersContacts
                     Try
                         .ExecuteNonQuery()
                     Catch ex As SqlException
+                        trans.Rollback()
+                        objConn.Close()
                         MessageBox.Show(ex.Message)
-                        ' On the first failed insert the remaining rows are not inserted.
-                        Exit For
+                        ' On the first failed insert the whole save is rolled back.
+                        Exit Sub
                     End Try
                 End If
             Next
+
+            trans.Commit()
+            blnSaved = True
 
             objConn.Close()
         End With
@@ -172,7 +192,7 @@ Public Class SuppliersContacts
                     ' A row is appended only from a filled last row, so there is at most one blank
                     ' row at the end.
                     If .CurrentRow.Index = .RowCount - 1 Then
-                        If .CurrentRow.Cells.Item("Name").Value <> "" Then
+                        If Convert.ToString(.CurrentRow.Cells.Item("Name").Value) <> "" Then
                             AddNewGrdRow()
                         End If
                     End If
@@ -201,7 +221,9 @@ Public Class SuppliersContacts
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         SaveGrd()
-        Me.Close()
+        If blnSaved Then
+            Me.Close()
+        End If
     End Sub
   
 End Class
