@@ -332,7 +332,7 @@ Public Class SuppliersList
                                 " a.ClientNo AS No " & _
                                 "FROM Clients a LEFT OUTER JOIN Organizations b ON a.OrgNo = b.OrgNo " & _
                                 "WHERE " & StrWhere & " " & _
-                                IIf(Me.RBtnName.Checked, " a.ClientName+' '+COALESCE(a.ClientLName,'')+ (CASE WHEN a.IsInactive = 1 THEN ' - Inactive' ELSE '' END) LIKE @Name ", " a.Ph1 LIKE @Name+'%' OR a.Ph2 LIKE @Name+'%' OR a.Ph3 LIKE @Name+'%' ") & _
+                                IIf(Me.RBtnName.Checked, " a.ClientName+' '+COALESCE(a.ClientLName,'')+ (CASE WHEN a.IsInactive = 1 THEN ' - Inactive' ELSE '' END) LIKE @Name ", " (a.Ph1 LIKE @Name+'%' OR a.Ph2 LIKE @Name+'%' OR a.Ph3 LIKE @Name+'%') ") & _
                                 "ORDER BY Name "
                 End If
             ElseIf pFormName = "Employees" Then
