@@ -65,6 +65,7 @@ Partial Public Class SyncAll
                 End Try
             Else
                 txtErrors.Text = txtErrors.Text & " Server " & SvrName & " Not Found " & Now.ToLongTimeString & vbNewLine
+                IsServAvl = False
             End If
             TxtDone.Text = TxtDone.Text & "******** " & Now.ToLongTimeString & vbNewLine
             If IsServAvl = True Then
@@ -77,7 +78,7 @@ Partial Public Class SyncAll
                 With Me.ProgressBar1
                     .Minimum = 0
                     .Maximum = DtExpTables.Rows.Count
-                    .Value = 1
+                    .Value = 0
                     .Step = 1
                     .Visible = True
                 End With
@@ -189,12 +190,13 @@ Partial Public Class SyncAll
 
                         ' ExecuteNonQuery needs an open connection. The Fill calls above open and
                         ' close objConn themselves.
+                        objConn.Close()
                         objConn.Open()
                         Try
 
                             ' The batch runs only when either direction has work. The logged count
                             ' is the insert side only.
-                            If DtRowsTaR.Rows(0).Item("RCount") + DtRowsTaR_.Rows(0).Item("RCount") <> 0 Then
+                            If DtRowsTaR.Rows.Count <> 0 AndAlso DtRowsTaR_.Rows.Count <> 0 AndAlso DtRowsTaR.Rows(0).Item("RCount") + DtRowsTaR_.Rows(0).Item("RCount") <> 0 Then
                                 DelCom.ExecuteNonQuery()
                                 TxtDone.Text = txtDone.Text & TbName & " " & CType(DtRowsTaR.Rows(0).Item("RCount"), Decimal).ToString("n0") & " Rows Updated Successfully " & vbNewLine
                             End If
