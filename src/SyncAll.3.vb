@@ -71,9 +71,9 @@ Partial Public Class SyncAll
                     SynchTimer.Enabled = False
                 End Try
             Else
-                ' A server missing from sys.servers is only logged. SvrConnOpen stays True, so its
-                ' tables are still processed.
+                ' A server missing from sys.servers is logged and its tables are skipped.
                 txtErrors.Text &= " Server " & pSvrName & " Not Found " & Now.ToLongTimeString & vbCrLf
+                SvrConnOpen = False
             End If
 
             ' This separator line marks the start of each warehouse's output.
@@ -91,11 +91,12 @@ Partial Public Class SyncAll
             Dim TblCol As String
             Dim TblColFull As String
             Dim SendCondtion As String
+            Dim SendCondtionLocal As String
 
             With ProgressBar1
                 .Minimum = 0
                 .Maximum = DtImpTables.Rows.Count
-                .Value = 1
+                .Value = Math.Min(1, .Maximum)
                 .Step = 1
                 .Visible = True
             End With
@@ -106,11 +107,13 @@ Partial Public Class SyncAll
                 TblCol = ""
                 TblColFull = ""
                 SendCondtion = ""
+                SendCondtionLocal = ""
 
-                ' For orders, only rows whose remote Sent flag is 1 take part. The same condition
-                ' is appended to both count queries and to both halves of the batch.
+                ' For orders, only rows whose Sent flag is 1 take part: the remote flag on the
+                ' insert side and the local flag on the delete side.
                 If pTblName.ToLower = "orders" Then
                     SendCondtion = " AND " & pTblName & "H.Sent = 1 "
+                    SendCondtionLocal = " AND " & pTblName & ".Sent = 1 "
                 End If
 
                 With DAColumns
@@ -190,7 +193,7 @@ Partial Public Class SyncAll
                             & "    " & pTblName & ".TSPos = " & pTblName & "H.TS AND " _
                             & "   " & pTblName & ".WareNo = " & pTblName & "H.WareNo " _
                             & "WHERE " _
-                            & " " & pTblName & "H.TS IS NULL AND " & pTblName & ".WareNo = @WareNo" & SendCondtion
+                            & " " & pTblName & "H.TS IS NULL AND " & pTblName & ".WareNo = @WareNo" & SendCondtionLocal
                             .Parameters.AddWithValue("@WareNo", pWareNo)
                         End With
                         Application.DoEvents()
@@ -216,7 +219,7 @@ Partial Public Class SyncAll
                                 & pSvrDbo & "." & pTblName & " AS " & pTblName & "H ON " _
                                 & "   " & pTblName & ".TSPos = " & pTblName & "H.TS AND " _
                                 & "  " & pTblName & ".WareNo = " & pTblName & "H.WareNo " _
-                                & "WHERE  " & pTblName & "H.TS IS NULL AND " & pTblName & ".WareNo = @WareNo" & SendCondtion & "; " _
+                                & "WHERE  " & pTblName & "H.TS IS NULL AND " & pTblName & ".WareNo = @WareNo" & SendCondtionLocal & "; " _
                                 & " INSERT INTO " & pTblName & " (" & TblCol & ", TSPos) " _
                                 & "SELECT TOP (100) " & TblColFull & ", Convert(varbinary, " & pTblName & "H.TS) AS TSPos " _
                                 & "FROM " & pSvrDbo & "." & pTblName & " AS " & pTblName & "H LEFT OUTER JOIN " _
@@ -234,7 +237,7 @@ Partial Public Class SyncAll
                     Try
                         ' The batch runs only when the insert count plus the delete count is
                         ' non-zero, for example 100 + 37.
-                        If DTcount.Rows(0).Item("RCount") + DTcount2.Rows(0).Item("RCount") <> 0 Then
+                        If DTcount.Rows.Count <> 0 AndAlso DTcount2.Rows.Count <> 0 AndAlso DTcount.Rows(0).Item("RCount") + DTcount2.Rows(0).Item("RCount") <> 0 Then
 
                             SynchRecSvr.ExecuteNonQuery()
                             ' The logged figure is the insert-side count only. Deleted rows are
@@ -255,9 +258,9 @@ Partial Public Class SyncAll
                         If DTcount.Rows.Count <> 0 Then
                             RowCountFail += DTcount.Rows(0).Item("RCount")
                         End If
+                    Finally
+                        objConn.Close()
                     End Try
-
-                    objConn.Close()
 
                 Else
                     MsgBox("No Columns Found In Table " & pTblName)
