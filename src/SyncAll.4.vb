@@ -61,6 +61,7 @@ Partial Public Class SyncAll
                 End Try
             Else
                 txtErrors.Text = txtErrors.Text & " Server " & ServName & " Not Found " & Now.ToLongTimeString & vbNewLine
+                CanRun = False
             End If
 
             txtDone.Text = txtDone.Text & "***Start Synchronize " & Now.ToLongTimeString & vbNewLine
