@@ -81,6 +81,7 @@ Partial Public Class SyncAll
                 End Try
             Else
                 txtErrors.Text &= " Server " & ServerName & " Not Found " & Now.ToLongTimeString & vbCrLf
+                Execute = False
             End If
 
             txtDone.Text &= "***Start Synchronize " & Now.ToLongTimeString & vbCrLf
