@@ -14,6 +14,7 @@ Partial Public Class Purchase
                     ' PerformClick runs the same Click handler as a mouse click, so any checks
                     ' there still apply before the form closes.
                     btnClose.PerformClick()
+                    Return True
                 End If
         Case Else
             ' All other keys go to the standard dialog-key processing, which keeps things like Tab
