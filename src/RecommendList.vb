@@ -59,6 +59,7 @@ Public Class RecommendList
                 .Fill(DtG)
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End With
 
@@ -105,6 +106,7 @@ Public Class RecommendList
                 .Fill(DtG)
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End With
 
@@ -312,7 +314,7 @@ Public Class RecommendList
             Try
                 DAChangeType.Update(DSChangeType, "ChangeType")
             Catch ex As Exception
-                MsgBox("Can Not Save Product With Empty Description" & vbCrLf & "Delete All Products That Have Empty Description Before Saving")
+                MsgBox(ex.Message)
                 Exit Sub
             End Try
             sender.Tag = 0
