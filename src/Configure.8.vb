@@ -208,7 +208,7 @@ Partial Public Class Configure
                                "   FROM ComTitle " & _
                                " UNION ALL " & _
                                "   SELECT ComNo AS JnvNo, ComYear AS JnvYear, COALESCE(AccId,0) AS AccId, (CASE WHEN (ComTotal+ComTotalVat) < 0 THEN 1 ELSE 2 END) AS TypeNo, " & _
-                               "          '' AS AccDesc, (CASE WHEN ComTotal < 0 THEN ((ComTotal+ComTotalVat)-((ComTotal+ComTotalVat)*2)) ELSE (ComTotal+ComTotalVat) END) AS Amount, " & _
+                               "          '' AS AccDesc, (CASE WHEN (ComTotal+ComTotalVat) < 0 THEN ((ComTotal+ComTotalVat)-((ComTotal+ComTotalVat)*2)) ELSE (ComTotal+ComTotalVat) END) AS Amount, " & _
                                "          ComCurrency AS AmountCurr, ComLowRate AS AmountRate, " & _
                                "          CONVERT(bigint, LTRIM(STR(2))+'0'+LTRIM(STR(6))+SUBSTRING(LTRIM(STR(ComYear)),3,2)+LTRIM(STR(ComNo))) AS JnvRef " & _
                                "   FROM ComTitle LEFT OUTER JOIN ChartAcc ON AccRef = LTRIM(STR(1))+LTRIM(STR(SupNo)) " & _
