@@ -72,8 +72,8 @@ Partial Public Class ProfitLoss
             End If
 
             With SqlDu.SelectCommand.Parameters
-                .AddWithValue("Date1", DateTimePicker1.Value.Date)
-                .AddWithValue("Date2", DateTimePicker2.Value.Date)
+                .AddWithValue("Date1", If(rbtnYear.Checked, New Date(CInt(nupYear.Value), 1, 1), DateTimePicker1.Value.Date))
+                .AddWithValue("Date2", If(rbtnYear.Checked, New Date(CInt(nupYear.Value), 12, 31), DateTimePicker2.Value.Date))
             End With
 
             With SqlDu

@@ -312,6 +312,12 @@ Public Class AccountingTests
         pl.btnView.PerformClick()
         Assert.Equal("Total Profit: " & 700D.ToString("n2"), pl.lblTotalDebit.Text)
         Assert.Equal("Total Loss: " & 0D.ToString("n2"), pl.lblTotalCredit.Text)
+        ' By month, the columns are the months of that year, whatever range the pickers hold.
+        pl.DateTimePicker1.Value = #1/1/2030#
+        pl.DateTimePicker2.Value = #1/31/2030#
+        pl.ckDivisionByMonth.Checked = True
+        pl.btnView.PerformClick()
+        Assert.Equal(700D, CDec(pl.grd.Rows(pl.grd.RowCount - 1).Cells("March 31").Value))
         pl.Close()
     End Sub
 
