@@ -68,6 +68,7 @@ Partial Public Class Projects
         ' Escape is routed through the Close button so it runs the same closing logic as a click.
         If keyData = Keys.Escape Then
             btnClose.PerformClick()
+            Return True
         Else
             Return MyBase.ProcessDialogKey(keyData)
         End If
