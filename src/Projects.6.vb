@@ -29,8 +29,14 @@ Partial Public Class Projects
     Private Sub FillGrdEstDetails()
         Dim sqlDA As SqlDataAdapter
         Dim VolValue, strFilter, strVatFilter As String
+        Dim decRate As Decimal
         strFilter = ""
         strVatFilter = ""
+        ' The rate must be a number, as CalculateTotals divides by it after every view.
+        If Not Decimal.TryParse(txtRate.Text, decRate) Then
+            MsgBox("The rate is not a valid number.")
+            Exit Sub
+        End If
         If ckBxTyp.Checked = True And txtTypNo.Text <> "" Then strFilter = strFilter & " AND b.ProdType = @TypNo"
         If ckBxSup.Checked = True And txtSupNo.Text <> "" Then strFilter = strFilter & " AND b.SupNo = @SupNo"
         If ckBxBrand.Checked = True And txtBrandNo.Text <> "" Then strFilter = strFilter & " AND b.BrandNo = @BrandNo"
@@ -79,13 +85,13 @@ Partial Public Class Projects
                                                               "WHERE b.ProjNo = @ProjNo " & strVatFilter & " GROUP BY b.ProjNo, " & _
                                                               "a.ProdNumber, a.VolNo, a.VolValue, a.VAT) " & _
                                   " SELECT 2 AS Id, '' AS 'Ref', 0 AS InvNo, 0 AS InvYear, a.ProdNumber AS 'Code', b.ProdName AS 'Description', a.SumQty AS 'Qty', " & _
-                                                              "       d.VolName AS Volume, ((a.SumTotCost/a.SumQty)/@LowRate) AS 'Cost', f.CurrSymb AS 'Curr', " & _
+                                                              "       d.VolName AS Volume, ((a.SumTotCost/a.SumQty)/@LowRate)" & VolValue & " AS 'Cost', f.CurrSymb AS 'Curr', " & _
                                                               "       a.VAT, a.VolValue, COALESCE(d.VolCat,0) AS VolCat, " & _
                                                               "       (SumTotCost/@LowRate)+ (((SumTotCost/@LowRate)*a.VAT)/100) AS 'Total', @LowRate AS LowRate " & _
                                                               "FROM   vEstProjDetails a LEFT OUTER JOIN Stock b ON a.ProdNumber = b.ProdNumber  " & _
                                                               "                         LEFT OUTER JOIN WeightVol d ON a.VolNo = d.VolNo " & _
                                                               "                         LEFT OUTER JOIN Currencys f ON f.CurrNo = @CurrNo " & _
-                                                              "WHERE  a.ProjNo = @ProjNo " & strFilter & " ORDER BY Description "
+                                                              "WHERE  a.ProjNo = @ProjNo " & Replace(Replace(strFilter, "a.Quantity", "a.SumQty"), "a.Cost", "((a.SumTotCost/a.SumQty)/@LowRate)") & " ORDER BY Description "
                     End If
                 ElseIf rBtnGlobal.Checked = True Then
                     .CommandText = "SELECT 2 AS Id, LTRIM(STR(a.InvNo))+'/'+LTRIM(STR(a.InvYear)) AS 'Ref', a.InvNo, a.InvYear, a.ProdNumber AS 'Code', b.ProdName AS 'Description', a.Quantity AS 'Qty', d.VolName AS Volume, " & _
@@ -102,7 +108,7 @@ Partial Public Class Projects
                 End If
                 .Parameters.AddWithValue("@ProjNo", txtProjectNo.Text)
                 .Parameters.AddWithValue("@CurrNo", cboCurr.SelectedValue)
-                .Parameters.AddWithValue("@LowRate", CDec(txtRate.Text))
+                .Parameters.AddWithValue("@LowRate", decRate)
                 .Parameters.AddWithValue("@TypNo", txtTypNo.Text)
                 .Parameters.AddWithValue("@SupNo", txtSupNo.Text)
                 .Parameters.AddWithValue("@BrandNo", txtBrandNo.Text)
