@@ -67,7 +67,7 @@ Public Class DeliveryNote
                 "       a.DeliveryNoteTotalVat AS TotVat, a.DeliveryNoteTotalTtc AS TotTtc, (a.DeliveryNoteTotalTtc - a.DeliveryNoteTotalVat) AS Tot, " & _
                 "       c.EmpName, COALESCE(a.SalesmanNo,0) AS SalesmanNo, COALESCE(d.ManName,'') AS ManName, " & _
                 "       COALESCE(d.PcUserId,'') AS PcUserId, COALESCE(a.Remarks,'') AS Remarks, " & _
-                "       COALESCE(b.Address,'') AS Address, COALESCE(b.Ph1,'') AS Ph1, DATEDIFF(YEAR,b.DOB,GETDATE()) AS Age, b.FinancialNo" & _
+                "       COALESCE(b.Address,'') AS Address, COALESCE(b.Ph1,'') AS Ph1, DATEDIFF(YEAR,b.DOB,GETDATE()) - (CASE WHEN DATEADD(YEAR,DATEDIFF(YEAR,b.DOB,GETDATE()),b.DOB) > GETDATE() THEN 1 ELSE 0 END) AS Age, b.FinancialNo" & _
                 " FROM DeliveryNoteTitle a LEFT OUTER JOIN Clients b ON a.ClientNo = b.ClientNo " & _
                 "                         LEFT OUTER JOIN Employees c ON a.EmpNo = c.EmpNo " & _
                 "                         LEFT OUTER JOIN Salesmen d ON a.SalesmanNo = d.ManNo" & _
@@ -814,7 +814,7 @@ Public Class DeliveryNote
                 .CommandText = "SELECT a.ClientNo, a.ClientName +' '+COALESCE(a.ClientLName,'') AS ClientName, " & _
                                "       a.ClientName+' '+COALESCE(a.ClientLName,'')+(CASE WHEN a.OrgNo <> 0 THEN ' (' + COALESCE(b.OrgName,'') + ')' ELSE '' END) AS CliOrgName, " & _
                                "       b.OrgName, a.OrgNo, a.MaxLimit, a.Days, a.Discount AS CliDisc, b.Discount AS OrgDisc, b.Coverage, COALESCE(a.Points,0) AS Points, " & _
-                               "       a.Address, a.Ph1, DATEDIFF(YEAR,a.DOB,GETDATE()) AS Age, a.FinancialNo" & _
+                               "       a.Address, a.Ph1, DATEDIFF(YEAR,a.DOB,GETDATE()) - (CASE WHEN DATEADD(YEAR,DATEDIFF(YEAR,a.DOB,GETDATE()),a.DOB) > GETDATE() THEN 1 ELSE 0 END) AS Age, a.FinancialNo" & _
                                " FROM Clients a LEFT OUTER JOIN Organizations b ON a.OrgNo = b.OrgNo" & _
                                " WHERE a.ClientNo = @ClientNo "
                 .Parameters.AddWithValue("@ClientNo", intClientNo)
@@ -1162,7 +1162,7 @@ Public Class DeliveryNote
                                "       b.Address, COALESCE(b.Ph1,'')+' '+COALESCE(b.Ph2,'')+' '+COALESCE(b.Ph3,'') AS Phone, " & _
                                "       a.DeliveryNoteDate AS Date, c.Quantity AS Qty, d.ProdName AS Description, " & _
                                "       (c.Sale * ((c.Vat / 100)+1)) AS Sale, ((((c.Sale * ((c.Vat / 100)+1)) * c.Quantity) * (100-c.Discount)) / 100) AS Total, " & _
-                               "       e.ManName, DATEDIFF(YEAR,b.DOB,GETDATE()) AS Age, b.FinancialNo, e.PcUserID, c.Treatment, a.Remarks" & _
+                               "       e.ManName, DATEDIFF(YEAR,b.DOB,GETDATE()) - (CASE WHEN DATEADD(YEAR,DATEDIFF(YEAR,b.DOB,GETDATE()),b.DOB) > GETDATE() THEN 1 ELSE 0 END) AS Age, b.FinancialNo, e.PcUserID, c.Treatment, a.Remarks" & _
                                " FROM  DeliveryNoteTitle a LEFT OUTER JOIN Clients b ON a.ClientNo = b.ClientNo " & _
                                "                          LEFT OUTER JOIN DeliveryNoteDetails c ON a.DeliveryNoteNo = c.DeliveryNoteNo AND a.DeliveryNoteYear = c.DeliveryNoteYear " & _
                                "                          LEFT OUTER JOIN Stock d ON c.ProdNumber = d.ProdNumber " & _

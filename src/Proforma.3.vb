@@ -667,7 +667,7 @@ Partial Public Class Proforma
             With .SelectCommand
                 .Connection = objConn
                 .CommandText = "SELECT a.ClientNo, COALESCE(a.ClientName,'')+' '+COALESCE(a.ClientLName,'') AS ClientName, " & _
-                               "       a.Address, a.Ph1, DATEDIFF(YEAR,a.DOB,GETDATE()) AS Age, a.FinancialNo " & _
+                               "       a.Address, a.Ph1, DATEDIFF(YEAR,a.DOB,GETDATE()) - (CASE WHEN DATEADD(YEAR,DATEDIFF(YEAR,a.DOB,GETDATE()),a.DOB) > GETDATE() THEN 1 ELSE 0 END) AS Age, a.FinancialNo " & _
                                "FROM Clients a WHERE a.ClientNo = @ClientNo "
                 .Parameters.AddWithValue("@ClientNo", intClientNo)
             End With
@@ -809,7 +809,7 @@ Partial Public Class Proforma
                                "       b.Address, COALESCE(b.Ph1,'')+' '+COALESCE(b.Ph2,'')+' '+COALESCE(b.Ph3,'') AS Phone, " & _
                                "       a.ProformaDate AS Date, c.Quantity AS Qty, d.ProdName AS Description, " & _
                                "       (c.Sale * ((c.Vat / 100)+1)) AS Sale, ((((c.Sale * ((c.Vat / 100)+1)) * c.Quantity) * (100-c.Discount)) / 100) AS Total, " & _
-                               "       e.ManName, DATEDIFF(YEAR,b.DOB,GETDATE()) AS Age, b.FinancialNo, e.PcUserID, c.Treatment, a.Remarks" & _
+                               "       e.ManName, DATEDIFF(YEAR,b.DOB,GETDATE()) - (CASE WHEN DATEADD(YEAR,DATEDIFF(YEAR,b.DOB,GETDATE()),b.DOB) > GETDATE() THEN 1 ELSE 0 END) AS Age, b.FinancialNo, e.PcUserID, c.Treatment, a.Remarks" & _
                                " FROM  ProformaTitle a LEFT OUTER JOIN Clients b ON a.ClientNo = b.ClientNo " & _
                                "                      LEFT OUTER JOIN ProformaDetails c ON a.ProformaNo = c.ProformaNo AND a.ProformaYear = c.ProformaYear " & _
                                "                      LEFT OUTER JOIN Stock d ON c.ProdNumber = d.ProdNumber " & _

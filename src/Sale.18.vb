@@ -131,7 +131,7 @@ Partial Public Class Sale
                            "       COALESCE(a.BillProfit,0) AS BillProfit, COALESCE(a.BillRealTotal,0) AS BillRealTotal, COALESCE(a.Credit,0) AS Credit, " & _
                            "       COALESCE(a.BillRef,'') AS BillRef, COALESCE(e.WareName,'') AS WareName, COALESCE(a.BillProd,'') AS BillProd, " & _
                            "       COALESCE(a.Remarks,'') AS Remarks, COALESCE(a.Sent,0) AS Sent, COALESCE(b.Address,'') AS Address, " & _
-                           "       COALESCE(b.Ph1,'') AS Ph1, DATEDIFF(YEAR,b.DOB,GETDATE()) AS Age, COALESCE(b.FinancialNo,'') AS FinancialNo " & _
+                           "       COALESCE(b.Ph1,'') AS Ph1, DATEDIFF(YEAR,b.DOB,GETDATE()) - (CASE WHEN DATEADD(YEAR,DATEDIFF(YEAR,b.DOB,GETDATE()),b.DOB) > GETDATE() THEN 1 ELSE 0 END) AS Age, COALESCE(b.FinancialNo,'') AS FinancialNo " & _
                            "FROM BillTitle a LEFT OUTER JOIN Clients b ON a.ClientNo = b.ClientNo " & _
                            "                 LEFT OUTER JOIN Employees c ON a.EmpNo = c.EmpNo " & _
                            "                 LEFT OUTER JOIN Salesmen d ON a.ManNo = d.ManNo " & _

@@ -296,7 +296,7 @@ Partial Public Class Sale
                                "       COALESCE(a.ClientName,'')+' '+COALESCE(a.ClientLName,'')+(CASE WHEN COALESCE(a.OrgNo,0) <> 0 THEN ' ('+COALESCE(b.OrgName,'')+')' ELSE '' END) AS ClientName, " & _
                                "       COALESCE(b.OrgName,'') AS OrgName, COALESCE(a.OrgNo,0) AS OrgNo, COALESCE(a.Discount,0) AS CliDisc, COALESCE(b.Discount,0) AS OrgDisc, " & _
                                "       COALESCE(b.Coverage,0) AS Coverage, COALESCE(a.Points,0) AS Points, COALESCE(a.Address,'') AS Address, COALESCE(a.Ph1,'') AS Ph1, " & _
-                               "       DATEDIFF(YEAR,a.DOB,GETDATE()) AS Age, COALESCE(a.FinancialNo,'') AS FinancialNo " & _
+                               "       DATEDIFF(YEAR,a.DOB,GETDATE()) - (CASE WHEN DATEADD(YEAR,DATEDIFF(YEAR,a.DOB,GETDATE()),a.DOB) > GETDATE() THEN 1 ELSE 0 END) AS Age, COALESCE(a.FinancialNo,'') AS FinancialNo " & _
                                "FROM Clients a LEFT OUTER JOIN Organizations b ON a.OrgNo = b.OrgNo " & _
                                "WHERE a.ClientNo = @ClientNo "
                 .Parameters.AddWithValue("@ClientNo", txtClientNo.Text)
