@@ -490,9 +490,9 @@ Public Class Accounts
         ' list must be filled before ShowPosition selects from it.
         FillDataSetAndView() : FillCboCheck() : BindFields() : ShowPosition()
 
-        ' The form opens on the last account. With no rows the button is disabled, and
-        ' PerformClick does nothing.
-        btnMoveLast.PerformClick()
+        ' The form opens on the last account. PerformClick does nothing before the form is shown,
+        ' so the handler is called, and with no rows the button is disabled and it is not.
+        If btnMoveLast.Enabled Then btnMoveLast_Click(btnMoveLast, EventArgs.Empty)
     End Sub
 
 #End Region

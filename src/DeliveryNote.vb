@@ -29,7 +29,8 @@ Public Class DeliveryNote
         ' with no rows. That gives the table the columns ArrangeColumns formats by name.
         ShowPosition()
         ArrangeColumns()
-        btnMoveLast.PerformClick()
+        ' PerformClick does nothing before the form is shown, so the handler is called.
+        If btnMoveLast.Enabled Then btnMoveLast_Click(btnMoveLast, EventArgs.Empty)
 
         '-----------------------SETTINGS-----------------
         If pCurrentConfig.Substring(4, 1) = 0 Then

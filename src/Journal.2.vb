@@ -38,8 +38,8 @@ Partial Public Class Journal
         Me.FillNoYear()
         Me.ShowPosition()
         ' This opens on the last record by going through the button's Click handler, the same path
-        ' as a user click.
-        Me.btnMoveLast.PerformClick()
+        ' as a user click. PerformClick does nothing before the form is shown, so it is called.
+        If Me.btnMoveLast.Enabled Then btnMoveLast_Click(Me.btnMoveLast, EventArgs.Empty)
         Me.btnNew.Focus()
         ' The internal reference field is shown only for administrators. For everyone else it
         ' keeps its designer visibility.

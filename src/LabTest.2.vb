@@ -24,9 +24,10 @@ Partial Public Class LabTest
         BindFields()
         ShowPosition()
         ArrangeColumns()
-        ' The ORDER BY in FillTestTitle puts the highest year and number last. When there are no
-        ' tests, this button is disabled and PerformClick does nothing.
-        btnMoveLast.PerformClick()
+        ' The ORDER BY in FillTestTitle puts the highest year and number last. PerformClick does
+        ' nothing before the form is shown, so the handler is called; when there are no tests this
+        ' button is disabled and it is not.
+        If btnMoveLast.Enabled Then btnMoveLast_Click(btnMoveLast, EventArgs.Empty)
         lblTotalTTC.Text = "   Total:"
     End Sub
 
