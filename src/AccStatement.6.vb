@@ -25,7 +25,8 @@ Partial Public Class AccStatement
         End If
         txtRate.Text = CDec(SelectLastRate(cboCurr.SelectedValue)).ToString("n2")
         FillCboCurrency(cboCurrency, False)
-        If pFormName = "AccStatement" Then btnView.PerformClick()
+        ' PerformClick does nothing before the form is shown, so the handler is called.
+        If pFormName = "AccStatement" Then btnView_Click(btnView, EventArgs.Empty)
         pFormName = ""
         setMyCursor(Me, False)
         FormFinishLoad = True

@@ -310,7 +310,8 @@ Partial Public Class TrialBalance
         ' FillColors keys off this title, so it is set before the first query binds the grid.
         Me.lblTitle.Text = "Trial Balance"
         FillCboCurrency(Me.cboCurrency, False)
-        btnView.PerformClick()
+        ' PerformClick does nothing before the form is shown, so the handler is called.
+        btnView_Click(btnView, EventArgs.Empty)
         Me.grBxAccFromTo.Visible = True
         Me.ckSum.Visible = True
         lblAccountsCount.Text = "Count: " & Me.grd.RowCount.ToString("n0")
