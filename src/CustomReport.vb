@@ -76,8 +76,8 @@ Public Class CustomReport
                         DateTimePicker2.Value = Now
                     End If
 
-                    .Parameters.AddWithValue("Date1", DateTimePicker1.Value.Date)
-                    .Parameters.AddWithValue("Date2", DateTimePicker2.Value.Date)
+                    .Parameters.AddWithValue("Date1", If(rbtnYear.Checked, New Date(CInt(nupYear.Value), 1, 1), DateTimePicker1.Value.Date))
+                    .Parameters.AddWithValue("Date2", If(rbtnYear.Checked, New Date(CInt(nupYear.Value), 12, 31), DateTimePicker2.Value.Date))
                 End With
             End With
             Try
