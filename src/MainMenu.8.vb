@@ -397,7 +397,9 @@ Partial Public Class MainMenu
                                     " WHours = (SELECT a.NbrHours " & _
                                     "           FROM   WorkTime a INNER JOIN EmpTime b " & _
                                     "           ON Day = DATENAME(DW, b.StartTime) AND a.EmpNo = b.EmpNo " & _
-                                    "           WHERE a.EmpNo = @EmpNo AND b.EndTime IS NULL) " & _
+                                    "           WHERE a.EmpNo = @EmpNo AND b.EndTime IS NULL " & _
+                                    "           AND CAST(CONVERT(char(8), b.StartTime, 112) AS DateTime) " & _
+                                    "           =   CAST(CONVERT(char(8), GETDATE(), 112) AS DateTime)) " & _
                                     " WHERE EmpNo = @EmpNo " & _
                                     "  AND CAST(CONVERT(char(8), StartTime, 112) AS DateTime) " & _
                                     " =   CAST(CONVERT(char(8), GETDATE(), 112) AS DateTime) " & _
@@ -411,9 +413,8 @@ Partial Public Class MainMenu
 
                     ' WHours comes from the WorkTime row whose Day equals DATENAME(DW) of the
                     ' start time, so WorkTime.Day must hold weekday names in the session's
-                    ' language; with no match WHours is NULL. That subquery filters open rows by
-                    ' employee only, and SQL Server raises an error if it returns more than one
-                    ' value.
+                    ' language; with no match WHours is NULL. That subquery takes the employee's
+                    ' open row started today.
                     .Parameters.AddWithValue("@EmpNo", DT.Rows.Item(0)("EmpNo"))
                     Try
                         ' DA.Fill opens and closes a closed connection by itself, but
@@ -437,6 +438,8 @@ Partial Public Class MainMenu
 
     Private Sub EnterTimeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EnterTimeToolStripMenuItem.Click
         StartEndTime()
+        ' StartEndTime hides the menu; the attendance machine's timer leaves it hidden between cards.
+        Me.Show()
     End Sub
 
     Private Sub TimeReportToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimeReportToolStripMenuItem.Click
@@ -666,10 +669,11 @@ Partial Public Class MainMenu
         lblTest.Location = New Point(0, lblTest.Location.Y)
 
         If DTBanners.Rows.Count <> 0 Then
-            intRow = intRow - 1
+            intRow = intRow - 2
             ' This wraps backwards. For example, with 3 rows an intRow of 0 becomes 2.
             If intRow < 0 Then intRow = DTBanners.Rows.Count - 1
             lblTest.Text = DTBanners.Rows(intRow).Item("BannerText")
+            intRow = intRow + 1
         End If
     End Sub
 
@@ -681,10 +685,10 @@ Partial Public Class MainMenu
         lblTest.Location = New Point(0, lblTest.Location.Y)
 
         If DTBanners.Rows.Count <> 0 Then
-            intRow = intRow + 1
-            ' This wraps forwards. For example, with 3 rows an intRow of 2 becomes 0.
+            ' This wraps forwards. For example, with 3 rows an intRow of 3 becomes 0.
             If intRow > DTBanners.Rows.Count - 1 Then intRow = 0
             lblTest.Text = DTBanners.Rows(intRow).Item("BannerText")
+            intRow = intRow + 1
         End If
     End Sub
 

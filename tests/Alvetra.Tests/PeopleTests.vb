@@ -233,6 +233,7 @@ Public Class PeopleTests
                                     End Sub)
             WhenShown(Of TimeInOut)(Sub(f) If f.btnCheckIn.Enabled Then f.btnCheckIn.PerformClick() Else f.btnCheckOut.PerformClick())
             Assert.StartsWith("Your " & punch & " Time is ", OutsideRun.Answering(Sub() Forms.MainMenu.EnterTimeToolStripMenuItem.PerformClick()).Single())
+            Assert.True(Forms.MainMenu.Visible)
         Next
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM EmpTime WHERE EmpNo = @p0 AND EndTime IS NOT NULL", empNo)))
     End Sub
