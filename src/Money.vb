@@ -62,8 +62,8 @@ Public Class Money
         For i = 0 To grdMoney.RowCount - 1
             ' Each total is the note value times its count, summed over all rows. For example, 3
             ' notes of 50,000 plus 2 of 10,000 give 170,000.
-            T1 += (grdMoney.Rows(i).Cells(0).Value * grdMoney.Rows(i).Cells(1).Value)
-            T2 += (grdMoney.Rows(i).Cells(2).Value * grdMoney.Rows(i).Cells(3).Value)
+            T1 += (grdMoney.Rows(i).Cells(0).Value * If(IsDBNull(grdMoney.Rows(i).Cells(1).Value), 0, grdMoney.Rows(i).Cells(1).Value))
+            T2 += (grdMoney.Rows(i).Cells(2).Value * If(IsDBNull(grdMoney.Rows(i).Cells(3).Value), 0, grdMoney.Rows(i).Cells(3).Value))
         Next
         txtTotLL.Text = CDec(T1).ToString("n2")
         txtTotUS.Text = CDec(T2).ToString("n2")
