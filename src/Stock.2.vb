@@ -9,7 +9,7 @@ Partial Public Class Stock
 
     ''' <summary>
     ''' Escape closes through the Close button's own handler. W skips base dialog-key handling and
-    ''' does nothing. Every key returns False.
+    ''' does nothing. Other keys return the base result. Escape and W return False.
     ''' </summary>
     Protected Overrides Function ProcessDialogKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
         Select Case keyData
