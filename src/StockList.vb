@@ -525,7 +525,7 @@ Public Class StockList
                 ' "Description LIKE 'red*'  AND Description LIKE '*wine*'". Empty text yields one
                 ' empty word, so '*' shows all rows. In End mode every word after the first must
                 ' end the description.
-                Dim index As String() = Split(txtSearch.Text, " ")
+                Dim index As String() = Split(txtSearch.Text.Replace("'", "''"), " ")
                 Dim indexNo As Integer = 0
                 Dim strFilter As String = ""
                 For Each item In index
@@ -627,8 +627,7 @@ Public Class StockList
         Dim lastRow As Integer = grdStockList.RowCount - 1
         Dim i As Integer
         Dim search As String = TextBox1.Text
-        For i = 1 To lastRow
-            If lastRow = 0 Then Exit Sub
+        For i = 0 To lastRow
             With grdStockList
                 If .Rows(i).Cells(0).Value Like search & "*" Then
                     .Item(0, i).Selected = True
@@ -665,6 +664,7 @@ Public Class StockList
         If rBtnFilter.Checked Then
             SearchForStockItem()
         Else
+            DV.RowFilter = ""
             Dim strText As String = txtSearch.Text
             txtSearch.Text = ""
             txtSearch.Text = strText
