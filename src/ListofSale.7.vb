@@ -283,6 +283,11 @@ Partial Public Class ListofSale
     End Sub
 
     Private Sub rBtnFilter_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rBtnFilter.CheckedChanged
+        ' Back in search mode the whole list shows again.
+        If Not rBtnFilter.Checked AndAlso DV IsNot Nothing Then
+            DV.RowFilter = ""
+            CalculateTotals(False, False, False, False)
+        End If
         txtSearch.Text = ""
         txtSearch.Focus()
     End Sub
