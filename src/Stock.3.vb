@@ -125,11 +125,12 @@ Partial Public Class Stock
                 .Parameters.AddWithValue("@ProdNumber", txtProdNumber.Text)
             End With
             Try
-                ' On a SQL error the message is shown, and formatting carries on with whatever the
-                ' table holds.
+                ' On a SQL error the message is shown and the grid's layout is skipped, since the
+                ' table has none of its columns.
                 .Fill(dt)
             Catch ex As SqlClient.SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
         End With
 
