@@ -204,18 +204,20 @@ Partial Public Class Receipts
         With SqlCmd
             .Connection = objConn
             ' RecTitle goes last: every statement maps the old numbers through it.
-            .CommandText = "UPDATE RecDetails SET RecNo = b.NewNo, RecYear = b.NewYear " & _
-                           "FROM RecDetails a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(RecDate) ORDER BY RecDate) AS NewNo, YEAR(RecDate) AS NewYear, RecNo, RecYear FROM RecTitle) b ON a.RecNo = b.RecNo AND a.RecYear = b.RecYear; " & _
+            .CommandText = "SET XACT_ABORT ON; BEGIN TRANSACTION; " & _
+                           "UPDATE RecDetails SET RecNo = b.NewNo, RecYear = b.NewYear " & _
+                           "FROM RecDetails a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(RecDate) ORDER BY RecDate, RecYear, RecNo) AS NewNo, YEAR(RecDate) AS NewYear, RecNo, RecYear FROM RecTitle) b ON a.RecNo = b.RecNo AND a.RecYear = b.RecYear; " & _
                            "UPDATE RecSettl SET RecNo = b.NewNo, RecYear = b.NewYear " & _
-                           "FROM RecSettl a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(RecDate) ORDER BY RecDate) AS NewNo, YEAR(RecDate) AS NewYear, RecNo, RecYear FROM RecTitle) b ON a.RecNo = b.RecNo AND a.RecYear = b.RecYear; " & _
+                           "FROM RecSettl a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(RecDate) ORDER BY RecDate, RecYear, RecNo) AS NewNo, YEAR(RecDate) AS NewYear, RecNo, RecYear FROM RecTitle) b ON a.RecNo = b.RecNo AND a.RecYear = b.RecYear; " & _
                            "UPDATE JnvTitle SET JnvNo = b.NewNo, JnvYear = b.NewYear, JnvRef = CONVERT(bigint, '205'+SUBSTRING(LTRIM(STR(b.NewYear)),3,2)+LTRIM(STR(b.NewNo))), JnvReference = b.RecRef " & _
-                           "FROM JnvTitle a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(RecDate) ORDER BY RecDate) AS NewNo, YEAR(RecDate) AS NewYear, RecNo, RecYear, RecRef FROM RecTitle) b ON a.JnvNo = b.RecNo AND a.JnvYear = b.RecYear " & _
+                           "FROM JnvTitle a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(RecDate) ORDER BY RecDate, RecYear, RecNo) AS NewNo, YEAR(RecDate) AS NewYear, RecNo, RecYear, RecRef FROM RecTitle) b ON a.JnvNo = b.RecNo AND a.JnvYear = b.RecYear " & _
                            "WHERE COALESCE(SUBSTRING(LTRIM(STR(a.JnvRef)),1,3),0) = '205'; " & _
                            "UPDATE JnvDetails SET JnvNo = b.NewNo, JnvYear = b.NewYear, JnvRef = CONVERT(bigint, '205'+SUBSTRING(LTRIM(STR(b.NewYear)),3,2)+LTRIM(STR(b.NewNo))) " & _
-                           "FROM JnvDetails a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(RecDate) ORDER BY RecDate) AS NewNo, YEAR(RecDate) AS NewYear, RecNo, RecYear FROM RecTitle) b ON a.JnvNo = b.RecNo AND a.JnvYear = b.RecYear " & _
+                           "FROM JnvDetails a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(RecDate) ORDER BY RecDate, RecYear, RecNo) AS NewNo, YEAR(RecDate) AS NewYear, RecNo, RecYear FROM RecTitle) b ON a.JnvNo = b.RecNo AND a.JnvYear = b.RecYear " & _
                            "WHERE COALESCE(SUBSTRING(LTRIM(STR(a.JnvRef)),1,3),0) = '205'; " & _
                            "UPDATE RecTitle SET RecNo = b.NewNo, RecYear = b.NewYear " & _
-                           "FROM RecTitle a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(RecDate) ORDER BY RecDate) AS NewNo, YEAR(RecDate) AS NewYear, RecNo, RecYear FROM RecTitle) b ON a.RecNo = b.RecNo AND a.RecYear = b.RecYear; "
+                           "FROM RecTitle a INNER JOIN (SELECT ROW_NUMBER() OVER(PARTITION BY YEAR(RecDate) ORDER BY RecDate, RecYear, RecNo) AS NewNo, YEAR(RecDate) AS NewYear, RecNo, RecYear FROM RecTitle) b ON a.RecNo = b.RecNo AND a.RecYear = b.RecYear; " & _
+                           "COMMIT TRANSACTION; "
             objConn.Open()
             Try
                 .ExecuteNonQuery()
