@@ -195,7 +195,7 @@ Partial Public Class Sale
                            "    GROUP BY BillNo, BillYear, Type, CardNo " & _
                            "    HAVING (Type = 7) AND (BillNo = @BillNo) AND (BillYear = @BillYear)) " & _
                            "UPDATE Clients " & _
-                           "SET Points = COALESCE(Points,0) + ((SELECT COALESCE(Amount,0) AS Amount From ViewPCard) / (SELECT COALESCE(PointValue,1) AS PointValue FROM LCard)) " & _
+                           "SET Points = COALESCE(Points,0) + COALESCE(((SELECT SUM(Amount) From ViewPCard) / (SELECT COALESCE(PointValue,1) AS PointValue FROM LCard)),0) " & _
                            "WHERE ClientNo = @ClientNo; " & _
                            "WITH ViewGCard AS " & _
                            "   (SELECT BillNo, BillYear, Type, SUM(Amount) AS Amount, CardNo " & _
