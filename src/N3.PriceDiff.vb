@@ -17,7 +17,10 @@ Public Class PriceDiff
         Select Case keyData
             Case Keys.Escape
                 ' Escape closes the form only while the button still shows its normal caption.
-                If btnClose.Text = "&Close" Then btnClose.PerformClick()
+                If btnClose.Text = "&Close" Then
+                    btnClose.PerformClick()
+                    Return True
+                End If
             Case Else
                 Return MyBase.ProcessDialogKey(keyData)
         End Select
@@ -168,6 +171,7 @@ Public Class PriceDiff
             AlvetraClass.objConn.Open()
 
             Dim intSelected As Integer = 0
+            Try
 
             With grd
                 Dim i, MaxI, MinI As Integer
@@ -217,7 +221,9 @@ Public Class PriceDiff
                 Next
             End With
 
-            AlvetraClass.objConn.Close()
+            Finally
+                AlvetraClass.objConn.Close()
+            End Try
 
             If intSelected = 0 Then
                 Call MsgBox("You didn't select any item.", MsgBoxStyle.Critical, "Attention!")
