@@ -69,9 +69,9 @@ Partial Public Class Movements
     ''' </summary>
     Private Sub cboCurr_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCurr.SelectedValueChanged
         If FormFinishLoad Then
-            ' Shown with two decimals, for example 1234.5 becomes 1,234.50 with the separators of
-            ' the current culture.
-            txtRate.Text = CDec(AlvetraClass.SelectLastRate(CInt(cboCurr.SelectedValue))).ToString("n2")
+            ' Shown with two to six decimals, for example 1234.5 becomes 1,234.50 with the
+            ' separators of the current culture, and 0.0025 stays 0.0025.
+            txtRate.Text = CDec(AlvetraClass.SelectLastRate(CInt(cboCurr.SelectedValue))).ToString("#,##0.00####")
             ' Before the first load the grid has no columns, and reading Columns(1) would fail.
             If grdListMove.Columns.Count <> 0 Then
                 ' The current layout is recognised by the second column's name. Any other name
