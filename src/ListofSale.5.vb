@@ -60,9 +60,9 @@ Partial Public Class ListofSale
         ' The combo box must be filled before a value is selected, and the rate is read only after
         ' that, because it comes from the selected currency.
         cboCurr.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")
-        ' The rate is shown with two decimals and group separators, so 1500.5 shows as "1,500.50"
-        ' in an English culture.
-        txtRate.Text = CDec(SelectLastRate(CInt(cboCurr.SelectedValue))).ToString("n2")
+        ' The rate is shown with two to six decimals and group separators, so 1500.5 shows as
+        ' "1,500.50" in an English culture and 0.0025 stays 0.0025.
+        txtRate.Text = CDec(SelectLastRate(CInt(cboCurr.SelectedValue))).ToString("#,##0.00####")
 
         'Getting if we don't want the discount added in NewSale
         If pHideDiscount Then

@@ -296,9 +296,9 @@ Partial Public Class ListofSale
         ' Changes raised while the form is still loading and binding the combo are ignored.
         If Not FormFinishLoad Then Exit Sub
 
-        ' The rate is shown with two decimals and culture grouping. For example, 1234.5678 shows
-        ' as "1,234.57" under en-US.
-        txtRate.Text = CDec(SelectLastRate(CInt(cboCurr.SelectedValue))).ToString("n2")
+        ' The rate is shown with two to six decimals and culture grouping. For example, 1234.5678
+        ' shows as "1,234.5678" under en-US.
+        txtRate.Text = CDec(SelectLastRate(CInt(cboCurr.SelectedValue))).ToString("#,##0.00####")
     End Sub
 
 #End Region
