@@ -300,7 +300,7 @@ Partial Public Class ItemsList
         ' The guard keeps the rate lookup and recalculation from running while the form is still
         ' loading its controls.
         If FormFinishLoad = True Then
-            txtRate.Text = CDec(SelectLastRate(cboCurr.SelectedValue)).ToString("n2")
+            txtRate.Text = CDec(SelectLastRate(cboCurr.SelectedValue)).ToString("#,##0.00####")
             CalculateItemQty()
         End If
     End Sub

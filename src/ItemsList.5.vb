@@ -26,7 +26,7 @@ Partial Public Class ItemsList
 
         FillCboCurrency(cboCurr, False)
         cboCurr.SelectedValue = pDTConfig.Rows(0)("DefaultCurr")
-        txtRate.Text = CDec(SelectLastRate(cboCurr.SelectedValue)).ToString("n2")
+        txtRate.Text = CDec(SelectLastRate(cboCurr.SelectedValue)).ToString("#,##0.00####")
 
         For Each cbo As ComboBox In New ComboBox() {cboVat, cboNSSF, cboAllowDisc, cboProductions, cboQty1, cboPrice1}
             cbo.SelectedIndex = 0
