@@ -570,7 +570,7 @@ Public Class PBalance
                             "   WHERE ComNo = @ComNo AND ComYear = @ComYear " & _
                             " UNION ALL " & _
                             "   SELECT ComNo AS JnvNo, ComYear AS JnvYear, @CreditAccId AS AccId, (CASE WHEN (ComTotal+ComTotalVat) < 0 THEN 1 ELSE 2 END) AS TypeNo, " & _
-                            "          '' AS AccDesc, (CASE WHEN ComTotal < 0 THEN ((ComTotal+ComTotalVat)-((ComTotal+ComTotalVat)*2)) ELSE (ComTotal+ComTotalVat) END) AS Amount, " & _
+                            "          '' AS AccDesc, (CASE WHEN (ComTotal+ComTotalVat) < 0 THEN ((ComTotal+ComTotalVat)-((ComTotal+ComTotalVat)*2)) ELSE (ComTotal+ComTotalVat) END) AS Amount, " & _
                             "          ComCurrency AS AmountCurr, ComLowRate AS AmountRate, " & _
                             "          CONVERT(bigint, LTRIM(STR(2))+LTRIM(STR(@JnvType))+SUBSTRING(LTRIM(STR(ComYear)),3,2)+LTRIM(STR(ComNo))) AS JnvRef " & _
                             "   FROM ComTitle " & _
