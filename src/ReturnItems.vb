@@ -109,12 +109,12 @@ Public Class ReturnItems
                 Exit Sub
             End Try
 
-            .CommandText = "DECLARE @IntId int " & _
-                           "BEGIN SET @IntId = (SELECT COALESCE(MAX(Id), 0)+1 AS Id From BillDetailsTemp) " & _
+            .CommandText = "SET XACT_ABORT ON DECLARE @IntId int " & _
+                           "BEGIN BEGIN TRAN SET @IntId = (SELECT COALESCE(MAX(Id), 0)+1 AS Id From BillDetailsTemp WITH (UPDLOCK, HOLDLOCK)) " & _
                            "INSERT INTO BillDetailsTemp " & _
                            "      (BillNo, BillYear, BillType, ProdNumber, Quantity, ExpDate, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col, PriceId) " & _
                            "VALUES(@BillNo, @BillYear, @BillType, @ProdNumber, @Quantity, @ExpDate, @Discount, @Cost, @Sale, @Vat, @WareNo, @IntId, @StationId, @Siz, @Col, @PriceId) " & _
-                           "END "
+                           "COMMIT TRAN END "
             For Each dr As DataRow In drSelected
                 With .Parameters
                     .Clear()
