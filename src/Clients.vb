@@ -108,6 +108,7 @@ Public Class Clients
             DA.Fill(DT)
         Catch ex As SqlException
             MsgBox(ex.Message)
+            Return True
         End Try
         If DT.Rows.Count = 0 Then Return False
 
@@ -125,6 +126,8 @@ Public Class Clients
             intCount = cmd.ExecuteScalar
         Catch ex As SqlException
             MsgBox(ex.Message)
+            objConn.Close()
+            Return True
         End Try
         objConn.Close()
 
