@@ -112,6 +112,7 @@ Public Class Employees
             DA.Fill(DT)
         Catch ex As SqlException
             MsgBox(ex.Message)
+            Return True
         End Try
         If DT.Rows.Count = 0 Then Return False
 
@@ -129,6 +130,8 @@ Public Class Employees
             intCount = cmd.ExecuteScalar
         Catch ex As SqlException
             MsgBox(ex.Message)
+            objConn.Close()
+            Return True
         End Try
         objConn.Close()
 
