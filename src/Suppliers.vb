@@ -123,6 +123,7 @@ Public Class Suppliers
             DA.Fill(DT)
         Catch ex As SqlException
             MsgBox(ex.Message)
+            Return True
         End Try
         If DT.Rows.Count = 0 Then Return False
 
@@ -140,6 +141,8 @@ Public Class Suppliers
             intCount = cmd.ExecuteScalar
         Catch ex As SqlException
             MsgBox(ex.Message)
+            objConn.Close()
+            Return True
         End Try
         objConn.Close()
 
