@@ -130,9 +130,17 @@ Public Class Company
             .Dispose()
         End With
         If pOpenFileDialog.FileName = Nothing Then Exit Sub
-        Dim pImgView As Image = Image.FromFile(pOpenFileDialog.FileName)
+        Dim pImgView As Image
+        Try
+            pImgView = Image.FromFile(pOpenFileDialog.FileName)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         If pImgView.Size.Height > PicLogo.Size.Height Or pImgView.Size.Width > PicLogo.Size.Width Then
+            Dim pOriginalImg As Image = pImgView
             pImgView = ResizeImage(pImgView, PicLogo.Size, True)
+            If pOriginalImg IsNot pImgView Then pOriginalImg.Dispose()
         End If
         Try
             ImageByte = ConvertImageToByte(pImgView)
