@@ -564,9 +564,17 @@ Public Class Employees
             .Dispose()
         End With
         If pOpenFileDialog.FileName = Nothing Then Exit Sub
-        Dim pImgView As Image = Image.FromFile(pOpenFileDialog.FileName)
+        Dim pImgView As Image
+        Try
+            pImgView = Image.FromFile(pOpenFileDialog.FileName)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         If pImgView.Size.Height > EmpPicture.Size.Height Or pImgView.Size.Width > EmpPicture.Size.Width Then
+            Dim pOriginalImg As Image = pImgView
             pImgView = ResizeImage(pImgView, EmpPicture.Size, True)
+            If pOriginalImg IsNot pImgView Then pOriginalImg.Dispose()
         End If
         Try
             ImageByte = ConvertImageToByte(pImgView)
