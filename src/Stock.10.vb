@@ -639,7 +639,9 @@ Partial Public Class Stock
         Try
             Dim pImgView As Image = Image.FromFile(pOpenFileDialog.FileName)
             If pImgView.Size.Height > ProdPicture.Size.Height Or pImgView.Size.Width > ProdPicture.Size.Width Then
+                Dim pOriginalImg As Image = pImgView
                 pImgView = ResizeImage(pImgView, ProdPicture.Size, True)
+                If pOriginalImg IsNot pImgView Then pOriginalImg.Dispose()
             End If
             DTPictues.Rows.Add(ConvertImageToByte(pImgView))
         Catch ex As Exception
