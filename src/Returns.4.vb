@@ -144,7 +144,7 @@ Partial Public Class Returns
                     .AddWithValue("@RetRef", txtReference.Text)
                     .AddWithValue("@RetDate", txtDate.Value)
                     .AddWithValue("@SupNo", txtSupNoHiden.Text)
-                    .AddWithValue("@RetLowRate", txtRate.Text)
+                    .AddWithValue("@RetLowRate", CDec(txtRate.Text))
                     .AddWithValue("@RetCurrency", cboCurrency.SelectedValue)
                     .AddWithValue("@RetTotal", CDec(txtTotal.Text))
                     .AddWithValue("@RetTotalWithVat", CDec(txtTotalWithVat.Text))
