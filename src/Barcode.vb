@@ -1079,7 +1079,7 @@ Public Class Barcode
                    "DECLARE @TotalTTC AS DECIMAL(18,2) DECLARE @RealTotal AS DECIMAL(18,2) DECLARE @Profit AS DECIMAL(18,2) " & _
                    " BEGIN " & _
                    "SET @Total = (SELECT COALESCE(SUM(((Sale * Quantity) / 100) * (100 - Discount)), 0) FROM BillDetails WHERE BillNo = @BillNO AND BillYear = @BillYear) " & _
-                   "SET @TotalWithVat = (SELECT COALESCE(SUM(((Sale * Quantity / 100) * (100 - Discount) * Vat / 10)), 0) FROM BillDetails WHERE BillNo = @BillNO AND BillYear = @BillYear) " & _
+                   "SET @TotalWithVat = (SELECT COALESCE(SUM(((Sale * Quantity / 100) * (100 - Discount) * (CASE WHEN Vat <> 0 THEN 1 ELSE 0 END))), 0) FROM BillDetails WHERE BillNo = @BillNO AND BillYear = @BillYear) " & _
                    "SET @TotalVat = (SELECT COALESCE(SUM((Sale * Quantity / 100) * (100 - Discount) * Vat / 100), 0) FROM BillDetails WHERE BillNo = @BillNO AND BillYear = @BillYear) " & _
                    "SET @TotalTTC = (SELECT COALESCE(SUM(((Sale + (Sale / 100 * Vat)) * Quantity / 100) * (100 - Discount)), 0) FROM BillDetails WHERE BillNo = @BillNO AND BillYear = @BillYear) " & _
                    "SET @RealTotal = (SELECT COALESCE(SUM(Sale * Quantity), 0) + COALESCE(SUM((Sale * Quantity) * Vat / 100), 0) FROM BillDetails WHERE BillNo = @BillNO AND BillYear = @BillYear) " & _
@@ -1349,7 +1349,7 @@ Public Class Barcode
                    "DECLARE @TotalTTC AS DECIMAL(18,2) DECLARE @TotalSale AS DECIMAL(18,2) " & _
                    " BEGIN " & _
                   "SET @Total = (SELECT COALESCE(SUM(((Cost * Quantity) / 100) * (100 - Discount)), 0) FROM ComDetails WHERE ComNo = @ComNo AND ComYear = @ComYear) " & _
-                  "SET @TotalWithVat = (SELECT COALESCE(SUM(((Cost * Quantity / 100) * (100 - Discount) * Vat / 10)), 0) FROM ComDetails WHERE ComNo = @ComNo AND ComYear = @ComYear) " & _
+                  "SET @TotalWithVat = (SELECT COALESCE(SUM(((Cost * Quantity / 100) * (100 - Discount) * (CASE WHEN Vat <> 0 THEN 1 ELSE 0 END))), 0) FROM ComDetails WHERE ComNo = @ComNo AND ComYear = @ComYear) " & _
                   "SET @TotalVat = (SELECT COALESCE(SUM((Cost * Quantity / 100) * (100 - Discount) * Vat / 100), 0) FROM ComDetails WHERE ComNo = @ComNo AND ComYear = @ComYear) " & _
                   "SET @TotalTTC = (SELECT COALESCE(SUM(((Cost + (Cost / 100 * Vat)) * Quantity / 100) * (100 - Discount)), 0) FROM ComDetails WHERE ComNo = @ComNo AND ComYear = @ComYear) " & _
                   "SET @TotalSale = (SELECT COALESCE(SUM(Sale * Quantity), 0) FROM ComDetails WHERE ComNo = @ComNo AND ComYear = @ComYear) " & _
