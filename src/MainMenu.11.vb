@@ -90,7 +90,7 @@ Partial Public Class MainMenu
         With dataAdapter2.SelectCommand
             .Connection = objConn
             .CommandText = "SELECT StationId, WareNo, WareNo2, COALESCE(SUM(Cost * Quantity), 0) AS Total, " _
-                        & "COALESCE(SUM(((Cost * Quantity) * Vat / 10)), 0) AS TotalWithVAT, COALESCE(SUM(((Cost * Quantity) * Vat / 100)), 0) AS TotalVAT, " _
+                        & "COALESCE(SUM(((Cost * Quantity) * (CASE WHEN Vat <> 0 THEN 1 ELSE 0 END))), 0) AS TotalWithVAT, COALESCE(SUM(((Cost * Quantity) * Vat / 100)), 0) AS TotalVAT, " _
                         & "COALESCE(SUM((((Cost + (Cost / 100 * Vat)) * Quantity))), 0) AS TotalTTC, " _
                         & "COALESCE(SUM(Quantity), 0) AS Qty, COUNT(StationId) AS RCount " _
                         & "FROM TrsDetails WHERE TrsNo = " & intCurrTrsNo & " AND TrsYear = " & Now.Year & " " _
