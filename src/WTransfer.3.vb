@@ -162,7 +162,7 @@ Partial Public Class WTransfer
             ' 10 gives Total 60, TotalVAT 6 and TotalTTC 66.
             .SelectCommand.CommandText = "SELECT " & _
                                     "COALESCE(SUM(Cost * Quantity), 0) AS Total, " & _
-                                    "COALESCE(SUM(((Cost * Quantity) * Vat / 10)), 0) AS TotalWithVAT, " & _
+                                    "COALESCE(SUM(((Cost * Quantity) * (CASE WHEN Vat <> 0 THEN 1 ELSE 0 END))), 0) AS TotalWithVAT, " & _
                                     "COALESCE(SUM(((Cost * Quantity) * Vat / 100)), 0) AS TotalVAT, " & _
                                     "COALESCE(SUM((((Cost + (Cost / 100 * Vat)) * Quantity))), 0) AS TotalTTC, " & _
                                     "COALESCE(SUM(Quantity), 0) AS Qty, COUNT(StationId) AS RCount " & _
