@@ -1223,8 +1223,12 @@ Public Class BankInOut
                     .AddWithValue("@TrsYear", strInvYear)
                 End With
                 objConn.Open()
+                ' The batch runs in one transaction: without the commit, closing the connection
+                ' rolls it back.
+                .Transaction = objConn.BeginTransaction()
                 Try
                     .ExecuteNonQuery()
+                    .Transaction.Commit()
                 Catch ex As SqlException
                     MsgBox("Error in Bank " & strInvNo & "/" & strInvYear & ": " & vbNewLine & ex.Message)
                 End Try
