@@ -228,9 +228,13 @@ Partial Public Class Delivery
 
             ' Only SqlException is caught, and the connection is closed after it.
             objConn.Open()
+            ' The batch runs in one transaction: without the commit, closing the connection
+            ' rolls it back.
+            InsertCmd.Transaction = objConn.BeginTransaction()
 
             Try
                 InsertCmd.ExecuteNonQuery()
+                InsertCmd.Transaction.Commit()
             Catch oExc As SqlException
                 MsgBox(oExc.Message)
             End Try
