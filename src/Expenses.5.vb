@@ -78,8 +78,12 @@ Partial Public Class Expenses
                     .AddWithValue("@Delete", pDeleteJnv)
                 End With
                 objConn.Open()
+                ' The batch runs in one transaction: without the commit, closing the connection
+                ' rolls it back.
+                .Transaction = objConn.BeginTransaction()
                 Try
                     .ExecuteNonQuery()
+                    .Transaction.Commit()
                 Catch Excpt As SqlClient.SqlException
                     MsgBox("Error in Expenses " & strInvNo & "/" & strInvYear & ": " & vbCrLf & Excpt.Message)
                 End Try
