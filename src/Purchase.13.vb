@@ -786,8 +786,12 @@ Partial Public Class Purchase
             .Parameters.AddWithValue("@ComNo", strInvNo)
             .Parameters.AddWithValue("@ComYear", strInvYear)
             objConn.Open()
+            ' The batch runs in one transaction: without the commit, closing the connection
+            ' rolls it back.
+            .Transaction = objConn.BeginTransaction()
             Try
                 .ExecuteNonQuery()
+                .Transaction.Commit()
             Catch ex As SqlException
                 MsgBox("Error in Purchase " & strInvNo & "/" & strInvYear & ": " & vbCrLf & ex.Message)
             End Try
