@@ -188,8 +188,12 @@ Partial Public Class Receipts
                 .Parameters.AddWithValue("@RecNo", strInvNo)
                 .Parameters.AddWithValue("@RecYear", strInvYear)
                 objConn.Open()
+                ' The batch runs in one transaction: without the commit, closing the connection
+                ' rolls it back.
+                .Transaction = objConn.BeginTransaction()
                 Try
                     .ExecuteNonQuery()
+                    .Transaction.Commit()
                 Catch Excpt As SqlException
                     MsgBox("Error in Receipt " & strInvNo & "/" & strInvYear & ": " & vbCrLf & Excpt.Message)
                 End Try
