@@ -137,8 +137,12 @@ Partial Public Class WTransfer
             End With
             ' The connection is opened outside the Try.
             objConn.Open()
+            ' The batch runs in one transaction: without the commit, closing the connection
+            ' rolls it back.
+            .Transaction = objConn.BeginTransaction()
             Try
                 .ExecuteNonQuery()
+                .Transaction.Commit()
             Catch sqlerr As SqlException
                 MsgBox("Error in Tansfer " & strInvNo & "/" & strInvYear & ": " & Chr(13) & Chr(10) & sqlerr.Message)
             End Try
