@@ -646,7 +646,7 @@ Public Class BankInOut
     ''' </summary>
     Private Sub grdDetails_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdDetails.CellClick
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
-            If grdDetails.RowCount <> 0 Then
+            If grdDetails.RowCount <> 0 AndAlso e.RowIndex >= 0 Then
                 Dim strClmName As String = grdDetails.Columns(grdDetails.SelectedCells(0).ColumnIndex).Name
                 If strClmName = "grdBtnDelete" Then
                     RemoveRowInGrd(grdDetails.CurrentRow)
