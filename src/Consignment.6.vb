@@ -397,7 +397,7 @@ Partial Public Class Consignment
 
             With grdConsDetails
 
-                If .RowCount = 0 Then
+                If .RowCount = 0 Or e.RowIndex < 0 Then
                     Exit Sub
                 End If
 
