@@ -608,7 +608,7 @@ Public Class DeliveryNote
             ' edits.
             If UpdateGrid = False Then Exit Sub
             With grdDetails
-                If .RowCount <> 0 Then
+                If .RowCount <> 0 AndAlso e.RowIndex >= 0 Then
                     If .Columns(.CurrentCell.ColumnIndex).Name = "grdBtnStock" Then
                         With StockList
                             pWareNo = pDTConfig.Rows(0).Item("WareNo")
