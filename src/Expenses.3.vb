@@ -237,7 +237,7 @@ Partial Public Class Expenses
 
             If Me.UpdateGrid = True Then
                 With Me.grdExpDetails
-                    If .RowCount <> 0 Then
+                    If .RowCount <> 0 AndAlso e.RowIndex >= 0 Then
 
                         If .Columns(.CurrentCell.ColumnIndex).Name = "grdBtnAccount" Then
                             With ChartOfAccList
