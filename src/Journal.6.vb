@@ -627,7 +627,7 @@ Partial Public Class Journal
         If btnNew.Tag = 1 Or btnModify.Tag = 1 Then
             If UpdateGrid = False Then Exit Sub
             With grdDetails
-                If .RowCount = 0 Then Exit Sub
+                If .RowCount = 0 Or e.RowIndex < 0 Then Exit Sub
 
                 If .Columns(.CurrentCell.ColumnIndex).Name = "grdBtnAccount" Then 'We clicked the button to search for account
                     With ChartOfAccList
