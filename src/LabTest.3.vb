@@ -308,7 +308,7 @@ Partial Public Class LabTest
 
             With grdDetails
 
-                If .RowCount <> 0 Then
+                If .RowCount <> 0 AndAlso e.RowIndex >= 0 Then
 
                     If .Columns(.CurrentCell.ColumnIndex).Name = "grdBtnStock" Then
 
