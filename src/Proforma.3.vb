@@ -505,7 +505,7 @@ Partial Public Class Proforma
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
             If UpdateGrid = False Then Exit Sub
             With grdDetails
-                If .RowCount <> 0 Then
+                If .RowCount <> 0 AndAlso e.RowIndex >= 0 Then
                     If .Columns(.CurrentCell.ColumnIndex).Name = "grdBtnStock" Then
                         pWareNo = pDTConfig.Rows(0).Item("WareNo")
                         pProdNumber = ""
