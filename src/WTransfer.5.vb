@@ -356,7 +356,7 @@ Partial Public Class WTransfer
 
     Private Sub grdDetails_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdDetails.CellClick
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
-            If grdDetails.RowCount = 0 Then Exit Sub
+            If grdDetails.RowCount = 0 Or e.RowIndex < 0 Then Exit Sub
             With grdDetails
                 Select Case .Columns(.CurrentCell.ColumnIndex).Name
                     Case "grdbtnStock"
