@@ -233,12 +233,16 @@ Partial Public Class WTransfer
                                 ' because mUpdateHeader stays False.
                                 If .Cells("Type").Value = "Out" And .Cells("Qty").Value <= 0 Then
                                     MsgBox("Quantity Can Not Be Less Than or Equal To Zero")
+                                    UpdateDataGridView = False
                                     .Cells("Qty").Value = pRetrieveOldValues(grdDetails, "Transfer", "Quantity")
+                                    UpdateDataGridView = True
                                     .Cells("Qty").Selected = True
                                     CalculateTotals()
                                 ElseIf .Cells("Type").Value = "In" And .Cells("Qty").Value >= 0 Then
                                     MsgBox("Quantity Can Not Be More Than or Equal To Zero")
+                                    UpdateDataGridView = False
                                     .Cells("Qty").Value = pRetrieveOldValues(grdDetails, "Transfer", "Quantity")
+                                    UpdateDataGridView = True
                                     .Cells("Qty").Selected = True
                                     CalculateTotals()
                                 Else
