@@ -112,6 +112,7 @@ Public Class Employees
             DA.Fill(DT)
         Catch ex As SqlException
             MsgBox(ex.Message)
+            Return True
         End Try
         If DT.Rows.Count = 0 Then Return False
 
@@ -129,6 +130,8 @@ Public Class Employees
             intCount = cmd.ExecuteScalar
         Catch ex As SqlException
             MsgBox(ex.Message)
+            objConn.Close()
+            Return True
         End Try
         objConn.Close()
 
@@ -561,9 +564,17 @@ Public Class Employees
             .Dispose()
         End With
         If pOpenFileDialog.FileName = Nothing Then Exit Sub
-        Dim pImgView As Image = Image.FromFile(pOpenFileDialog.FileName)
+        Dim pImgView As Image
+        Try
+            pImgView = Image.FromFile(pOpenFileDialog.FileName)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         If pImgView.Size.Height > EmpPicture.Size.Height Or pImgView.Size.Width > EmpPicture.Size.Width Then
+            Dim pOriginalImg As Image = pImgView
             pImgView = ResizeImage(pImgView, EmpPicture.Size, True)
+            If pOriginalImg IsNot pImgView Then pOriginalImg.Dispose()
         End If
         Try
             ImageByte = ConvertImageToByte(pImgView)

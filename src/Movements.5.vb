@@ -392,10 +392,17 @@ Partial Public Class Movements
         ' Rows arrive grouped by category in query order. This sort interleaves them by Date, and
         ' it is skipped when there are no rows.
         If grdListMove.RowCount <> 0 Then
-            grdListMove.Sort(grdListMove.Columns.Item("Date"), System.ComponentModel.ListSortDirection.Ascending)
+            If RbtnMonth.Checked = True Then
+                DV.Sort = "Year ASC, Month ASC"
+                ' A view sort raises no Sorted event, so the rows are coloured here.
+                grdListMove_Sorted(grdListMove, EventArgs.Empty)
+            Else
+                grdListMove.Sort(grdListMove.Columns.Item("Date"), System.ComponentModel.ListSortDirection.Ascending)
+            End If
         End If
 
         ' Define Cols Styles
+        If DT.Columns.Count <> 0 Then
         With grdListMove
             .Columns.Item("Transaction").Width = 200
 
@@ -435,6 +442,7 @@ Partial Public Class Movements
             End With
             .AlternatingRowsDefaultCellStyle = objStyle
         End With
+        End If
 
         ' Total
         ' -------------------------------------------------------------

@@ -77,6 +77,7 @@ Public Class PBalance
                 DV = New DataView(DT)
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
 
         End With
@@ -94,6 +95,11 @@ Public Class PBalance
 
         Call AlvetraClass.FillCboCurrency(cboCurrency, False)
         FillGrdBalance()
+        If DV Is Nothing Then
+            MainMenu.StatusStrip1.Items.Remove(MainMenu.MPBal)
+            Me.Close()
+            Exit Sub
+        End If
 
         ' This is added after the first fill so it comes after the data columns. It is not part of
         ' DV, so later refills leave it in place.
@@ -420,6 +426,8 @@ Public Class PBalance
             txtSearch.Text = ""
         Else
             PanelAdd.Enabled = True
+            txtSelectName.Text = ""
+            txtSelectNo.Text = ""
             txtSearch.Text = ""
         End If
     End Sub
@@ -483,6 +491,7 @@ Public Class PBalance
     ''' way clears the search text.
     ''' </summary>
     Private Sub rBtnFilter_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles rBtnFilter.CheckedChanged
+        If DV IsNot Nothing Then DV.RowFilter = ""
         txtSearch.Text = ""
         txtSearch.Focus()
     End Sub
@@ -490,7 +499,7 @@ Public Class PBalance
     Private Sub cboCurrency_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboCurrency.SelectedIndexChanged
         If FormFinishLoad = False Then Exit Sub
         'Current currency rate selection
-        txtRate.Text = CDec(SelectLastRate(CInt(cboCurrency.SelectedValue))).ToString("n2")
+        txtRate.Text = CDec(SelectLastRate(CInt(cboCurrency.SelectedValue))).ToString("#,##0.00####")
 
 
     End Sub
@@ -561,7 +570,7 @@ Public Class PBalance
                             "   WHERE ComNo = @ComNo AND ComYear = @ComYear " & _
                             " UNION ALL " & _
                             "   SELECT ComNo AS JnvNo, ComYear AS JnvYear, @CreditAccId AS AccId, (CASE WHEN (ComTotal+ComTotalVat) < 0 THEN 1 ELSE 2 END) AS TypeNo, " & _
-                            "          '' AS AccDesc, (CASE WHEN ComTotal < 0 THEN ((ComTotal+ComTotalVat)-((ComTotal+ComTotalVat)*2)) ELSE (ComTotal+ComTotalVat) END) AS Amount, " & _
+                            "          '' AS AccDesc, (CASE WHEN (ComTotal+ComTotalVat) < 0 THEN ((ComTotal+ComTotalVat)-((ComTotal+ComTotalVat)*2)) ELSE (ComTotal+ComTotalVat) END) AS Amount, " & _
                             "          ComCurrency AS AmountCurr, ComLowRate AS AmountRate, " & _
                             "          CONVERT(bigint, LTRIM(STR(2))+LTRIM(STR(@JnvType))+SUBSTRING(LTRIM(STR(ComYear)),3,2)+LTRIM(STR(ComNo))) AS JnvRef " & _
                             "   FROM ComTitle " & _

@@ -195,7 +195,7 @@ Partial Public Class Sale
                            "    GROUP BY BillNo, BillYear, Type, CardNo " & _
                            "    HAVING (Type = 7) AND (BillNo = @BillNo) AND (BillYear = @BillYear)) " & _
                            "UPDATE Clients " & _
-                           "SET Points = COALESCE(Points,0) + ((SELECT COALESCE(Amount,0) AS Amount From ViewPCard) / (SELECT COALESCE(PointValue,1) AS PointValue FROM LCard)) " & _
+                           "SET Points = COALESCE(Points,0) + COALESCE(((SELECT SUM(Amount) From ViewPCard) / (SELECT COALESCE(PointValue,1) AS PointValue FROM LCard)),0) " & _
                            "WHERE ClientNo = @ClientNo; " & _
                            "WITH ViewGCard AS " & _
                            "   (SELECT BillNo, BillYear, Type, SUM(Amount) AS Amount, CardNo " & _
@@ -296,7 +296,7 @@ Partial Public Class Sale
                                "       COALESCE(a.ClientName,'')+' '+COALESCE(a.ClientLName,'')+(CASE WHEN COALESCE(a.OrgNo,0) <> 0 THEN ' ('+COALESCE(b.OrgName,'')+')' ELSE '' END) AS ClientName, " & _
                                "       COALESCE(b.OrgName,'') AS OrgName, COALESCE(a.OrgNo,0) AS OrgNo, COALESCE(a.Discount,0) AS CliDisc, COALESCE(b.Discount,0) AS OrgDisc, " & _
                                "       COALESCE(b.Coverage,0) AS Coverage, COALESCE(a.Points,0) AS Points, COALESCE(a.Address,'') AS Address, COALESCE(a.Ph1,'') AS Ph1, " & _
-                               "       DATEDIFF(YEAR,a.DOB,GETDATE()) AS Age, COALESCE(a.FinancialNo,'') AS FinancialNo " & _
+                               "       DATEDIFF(YEAR,a.DOB,GETDATE()) - (CASE WHEN DATEADD(YEAR,DATEDIFF(YEAR,a.DOB,GETDATE()),a.DOB) > GETDATE() THEN 1 ELSE 0 END) AS Age, COALESCE(a.FinancialNo,'') AS FinancialNo " & _
                                "FROM Clients a LEFT OUTER JOIN Organizations b ON a.OrgNo = b.OrgNo " & _
                                "WHERE a.ClientNo = @ClientNo "
                 .Parameters.AddWithValue("@ClientNo", txtClientNo.Text)

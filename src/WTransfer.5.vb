@@ -233,12 +233,16 @@ Partial Public Class WTransfer
                                 ' because mUpdateHeader stays False.
                                 If .Cells("Type").Value = "Out" And .Cells("Qty").Value <= 0 Then
                                     MsgBox("Quantity Can Not Be Less Than or Equal To Zero")
+                                    UpdateDataGridView = False
                                     .Cells("Qty").Value = pRetrieveOldValues(grdDetails, "Transfer", "Quantity")
+                                    UpdateDataGridView = True
                                     .Cells("Qty").Selected = True
                                     CalculateTotals()
                                 ElseIf .Cells("Type").Value = "In" And .Cells("Qty").Value >= 0 Then
                                     MsgBox("Quantity Can Not Be More Than or Equal To Zero")
+                                    UpdateDataGridView = False
                                     .Cells("Qty").Value = pRetrieveOldValues(grdDetails, "Transfer", "Quantity")
+                                    UpdateDataGridView = True
                                     .Cells("Qty").Selected = True
                                     CalculateTotals()
                                 Else
@@ -356,7 +360,7 @@ Partial Public Class WTransfer
 
     Private Sub grdDetails_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdDetails.CellClick
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
-            If grdDetails.RowCount = 0 Then Exit Sub
+            If grdDetails.RowCount = 0 Or e.RowIndex < 0 Then Exit Sub
             With grdDetails
                 Select Case .Columns(.CurrentCell.ColumnIndex).Name
                     Case "grdbtnStock"

@@ -312,6 +312,12 @@ Public Class AccountingTests
         pl.btnView.PerformClick()
         Assert.Equal("Total Profit: " & 700D.ToString("n2"), pl.lblTotalDebit.Text)
         Assert.Equal("Total Loss: " & 0D.ToString("n2"), pl.lblTotalCredit.Text)
+        ' By month, the columns are the months of that year, whatever range the pickers hold.
+        pl.DateTimePicker1.Value = #1/1/2030#
+        pl.DateTimePicker2.Value = #1/31/2030#
+        pl.ckDivisionByMonth.Checked = True
+        pl.btnView.PerformClick()
+        Assert.Equal(700D, CDec(pl.grd.Rows(pl.grd.RowCount - 1).Cells("March 31").Value))
         pl.Close()
     End Sub
 
@@ -440,6 +446,32 @@ Public Class AccountingTests
         Assert.Equal(Bank, CInt(lines.Rows(1)("AccId")))
         Assert.Equal(2, CInt(lines.Rows(1)("TypeNo")))
         Assert.Equal(1, Run("SELECT JnvType FROM JnvTitle WHERE JnvRef = @p0", jnvRef).Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' A cash sale paid half in cash and half by a cheque in dollars, posted to the journal with
+    ''' Save As Journal: each line is written once (each was written once per currency paid in).
+    ''' </summary>
+    <Fact>
+    Public Sub SalePaidInTwoCurrenciesPostsEachJournalLineOnce()
+        Run("UPDATE AccConfig SET CreditAccId = @p0 WHERE TrsNo = 9; UPDATE SettlType SET AccId = @p1 WHERE TypeNo = 1; UPDATE SettlType SET AccId = @p2 WHERE TypeNo = 5", Revenue, Cash, Bank)
+        Run("INSERT INTO BillTitle (BillNo, BillYear, IsReturn, ClientNo, BillDate, BillCurrency, BillLowRate, BillTotal, BillTotalVat, BillTotalWithVat, BillTotalTtc, BillRealTotal, BillRef, TWareNo) " &
+            "VALUES (9711, 2035, 0, 1, '2035-03-01', 1, 1, 3000, 0, 0, 3000, 3000, '1-9711-2035', 1); " &
+            "INSERT INTO BillSettl (BillNo, BillYear, IsReturn, Type, Amount, CurrNo, Rate, CheckId, CardNo) VALUES (9711, 2035, 0, 1, 1500, 1, 1, 0, 0), (9711, 2035, 0, 5, 1, 2, 1500, 0, 0)")
+        Try
+            Dim s As New Sale
+            s.Show()
+            s.FindSale(#3/1/2035#, 9711, 2035)
+            Assert.Equal("9711", s.txtInvNo.Text)
+            s.GetType().GetMethod("btnSaveAsJournal_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(s, {s.btnSaveAsJournal, EventArgs.Empty})
+            s.Close()
+            Dim lines = Run("SELECT AccId, TypeNo, Amount FROM JnvDetails WHERE JnvNo = 9711 AND JnvYear = 2035 ORDER BY AccId")
+            Assert.Equal({"1101 1 1500.00", "1201 1 1.00", "4101 2 3000.00"}, lines.Rows.Cast(Of DataRow)().Select(Function(r) String.Format("{0} {1} {2:0.00}", r(0), r(1), r(2))))
+        Finally
+            Run("UPDATE AccConfig SET CreditAccId = NULL WHERE TrsNo = 9; UPDATE SettlType SET AccId = NULL WHERE TypeNo IN (1, 5); " &
+                "DELETE FROM JnvDetails WHERE JnvNo = 9711 AND JnvYear = 2035; DELETE FROM JnvTitle WHERE JnvNo = 9711 AND JnvYear = 2035; " &
+                "DELETE FROM BillSettl WHERE BillNo = 9711 AND BillYear = 2035; DELETE FROM BillTitle WHERE BillNo = 9711 AND BillYear = 2035")
+        End Try
     End Sub
 
     ''' <summary>
@@ -784,6 +816,44 @@ Public Class AccountingTests
             l.Close()
             l.Dispose()
             If IO.Directory.Exists(strDir) Then IO.Directory.Delete(strDir, True)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Previous Balance: a client picked, then Suppliers chosen and Add clicked. The name picked for
+    ''' the clients does not go with the supplier type: Add asks for a name again and no supplier
+    ''' balance is written with the client's number.
+    ''' </summary>
+    <Fact>
+    Public Sub PreviousBalanceAsksForTheNameAgainAfterTheTypeChanges()
+        If Run("SELECT ClientNo FROM Clients WHERE ClientNo = 731").Rows.Count = 0 Then
+            Run("INSERT INTO Clients (ClientNo, ClientName, OrgNo, Discount, MaxLimit, Days, Points, IsInactive) VALUES (731, 'Maya Khoury', 0, 0, 0, 0, 0, 0)")
+        End If
+        ' The list of the Name button: the client is highlighted (painting hands him back) and Ok
+        ' pressed; a list without him is closed.
+        Dim pick As Action(Of SuppliersList) = Sub(f)
+                                                   Dim row = f.grdSupList.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) CStr(r.Cells("No").Value) = "731")
+                                                   If row Is Nothing Then f.Close() : Return
+                                                   f.grdSupList.CurrentCell = row.Cells("Name")
+                                                   row.Selected = True
+                                                   f.grdSupList.Refresh()
+                                                   f.btnOk.PerformClick()
+                                               End Sub
+        Dim p As New PBalance
+        Try
+            p.Show()
+            p.rBtnClients.Checked = True
+            WhenShown(pick)
+            p.btnName.PerformClick()
+            Assert.Equal("731", p.txtSelectNo.Text)
+            p.rBtnSupp.Checked = True
+            p.txtAmount.Text = "100.00"
+            WhenShown(pick)
+            Assert.Contains("Select name first", Answering(Sub() p.btnAdd.PerformClick()))
+            Assert.Equal(0, Run("SELECT Id FROM PBalance WHERE SelectType = 3 AND SelectNo = 731").Rows.Count)
+        Finally
+            p.btnClose.PerformClick()
+            p.Dispose()
         End Try
     End Sub
 

@@ -182,6 +182,27 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
+    ''' The Dashboard of Projects shows with its rate box emptied, a rate that neither of its queries
+    ''' uses.
+    ''' </summary>
+    <Fact>
+    Public Sub ProjectsDashboardShowsWithItsRateBoxEmptied()
+        NewProject(9831, "Harbour 9831")
+        Try
+            Forms.MainMenu.Show()
+            Forms.MainMenu.ToolStripBtnProject.PerformClick()
+            Dim p = Forms.Projects
+            p.TabControl1.SelectedTab = p.TabPageAnalysis
+            p.txtRateAnalysis.Text = ""
+            p.btnViewAnalysis.PerformClick()
+            Assert.True(p.grdDashboard.Columns.Contains("Type"))
+            p.Close()
+        Finally
+            Run("DELETE FROM tbProjects WHERE ProjNo = 9831")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' On the Items tab, Search after a Filter looks through every line again, not only the filtered ones.
     ''' </summary>
     <Fact>
@@ -248,6 +269,27 @@ Public Class MenuTests
             Answer("Change Company", SqlServerFixture.DatabaseName)
             menu.ChangeCompanyToolStripMenuItem.PerformClick()
             Assert.Equal({SqlServerFixture.DatabaseName, SqlServerFixture.DatabaseName}, {Module1.pDatabaseName, CStr(key.GetValue("Data"))})
+        Finally
+            If data Is Nothing Then key.DeleteValue("Data", False) Else key.SetValue("Data", data)
+            Module1.ChangeConnection(Module1.pServerName, SqlServerFixture.DatabaseName, Fx.Login, Fx.Password)
+            Fx.ConfigureStation(New String("0"c, 120))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' File > Change Company to a database of the server without the program's tables shows the
+    ''' failed read of its stations once and inserts no first row.
+    ''' </summary>
+    <Fact>
+    Public Sub ChangeCompanyToADatabaseWithoutTheTablesShowsTheErrorOnce()
+        Dim key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Velvolix\Alvetra\Key")
+        Dim data = key.GetValue("Data")
+        Dim menu = Forms.MainMenu
+        Run("CREATE DATABASE Other9904")
+        Try
+            OutsideRun.Answering(Sub() menu.Show())
+            Answer("Change Company", "Other9904")
+            Assert.StartsWith("Invalid object name 'Configure'.", OutsideRun.Answering(Sub() menu.ChangeCompanyToolStripMenuItem.PerformClick(), mine:="Change Company").Single())
         Finally
             If data Is Nothing Then key.DeleteValue("Data", False) Else key.SetValue("Data", data)
             Module1.ChangeConnection(Module1.pServerName, SqlServerFixture.DatabaseName, Fx.Login, Fx.Password)

@@ -258,6 +258,51 @@ Public Class SaleTests
         Assert.Empty(Seen)
     End Sub
 
+    ''' <summary>
+    ''' A client's special discount comes on top of the item's own once: a line of an item at 5%
+    ''' off, the client of 10% picked twice, bills 15% (each pick added the 10% again).
+    ''' </summary>
+    <Fact>
+    Public Sub ClientPickedTwiceDiscountsTheLineOnce()
+        Product(161, "Thermometer", 10000D, 6000D)
+        Exec("UPDATE Stock SET Discount = 5 WHERE ProdNumber = 161")
+        If Scalar("SELECT COUNT(*) FROM Clients WHERE ClientNo = 41") = 0 Then
+            Exec("INSERT INTO Clients (ClientNo, ClientName, OrgNo, Discount, MaxLimit, Days, Points, IsInactive) VALUES (41, N'Karim Saad', 0, 10, 0, 0, 0, 0)")
+        End If
+        Dim s = Open(New Sale)
+        s.btnNew.PerformClick()
+        TypeCode(s.grdDetails, 161)
+        For i = 1 To 2
+            PickClient(41)
+            s.btnClientsList.PerformClick()
+        Next
+        Assert.Equal("8,500.00", s.txtTotalTTC.Text)
+        s.btnNew.PerformClick()
+        Assert.Equal(15D, CDec(Scalar("SELECT Discount FROM BillDetails WHERE BillNo = @p0 AND BillYear = @p1", CInt(s.txtInvNo.Text), CInt(s.txtInvYear.Text))))
+        Assert.Empty(Seen)
+    End Sub
+
+    ''' <summary>
+    ''' The taxed part of a bill (BillTotalWithVat, which the journal and the VAT report set against
+    ''' BillTotal) is the total of its lines that carry VAT, at any rate: 1,000 at 11% VAT and
+    ''' 2,000 without give 1,000 (it was ten times the VAT, 1,100).
+    ''' </summary>
+    <Fact>
+    Public Sub TaxedPartOfABillAtElevenPercentVat()
+        Product(162, "Sunscreen", 1000D, 600D)
+        Product(163, "Cotton Wool", 2000D, 1500D)
+        Exec("UPDATE Stock SET Vat = 11 WHERE ProdNumber = 162")
+        Dim s = Open(New Sale)
+        s.btnNew.PerformClick()
+        TypeCode(s.grdDetails, 162)
+        TypeCode(s.grdDetails, 163)
+        Assert.Equal("1,000.00", s.txtTotalWithVat.Text)
+        s.btnNew.PerformClick()
+        Dim title = Table("SELECT BillTotal, BillTotalWithVat, BillTotalVat, BillTotalTtc FROM BillTitle WHERE BillNo = @p0 AND BillYear = @p1", CInt(s.txtInvNo.Text), CInt(s.txtInvYear.Text)).Rows(0)
+        Assert.Equal({3000D, 1000D, 110D, 3110D}, title.ItemArray.Select(Function(v) CDec(v)))
+        Assert.Empty(Seen)
+    End Sub
+
     <Fact>
     Public Sub SaleSettledInPoundsAndDollars()
         Product(102, "Vitamin C", 3000D, 2000D)
@@ -308,6 +353,33 @@ Public Class SaleTests
         Assert.Equal(2000D, CDec(Scalar("SELECT BillPaid FROM RecDetails WHERE RecNo = @p0 AND RecYear = @p1 AND BillNo = @p2 AND BillYear = @p3", recNo, recYear, billNo, billYear)))
         Assert.Contains(2000D, Table("SELECT Amount FROM RecSettl WHERE RecNo = @p0 AND RecYear = @p1 AND Type = 1", recNo, recYear).Rows.Cast(Of DataRow)().Select(Function(x) CDec(x(0))))
         Assert.Empty(Seen)
+    End Sub
+
+    ''' <summary>
+    ''' A client's bill paid without a loyalty card, with no card set up, modified and then
+    ''' deleted: the client's points stay (giving back the card's points, none here, made them
+    ''' NULL).
+    ''' </summary>
+    <Fact>
+    Public Sub BillWithoutLoyaltyCardModifiedAndDeletedKeepsThePoints()
+        Product(103, "Insulin pen", 2000D, 1500D)
+        Exec("UPDATE Clients SET Points = 5 WHERE ClientNo = 2")
+        Dim s = Open(New Sale)
+        s.btnNew.PerformClick()
+        PickClient(2)
+        s.btnClientsList.PerformClick()
+        TypeCode(s.grdDetails, 103)
+        s.btnNew.PerformClick()
+        Dim no = CInt(s.txtInvNo.Text), year = CInt(s.txtInvYear.Text)
+        s.btnModify.PerformClick()
+        s.btnModify.PerformClick()
+        Assert.Equal("&Modify", s.btnModify.Text)
+        Assert.Equal("5", Convert.ToString(Scalar("SELECT Points FROM Clients WHERE ClientNo = 2")))
+        Answers.Enqueue(DialogResult.Yes)
+        s.btnDelete.PerformClick()
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM BillTitle WHERE BillNo = @p0 AND BillYear = @p1 AND IsReturn = 0", no, year)))
+        Assert.Equal("5", Convert.ToString(Scalar("SELECT Points FROM Clients WHERE ClientNo = 2")))
+        Assert.Equal({"Attention: Are You Sure You Want To Delete This Sale?"}, Seen)
     End Sub
 
     ''' <summary>A bill of product code for client no, saved: on credit, since nothing is paid.</summary>
@@ -571,6 +643,30 @@ Public Class SaleTests
     End Sub
 
     ''' <summary>
+    ''' An order whose only item has left the stock list shows no lines: moving to it from an order
+    ''' with lines leaves none of those on screen, and Modify then Save keeps them out of it.
+    ''' </summary>
+    <Fact>
+    Public Sub OrderWithoutListedItemsShowsNoLinesOfThePreviousOrder()
+        Exec("IF NOT EXISTS (SELECT SupNo FROM Suppliers WHERE SupNo = 601) INSERT INTO Suppliers (SupNo, SupName) VALUES (601, 'Order Depot')")
+        Product(104, "Bandage", 500D, 200D)
+        Dim no = CInt(Scalar("SELECT COALESCE(MAX(OrderNo),0) + 1 FROM Orders"))
+        Exec("INSERT INTO Orders (OrderNo, Date, ProdNumber, Qty, Offer, SupNo, TWareNo, TrsConfirm, EmpNo, IsInternal) VALUES (@p0, @p1, 104, 4, 0, 601, 1, 0, 1, 0), (@p0 + 1, @p1, 9104, 3, 0, 601, 1, 0, 1, 0)", no, Date.Today)
+        Dim o = Open(New Orders)
+        o.btnMovePrevious.PerformClick()
+        Assert.Equal(no.ToString(), o.txtNo.Text)
+        Assert.Equal(1, o.grdList.RowCount)
+        o.btnMoveNext.PerformClick()
+        Assert.Equal((no + 1).ToString(), o.txtNo.Text)
+        Assert.Equal(0, o.grdList.RowCount)
+        Assert.Equal("Items: 0", o.lblTotItems.Text)
+        o.btnModify.PerformClick()
+        o.btnModify.PerformClick()
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Orders WHERE OrderNo = @p0 AND ProdNumber = 104", no + 1)))
+        Assert.Equal({"Alvetra: You Should Add Order First"}, Seen)
+    End Sub
+
+    ''' <summary>
     ''' Quantities typed with the keys into a line's Order column and a supplier's column: under
     ''' Mono the key that begins the edit reached the grid's search too, which took the focus.
     ''' </summary>
@@ -728,6 +824,29 @@ Public Class SaleTests
         p.btnAlternative.PerformClick()
         Assert.Equal({Color.Aquamarine, Color.Empty, Color.Aquamarine}, p.grdDetails.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.DefaultCellStyle.BackColor))
         Assert.Empty(Seen)
+    End Sub
+
+    ''' <summary>
+    ''' A receipt paid in cash, the middle one of three, deleted: the client keeps his points (the
+    ''' reversal of points paid, none here, set them to NULL) and the receipt before it is shown
+    ''' (the form jumped to the last one).
+    ''' </summary>
+    <Fact>
+    Public Sub ReceiptDeletedKeepsTheClientsPoints()
+        Exec("DELETE FROM Clients WHERE ClientNo = 6; INSERT INTO Clients (ClientNo, ClientName, OrgNo, Discount, MaxLimit, Days, Points, IsInactive) VALUES (6, N'Samir Aoun', 0, 0, 0, 0, 40, 0)")
+        Dim year = Date.Today.Year, no = CInt(Scalar("SELECT COALESCE(MAX(RecNo),0) + 1 FROM RecTitle WHERE RecYear = @p0", year))
+        For n = no To no + 2
+            Exec("INSERT INTO RecTitle (RecNo, RecYear, RecDate, RecCurrency, RecLowRate, ClientNo, OrgNo, RecTotal, RecGlobalDisc, EmpNo, TWareNo) VALUES (@p0, @p1, @p2, 1, 1, 6, 0, 700, 0, 1, 1); " &
+                 "INSERT INTO RecSettl (Amount, CardNo, CheckId, CurrNo, Rate, RecNo, RecYear, Type) VALUES (700, 0, 0, 1, 1, @p0, @p1, 1)", n, year, Now)
+        Next
+        Dim r = Open(New Receipts)
+        r.FindReceipt(no + 1, year)
+        Answers.Enqueue(DialogResult.Yes)
+        r.btnDelete.PerformClick()
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM RecTitle WHERE RecNo = @p0 AND RecYear = @p1", no + 1, year)))
+        Assert.Equal(40D, CDec(Scalar("SELECT COALESCE(Points, -1) FROM Clients WHERE ClientNo = 6")))
+        Assert.Equal(CStr(no), r.txtInvNo.Text)
+        Assert.Equal({"Delete: Are You Sure You Want To Delete This Record?"}, Seen)
     End Sub
 
     <Fact>
