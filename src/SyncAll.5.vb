@@ -106,14 +106,15 @@ Partial Public Class SyncAll
 
                     '*********************************************************************************************
                     .CommandText = "DELETE FROM ImportTrsTemp; "
-                    ' A failure here only clears ValidateImport. The following statements check
-                    ' Execute, so they still run, and only the row-count report is skipped.
+                    ' A failure here clears ValidateImport and Execute, so the following
+                    ' statements and the row-count report are skipped.
                     Try
                         .ExecuteNonQuery()
                         System.Windows.Forms.Application.DoEvents()
                         ProgressBar1.PerformStep()
                     Catch ex As Exception
                         ValidateImport = False
+                        Execute = False
                         txtErrors.Text &= ServerName & " Error On Delete : " & Now.ToLongTimeString & " " & ex.Message & vbCrLf
                     End Try
 
@@ -138,12 +139,13 @@ Partial Public Class SyncAll
                     End If
 
                     '*********************************************************************************************
+                    .Transaction = objConn.BeginTransaction()
                     .CommandText = "INSERT INTO TrsTitle (TrsNo, TrsYear, TrsDate, TrsCurrency, TrsLowRate, TrsTotal, EmpNo, WareNo1, WareNo2, Sent, TrsRef, TrsNote, tsPOS) " & _
                                     "SELECT DISTINCT        AutoNbr, TrsYear, TrsDate, TrsCurrency, TrsLowRate, TrsTotal, EmpNo, WareNo1, WareNo2, 0 AS Sent, TrsRef, TrsNote, Ts_T AS tsPos FROM ImportTrsTemp; "
                     ' ImportTrsTemp holds one row per detail line, so DISTINCT collapses the
                     ' repeated title columns. Ts_T goes into tsPOS, which the staging query
-                    ' matches on, so once this insert succeeds those transfers are never staged
-                    ' again, even if the details insert below fails.
+                    ' matches on, so once this insert is committed with the details below those
+                    ' transfers are never staged again.
                     If Execute = True Then
                         Try
                             .ExecuteNonQuery()
@@ -152,6 +154,7 @@ Partial Public Class SyncAll
                             txtDone.Text &= ServerName & " TrsTitle Updated Successfully " & Now.ToLongTimeString & vbCrLf
                         Catch ex As Exception
                             ValidateImport = False
+                            Execute = False
                             txtErrors.Text &= ServerName & " Error On Insert TrsTitle : " & Now.ToLongTimeString & " " & ex.Message & vbCrLf
                         End Try
                     End If
@@ -170,10 +173,16 @@ Partial Public Class SyncAll
                             txtDone.Text &= ServerName & " TrsDetails Updated Successfully " & Now.ToLongTimeString & vbCrLf
                         Catch ex As Exception
                             ValidateImport = False
+                            Execute = False
                             txtErrors.Text &= ServerName & " Error On Insert TrsDetails : " & Now.ToLongTimeString & " " & ex.Message & vbCrLf
                         End Try
                     End If
 
+                    If Execute Then
+                        .Transaction.Commit()
+                    ElseIf .Transaction.Connection IsNot Nothing Then
+                        .Transaction.Rollback()
+                    End If
                     objConn.Close()
                 End With
 
@@ -211,7 +220,7 @@ Partial Public Class SyncAll
 
     ''' <summary>
     ''' This copies bills for every table listed in DtExpTables from the branch in pSvrDbo,
-    ''' renumbering each bill into the current year.
+    ''' renumbering each bill within its own year.
     ''' </summary>
     Private Sub SyncHQWithSaleold()
         Dim Execute As Boolean = True
@@ -267,6 +276,7 @@ Partial Public Class SyncAll
                 'Sync Billing Tables
                 Dim cnt As Integer = 1
                 Dim dsTable(10) As String
+                dsTable(1) = SourceTable
                 ' BillTitle copies its header, details and settlement tables in that order, and
                 ' all three share the same new InvNo.
                 If SourceTable = "BillTitle" Then
@@ -276,7 +286,11 @@ Partial Public Class SyncAll
                     dsTable(3) = "BillSettl"
                 End If
 
+                Dim InvNos(DT_.Rows.Count) As Integer
+
                 For clmn As Integer = 1 To cnt
+                    Columns = ""
+                    SelectColumns = ""
                     With DAColumns
                         .SelectCommand = New SqlClient.SqlCommand
                         With .SelectCommand
@@ -295,18 +309,19 @@ Partial Public Class SyncAll
                     'Create Command String
                     For col As Integer = 0 To DTColumns.Rows.Count - 1
                         Columns = Columns & ", " & DTColumns.Rows(col).Item("ColName")
-                        ' The insert names BillNo where sys.columns lists it, but the select puts
-                        ' the new InvNo first, so the values line up only when BillNo is the first
-                        ' column returned.
+                        ' The new InvNo takes BillNo's place in the select, so the values line up
+                        ' with the insert's columns in the order sys.columns lists them.
                         If DTColumns.Rows(col).Item("ColName") <> "BillNo" Then
-                            SelectColumns = SelectColumns & ", " & SourceTable & "H." & DTColumns.Rows(col).Item("ColName")
+                            SelectColumns = SelectColumns & ", " & dsTable(clmn) & "H." & DTColumns.Rows(col).Item("ColName")
+                        Else
+                            SelectColumns = SelectColumns & ", @NewInvNo"
                         End If
                         System.Windows.Forms.Application.DoEvents()
                     Next
 
                     ' This drops the leading comma and keeps the space that follows it.
-                    Columns = Columns.Remove(0, 1)
-                    SelectColumns = SelectColumns.Remove(0, 1)
+                    If Not Columns = "" Then Columns = Columns.Remove(0, 1)
+                    If Not SelectColumns = "" Then SelectColumns = SelectColumns.Remove(0, 1)
                     If Not Columns = "" Then
 
                         ' Commands need an open connection. Reopening here also keeps the adapter
@@ -316,14 +331,24 @@ Partial Public Class SyncAll
 
                         For I As Integer = 0 To DT_.Rows.Count - 1
                             'Get Unique number
-                            Dim DA As New SqlClient.SqlDataAdapter("SELECT COALESCE(MAX(BillNo), 0)+1 AS AutoNumber From " & SourceTable & " WHERE BillYear = " & Now.Year, objConn)
-                            Dim DT As New DataTable
-                            DT.Clear()
-                            DA.Fill(DT)
-                            Dim InvNo As Integer = DT.Rows(0).Item("AutoNumber")
+                            If clmn = 1 Then
+                                Dim DA As New SqlClient.SqlDataAdapter("SELECT COALESCE(MAX(BillNo), 0)+1 AS AutoNumber From " & SourceTable & " WHERE BillYear = @InvYear", objConn)
+                                DA.SelectCommand.Parameters.AddWithValue("@InvYear", DT_.Rows(I).Item("InvYear"))
+                                Dim DT As New DataTable
+                                DT.Clear()
+                                Try
+                                    DA.Fill(DT)
+                                Catch
+                                    objConn.Close()
+                                    Throw
+                                End Try
+                                InvNos(I) = DT.Rows(0).Item("AutoNumber")
+                            End If
+                            Dim InvNo As Integer = InvNos(I)
+                            If InvNo = 0 Then Continue For
 
                             'End Get Unique number
-                            For T As Integer = 1 To cnt
+                            For T As Integer = clmn To clmn
                                 Dim Cmd As New SqlClient.SqlCommand
                                 With Cmd
                                     .Connection = objConn
@@ -331,13 +356,14 @@ Partial Public Class SyncAll
                                     ' NULL selection matches on, so a bill copied here is not
                                     ' picked up on a later run.
                                     .CommandText = "INSERT INTO " & dsTable(T) & " (" & Columns & ", TSPos) " & _
-                                                    "SELECT  " & InvNo & " AS No, " & SelectColumns & ", Convert(varbinary, " & dsTable(T) & "H.TS) AS TSPos " & _
+                                                    "SELECT  " & SelectColumns & ", Convert(varbinary, " & dsTable(T) & "H.TS) AS TSPos " & _
                                                     "FROM " & pSvrDbo & "." & dsTable(T) & " AS " & dsTable(T) & "H LEFT OUTER JOIN " & dsTable(T) & " ON     " & dsTable(T) & "H.TS = " & dsTable(T) & ".TSPos " & _
                                                     "WHERE  " & dsTable(T) & "H.BillNo = @InvNo AND    " & dsTable(T) & "H.BillYear = @InvYear "
                                     With .Parameters
                                         .Clear()
                                         .AddWithValue("@InvNo", DT_.Rows(I).Item("InvNo"))
                                         .AddWithValue("@InvYear", DT_.Rows(I).Item("InvYear"))
+                                        .AddWithValue("@NewInvNo", InvNo)
                                     End With
                                     Try
                                         .ExecuteNonQuery()
@@ -348,6 +374,7 @@ Partial Public Class SyncAll
                                     Catch ex As SqlClient.SqlException
                                         txtErrors.Text &= dsTable(T) & " Fail To Update: " & ex.Message & vbCrLf
                                         TotFailed = TotFailed + 1
+                                        InvNos(I) = 0
                                         ' A failed insert skips the remaining tables of this bill
                                         ' only, and the next bill is still tried. Both totals
                                         ' count table inserts, not bills.
