@@ -36,7 +36,13 @@ Partial Public Class SyncAll
         FillWarehousesAndTables()
 
         For WareCounter As Integer = 0 To DTWare.Rows.Count - 1
-            Dim svr As String = pGetDataSource(DTWare.Rows(WareCounter)("ServerName"))
+            Dim svr As String = ""
+            Try
+                svr = pGetDataSource(DTWare.Rows(WareCounter)("ServerName"))
+            Catch ex As SqlException
+                _AddToLog(ListViewDone, "Error: " & Now.ToLongTimeString & " " & ex.Message, False, True, True)
+                Exit For
+            End Try
             If pConnWithPassword = False Then
                 SynchTestConn.ConnectionString = "Data Source= " & svr & ";Initial Catalog='" & DTWare.Rows(WareCounter)("DatabaseName") & "'; Integrated Security=True"
             Else
@@ -58,6 +64,7 @@ Partial Public Class SyncAll
             ' A stop is signalled by btnStopSynch being hidden. The DoEvents calls let that click
             ' be handled while the loops run.
             If btnStopSynch.Visible = False Then
+                SynchTestConn.Close()
                 Exit For
             End If
             If pSvrDbo <> "" Then
@@ -77,13 +84,22 @@ Partial Public Class SyncAll
                 Application.DoEvents()
                 Dim deleted As Integer = 0
                 Dim updated As Integer = 0
-                objConn.Open()
+                Try
+                    objConn.Open()
+                Catch ex As SqlException
+                    _AddToLog(ListViewDone, "Error: " & Now.ToLongTimeString & " " & ex.Message, False, True, True)
+                    SynchTestConn.Close()
+                    ProgressBar1.Visible = False
+                    Continue For
+                End Try
                 For index As Integer = 0 To DtImpTables.Rows.Count - 1
                     If btnStopSynch.Visible = False Then
                         Exit For
                     End If
                     Application.DoEvents()
                     Dim TName As String = DtImpTables.Rows(index)("TableName")
+                    deleted = 0
+                    updated = 0
                     Dim Clmns As String = ""
                     Dim Clmns2a As String = ""
                     Dim TimeNow As String = Now.ToLongTimeString
