@@ -87,6 +87,8 @@ Partial Public Class SyncAll
 
                     Application.DoEvents()
 
+                    DeletedRecords = 0
+                    InsertedRecords = 0
                     TableNames = DtImpTables.Rows(TableRowIndex).Item("TableName")
                     ColumnNames = ""
                     ColumnNamesForSelect = ""
@@ -250,13 +252,13 @@ Partial Public Class SyncAll
                                     "INSERT TOP (" & RecordsCount & ") INTO @TsTempTable (TempTsPrimary) " & _
                                     "SELECT CONVERT(bigint, COALESCE(TsForeign, 0)) FROM " & TableNames & " " & TInvNoTInvYearTWareNo_Condition & _
                                     " EXCEPT SELECT CONVERT(bigint, TsPrimary) FROM " & pSvrDbo & "." & TableNames & " " & TInvNoTInvYearTWareNo_Condition & ";  " & _
-                                    "INSERT INTO @BillDetailsSynch (" & ColumnNames & ", TsForeign) " & _
+                                    "SET NOCOUNT ON; INSERT INTO @BillDetailsSynch (" & ColumnNames & ", TsForeign) " & _
                                     "SELECT " & ColumnNames & ", TsPrimary As TsForeign FROM " & _
                                     " " & TableNames & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, COALESCE(a.TsForeign, 0)) = b.TempTsPrimary " & TInvNoTInvYearTWareNo_Condition & " ; " & _
-                                    " DELETE FROM " & TableNames & " FROM  " & TableNames & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, COALESCE(a.TsForeign, 0)) = b.TempTsPrimary " & TInvNoTInvYearTWareNo_Condition & "; " & _
-                                    " WITH VSumQty1 AS (SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, Sale, PriceId " & _
+                                    " SET NOCOUNT OFF; DELETE FROM " & TableNames & " FROM  " & TableNames & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, COALESCE(a.TsForeign, 0)) = b.TempTsPrimary " & TInvNoTInvYearTWareNo_Condition & "; " & _
+                                    " SET NOCOUNT ON; WITH VSumQty1 AS (SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, PriceId " & _
                                       "                 FROM @BillDetailsSynch " & _
-                                      "                 GROUP BY ProdNumber, ExpDate, WareNo, Siz, Col, Sale, PriceId) " & _
+                                      "                 GROUP BY ProdNumber, ExpDate, WareNo, Siz, Col, PriceId) " & _
                                       " UPDATE Items SET IteQty = a.IteQty + b.SumQuantity " & _
                                       "FROM Items a INNER JOIN VSumQty1 b " & _
                                       "     ON    b.ProdNumber = a.IteNo " & _
@@ -277,7 +279,7 @@ Partial Public Class SyncAll
                                       "     AND  b.Siz = a.IteSiz " & _
                                       "     AND  b.Col = a.IteCol " & _
                                       "     AND  b.PriceId = a.PriceId " & _
-                                      "WHERE a.IteNo IS NULL "
+                                      "WHERE a.IteNo IS NULL; SET NOCOUNT OFF; "
 
                             Else
 
@@ -324,7 +326,7 @@ Partial Public Class SyncAll
 
                         If SynchTestConn.State <> ConnectionState.Open Then
 
-                            _AddToLog(ListViewDone, objConn.State, False, True, False)
+                            _AddToLog(ListViewDone, SynchTestConn.State, False, True, False)
                             Try
                                 SynchTestConn.Open()
                                 Application.DoEvents()
@@ -348,7 +350,7 @@ Partial Public Class SyncAll
                                            "INSERT INTO " & TableNames & " (" & ColumnNames & ", TsForeign) " & _
                                            "SELECT " & ColumnNamesForSelect & ", a.TsPrimary As TsForeign FROM " & _
                                            pSvrDbo & "." & TableNames & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, a.TsPrimary) = b.TempTsPrimary " & TInvNoTInvYearTWareNo_Condition & ";  " & _
-                                           "WITH VBDetails1 AS ( " & _
+                                           "SET NOCOUNT ON; WITH VBDetails1 AS ( " & _
                                            "SELECT " & ColumnNamesForSelect & ", a.TsForeign FROM " & _
                                            TableNames & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, a.TsForeign) = b.TempTsPrimary " & TInvNoTInvYearTWareNo_Condition & "), " & _
                                    "   VSumQty1 AS (SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, PriceId " & _
@@ -377,7 +379,7 @@ Partial Public Class SyncAll
                                    "     AND  b.Siz = a.IteSiz " & _
                                    "     AND  b.Col = a.IteCol " & _
                                    "     AND  b.PriceId = a.PriceId " & _
-                                   "WHERE a.IteNo IS NULL; "
+                                   "WHERE a.IteNo IS NULL; SET NOCOUNT OFF; "
 
                         Else
 
