@@ -4,6 +4,9 @@ Imports System.Windows.Forms
 Partial Public Class SyncAll
     Inherits System.Windows.Forms.Form
 
+    Private lastRowsCopiedSender As Object
+    Private lastRowsCopied As Long
+
     Private Sub OnSQLRowCopied(ByVal sender As Object, ByVal e As SqlRowsCopiedEventArgs)
         lblCountingRows.Text = e.RowsCopied & "/" & STotalRowCount
         lblCountingRows.Refresh()
@@ -18,9 +21,12 @@ Partial Public Class SyncAll
         lblCountingRows.Refresh()
         ProgressBarSQLRows.PerformStep()
         Application.DoEvents()
-        ' The notification count is added on each call, so UpdateRec grows by every reported
-        ' batch.
-        UpdateRec += e.RowsCopied
+        ' Only the rows added since the previous notification of the same copy are counted, so
+        ' UpdateRec grows by each reported batch.
+        If sender IsNot lastRowsCopiedSender OrElse e.RowsCopied <= lastRowsCopied Then lastRowsCopied = 0
+        lastRowsCopiedSender = sender
+        UpdateRec += e.RowsCopied - lastRowsCopied
+        lastRowsCopied = e.RowsCopied
     End Sub
     Private Sub SynchronizeDataTest()
         Dim StartSteck, EndSteck As Date
@@ -71,7 +77,7 @@ Partial Public Class SyncAll
             ' TimeSpan counts 10,000,000 ticks per second, so 3725 seconds gives 01:02:05; a
             ' failed conversion shows 00:00:00.
             Dim t As New TimeSpan(10000000 * TakenTime)
-            steckt = t.TotalHours.ToString("00") & ":" & t.Minutes.ToString("00") & ":" & t.Seconds.ToString("00")
+            steckt = Math.Floor(t.TotalHours).ToString("00") & ":" & t.Minutes.ToString("00") & ":" & t.Seconds.ToString("00")
         Catch ex As Exception
             steckt = "00:00:00"
         End Try
