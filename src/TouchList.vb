@@ -70,8 +70,7 @@ Public Class TouchList
             btn = New Button
             With btn
                 .Text = dsData.Rows(intX).Item("Name")
-                ' pStrName later receives this button name, which is "btn" followed by the No
-                ' value.
+                ' pStrName later receives this button's text, which is the Name value.
                 .Name = "btn" & dsData.Rows(intX).Item("No")
                 .Tag = (dsData.Rows(intX).Item("No"))
                 .Location = New Point(intNextX, intNextY)
@@ -107,7 +106,7 @@ Public Class TouchList
     ''' One shared handler serves every generated button. sender is late bound to that button.
     ''' </summary>
     Private Sub PBox_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        AlvetraClass.pStrName = sender.Name
+        AlvetraClass.pStrName = sender.Text
         AlvetraClass.pStrCode = sender.Tag
         Me.Close()
     End Sub
