@@ -248,10 +248,17 @@ Partial Public Class TrialBalance
                     .AddWithValue("@Date1", DateTimePicker1.Value.Date)
                     .AddWithValue("@Date2", DateTimePicker2.Value.Date)
                     .AddWithValue("@CurrencyNo", IIf(cboCurrency.Items.Count > 0, cboCurrency.SelectedValue, 0))
-                    ' The rate text must parse as a Decimal. Otherwise CType throws here, outside
-                    ' the Try, which only catches SqlException. A rate of 0 makes the server-side
+                    ' The rate text must parse as a Decimal. Otherwise the conversion error is shown
+                    ' and the report stops. A rate of 0 makes the server-side
                     ' division fail, and that failure is reported through the catch below.
-                    .AddWithValue("@Rate", CType(txtRate.Text, Decimal))
+                    Dim decRate As Decimal
+                    Try
+                        decRate = CType(txtRate.Text, Decimal)
+                    Catch ex As InvalidCastException
+                        MsgBox(ex.Message)
+                        Return
+                    End Try
+                    .AddWithValue("@Rate", decRate)
                     .AddWithValue("@CurrNo", cboCurr.SelectedValue)
                     .AddWithValue("@CurrSymb", cboCurr.Text)
                     .AddWithValue("@AccDigitNo", Convert.ToInt32(nupAccDigitNo.Value))
