@@ -24,11 +24,12 @@ Partial Public Class TrialBalance
         Dim sqlCommandText As String
 
         Dim strFilter As String = ""
+        Dim strDetailFilter As String = ""
 
         If rBtnFromDates.Checked = True Then
             ' CONVERT style 112 drops the time of day, so both ends compare whole days and an
             ' entry late on @Date2 is still included.
-            strFilter = " AND CAST(CONVERT(char, a.JnvDate, 112) AS DateTime) >= @Date1  AND CAST(CONVERT(char, a.JnvDate, 112) AS DateTime) <= @Date2 "
+            strDetailFilter = " AND CAST(CONVERT(char, a.JnvDate, 112) AS DateTime) >= @Date1  AND CAST(CONVERT(char, a.JnvDate, 112) AS DateTime) <= @Date2 "
         ElseIf rbtnYear.Checked = True Then
             strFilter = " AND a.DateYear = @Year "
         End If
@@ -40,9 +41,9 @@ Partial Public Class TrialBalance
             End If
         End If
         If rBtnDebit.Checked = True Then
-            strFilter = strFilter & "AND a.TypeNo = 1 "
+            strDetailFilter = strDetailFilter & "AND a.TypeNo = 1 "
         ElseIf rBtnCredit.Checked = True Then
-            strFilter = strFilter & "AND a.TypeNo = 2 "
+            strDetailFilter = strDetailFilter & "AND a.TypeNo = 2 "
         End If
 
         Dim DebitLL, CreditLL As Decimal
@@ -172,7 +173,7 @@ Partial Public Class TrialBalance
            "           b.CurrNo AS CurrNo2 " & _
            " " & yrrate & _
            "     FROM vTrial1 a LEFT OUTER JOIN (SELECT * FROM " & ViewCurrRate & " WHERE CurrNo = @CurrNo) b ON a.CurrNo = b.CurrNo2 " & _
-           "    WHERE a.AccId IS NOT NULL " & _
+           "    WHERE a.AccId IS NOT NULL " & strDetailFilter & _
            "    GROUP BY a.AccId, b.CurrNo " & yrrate & _
            ") " & _
            "   ,vTrial3 AS ( " & _
