@@ -222,7 +222,7 @@ Partial Public Class TrialBalance
                                        "COALESCE(a.AccName,b.AccName) AS AccName, " & _
                                      "COALESCE(a.SubAccMap,b.SubAccMap) AS SubAccMap " & _
                                "FROM v1 a FULL OUTER JOIN v2 b " & _
-                                 "ON a.AccId = b.AccId" & _
+                                 "ON a.AccId = b.AccId AND a.Account = b.Account" & _
                    ") " & _
                    " SELECT AccId, Account, ODebit, OCredit, Debit, Credit, " & _
                        "(CASE WHEN (BDebit-BCredit) >= 0 THEN (BDebit-BCredit) ELSE 0.00 END) AS BDebit, " & _
@@ -267,8 +267,8 @@ Partial Public Class TrialBalance
                      "SELECT a.AccId, a.Debit, a.Credit, a.Rate, a.AmountCurr, a.TypeNo, a.JnvDate, a.DateYear, " & _
                             "b.CurrRate2, (a.Debit*b.CurrRate2) AS DebitLL, " & _
                             "(a.Credit*b.CurrRate2) AS CreditLL, " & _
-                            "(a.Exchange)-(a.Debit*b.CurrRate2) AS DebitDiff, " & _
-                            "(a.Exchange)-(a.Credit*b.CurrRate2) AS CreditDiff " & _
+                            "(CASE WHEN a.TypeNo = 1 THEN a.Exchange ELSE 0.00 END)-(a.Debit*b.CurrRate2) AS DebitDiff, " & _
+                            "(CASE WHEN a.TypeNo = 2 THEN a.Exchange ELSE 0.00 END)-(a.Credit*b.CurrRate2) AS CreditDiff " & _
                      "FROM vTrial1 a LEFT OUTER JOIN (SELECT * FROM " & sField1 & " WHERE CurrNo = @CurrNo) b ON a.AmountCurr = b.CurrNo2 " & _
                      "WHERE a.AccId IS NOT NULL " & sDates & _
                      ") " & _
@@ -288,15 +288,14 @@ Partial Public Class TrialBalance
             End If
 
             ' Every parameter is added whatever the chosen mode, so the query text can reference
-            ' any of them. If txtRate does not hold a number, CDec throws here, outside the Try
-            ' below.
+            ' any of them. If txtRate does not hold a number, @Rate is passed as NULL.
             With .Parameters
                 .AddWithValue("@Date1", Me.DateTimePicker1.Value.Date)
                 .AddWithValue("@Date2", Me.DateTimePicker2.Value.Date)
                 ' 0 is passed when the list is empty, which matches the guard that leaves the
                 ' currency filter out in that case.
                 .AddWithValue("@CurrencyNo", IIf(cboCurrency.Items.Count > 0, Me.cboCurrency.SelectedValue, 0))
-                .AddWithValue("@Rate", CDec(Me.txtRate.Text))
+                .AddWithValue("@Rate", If(IsNumeric(Me.txtRate.Text), CObj(CDec(Me.txtRate.Text)), DBNull.Value))
                 .AddWithValue("@CurrNo", Me.cboCurr.SelectedValue)
                 .AddWithValue("@CurrSymb", Me.cboCurr.Text)
                 .AddWithValue("@AccDigitNo", Convert.ToInt32(Me.nupAccDigitNo.Value))
