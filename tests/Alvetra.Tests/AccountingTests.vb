@@ -857,4 +857,30 @@ Public Class AccountingTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The trial balance in a currency whose rate is below 0.005: the rate is taken as stored, not
+    ''' rounded to 0.00, and the balances are the local amounts divided by it.
+    ''' </summary>
+    <Fact>
+    Public Sub TrialBalanceInACurrencyAtASmallRate()
+        Run("INSERT INTO Currencys (CurrNo, CurrName, CurrSymb, CurrActive, LowRate, HighRate, CurrRate, UpdateRate) VALUES (9704, 'Mil', 'ml', 1, 0.004, 0.004, 0.004, 0); " &
+            "INSERT INTO Rates (CurrNo, DateRate, LowRate, HighRate) VALUES (9704, '2020-01-01', 0.004, 0.004); " &
+            "INSERT INTO JnvTitle (JnvNo, JnvYear, JnvRef, JnvDate, JnvMonth, JnvReference, JnvRemark, JnvRate, JnvCurrNo, JnvType, Posted) " &
+            "VALUES (9704, 2036, 0, '2036-02-01', 2, 'TB-RATE', '', 1, 1, 1, 1); " &
+            "INSERT INTO JnvDetails (JnvNo, JnvYear, AccId, TypeNo, AccDesc, Amount, AmountCurr, AmountRate, Id, JnvRef, Exchange) " &
+            "VALUES (9704, 2036, @p0, 1, '', 100, 1, 1, 0, 0, 100), (9704, 2036, @p1, 2, '', 100, 1, 1, 1, 0, 100)", Cash, Revenue)
+        Dim tb = Forms.TrialBalance
+        tb.Show()
+        tb.rbtnYear.Checked = True
+        tb.nupYear.Value = 2036
+        tb.cboCurr.SelectedValue = 9704
+        Dim msgs = Answering(Sub() tb.btnView.PerformClick())
+        Dim totals = {tb.lblTotalDebit.Text, tb.lblTotalCredit.Text}
+        tb.Close()
+        Run("DELETE FROM JnvDetails WHERE JnvNo = 9704 AND JnvYear = 2036; DELETE FROM JnvTitle WHERE JnvNo = 9704 AND JnvYear = 2036; " &
+            "DELETE FROM Rates WHERE CurrNo = 9704; DELETE FROM Currencys WHERE CurrNo = 9704")
+        Assert.Empty(msgs)
+        Assert.Equal({"Total Debit: " & 25000D.ToString("n2"), "Total Credit: " & 25000D.ToString("n2")}, totals)
+    End Sub
+
 End Class
