@@ -602,12 +602,19 @@ Public Class TrsAcc
                 End With
 
                 objConn.Open()
+                Dim objTrans As SqlTransaction = objConn.BeginTransaction()
+                .Transaction = objTrans
                 Try
                     .ExecuteNonQuery()
+                    objTrans.Commit()
 
                     MsgBox("Transfer complete")
 
                 Catch ex As SqlException
+                    Try
+                        objTrans.Rollback()
+                    Catch exRb As Exception
+                    End Try
                     MessageBox.Show(ex.Message)
                 End Try
                 objConn.Close()
