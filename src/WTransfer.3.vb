@@ -187,11 +187,13 @@ Partial Public Class WTransfer
             txtTotQty.Text = lDtaTable.Rows(0)("Qty")
             txtTotItems.Text = lDtaTable.Rows(0)("RCount")
         Else
-            ' Qty and item count are not reset here and keep whatever text they held before.
+            ' Qty and item count are reset to zero as well.
             txtTotal.Text = "0.00"
             txtTotalWithVat.Text = "0.00"
             txtTotalVat.Text = "0.00"
             txtTotalTtc.Text = "0.00"
+            txtTotQty.Text = "0"
+            txtTotItems.Text = "0"
         End If
     End Sub
 
@@ -317,6 +319,9 @@ Partial Public Class WTransfer
                     PrgsBar.PerformStep()
                 Catch SqlErr As SqlException
                     MessageBox.Show("Error T1/5 " & SqlErr.Message)
+                    objConn.Close()
+                    PrgsBar.Visible = False
+                    Exit Sub
                 End Try
                 objConn.Close()
                 ' Adds the transferred quantity to the target warehouse. The key is built with
@@ -345,6 +350,9 @@ Partial Public Class WTransfer
                     PrgsBar.PerformStep()
                 Catch SqlErr As SqlException
                     MessageBox.Show("Error TX/3 " & SqlErr.Message)
+                    objConn.Close()
+                    PrgsBar.Visible = False
+                    Exit Sub
                 End Try
                 objConn.Close()
                 ' Runs only after the increment above, so a row it creates is not topped up a
@@ -372,12 +380,15 @@ Partial Public Class WTransfer
                     PrgsBar.PerformStep()
                 Catch SqlErr As SqlException
                     MessageBox.Show("Error TX/4 " & SqlErr.Message)
+                    objConn.Close()
+                    PrgsBar.Visible = False
+                    Exit Sub
                 End Try
                 objConn.Close()
                 objConn.Open()
                 ' Each step has its own open, execute and close, with no transaction around them.
-                ' A failed step shows its message and the next step still runs, so TrsConfirm is
-                ' set to 1 whatever happened before.
+                ' A failed step shows its message and stops the export, so TrsConfirm is set to 1
+                ' only when the earlier steps succeeded.
                 .CommandText = "UPDATE TrsTitle SET TrsConfirm = 1 " & _
                                "WHERE TrsNo = @TrsNo AND TrsYear = @TrsYear "
                 Try

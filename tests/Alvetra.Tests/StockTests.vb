@@ -1231,4 +1231,33 @@ Public Class StockTests
         End Try
     End Sub
 
+#Region "Warehouse Transfer lines (issue 51)"
+    ''' <summary>
+    ''' Warehouse Transfer > New: the only line entered, then taken away with its Delete button, and
+    ''' Save: the item count is back at 0 and Save refuses the empty transfer (the count kept 1, so
+    ''' a transfer without lines was saved).
+    ''' </summary>
+    <Fact>
+    Public Sub TransferWhoseOnlyLineIsDeletedIsNotSaved()
+        Execute("DELETE FROM Warehouse WHERE WareNo = 3; INSERT INTO Warehouse (WareNo, WareName) VALUES (3, 'Branch Test')")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 607; DELETE FROM Items WHERE IteNo = 607; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (607, 'Nasal Spray', 1, 4, 1, 4, 7, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (607, 8, NULL, 1, 1, 1, 7, 0, 7)")
+        Dim trs = Forms.WTransfer
+        trs.Show()
+        Dim msgs = Answering(Sub() trs.btnNew.PerformClick())
+        Dim trsNo = CInt(trs.txtInvNo.Text)
+        trs.cboWare2.SelectedIndex = trs.cboWare2.Items.Cast(Of Object).ToList().FindIndex(Function(o) trs.cboWare2.GetItemText(o) = "Branch Test")
+        Dim g = trs.grdDetails
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Description", "607")))
+        Assert.True("1" = trs.txtTotItems.Text, String.Join(" | ", msgs))
+        msgs.AddRange(Answering(Sub() OutsideRun.TypeInto(g.Rows(0).Cells("grdBtnDelete"), "")))
+        Assert.Equal("0", trs.txtTotItems.Text)
+        msgs.AddRange(Answering(Sub() trs.btnNew.PerformClick()))
+        Assert.Contains(" You Have to Add Items Before Save ", msgs)
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TrsTitle WHERE TrsNo = @p0 AND TrsYear = @p1", trsNo, Now.Year)))
+        trs.Close()
+    End Sub
+#End Region
+
 End Class
