@@ -113,13 +113,16 @@ Partial Public Class WTransfer
                 " TrsTotal, EmpNo, WareNo1, WareNo2, TrsConfirm, TrsRef, TrsNote, TWareNo, TInvNo, TInvYear, TrsTotalVat, TrsTotalTtc, TrsTotalWithVat, RequestEmpNo," & _
                 " OrderNo) VALUES (@TrsNo, @TrsYear, @TrsDate, @TrsCurrency, @TrsLowRate, @TrsTotal, @EmpNo, @WareNo1, @WareNo2, 0, @TrsRef, @TrsNote, @TWareNo, @TrsNo, @TrsYear, @TrsTotalVat, @TrsTotalTtc, @TrsTotalWithVat, @RequestEmpNo, @OrderNo); "
             objConn.Open()
-            ' Each statement catches its own SqlException and shows a coded message. The later
-            ' statements still run after a failure.
+            ' Each statement catches its own SqlException and shows a coded message. If the title
+            ' insert fails nothing else runs; the later statements still run after their own failure.
             Try
                 .ExecuteNonQuery()
                 PrgsBar.PerformStep()
             Catch av2 As SqlException
                 MessageBox.Show("Error T1/1 " & av2.Message)
+                objConn.Close()
+                PrgsBar.Visible = False
+                Exit Sub
             End Try
 
 
