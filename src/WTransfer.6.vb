@@ -77,6 +77,8 @@ Partial Public Class WTransfer
                         .ExecuteNonQuery()
                     Catch ex As SqlException
                         MessageBox.Show("Error T1/7 " & ex.Message)
+                        objConn.Close()
+                        Exit Sub
                     End Try
                     objConn.Close()
                 End With
@@ -324,7 +326,7 @@ Partial Public Class WTransfer
                            "(BillNo, BillYear, BillType, ProdNumber, Quantity, ExpDate, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col, PriceId)  " & _
                            "SELECT @BillNo AS BillNo, @BillYear AS BillYear, 'Out' AS BillType, a.ProdNumber, (CASE WHEN b.RestQty < a.SumQuantity THEN b.RestQty ELSE a.SumQuantity END) AS Quantity, " & _
             "a.ExpDate, 0 AS Discount, " & _
-            "       b.AvgCost AS Cost, a.Sale, b.VAT, a.WareNo, ROW_NUMBER() OVER (ORDER BY a.ProdNumber) AS Id, @StationId AS StationId, a.Siz, a.Col, b.PriceId " & _
+            "       b.AvgCost AS Cost, a.Sale, b.VAT, a.WareNo, (SELECT COALESCE(MAX(Id), 0) FROM BillDetailsTemp) + ROW_NUMBER() OVER (ORDER BY a.ProdNumber) AS Id, @StationId AS StationId, a.Siz, a.Col, b.PriceId " & _
                            "FROM " & strSQL & " a " & _
                            "INNER JOIN VExistingQty b " & _
                            "ON a.ProdNumber = b.IteNo " & _
@@ -398,6 +400,7 @@ Partial Public Class WTransfer
                 MsgBox(ex.Message)
             End Try
         End With
+        If DTHead.Rows.Count = 0 Then Exit Sub
         pReport = New CrTransfer
 
         Dim TextObject As CrystalDecisions.CrystalReports.Engine.TextObject

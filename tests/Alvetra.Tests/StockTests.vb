@@ -1258,6 +1258,40 @@ Public Class StockTests
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TrsTitle WHERE TrsNo = @p0 AND TrsYear = @p1", trsNo, Now.Year)))
         trs.Close()
     End Sub
+
+    ''' <summary>
+    ''' Warehouse Transfer > New, Import Purchase of two purchases holding the same item: each line
+    ''' gets an Id of its own (the second import numbered its lines from 1 again, so both lines of
+    ''' the item had Id 1, and a change or delete of one line met the other too).
+    ''' </summary>
+    <Fact>
+    Public Sub TransferOfTwoImportedPurchasesKeepsTheirLinesApart()
+        Execute("DELETE FROM Warehouse WHERE WareNo = 3; INSERT INTO Warehouse (WareNo, WareName) VALUES (3, 'Branch Test')")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 608; DELETE FROM Items WHERE IteNo = 608; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (608, 'Eye Wash', 1, 2, 1, 2, 3, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (608, 20, NULL, 1, 1, 1, 0, 0, 0); " &
+                "DELETE FROM ComTitle WHERE ComNo IN (9608, 9609); DELETE FROM ComDetails WHERE ComNo IN (9608, 9609); " &
+                "INSERT INTO ComTitle (ComNo, ComYear, ComDate, SupNo, ComCurrency, ComLowRate, ComTotal) VALUES (9608, @p0, GETDATE(), 1, 1, 1, 4), (9609, @p0, GETDATE(), 1, 1, 1, 6); " &
+                "INSERT INTO ComDetails (ComNo, ComYear, Id, ProdNumber, Quantity, Cost, Sale, Vat, WareNo, Siz, Col) VALUES (9608, @p0, 1, 608, 2, 2, 3, 0, 1, 1, 1), (9609, @p0, 1, 608, 3, 2, 3, 0, 1, 1, 1)", Now.Year)
+        ' Switch 64 shows Import Purchase.
+        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(64, 1).Insert(64, "1")
+        Dim trs = Forms.WTransfer
+        trs.Show()
+        Dim msgs = Answering(Sub() trs.btnNew.PerformClick())
+        For Each no In {9608, 9609}
+            OutsideRun.WhenShown(Of SaleList)(Sub(d)
+                                                  d.grd.CurrentCell = d.grd.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("No").Value) = no).Cells("No")
+                                                  d.btnOk.PerformClick()
+                                              End Sub)
+            msgs.AddRange(Answering(Sub() trs.btnImportPurchase.PerformClick()))
+        Next
+        Dim ids = Table("SELECT Id FROM BillDetailsTemp WHERE StationId = @p0 AND ProdNumber = 608", Module1.PcName & "Transfer").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray()
+        trs.Close()
+        ' The bare purchases are taken away again, out of the way of the tests that open Purchase.
+        Execute("DELETE FROM ComTitle WHERE ComNo IN (9608, 9609); DELETE FROM ComDetails WHERE ComNo IN (9608, 9609)")
+        Assert.True(2 = ids.Length, String.Join(" | ", msgs))
+        Assert.NotEqual(ids(0), ids(1))
+    End Sub
 #End Region
 
 End Class
