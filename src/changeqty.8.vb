@@ -22,8 +22,8 @@ Partial Public Class ChangeQty
                     ' edited.
                     If grdListStock.Rows(x).Cells("Select").Value = True Then
 
-                        ' A row whose Code, Sale, Disc% or VAT cell fails to convert is skipped
-                        ' silently and is not counted in i.
+                        ' A row whose Code, Sale, Disc% or VAT cell fails to convert stops the
+                        ' price change before anything is sent.
                         Try
                             Dim CodeStock As Integer = CInt(grdListStock.Rows(x).Cells("Code").Value)
                             Dim PriceStock As Double = CDbl(grdListStock.Rows(x).Cells("Sale").Value)
@@ -38,7 +38,9 @@ Partial Public Class ChangeQty
                                       VATStock.ToString(Globalization.CultureInfo.InvariantCulture) & "); "
                             i += 1
                         Catch ex As Exception
-
+                            MsgBox("Row " & (x + 1).ToString() & " has an invalid Code, Sale, Disc% or VAT value." & vbCrLf & _
+                                   "No prices were changed.", MsgBoxStyle.Exclamation, "Attention")
+                            Exit Sub
                         End Try
 
 
@@ -103,7 +105,8 @@ Partial Public Class ChangeQty
 
             End If
 
-            ' This runs whenever the grid has rows, whatever the answer to the prompt.
+            ' This runs whenever the grid has rows, whatever the answer to the prompt, unless a
+            ' row was refused or the update failed above.
             ' RunWorkerAsync throws if the worker is already running, hence the IsBusy check.
             If MainMenu.BWorkerUpdate.IsBusy <> True Then ' Start the asynchronous operation.
                 MainMenu.BWorkerUpdate.RunWorkerAsync()

@@ -1294,4 +1294,30 @@ Public Class StockTests
     End Sub
 #End Region
 
+    ''' <summary>
+    ''' Change Quantities/Prices, an offer's old prices applied where one product had no discount
+    ''' when it joined the offer: the apply names that line and changes no price (that line was
+    ''' left out, the other's price restored, and the end message said complete).
+    ''' </summary>
+    <Fact>
+    Public Sub OfferPricesWithALineWithoutDiscountAreNotApplied()
+        Execute("DELETE FROM Stock WHERE ProdNumber IN (8371, 8372); DELETE FROM OfferDiscount WHERE OfferDiscountNo = 8371; DELETE FROM OfferDiscountStock WHERE OfferDiscountNo = 8371; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, Sale, SaleCurr, Vat, CDiscount, ProdBarcode) VALUES (8371, 'Offer Brush', 8, 1, 0, 5, ''); " &
+                "INSERT INTO Stock (ProdNumber, ProdName, Sale, SaleCurr, Vat, CDiscount, ProdBarcode) VALUES (8372, 'Offer Soap', 15, 1, 0, 5, ''); " &
+                "INSERT INTO OfferDiscount (OfferDiscountNo, OfferDiscountName) VALUES (8371, 'Soap Week'); " &
+                "INSERT INTO OfferDiscountStock (OfferDiscountNo, ProdNumber, Sale, SaleCurr, VAT, Discount, OldSale, OldSaleCurr, OldVAT, OldDiscount) VALUES (8371, 8371, 8, 1, 0, 5, 10, 1, 0, 0); " &
+                "INSERT INTO OfferDiscountStock (OfferDiscountNo, ProdNumber, Sale, SaleCurr, VAT, Discount, OldSale, OldSaleCurr, OldVAT, OldDiscount) VALUES (8371, 8372, 15, 1, 0, 5, 20, 1, 0, NULL)")
+        ModuleConfigure.pInterface = ModuleConfigure.FillInterfaceConfigure()
+        Dim chg = Forms.ChangeQty
+        chg.Show()
+        chg.rbtnOffers.Checked = True
+        chg.cboOffersToAdd.SelectedValue = 8371
+        chg.rbtnOldPrices.Checked = True
+        chg.btnViewOffersList.PerformClick()
+        Dim msgs = Answering(Sub() chg.btnChangePrices.PerformClick())
+        chg.Close()
+        Assert.Equal({"Row 2 has an invalid Code, Sale, Disc% or VAT value." & vbCrLf & "No prices were changed."}, msgs.Skip(1).ToArray())
+        Assert.Equal({"8.00|5.00", "15.00|5.00"}, Table("SELECT Sale, CDiscount FROM Stock WHERE ProdNumber IN (8371, 8372) ORDER BY ProdNumber").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
+    End Sub
+
 End Class
