@@ -20,13 +20,15 @@ Public Class CheckPrice
                 .Parameters.AddWithValue("@Barcode", txtCode.Text)
                 .CommandText = "SELECT ProdNumber FROM Stock WHERE ProdBarcode = @Barcode "
                 objConn.Open()
+                Try
 
                 Try
                     ' With no matching row, ExecuteScalar returns Nothing and CInt gives 0, so 0
                     ' means "not found" throughout.
                     CatNumber = CInt(.ExecuteScalar())
                 Catch ex As SqlException
-
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+                    Exit Sub
                 End Try
 
                 If CatNumber = 0 Then
@@ -59,7 +61,9 @@ Public Class CheckPrice
                     End If
                 End If
 
-                objConn.Close()
+                Finally
+                    objConn.Close()
+                End Try
 
                 If CatNumber = 0 Then
 
@@ -84,7 +88,8 @@ Public Class CheckPrice
                         Try
                             .Fill(dt)
                         Catch ex As Exception
-
+                            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+                            Exit Sub
                         End Try
 
                     End With

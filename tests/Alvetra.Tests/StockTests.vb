@@ -1293,6 +1293,33 @@ Public Class StockTests
         Assert.NotEqual(ids(0), ids(1))
     End Sub
 #End Region
+    ''' <summary>
+    ''' Check Price, scanned with real keys: a barcode whose Barcode row has no product number, then
+    ''' one of a product, which shows its name and price with VAT (the first left the shared
+    ''' connection open, and every later scan failed to open it).
+    ''' </summary>
+    <Fact>
+    Public Sub CheckPriceScansOnAfterABarcodeWithNoProduct()
+        Execute("DELETE FROM Stock WHERE ProdNumber = 8361; DELETE FROM Barcode WHERE Barcode LIKE '836100%'; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, Sale, SaleCurr, Vat, ProdBarcode) VALUES (8361, 'Price Check Tea', 10, 1, 20, '83610002'); " &
+                "INSERT INTO Barcode (Barcode, ProdNumber) VALUES ('83610001', NULL)")
+        Dim errs As New List(Of String)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s2, e2) errs.Add(e2.Exception.Message)
+        Dim f As New CheckPrice
+        AddHandler Application.ThreadException, onError
+        Try
+            f.Show()
+            f.Activate()
+            Typing("83610001", "{Return}", "{End}", "{shift+Home}", "83610002", "{Return}")
+        Finally
+            RemoveHandler Application.ThreadException, onError
+            f.Dispose()
+            ' The data collector's export cannot write a barcode without a product.
+            Execute("DELETE FROM Barcode WHERE Barcode = '83610001'")
+        End Try
+        Assert.True("Price Check Tea" = f.lblProdName.Text, String.Join(" | ", errs))
+        Assert.Equal(12D.ToString("n2") & " L.L. TTC", f.lblPriceTTC.Text)
+    End Sub
 
     ''' <summary>
     ''' Change Quantities/Prices, an offer's old prices applied where one product had no discount
