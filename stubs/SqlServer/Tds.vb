@@ -380,7 +380,7 @@ Class TdsConnection
                     Case &H3 : Rpc(New TdsReader(msg))
                     Case &H7 : BulkLoad(New TdsReader(msg))
                     Case &H6 : W.Done(&HFD, &H20, 0, 0) : W.Send(St, 4, PacketSize)
-                    Case &HE : W.Done(&HFD, 0, 0, 0) : W.Send(St, 4, PacketSize)
+                    Case &HE : TransMgr(New TdsReader(msg))
                 End Select
             Loop
         Catch ex As IOException
@@ -443,6 +443,24 @@ Class TdsConnection
         W.Done(&HFD, 0, 0, 0) : W.Send(St, 4, PacketSize)
         Return True
     End Function
+
+    ''' <summary>SqlConnection.BeginTransaction and SqlTransaction.Commit/Rollback (5 begin, 7 commit, 8 rollback):
+    ''' run as BEGIN/COMMIT/ROLLBACK TRAN, answered with the transaction's ENVCHANGE.</summary>
+    Private Sub TransMgr(r As TdsReader)
+        SkipHeaders(r)
+        Dim req = r.U16(), sql = If(req = 5, "BEGIN TRAN", If(req = 7, "COMMIT TRAN", If(req = 8, "ROLLBACK TRAN", Nothing)))
+        Try
+            If sql IsNot Nothing Then Sess.Run(sql, Nothing, New List(Of Object))
+            If req = 5 Then
+                W.U8(&HE3) : W.U16(11) : W.U8(8) : W.U8(8) : W.I64(1) : W.U8(0)
+            ElseIf sql IsNot Nothing Then
+                W.U8(&HE3) : W.U16(11) : W.U8(If(req = 7, 9, 10)) : W.U8(0) : W.U8(8) : W.I64(1)
+            End If
+        Catch e As SqlError
+            W.Error(e, Srv.Name) : W.Done(&HFD, 2, 0, 0)
+        End Try
+        W.Done(&HFD, 0, 0, 0) : W.Send(St, 4, PacketSize)
+    End Sub
 
     Private Sub SkipHeaders(r As TdsReader)
         Dim total = r.I32() : r.Pos = total
