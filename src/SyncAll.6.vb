@@ -246,9 +246,9 @@ Partial Public Class SyncAll
                                     " INSERT INTO @BillDetailsSynch (" & Clmns & ", TsForeign) SELECT " & Clmns & ", TsPrimary As TsForeign FROM  " & TName & " a" & _
                                     " INNER JOIN @TsTempTable b ON CONVERT(bigint, COALESCE(a.TsForeign, 0)) = b.TempTsPrimary " & WhereStatement & " ;" & _
                                     " DELETE FROM " & TName & " FROM  " & TName & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, COALESCE(a.TsForeign, 0)) = b.TempTsPrimary " & WhereStatement & ";" & _
-                                    " WITH VSumQty1 AS (SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, Sale, PriceId " & _
+                                    " WITH VSumQty1 AS (SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, PriceId " & _
                                                   "                  FROM @BillDetailsSynch " & _
-                                                  "                  GROUP BY ProdNumber, ExpDate, WareNo, Siz, Col, Sale, PriceId)" & _
+                                                  "                  GROUP BY ProdNumber, ExpDate, WareNo, Siz, Col, PriceId)" & _
                                     " UPDATE Items SET IteQty = a.IteQty + b.SumQuantity " & _
                                     "FROM Items a INNER JOIN VSumQty1 b " & _
                                     "     ON    b.ProdNumber = a.IteNo " & _
