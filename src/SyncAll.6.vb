@@ -243,10 +243,10 @@ Partial Public Class SyncAll
                                     "WareNo int, Id int, StationId varchar(50), Siz int, Col int, Treatment varchar(max), PriceId int, TInvNo int, TInvYear int, TWareNo int, TsForeign varbinary(max)) " & _
                                     "DECLARE @TsTempTable TABLE (TempTsPrimary bigint); " & _
                                     " INSERT TOP (" & UPDNo & ") INTO @TsTempTable (TempTsPrimary) SELECT CONVERT(bigint, COALESCE(TsForeign, 0)) FROM " & TName & " " & WhereStatement & " EXCEPT SELECT CONVERT(bigint, TsPrimary) FROM " & pSvrDbo & "." & TName & " " & WhereStatement & "; " & _
-                                    " INSERT INTO @BillDetailsSynch (" & Clmns & ", TsForeign) SELECT " & Clmns & ", TsPrimary As TsForeign FROM  " & TName & " a" & _
+                                    " SET NOCOUNT ON; INSERT INTO @BillDetailsSynch (" & Clmns & ", TsForeign) SELECT " & Clmns & ", TsPrimary As TsForeign FROM  " & TName & " a" & _
                                     " INNER JOIN @TsTempTable b ON CONVERT(bigint, COALESCE(a.TsForeign, 0)) = b.TempTsPrimary " & WhereStatement & " ;" & _
-                                    " DELETE FROM " & TName & " FROM  " & TName & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, COALESCE(a.TsForeign, 0)) = b.TempTsPrimary " & WhereStatement & ";" & _
-                                    " WITH VSumQty1 AS (SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, PriceId " & _
+                                    " SET NOCOUNT OFF; DELETE FROM " & TName & " FROM  " & TName & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, COALESCE(a.TsForeign, 0)) = b.TempTsPrimary " & WhereStatement & ";" & _
+                                    " SET NOCOUNT ON; WITH VSumQty1 AS (SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, PriceId " & _
                                                   "                  FROM @BillDetailsSynch " & _
                                                   "                  GROUP BY ProdNumber, ExpDate, WareNo, Siz, Col, PriceId)" & _
                                     " UPDATE Items SET IteQty = a.IteQty + b.SumQuantity " & _
@@ -268,7 +268,7 @@ Partial Public Class SyncAll
                                     "     AND  b.Siz = a.IteSiz " & _
                                     "     AND  b.Col = a.IteCol " & _
                                     "     AND  b.PriceId = a.PriceId " & _
-                                    "WHERE a.IteNo IS NULL "
+                                    "WHERE a.IteNo IS NULL; SET NOCOUNT OFF; "
                                 Else
                                     ' Rows whose TsForeign no longer matches any remote TsPrimary
                                     ' are deleted. Local rows with a NULL TsForeign are compared
@@ -291,9 +291,8 @@ Partial Public Class SyncAll
                                     Else
                                         Dim Time1 As Date = Now()
                                         ' ExecuteNonQuery counts the rows put into @TsTempTable as
-                                        ' well as the rows deleted, so it is halved. In the
-                                        ' BillDetails form the Items changes are counted too, so
-                                        ' the figure is only approximate there.
+                                        ' well as the rows deleted, so it is halved. The
+                                        ' BillDetails batch runs its other statements with NOCOUNT.
                                         deleted = .ExecuteNonQuery / 2
                                         Application.DoEvents()
                                         _AddToLog(ListViewDone, TName & " " & deleted & " Rows Deleted - In " & DateDiff(DateInterval.Second, Time1, Now()) & " Seconds", False, True, False)
@@ -327,7 +326,7 @@ Partial Public Class SyncAll
                                 .CommandText = "DECLARE @TsTempTable TABLE (TempTsPrimary bigint); " & _
                                 " INSERT TOP (" & UPDNo & ") INTO @TsTempTable (TempTsPrimary) SELECT CONVERT(bigint, TsPrimary) FROM " & pSvrDbo & "." & TName & " " & WhereStatement & " EXCEPT SELECT CONVERT(bigint, TsForeign) FROM " & TName & " " & WhereStatement & "; " & _
                                 " INSERT INTO " & TName & " (" & Clmns & ", TsForeign) SELECT " & Clmns2a & ", a.TsPrimary As TsForeign FROM " & pSvrDbo & "." & TName & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, a.TsPrimary) = b.TempTsPrimary " & WhereStatement & "; " & _
-                                " WITH VBDetails1 AS ( SELECT " & Clmns2a & ", a.TsForeign FROM " & TName & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, a.TsForeign) = b.TempTsPrimary " & WhereStatement & "), " & _
+                                " SET NOCOUNT ON; WITH VBDetails1 AS ( SELECT " & Clmns2a & ", a.TsForeign FROM " & TName & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, a.TsForeign) = b.TempTsPrimary " & WhereStatement & "), " & _
                                 "   VSumQty1 AS (SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, PriceId " & _
                                 "               FROM VBDetails1 " & _
                                 "               GROUP BY ProdNumber, ExpDate, WareNo, Siz, Col, PriceId) " & _
@@ -351,7 +350,7 @@ Partial Public Class SyncAll
                                 "     AND  b.Siz = a.IteSiz " & _
                                 "     AND  b.Col = a.IteCol " & _
                                 "     AND  b.PriceId = a.PriceId " & _
-                                "WHERE a.IteNo IS NULL; "
+                                "WHERE a.IteNo IS NULL; SET NOCOUNT OFF; "
                             Else
                                 ' New rows are remote TsPrimary values not yet present as a local
                                 ' TsForeign. TOP limits one pass to UPDNo rows per table, and the
