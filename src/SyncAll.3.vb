@@ -232,9 +232,8 @@ Partial Public Class SyncAll
                     End With
                     ' Fill opens and closes a closed connection by itself, but ExecuteNonQuery
                     ' needs it opened explicitly.
-                    objConn.Open()
-
                     Try
+                        objConn.Open()
                         ' The batch runs only when the insert count plus the delete count is
                         ' non-zero, for example 100 + 37.
                         If DTcount.Rows.Count <> 0 AndAlso DTcount2.Rows.Count <> 0 AndAlso DTcount.Rows(0).Item("RCount") + DTcount2.Rows(0).Item("RCount") <> 0 Then
