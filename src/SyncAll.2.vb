@@ -191,8 +191,8 @@ Partial Public Class SyncAll
                         ' ExecuteNonQuery needs an open connection. The Fill calls above open and
                         ' close objConn themselves.
                         objConn.Close()
-                        objConn.Open()
                         Try
+                            objConn.Open()
 
                             ' The batch runs only when either direction has work. The logged count
                             ' is the insert side only.
@@ -214,7 +214,7 @@ Partial Public Class SyncAll
                                 DeletedRecAll = DeletedRecAll + DtRowsTaR.Rows(0).Item("RCount")
                             End If
                         End Try
-                        If TbName = "Stock" Then
+                        If TbName = "Stock" AndAlso objConn.State = ConnectionState.Open Then
                             ' This reuses the same command and connection. Only Stock rows where
                             ' one of the three quantities differs from QtyMinMax are updated.
                             DelCom.CommandText = "UPDATE Stock Set Stock.QtyMin = QtyMinMax.QtyMin, Stock.QtyAvg = QtyMinMax.QtyAvg, Stock.QtyMax = QtyMinMax.QtyMax" & _
