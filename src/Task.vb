@@ -38,6 +38,7 @@ Public Class Task
     Protected Overrides Function ProcessDialogKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
         If keyData = Keys.Escape Then
             btnClose.PerformClick()
+            Return True
         Else
             Return MyBase.ProcessDialogKey(keyData)
         End If
@@ -143,11 +144,11 @@ Public Class Task
             End With
 
             ' The time of day in minutes, e.g. 09:45 gives 585. TrackBar only accepts 360 to 1439,
-            ' so a stored time before 06:00 throws here.
+            ' so a stored time before 06:00 puts the slider at 06:00.
             intFinalDateStartMinutes = TimeSpan.Parse(txtDateTimeStart.Value.ToString("HH:mm")).TotalMinutes
-            TrackBarTimeStart.Value = intFinalDateStartMinutes
+            TrackBarTimeStart.Value = Math.Max(TrackBarTimeStart.Minimum, intFinalDateStartMinutes)
             intFinalDateEndMinutes = TimeSpan.Parse(txtDateTimeEnd.Value.ToString("HH:mm")).TotalMinutes
-            TrackBarTimeEnd.Value = intFinalDateEndMinutes
+            TrackBarTimeEnd.Value = Math.Max(TrackBarTimeEnd.Minimum, intFinalDateEndMinutes)
             ' DateDiff counts whole minutes from start to due. Minutes2Duration returns an empty
             ' string when the due time is not after the start time.
             lblNumberOfHours.Text = Minutes2Duration(DateDiff(DateInterval.Minute, txtDateTimeStart.Value, txtDateTimeEnd.Value))
@@ -207,10 +208,11 @@ Public Class Task
 
             ' `/` divides as floating point and the result is rounded on assignment to Integer, so
             ' the value snaps to the nearest quarter hour. For example, 487 gives 480 and 488
-            ' gives 495. Values of 1433 and above round to 1440, which TimeSpan turns into 0 hours
-            ' and 0 minutes.
+            ' gives 495. Values of 1433 and above, which would round to 1440, are kept at the last
+            ' quarter hour of the day.
             localFinalTime /= 15        ' convert to 15 minutes
             localFinalTime *= 15
+            If localFinalTime > TrackBarTimeStart.Maximum Then localFinalTime -= 15
             Dim time As New TimeSpan(0, localFinalTime, 0)  ' convert minutes to timespan
             ' The date is turned into text and parsed back by CDate, both using the current
             ' culture.
@@ -235,6 +237,7 @@ Public Class Task
 
             localFinalTime /= 15        ' convert to 15 minutes
             localFinalTime *= 15
+            If localFinalTime > TrackBarTimeEnd.Maximum Then localFinalTime -= 15
             Dim time As New TimeSpan(0, localFinalTime, 0)  ' convert minutes to timespan
             localFinalDate = CDate(String.Format(txtDateTimeEnd.Value.Date & " {0}:{1}", time.Hours, time.Minutes))
             txtDateTimeEnd.Value = localFinalDate
@@ -438,7 +441,7 @@ Public Class Task
             txtTaskYear.Text = Now.Year
             ' This number is only a preview. It is taken again at save time, so tasks inserted in
             ' the meantime are counted.
-            txtTaskNo.Text = FillInvAutoNbr("Tasks", "TaskNo", "TaskYear", txtDate.Value.Year, objConn, "")
+            txtTaskNo.Text = FillInvAutoNbr("Tasks", "TaskNo", "TaskYear", CInt(txtTaskYear.Text), objConn, "")
 
             txtTaskTitle.Text = ""
 
@@ -479,7 +482,7 @@ Public Class Task
             GetEmpCostPerHour(txtToEmpNo.Text)
             txtTaskTitle.Focus()
         Else
-            txtTaskNo.Text = FillInvAutoNbr("Tasks", "TaskNo", "TaskYear", txtDate.Value.Year, objConn, "")
+            txtTaskNo.Text = FillInvAutoNbr("Tasks", "TaskNo", "TaskYear", CInt(txtTaskYear.Text), objConn, "")
             cmdInsert = New SqlCommand
             With cmdInsert
                 .Connection = objConn
@@ -515,9 +518,11 @@ Public Class Task
             Try
                 cmdInsert.ExecuteNonQuery()
             Catch ex As SqlException
-                ' A failed insert is only shown to the user. The form still leaves edit mode and
-                ' reloads the list.
+                ' A failed insert is shown to the user, and the form stays in edit mode so the
+                ' entered values are kept.
                 MsgBox(ex.Message)
+                objConn.Close()
+                Exit Sub
             End Try
             objConn.Close()
 
@@ -570,6 +575,8 @@ Public Class Task
                 cmdUpdate.ExecuteNonQuery()
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                objConn.Close()
+                Exit Sub
             End Try
             objConn.Close()
             cmdUpdate = Nothing
@@ -757,9 +764,9 @@ Public Class Task
     Private Sub txtDateTimeStart_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDateTimeStart.ValueChanged, txtDateTimeEnd.ValueChanged
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
             Dim intFinalDateStartMinutes As Integer = TimeSpan.Parse(txtDateTimeStart.Value.ToString("HH:mm")).TotalMinutes
-            TrackBarTimeStart.Value = intFinalDateStartMinutes
+            TrackBarTimeStart.Value = Math.Max(TrackBarTimeStart.Minimum, intFinalDateStartMinutes)
             Dim intFinalDateEndMinutes As Integer = TimeSpan.Parse(txtDateTimeEnd.Value.ToString("HH:mm")).TotalMinutes
-            TrackBarTimeEnd.Value = intFinalDateEndMinutes
+            TrackBarTimeEnd.Value = Math.Max(TrackBarTimeEnd.Minimum, intFinalDateEndMinutes)
             lblNumberOfHours.Text = Minutes2Duration(DateDiff(DateInterval.Minute, txtDateTimeStart.Value, txtDateTimeEnd.Value))
         End If
     End Sub

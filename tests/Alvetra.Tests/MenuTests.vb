@@ -528,4 +528,41 @@ Public Class MenuTests
         End Using
     End Sub
 
+#Region "Tasks (issue 51)"
+    ''' <summary>
+    ''' A new task dated last year, its start picked at 05:00 and its due slider pushed to the end
+    ''' with the End key, is saved under this year's next number and shown again (the sliders
+    ''' threw below 06:00, and 23:53 and later became 00:00).
+    ''' </summary>
+    <Fact>
+    Public Sub NewTaskKeepsItsTimesAndThisYearsNumber()
+        Dim errs As New List(Of String)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) errs.Add(e.Exception.ToString())
+        AddHandler Application.ThreadException, onError
+        Run("INSERT INTO Tasks (TaskNo, TaskYear, TaskDate, TaskTitle, StartDate, DueDate, CostPerHour, LowRate, Quantity, VolNo, VolValue, CurrNo, VolumeNo, ToEmpNo, InvNo, InvYear) " &
+            "VALUES (9801, @p0, @p1, N'Old 9801', @p1, @p1, 0, 1, 0, 1, 0, 1, 1, 0, 0, 0)", Date.Today.Year - 1, Date.Today.AddYears(-1))
+        Dim no = Run("SELECT COALESCE(MAX(TaskNo), 0) + 1 FROM Tasks WHERE TaskYear = @p0", Date.Today.Year).Rows(0)(0)
+        Try
+            Dim t = Forms.Task
+            t.Show()
+            t.btnNew.PerformClick()
+            t.txtTaskTitle.Text = "Paint 9801"
+            t.txtDate.Value = Date.Today.AddYears(-1)
+            t.txtDateTimeStart.Value = Date.Today.AddHours(5)
+            t.Activate()
+            t.TrackBarTimeEnd.Focus()
+            OutsideRun.Typing("{End}")
+            t.btnNew.PerformClick()
+            Dim row = Run("SELECT TaskNo, TaskYear, StartDate, DueDate FROM Tasks WHERE TaskTitle = N'Paint 9801'").Rows(0)
+            Assert.Equal({no, Date.Today.Year, Date.Today.AddHours(5), Date.Today.AddMinutes(1425)}, row.ItemArray.Select(Function(v) If(TypeOf v Is Date, v, CObj(CInt(v)))))
+            Assert.Equal(360, t.TrackBarTimeStart.Value)
+            t.Close()
+        Finally
+            RemoveHandler Application.ThreadException, onError
+            Run("DELETE FROM Tasks WHERE TaskTitle LIKE N'% 9801'")
+        End Try
+        Assert.True(errs.Count = 0, String.Join(vbLf, errs))
+    End Sub
+#End Region
+
 End Class
