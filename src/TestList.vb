@@ -18,6 +18,7 @@ Public Class TestList
         If keyData = Keys.Escape Then
             ' Escape goes through Close, so the caller receives an empty list.
             Me.btnClose.PerformClick()
+            Return True
         Else
             Return MyBase.ProcessDialogKey(keyData)
         End If
