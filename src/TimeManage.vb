@@ -231,8 +231,8 @@ Public Class TimeManage
             "INSERT INTO WorkTime (EmpNo, Day, FromTime, ToTime, NbrHours) VALUES (@EmpNo, 'Sunday', @FromTime, @ToTime, 9) " & _
             "END "
             .Parameters.AddWithValue("@EmpNo", txtNo.Text)
-            .Parameters.AddWithValue("@FromTime", (Now.Date & " 08:00 AM"))
-            .Parameters.AddWithValue("@ToTime", (Now.Date & " 05:00 PM"))
+            .Parameters.AddWithValue("@FromTime", Now.Date.AddHours(8))
+            .Parameters.AddWithValue("@ToTime", Now.Date.AddHours(17))
             Try
                 objConn.Open()
                 .ExecuteNonQuery()
@@ -493,6 +493,7 @@ Public Class TimeManage
         If keyData <> Keys.Escape Then
             Return MyBase.ProcessDialogKey(keyData)
         End If
+        Return False
     End Function
 
 End Class

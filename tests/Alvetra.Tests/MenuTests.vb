@@ -528,7 +528,7 @@ Public Class MenuTests
         End Using
     End Sub
 
-#Region "Tasks (issue 51)"
+#Region "Task and Time Report (issue 51)"
     ''' <summary>
     ''' A new task dated last year, its start picked at 05:00 and its due slider pushed to the end
     ''' with the End key, is saved under this year's next number and shown again (the sliders
@@ -562,6 +562,36 @@ Public Class MenuTests
             Run("DELETE FROM Tasks WHERE TaskTitle LIKE N'% 9801'")
         End Try
         Assert.True(errs.Count = 0, String.Join(vbLf, errs))
+    End Sub
+
+    ''' <summary>
+    ''' Time Report on a client that writes dates day first seeds the first employee's week at 08:00
+    ''' to 17:00 (the times were sent as text, which the server reads month first).
+    ''' </summary>
+    <Fact>
+    Public Sub TimeReportSeedsTheWeekOnADayFirstClient()
+        Dim emp = Run("SELECT MIN(EmpNo) FROM Employees").Rows(0)(0)
+        If IsDBNull(emp) Then
+            emp = 9701
+            Run("INSERT INTO Employees (EmpNo, EmpName) VALUES (9701, N'Time Card')")
+        End If
+        Run("DELETE FROM WorkTime WHERE EmpNo = @p0", emp)
+        ' A Time Report left open by an earlier test would be shown again without loading.
+        For Each f In Application.OpenForms.OfType(Of TimeManage)().ToList()
+            f.Dispose()
+        Next
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Forms.MainMenu.Show()
+            OutsideRun.Answering(Sub() Forms.MainMenu.TimeReportToolStripMenuItem.PerformClick())
+            Forms.TimeManage.Dispose()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Dim rows = Run("SELECT FromTime, ToTime FROM WorkTime WHERE EmpNo = @p0", emp).Rows.Cast(Of DataRow)()
+        Assert.Equal(7, rows.Count())
+        Assert.All(rows, Sub(r) Assert.Equal({Date.Today.AddHours(8), Date.Today.AddHours(17)}, r.ItemArray))
     End Sub
 #End Region
 
