@@ -56,7 +56,7 @@ Partial Public Class Inventory
             grdDetails.EndEdit()
             ' The count number is read again just before the insert, so the stored number is what
             ' FillInvAutoNbr returns now, not the one shown when New was pressed.
-            txtInvNo.Text = FillInvAutoNbr("InvTitle", "InvNo", "InvYear", txtComDate.Value.Year, objConn, "")
+            txtInvNo.Text = FillInvAutoNbr("InvTitle", "InvNo", "InvYear", CInt(txtInvYear.Text), objConn, "")
             'Insert into InvTitle table.
             sqlCmdIns = New SqlCommand
             With sqlCmdIns

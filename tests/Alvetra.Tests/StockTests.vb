@@ -1347,4 +1347,35 @@ Public Class StockTests
         Assert.Equal({"8.00|5.00", "15.00|5.00"}, Table("SELECT Sale, CDiscount FROM Stock WHERE ProdNumber IN (8371, 8372) ORDER BY ProdNumber").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
     End Sub
 
+#Region "Inventory dated last year (issue 51)"
+    ''' <summary>
+    ''' A count dated last year, saved after one of this year, takes this year's next number (it
+    ''' took last year's, which this year's count already had, and its save failed on the key).
+    ''' </summary>
+    <Fact>
+    Public Sub InventoryCountDatedLastYearTakesThisYearsNextNumber()
+        Execute("DELETE FROM Inventory WHERE InvNo = 709; INSERT INTO Inventory (InvNo, InvName, InvLocked, InvTypeNo) VALUES (709, 'Year End Count', 0, 2); DELETE FROM InvItems WHERE InventoryNo = 709")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 609; DELETE FROM Items WHERE IteNo = 609; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (609, 'Gloves Box', 1, 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (609, 10, NULL, 1, 1, 1, 2, 0, 2)")
+        Dim inv = Forms.Inventory
+        inv.Show()
+        Dim nos As New List(Of Integer)
+        For Each d In {Now, Now.AddYears(-1)}
+            PickSupplierWhenShown(709)
+            Answering(Sub() inv.btnNew.PerformClick())
+            inv.txtComDate.Value = d
+            inv.txtReference.Text = "Shelf B"
+            Answering(Sub() TypeInto(inv.grdDetails, 0, "Description", "609"))
+            Answering(Sub() TypeInto(inv.grdDetails, 0, "Qty", 7))
+            Dim msgs = Answering(Sub() inv.btnNew.PerformClick())
+            Assert.True("&New" = inv.btnNew.Text, String.Join(" | ", msgs))
+            nos.Add(CInt(inv.txtInvNo.Text))
+        Next
+        Assert.Equal(nos(0) + 1, nos(1))
+        Assert.Equal(Now.Year - 1, CDate(Scalar("SELECT InvDate FROM InvTitle WHERE InvNo = @p0 AND InvYear = @p1", nos(1), Now.Year)).Year)
+        inv.Close()
+    End Sub
+#End Region
+
 End Class
