@@ -120,6 +120,7 @@ Partial Public Class TrialBalance
             ' this JnvNo and JnvYear.
             JournalNo = AlvetraClass.FillInvAutoNbr("JnvTitle", "JnvNo", "JnvYear", CInt(Me.nupYear.Value), AlvetraClass.objConn, " AND COALESCE(JnvRef,0) = 0 ")
             JournalYear = CInt(Me.nupYear.Value)
+            Dim Trans As SqlClient.SqlTransaction = Nothing
 
             Dim SqlCmd As New SqlClient.SqlCommand
             With SqlCmd
@@ -147,10 +148,13 @@ Partial Public Class TrialBalance
                 ' If the title insert fails, the connection is closed and no detail lines are
                 ' written.
                 AlvetraClass.objConn.Open()
+                Trans = AlvetraClass.objConn.BeginTransaction()
+                .Transaction = Trans
                 Try
                     .ExecuteNonQuery()
                 Catch SqlError As System.Data.SqlClient.SqlException
                     MsgBox(SqlError.Message)
+                    Trans.Rollback()
                     AlvetraClass.objConn.Close()
                     Exit Sub
                 End Try
@@ -186,16 +190,21 @@ Partial Public Class TrialBalance
                             .AddWithValue("@JnvRef", 0)
                         End With
 
-                        ' A failed detail line is only reported. The loop continues, so the
-                        ' journal keeps the lines that did succeed.
+                        ' A failed detail line is reported and the whole journal, title
+                        ' included, is rolled back.
                         Try
+                            .Transaction = Trans
                             .ExecuteNonQuery()
                         Catch SqlError As System.Data.SqlClient.SqlException
                             MsgBox(SqlError.Message)
+                            Trans.Rollback()
+                            AlvetraClass.objConn.Close()
+                            Exit Sub
                         End Try
                     End With
                 End If
             Next xRowCount
+            Trans.Commit()
             AlvetraClass.objConn.Close()
 
             MsgBox("Closing Year " & Me.nupYear.Value & " is Complete!")
@@ -229,6 +238,7 @@ Partial Public Class TrialBalance
             ' Numbering is drawn from the next year's journals, not from the selected year's.
             JournalNo = AlvetraClass.FillInvAutoNbr("JnvTitle", "JnvNo", "JnvYear", CInt(Me.nupYear.Value + 1), AlvetraClass.objConn, " AND COALESCE(JnvRef,0) = 0 ")
             JournalYear = CInt(Me.nupYear.Value + 1)
+            Dim Trans As SqlClient.SqlTransaction = Nothing
 
             Dim SqlCmd As New SqlClient.SqlCommand
             With SqlCmd
@@ -250,10 +260,13 @@ Partial Public Class TrialBalance
                 End With
 
                 AlvetraClass.objConn.Open()
+                Trans = AlvetraClass.objConn.BeginTransaction()
+                .Transaction = Trans
                 Try
                     .ExecuteNonQuery()
                 Catch SqlError As System.Data.SqlClient.SqlException
                     MsgBox(SqlError.Message)
+                    Trans.Rollback()
                     AlvetraClass.objConn.Close()
                     Exit Sub
                 End Try
@@ -288,15 +301,20 @@ Partial Public Class TrialBalance
                         End With
 
                         Try
-                            ' As in CloseYear, a failed line is reported and the remaining lines
-                            ' are still inserted.
+                            ' As in CloseYear, a failed line is reported and the whole journal
+                            ' is rolled back.
+                            .Transaction = Trans
                             .ExecuteNonQuery()
                         Catch SqlError As System.Data.SqlClient.SqlException
                             MsgBox(SqlError.Message)
+                            Trans.Rollback()
+                            AlvetraClass.objConn.Close()
+                            Exit Sub
                         End Try
                     End With
                 End If
             Next xRowCount
+            Trans.Commit()
             AlvetraClass.objConn.Close()
 
             MsgBox("Opening Year " & JournalYear & " is Complete!")
