@@ -18,7 +18,7 @@ Partial Public Class Inventory
             ' This number is only shown to the user. It is fetched again at save time.
             txtInvNo.Text = FillInvAutoNbr("InvTitle", "InvNo", "InvYear", txtComDate.Value.Year, objConn, "")
             cboCurrency.SelectedValue = pdtConfig.Rows(0)("DefaultCurr")
-            txtRate.Text = CDec(SelectLastRate(cboCurrency.SelectedValue)).ToString("n2")
+            txtRate.Text = CDec(SelectLastRate(cboCurrency.SelectedValue)).ToString("#,##0.00####")
             ClearInvDetailsTemp()
             txtReference.Text = ""
             txtInventoryName.Text = ""

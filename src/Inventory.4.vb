@@ -404,13 +404,13 @@ Partial Public Class Inventory
 
     Private Sub cboCurrency_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCurrency.SelectedValueChanged
         ' The rate is refreshed only while adding or editing, so browsing never overwrites a
-        ' stored rate. "n2" shows two decimals with culture grouping.
+        ' stored rate. It keeps its decimals and the culture's grouping.
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
             lblLL1.Text = cboCurrency.Text
             lblLL2.Text = cboCurrency.Text
             lblLL3.Text = cboCurrency.Text
 
-            txtRate.Text = CDec(AlvetraClass.SelectLastRate(cboCurrency.SelectedValue)).ToString("n2")
+            txtRate.Text = CDec(AlvetraClass.SelectLastRate(cboCurrency.SelectedValue)).ToString("#,##0.00####")
         End If
     End Sub
 
