@@ -95,12 +95,12 @@ Partial Public Class Projects
         ' The currency must be selected before the rate is read, because the rate lookup uses
         ' SelectedValue.
         cboCurr.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")
-        ' The last stored rate is shown with two decimals, so 1.2345 is displayed as 1.23.
-        txtRate.Text = CDec(SelectLastRate(CType(cboCurr.SelectedValue, Integer))).ToString("n2")
+        ' The last stored rate is shown with its decimals, so 1.2345 stays 1.2345.
+        txtRate.Text = CDec(SelectLastRate(CType(cboCurr.SelectedValue, Integer))).ToString("#,##0.00####")
         cboCurrAnalysis.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")
-        txtRateAnalysis.Text = CDec(SelectLastRate(CType(cboCurrAnalysis.SelectedValue, Integer))).ToString("n2")
+        txtRateAnalysis.Text = CDec(SelectLastRate(CType(cboCurrAnalysis.SelectedValue, Integer))).ToString("#,##0.00####")
         cboCurrPartners.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")
-        txtRatePartners.Text = CDec(SelectLastRate(CType(cboCurrPartners.SelectedValue, Integer))).ToString("n2")
+        txtRatePartners.Text = CDec(SelectLastRate(CType(cboCurrPartners.SelectedValue, Integer))).ToString("#,##0.00####")
 
         cboQty1.SelectedIndex = 0
         cboQty2.SelectedIndex = 0
