@@ -670,6 +670,7 @@ Public Class DeliveryNote
             .CommandText = "SELECT ProdNumber FROM Stock WHERE ProdBarcode = @Barcode "
             objConn.Open()
             Try
+            Try
                 ' ExecuteScalar returns Nothing when no row matches, and CInt of Nothing is 0. A
                 ' Counter of 0 therefore means not found.
                 Counter = CInt(.ExecuteScalar)
@@ -695,7 +696,9 @@ Public Class DeliveryNote
                     End Try
                 End If
             End If
-            objConn.Close()
+            Finally
+                objConn.Close()
+            End Try
         End With
         If Counter <> 0 Then
             ' Writing the product number back raises CellValueChanged again, so the lookup reruns
