@@ -401,6 +401,7 @@ Partial Public Class Proforma
             .CommandText = "SELECT ProdNumber FROM Stock WHERE ProdBarcode = @Barcode "
             objConn.Open()
             Try
+            Try
                 Counter = CInt(.ExecuteScalar)
             Catch ex As SqlException
             End Try
@@ -411,7 +412,9 @@ Partial Public Class Proforma
                 Catch ex As SqlException
                 End Try
             End If
-            objConn.Close()
+            Finally
+                objConn.Close()
+            End Try
         End With
         If Counter <> 0 Then
             pProdNumber = Counter
