@@ -399,6 +399,7 @@ Partial Public Class LabTest
 
             objConn.Open()
             Try
+            Try
                 ProdNumber = CInt(.ExecuteScalar())
             Catch ex As SqlException
             End Try
@@ -414,7 +415,9 @@ Partial Public Class LabTest
             End If
 
 
-            objConn.Close()
+            Finally
+                objConn.Close()
+            End Try
 
         End With
 
