@@ -37,8 +37,9 @@ Partial Module Module1
                 End If
             Catch ex As SqlException
                 MsgBox(ex.Message)
+            Finally
+                objConn.Close()
             End Try
-            objConn.Close()
         End With
 
         If intProdNumber = 0 And IsNumeric(strSearch) And strSearch.Length = 12 Then
