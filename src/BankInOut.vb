@@ -170,9 +170,9 @@ Public Class BankInOut
 
     ''' <summary>
     ''' Copies the selected account's currency number, symbol and rate into hidden labels.
-    ''' lblAccRate is stored with 2 decimals, and conversions divide by CDec of that text, so they
-    ''' use the rounded rate. Both tables must have rows, or SelectedItem would be read from an
-    ''' empty combo. A NULL rate counts as 1.
+    ''' lblAccRate keeps the rate's decimals (up to six), since conversions divide by CDec of that
+    ''' text. Both tables must have rows, or SelectedItem would be read from an empty combo. A NULL
+    ''' rate counts as 1.
     ''' </summary>
     Private Sub FillAccountRate()
         If DT1.Rows.Count = 0 Then Exit Sub
@@ -200,12 +200,12 @@ Public Class BankInOut
         If DT.Rows.Count <> 0 Then
             lblAccCurrNo.Text = DT.Rows(0).Item("CurrNo")
             lblAccCurrSymb.Text = DT.Rows(0).Item("CurrSymb")
-            lblAccRate.Text = CDec(DT.Rows(0).Item("CurrRate")).ToString("n2")
+            lblAccRate.Text = CDec(DT.Rows(0).Item("CurrRate")).ToString("#,##0.00####")
             ' Sets the entry currency to the account currency. The rate is set explicitly below,
             ' because the change handler does nothing until loading has finished.
             cboAmountCurr.SelectedValue = DT.Rows(0).Item("CurrNo")
             If cboAmountCurr.Items.Count <> 0 Then
-                txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("n2")
+                txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
             End If
         Else
             ' When no currency row is found, the account is treated as currency 1 with rate 1.
@@ -525,7 +525,7 @@ Public Class BankInOut
         FillBank()
         FillCboCurrency(cboAmountCurr, False)
         If cboAmountCurr.Items.Count <> 0 Then
-            txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("n2")
+            txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
         End If
 
         FillTrsTitle()
@@ -681,7 +681,7 @@ Public Class BankInOut
     ''' </summary>
     Private Sub txtRate_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAmountRate.Leave
         Try
-            txtAmountRate.Text = CDec(txtAmountRate.Text).ToString("n2")
+            txtAmountRate.Text = CDec(txtAmountRate.Text).ToString("#,##0.00####")
         Catch ex As Exception
             txtAmountRate.Text = "1.00"
         End Try
@@ -850,7 +850,7 @@ Public Class BankInOut
     Private Sub cboAmountCurr_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboAmountCurr.SelectedValueChanged
         If FormFinishLoading = True Then
             If cboAmountCurr.Items.Count <> 0 Then
-                txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("n2")
+                txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
             End If
         End If
     End Sub
