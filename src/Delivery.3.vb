@@ -88,7 +88,7 @@ Partial Public Class Delivery
                     txtYear.Text = .Item("DelYear")
                     txtDate.Value = .Item("DelDate")
                     cboCurrency.SelectedValue = .Item("DelCurrency")
-                    txtRate.Text = CDec(.Item("DelLowRate")).ToString("n2")
+                    txtRate.Text = CDec(.Item("DelLowRate")).ToString("#,##0.00####")
                     txtReference.Text = .Item("DelReference").ToString
                     cboEmp.SelectedValue = .Item("EmpNo")
                     cboEmp1.SelectedValue = .Item("EmpNo1")
