@@ -82,7 +82,7 @@ Partial Public Class Payments
 
                 txtPayDate.Value = objDR("PayDate")
 
-                txtRate.Text = (CDec(objDR("PayLowRate"))).ToString("n2")
+                txtRate.Text = (CDec(objDR("PayLowRate"))).ToString("#,##0.00####")
                 txtCompName.Text = objDR("PayTo")
                 txtCompNo.Text = objDR("SelectNo")
                 txtTotal.Text = (CDec(objDR("PayTotal"))).ToString("n2")

@@ -436,7 +436,7 @@ Partial Public Class Payments
         ShowPosition()
         ' This reads the combo's selected value, so it must run after FillCboCurrency has filled
         ' cboAmountCurr.
-        txtAmountRate.Text = CDec(SelectLastRate(CInt(Me.cboAmountCurr.SelectedValue))).ToString("n2")
+        txtAmountRate.Text = CDec(SelectLastRate(CInt(Me.cboAmountCurr.SelectedValue))).ToString("#,##0.00####")
 
         ' The currency controls are hidden only after ShowPosition has run, so they are still
         ' filled for the first record.

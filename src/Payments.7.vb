@@ -6,8 +6,9 @@ Partial Public Class Payments
 #Region " Cash To Pay Procedures "
 
     ''' <summary>
-    ''' Columns are set by position 0 to 14, so this order must match DTPayPayment. Amount and rate
-    ''' are stored as "n2" text, e.g. 1234.5 becomes "1,234.50" under a culture with comma grouping.
+    ''' Columns are set by position 0 to 14, so this order must match DTPayPayment. Amount is stored
+    ''' as "n2" text, e.g. 1234.5 becomes "1,234.50" under a culture with comma grouping; the rate
+    ''' keeps its decimals (up to six).
     ''' </summary>
     Public Sub PaySettlAddRow(ByVal sType As String, ByVal sTypeNo As Integer, ByVal sAmount As Decimal, _
                               ByVal sCurrSymb As String, ByVal sCurrNo As Integer, ByVal sRate As Decimal, _
@@ -21,7 +22,7 @@ Partial Public Class Payments
         trow.Item(2) = sAmount.ToString("n2")           '  number format "n" with 2 digits after the decimal point
         trow.Item(3) = sCurrSymb
         trow.Item(4) = sCurrNo
-        trow.Item(5) = sRate.ToString("n2")
+        trow.Item(5) = sRate.ToString("#,##0.00####")
         trow.Item(6) = sCheckId
         trow.Item(7) = sCardNo
         trow.Item(8) = sFromCash
@@ -126,7 +127,7 @@ Partial Public Class Payments
     End Sub
     Private Sub txtAmountRate_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAmountRate.Leave
         Try
-            txtAmountRate.Text = CDec(txtAmountRate.Text).ToString("n2")
+            txtAmountRate.Text = CDec(txtAmountRate.Text).ToString("#,##0.00####")
         Catch ex As Exception
             ' An unreadable rate falls back to 1.00. The remaining amount is recomputed after
             ' every rate edit.
