@@ -203,9 +203,9 @@ Partial Public Class SyncAll
                             txtDone.Text = txtDone.Text & ServName & " Items Updated Successfully " & Now.ToLongTimeString & vbNewLine
                         Catch ex As SqlClient.SqlException
                             txtErrors.Text = txtErrors.Text & ServName & " Error On Updated Items : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
-                            ' An SQL error ends the whole routine. Later servers, the follow-up
-                            ' syncs and timer scheduling do not run in this pass.
-                            Exit Sub
+                            ' An SQL error closes the connection and moves on to the next server.
+                            objConn.Close()
+                            Continue For
                         End Try
                         objConn.Close()
                     End With
