@@ -113,62 +113,76 @@ Partial Public Class SyncAll
                     ' new bills become 251, 252 and 253 in BillYear, BillNo order. A POS bill
                     ' counts as new only when its Ts has no match in BillTitle.TsPos. At most 100
                     ' are taken per pass, chosen by oldest BillDate.
-                    Try
-                        .ExecuteNonQuery()
-                        Application.DoEvents()
-                        ProgressBar1.PerformStep()
-                    Catch ex As Exception
-                        CanContinue = False
-                        txtErrors.Text = txtErrors.Text & ServName & " Error On Import Data : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
-                    End Try
+                    If CanContinue Then
+                        Try
+                            .ExecuteNonQuery()
+                            Application.DoEvents()
+                            ProgressBar1.PerformStep()
+                        Catch ex As Exception
+                            CanContinue = False
+                            txtErrors.Text = txtErrors.Text & ServName & " Error On Import Data : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
+                        End Try
+                    End If
 
                     '*************INSERT TO BillTitle TABLE*****************
+                    .Transaction = objConn.BeginTransaction()
                     .CommandText = "INSERT INTO BillTitle (BillNo, BillYear, ClientNo, EmpNo, BillDate, BillCurrency, BillLowRate, BillTotal, BillTotalVat, BillTotalTtc, " & _
                                     " BillTotalWithVat, BillGlobalDisc, BillProfit, BillRealTotal, ClientName, Credit, OrgNo, BillRef, TWareNo, Sent, TsPos)" & _
                                     " SELECT DISTINCT        AutoNbr, BillYear, ClientNo, EmpNo, BillDate, BillCurrency, BillLowRate, BillTotal, BillTotalVat, BillTotalTtc, " & _
                                     "       BillTotalWithVat, BillGlobalDisc, BillProfit, BillRealTotal, ClientName, Credit, OrgNo, BillRef, TWareNo, Sent, BillTitleTs AS TsPos FROM ImportSalesTemp; "
-                    Try
-                        ' A bill's header may sit on several temp rows, and DISTINCT keeps one of
-                        ' them. TsPos stores the POS Ts, so the next pass's LEFT JOIN skips bills
-                        ' already imported.
-                        .ExecuteNonQuery()
-                        Application.DoEvents()
-                        ProgressBar1.PerformStep()
-                        txtDone.Text = txtDone.Text & ServName & " BillTitle Updated Successfully " & Now.ToLongTimeString & vbNewLine
-                    Catch ex As Exception
-                        CanContinue = False
-                        txtErrors.Text = txtErrors.Text & ServName & " Error On Insert BillTitle : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
-                    End Try
+                    If CanContinue Then
+                        Try
+                            ' A bill's header may sit on several temp rows, and DISTINCT keeps one of
+                            ' them. TsPos stores the POS Ts, so once this insert is committed with the
+                            ' details and settlements below, the next pass's LEFT JOIN skips those bills.
+                            .ExecuteNonQuery()
+                            Application.DoEvents()
+                            ProgressBar1.PerformStep()
+                            txtDone.Text = txtDone.Text & ServName & " BillTitle Updated Successfully " & Now.ToLongTimeString & vbNewLine
+                        Catch ex As Exception
+                            CanContinue = False
+                            txtErrors.Text = txtErrors.Text & ServName & " Error On Insert BillTitle : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
+                        End Try
+                    End If
 
                     '*************INSERT TO BillDetails TABLE*****************
                     .CommandText = "INSERT INTO BillDetails (BillNo, BillYear, BillType, ProdNumber, Quantity, ExpDate, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col, TsPos) " & _
                                     " SELECT DISTINCT         AutoNbr, BillYear, BillType, ProdNumber, Quantity, ExpDate, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col, BillDetailsTs AS TsPos" & _
                                     " FROM ImportSalesTemp WHERE BillType IS NOT NULL; "
-                    Try
-                        ' Rows without a BillType carry no detail line and are left out.
-                        .ExecuteNonQuery()
-                        Application.DoEvents()
-                        ProgressBar1.PerformStep()
-                        txtDone.Text = txtDone.Text & ServName & " BillDetails Updated Successfully " & Now.ToLongTimeString & vbNewLine
-                    Catch ex As Exception
-                        CanContinue = False
-                        txtErrors.Text = txtErrors.Text & ServName & " Error On Insert BillDetails : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
-                    End Try
+                    If CanContinue Then
+                        Try
+                            ' Rows without a BillType carry no detail line and are left out.
+                            .ExecuteNonQuery()
+                            Application.DoEvents()
+                            ProgressBar1.PerformStep()
+                            txtDone.Text = txtDone.Text & ServName & " BillDetails Updated Successfully " & Now.ToLongTimeString & vbNewLine
+                        Catch ex As Exception
+                            CanContinue = False
+                            txtErrors.Text = txtErrors.Text & ServName & " Error On Insert BillDetails : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
+                        End Try
+                    End If
 
                     '*************INSERT TO BillSettl TABLE*****************
                     .CommandText = "INSERT INTO BillSettl (BillNo, BillYear, Type, Amount, CurrNo, Rate, CheckId, CardNo, TsPos) " & _
                                     " SELECT DISTINCT         AutoNbr, BillYear, Type, Amount, CurrNo, Rate, CheckId, CardNo, BillSettlTs AS TsPos FROM ImportSalesTemp " & _
                                     " WHERE Type IS NOT NULL; "
-                    Try
-                        ' A failure here does not clear CanContinue, so stock is still lowered.
-                        .ExecuteNonQuery()
-                        Application.DoEvents()
-                        ProgressBar1.PerformStep()
-                        txtDone.Text = txtDone.Text & ServName & " BillSettl Updated Successfully " & Now.ToLongTimeString & vbNewLine
-                    Catch ex As Exception
-                        txtErrors.Text = txtErrors.Text & ServName & " Error On Insert BillSettl : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
-                    End Try
+                    If CanContinue Then
+                        Try
+                            .ExecuteNonQuery()
+                            Application.DoEvents()
+                            ProgressBar1.PerformStep()
+                            txtDone.Text = txtDone.Text & ServName & " BillSettl Updated Successfully " & Now.ToLongTimeString & vbNewLine
+                        Catch ex As Exception
+                            CanContinue = False
+                            txtErrors.Text = txtErrors.Text & ServName & " Error On Insert BillSettl : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
+                        End Try
+                    End If
 
+                    If CanContinue Then
+                        .Transaction.Commit()
+                    ElseIf .Transaction.Connection IsNot Nothing Then
+                        .Transaction.Rollback()
+                    End If
                     objConn.Close()
                     '***************************************************************
                 End With
