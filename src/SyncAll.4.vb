@@ -104,13 +104,13 @@ Partial Public Class SyncAll
 
                     '***** READ DATA FROM DATA TABLE AND INSERT IT TO ImportSalesTemp TABLE *****
                     .CommandText = "WITH ViewBillTitleH AS " & _
-                                    "    (SELECT TOP (100) (SELECT COALESCE(MAX(BillTitle.BillNo),0) FROM BillTitle WHERE BillTitle.BillYear = " & Now.Year & ") + ROW_NUMBER() OVER (ORDER BY BillTitleH.BillYear, BillTitleH.BillNo) AS AutoNbr, " & _
+                                    "    (SELECT TOP (100) (SELECT COALESCE(MAX(BillTitle.BillNo),0) FROM BillTitle WHERE BillTitle.BillYear = BillTitleH.BillYear) + ROW_NUMBER() OVER (PARTITION BY BillTitleH.BillYear ORDER BY BillTitleH.BillNo) AS AutoNbr, " & _
                                     "     BillTitleH.BillNo, BillTitleH.BillYear, BillTitleH.BillRef FROM  " & pSvrDbo & ".BillTitle AS BillTitleH LEFT OUTER JOIN BillTitle ON BillTitleH.Ts = BillTitle.TsPos" & _
                                     " WHERE BillTitle.Ts IS NULL ORDER BY BillTitleH.BillDate) INSERT INTO ImportSalesTemp" & _
                                     " SELECT ViewBillTitleH.AutoNbr, H.* FROM " & pSvrDbo & ".ViewPosSales AS H INNER JOIN ViewBillTitleH ON H.BillNo = ViewBillTitleH.BillNo" & _
                                     " AND H.BillYear = ViewBillTitleH.BillYear AND H.BillRef = ViewBillTitleH.BillRef; "
-                    ' New bills get numbers after this year's highest BillNo. If MAX is 250, three
-                    ' new bills become 251, 252 and 253 in BillYear, BillNo order. A POS bill
+                    ' New bills get numbers after their BillYear's highest BillNo. If MAX is 250, three
+                    ' new bills of that year become 251, 252 and 253 in BillNo order. A POS bill
                     ' counts as new only when its Ts has no match in BillTitle.TsPos. At most 100
                     ' are taken per pass, chosen by oldest BillDate.
                     If CanContinue Then
