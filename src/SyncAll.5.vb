@@ -120,11 +120,11 @@ Partial Public Class SyncAll
 
                     '*********************************************************************************************
                     .CommandText = "WITH ViewTrsTitleH AS " & _
-                                    "    (SELECT TOP (100) (SELECT COALESCE(MAX(TrsTitle.TrsNo),0) FROM TrsTitle WHERE TrsTitle.TrsYear = " & Now.Year & ") + ROW_NUMBER() OVER (ORDER BY TrsTitleH.TrsYear, TrsTitleH.TrsNo) AS AutoNbr, " & _
+                                    "    (SELECT TOP (100) (SELECT COALESCE(MAX(TrsTitle.TrsNo),0) FROM TrsTitle WHERE TrsTitle.TrsYear = TrsTitleH.TrsYear) + ROW_NUMBER() OVER (PARTITION BY TrsTitleH.TrsYear ORDER BY TrsTitleH.TrsNo) AS AutoNbr, " & _
                                      "     TrsTitleH.TrsNo, TrsTitleH.TrsYear FROM  " & pSvrDbo & ".TrsTitle AS TrsTitleH LEFT OUTER JOIN TrsTitle ON TrsTitleH.Ts = TrsTitle.TsPos WHERE TrsTitle.Ts IS NULL AND TrsTitleH.Sent = 1 AND TrsTitleH.WareNo2 = " & DefaultWareNo & " ORDER BY TrsTitleH.TrsDate) " & _
                                     "INSERT INTO ImportTrsTemp SELECT ViewTrsTitleH.AutoNbr, H.* FROM " & pSvrDbo & ".ViewPosTransfer AS H INNER JOIN ViewTrsTitleH ON H.TrsNo = ViewTrsTitleH.TrsNo AND H.TrsYear = ViewTrsTitleH.TrsYear; "
-                    ' AutoNbr continues head-office numbering for the current year: if the highest
-                    ' TrsNo this year is 250 and three transfers qualify, they get 251, 252 and
+                    ' AutoNbr continues head-office numbering in each transfer's year: if the highest
+                    ' TrsNo of that year is 250 and three of them qualify, they get 251, 252 and
                     ' 253. Only sent transfers to DefaultWareNo whose Ts has no matching TsPos
                     ' here are taken, at most 100 per run.
                     If Execute = True Then
