@@ -86,14 +86,14 @@ Partial Public Class SyncAll
                 Dim SqlCommand3 As New SqlClient.SqlCommand
                 With SqlCommand3
                     .Connection = objConn
-                    ' One open connection serves all five commands until it is closed after
-                    ' BillSettl.
-                    objConn.Open()
 
                     ' The temp table is emptied for each server, so inserts and counts cover only
                     ' the current station.
                     .CommandText = "DELETE FROM ImportSalesTemp; "
                     Try
+                        ' One open connection serves all five commands until it is closed after
+                        ' BillSettl. A failed open skips them as a failed delete does.
+                        objConn.Open()
                         .ExecuteNonQuery()
                         Application.DoEvents()
                         ProgressBar1.PerformStep()
@@ -125,7 +125,7 @@ Partial Public Class SyncAll
                     End If
 
                     '*************INSERT TO BillTitle TABLE*****************
-                    .Transaction = objConn.BeginTransaction()
+                    If CanContinue Then .Transaction = objConn.BeginTransaction()
                     .CommandText = "INSERT INTO BillTitle (BillNo, BillYear, ClientNo, EmpNo, BillDate, BillCurrency, BillLowRate, BillTotal, BillTotalVat, BillTotalTtc, " & _
                                     " BillTotalWithVat, BillGlobalDisc, BillProfit, BillRealTotal, ClientName, Credit, OrgNo, BillRef, TWareNo, Sent, TsPos)" & _
                                     " SELECT DISTINCT        AutoNbr, BillYear, ClientNo, EmpNo, BillDate, BillCurrency, BillLowRate, BillTotal, BillTotalVat, BillTotalTtc, " & _
@@ -180,7 +180,7 @@ Partial Public Class SyncAll
 
                     If CanContinue Then
                         .Transaction.Commit()
-                    ElseIf .Transaction.Connection IsNot Nothing Then
+                    ElseIf .Transaction IsNot Nothing AndAlso .Transaction.Connection IsNot Nothing Then
                         .Transaction.Rollback()
                     End If
                     objConn.Close()
@@ -210,8 +210,8 @@ Partial Public Class SyncAll
 
                         ' Expiry dates are matched by day only, through style 112. A NULL date or
                         ' colour or size becomes 0 on both sides, so NULL matches NULL.
-                        objConn.Open()
                         Try
+                            objConn.Open()
                             .ExecuteNonQuery()
                             ProgressBar1.PerformStep()
                             txtDone.Text = txtDone.Text & ServName & " Items Updated Successfully " & Now.ToLongTimeString & vbNewLine
