@@ -102,13 +102,13 @@ Partial Public Class SyncAll
                 Dim objCommand As New SqlClient.SqlCommand
                 With objCommand
                     .Connection = objConn
-                    objConn.Open()
 
                     '*********************************************************************************************
                     .CommandText = "DELETE FROM ImportTrsTemp; "
-                    ' A failure here clears ValidateImport and Execute, so the following
-                    ' statements and the row-count report are skipped.
+                    ' A failure here, or of the open, clears ValidateImport and Execute, so the
+                    ' following statements and the row-count report are skipped.
                     Try
+                        objConn.Open()
                         .ExecuteNonQuery()
                         System.Windows.Forms.Application.DoEvents()
                         ProgressBar1.PerformStep()
@@ -139,7 +139,7 @@ Partial Public Class SyncAll
                     End If
 
                     '*********************************************************************************************
-                    .Transaction = objConn.BeginTransaction()
+                    If Execute Then .Transaction = objConn.BeginTransaction()
                     .CommandText = "INSERT INTO TrsTitle (TrsNo, TrsYear, TrsDate, TrsCurrency, TrsLowRate, TrsTotal, EmpNo, WareNo1, WareNo2, Sent, TrsRef, TrsNote, tsPOS) " & _
                                     "SELECT DISTINCT        AutoNbr, TrsYear, TrsDate, TrsCurrency, TrsLowRate, TrsTotal, EmpNo, WareNo1, WareNo2, 0 AS Sent, TrsRef, TrsNote, Ts_T AS tsPos FROM ImportTrsTemp; "
                     ' ImportTrsTemp holds one row per detail line, so DISTINCT collapses the
@@ -180,7 +180,7 @@ Partial Public Class SyncAll
 
                     If Execute Then
                         .Transaction.Commit()
-                    ElseIf .Transaction.Connection IsNot Nothing Then
+                    ElseIf .Transaction IsNot Nothing AndAlso .Transaction.Connection IsNot Nothing Then
                         .Transaction.Rollback()
                     End If
                     objConn.Close()
