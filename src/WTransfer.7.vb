@@ -144,6 +144,7 @@ Partial Public Class WTransfer
                 .ExecuteNonQuery()
                 .Transaction.Commit()
             Catch sqlerr As SqlException
+                If .Transaction.Connection IsNot Nothing Then .Transaction.Rollback()
                 MsgBox("Error in Tansfer " & strInvNo & "/" & strInvYear & ": " & Chr(13) & Chr(10) & sqlerr.Message)
             End Try
             objConn.Close()
@@ -185,7 +186,7 @@ Partial Public Class WTransfer
                     ' grid's new-row placeholder, are therefore skipped.
                     If .Rows(rowIndex).Cells("Description").Value <> "" Then
                         cell = .Rows(rowIndex).Cells("ProdNote")
-                        If .Rows(rowIndex).Cells("ProdNote").Value.ToString = "" Then
+                        If .Rows(rowIndex).Cells("ProdNote").Value Is Nothing OrElse .Rows(rowIndex).Cells("ProdNote").Value.ToString = "" Then
                             blnError = True
                             cell.Style.BackColor = Color.Orange
                         Else
