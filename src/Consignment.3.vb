@@ -125,6 +125,8 @@ Partial Public Class Consignment
             txtTotItems.Text = DT10.Rows(0).Item("RCount")
         Else
             txtTotal.Text = "0.00"
+            txtTotQty.Text = "0"
+            txtTotItems.Text = "0"
         End If
     End Sub
     Private Sub InsertFirstRowTemp()
