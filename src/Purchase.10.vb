@@ -186,7 +186,7 @@ Partial Public Class Purchase
                   & "a.SaleCurr AS SaleCurr, " _
                   & "a.Vat AS VAT, " _
                   & "@WareNo AS WareNo, " _
-                  & "       ROW_NUMBER() OVER (ORDER BY a.ProdName) AS Id, " _
+                  & "       (SELECT COALESCE(MAX(Id), 0) FROM ComDetailsTemp WHERE StationId = @StationId) + ROW_NUMBER() OVER (ORDER BY a.ProdName) AS Id, " _
                   & "@StationId AS StationId, " _
                   & "1 AS Siz, " _
                   & "1 AS Col, " _
