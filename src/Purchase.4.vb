@@ -176,12 +176,16 @@ Partial Public Class Purchase
                 "        ComTotalTtc, ComTotalWithVat, ComGlobalDisc, ComType, ComExpTotInv, ComExpShipping, ComExpTravel, ComExpVat, EmpNo, ComTotalSale) VALUES " & _
                 "(@ComNo, @ComYear, @ComDate, @SupNo, @ComRef, @ComCurrency, @ComLowRate, @ComPay, @ComLimit, @ComTotal, @ComTotalVat,   " & _
                 "@ComTotalTtc, @ComTotalWithVat, @ComGlobalDisc, @ComType, @ComExpTotInv, @ComExpShipping, @ComExpTravel, @ComExpVat, @EmpNo, @ComTotalSale); "
-                ' A failing step shows its error code, and the remaining steps still run.
+                ' A failing step shows its error code, and the remaining steps still run, but for
+                ' the title: without it nothing else runs.
                 Try
                     .ExecuteNonQuery()
                     PrgsBar.PerformStep()
                 Catch ex As SqlException
                     MessageBox.Show("Error C1/1 " & ex.Message)
+                    objConn.Close()
+                    PrgsBar.Visible = False
+                    Exit Sub
                 End Try
 
 
