@@ -86,14 +86,14 @@ Partial Public Class SyncAll
                 Dim SqlCommand3 As New SqlClient.SqlCommand
                 With SqlCommand3
                     .Connection = objConn
-                    ' One open connection serves all five commands until it is closed after
-                    ' BillSettl.
-                    objConn.Open()
 
                     ' The temp table is emptied for each server, so inserts and counts cover only
                     ' the current station.
                     .CommandText = "DELETE FROM ImportSalesTemp; "
                     Try
+                        ' One open connection serves all five commands until it is closed after
+                        ' BillSettl. A failed open skips them as a failed delete does.
+                        objConn.Open()
                         .ExecuteNonQuery()
                         Application.DoEvents()
                         ProgressBar1.PerformStep()
@@ -104,71 +104,85 @@ Partial Public Class SyncAll
 
                     '***** READ DATA FROM DATA TABLE AND INSERT IT TO ImportSalesTemp TABLE *****
                     .CommandText = "WITH ViewBillTitleH AS " & _
-                                    "    (SELECT TOP (100) (SELECT COALESCE(MAX(BillTitle.BillNo),0) FROM BillTitle WHERE BillTitle.BillYear = " & Now.Year & ") + ROW_NUMBER() OVER (ORDER BY BillTitleH.BillYear, BillTitleH.BillNo) AS AutoNbr, " & _
+                                    "    (SELECT TOP (100) (SELECT COALESCE(MAX(BillTitle.BillNo),0) FROM BillTitle WHERE BillTitle.BillYear = BillTitleH.BillYear) + ROW_NUMBER() OVER (PARTITION BY BillTitleH.BillYear ORDER BY BillTitleH.BillNo) AS AutoNbr, " & _
                                     "     BillTitleH.BillNo, BillTitleH.BillYear, BillTitleH.BillRef FROM  " & pSvrDbo & ".BillTitle AS BillTitleH LEFT OUTER JOIN BillTitle ON BillTitleH.Ts = BillTitle.TsPos" & _
                                     " WHERE BillTitle.Ts IS NULL ORDER BY BillTitleH.BillDate) INSERT INTO ImportSalesTemp" & _
                                     " SELECT ViewBillTitleH.AutoNbr, H.* FROM " & pSvrDbo & ".ViewPosSales AS H INNER JOIN ViewBillTitleH ON H.BillNo = ViewBillTitleH.BillNo" & _
                                     " AND H.BillYear = ViewBillTitleH.BillYear AND H.BillRef = ViewBillTitleH.BillRef; "
-                    ' New bills get numbers after this year's highest BillNo. If MAX is 250, three
-                    ' new bills become 251, 252 and 253 in BillYear, BillNo order. A POS bill
+                    ' New bills get numbers after their BillYear's highest BillNo. If MAX is 250, three
+                    ' new bills of that year become 251, 252 and 253 in BillNo order. A POS bill
                     ' counts as new only when its Ts has no match in BillTitle.TsPos. At most 100
                     ' are taken per pass, chosen by oldest BillDate.
-                    Try
-                        .ExecuteNonQuery()
-                        Application.DoEvents()
-                        ProgressBar1.PerformStep()
-                    Catch ex As Exception
-                        CanContinue = False
-                        txtErrors.Text = txtErrors.Text & ServName & " Error On Import Data : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
-                    End Try
+                    If CanContinue Then
+                        Try
+                            .ExecuteNonQuery()
+                            Application.DoEvents()
+                            ProgressBar1.PerformStep()
+                        Catch ex As Exception
+                            CanContinue = False
+                            txtErrors.Text = txtErrors.Text & ServName & " Error On Import Data : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
+                        End Try
+                    End If
 
                     '*************INSERT TO BillTitle TABLE*****************
+                    If CanContinue Then .Transaction = objConn.BeginTransaction()
                     .CommandText = "INSERT INTO BillTitle (BillNo, BillYear, ClientNo, EmpNo, BillDate, BillCurrency, BillLowRate, BillTotal, BillTotalVat, BillTotalTtc, " & _
                                     " BillTotalWithVat, BillGlobalDisc, BillProfit, BillRealTotal, ClientName, Credit, OrgNo, BillRef, TWareNo, Sent, TsPos)" & _
                                     " SELECT DISTINCT        AutoNbr, BillYear, ClientNo, EmpNo, BillDate, BillCurrency, BillLowRate, BillTotal, BillTotalVat, BillTotalTtc, " & _
                                     "       BillTotalWithVat, BillGlobalDisc, BillProfit, BillRealTotal, ClientName, Credit, OrgNo, BillRef, TWareNo, Sent, BillTitleTs AS TsPos FROM ImportSalesTemp; "
-                    Try
-                        ' A bill's header may sit on several temp rows, and DISTINCT keeps one of
-                        ' them. TsPos stores the POS Ts, so the next pass's LEFT JOIN skips bills
-                        ' already imported.
-                        .ExecuteNonQuery()
-                        Application.DoEvents()
-                        ProgressBar1.PerformStep()
-                        txtDone.Text = txtDone.Text & ServName & " BillTitle Updated Successfully " & Now.ToLongTimeString & vbNewLine
-                    Catch ex As Exception
-                        CanContinue = False
-                        txtErrors.Text = txtErrors.Text & ServName & " Error On Insert BillTitle : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
-                    End Try
+                    If CanContinue Then
+                        Try
+                            ' A bill's header may sit on several temp rows, and DISTINCT keeps one of
+                            ' them. TsPos stores the POS Ts, so once this insert is committed with the
+                            ' details and settlements below, the next pass's LEFT JOIN skips those bills.
+                            .ExecuteNonQuery()
+                            Application.DoEvents()
+                            ProgressBar1.PerformStep()
+                            txtDone.Text = txtDone.Text & ServName & " BillTitle Updated Successfully " & Now.ToLongTimeString & vbNewLine
+                        Catch ex As Exception
+                            CanContinue = False
+                            txtErrors.Text = txtErrors.Text & ServName & " Error On Insert BillTitle : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
+                        End Try
+                    End If
 
                     '*************INSERT TO BillDetails TABLE*****************
                     .CommandText = "INSERT INTO BillDetails (BillNo, BillYear, BillType, ProdNumber, Quantity, ExpDate, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col, TsPos) " & _
                                     " SELECT DISTINCT         AutoNbr, BillYear, BillType, ProdNumber, Quantity, ExpDate, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col, BillDetailsTs AS TsPos" & _
                                     " FROM ImportSalesTemp WHERE BillType IS NOT NULL; "
-                    Try
-                        ' Rows without a BillType carry no detail line and are left out.
-                        .ExecuteNonQuery()
-                        Application.DoEvents()
-                        ProgressBar1.PerformStep()
-                        txtDone.Text = txtDone.Text & ServName & " BillDetails Updated Successfully " & Now.ToLongTimeString & vbNewLine
-                    Catch ex As Exception
-                        CanContinue = False
-                        txtErrors.Text = txtErrors.Text & ServName & " Error On Insert BillDetails : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
-                    End Try
+                    If CanContinue Then
+                        Try
+                            ' Rows without a BillType carry no detail line and are left out.
+                            .ExecuteNonQuery()
+                            Application.DoEvents()
+                            ProgressBar1.PerformStep()
+                            txtDone.Text = txtDone.Text & ServName & " BillDetails Updated Successfully " & Now.ToLongTimeString & vbNewLine
+                        Catch ex As Exception
+                            CanContinue = False
+                            txtErrors.Text = txtErrors.Text & ServName & " Error On Insert BillDetails : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
+                        End Try
+                    End If
 
                     '*************INSERT TO BillSettl TABLE*****************
                     .CommandText = "INSERT INTO BillSettl (BillNo, BillYear, Type, Amount, CurrNo, Rate, CheckId, CardNo, TsPos) " & _
                                     " SELECT DISTINCT         AutoNbr, BillYear, Type, Amount, CurrNo, Rate, CheckId, CardNo, BillSettlTs AS TsPos FROM ImportSalesTemp " & _
                                     " WHERE Type IS NOT NULL; "
-                    Try
-                        ' A failure here does not clear CanContinue, so stock is still lowered.
-                        .ExecuteNonQuery()
-                        Application.DoEvents()
-                        ProgressBar1.PerformStep()
-                        txtDone.Text = txtDone.Text & ServName & " BillSettl Updated Successfully " & Now.ToLongTimeString & vbNewLine
-                    Catch ex As Exception
-                        txtErrors.Text = txtErrors.Text & ServName & " Error On Insert BillSettl : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
-                    End Try
+                    If CanContinue Then
+                        Try
+                            .ExecuteNonQuery()
+                            Application.DoEvents()
+                            ProgressBar1.PerformStep()
+                            txtDone.Text = txtDone.Text & ServName & " BillSettl Updated Successfully " & Now.ToLongTimeString & vbNewLine
+                        Catch ex As Exception
+                            CanContinue = False
+                            txtErrors.Text = txtErrors.Text & ServName & " Error On Insert BillSettl : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
+                        End Try
+                    End If
 
+                    If CanContinue Then
+                        .Transaction.Commit()
+                    ElseIf .Transaction IsNot Nothing AndAlso .Transaction.Connection IsNot Nothing Then
+                        .Transaction.Rollback()
+                    End If
                     objConn.Close()
                     '***************************************************************
                 End With
@@ -196,16 +210,16 @@ Partial Public Class SyncAll
 
                         ' Expiry dates are matched by day only, through style 112. A NULL date or
                         ' colour or size becomes 0 on both sides, so NULL matches NULL.
-                        objConn.Open()
                         Try
+                            objConn.Open()
                             .ExecuteNonQuery()
                             ProgressBar1.PerformStep()
                             txtDone.Text = txtDone.Text & ServName & " Items Updated Successfully " & Now.ToLongTimeString & vbNewLine
                         Catch ex As SqlClient.SqlException
                             txtErrors.Text = txtErrors.Text & ServName & " Error On Updated Items : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
-                            ' An SQL error ends the whole routine. Later servers, the follow-up
-                            ' syncs and timer scheduling do not run in this pass.
-                            Exit Sub
+                            ' An SQL error closes the connection and moves on to the next server.
+                            objConn.Close()
+                            Continue For
                         End Try
                         objConn.Close()
                     End With

@@ -36,7 +36,13 @@ Partial Public Class SyncAll
         FillWarehousesAndTables()
 
         For WareCounter As Integer = 0 To DTWare.Rows.Count - 1
-            Dim svr As String = pGetDataSource(DTWare.Rows(WareCounter)("ServerName"))
+            Dim svr As String = ""
+            Try
+                svr = pGetDataSource(DTWare.Rows(WareCounter)("ServerName"))
+            Catch ex As SqlException
+                _AddToLog(ListViewDone, "Error: " & Now.ToLongTimeString & " " & ex.Message, False, True, True)
+                Exit For
+            End Try
             If pConnWithPassword = False Then
                 SynchTestConn.ConnectionString = "Data Source= " & svr & ";Initial Catalog='" & DTWare.Rows(WareCounter)("DatabaseName") & "'; Integrated Security=True"
             Else
@@ -58,6 +64,7 @@ Partial Public Class SyncAll
             ' A stop is signalled by btnStopSynch being hidden. The DoEvents calls let that click
             ' be handled while the loops run.
             If btnStopSynch.Visible = False Then
+                SynchTestConn.Close()
                 Exit For
             End If
             If pSvrDbo <> "" Then
@@ -77,13 +84,22 @@ Partial Public Class SyncAll
                 Application.DoEvents()
                 Dim deleted As Integer = 0
                 Dim updated As Integer = 0
-                objConn.Open()
+                Try
+                    objConn.Open()
+                Catch ex As SqlException
+                    _AddToLog(ListViewDone, "Error: " & Now.ToLongTimeString & " " & ex.Message, False, True, True)
+                    SynchTestConn.Close()
+                    ProgressBar1.Visible = False
+                    Continue For
+                End Try
                 For index As Integer = 0 To DtImpTables.Rows.Count - 1
                     If btnStopSynch.Visible = False Then
                         Exit For
                     End If
                     Application.DoEvents()
                     Dim TName As String = DtImpTables.Rows(index)("TableName")
+                    deleted = 0
+                    updated = 0
                     Dim Clmns As String = ""
                     Dim Clmns2a As String = ""
                     Dim TimeNow As String = Now.ToLongTimeString
@@ -227,12 +243,12 @@ Partial Public Class SyncAll
                                     "WareNo int, Id int, StationId varchar(50), Siz int, Col int, Treatment varchar(max), PriceId int, TInvNo int, TInvYear int, TWareNo int, TsForeign varbinary(max)) " & _
                                     "DECLARE @TsTempTable TABLE (TempTsPrimary bigint); " & _
                                     " INSERT TOP (" & UPDNo & ") INTO @TsTempTable (TempTsPrimary) SELECT CONVERT(bigint, COALESCE(TsForeign, 0)) FROM " & TName & " " & WhereStatement & " EXCEPT SELECT CONVERT(bigint, TsPrimary) FROM " & pSvrDbo & "." & TName & " " & WhereStatement & "; " & _
-                                    " INSERT INTO @BillDetailsSynch (" & Clmns & ", TsForeign) SELECT " & Clmns & ", TsPrimary As TsForeign FROM  " & TName & " a" & _
+                                    " SET NOCOUNT ON; INSERT INTO @BillDetailsSynch (" & Clmns & ", TsForeign) SELECT " & Clmns & ", TsPrimary As TsForeign FROM  " & TName & " a" & _
                                     " INNER JOIN @TsTempTable b ON CONVERT(bigint, COALESCE(a.TsForeign, 0)) = b.TempTsPrimary " & WhereStatement & " ;" & _
-                                    " DELETE FROM " & TName & " FROM  " & TName & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, COALESCE(a.TsForeign, 0)) = b.TempTsPrimary " & WhereStatement & ";" & _
-                                    " WITH VSumQty1 AS (SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, Sale, PriceId " & _
+                                    " SET NOCOUNT OFF; DELETE FROM " & TName & " FROM  " & TName & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, COALESCE(a.TsForeign, 0)) = b.TempTsPrimary " & WhereStatement & ";" & _
+                                    " SET NOCOUNT ON; WITH VSumQty1 AS (SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, PriceId " & _
                                                   "                  FROM @BillDetailsSynch " & _
-                                                  "                  GROUP BY ProdNumber, ExpDate, WareNo, Siz, Col, Sale, PriceId)" & _
+                                                  "                  GROUP BY ProdNumber, ExpDate, WareNo, Siz, Col, PriceId)" & _
                                     " UPDATE Items SET IteQty = a.IteQty + b.SumQuantity " & _
                                     "FROM Items a INNER JOIN VSumQty1 b " & _
                                     "     ON    b.ProdNumber = a.IteNo " & _
@@ -252,7 +268,7 @@ Partial Public Class SyncAll
                                     "     AND  b.Siz = a.IteSiz " & _
                                     "     AND  b.Col = a.IteCol " & _
                                     "     AND  b.PriceId = a.PriceId " & _
-                                    "WHERE a.IteNo IS NULL "
+                                    "WHERE a.IteNo IS NULL; SET NOCOUNT OFF; "
                                 Else
                                     ' Rows whose TsForeign no longer matches any remote TsPrimary
                                     ' are deleted. Local rows with a NULL TsForeign are compared
@@ -275,9 +291,8 @@ Partial Public Class SyncAll
                                     Else
                                         Dim Time1 As Date = Now()
                                         ' ExecuteNonQuery counts the rows put into @TsTempTable as
-                                        ' well as the rows deleted, so it is halved. In the
-                                        ' BillDetails form the Items changes are counted too, so
-                                        ' the figure is only approximate there.
+                                        ' well as the rows deleted, so it is halved. The
+                                        ' BillDetails batch runs its other statements with NOCOUNT.
                                         deleted = .ExecuteNonQuery / 2
                                         Application.DoEvents()
                                         _AddToLog(ListViewDone, TName & " " & deleted & " Rows Deleted - In " & DateDiff(DateInterval.Second, Time1, Now()) & " Seconds", False, True, False)
@@ -311,7 +326,7 @@ Partial Public Class SyncAll
                                 .CommandText = "DECLARE @TsTempTable TABLE (TempTsPrimary bigint); " & _
                                 " INSERT TOP (" & UPDNo & ") INTO @TsTempTable (TempTsPrimary) SELECT CONVERT(bigint, TsPrimary) FROM " & pSvrDbo & "." & TName & " " & WhereStatement & " EXCEPT SELECT CONVERT(bigint, TsForeign) FROM " & TName & " " & WhereStatement & "; " & _
                                 " INSERT INTO " & TName & " (" & Clmns & ", TsForeign) SELECT " & Clmns2a & ", a.TsPrimary As TsForeign FROM " & pSvrDbo & "." & TName & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, a.TsPrimary) = b.TempTsPrimary " & WhereStatement & "; " & _
-                                " WITH VBDetails1 AS ( SELECT " & Clmns2a & ", a.TsForeign FROM " & TName & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, a.TsForeign) = b.TempTsPrimary " & WhereStatement & "), " & _
+                                " SET NOCOUNT ON; WITH VBDetails1 AS ( SELECT " & Clmns2a & ", a.TsForeign FROM " & TName & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, a.TsForeign) = b.TempTsPrimary " & WhereStatement & "), " & _
                                 "   VSumQty1 AS (SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, PriceId " & _
                                 "               FROM VBDetails1 " & _
                                 "               GROUP BY ProdNumber, ExpDate, WareNo, Siz, Col, PriceId) " & _
@@ -335,7 +350,7 @@ Partial Public Class SyncAll
                                 "     AND  b.Siz = a.IteSiz " & _
                                 "     AND  b.Col = a.IteCol " & _
                                 "     AND  b.PriceId = a.PriceId " & _
-                                "WHERE a.IteNo IS NULL; "
+                                "WHERE a.IteNo IS NULL; SET NOCOUNT OFF; "
                             Else
                                 ' New rows are remote TsPrimary values not yet present as a local
                                 ' TsForeign. TOP limits one pass to UPDNo rows per table, and the

@@ -1231,4 +1231,151 @@ Public Class StockTests
         End Try
     End Sub
 
+#Region "Warehouse Transfer lines (issue 51)"
+    ''' <summary>
+    ''' Warehouse Transfer > New: the only line entered, then taken away with its Delete button, and
+    ''' Save: the item count is back at 0 and Save refuses the empty transfer (the count kept 1, so
+    ''' a transfer without lines was saved).
+    ''' </summary>
+    <Fact>
+    Public Sub TransferWhoseOnlyLineIsDeletedIsNotSaved()
+        Execute("DELETE FROM Warehouse WHERE WareNo = 3; INSERT INTO Warehouse (WareNo, WareName) VALUES (3, 'Branch Test')")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 607; DELETE FROM Items WHERE IteNo = 607; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (607, 'Nasal Spray', 1, 4, 1, 4, 7, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (607, 8, NULL, 1, 1, 1, 7, 0, 7)")
+        Dim trs = Forms.WTransfer
+        trs.Show()
+        Dim msgs = Answering(Sub() trs.btnNew.PerformClick())
+        Dim trsNo = CInt(trs.txtInvNo.Text)
+        trs.cboWare2.SelectedIndex = trs.cboWare2.Items.Cast(Of Object).ToList().FindIndex(Function(o) trs.cboWare2.GetItemText(o) = "Branch Test")
+        Dim g = trs.grdDetails
+        msgs.AddRange(Answering(Sub() TypeInto(g, 0, "Description", "607")))
+        Assert.True("1" = trs.txtTotItems.Text, String.Join(" | ", msgs))
+        msgs.AddRange(Answering(Sub() OutsideRun.TypeInto(g.Rows(0).Cells("grdBtnDelete"), "")))
+        Assert.Equal("0", trs.txtTotItems.Text)
+        msgs.AddRange(Answering(Sub() trs.btnNew.PerformClick()))
+        Assert.Contains(" You Have to Add Items Before Save ", msgs)
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TrsTitle WHERE TrsNo = @p0 AND TrsYear = @p1", trsNo, Now.Year)))
+        trs.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Warehouse Transfer > New, Import Purchase of two purchases holding the same item: each line
+    ''' gets an Id of its own (the second import numbered its lines from 1 again, so both lines of
+    ''' the item had Id 1, and a change or delete of one line met the other too).
+    ''' </summary>
+    <Fact>
+    Public Sub TransferOfTwoImportedPurchasesKeepsTheirLinesApart()
+        Execute("DELETE FROM Warehouse WHERE WareNo = 3; INSERT INTO Warehouse (WareNo, WareName) VALUES (3, 'Branch Test')")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 608; DELETE FROM Items WHERE IteNo = 608; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (608, 'Eye Wash', 1, 2, 1, 2, 3, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (608, 20, NULL, 1, 1, 1, 0, 0, 0); " &
+                "DELETE FROM ComTitle WHERE ComNo IN (9608, 9609); DELETE FROM ComDetails WHERE ComNo IN (9608, 9609); " &
+                "INSERT INTO ComTitle (ComNo, ComYear, ComDate, SupNo, ComCurrency, ComLowRate, ComTotal) VALUES (9608, @p0, GETDATE(), 1, 1, 1, 4), (9609, @p0, GETDATE(), 1, 1, 1, 6); " &
+                "INSERT INTO ComDetails (ComNo, ComYear, Id, ProdNumber, Quantity, Cost, Sale, Vat, WareNo, Siz, Col) VALUES (9608, @p0, 1, 608, 2, 2, 3, 0, 1, 1, 1), (9609, @p0, 1, 608, 3, 2, 3, 0, 1, 1, 1)", Now.Year)
+        ' Switch 64 shows Import Purchase.
+        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(64, 1).Insert(64, "1")
+        Dim trs = Forms.WTransfer
+        trs.Show()
+        Dim msgs = Answering(Sub() trs.btnNew.PerformClick())
+        For Each no In {9608, 9609}
+            OutsideRun.WhenShown(Of SaleList)(Sub(d)
+                                                  d.grd.CurrentCell = d.grd.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("No").Value) = no).Cells("No")
+                                                  d.btnOk.PerformClick()
+                                              End Sub)
+            msgs.AddRange(Answering(Sub() trs.btnImportPurchase.PerformClick()))
+        Next
+        Dim ids = Table("SELECT Id FROM BillDetailsTemp WHERE StationId = @p0 AND ProdNumber = 608", Module1.PcName & "Transfer").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray()
+        trs.Close()
+        ' The bare purchases are taken away again, out of the way of the tests that open Purchase.
+        Execute("DELETE FROM ComTitle WHERE ComNo IN (9608, 9609); DELETE FROM ComDetails WHERE ComNo IN (9608, 9609)")
+        Assert.True(2 = ids.Length, String.Join(" | ", msgs))
+        Assert.NotEqual(ids(0), ids(1))
+    End Sub
+#End Region
+    ''' <summary>
+    ''' Check Price, scanned with real keys: a barcode whose Barcode row has no product number, then
+    ''' one of a product, which shows its name and price with VAT (the first left the shared
+    ''' connection open, and every later scan failed to open it).
+    ''' </summary>
+    <Fact>
+    Public Sub CheckPriceScansOnAfterABarcodeWithNoProduct()
+        Execute("DELETE FROM Stock WHERE ProdNumber = 8361; DELETE FROM Barcode WHERE Barcode LIKE '836100%'; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, Sale, SaleCurr, Vat, ProdBarcode) VALUES (8361, 'Price Check Tea', 10, 1, 20, '83610002'); " &
+                "INSERT INTO Barcode (Barcode, ProdNumber) VALUES ('83610001', NULL)")
+        Dim errs As New List(Of String)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s2, e2) errs.Add(e2.Exception.Message)
+        Dim f As New CheckPrice
+        AddHandler Application.ThreadException, onError
+        Try
+            f.Show()
+            f.Activate()
+            Typing("83610001", "{Return}", "{End}", "{shift+Home}", "83610002", "{Return}")
+        Finally
+            RemoveHandler Application.ThreadException, onError
+            f.Dispose()
+            ' The data collector's export cannot write a barcode without a product.
+            Execute("DELETE FROM Barcode WHERE Barcode = '83610001'")
+        End Try
+        Assert.True("Price Check Tea" = f.lblProdName.Text, String.Join(" | ", errs))
+        Assert.Equal(12D.ToString("n2") & " L.L. TTC", f.lblPriceTTC.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Change Quantities/Prices, an offer's old prices applied where one product had no discount
+    ''' when it joined the offer: the apply names that line and changes no price (that line was
+    ''' left out, the other's price restored, and the end message said complete).
+    ''' </summary>
+    <Fact>
+    Public Sub OfferPricesWithALineWithoutDiscountAreNotApplied()
+        Execute("DELETE FROM Stock WHERE ProdNumber IN (8371, 8372); DELETE FROM OfferDiscount WHERE OfferDiscountNo = 8371; DELETE FROM OfferDiscountStock WHERE OfferDiscountNo = 8371; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, Sale, SaleCurr, Vat, CDiscount, ProdBarcode) VALUES (8371, 'Offer Brush', 8, 1, 0, 5, ''); " &
+                "INSERT INTO Stock (ProdNumber, ProdName, Sale, SaleCurr, Vat, CDiscount, ProdBarcode) VALUES (8372, 'Offer Soap', 15, 1, 0, 5, ''); " &
+                "INSERT INTO OfferDiscount (OfferDiscountNo, OfferDiscountName) VALUES (8371, 'Soap Week'); " &
+                "INSERT INTO OfferDiscountStock (OfferDiscountNo, ProdNumber, Sale, SaleCurr, VAT, Discount, OldSale, OldSaleCurr, OldVAT, OldDiscount) VALUES (8371, 8371, 8, 1, 0, 5, 10, 1, 0, 0); " &
+                "INSERT INTO OfferDiscountStock (OfferDiscountNo, ProdNumber, Sale, SaleCurr, VAT, Discount, OldSale, OldSaleCurr, OldVAT, OldDiscount) VALUES (8371, 8372, 15, 1, 0, 5, 20, 1, 0, NULL)")
+        ModuleConfigure.pInterface = ModuleConfigure.FillInterfaceConfigure()
+        Dim chg = Forms.ChangeQty
+        chg.Show()
+        chg.rbtnOffers.Checked = True
+        chg.cboOffersToAdd.SelectedValue = 8371
+        chg.rbtnOldPrices.Checked = True
+        chg.btnViewOffersList.PerformClick()
+        Dim msgs = Answering(Sub() chg.btnChangePrices.PerformClick())
+        chg.Close()
+        Assert.Equal({"Row 2 has an invalid Code, Sale, Disc% or VAT value." & vbCrLf & "No prices were changed."}, msgs.Skip(1).ToArray())
+        Assert.Equal({"8.00|5.00", "15.00|5.00"}, Table("SELECT Sale, CDiscount FROM Stock WHERE ProdNumber IN (8371, 8372) ORDER BY ProdNumber").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
+    End Sub
+
+#Region "Inventory dated last year (issue 51)"
+    ''' <summary>
+    ''' A count dated last year, saved after one of this year, takes this year's next number (it
+    ''' took last year's, which this year's count already had, and its save failed on the key).
+    ''' </summary>
+    <Fact>
+    Public Sub InventoryCountDatedLastYearTakesThisYearsNextNumber()
+        Execute("DELETE FROM Inventory WHERE InvNo = 709; INSERT INTO Inventory (InvNo, InvName, InvLocked, InvTypeNo) VALUES (709, 'Year End Count', 0, 2); DELETE FROM InvItems WHERE InventoryNo = 709")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 609; DELETE FROM Items WHERE IteNo = 609; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, AvgCostCurr, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (609, 'Gloves Box', 1, 1, 1, 1, 1, 2, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (609, 10, NULL, 1, 1, 1, 2, 0, 2)")
+        Dim inv = Forms.Inventory
+        inv.Show()
+        Dim nos As New List(Of Integer)
+        For Each d In {Now, Now.AddYears(-1)}
+            PickSupplierWhenShown(709)
+            Answering(Sub() inv.btnNew.PerformClick())
+            inv.txtComDate.Value = d
+            inv.txtReference.Text = "Shelf B"
+            Answering(Sub() TypeInto(inv.grdDetails, 0, "Description", "609"))
+            Answering(Sub() TypeInto(inv.grdDetails, 0, "Qty", 7))
+            Dim msgs = Answering(Sub() inv.btnNew.PerformClick())
+            Assert.True("&New" = inv.btnNew.Text, String.Join(" | ", msgs))
+            nos.Add(CInt(inv.txtInvNo.Text))
+        Next
+        Assert.Equal(nos(0) + 1, nos(1))
+        Assert.Equal(Now.Year - 1, CDate(Scalar("SELECT InvDate FROM InvTitle WHERE InvNo = @p0 AND InvYear = @p1", nos(1), Now.Year)).Year)
+        inv.Close()
+    End Sub
+#End Region
+
 End Class
