@@ -235,7 +235,7 @@ Partial Module Module1
         End Try
 
         If keyData = Keys.Enter Then
-            If strBarcodeScaner.ToString.StartsWith("A") And strBarcodeScaner.ToString.EndsWith("A") Then
+            If strBarcodeScaner.StartsWith("A") And strBarcodeScaner.EndsWith("A") Then
                 If strBarcodeScaner.Length > 2 Then
                     strBarcodeScaner = strBarcodeScaner.Substring(1, strBarcodeScaner.Length - 2)
                     DeliveryUpdateStatus(strBarcodeScaner)

@@ -443,8 +443,7 @@ Partial Module Module1
             ' The key is sent unchanged as the whole Authorization header value.
             oWeb.Headers.Add("Authorization", strKey)
 
-            Dim b1 As [Byte]() = System.Text.ASCIIEncoding.ASCII.GetBytes(data)
-            responseArray = oWeb.UploadData(strUrl, "post", b1)
+            responseArray = oWeb.UploadData(strUrl, "post", System.Text.ASCIIEncoding.ASCII.GetBytes(data))
             result = System.Text.ASCIIEncoding.ASCII.GetString(responseArray)
             ' WebClient raises an exception on an error status, so reaching here means the POST
             ' was accepted. The response body is not inspected.

@@ -573,9 +573,8 @@ Module Module1
     ''' </summary>
     Public Function fnGetIpAddressFromHostName(ByVal pHostName As String)
         fnGetIpAddressFromHostName = ""
-        Dim HostOrIP As String = pHostName
         Try
-            Dim GetIP As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(HostOrIP)
+            Dim GetIP As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(pHostName)
             Dim IPAddress As Integer = 0
             For Each IPAdd As System.Net.IPAddress In GetIP.AddressList
                 fnGetIpAddressFromHostName &= IPAdd.ToString
@@ -594,9 +593,8 @@ Module Module1
     ''' </summary>
     Public Function fnGetHostNameFromIpAddress(ByVal pIpAddress As String)
         fnGetHostNameFromIpAddress = ""
-        Dim HostOrIP As String = pIpAddress
         Try
-            Dim GetIP As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(HostOrIP)
+            Dim GetIP As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(pIpAddress)
             fnGetHostNameFromIpAddress = GetIP.HostName
         Catch ex As Exception
             fnGetHostNameFromIpAddress = ex.Message
