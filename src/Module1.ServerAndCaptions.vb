@@ -9,19 +9,19 @@ Partial Module Module1
     ''' </summary>
     Function RunAPIURL(Optional ByVal strUrl As String = "")
         If strUrl = "" Then Return False
-        Dim blnDummy As Boolean = False
+        Dim blnDone As Boolean = False
         Dim objWC As New Net.WebClient
         Try
             ' Any failure, including an HTTP error status, falls into the empty Catch and yields
             ' False; the downloaded body is discarded.
             objWC.DownloadData(strUrl)
-            blnDummy = True
+            blnDone = True
         Catch ex As Exception
 
         Finally
             objWC.Dispose()
         End Try
-        Return blnDummy
+        Return blnDone
     End Function
 
     Function CheckIsServer()

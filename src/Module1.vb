@@ -575,11 +575,11 @@ Module Module1
         fnGetIpAddressFromHostName = ""
         Try
             Dim GetIP As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(pHostName)
-            Dim IPAddress As Integer = 0
+            Dim intAddressCount As Integer = 0
             For Each IPAdd As System.Net.IPAddress In GetIP.AddressList
                 fnGetIpAddressFromHostName &= IPAdd.ToString
-                IPAddress += 1
-                If GetIP.AddressList.Length <> IPAddress Then
+                intAddressCount += 1
+                If GetIP.AddressList.Length <> intAddressCount Then
                     fnGetIpAddressFromHostName &= vbNewLine
                 End If
             Next
