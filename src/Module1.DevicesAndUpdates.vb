@@ -39,7 +39,7 @@ Partial Module Module1
         strLine2 = strLine2.Substring(strLine2.Length - 20)
         Try
             ' Form feed clears the display and puts the cursor on the first line.
-            WriteSerialPort(pDTConfig.Rows(0).Item("DisplayPort").ToString, Chr(12) & strLine1 & strLine2)
+            WriteSerialPort(pDTConfig.Rows(0).Item("DisplayPort").ToString, vbFormFeed & strLine1 & strLine2)
         Catch ex As Exception
         End Try
     End Sub
