@@ -20,7 +20,7 @@ Partial Public Class Delivery
         ' The rate is refreshed only while the form is editing, which is shown by a button reading
         ' "&Save".
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
-            txtRate.Text = CDec(SelectLastRate(CInt(cboCurrency.SelectedValue))).ToString("#,##0.00####")
+            txtRate.Text = SelectLastRate(CInt(cboCurrency.SelectedValue)).ToString("#,##0.00####")
         End If
 
     End Sub

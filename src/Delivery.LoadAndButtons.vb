@@ -81,7 +81,7 @@ Partial Public Class Delivery
             txtDate2.Value = Now
             txtTime1.Value = Now
             txtTime2.Value = Now
-            txtRate.Text = CDec(SelectLastRate(cboCurrency.SelectedValue)).ToString("#,##0.00####")
+            txtRate.Text = SelectLastRate(cboCurrency.SelectedValue).ToString("#,##0.00####")
             btnNew.Image = My.Resources.Save
             btnNew.Text = "&Save"
             btnClose.Text = "&Cancel"
