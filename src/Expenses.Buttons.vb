@@ -52,7 +52,7 @@ Partial Public Class Expenses
                 .txtExpYear.Text = Now.Year
                 ' This number is only shown. It is drawn again when the record is saved.
                 .txtExpNo.Text = FillInvAutoNbr("ExpTitle", "ExpNo", "ExpYear", Now.Year, objConn, "")
-                .txtRate.Text = CType(SelectLastRate(.cboCurrency.SelectedValue), Decimal).ToString("#,##0.00####")
+                .txtRate.Text = SelectLastRate(.cboCurrency.SelectedValue).ToString("#,##0.00####")
                 .txtReference.Text = ""
                 .txtExpNote.Text = ""
                 .txtTotal.Text = "0.00"
@@ -136,7 +136,7 @@ Partial Public Class Expenses
                         .AddWithValue("@ExpTotal", CDec(txtTotal.Text))
                         .AddWithValue("@ExpTotalVat", CDec(txtTotalVat.Text))
                         .AddWithValue("@EmpNo", pCurrentUser)
-                        .AddWithValue("@ExpNote", CStr(txtExpNote.Text))
+                        .AddWithValue("@ExpNote", txtExpNote.Text)
                         ' The reference is WareNo, a hyphen, ExpNo, a slash and ExpYear. WareNo 3
                         ' and ExpNo 15 give "3-15/" followed by the year.
                         .AddWithValue("@ExpRef", pDTConfig.Rows(0)("WareNo") & "-" & txtExpNo.Text & "/" & txtExpYear.Text)
@@ -255,7 +255,7 @@ Partial Public Class Expenses
                         .AddWithValue("@ExpTotal", CDec(txtTotal.Text))
                         .AddWithValue("@ExpTotalVat", CDec(txtTotalVat.Text))
                         .AddWithValue("@EmpNo", pCurrentUser)
-                        .AddWithValue("@ExpNote", CStr(txtExpNote.Text))
+                        .AddWithValue("@ExpNote", txtExpNote.Text)
                         .AddWithValue("@ExpRef", pDTConfig.Rows(0)("WareNo") & "-" & txtExpNo.Text & "/" & txtExpYear.Text)
                         .AddWithValue("@TWareNo", pDTConfig.Rows(0)("WareNo"))
                         .AddWithValue("@ExpTypeNo", cboPaymentCategory.SelectedValue)

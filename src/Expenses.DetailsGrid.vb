@@ -64,7 +64,7 @@ Partial Public Class Expenses
             lblLL3.Text = Me.cboCurrency.Text
             ' The rate is shown at full precision, because later code reads this text back with
             ' CDec.
-            txtRate.Text = CDec(SelectLastRate(cboCurrency.SelectedValue)).ToString("#,##0.00####")
+            txtRate.Text = SelectLastRate(cboCurrency.SelectedValue).ToString("#,##0.00####")
             ' Setting the payment currency raises its SelectedValueChanged when the value changes.
             ' That refreshes the payment rate and the amount still to pay.
             cboAmountCurr.SelectedValue = cboCurrency.SelectedValue
@@ -86,7 +86,7 @@ Partial Public Class Expenses
     Private Sub cboAmountCurr_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAmountCurr.SelectedValueChanged
 
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
-            txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
+            txtAmountRate.Text = SelectLastRate(cboAmountCurr.SelectedValue).ToString("#,##0.00####")
             txtAmount.Text = CDec(RestAmountToPay()).ToString("n2")
         End If
 

@@ -29,7 +29,7 @@ Partial Public Class Expenses
         ' The list is sorted by year, then number, so the last position opens the latest expense.
         objCurrencyManager.Position = objCurrencyManager.Count - 1
         ShowPosition()
-        txtAmountRate.Text = CDec(AlvetraClass.SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
+        txtAmountRate.Text = AlvetraClass.SelectLastRate(cboAmountCurr.SelectedValue).ToString("#,##0.00####")
         If AlvetraClass.pUserAdmin = True Then
             btnRenumbering.Visible = True
         End If
