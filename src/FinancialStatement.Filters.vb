@@ -438,7 +438,7 @@ Partial Public Class FinancialStatement
         MainMenu.MFinancialStatement.ForeColor = Color.Blue
         FillCboCurrency(cboCurr, False)
         cboCurr.SelectedValue = pDTConfig.Rows(0)("DefaultCurr")
-        txtRate.Text = CDec(SelectLastRate(cboCurr.SelectedValue)).ToString("#,##0.00####")
+        txtRate.Text = SelectLastRate(cboCurr.SelectedValue).ToString("#,##0.00####")
         ' A first config character of 0 hides the currency and rate controls.
         If pCurrentConfig.Substring(0, 1) = 0 Then
             cboCurr.Visible = False
@@ -459,7 +459,7 @@ Partial Public Class FinancialStatement
     End Sub
 
     Private Sub cboCurr_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCurr.SelectedValueChanged
-        If FormFinishLoad = True Then txtRate.Text = CDec(SelectLastRate(cboCurr.SelectedValue)).ToString("#,##0.00####")
+        If FormFinishLoad = True Then txtRate.Text = SelectLastRate(cboCurr.SelectedValue).ToString("#,##0.00####")
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
