@@ -434,7 +434,7 @@ Partial Public Class Form1
 
     Private Sub btnDeleteStat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteStat.Click
         ' The match is case-sensitive. Only the exact text "Select *" is turned into DELETE.
-        txtSQL.Text = txtSQL.Text.ToString.Replace("Select *", "DELETE")
+        txtSQL.Text = txtSQL.Text.Replace("Select *", "DELETE")
     End Sub
 
 
