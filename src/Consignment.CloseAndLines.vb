@@ -104,7 +104,7 @@ Partial Public Class Consignment
     End Sub
 
     Private Sub txtRetDate_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtConsDate.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             e.Handled = True
             cboConsCurrency.Focus()
         End If

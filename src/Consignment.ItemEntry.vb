@@ -373,7 +373,7 @@ Partial Public Class Consignment
     Handles grdConsDetails.KeyPress
 
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
-            If e.KeyChar = Chr(13) Then
+            If e.KeyChar = Chr(Keys.Enter) Then
                 e.Handled = True
                 If grdConsDetails.CurrentRow.Cells("Code").Value.ToString = "" And grdConsDetails.CurrentRow.Index <> 0 Then
                     If grdConsDetails.Item("Description", grdConsDetails.SelectedCells(0).RowIndex).Selected Then
