@@ -139,7 +139,7 @@ Partial Public Class ChangeQty
                 ' A backspace cannot be appended as a character, so it is sent as a keystroke to
                 ' the now-focused box. The caret was moved to the end first, so it deletes the
                 ' last character.
-                If Asc(e.KeyChar) = 8 Then '8: BackSpace
+                If Asc(e.KeyChar) = Keys.Back Then
                     SendKeys.Send("{BACKSPACE}") 'Send Backspace
                 Else
                     txtSearch.Text = txtSearch.Text & e.KeyChar
