@@ -550,7 +550,7 @@ Partial Public Class FinancialStatement
         txtSearch.SelectionStart = txtSearch.TextLength
         ' Backspace is replayed as a key press to the now-focused search box instead of being
         ' appended as a character. Any other key is appended, which fires the search or filter.
-        If e.KeyChar = Microsoft.VisualBasic.ChrW(8) Then
+        If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Back) Then
             System.Windows.Forms.SendKeys.Send("{BACKSPACE}")
         Else
             txtSearch.Text = txtSearch.Text & e.KeyChar
