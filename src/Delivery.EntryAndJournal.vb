@@ -320,11 +320,11 @@ Partial Public Class Delivery
     Private Sub btnRemarks_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRemarks.Click
 
         With Remarks
-            .intSelectTypeNo = 5
+            .intSelectTypeNo = pConstClient
             ' Remarks are keyed to the sender client and to this order's number and year. An empty
             ' field fails CInt here.
             .intSelectNo = CInt(txtClientNo1.Text)
-            .intInvTypeNo = 28
+            .intInvTypeNo = pConstDelivery
             .intInvNo = CInt(txtNo.Text)
             .intInvYear = CInt(txtYear.Text)
         End With
