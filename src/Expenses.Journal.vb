@@ -96,7 +96,7 @@ Partial Public Class Expenses
         With Remarks
             .intSelectTypeNo = 0
             .intSelectNo = 0
-            .intInvTypeNo = 20
+            .intInvTypeNo = pConstExpense
             .intInvNo = txtExpNo.Text
             .intInvYear = txtExpYear.Text
         End With
