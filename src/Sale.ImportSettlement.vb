@@ -280,8 +280,8 @@ Partial Public Class Sale
         Dim pDisc As Decimal = 0, pCash As Decimal = 0
 
         If grdSettlment.RowCount <> 0 Then
-            pDisc = CDec(FCashAmount("Disc"))
-            pCash = CDec(FCashAmount("Cash"))
+            pDisc = FCashAmount("Disc")
+            pCash = FCashAmount("Cash")
         End If
 
         Dim blnIsSave As Boolean = False
@@ -315,7 +315,7 @@ Partial Public Class Sale
                 Else
                     ' The percentage is taken over the converted list total: 10 * 100 / 100 gives
                     ' 10.00%.
-                    lblDiscPer.Text = CDec(CDec(DecDisc * 100) / (CDbl(txtRealTot.Text) * CDbl(txtRate.Text) / SaleCurrentRate)).ToString("n2") & "%"
+                    lblDiscPer.Text = CDec(DecDisc * 100 / (CDbl(txtRealTot.Text) * CDbl(txtRate.Text) / SaleCurrentRate)).ToString("n2") & "%"
                 End If
             ElseIf DecDisc < 0 Then
                 lblDisc.Text = "Extra:"
