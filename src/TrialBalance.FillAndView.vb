@@ -305,7 +305,7 @@ Partial Public Class TrialBalance
         End If
         ' The rate must be filled before the view runs, because FillTrialBalance converts
         ' txtRate.Text.
-        Me.txtRate.Text = CDec(SelectLastRate(CInt(Me.cboCurr.SelectedValue))).ToString("#,##0.00####")
+        Me.txtRate.Text = SelectLastRate(CInt(Me.cboCurr.SelectedValue)).ToString("#,##0.00####")
         Me.ckDivisionByMonth.Visible = False
         ' FillColors keys off this title, so it is set before the first query binds the grid.
         Me.lblTitle.Text = "Trial Balance"
@@ -440,7 +440,7 @@ Partial Public Class TrialBalance
 
     Private Sub cboCurr_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCurr.SelectedValueChanged
         ' Replaces any hand-typed rate with the currency's last stored rate.
-        If FormFinishLoad Then Me.txtRate.Text = CDec(SelectLastRate(CInt(Me.cboCurr.SelectedValue))).ToString("#,##0.00####")
+        If FormFinishLoad Then Me.txtRate.Text = SelectLastRate(CInt(Me.cboCurr.SelectedValue)).ToString("#,##0.00####")
     End Sub
 #End Region
 
