@@ -485,7 +485,7 @@ Partial Public Class Stock
 
         Dim QtyExist As Decimal = 0
         If DT18.Rows.Count = 0 Then
-            txtQtyExist.Text = CStr(QtyExist.ToString("n0"))
+            txtQtyExist.Text = QtyExist.ToString("n0")
             Exit Sub
         End If
 
@@ -495,7 +495,7 @@ Partial Public Class Stock
             QtyExist += CDec(DT18.Rows(i)("Qty"))
         Next
 
-        txtQtyExist.Text = CStr(QtyExist.ToString("n0"))
+        txtQtyExist.Text = QtyExist.ToString("n0")
     End Sub
     Private Sub FillPicture(ByVal ProdPictureByte As Byte())
         If ProdPictureByte Is Nothing Then
