@@ -338,7 +338,7 @@ Partial Public Class Sale
     Private Sub txtBillDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDate.KeyPress
         ' Enter moves on to the currency box and is consumed, so it is not passed to the date
         ' picker.
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
             cboCurrency.Focus()
         End If
@@ -372,7 +372,7 @@ Partial Public Class Sale
         ' Every typed character is swallowed, so the currency can only be changed with Up and
         ' Down, which KeyDown leaves unhandled.
         e.Handled = True
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             grdDetails.Focus()
         End If
     End Sub
