@@ -290,7 +290,7 @@ Partial Public Class WTransfer
     Private Sub cboCurrency_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboCurrency.KeyPress
         ' Typed characters are ignored; Enter moves on.
         e.Handled = True
-        If e.KeyChar = Chr(13) Then cboWare2.Focus()
+        If e.KeyChar = Chr(Keys.Enter) Then cboWare2.Focus()
     End Sub
 
     ''' <summary>
@@ -304,7 +304,7 @@ Partial Public Class WTransfer
     End Sub
 
     Private Sub txtTrsDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTrsDate.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             e.Handled = True
             If cboCurrency.Enabled And cboCurrency.Visible Then cboCurrency.Focus() Else cboWare2.Focus()
         End If
