@@ -145,7 +145,7 @@ Partial Public Class WTransfer
                 .Transaction.Commit()
             Catch sqlerr As SqlException
                 If .Transaction.Connection IsNot Nothing Then .Transaction.Rollback()
-                MsgBox("Error in Tansfer " & strInvNo & "/" & strInvYear & ": " & Chr(13) & Chr(10) & sqlerr.Message)
+                MsgBox("Error in Tansfer " & strInvNo & "/" & strInvYear & ": " & vbCrLf & sqlerr.Message)
             End Try
             objConn.Close()
         End With
