@@ -290,9 +290,9 @@ Partial Public Class Sale
 
     Private Sub btnRemarks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemarks.Click
         With Remarks
-            .intSelectTypeNo = 5
+            .intSelectTypeNo = pConstClient
             .intSelectNo = txtClientNo.Text
-            .intInvTypeNo = 10
+            .intInvTypeNo = pConstSale
             .intInvNo = txtInvNo.Text
             .intInvYear = txtInvYear.Text
         End With
