@@ -40,7 +40,7 @@ Partial Public Class Stock
         With Remarks
             ' These fields are set before ShowDialog so the dialog opens on this product's
             ' remarks.
-            .intSelectTypeNo = 12
+            .intSelectTypeNo = pConstItem
             .intSelectNo = txtProdNumber.Text
             .intInvTypeNo = 0
             .intInvNo = 0
