@@ -157,7 +157,7 @@ Partial Public Class WTransfer
         With Remarks
             .intSelectTypeNo = 0
             .intSelectNo = 0
-            .intInvTypeNo = 11
+            .intInvTypeNo = pConstWarehouseTransfer
             .intInvNo = txtInvNo.Text
             .intInvYear = txtInvYear.Text
         End With
