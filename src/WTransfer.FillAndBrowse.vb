@@ -331,7 +331,7 @@ Partial Public Class WTransfer
         Try
             ' The stock button goes in first, so ColBtnDelete counts it when placing the delete
             ' column.
-            grdDetails.Columns.Insert(0, colButtonStock)
+            grdDetails.Columns.Insert(ColBtnStock, colButtonStock)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
