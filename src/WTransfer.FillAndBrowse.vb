@@ -429,8 +429,7 @@ Partial Public Class WTransfer
             DV.Sort = "TrsYear, TrsNo"
             Dim findme(1) As Object
             findme(0) = pTrsYear : findme(1) = pTrsNo
-            Dim found As Integer = DV.Find(findme)
-            objCurrencyManager.Position = found
+            objCurrencyManager.Position = DV.Find(findme)
             ShowPosition()
             FillDetails()
         End If
