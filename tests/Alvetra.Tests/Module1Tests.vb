@@ -47,7 +47,7 @@ Public Class Module1Tests
              "INSERT INTO BillTitle (BillNo, BillYear, IsReturn) VALUES (2, 2091, 0); " &
              "INSERT INTO BillTitle (BillNo, BillYear, IsReturn) VALUES (7, 2091, 1); " &
              "INSERT INTO BillTitle (BillNo, BillYear, IsReturn) VALUES (5, 2092, 0)")
-        ' The filters Sale passes for an invoice and for a credit note (Sale.TotalsButtons.vb:392).
+        ' The filters Sale passes for an invoice and for a credit note (Sale.TotalsButtons.vb:395).
         Assert.Equal(3, Module1.FillInvAutoNbr("BillTitle", "BillNo", "BillYear", 2091, Module1.objConn, " AND COALESCE(IsReturn,0) = 0 "))
         Assert.Equal(8, Module1.FillInvAutoNbr("BillTitle", "BillNo", "BillYear", 2091, Module1.objConn, " AND IsReturn = 1 "))
         Assert.Equal(6, Module1.FillInvAutoNbr("BillTitle", "BillNo", "BillYear", 2092, Module1.objConn, " AND COALESCE(IsReturn,0) = 0 "))
