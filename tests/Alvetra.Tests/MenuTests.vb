@@ -528,7 +528,7 @@ Public Class MenuTests
         End Using
     End Sub
 
-#Region "Task and Time Report (issue 51)"
+#Region "Task and Time Report"
     ''' <summary>
     ''' A new task dated last year, its start picked at 05:00 and its due slider pushed to the end
     ''' with the End key, is saved under this year's next number and shown again (the sliders

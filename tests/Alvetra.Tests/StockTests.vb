@@ -1231,7 +1231,7 @@ Public Class StockTests
         End Try
     End Sub
 
-#Region "Warehouse Transfer lines (issue 51)"
+#Region "Warehouse Transfer lines"
     ''' <summary>
     ''' Warehouse Transfer > New: the only line entered, then taken away with its Delete button, and
     ''' Save: the item count is back at 0 and Save refuses the empty transfer (the count kept 1, so
@@ -1347,7 +1347,7 @@ Public Class StockTests
         Assert.Equal({"8.00|5.00", "15.00|5.00"}, Table("SELECT Sale, CDiscount FROM Stock WHERE ProdNumber IN (8371, 8372) ORDER BY ProdNumber").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
     End Sub
 
-#Region "Inventory dated last year (issue 51)"
+#Region "Inventory dated last year"
     ''' <summary>
     ''' A count dated last year, saved after one of this year, takes this year's next number (it
     ''' took last year's, which this year's count already had, and its save failed on the key).
