@@ -319,7 +319,7 @@ Public Class SqlServerTests
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM sys.objects WHERE object_id = OBJECT_ID(N'Orders') AND type in (N'U')")))
     End Sub
 
-    ' Module1.4: year archives as schemas, created and filled through EXEC('...' + @Year + '...').
+    ' Module1.ArchiveYears: year archives as schemas, created and filled through EXEC('...' + @Year + '...').
     <Fact>
     Public Sub ArchiveSchemaThroughExec()
         Exec("CREATE TABLE BillTitle (BillNo int, BillYear int, BillDate datetime) CREATE TABLE BillSettl (BillNo int, BillYear int, Amount money) " &
