@@ -174,7 +174,7 @@ Partial Class Session
             Dim now = New Date(2020, 1, 1)
             For Each o In Query("SELECT name, type FROM sqlite_master WHERE type IN ('table','view') AND name NOT LIKE '\_\_%' ESCAPE '\' AND name NOT LIKE 'sqlite%' UNION ALL SELECT name, type FROM __objects WHERE type NOT IN ('V')")
                 Dim full = CStr(o(0)), typ = CStr(o(1)), schemaName = "dbo", nm = full
-                If full.ContaIns(".") AndAlso typ = "table" Then schemaName = full.Substring(0, full.IndexOf("."c)) : nm = full.Substring(full.IndexOf("."c) + 1)
+                If full.Contains(".") AndAlso typ = "table" Then schemaName = full.Substring(0, full.IndexOf("."c)) : nm = full.Substring(full.IndexOf("."c) + 1)
                 Dim sch = If(schemas.ContainsKey(schemaName), schemas(schemaName), 1)
                 Dim id = ObjId(full), code = If(typ = "table", "U", If(typ = "view", "V", typ))
                 Dim desc = If(code = "U", "USER_TABLE", If(code = "V", "VIEW", If(code = "P", "SQL_STORED_PROCEDURE", "SQL_SCALAR_FUNCTION")))
@@ -403,16 +403,16 @@ Partial Class Session
     Shared Function MapError(msg As String) As SqlError
         Dim m = msg.Replace(vbCr, " ").Replace(vbLf, " ")
         Dim after = Function(key As String) m.Substring(m.IndexOf(key) + key.Length).Trim()
-        If m.ContaIns("no such table:") Then Return New SqlError(208, "Invalid object name '" & after("no such table:").Replace("main.", "") & "'.")
-        If m.ContaIns("no such column:") Then Return New SqlError(207, "Invalid column name '" & after("no such column:").Split("."c).Last().Trim(""""c, "`"c) & "'.")
-        If m.ContaIns("UNIQUE constraint failed") Then Return New SqlError(2627, "Violation of PRIMARY KEY constraint. Cannot insert duplicate key in object '" & after("UNIQUE constraint failed:").Split("."c)(0) & "'.")
-        If m.ContaIns("NOT NULL constraint failed") Then
+        If m.Contains("no such table:") Then Return New SqlError(208, "Invalid object name '" & after("no such table:").Replace("main.", "") & "'.")
+        If m.Contains("no such column:") Then Return New SqlError(207, "Invalid column name '" & after("no such column:").Split("."c).Last().Trim(""""c, "`"c) & "'.")
+        If m.Contains("UNIQUE constraint failed") Then Return New SqlError(2627, "Violation of PRIMARY KEY constraint. Cannot insert duplicate key in object '" & after("UNIQUE constraint failed:").Split("."c)(0) & "'.")
+        If m.Contains("NOT NULL constraint failed") Then
             Dim tc = after("NOT NULL constraint failed:").Split("."c)
             Return New SqlError(515, "Cannot insert the value NULL into column '" & tc.Last() & "', table '" & tc(0) & "'; column does not allow nulls. INSERT fails.")
         End If
-        If m.ContaIns("already exists") Then Return New SqlError(2714, "There is already an object named '" & m.Split(""""c).Reverse().Skip(1).FirstOrDefault() & "' in the database.")
-        If m.ContaIns("ambiguous column name") Then Return New SqlError(209, "Ambiguous column name '" & after("ambiguous column name:") & "'.")
-        If m.ContaIns("syntax error") Then Return New SqlError(102, "Incorrect syntax: " & m)
+        If m.Contains("already exists") Then Return New SqlError(2714, "There is already an object named '" & m.Split(""""c).Reverse().Skip(1).FirstOrDefault() & "' in the database.")
+        If m.Contains("ambiguous column name") Then Return New SqlError(209, "Ambiguous column name '" & after("ambiguous column name:") & "'.")
+        If m.Contains("syntax error") Then Return New SqlError(102, "Incorrect syntax: " & m)
         Return New SqlError(50000, m)
     End Function
 End Class
