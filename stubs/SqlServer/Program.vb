@@ -30,13 +30,11 @@ Class Server
 
     Function DbFile(name As String) As String
         If String.IsNullOrEmpty(name) Then Return Nothing
-        Dim f = Directory.GetFiles(DataDir, "*.mdf").FirstOrDefault(Function(x) String.Equals(Path.GetFileNameWithoutExtension(x), name, StringComparison.OrdinalIgnoreCase))
-        Return f
+        Return Directory.GetFiles(DataDir, "*.mdf").FirstOrDefault(Function(x) String.Equals(Path.GetFileNameWithoutExtension(x), name, StringComparison.OrdinalIgnoreCase))
     End Function
 
     Function DatabaseNames() As List(Of String)
-        Dim l = Directory.GetFiles(DataDir, "*.mdf").Select(Function(f) Path.GetFileNameWithoutExtension(f)).OrderBy(Function(n) If(n.Equals("master", StringComparison.OrdinalIgnoreCase), "", n)).ToList()
-        Return l
+        Return Directory.GetFiles(DataDir, "*.mdf").Select(Function(f) Path.GetFileNameWithoutExtension(f)).OrderBy(Function(n) If(n.Equals("master", StringComparison.OrdinalIgnoreCase), "", n)).ToList()
     End Function
 
     Sub CreateDatabase(name As String)

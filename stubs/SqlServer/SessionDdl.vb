@@ -51,8 +51,7 @@ Partial Class Session
                     Do
                         Dim nm = tr.QName().Last()
                         If run Then
-                            Dim exists = Scalar("SELECT count(*) FROM __objects WHERE name = @p0", nm)
-                            If CLng(exists) = 0 AndAlso Not ifExists Then Throw New SqlError(3701, "Cannot drop the " & what.ToLowerInvariant() & " '" & nm & "', because it does not exist or you do not have permission.")
+                            If CLng(Scalar("SELECT count(*) FROM __objects WHERE name = @p0", nm)) = 0 AndAlso Not ifExists Then Throw New SqlError(3701, "Cannot drop the " & what.ToLowerInvariant() & " '" & nm & "', because it does not exist or you do not have permission.")
                             DropObject(nm)
                         End If
                     Loop While tr.Acc(",")
