@@ -189,7 +189,7 @@ Module Conv
             If Long.TryParse(s, NumberStyles.AllowLeadingSign, Inv, l) Then Return l
             Throw New SqlError(245, "Conversion failed when converting the varchar value '" & CStr(v) & "' to data type int.")
         End If
-        If TypeOf v Is Double OrElse TypeOf v Is Decimal Then Return CLng(Math.Truncate(CDec(ToDec(v))))
+        If TypeOf v Is Double OrElse TypeOf v Is Decimal Then Return CLng(Math.Truncate(ToDec(v)))
         If TypeOf v Is Boolean Then Return If(CBool(v), 1, 0)
         If TypeOf v Is Byte() Then
             Dim b = CType(v, Byte()), r As Long = 0
