@@ -623,7 +623,6 @@ Class Tr
     End Function
 
     ' ---- queries ----
-    ''' <summary>[WITH ctes] select {UNION|EXCEPT|INTERSECT select} [ORDER BY] [OPTION (...)].</summary>
     ''' <summary>WITH cte [(cols)] AS (query), ... : registers the CTEs, returns their SQLite text.</summary>
     Function WithClause() As String
         If Not Acc("WITH") Then Return ""
@@ -651,6 +650,7 @@ Class Tr
         Return "WITH RECURSIVE " & String.Join(", ", l) & " "
     End Function
 
+    ''' <summary>[WITH ctes] select {UNION|EXCEPT|INTERSECT select} [ORDER BY] [OPTION (...)].</summary>
     Function Query() As Q
         Dim withSql = WithClause()
         Dim scope As List(Of Source) = Nothing
