@@ -158,13 +158,13 @@ Partial Public Class Purchase
             CRx.ParameterFields.Item("ComYear").CurrentValues.AddValue(txtComYear.Text)
             CRx.PrintOptions.PrinterName = pDTConfig.Rows(0).Item("LaserPrinter")
 
-            ' Config character at ColCboSize: 1 previews, 0 prints directly, and any other value
+            ' Config character 17: 1 previews, 0 prints directly, and any other value
             ' does nothing.
-            If CDbl(pCurrentConfig.Substring(ColCboSize, 1)) = 1 Then
+            If CDbl(pCurrentConfig.Substring(17, 1)) = 1 Then
                 Rep1.CrystalReportViewer1.ReportSource = CRx                                                                '<<<<<<<<<<<<<<<<<<<<<<<<<<<<
                 Rep1.Show()
             Else
-                If CDbl(pCurrentConfig.Substring(ColCboSize, 1)) = 0 Then
+                If CDbl(pCurrentConfig.Substring(17, 1)) = 0 Then
                     Try
                         ' One copy, collated, pages 1 to 99.
                         CRx.PrintToPrinter(1, True, 1, 99)                                                          '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<

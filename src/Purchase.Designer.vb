@@ -136,7 +136,7 @@ Partial Class Purchase
         Me.lblTitle.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
         Me.lblTitle.Location = New System.Drawing.Point(335, 3)
         Me.lblTitle.Name = "lblTitle"
-        Me.lblTitle.Size = New System.Drawing.Size(99, ColBtnDelete)
+        Me.lblTitle.Size = New System.Drawing.Size(99, 22)
         Me.lblTitle.TabIndex = 131
         Me.lblTitle.Text = "Purchase"
         '
@@ -179,7 +179,7 @@ Partial Class Purchase
         Me.txtComNo.Location = New System.Drawing.Point(428, 4)
         Me.txtComNo.Name = "txtComNo"
         Me.txtComNo.ReadOnly = True
-        Me.txtComNo.Size = New System.Drawing.Size(86, ColBtnDelete)
+        Me.txtComNo.Size = New System.Drawing.Size(86, 22)
         Me.txtComNo.TabIndex = 133
         Me.txtComNo.TabStop = False
         Me.txtComNo.Text = "0"
@@ -225,7 +225,7 @@ Partial Class Purchase
         Me.txtProfit.Location = New System.Drawing.Point(439, 474)
         Me.txtProfit.Name = "txtProfit"
         Me.txtProfit.ReadOnly = True
-        Me.txtProfit.Size = New System.Drawing.Size(92, ColCboWarehouse)
+        Me.txtProfit.Size = New System.Drawing.Size(92, 19)
         Me.txtProfit.TabIndex = 153
         Me.txtProfit.TabStop = False
         Me.txtProfit.Text = "0"
@@ -246,7 +246,7 @@ Partial Class Purchase
         Me.lblProfit.ForeColor = System.Drawing.Color.Blue
         Me.lblProfit.Location = New System.Drawing.Point(351, 4)
         Me.lblProfit.Name = "lblProfit"
-        Me.lblProfit.Size = New System.Drawing.Size(80, ColCboWarehouse)
+        Me.lblProfit.Size = New System.Drawing.Size(80, 19)
         Me.lblProfit.TabIndex = 163
         Me.lblProfit.Text = "Profit % :"
         '
@@ -257,7 +257,7 @@ Partial Class Purchase
         Me.lblQtystock.ForeColor = System.Drawing.Color.Black
         Me.lblQtystock.Location = New System.Drawing.Point(534, 4)
         Me.lblQtystock.Name = "lblQtystock"
-        Me.lblQtystock.Size = New System.Drawing.Size(111, ColCboWarehouse)
+        Me.lblQtystock.Size = New System.Drawing.Size(111, 19)
         Me.lblQtystock.TabIndex = 165
         Me.lblQtystock.Text = "Qty in Stock :"
         '
@@ -270,7 +270,7 @@ Partial Class Purchase
         Me.txtQtyStock.Location = New System.Drawing.Point(645, 4)
         Me.txtQtyStock.Name = "txtQtyStock"
         Me.txtQtyStock.ReadOnly = True
-        Me.txtQtyStock.Size = New System.Drawing.Size(68, ColCboWarehouse)
+        Me.txtQtyStock.Size = New System.Drawing.Size(68, 19)
         Me.txtQtyStock.TabIndex = 164
         Me.txtQtyStock.TabStop = False
         Me.txtQtyStock.Text = "0"
@@ -387,7 +387,7 @@ Partial Class Purchase
         Me.txtComYear.Location = New System.Drawing.Point(533, 4)
         Me.txtComYear.Name = "txtComYear"
         Me.txtComYear.ReadOnly = True
-        Me.txtComYear.Size = New System.Drawing.Size(55, ColBtnDelete)
+        Me.txtComYear.Size = New System.Drawing.Size(55, 22)
         Me.txtComYear.TabIndex = 194
         Me.txtComYear.TabStop = False
         Me.txtComYear.Text = "2000"
@@ -398,7 +398,7 @@ Partial Class Purchase
         Me.lblSlash.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
         Me.lblSlash.Location = New System.Drawing.Point(514, 4)
         Me.lblSlash.Name = "lblSlash"
-        Me.lblSlash.Size = New System.Drawing.Size(15, ColBtnDelete)
+        Me.lblSlash.Size = New System.Drawing.Size(15, 22)
         Me.lblSlash.TabIndex = 195
         Me.lblSlash.Text = "/"
         '
@@ -566,7 +566,7 @@ Partial Class Purchase
         Me.lblPercent1.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblPercent1.Location = New System.Drawing.Point(867, 9)
         Me.lblPercent1.Name = "lblPercent1"
-        Me.lblPercent1.Size = New System.Drawing.Size(ColCboColor, 16)
+        Me.lblPercent1.Size = New System.Drawing.Size(18, 16)
         Me.lblPercent1.TabIndex = 213
         Me.lblPercent1.Text = "%"
         '
@@ -819,7 +819,7 @@ Partial Class Purchase
         Me.nupProfitPer.Location = New System.Drawing.Point(645, 70)
         Me.nupProfitPer.Maximum = New Decimal(New Integer() {9999, 0, 0, 0})
         Me.nupProfitPer.Name = "nupProfitPer"
-        Me.nupProfitPer.Size = New System.Drawing.Size(64, ColBtnDelete)
+        Me.nupProfitPer.Size = New System.Drawing.Size(64, 22)
         Me.nupProfitPer.TabIndex = 335
         Me.nupProfitPer.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -829,7 +829,7 @@ Partial Class Purchase
         Me.lblProfitPercent2.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblProfitPercent2.Location = New System.Drawing.Point(712, 73)
         Me.lblProfitPercent2.Name = "lblProfitPercent2"
-        Me.lblProfitPercent2.Size = New System.Drawing.Size(ColCboColor, 16)
+        Me.lblProfitPercent2.Size = New System.Drawing.Size(18, 16)
         Me.lblProfitPercent2.TabIndex = 334
         Me.lblProfitPercent2.Text = "%"
         '
@@ -851,7 +851,7 @@ Partial Class Purchase
         Me.nupGlobalDisc.Increment = New Decimal(New Integer() {5, 0, 0, 0})
         Me.nupGlobalDisc.Location = New System.Drawing.Point(800, 6)
         Me.nupGlobalDisc.Name = "nupGlobalDisc"
-        Me.nupGlobalDisc.Size = New System.Drawing.Size(64, ColBtnDelete)
+        Me.nupGlobalDisc.Size = New System.Drawing.Size(64, 22)
         Me.nupGlobalDisc.TabIndex = 313
         Me.nupGlobalDisc.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -925,7 +925,7 @@ Partial Class Purchase
         '
         Me.lblExpenses.AutoSize = True
         Me.lblExpenses.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblExpenses.Location = New System.Drawing.Point(ColBtnDelete, 26)
+        Me.lblExpenses.Location = New System.Drawing.Point(22, 26)
         Me.lblExpenses.Name = "lblExpenses"
         Me.lblExpenses.Size = New System.Drawing.Size(66, 16)
         Me.lblExpenses.TabIndex = 259
@@ -989,7 +989,7 @@ Partial Class Purchase
         Me.ckBxPutAway.AutoSize = True
         Me.ckBxPutAway.Location = New System.Drawing.Point(357, 66)
         Me.ckBxPutAway.Name = "ckBxPutAway"
-        Me.ckBxPutAway.Size = New System.Drawing.Size(147, ColCboSize)
+        Me.ckBxPutAway.Size = New System.Drawing.Size(147, 17)
         Me.ckBxPutAway.TabIndex = 327
         Me.ckBxPutAway.Text = "Print Put Away Document"
         Me.ckBxPutAway.UseVisualStyleBackColor = True
@@ -1062,7 +1062,7 @@ Partial Class Purchase
         Me.lblExpdate.ForeColor = System.Drawing.Color.Red
         Me.lblExpdate.Location = New System.Drawing.Point(356, 26)
         Me.lblExpdate.Name = "lblExpdate"
-        Me.lblExpdate.Size = New System.Drawing.Size(71, ColCboWarehouse)
+        Me.lblExpdate.Size = New System.Drawing.Size(71, 19)
         Me.lblExpdate.TabIndex = 215
         Me.lblExpdate.Text = "Message"
         Me.lblExpdate.Visible = False
@@ -1074,7 +1074,7 @@ Partial Class Purchase
         Me.lblAttention.ForeColor = System.Drawing.Color.Red
         Me.lblAttention.Location = New System.Drawing.Point(356, 47)
         Me.lblAttention.Name = "lblAttention"
-        Me.lblAttention.Size = New System.Drawing.Size(71, ColCboWarehouse)
+        Me.lblAttention.Size = New System.Drawing.Size(71, 19)
         Me.lblAttention.TabIndex = 214
         Me.lblAttention.Text = "Message"
         Me.lblAttention.Visible = False
@@ -1208,7 +1208,7 @@ Partial Class Purchase
         Me.rbtnContractors.AutoSize = True
         Me.rbtnContractors.Location = New System.Drawing.Point(184, 9)
         Me.rbtnContractors.Name = "rbtnContractors"
-        Me.rbtnContractors.Size = New System.Drawing.Size(79, ColCboSize)
+        Me.rbtnContractors.Size = New System.Drawing.Size(79, 17)
         Me.rbtnContractors.TabIndex = 2
         Me.rbtnContractors.Text = "Contractors"
         Me.rbtnContractors.UseVisualStyleBackColor = True
@@ -1218,7 +1218,7 @@ Partial Class Purchase
         Me.rbtnWorkers.AutoSize = True
         Me.rbtnWorkers.Location = New System.Drawing.Point(97, 8)
         Me.rbtnWorkers.Name = "rbtnWorkers"
-        Me.rbtnWorkers.Size = New System.Drawing.Size(65, ColCboSize)
+        Me.rbtnWorkers.Size = New System.Drawing.Size(65, 17)
         Me.rbtnWorkers.TabIndex = 1
         Me.rbtnWorkers.Text = "Workers"
         Me.rbtnWorkers.UseVisualStyleBackColor = True
@@ -1229,7 +1229,7 @@ Partial Class Purchase
         Me.rbtnSuppliers.Checked = True
         Me.rbtnSuppliers.Location = New System.Drawing.Point(8, 8)
         Me.rbtnSuppliers.Name = "rbtnSuppliers"
-        Me.rbtnSuppliers.Size = New System.Drawing.Size(68, ColCboSize)
+        Me.rbtnSuppliers.Size = New System.Drawing.Size(68, 17)
         Me.rbtnSuppliers.TabIndex = 0
         Me.rbtnSuppliers.TabStop = True
         Me.rbtnSuppliers.Text = "Suppliers"
@@ -1251,7 +1251,7 @@ Partial Class Purchase
         Me.rBtnExpenses.AutoSize = True
         Me.rBtnExpenses.Location = New System.Drawing.Point(82, 8)
         Me.rBtnExpenses.Name = "rBtnExpenses"
-        Me.rBtnExpenses.Size = New System.Drawing.Size(71, ColCboSize)
+        Me.rBtnExpenses.Size = New System.Drawing.Size(71, 17)
         Me.rBtnExpenses.TabIndex = 1
         Me.rBtnExpenses.Text = "Expenses"
         Me.rBtnExpenses.UseVisualStyleBackColor = True
@@ -1262,7 +1262,7 @@ Partial Class Purchase
         Me.rBtnItems.Checked = True
         Me.rBtnItems.Location = New System.Drawing.Point(8, 8)
         Me.rBtnItems.Name = "rBtnItems"
-        Me.rBtnItems.Size = New System.Drawing.Size(50, ColCboSize)
+        Me.rBtnItems.Size = New System.Drawing.Size(50, 17)
         Me.rBtnItems.TabIndex = 0
         Me.rBtnItems.TabStop = True
         Me.rBtnItems.Text = "Items"
@@ -1307,7 +1307,7 @@ Partial Class Purchase
         Me.RbtnForeign.AutoSize = True
         Me.RbtnForeign.Location = New System.Drawing.Point(93, 8)
         Me.RbtnForeign.Name = "RbtnForeign"
-        Me.RbtnForeign.Size = New System.Drawing.Size(60, ColCboSize)
+        Me.RbtnForeign.Size = New System.Drawing.Size(60, 17)
         Me.RbtnForeign.TabIndex = 1
         Me.RbtnForeign.Text = "Foreign"
         Me.RbtnForeign.UseVisualStyleBackColor = True
@@ -1318,7 +1318,7 @@ Partial Class Purchase
         Me.RbtnLocal.Checked = True
         Me.RbtnLocal.Location = New System.Drawing.Point(8, 8)
         Me.RbtnLocal.Name = "RbtnLocal"
-        Me.RbtnLocal.Size = New System.Drawing.Size(51, ColCboSize)
+        Me.RbtnLocal.Size = New System.Drawing.Size(51, 17)
         Me.RbtnLocal.TabIndex = 0
         Me.RbtnLocal.TabStop = True
         Me.RbtnLocal.Text = "Local"

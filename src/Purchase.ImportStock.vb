@@ -26,7 +26,7 @@ Partial Public Class Purchase
                 ' Eighteen statements follow, and each steps the bar once. Value starts at 1, so a
                 ' full run reaches 19 when Maximum allows it. PerformStep stops at Maximum, and
                 ' setting Value to 1 needs Maximum to be at least 1.
-                .Maximum = ColCboColor
+                .Maximum = 18
                 .Value = 1
                 .Step = 1
             End With

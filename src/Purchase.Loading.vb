@@ -70,7 +70,7 @@ Partial Public Class Purchase
             lblTotalTTC.Location = New Point(lblTotalTTC.Location.X + 30, lblTotalTTC.Location.Y)
         End If
 
-        If AlvetraClass.pCurrentConfig.Substring(ColCboWarehouse, 1) = 0 Then
+        If AlvetraClass.pCurrentConfig.Substring(19, 1) = 0 Then
             ckBxPutAway.Visible = False
         End If
 
