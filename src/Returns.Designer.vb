@@ -105,7 +105,7 @@ Partial Class Returns
         Me.nupGlobalDisc.Enabled = False
         Me.nupGlobalDisc.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.nupGlobalDisc.Increment = New Decimal(New Integer() {5, 0, 0, 0})
-        Me.nupGlobalDisc.Location = New System.Drawing.Point(92, ColCboColor)
+        Me.nupGlobalDisc.Location = New System.Drawing.Point(92, 11)
         Me.nupGlobalDisc.Name = "nupGlobalDisc"
         Me.nupGlobalDisc.Size = New System.Drawing.Size(59, 22)
         Me.nupGlobalDisc.TabIndex = 312
@@ -249,7 +249,7 @@ Partial Class Returns
         'lblTotalTTC
         Me.lblTotalTTC.AutoSize = True
         Me.lblTotalTTC.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblTotalTTC.Location = New System.Drawing.Point(ColCboColor, 98)
+        Me.lblTotalTTC.Location = New System.Drawing.Point(11, 98)
         Me.lblTotalTTC.Name = "lblTotalTTC"
         Me.lblTotalTTC.Size = New System.Drawing.Size(75, 16)
         Me.lblTotalTTC.TabIndex = 274
@@ -257,7 +257,7 @@ Partial Class Returns
         'lblTotalVAT
         Me.lblTotalVAT.AutoSize = True
         Me.lblTotalVAT.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblTotalVAT.Location = New System.Drawing.Point(ColCboColor, 70)
+        Me.lblTotalVAT.Location = New System.Drawing.Point(11, 70)
         Me.lblTotalVAT.Name = "lblTotalVAT"
         Me.lblTotalVAT.Size = New System.Drawing.Size(75, 16)
         Me.lblTotalVAT.TabIndex = 275
@@ -567,7 +567,7 @@ Partial Class Returns
         'lblGlobalDisc
         Me.lblGlobalDisc.AutoSize = True
         Me.lblGlobalDisc.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblGlobalDisc.Location = New System.Drawing.Point(-1, ColBtnDelete)
+        Me.lblGlobalDisc.Location = New System.Drawing.Point(-1, 17)
         Me.lblGlobalDisc.Name = "lblGlobalDisc"
         Me.lblGlobalDisc.Size = New System.Drawing.Size(87, 16)
         Me.lblGlobalDisc.TabIndex = 299
@@ -575,7 +575,7 @@ Partial Class Returns
         'txtInvYear
         Me.txtInvYear.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtInvYear.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtInvYear.Location = New System.Drawing.Point(525, ColCboColor)
+        Me.txtInvYear.Location = New System.Drawing.Point(525, 11)
         Me.txtInvYear.Name = "txtInvYear"
         Me.txtInvYear.ReadOnly = True
         Me.txtInvYear.Size = New System.Drawing.Size(70, 22)
@@ -619,7 +619,7 @@ Partial Class Returns
         'lblSlash
         Me.lblSlash.AutoSize = True
         Me.lblSlash.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblSlash.Location = New System.Drawing.Point(505, ColCboColor)
+        Me.lblSlash.Location = New System.Drawing.Point(505, 11)
         Me.lblSlash.Name = "lblSlash"
         Me.lblSlash.Size = New System.Drawing.Size(15, 24)
         Me.lblSlash.TabIndex = 392
@@ -635,7 +635,7 @@ Partial Class Returns
         'txtInvNo
         Me.txtInvNo.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtInvNo.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtInvNo.Location = New System.Drawing.Point(421, ColCboColor)
+        Me.txtInvNo.Location = New System.Drawing.Point(421, 11)
         Me.txtInvNo.Name = "txtInvNo"
         Me.txtInvNo.ReadOnly = True
         Me.txtInvNo.Size = New System.Drawing.Size(80, 22)

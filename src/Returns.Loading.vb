@@ -34,7 +34,7 @@ Partial Public Class Returns
         ' stays disabled.
         If CDbl(pCurrentSecurity.Substring(32, 1)) = 0 Then btnNew.Enabled = False
         If CDbl(pCurrentSecurity.Substring(16, 1)) = 0 Then btnModify.Enabled = False
-        If CDbl(pCurrentSecurity.Substring(ColBtnDelete, 1)) = 0 Then btnDelete.Enabled = False
+        If CDbl(pCurrentSecurity.Substring(17, 1)) = 0 Then btnDelete.Enabled = False
 
         Call AlvetraClass.FillCboCurrency(cboCurrency, False)
         Call FillReturnTitles()
@@ -243,7 +243,7 @@ Partial Public Class Returns
         Else
             If CDbl(pCurrentSecurity.Substring(32, 1)) = 1 Then btnNew.Enabled = True
             If CDbl(pCurrentSecurity.Substring(16, 1)) = 1 Then btnModify.Enabled = True
-            If CDbl(pCurrentSecurity.Substring(ColBtnDelete, 1)) = 1 Then btnDelete.Enabled = True
+            If CDbl(pCurrentSecurity.Substring(17, 1)) = 1 Then btnDelete.Enabled = True
         End If
     End Sub
 
