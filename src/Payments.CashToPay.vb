@@ -381,9 +381,9 @@ Partial Public Class Payments
 
     Private Sub btnRemarks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemarks.Click
         With Remarks
-            .intSelectTypeNo = 7
+            .intSelectTypeNo = pConstSupplier
             .intSelectNo = txtCompNo.Text
-            .intInvTypeNo = 19
+            .intInvTypeNo = pConstPayment
             .intInvNo = txtPayNo.Text
             .intInvYear = txtPayYear.Text
         End With

@@ -725,9 +725,9 @@ Partial Public Class Proforma
 
     Private Sub btnRemarks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemarks.Click
         With Remarks
-            .intSelectTypeNo = 5
+            .intSelectTypeNo = pConstClient
             .intSelectNo = txtClientNo.Text
-            .intInvTypeNo = 24
+            .intInvTypeNo = pConstProforma
             .intInvNo = txtProformaNo.Text
             .intInvYear = txtProformaYear.Text
         End With

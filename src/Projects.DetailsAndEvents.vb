@@ -396,7 +396,7 @@ Partial Public Class Projects
 
     Private Sub btnRemarks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemarks.Click
         With Remarks
-            .intSelectTypeNo = 13
+            .intSelectTypeNo = pConstProject
             .intSelectNo = txtProjectNo.Text
             .intInvTypeNo = 0
             .intInvNo = 0

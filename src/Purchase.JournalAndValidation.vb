@@ -188,9 +188,9 @@ Partial Public Class Purchase
 
     Private Sub btnRemarks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemarks.Click
         With Remarks
-            .intSelectTypeNo = 7
+            .intSelectTypeNo = pConstSupplier
             .intSelectNo = txtSupNoHiden.Text
-            .intInvTypeNo = 8
+            .intInvTypeNo = pConstPurchase
             .intInvNo = txtComNo.Text
             .intInvYear = txtComYear.Text
         End With

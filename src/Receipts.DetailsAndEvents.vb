@@ -402,9 +402,9 @@ Partial Public Class Receipts
 
     Private Sub btnRemarks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemarks.Click
         With Remarks
-            .intSelectTypeNo = 5
+            .intSelectTypeNo = pConstClient
             .intSelectNo = txtClientNo.Text
-            .intInvTypeNo = 18
+            .intInvTypeNo = pConstReceipt
             .intInvNo = txtInvNo.Text
             .intInvYear = txtInvYear.Text
         End With
