@@ -436,7 +436,7 @@ Partial Public Class Payments
         ShowPosition()
         ' This reads the combo's selected value, so it must run after FillCboCurrency has filled
         ' cboAmountCurr.
-        txtAmountRate.Text = CDec(SelectLastRate(CInt(Me.cboAmountCurr.SelectedValue))).ToString("#,##0.00####")
+        txtAmountRate.Text = SelectLastRate(CInt(Me.cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
 
         ' The currency controls are hidden only after ShowPosition has run, so they are still
         ' filled for the first record.
@@ -504,7 +504,7 @@ Partial Public Class Payments
                 ' other type keeps NewCheckId at 0, which is what PaySettl stores for it.
                 If DTPayPayment.Rows(Trans).Item("Type").ToString() = 5 Then
 
-                    NewCheckId = CInt(FillCheckAutoNbr())
+                    NewCheckId = FillCheckAutoNbr()
                     .CommandText = "INSERT INTO Checks " & _
                     "       (CheckId, InOut, AccNo, BankNo, ToOrder, BankName, CheckNo, CheckDate, CheckDateValue, CheckDateSent, Amount, Currency, CheckReturn, WareNo)" & _
                     " VALUES (@CheckId, @InOut, @AccNo, @BankNo, @ToOrder, NULL, @CheckNo, @CheckDate, @CheckDateValue, @CheckDateValue, @Amount, @Currency, 0, @WareNo); "

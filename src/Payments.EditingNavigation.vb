@@ -26,7 +26,7 @@ Partial Public Class Payments
 
             cboPayCurrency.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")
             cboAmountCurr.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")
-            txtRate.Text = CDec(SelectLastRate(cboPayCurrency.SelectedValue)).ToString("#,##0.00####")
+            txtRate.Text = SelectLastRate(cboPayCurrency.SelectedValue).ToString("#,##0.00####")
 
             txtPayNo.Text = FillInvAutoNbr("PayTitle", "PayNo", "PayYear", txtPayDate.Value.Year, objConn, "")
 

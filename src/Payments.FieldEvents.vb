@@ -133,7 +133,7 @@ Partial Public Class Payments
 
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
 
-            txtRate.Text = CDec(SelectLastRate(cboPayCurrency.SelectedValue)).ToString("#,##0.00####")
+            txtRate.Text = SelectLastRate(cboPayCurrency.SelectedValue).ToString("#,##0.00####")
             lblLL1.Text = cboPayCurrency.Text
 
             If rBtnInvoices.Checked Then
@@ -404,7 +404,7 @@ Partial Public Class Payments
     End Sub
     Private Sub cboAmountCurr_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAmountCurr.SelectedValueChanged
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
-            txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
+            txtAmountRate.Text = SelectLastRate(cboAmountCurr.SelectedValue).ToString("#,##0.00####")
             txtAmount.Text = CDec(RestAmountToPay()).ToString("n2")
         End If
     End Sub

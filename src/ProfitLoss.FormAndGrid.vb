@@ -17,7 +17,7 @@ Partial Public Class ProfitLoss
             nupYear.Value = Now.Year
             cboCurr.SelectedValue = pDTConfig.Rows(0)("DefaultCurr")
         End If
-        txtRate.Text = CDec(SelectLastRate(cboCurr.SelectedValue)).ToString("#,##0.00####")
+        txtRate.Text = SelectLastRate(cboCurr.SelectedValue).ToString("#,##0.00####")
         FillCboCurrency(cboCurrency, False)
         btnGraph.Visible = True
         setMyCursor(Me, False)
@@ -107,7 +107,7 @@ Partial Public Class ProfitLoss
     End Sub
 
     Private Sub cboCurr_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCurr.SelectedValueChanged
-        If FormFinishLoad Then txtRate.Text = CDec(SelectLastRate(cboCurr.SelectedValue)).ToString("#,##0.00####")
+        If FormFinishLoad Then txtRate.Text = SelectLastRate(cboCurr.SelectedValue).ToString("#,##0.00####")
     End Sub
 
     Private Sub btnPreviousMonth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviousMonth.Click

@@ -363,7 +363,7 @@ Partial Public Class Proforma
             FillAutoNumber()
             SaveProformas(False)
             ' Apostrophes are stripped from the client name before it goes into the log text.
-            InsertLog(Name, "New Proforma: " & txtProformaNo.Text & "/" & txtProformaYear.Text & " Date: " & CDate(txtProformaDate.Value).Date & " Client: " & txtClientName.Text.Replace("'", "") & " Total: " & _
+            InsertLog(Name, "New Proforma: " & txtProformaNo.Text & "/" & txtProformaYear.Text & " Date: " & txtProformaDate.Value.Date & " Client: " & txtClientName.Text.Replace("'", "") & " Total: " & _
                       txtTotalTTC.Text & "  " & cboCurrency.Text, False)
             DisableControls()
 
@@ -405,7 +405,7 @@ Partial Public Class Proforma
             DisableControls()
 
             SaveProformas(True)
-            InsertLog(Name, "Edit Proforma: " & txtProformaNo.Text & "/" & txtProformaYear.Text & " Date: " & CDate(txtProformaDate.Value).Date & " Client: " & txtClientName.Text.Replace("'", "") & " Total: " & _
+            InsertLog(Name, "Edit Proforma: " & txtProformaNo.Text & "/" & txtProformaYear.Text & " Date: " & txtProformaDate.Value.Date & " Client: " & txtClientName.Text.Replace("'", "") & " Total: " & _
                       txtTotalTTC.Text & "  " & cboCurrency.Text, False)
 
             FillProformaTitle()
@@ -421,7 +421,7 @@ Partial Public Class Proforma
             ' The log reads the text boxes before the reload replaces them, so it records the
             ' deleted proforma.
             DeleteProforma()
-            InsertLog(Name, "Delete Proforma: " & txtProformaNo.Text & "/" & txtProformaYear.Text & " Date: " & CDate(txtProformaDate.Value).Date & " Client: " & txtClientName.Text.Replace("'", "") & " Total: " & _
+            InsertLog(Name, "Delete Proforma: " & txtProformaNo.Text & "/" & txtProformaYear.Text & " Date: " & txtProformaDate.Value.Date & " Client: " & txtClientName.Text.Replace("'", "") & " Total: " & _
                       txtTotalTTC.Text & "  " & cboCurrency.Text, False)
 
             FillProformaTitle()

@@ -572,7 +572,7 @@ Partial Public Class Projects
 
     Private Sub cboCurr_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCurr.SelectedValueChanged
         If FormFinishLoad Then
-            txtRate.Text = CDec(SelectLastRate(cboCurr.SelectedValue)).ToString("#,##0.00####")
+            txtRate.Text = SelectLastRate(cboCurr.SelectedValue).ToString("#,##0.00####")
             CalculateTotals()
         End If
     End Sub
@@ -714,7 +714,7 @@ Partial Public Class Projects
     End Sub
 
     Private Sub cboCurrAnalysis_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCurrAnalysis.SelectedValueChanged
-        If FormFinishLoad Then txtRateAnalysis.Text = CDec(SelectLastRate(cboCurrAnalysis.SelectedValue)).ToString("#,##0.00####")
+        If FormFinishLoad Then txtRateAnalysis.Text = SelectLastRate(cboCurrAnalysis.SelectedValue).ToString("#,##0.00####")
     End Sub
 
 #End Region
@@ -743,7 +743,7 @@ Partial Public Class Projects
     End Sub
 
     Private Sub cboCurrPartners_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCurrPartners.SelectedValueChanged
-        If FormFinishLoad Then txtRatePartners.Text = CDec(SelectLastRate(cboCurrPartners.SelectedValue)).ToString("#,##0.00####")
+        If FormFinishLoad Then txtRatePartners.Text = SelectLastRate(cboCurrPartners.SelectedValue).ToString("#,##0.00####")
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrint.Click

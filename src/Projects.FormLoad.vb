@@ -96,11 +96,11 @@ Partial Public Class Projects
         ' SelectedValue.
         cboCurr.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")
         ' The last stored rate is shown with its decimals, so 1.2345 stays 1.2345.
-        txtRate.Text = CDec(SelectLastRate(CType(cboCurr.SelectedValue, Integer))).ToString("#,##0.00####")
+        txtRate.Text = SelectLastRate(CType(cboCurr.SelectedValue, Integer)).ToString("#,##0.00####")
         cboCurrAnalysis.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")
-        txtRateAnalysis.Text = CDec(SelectLastRate(CType(cboCurrAnalysis.SelectedValue, Integer))).ToString("#,##0.00####")
+        txtRateAnalysis.Text = SelectLastRate(CType(cboCurrAnalysis.SelectedValue, Integer)).ToString("#,##0.00####")
         cboCurrPartners.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")
-        txtRatePartners.Text = CDec(SelectLastRate(CType(cboCurrPartners.SelectedValue, Integer))).ToString("#,##0.00####")
+        txtRatePartners.Text = SelectLastRate(CType(cboCurrPartners.SelectedValue, Integer)).ToString("#,##0.00####")
 
         cboQty1.SelectedIndex = 0
         cboQty2.SelectedIndex = 0

@@ -346,7 +346,7 @@ Partial Public Class Purchase
             lblLL2.Text = cboComCurrency.Text
             lblLL3.Text = cboComCurrency.Text
             ' The rate is shown in full and later read back from this text.
-            txtRate.Text = CDec(SelectLastRate(cboComCurrency.SelectedValue)).ToString()
+            txtRate.Text = SelectLastRate(cboComCurrency.SelectedValue).ToString()
 
             Dim CommandUpdateCostCurr As SqlCommand
             CommandUpdateCostCurr = New SqlCommand

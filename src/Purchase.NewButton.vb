@@ -54,7 +54,7 @@ Partial Public Class Purchase
             DT1.Clear()
             DSVol = New DataSet
             cboComCurrency.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")
-            txtRate.Text = CDec(SelectLastRate(cboComCurrency.SelectedValue)).ToString()
+            txtRate.Text = SelectLastRate(cboComCurrency.SelectedValue).ToString()
             cboPayType.SelectedIndex = 1
             cboComLimit.SelectedIndex = 0
             FillgrdComDetailsTemp()

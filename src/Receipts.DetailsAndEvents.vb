@@ -469,7 +469,7 @@ Partial Public Class Receipts
             ClearSettlementFields()
         Else
             ' With nothing typed, the rest to collect is offered.
-            txtSettLL.Text = CDec(RoundAmountUpDown(RestToSettle(), False)).ToString("n2")
+            txtSettLL.Text = RoundAmountUpDown(RestToSettle(), False).ToString("n2")
             txtSettLL.Focus()
             txtSettLL.SelectAll()
         End If
@@ -566,7 +566,7 @@ Partial Public Class Receipts
             Exit Sub
         End If
 
-        If CDbl(txtSettLL.Text) = 0 Then txtSettLL.Text = CDec(RestToSettle()).ToString("n2")
+        If CDbl(txtSettLL.Text) = 0 Then txtSettLL.Text = RestToSettle().ToString("n2")
         Dim decUsed As Decimal = 0
         For I As Integer = 0 To grdSettlment.RowCount - 1
             If grdSettlment.Rows(I).Cells("Type").Value = intType AndAlso CStr(grdSettlment.Rows(I).Cells("CardNo").Value) = pStrLCard Then
@@ -574,8 +574,8 @@ Partial Public Class Receipts
             End If
         Next
         If CDec(objRest) - decUsed < CDec(txtSettLL.Text) Then
-            MsgBox("Operation Can Not Complete!, Card Balance is " & CDec(CDec(objRest) - decUsed).ToString("n2"), MsgBoxStyle.Information, "Attention")
-            txtSettLL.Text = CDec(CDec(objRest) - decUsed).ToString("n2")
+            MsgBox("Operation Can Not Complete!, Card Balance is " & (CDec(objRest) - decUsed).ToString("n2"), MsgBoxStyle.Information, "Attention")
+            txtSettLL.Text = (CDec(objRest) - decUsed).ToString("n2")
             txtSettLL.Focus()
             txtSettLL.SelectAll()
         Else

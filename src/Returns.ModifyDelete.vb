@@ -115,7 +115,7 @@ Partial Public Class Returns
                 .Parameters.AddWithValue("@RetTotalWithVat", CDec(txtTotalWithVat.Text))
                 .Parameters.AddWithValue("@RetTotalVat", CDec(txtTotalVAT.Text))
                 .Parameters.AddWithValue("@RetTotalTtc", CDec(txtTotalTTC.Text))
-                .Parameters.AddWithValue("@RetGlobalDisc", CDec(nupGlobalDisc.Value))
+                .Parameters.AddWithValue("@RetGlobalDisc", nupGlobalDisc.Value)
                 ' The machine name plus the form name keys this form's rows in BillDetailsTemp.
                 ' The same value selects the rows copied into RetDetails and the rows deleted at
                 ' the end.
