@@ -459,7 +459,7 @@ Partial Public Class Orders
         txtSearch.Focus()
 
         txtSearch.SelectionStart = txtSearch.TextLength
-        If e.KeyChar = Chr(8) Then
+        If e.KeyChar = ChrW(Keys.Back) Then
             SendKeys.Send("{BACKSPACE}")
         Else
             txtSearch.Text = txtSearch.Text & e.KeyChar

@@ -94,10 +94,10 @@ Partial Public Class Payments
         End If
     End Sub
     Private Sub txtPayDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPayDate.KeyPress
-        If e.KeyChar = Chr(13) Then e.Handled = True : cboPayCurrency.Focus()
+        If e.KeyChar = ChrW(Keys.Enter) Then e.Handled = True : cboPayCurrency.Focus()
     End Sub
     Private Sub txtPaidAvg_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPaidAvg.KeyPress
-        If e.KeyChar = Chr(13) Then e.Handled = True : btnPaidNothing.PerformClick() : SendKeys.Send("{TAB}")
+        If e.KeyChar = ChrW(Keys.Enter) Then e.Handled = True : btnPaidNothing.PerformClick() : SendKeys.Send("{TAB}")
     End Sub
     Private Sub txtPaidAvg_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPaidAvg.Leave
         Dim x As Integer = 0
@@ -157,7 +157,7 @@ Partial Public Class Payments
     End Sub
     Private Sub cboPayCurrency_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboPayCurrency.KeyPress
         e.Handled = True
-        If e.KeyChar = Chr(13) Then grdDetailsUnpaid.Focus()
+        If e.KeyChar = ChrW(Keys.Enter) Then grdDetailsUnpaid.Focus()
     End Sub
     Private Sub grdDetailsUnpaid_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdDetailsUnpaid.CellDoubleClick, grdDetailsPaid.CellDoubleClick
         Dim dgrdPayDtObj As New DataGridView

@@ -317,7 +317,7 @@ Partial Public Class Purchase
         End If
     End Sub
     Private Sub txtReference_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtReference.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
             txtComDate.Focus()
         End If
@@ -329,7 +329,7 @@ Partial Public Class Purchase
         End If
     End Sub
     Private Sub txtComDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtComDate.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
             ' Enter skips the currency box when it is disabled or hidden.
             If cboComCurrency.Enabled = True And cboComCurrency.Visible = True Then
@@ -392,7 +392,7 @@ Partial Public Class Purchase
         ' All typed characters are swallowed, so the combo can only be changed with the arrow keys
         ' or the mouse. Enter moves on.
         e.Handled = True
-        If e.KeyChar = Chr(13) Then cboPayType.Focus()
+        If e.KeyChar = ChrW(Keys.Enter) Then cboPayType.Focus()
     End Sub
 
     Private Sub cboPayType_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboPayType.KeyDown
@@ -410,7 +410,7 @@ Partial Public Class Purchase
     End Sub
     Private Sub cboPayType_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboPayType.KeyPress
         e.Handled = True
-        If e.KeyChar = Chr(13) Then cboComLimit.Focus()
+        If e.KeyChar = ChrW(Keys.Enter) Then cboComLimit.Focus()
     End Sub
 
     Private Sub cboComLimit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboComLimit.KeyDown
@@ -426,7 +426,7 @@ Partial Public Class Purchase
     End Sub
     Private Sub cboComLimit_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboComLimit.KeyPress
         e.Handled = True
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             grdItemDetails.Focus()
             grdItemDetails.Item("Description", 0).Selected = True
         End If

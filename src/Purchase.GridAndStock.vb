@@ -489,7 +489,7 @@ Partial Public Class Purchase
 
     Private Sub grdItemDetails_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grdItemDetails.KeyPress
         ' Enter is taken by KeyDown; this keeps the grid from also moving down a line.
-        If e.KeyChar = Chr(13) Then e.Handled = True
+        If e.KeyChar = ChrW(Keys.Enter) Then e.Handled = True
     End Sub
 
     ''' <summary>

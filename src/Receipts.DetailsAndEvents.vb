@@ -705,7 +705,7 @@ Partial Public Class Receipts
 
     Private Sub cboCurrency_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboCurrency.KeyPress
         e.Handled = True
-        If e.KeyChar = Chr(13) Then grdRecDetails.Focus()
+        If e.KeyChar = ChrW(Keys.Enter) Then grdRecDetails.Focus()
     End Sub
 
     ''' <summary>
@@ -724,7 +724,7 @@ Partial Public Class Receipts
     End Sub
 
     Private Sub txtAmountCloseto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAmountCloseto.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
             btnPaidNothing.PerformClick()
             SendKeys.Send("{TAB}")
@@ -778,7 +778,7 @@ Partial Public Class Receipts
     End Sub
 
     Private Sub txtRecDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRecDate.KeyPress
-        If e.KeyChar = Chr(13) Then e.Handled = True : cboCurrency.Focus()
+        If e.KeyChar = ChrW(Keys.Enter) Then e.Handled = True : cboCurrency.Focus()
     End Sub
 
     ''' <summary>

@@ -207,7 +207,7 @@ Partial Public Class Returns
                     ' A SqlException is shown to the user, for example "Error in Return 45/2023:"
                     ' with the server message on the next line. It is not rethrown, so the method
                     ' returns normally.
-                    MsgBox("Error in Return " & strInvNo & "/" & strInvYear & ": " & Chr(13) & Chr(10) & ex.Message)
+                    MsgBox("Error in Return " & strInvNo & "/" & strInvYear & ": " & vbCrLf & ex.Message)
                 End Try
                 objConn.Close()
             End With
