@@ -33,8 +33,8 @@ Partial Public Class Reservations
         Me.btnHide.Enabled = False
 
         '###############################################################################################
-        NewButtonSizeH = 30
-        NewButtonSizeV = 30
+        NewButtonSizeH = ButtonSize
+        NewButtonSizeV = ButtonSize
 
         ' Scrolling is off while controls are added and is switched back on at the end, since
         ' blnStop is never changed from True.
@@ -326,8 +326,8 @@ Partial Public Class Reservations
         setMyCursor(Me, True)
         '###############################################################################################
 
-        NewButtonSizeH = 30
-        NewButtonSizeV = 30
+        NewButtonSizeH = ButtonSize
+        NewButtonSizeV = ButtonSize
 
         pPanel.AutoScroll = False
         Me.btnStop.Visible = True
