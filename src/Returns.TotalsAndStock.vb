@@ -59,7 +59,7 @@ Partial Public Class Returns
             .Text = "..."
             .UseColumnTextForButtonValue = True
         End With
-        grdDetails.Columns.Insert(0, btnColumn2)
+        grdDetails.Columns.Insert(ColBtnStock, btnColumn2)
 
         btnColumn = New DataGridViewButtonColumn
         With btnColumn
