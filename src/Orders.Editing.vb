@@ -270,8 +270,7 @@ Partial Public Class Orders
                 ' The year is joined to the month without zero padding, so a single-digit month
                 ' adds one digit. If the saved order's month is not the one selected, the month
                 ' list is refilled.
-                Dim x1 As String = txtDate.Value.Year & txtDate.Value.Month
-                If cboMonth.SelectedValue <> x1 Then
+                If cboMonth.SelectedValue <> txtDate.Value.Year & txtDate.Value.Month Then
                     FillCboYearMonth()
                 End If
 
