@@ -7,7 +7,7 @@ Imports System.Data.SqlClient
 Partial Public Class Purchase
     Inherits System.Windows.Forms.Form
 
-    Public Sub SaveInvAsJournalOOOOOLLLLDDDDD(ByVal pParaJnvTypeNo As Integer, ByVal pParaInvNo As Integer, ByVal pParaInvYear As Integer, ByVal pParaDebitAccId As Integer, ByVal pParaCreditAccId As Integer, ByVal pParaTaxAccId As Integer, Optional ByVal pDeleteJnv As Boolean = False)
+    Public Sub SaveInvAsJournalOld(ByVal pParaJnvTypeNo As Integer, ByVal pParaInvNo As Integer, ByVal pParaInvYear As Integer, ByVal pParaDebitAccId As Integer, ByVal pParaCreditAccId As Integer, ByVal pParaTaxAccId As Integer, Optional ByVal pDeleteJnv As Boolean = False)
         'Insert/Update Journal title
         Dim objCom As New SqlCommand
         With objCom
