@@ -449,7 +449,7 @@ Partial Public Class Orders
         ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grdList.KeyPress
 
         ' Enter is left to the grid.
-        If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then Exit Sub
+        If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Enter) Then Exit Sub
         ' Mono raises KeyPress on the grid for the key that begins a cell's edit too: that key
         ' is the cell's (a quantity typed), not the search's.
         If grdList.IsCurrentCellInEditMode Then Exit Sub
