@@ -187,8 +187,8 @@ Partial Public Class Orders
                     ' Hour and minute are not zero-padded, so 9:05 becomes "9:5:00". Time2 gets
                     ' ":59" so the last selected minute is included, for example 17:30 becomes
                     ' "17:30:59".
-                    .AddWithValue("@Time1", CStr(Time1.Value.Hour & ":" & Time1.Value.Minute) & ":00")
-                    .AddWithValue("@Time2", CStr(Time2.Value.Hour & ":" & Time2.Value.Minute) & ":59")
+                    .AddWithValue("@Time1", Time1.Value.Hour & ":" & Time1.Value.Minute & ":00")
+                    .AddWithValue("@Time2", Time2.Value.Hour & ":" & Time2.Value.Minute & ":59")
                 End With
             End With
 

@@ -178,7 +178,7 @@ Partial Public Class Payments
         ' Reference.
         Dim ColSize As Integer = pGrd.Width - 20
 
-        With DirectCast(pGrd, DataGridView)
+        With pGrd
             .ReadOnly = False
 
             With .Columns("Date")
@@ -371,7 +371,7 @@ Partial Public Class Payments
         TotalAmount = 0
         TotalPaid = 0
 
-        With DirectCast(pGrd, DataGridView)
+        With pGrd
 
             For index = 0 To .RowCount - 1
                 If CalcTotals Then

@@ -50,7 +50,7 @@ Partial Public Class ProfitLoss
         pTextObject = pReport.ReportDefinition.ReportObjects("TotBalance")
         pTextObject.Text = lblTotalBalance.Text
         '------------------------------------------
-        FillReportData(pReport, DTAcc, pDTConfig.Rows(0).Item("LaserPrinter"), 0, 0, True, True, False, DVAcc.Sort.ToString)
+        FillReportData(pReport, DTAcc, pDTConfig.Rows(0).Item("LaserPrinter"), 0, 0, True, True, False, DVAcc.Sort)
         If grd.Columns.Contains("Logo") Then
             grd.Columns("Logo").Visible = False
         End If

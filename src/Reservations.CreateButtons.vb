@@ -74,7 +74,7 @@ Partial Public Class Reservations
                 .Fill(DTbtnPosition)
                 DVbtnPositions = New DataView(DTbtnPosition)
             Catch ex As SqlException
-                MsgBox(ex.Message.ToString)
+                MsgBox(ex.Message)
                 setMyCursor(Me, False)
                 Me.btnStop.Visible = False
                 Me.btnRefresh.Enabled = True

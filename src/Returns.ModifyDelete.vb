@@ -441,7 +441,7 @@ Partial Public Class Returns
             Dim cmd As New SqlClient.SqlCommand()
             ' Points at the record before the deleted one. When the first record is deleted, the
             ' position is clamped to 0.
-            Dim Pos As Integer = CInt(Me.BindingContext.Item(DV).Position - 1)
+            Dim Pos As Integer = Me.BindingContext.Item(DV).Position - 1
             If Pos < 0 Then Pos = 0
 
             ' Insert Journal Before
