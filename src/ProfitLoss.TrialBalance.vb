@@ -309,8 +309,6 @@ Partial Public Class ProfitLoss
             .AddWithValue("@Year", nupYear.Value)
         End With
 
-        Dim SqlStr As String = DaAcc.SelectCommand.CommandText
-
         With DaAcc.SelectCommand
             ' Only SqlException is handled. The message is shown and the method returns before the
             ' grid, totals and buttons are touched, so they keep their previous state.
