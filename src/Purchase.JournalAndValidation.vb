@@ -211,11 +211,11 @@ Partial Public Class Purchase
                 ' in that dialog.
                 If pFormName = "OpenNewReturn" Then
                     .intSupNo = txtSupNoHiden.Text
-                    .intSupName = txtSupName.Text
+                    .strSupName = txtSupName.Text
                     ' CInt raises an exception if the number or year box is not numeric.
                     .intComNo = CInt(txtComNo.Text)
                     .intComYear = CInt(txtComYear.Text)
-                    .intComRef = txtReference.Text
+                    .strComRef = txtReference.Text
                     .intCurrNo = cboComCurrency.SelectedValue
                     .MdiParent = MainMenu
                     .Show()

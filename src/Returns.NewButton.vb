@@ -73,14 +73,14 @@ Partial Public Class Returns
                 pFormName = ""
                 txtComNo.Text = intComNo
                 txtComYear.Text = intComYear
-                txtComRef.Text = intComRef
+                txtComRef.Text = strComRef
 
                 cboCurrency.SelectedValue = intCurrNo
                 ' The rate is read again because the one above was taken for the default currency.
                 txtRate.Text = SelectLastRate(cboCurrency.SelectedValue)
 
                 txtSupNoHiden.Text = intSupNo
-                txtSupName.Text = intSupName
+                txtSupName.Text = strSupName
 
                 ' Currency and supplier come from the order and are locked.
                 cboCurrency.Enabled = False

@@ -89,12 +89,12 @@ Partial Public Class Returns
     ''' </summary>
     Public intComNo As Int32 = 0
     Public intComYear As Int32 = 0
-    Public intComRef As String = ""
+    Public strComRef As String = ""
 
     Public intCurrNo As Int32 = 0
 
     Public intSupNo As Int32 = 0
-    Public intSupName As String = ""
+    Public strSupName As String = ""
 
     ''' <summary>
     ''' These running totals are Double, while TotalRest is Decimal, so values passed between them
