@@ -1,5 +1,5 @@
 ' Stand-in for SQL Server Compact (System.Data.SqlServerCe), which does not exist outside Windows.
-' It holds only the members the data collector export and import use (MainMenu.9/10/11) and hands
+' It holds only the members the data collector export and import use (MainMenu.Collector*.vb) and hands
 ' each .sdf file on to SQLite through Mono.Data.Sqlite: one .sdf is one SQLite database file.
 ' The statements those jobs send are read as SQL Server Compact reads them: IDENTITY(1,1) keys,
 ' + joining strings, and the functions STR, DATEPART and CONVERT.
