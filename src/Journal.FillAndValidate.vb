@@ -408,7 +408,7 @@ Partial Public Class Journal
         '//--------------------------------
         With grdDetails
 
-            AddBtnColumns(grdDetails, 0, "grdBtnAccount", "Account", "...", 60)
+            AddBtnColumns(grdDetails, ColBtnAccount, "grdBtnAccount", "Account", "...", 60)
 
             AddBtnColumns(grdDetails, grdDetails.ColumnCount - 1, "grdBtnDelete", "", "x", 20)
 
@@ -434,7 +434,7 @@ Partial Public Class Journal
 
             '//'TypeNo', 'Type'
             '//----------------------------------
-            AddComboBoxColumns(grdDetails, 3, "TypeNo", "Type", DTReference, "No", "Type", 70)
+            AddComboBoxColumns(grdDetails, ColCboType, "TypeNo", "Type", DTReference, "No", "Type", 70)
 
             Dim Adp As SqlDataAdapter
             Adp = New SqlDataAdapter("SELECT CurrNo, CurrSymb FROM Currencys ORDER BY CurrNo;", objConn)
@@ -449,7 +449,7 @@ Partial Public Class Journal
 
             '//   'CurrNo', 'CurrSymb'
             '//----------------------------------
-            AddComboBoxColumns(grdDetails, 5, "CurrNo", "Currency", DTCurrs, "CurrNo", "CurrSymb", 60)
+            AddComboBoxColumns(grdDetails, ColCboCurrNo, "CurrNo", "Currency", DTCurrs, "CurrNo", "CurrSymb", 60)
 
             ' The space left after the fixed columns, kept at 100 or more, is split between
             ' Description and Account No. Example: a width of 800 gives 780 − 510 = 270, so each
