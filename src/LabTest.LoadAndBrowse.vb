@@ -249,7 +249,7 @@ Partial Public Class LabTest
     End Sub
     Private Sub ArrangeColumns()
         grdDetails.DataSource = DTTestDetails
-        AddBtnColumns(grdDetails, 0, "grdBtnStock", "Stock", "Note", 40)
+        AddBtnColumns(grdDetails, ColBtnStock, "grdBtnStock", "Stock", "Note", 40)
         AddBtnColumns(grdDetails, ColBtnDelete, "grdBtnDel", "", "x", 20)
         ' Entry 0 is a blank, so lines without a result show an empty cell.
         Dim DATypeNo As SqlDataAdapter = New SqlDataAdapter( _
@@ -266,7 +266,7 @@ Partial Public Class LabTest
         Try
             DATypeNo.Fill(DTTypeNo)
             ' If this query fails, the grid has no result combo column.
-            AddComboBoxColumns(grdDetails, 5, "TypeNo", "TypeNo", DTTypeNo, "TypeNo", "TypeName", 60)
+            AddComboBoxColumns(grdDetails, ColCboType, "TypeNo", "TypeNo", DTTypeNo, "TypeNo", "TypeName", 60)
         Catch ex As SqlException
             MsgBox(ex.Message)
         End Try
