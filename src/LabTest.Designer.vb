@@ -169,7 +169,7 @@ Partial Class LabTest
         '
         Me.lblGlobalDisc.AutoSize = True
         Me.lblGlobalDisc.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblGlobalDisc.Location = New System.Drawing.Point(-1, ColBtnDelete)
+        Me.lblGlobalDisc.Location = New System.Drawing.Point(-1, 14)
         Me.lblGlobalDisc.Name = "lblGlobalDisc"
         Me.lblGlobalDisc.Size = New System.Drawing.Size(87, 16)
         Me.lblGlobalDisc.TabIndex = 299
