@@ -64,8 +64,7 @@ Partial Public Class Journal
                 ' are written.
                 .ExecuteNonQuery()
             Catch ex As SqlException
-                Dim myerror As SqlException = ex
-                MsgBox(myerror.Message)
+                MsgBox(ex.Message)
                 objTrans.Rollback()
                 AlvetraClass.objConn.Close()
                 Return
@@ -106,8 +105,7 @@ Partial Public Class Journal
                             .ExecuteNonQuery()
 
                         Catch ex As SqlException
-                            Dim myerror As SqlException = ex
-                            MsgBox(myerror.Message)
+                            MsgBox(ex.Message)
                             objTrans.Rollback()
                             AlvetraClass.objConn.Close()
                             Return
@@ -375,8 +373,7 @@ Partial Public Class Journal
                     AlvetraClass.objConn.Open()
                     .ExecuteNonQuery()
                 Catch ex As SqlException
-                    Dim myerror As SqlException = ex
-                    MsgBox(myerror.Message)
+                    MsgBox(ex.Message)
                     AlvetraClass.objConn.Close()
                     Exit Sub
                 End Try
@@ -519,8 +516,7 @@ Partial Public Class Journal
                 Try
                     .Fill(DTAcc)
                 Catch ex As SqlException
-                    Dim myerror As SqlException = ex
-                    MsgBox(myerror.Message)
+                    MsgBox(ex.Message)
                 End Try
             End With
 
