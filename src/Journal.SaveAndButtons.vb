@@ -166,7 +166,7 @@ Partial Public Class Journal
 
             ' The number is looked up within the year of the date and only among vouchers whose
             ' JnvRef is 0 or NULL.
-            txtInvNo.Text = AlvetraClass.FillInvAutoNbr("JnvTitle", "JnvNo", "JnvYear", CInt(txtDate.Value.Year), AlvetraClass.objConn, " AND COALESCE(JnvRef,0) = 0 ")
+            txtInvNo.Text = AlvetraClass.FillInvAutoNbr("JnvTitle", "JnvNo", "JnvYear", txtDate.Value.Year, AlvetraClass.objConn, " AND COALESCE(JnvRef,0) = 0 ")
             txtInvYear.Text = txtDate.Value.Year
 
             If ckCopyJournal.Checked = False Then
@@ -205,7 +205,7 @@ Partial Public Class Journal
         ElseIf btnNew.Tag = 1 Then
 
             ' Dates on or before the lock date are refused, checked before any other validation.
-            If CDate(txtDate.Value.Date) <= AlvetraClass.pLockDate Then
+            If txtDate.Value.Date <= AlvetraClass.pLockDate Then
                 MsgBox("The selected date is locked, you can not use it! " & vbNewLine & "Please select different date.", MsgBoxStyle.Information, "Attention!")
                 Exit Sub
             End If
@@ -216,7 +216,7 @@ Partial Public Class Journal
 
             ' The number is fetched again just before saving, so it follows the year of the date
             ' finally chosen.
-            txtInvNo.Text = AlvetraClass.FillInvAutoNbr("JnvTitle", "JnvNo", "JnvYear", CInt(txtDate.Value.Year), AlvetraClass.objConn, " AND COALESCE(JnvRef,0) = 0 ")
+            txtInvNo.Text = AlvetraClass.FillInvAutoNbr("JnvTitle", "JnvNo", "JnvYear", txtDate.Value.Year, AlvetraClass.objConn, " AND COALESCE(JnvRef,0) = 0 ")
             txtInvYear.Text = txtDate.Value.Year
             SaveJournal(True)
             If Not JournalSaved Then Exit Sub
@@ -306,7 +306,7 @@ Partial Public Class Journal
 
         ElseIf btnModify.Tag = 1 Then
 
-            If CDate(txtDate.Value.Date) <= AlvetraClass.pLockDate Then
+            If txtDate.Value.Date <= AlvetraClass.pLockDate Then
                 MsgBox("The selected date is locked, you can not use it! " & vbNewLine & "Please select different date.", MsgBoxStyle.Information, "Attention!")
                 Exit Sub
             End If
