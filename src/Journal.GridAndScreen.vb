@@ -370,16 +370,14 @@ Partial Public Class Journal
         End With
         pReport = New CrJournal
         With pReport.ReportDefinition
-            ' Each report object is fetched by its key, so debit boxes get the debit totals
-            ' whatever the local variable is called.
-            Dim txtTotCredit1 As CrystalDecisions.CrystalReports.Engine.TextObject = .ReportObjects.Item("txtTotDebit1")
-            txtTotCredit1.Text = txtTotDebitLL.Text
-            Dim txtTotCredit2 As CrystalDecisions.CrystalReports.Engine.TextObject = .ReportObjects.Item("txtTotDebit2")
-            txtTotCredit2.Text = txtTotDebitUS.Text
-            Dim txtTotDebit1 As CrystalDecisions.CrystalReports.Engine.TextObject = .ReportObjects.Item("txtTotCredit1")
-            txtTotDebit1.Text = txtTotCreditLL.Text
-            Dim txtTotDebit2 As CrystalDecisions.CrystalReports.Engine.TextObject = .ReportObjects.Item("txtTotCredit2")
-            txtTotDebit2.Text = txtTotCreditUS.Text
+            Dim txtTotDebit1 As CrystalDecisions.CrystalReports.Engine.TextObject = .ReportObjects.Item("txtTotDebit1")
+            txtTotDebit1.Text = txtTotDebitLL.Text
+            Dim txtTotDebit2 As CrystalDecisions.CrystalReports.Engine.TextObject = .ReportObjects.Item("txtTotDebit2")
+            txtTotDebit2.Text = txtTotDebitUS.Text
+            Dim txtTotCredit1 As CrystalDecisions.CrystalReports.Engine.TextObject = .ReportObjects.Item("txtTotCredit1")
+            txtTotCredit1.Text = txtTotCreditLL.Text
+            Dim txtTotCredit2 As CrystalDecisions.CrystalReports.Engine.TextObject = .ReportObjects.Item("txtTotCredit2")
+            txtTotCredit2.Text = txtTotCreditUS.Text
             Dim txtDiff1 As CrystalDecisions.CrystalReports.Engine.TextObject = .ReportObjects.Item("txtDiff1")
             txtDiff1.Text = txtDifferenceLL.Text
             Dim txtDiff2 As CrystalDecisions.CrystalReports.Engine.TextObject = .ReportObjects.Item("txtDiff2")
