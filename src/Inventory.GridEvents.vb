@@ -38,8 +38,7 @@ Partial Public Class Inventory
                                     pSearchForStockValues(Me, "Sale", grdDetails, txtRate.Text, pProdNumber, Sale.ckBxWSale.Checked, StockList.txtSearch, Sale, Items, StockList)
                                 Else
                                     MsgBox("You should select Inventory first")
-                                    Dim MyTestString As String = ""
-                                    pProdNumber = MyTestString
+                                    pProdNumber = ""
                                     Exit Sub
                                 End If
 
