@@ -184,7 +184,7 @@ Partial Public Class ListofSale
                 End If
             Next
             ' A txtRate of 0 throws DivideByZeroException here.
-            dTotalCollections = CDec(dTotalTotalAmount / CDec(txtRate.Text))
+            dTotalCollections = dTotalTotalAmount / CDec(txtRate.Text)
 
             ' The label is cleared when there are no collections, or when they add up to zero.
             If dTotalTotalAmount <> 0 Then
@@ -383,7 +383,7 @@ Partial Public Class ListofSale
             Next
             ' txtRate must be a non-zero number. Empty or non-numeric text throws in CDec, and
             ' zero throws DivideByZeroException.
-            dTotalCollections = CDec(dTotalTotalAmount / CDec(txtRate.Text))
+            dTotalCollections = dTotalTotalAmount / CDec(txtRate.Text)
 
             If dTotalTotalAmount <> 0 Then
                 lblTotCollections.Text = "Total Collections: " & dTotalCollections.ToString("n2")
