@@ -60,7 +60,7 @@ Partial Public Class ListofSale
         End Try
 
         DtSortOrder = ""
-        Dim asc As Boolean = False
+        Dim blnDescending As Boolean = False
         ' With an empty view or no sort, the label is left unchanged and an empty string is
         ' returned.
         If SortedColumnName.Length Then
@@ -70,9 +70,8 @@ Partial Public Class ListofSale
             Dim TypeOfColumn As String = ""
             If SortedColumnName.Contains("DESC") Then
                 SortedColumnName = SortedColumnName.Replace(" DESC", "")
-                ' asc is True when the view is sorted descending. The returned text keeps the "
-                ' DESC" suffix, so "[Sales%] DESC" returns "Sales% DESC".
-                asc = True
+                ' The returned text keeps the " DESC" suffix, so "[Sales%] DESC" returns "Sales% DESC".
+                blnDescending = True
                 ' The sort name must match a grid column name, or this lookup fails.
                 TypeOfColumn = grdListSale.Columns(SortedColumnName).ValueType.ToString
                 If TypeOfColumn = "System.Decimal" Or TypeOfColumn = "System.Int32" Then
@@ -92,7 +91,7 @@ Partial Public Class ListofSale
             lblPercentOfReport.Text = "% of Report Sorted By: " & SortedColumnName & DtSortOrder
         End If
 
-        If asc Then
+        If blnDescending Then
             Return SortedColumnName & " DESC"
         Else
             Return SortedColumnName
