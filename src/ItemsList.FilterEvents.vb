@@ -351,7 +351,7 @@ Partial Public Class ItemsList
             ' The report receives the view's rows and its sort, so it matches what the grid shows.
             Dim dt As DataTable = DV.ToTable()
 
-            FillReportData(pReport, dt, pDTConfig.Rows(0).Item("LaserPrinter"), 0, 0, True, True, False, DV.Sort.ToString())
+            FillReportData(pReport, dt, pDTConfig.Rows(0).Item("LaserPrinter"), 0, 0, True, True, False, DV.Sort)
         ElseIf btnPrint.Text = "&Modify" Then
             PanelAdSearch.Enabled = False
             btnViewDetails.Enabled = False
