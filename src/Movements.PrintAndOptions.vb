@@ -290,7 +290,7 @@ Partial Public Class Movements
         ' Passing DV.Sort makes the printed rows follow the grid's current sort. DT and DV must
         ' already be filled by a load before Print is pressed. Printer choice comes from the first
         ' row of pDTConfig.
-        AlvetraClass.FillReportData(AlvetraClass.pReport, DT, AlvetraClass.pDTConfig.Rows(0).Item("LaserPrinter"), 0, 0, True, True, False, DV.Sort.ToString)
+        AlvetraClass.FillReportData(AlvetraClass.pReport, DT, AlvetraClass.pDTConfig.Rows(0).Item("LaserPrinter"), 0, 0, True, True, False, DV.Sort)
     End Sub
 
     ''' <summary>
