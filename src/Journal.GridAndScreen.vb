@@ -414,7 +414,7 @@ Partial Public Class Journal
             .intSelectTypeNo = 0
             .intSelectNo = 0
             ' Remarks are stored against this journal by number and year under type 15.
-            .intInvTypeNo = 15
+            .intInvTypeNo = pConstJournal
             .intInvNo = txtInvNo.Text
             .intInvYear = txtInvYear.Text
         End With
