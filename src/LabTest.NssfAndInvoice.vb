@@ -131,11 +131,11 @@ Partial Public Class LabTest
 
     Private Sub btnRemarks_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRemarks.Click
         With Remarks
-            .intSelectTypeNo = 5
+            .intSelectTypeNo = pConstClient
             ' CInt throws if the client, invoice number or year box holds no number.
             .intSelectNo = CInt(txtClientNo.Text)
 
-            .intInvTypeNo = 22
+            .intInvTypeNo = pConstLabTest
             .intInvNo = CInt(txtInvNo.Text)
             .intInvYear = CInt(txtInvYear.Text)
         End With
