@@ -333,7 +333,7 @@ Partial Public Class MainMenu
 
     Private Sub RemarksToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemarksToolStripMenuItem.Click
         With Remarks
-            .intSelectTypeNo = 1
+            .intSelectTypeNo = pConstOther
             .intSelectNo = 0
             .intInvTypeNo = 0
             .intInvNo = 0
