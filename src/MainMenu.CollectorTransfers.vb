@@ -288,20 +288,20 @@ Partial Public Class MainMenu
         If pInsertQtyZero = True Then
             selectQty = " 0 AS Qty "
         End If
-        Dim vValue0510 As String = ""
+        Dim strTrsQtySource As String = ""
         If CDbl(pCurrentConfig.Substring(36, 1)) = 0 Then
-            vValue0510 = "(SELECT TrsNo, TrsYear, ProdNumber, SUM(SumQuantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, 0 AS Sale, 0 AS PriceId " & _
+            strTrsQtySource = "(SELECT TrsNo, TrsYear, ProdNumber, SUM(SumQuantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, 0 AS Sale, 0 AS PriceId " & _
                             " FROM ViewSumQtyTrsD " & _
                             " GROUP BY TrsNo, TrsYear, ProdNumber, ExpDate, WareNo, Siz, Col) "
         Else
-            vValue0510 = "ViewSumQtyTrsD"
+            strTrsQtySource = "ViewSumQtyTrsD"
         End If
         Dim cmdTRS2 As New SqlClient.SqlCommand
         With cmdTRS2
             .Connection = objConn
             .CommandText = "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) " _
                     & "  SELECT a.ProdNumber, " & selectQty & ", a.ExpDate, a.WareNo, a.Siz, a.Col, a.Sale, a.PriceId, a.Sale FROM " _
-                    & " " & vValue0510 & " a LEFT OUTER JOIN Items b " _
+                    & " " & strTrsQtySource & " a LEFT OUTER JOIN Items b " _
                     & "      ON a.ProdNumber = b.IteNo AND COALESCE (a.ExpDate, 0) = COALESCE (b.IteExpdate, 0) " _
                     & "      AND a.WareNo = b.IteWare AND a.Siz = b.IteSiz AND a.Col = b.IteCol AND a.PriceId = b.PriceId WHERE a.TrsNo = @InvNo AND a.TrsYear = @InvYear AND b.IteNo IS NULL "
             .Parameters.AddWithValue("@InvNo", pParamInvNo)
