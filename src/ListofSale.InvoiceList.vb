@@ -148,7 +148,6 @@ Partial Public Class ListofSale
                     ' giving one row per client name.
                     Dim strDate_ As String = ""
                     Dim strDate2_ As String = ""
-                    Dim strG0 As String
 
                     If RbtnAll.Checked = True Then
                         strDate_ = " Clients.ClientName AS Client, 0 AS Y, 0 AS M, NULL "
@@ -183,8 +182,6 @@ Partial Public Class ListofSale
                         "SELECT '' AS 'Sale Number', Client, BillDate AS 'Date and Time', " & _
                             "SUM(BillTotalTtc*LowRate) AS Total, SUM(TotalTht*LowRate) AS TotalTht, '' AS Currency, M AS BillNo, 0 AS BillYear, '' AS Station " & _
                             "FROM VAll GROUP BY Y, M, BillDate, Client ORDER BY Y, M, BillDate, Client "
-
-                    strG0 = .CommandText
 
                 End If
 
