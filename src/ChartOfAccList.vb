@@ -85,8 +85,8 @@ Public Class ChartOfAccList
     End Sub
 #End Region
 
-#Region "grdSupList_CellDoubleClick"
-    Private Sub grdSupList_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grd.CellDoubleClick
+#Region "grd_CellDoubleClick"
+    Private Sub grd_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grd.CellDoubleClick
         Me.Close()
     End Sub
 #End Region
@@ -97,8 +97,8 @@ Public Class ChartOfAccList
     End Sub
 #End Region
 
-#Region "grdSuppList_KeyDown"
-    Private Sub grdSupList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grd.KeyDown
+#Region "grd_KeyDown"
+    Private Sub grd_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grd.KeyDown
         If e.KeyCode = Keys.Return Then
             ' Marking the key handled stops the grid moving to the next row, which would change
             ' the returned account.
@@ -108,12 +108,12 @@ Public Class ChartOfAccList
     End Sub
 #End Region
 
-#Region "grdSuppList_KeyPress"
+#Region "grd_KeyPress"
     ''' <summary>
     ''' Keys typed in the grid go to the search box. Backspace is replayed there because it has no
     ''' character to append.
     ''' </summary>
-    Private Sub grdSupList_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grd.KeyPress
+    Private Sub grd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grd.KeyPress
         txtSearch.Focus()
         txtSearch.SelectionStart = txtSearch.TextLength
 
@@ -126,8 +126,8 @@ Public Class ChartOfAccList
     End Sub
 #End Region
 
-#Region "grdCustList_RowPrePaint"
-    Private Sub grdSupList_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles grd.RowPrePaint
+#Region "grd_RowPrePaint"
+    Private Sub grd_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles grd.RowPrePaint
         ' Runs on every row repaint, so pStrCode and pStrName always follow the selected row. Ok,
         ' Enter and double-click only close and return these values; Close clears them first.
         pStrCode = grd.SelectedCells(0).Value

@@ -15,7 +15,7 @@ Public Class CheckStat
     Dim DT2 As New DataTable
     Dim DV As DataView
 
-    Private Sub BankStat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CheckStat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         FillBank()
         lbltot.Text = ""
     End Sub

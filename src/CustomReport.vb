@@ -428,10 +428,10 @@ Public Class CustomReport
         End With
         setMyCursor(Me, False)
     End Sub
-    Private Sub AccStatement_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub CustomReport_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
     End Sub
 
-    Private Sub AccStatement_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CustomReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The status item added here is removed only in btnClose_Click. The form has no control
         ' box, so that button is the way out.
         MainMenu.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {MainMenu.MStatementofAccount})

@@ -777,7 +777,7 @@ Public Class DeliveryNote
         End If
     End Sub
 
-    Private Sub cboBillCurrency_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboCurrency.KeyDown
+    Private Sub cboCurrency_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboCurrency.KeyDown
         If e.KeyCode = Keys.Right Then
             grdDetails.Focus()
         ElseIf e.KeyCode = Keys.Left Then
@@ -788,7 +788,7 @@ Public Class DeliveryNote
         End If
     End Sub
 
-    Private Sub cboBillCurrency_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboCurrency.KeyPress
+    Private Sub cboCurrency_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboCurrency.KeyPress
         ' Every key is swallowed so typing cannot change the currency; Enter moves focus to the
         ' grid.
         e.Handled = True

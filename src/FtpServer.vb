@@ -6,7 +6,7 @@ Public Class FtpServer
     Dim strFtpUser As String = ""
     Dim strFtpPassword As String = ""
     Dim strFtpLink
-    Private Sub DownloadFile_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FtpServer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         txtServerIP.Text = AlvetraClass.pFtpDefaultAddress
         txtFtpLink.Text = "/Software_Updates"
         txtFtpUser.Text = AlvetraClass.pFtpDefaultLogin

@@ -1075,7 +1075,7 @@ Public Class GeneralLedger
 
     End Sub
 
-    Private Sub grdListCollect_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grd.CellDoubleClick
+    Private Sub grd_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grd.CellDoubleClick
         ' The Journals view has no JnvNo column, so double-click does nothing there. Hidden
         ' columns can still be read for the lookup.
         If grd.CurrentRow Is Nothing OrElse Not grd.Columns.Contains("JnvNo") Then Exit Sub

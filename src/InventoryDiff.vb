@@ -548,7 +548,7 @@ Public Class InventoryDiff
 
   End Sub
 
-  Private Sub RBtnInventory_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RBtnUnprocessed.CheckedChanged
+  Private Sub RBtnUnprocessed_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RBtnUnprocessed.CheckedChanged
     ' Unprocessed queries ignore the difference filter.
     If RBtnUnprocessed.Checked = True Then
       cboDiffQty.Enabled = False
