@@ -55,16 +55,16 @@ Public Class FtpServer
         WebsiteTree.Nodes.Clear()
         Dim FtpList As New List(Of String)
         Dim DateTime As String
-        Dim FileSize As String
+        Dim FileName As String
         FtpList = AlvetraClass.GetWebsiteFiles(strPath, strFtpUser, strFtpPassword)
         For Each file In FtpList
             ' Each listing line is read by fixed columns: date at 1-17, size at 17-38, name from
-            ' 39 on. A line shorter than 39 characters throws. FileSize holds the name.
-            FileSize = file.Substring(39, file.Length - 39)
+            ' 39 on. A line shorter than 39 characters throws.
+            FileName = file.Substring(39, file.Length - 39)
             DateTime = file.Substring(1, 17)
             If file.Contains("<DIR>") Then
                 'Key, text, image index, and selected image index
-                Dim newNode As TreeNode = WebsiteTree.Nodes.Add(FileSize, FileSize, 1, 0)
+                Dim newNode As TreeNode = WebsiteTree.Nodes.Add(FileName, FileName, 1, 0)
                 ' Tag 1 marks a folder, and only such nodes are listed on double-click.
                 newNode.Tag = 1
 
@@ -73,7 +73,7 @@ Public Class FtpServer
                 ' This is an implicit String-to-Long conversion. A blank or non-numeric size
                 ' column, or a size above Long.MaxValue, throws.
                 intSize = file.Substring(17, 22)
-                Dim newNode As TreeNode = WebsiteTree.Nodes.Add(FileSize, FileSize & "          " & ConvertFromBytes(intSize) & "     " & DateTime, 2, 2)
+                Dim newNode As TreeNode = WebsiteTree.Nodes.Add(FileName, FileName & "          " & ConvertFromBytes(intSize) & "     " & DateTime, 2, 2)
                 newNode.Tag = 0
 
             End If
@@ -107,21 +107,21 @@ Public Class FtpServer
         AlvetraClass.setMyCursor(Me, True)
         Dim FtpList As New List(Of String)
         Dim DateTime As String
-        Dim FileSize As String
+        Dim FileName As String
         ' Lists txtLink.Text, the path AfterSelect built for the clicked node.
         FtpList = AlvetraClass.GetWebsiteFiles(txtLink.Text, strFtpUser, strFtpPassword)
         For Each file In FtpList
-            FileSize = file.Substring(39, file.Length - 39)
+            FileName = file.Substring(39, file.Length - 39)
             DateTime = file.Substring(1, 17)
             If file.Contains("<DIR>") Then
                 'Key, text, image index, and selected image index
-                Dim newNode As TreeNode = WebsiteTree.SelectedNode.Nodes.Add(FileSize, FileSize, 1, 0)
+                Dim newNode As TreeNode = WebsiteTree.SelectedNode.Nodes.Add(FileName, FileName, 1, 0)
                 newNode.Tag = 1
 
             Else
                 Dim intSize As Long
                 intSize = file.Substring(17, 22)
-                Dim newNode As TreeNode = WebsiteTree.SelectedNode.Nodes.Add(FileSize, FileSize & "          " & ConvertFromBytes(intSize) & "     " & DateTime, 2, 2)
+                Dim newNode As TreeNode = WebsiteTree.SelectedNode.Nodes.Add(FileName, FileName & "          " & ConvertFromBytes(intSize) & "     " & DateTime, 2, 2)
                 newNode.Tag = 0
 
             End If
