@@ -144,7 +144,7 @@ Public Class Backup
 
         End With
 
-        Dim blnFtpUploadComplete As Boolean = False
+        Dim blnFtpUploadFailed As Boolean = False
         If blnCloseForm Then
             If rbtnOnline.Checked Then
                 setMyCursor(Me, True)
@@ -153,12 +153,12 @@ Public Class Backup
                     CreateDirectoryFTP(pFtpDefaultAddress & "/Software_Updates/" & Application.ProductName & "/backup/" & pDatabaseName.ToLower, pFtpDefaultLogin, pFtpDefaultPassword)
                 End If
 
-                SoftwareConfig.UploadFileToServer(pFtpDefaultAddress & "/Software_Updates/" & Application.ProductName & "/backup/" & pDatabaseName.ToLower, pFtpDefaultLogin, pFtpDefaultPassword, BackupPath, True, False, blnFtpUploadComplete)
+                SoftwareConfig.UploadFileToServer(pFtpDefaultAddress & "/Software_Updates/" & Application.ProductName & "/backup/" & pDatabaseName.ToLower, pFtpDefaultLogin, pFtpDefaultPassword, BackupPath, True, False, blnFtpUploadFailed)
 
                 setMyCursor(Me, False)
             End If
 
-            If blnFtpUploadComplete Then
+            If blnFtpUploadFailed Then
                 MsgBox("Error! Backup Operation did not Complete", MsgBoxStyle.Critical, "Error")
             Else
                 MsgBox("Backup Operation Complete", MsgBoxStyle.Information, "Complete")
