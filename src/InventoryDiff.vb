@@ -631,12 +631,12 @@ Public Class InventoryDiff
       ' title ends the transfer, otherwise the next still runs. The result is a title, its detail lines with Quantity 0, and InvItems rows
       ' with IteQty 0 and IteQtyOld set to the system quantity, so every such product counts as
       ' fully missing.
-      Dim intIteration As Integer = FillInvAutoNbr("InvTitle", "InvNo", "InvYear", Now.Year, objConn, "")
+      Dim intInvNo As Integer = FillInvAutoNbr("InvTitle", "InvNo", "InvYear", Now.Year, objConn, "")
       Dim objCmd As New SqlCommand
       With objCmd
         .Connection = objConn
         With .Parameters
-          .AddWithValue("@InvNo", intIteration)
+          .AddWithValue("@InvNo", intInvNo)
           .AddWithValue("@InvYear", Now.Year)
           .AddWithValue("@InventoryNo", cboInventory.SelectedValue)
           .AddWithValue("@InvWareNo", cboWarehouse.SelectedValue)
