@@ -17,7 +17,7 @@ Public Class ClientInfo
     ''' statement runs on its own, so a failed insert is reported and the loop still goes on to the
     ''' next row.
     ''' </summary>
-    Private Sub SaveGrdgrdDiseases()
+    Private Sub SaveGrdDiseases()
         Dim Com As New SqlCommand
         Com.Connection = objConn
         ' Close before Open so the connection opens whatever state it was left in.
@@ -382,7 +382,7 @@ Public Class ClientInfo
 
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        SaveGrdgrdDiseases()
+        SaveGrdDiseases()
         ' The history text only goes back to the Clients form. This form itself writes only the
         ' disease links.
         Clients.txtHistory.Text = Me.txtHistory.Text
