@@ -28,53 +28,53 @@ Public Class GeneralLedger
                 .Columns.Add("Type", System.Type.GetType("System.String"))
             End If
             If .Rows.Count = 0 Then
-                Dim rFuAddr0 As DataRow = .NewRow
-                rFuAddr0(0) = "1" : rFuAddr0(1) = "General Journal"
-                .Rows.Add(rFuAddr0)
+                Dim drType As DataRow = .NewRow
+                drType(0) = "1" : drType(1) = "General Journal"
+                .Rows.Add(drType)
 
-                rFuAddr0 = .NewRow
-                rFuAddr0(0) = "2" : rFuAddr0(1) = "Sales Receipts"
-                .Rows.Add(rFuAddr0)
+                drType = .NewRow
+                drType(0) = "2" : drType(1) = "Sales Receipts"
+                .Rows.Add(drType)
 
-                rFuAddr0 = .NewRow
-                rFuAddr0(0) = "3" : rFuAddr0(1) = "Invoice"
-                .Rows.Add(rFuAddr0)
+                drType = .NewRow
+                drType(0) = "3" : drType(1) = "Invoice"
+                .Rows.Add(drType)
 
-                rFuAddr0 = .NewRow
-                rFuAddr0(0) = "4" : rFuAddr0(1) = "Credit Notes"
-                .Rows.Add(rFuAddr0)
+                drType = .NewRow
+                drType(0) = "4" : drType(1) = "Credit Notes"
+                .Rows.Add(drType)
 
-                rFuAddr0 = .NewRow
-                rFuAddr0(0) = "5" : rFuAddr0(1) = "Receive Payments"
-                .Rows.Add(rFuAddr0)
+                drType = .NewRow
+                drType(0) = "5" : drType(1) = "Receive Payments"
+                .Rows.Add(drType)
 
-                rFuAddr0 = .NewRow
-                rFuAddr0(0) = "6" : rFuAddr0(1) = "Bill"
-                .Rows.Add(rFuAddr0)
+                drType = .NewRow
+                drType(0) = "6" : drType(1) = "Bill"
+                .Rows.Add(drType)
 
-                rFuAddr0 = .NewRow
-                rFuAddr0(0) = "7" : rFuAddr0(1) = "Credit"
-                .Rows.Add(rFuAddr0)
+                drType = .NewRow
+                drType(0) = "7" : drType(1) = "Credit"
+                .Rows.Add(drType)
 
-                rFuAddr0 = .NewRow
-                rFuAddr0(0) = "8" : rFuAddr0(1) = "Pay Bills"
-                .Rows.Add(rFuAddr0)
+                drType = .NewRow
+                drType(0) = "8" : drType(1) = "Pay Bills"
+                .Rows.Add(drType)
 
-                rFuAddr0 = .NewRow
-                rFuAddr0(0) = "9" : rFuAddr0(1) = "Expenses"
-                .Rows.Add(rFuAddr0)
+                drType = .NewRow
+                drType(0) = "9" : drType(1) = "Expenses"
+                .Rows.Add(drType)
 
-                rFuAddr0 = .NewRow
-                rFuAddr0(0) = "10" : rFuAddr0(1) = "Bank D\W"
-                .Rows.Add(rFuAddr0)
+                drType = .NewRow
+                drType(0) = "10" : drType(1) = "Bank D\W"
+                .Rows.Add(drType)
 
-                rFuAddr0 = .NewRow
-                rFuAddr0(0) = "11" : rFuAddr0(1) = "Opening"
-                .Rows.Add(rFuAddr0)
+                drType = .NewRow
+                drType(0) = "11" : drType(1) = "Opening"
+                .Rows.Add(drType)
 
-                rFuAddr0 = .NewRow
-                rFuAddr0(0) = "12" : rFuAddr0(1) = "Assets"
-                .Rows.Add(rFuAddr0)
+                drType = .NewRow
+                drType(0) = "12" : drType(1) = "Assets"
+                .Rows.Add(drType)
             End If
         End With
         With cboJnvType
