@@ -131,15 +131,15 @@ Public Class Accounts
         End With
     End Sub
 
-    Private Sub CheckForDuplicateDate()
+    Private Sub CheckForDuplicateAccNumber()
         DT1.Clear()
         With DA1
             .SelectCommand = New SqlClient.SqlCommand
             With .SelectCommand
                 .Connection = objConn
-                ' Despite the method name, this looks for another account of the same bank with
-                ' the same account number. Excluding the current AccNo keeps an edited record from
-                ' matching itself. Callers read the result from DT1.Rows.Count.
+                ' This looks for another account of the same bank with the same account number.
+                ' Excluding the current AccNo keeps an edited record from matching itself. Callers
+                ' read the result from DT1.Rows.Count.
                 .CommandText = "Select AccNumber From BankAcc WHERE  " & _
                                "BankNo = @BankNo AND AccNumber = @AccNumber AND AccNo <> @AccNo "
                 .Parameters.AddWithValue("@BankNo", Currency.txtCurrNo.Text)
@@ -246,7 +246,7 @@ Public Class Accounts
                 MessageBox.Show("Account Number Can Not Be Empty")
                 txtAccNumber.Focus()
             Else
-                CheckForDuplicateDate()
+                CheckForDuplicateAccNumber()
                 If DT1.Rows.Count <> 0 Then
                     MessageBox.Show("Account Number Already Existing Select Other Account", "Attention!")
                 Else
@@ -335,7 +335,7 @@ Public Class Accounts
                 txtAccNumber.Focus()
                 Exit Sub
             Else
-                CheckForDuplicateDate()
+                CheckForDuplicateAccNumber()
                 ' On a duplicate the form stays in edit mode, so the user can correct the number
                 ' and save again.
                 If DT1.Rows.Count <> 0 Then
