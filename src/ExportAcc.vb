@@ -31,7 +31,7 @@ Public Class ExportAcc
   ''' and the new value stays for as long as the form lives.
   ''' </summary>
   Dim OtherDb As String = "VaioDB.dbo"
-  Dim Strt As String
+  Dim StrCountTable As String
   Dim StrDB As String = "VaioDB"
 
   Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport.Click
@@ -690,8 +690,8 @@ Public Class ExportAcc
 
   ''' <summary>
   ''' This writes a row-count snapshot of every table in the database typed in txtDB into the table
-  ''' named by Strt. When Strt is RowsCount2, it then lists the tables whose counts differ from
-  ''' RowsCount1, so Before has to run first.
+  ''' named by StrCountTable. When StrCountTable is RowsCount2, it then lists the tables whose counts
+  ''' differ from RowsCount1, so Before has to run first.
   ''' </summary>
   Private Sub SelectCountAllTables()
     StrDB = txtDB.Text
@@ -702,12 +702,12 @@ Public Class ExportAcc
       .SelectCommand = New SqlCommand
       .SelectCommand.Connection = objConn
       ' Each batch begins with USE because the connection is closed between batches and a pooled
-      ' connection is reset to its default database. Strt is inserted unquoted, so it must stay
-      ' one of the two fixed names set by btnBefore and btnAfter. The snapshot tables are left out
-      ' of the list so they do not count themselves.
+      ' connection is reset to its default database. StrCountTable is inserted unquoted, so it must
+      ' stay one of the two fixed names set by btnBefore and btnAfter. The snapshot tables are left
+      ' out of the list so they do not count themselves.
       .SelectCommand.CommandText = "USE [" & StrDB.Replace("]", "]]") & "] IF EXISTS (SELECT Name FROM sys.tables WHERE Name = '" & _
-                                    Strt & "') BEGIN  DELETE FROM " & Strt & _
-                                    "; END ELSE BEGIN  CREATE TABLE " & Strt & " (TableName VARCHAR(50) NOT NULL, " & _
+                                    StrCountTable & "') BEGIN  DELETE FROM " & StrCountTable & _
+                                    "; END ELSE BEGIN  CREATE TABLE " & StrCountTable & " (TableName VARCHAR(50) NOT NULL, " & _
                                     "TableId BIGINT NOT NULL, RowsNbr INT NOT NULL); END " & _
                                     "SELECT Name FROM sys.tables WHERE Name NOT IN ('RowsCount1','RowsCount2') "
       Try
@@ -727,7 +727,7 @@ Public Class ExportAcc
       With MyCommand
         .Connection = objConn
         .CommandText = "USE [" & StrDB.Replace("]", "]]") & "] " & _
-                       "INSERT INTO " & Strt & " (TableName, TableId, RowsNbr) " & _
+                       "INSERT INTO " & StrCountTable & " (TableName, TableId, RowsNbr) " & _
                         "SELECT Name, object_id, " & _
                        "(SELECT COUNT(*) AS C FROM [" & TblName.Replace("]", "]]") & "]) AS RowsNbr " & _
                        "FROM sys.tables " & _
@@ -742,7 +742,7 @@ Public Class ExportAcc
       End With
     Next
     objConn.Close()
-    If Strt = "RowsCount2" Then
+    If StrCountTable = "RowsCount2" Then
       With DA
         .SelectCommand = New SqlCommand
         .SelectCommand.Connection = objConn
@@ -799,12 +799,12 @@ Public Class ExportAcc
 
   Private Sub btnBefore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBefore.Click
     ' RowsCount1 is the baseline snapshot that After compares against.
-    Strt = "RowsCount1"
+    StrCountTable = "RowsCount1"
     SelectCountAllTables()
   End Sub
 
   Private Sub btnAfter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAfter.Click
-    Strt = "RowsCount2"
+    StrCountTable = "RowsCount2"
     SelectCountAllTables()
   End Sub
 
