@@ -761,11 +761,11 @@ Public Class ExportQuickBook
         End With
         PrgsBar.Visible = True
 
-        Dim StrC As Boolean
+        Dim blnFileExists As Boolean
         ' Any existing file is deleted so each run starts fresh. If the delete fails, for instance
         ' because another program holds the file, nothing is written.
-        StrC = My.Computer.FileSystem.FileExists("C:\QuickBooks\Import\Import.iif")
-        If StrC = True Then
+        blnFileExists = My.Computer.FileSystem.FileExists("C:\QuickBooks\Import\Import.iif")
+        If blnFileExists = True Then
             Try
                 My.Computer.FileSystem.DeleteFile("C:\QuickBooks\Import\Import.iif")
             Catch ex As Exception
