@@ -617,7 +617,7 @@ Public Class ImportSoftData
         Application.DoEvents()
 
         'Import Soft Items to Stock Table
-        Dim strMigraeItm As String = "IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'SoftItm') AND type in (N'U')) BEGIN DELETE FROM Stock; INSERT INTO Stock (ProdNumber, ProdName, ProdType, SupNo, CountryNo, BrandNo, DosageNo, WtVolNo, InsideNo, NSSF, AvgCost, AvgCostCurr, LastCost, LastCostCurr, Discount, " _
+        Dim strMigrateItm As String = "IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'SoftItm') AND type in (N'U')) BEGIN DELETE FROM Stock; INSERT INTO Stock (ProdNumber, ProdName, ProdType, SupNo, CountryNo, BrandNo, DosageNo, WtVolNo, InsideNo, NSSF, AvgCost, AvgCostCurr, LastCost, LastCostCurr, Discount, " _
                     & "                   CDiscount, Vat, Sale, SaleCurr, QtyMin, QtyAvg, QtyMax, ProdBarcode, IntroDate, WSale, WSaleCurr, Contra, ContraName, ProdLocation, ZoneNo, BinNo, Production, " _
                     & "                   PrintBarc, Units, ProdPicture1, ProdIsDisc) " _
                     & " SELECT a.NewCode+100000 AS ProdNumber, " _
@@ -643,7 +643,7 @@ Public Class ImportSoftData
         ' the US columns, but Sale and WSale always come from itm_prcll with currency 1. itm_para
         ' 0 maps to Type 1 (Medicals) and anything else to Type 2 (Para Medicals), matching the
         ' Type rows written next.
-        ExecuteQuery(strMigraeItm, "Migrate Stock", 0, 0)
+        ExecuteQuery(strMigrateItm, "Migrate Stock", 0, 0)
         ProgressBar1.Value += 1
         Application.DoEvents()
 
@@ -671,42 +671,42 @@ Public Class ImportSoftData
         Application.DoEvents()
 
         'Import Soft Laboratoired to Brand Table
-        Dim srtMigrateLabo As String = "IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'SoftLabo') AND type in (N'U')) BEGIN " _
+        Dim strMigrateLabo As String = "IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'SoftLabo') AND type in (N'U')) BEGIN " _
                  & "DELETE FROM Brands; " _
                  & "INSERT INTO Brands (BrandNo, BrandName, ManufNo) " _
                  & "                     SELECT NewCode AS BrandNo, LTRIM(RTRIM(REPLACE(REPLACE(dbo.fnInitCap(lab_nam),'è','e'),'é','e'))) AS BrandName, 0 AS ManufNo FROM SoftLabo " _
                  & "END; "
-        ExecuteQuery(srtMigrateLabo, "Migrate Brands", 0, 0)
+        ExecuteQuery(strMigrateLabo, "Migrate Brands", 0, 0)
         ProgressBar1.Value += 1
         Application.DoEvents()
 
         'Import Soft Family to Form Table
-        Dim srtMigrateFam As String = "IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'SoftFamily') AND type in (N'U')) BEGIN " _
+        Dim strMigrateFam As String = "IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'SoftFamily') AND type in (N'U')) BEGIN " _
                  & "DELETE FROM Form; " _
                  & "INSERT INTO Form (FormNo, FormName) " _
                  & "                     SELECT NewCode AS FormNo, LTRIM(RTRIM(REPLACE(REPLACE(dbo.fnInitCap(fam_nam),'è','e'),'é','e'))) AS FormName FROM SoftFamily " _
                  & "END; "
-        ExecuteQuery(srtMigrateFam, "Migrate Form", 0, 0)
+        ExecuteQuery(strMigrateFam, "Migrate Form", 0, 0)
         ProgressBar1.Value += 1
         Application.DoEvents()
 
         'Import Soft Category to WeightVol Table
-        Dim srtMigrateFWtVol As String = "IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'SoftCategory') AND type in (N'U')) BEGIN " _
+        Dim strMigrateFWtVol As String = "IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'SoftCategory') AND type in (N'U')) BEGIN " _
                  & "DELETE FROM WeightVol; " _
                  & "INSERT INTO WeightVol (VolNo, VolName, VolValue, VolCat) " _
                  & "                     SELECT NewCode AS FormNo, LTRIM(RTRIM(REPLACE(REPLACE(dbo.fnInitCap(cat_nam),'è','e'),'é','e'))) AS FormName, 1.00 AS VolValue, 1 AS VolCat FROM SoftCategory " _
                  & "END; "
-        ExecuteQuery(srtMigrateFWtVol, "Migrate WeightVol", 0, 0)
+        ExecuteQuery(strMigrateFWtVol, "Migrate WeightVol", 0, 0)
         ProgressBar1.Value += 1
         Application.DoEvents()
 
 
         'Import Soft Madein to Countries Table
-        Dim srtMigrateMadein As String = "IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'SoftMadein') AND type in (N'U')) BEGIN " _
+        Dim strMigrateMadein As String = "IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'SoftMadein') AND type in (N'U')) BEGIN " _
          & "DELETE FROM Countries; " _
          & "INSERT INTO Countries (CountNo, CountName, CurrNo) SELECT NewCode AS CountNo, LTRIM(RTRIM(REPLACE(REPLACE(dbo.fnInitCap(mad_nam),'è','e'),'é','e'))) AS CounName, 0 AS CurrNo FROM SoftMadein " _
          & "END; "
-        ExecuteQuery(srtMigrateMadein, "Migrate Countries", 0, 0)
+        ExecuteQuery(strMigrateMadein, "Migrate Countries", 0, 0)
         ProgressBar1.Value += 1
         Application.DoEvents()
 
@@ -732,7 +732,7 @@ Public Class ImportSoftData
         Application.DoEvents()
 
         'Import Soft expire to Items Table
-        Dim strMigrateIteMs As String = "IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'SoftExpiry') AND type in (N'U')) BEGIN " _
+        Dim strMigrateItems As String = "IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'SoftExpiry') AND type in (N'U')) BEGIN " _
                  & "DELETE FROM Items; " _
                  & "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) " _
                  & "SELECT b.NewCode+100000 AS IteNo, SUM(a.exp_qty) AS IteQty, " _
@@ -744,7 +744,7 @@ Public Class ImportSoftData
         ' Expiry quantities are summed per product, expiry month and price. A date such as
         ' 2017-03-15 becomes the text '3/01/2017', and years before 2000 become NULL. Expiry rows
         ' with no matching SoftItm are dropped.
-        ExecuteQuery(strMigrateIteMs, "Migrate Items", 0, 0)
+        ExecuteQuery(strMigrateItems, "Migrate Items", 0, 0)
         ProgressBar1.Value += 1
         Application.DoEvents()
 
@@ -853,7 +853,7 @@ Public Class ImportSoftData
             Exit Sub
         End If
 
-        Dim strMigramePrescription As String = "IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'SoftNSSF') AND type in (N'U')) BEGIN " _
+        Dim strMigratePrescription As String = "IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'SoftNSSF') AND type in (N'U')) BEGIN " _
                 & "DELETE FROM ProformaConfig; " _
                 & "DELETE FROM ProformaSkip; " _
                 & "DELETE FROM ProformaTitle; " _
@@ -861,7 +861,7 @@ Public Class ImportSoftData
                 & " INSERT INTO ProformaSkip (ProfNo, ProfYear, ProfDate, ProfUsed) " _
                 & " SELECT NSSFNo AS ProfNo, YEAR(NSSFDate) AS ProfYear, NSSFDate AS ProfDate, Used AS ProfUsed FROM SoftNSSF WHERE NSSFDate >= '" & strValue.Replace("'", "''") & "' " _
                 & " END; "
-        ExecuteQuery(strMigramePrescription, "Migrate NSSF Prescription", 0, 0)
+        ExecuteQuery(strMigratePrescription, "Migrate NSSF Prescription", 0, 0)
         ProgressBar1.Value += 1
         Application.DoEvents()
 
