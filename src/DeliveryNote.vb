@@ -662,7 +662,7 @@ Public Class DeliveryNote
     ''' as a product code and any other text opens the stock search.
     ''' </summary>
     Private Sub SearchForBarcodeOrCodeOrDesc()
-        Dim Counter As Integer
+        Dim intProdNumber As Integer
         Dim cmdFindBarcode As New SqlCommand
         With cmdFindBarcode
             .Connection = objConn
@@ -671,19 +671,19 @@ Public Class DeliveryNote
             objConn.Open()
             Try
             Try
-                ' ExecuteScalar returns Nothing when no row matches, and CInt of Nothing is 0. A
-                ' Counter of 0 therefore means not found.
-                Counter = CInt(.ExecuteScalar)
+                ' ExecuteScalar returns Nothing when no row matches, and CInt of Nothing is 0. An
+                ' intProdNumber of 0 therefore means not found.
+                intProdNumber = CInt(.ExecuteScalar)
             Catch ex As SqlException
             End Try
-            If Counter = 0 Then
+            If intProdNumber = 0 Then
                 .CommandText = "SELECT ProdNumber FROM Barcode WHERE Barcode = @Barcode "
                 Try
-                    Counter = CInt(.ExecuteScalar)
+                    intProdNumber = CInt(.ExecuteScalar)
                 Catch ex As SqlException
                 End Try
             End If
-            If Counter = 0 Then
+            If intProdNumber = 0 Then
                 Dim str As String = grdDetails.CurrentRow.Cells("Description").Value.ToString
                 If IsNumeric(str) And (str.Length = 12 Or str.Length = 13) Then
                     ' For example, "123456789012" becomes "123456".
@@ -691,7 +691,7 @@ Public Class DeliveryNote
                     .CommandText = "SELECT ProdNumber FROM Barcode WHERE ProdNumber = @UPCCode "
                     .Parameters.AddWithValue("@UPCCode", str)
                     Try
-                        Counter = CInt(.ExecuteScalar)
+                        intProdNumber = CInt(.ExecuteScalar)
                     Catch ex As SqlException
                     End Try
                 End If
@@ -700,10 +700,10 @@ Public Class DeliveryNote
                 objConn.Close()
             End Try
         End With
-        If Counter <> 0 Then
+        If intProdNumber <> 0 Then
             ' Writing the product number back raises CellValueChanged again, so the lookup reruns
             ' on the number. When no barcode matches it, the numeric branch loads the stock row.
-            grdDetails.CurrentRow.Cells("Description").Value = Counter
+            grdDetails.CurrentRow.Cells("Description").Value = intProdNumber
             SendKeys.Send("{DOWN}")
         Else
             Dim blnIsNumeric As Boolean = False
