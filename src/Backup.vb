@@ -37,10 +37,10 @@ Public Class Backup
             Dim vFileInfo As System.IO.FileInfo
             vFileInfo = My.Computer.FileSystem.GetFileInfo(strFileName)
             Dim bkNewName As String = System.IO.Path.GetFileNameWithoutExtension(strFileName)
-            If vFileInfo.Extension.ToString.ToLower = ".bak" Then
+            If vFileInfo.Extension.ToLower = ".bak" Then
                 If pDatabaseName.Length <= bkNewName.Length Then
                     If pDatabaseName.ToLower = bkNewName.ToLower.Substring(0, pDatabaseName.Length) Then
-                        strSelectCriteria &= "INSERT @BackupNames SELECT '" & vFileInfo.Name.ToString().Replace("'", "''") & "', '" & vFileInfo.LastWriteTime & "' "
+                        strSelectCriteria &= "INSERT @BackupNames SELECT '" & vFileInfo.Name.Replace("'", "''") & "', '" & vFileInfo.LastWriteTime & "' "
                         intBackupCount = intBackupCount + 1
                         Try
                             lstYears.Add(CInt(bkNewName.Substring(pDatabaseName.Length, bkNewName.Length - pDatabaseName.Length)))
@@ -876,10 +876,10 @@ Public Class Backup
                 Dim vFileInfo As System.IO.FileInfo
                 vFileInfo = My.Computer.FileSystem.GetFileInfo(strFileName)
                 If vFileInfo.Name.Length > pDatabaseName.Length Then
-                    If vFileInfo.Name.ToString.Substring(0, pDatabaseName.Length) = pDatabaseName Then
+                    If vFileInfo.Name.Substring(0, pDatabaseName.Length) = pDatabaseName Then
                         drNew = dtbNameDate.NewRow
-                        drNew.Item(0) = vFileInfo.Name.ToString()
-                        drNew.Item(1) = vFileInfo.Name.ToString() & " " & vFileInfo.LastWriteTime.ToString("dd/MM/yyyy hh:mm:ss tt")
+                        drNew.Item(0) = vFileInfo.Name
+                        drNew.Item(1) = vFileInfo.Name & " " & vFileInfo.LastWriteTime.ToString("dd/MM/yyyy hh:mm:ss tt")
                         dtbNameDate.Rows.Add(drNew)
                     End If
 

@@ -609,7 +609,7 @@ Public Class BankInOut
             ' TrsAmount = Amount × AmountRate ÷ account rate, rounded to 2 decimals. For example,
             ' 100.00 at rate 1,500.00 gives 150,000.00 into an account at rate 1.00, and 100.00
             ' into an account at rate 1,500.00.
-            AddNewRowToGrdDetails("Deposit", "Cash", CDec(CDec(CDec(txtAmount.Text) * CDec(txtAmountRate.Text)) / CDec(lblAccRate.Text)).ToString("n2"), _
+            AddNewRowToGrdDetails("Deposit", "Cash", (CDec(txtAmount.Text) * CDec(txtAmountRate.Text) / CDec(lblAccRate.Text)).ToString("n2"), _
                                   lblAccCurrSymb.Text, lblAccRate.Text, lblAccCurrNo.Text, _
                                   txtAmount.Text, cboAmountCurr.Text, txtAmountRate.Text, cboAmountCurr.SelectedValue, _
                                   pFromCash, PartNo, PartName, txtDescription.Text, 0, "In", 0, "", 0, "", txtDateSent.Value.Date, txtDateValue.Value.Date)
@@ -624,7 +624,7 @@ Public Class BankInOut
             Else
                 PartNo = 1
             End If
-            AddNewRowToGrdDetails("Withdrawal", "Cash", CDec(CDec(CDec(txtAmount.Text) * CDec(txtAmountRate.Text)) / CDec(lblAccRate.Text)).ToString("n2"), _
+            AddNewRowToGrdDetails("Withdrawal", "Cash", (CDec(txtAmount.Text) * CDec(txtAmountRate.Text) / CDec(lblAccRate.Text)).ToString("n2"), _
                                   lblAccCurrSymb.Text, lblAccRate.Text, lblAccCurrNo.Text, _
                                   txtAmount.Text, cboAmountCurr.Text, txtAmountRate.Text, cboAmountCurr.SelectedValue, _
                                   0, PartNo, PartName, txtDescription.Text, 0, "Out", 0, "", 0, "", txtDateSent.Value.Date, txtDateValue.Value.Date)
@@ -1255,12 +1255,12 @@ Public Class BankInOut
             PartNo = 0 : PartName = "Bank Interest"
 
             If RBtnDeposit.Checked = True Then
-                AddNewRowToGrdDetails("Deposit", "Interest", CDec(CDec(CDec(txtAmount.Text) * CDec(txtAmountRate.Text)) / CDec(lblAccRate.Text)).ToString("n2"), _
+                AddNewRowToGrdDetails("Deposit", "Interest", (CDec(txtAmount.Text) * CDec(txtAmountRate.Text) / CDec(lblAccRate.Text)).ToString("n2"), _
                                       lblAccCurrSymb.Text, lblAccRate.Text, lblAccCurrNo.Text, _
                                       txtAmount.Text, cboAmountCurr.Text, txtAmountRate.Text, cboAmountCurr.SelectedValue, _
                                       0, PartNo, PartName, txtDescription.Text, 0, "In", 0, "", 1, "", txtDateSent.Value.Date, txtDateValue.Value.Date)
             ElseIf RBtnWithdrawal.Checked = True Then
-                AddNewRowToGrdDetails("Withdrawal", "Interest", CDec(CDec(CDec(txtAmount.Text) * CDec(txtAmountRate.Text)) / CDec(lblAccRate.Text)).ToString("n2"), _
+                AddNewRowToGrdDetails("Withdrawal", "Interest", (CDec(txtAmount.Text) * CDec(txtAmountRate.Text) / CDec(lblAccRate.Text)).ToString("n2"), _
                                       lblAccCurrSymb.Text, lblAccRate.Text, lblAccCurrNo.Text, _
                                       txtAmount.Text, cboAmountCurr.Text, txtAmountRate.Text, cboAmountCurr.SelectedValue, _
                                       0, PartNo, PartName, txtDescription.Text, 0, "Out", 0, "", 1, "", txtDateSent.Value.Date, txtDateValue.Value.Date)

@@ -659,7 +659,7 @@ Public Class CustomReport
         Dim pTotBalance As TextObject = pReport.ReportDefinition.ReportObjects("TotBalance")
         pTotBalance.Text = lblTotalBalance.Text
 
-        FillReportData(pReport, DTAcc, pDTConfig.Rows(0)("LaserPrinter"), 0, "0", True, True, False, DVAcc.Sort.ToString)
+        FillReportData(pReport, DTAcc, pDTConfig.Rows(0)("LaserPrinter"), 0, "0", True, True, False, DVAcc.Sort)
         If grd.Columns.Contains("Logo") Then grd.Columns("Logo").Visible = False
     End Sub
 

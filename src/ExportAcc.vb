@@ -398,7 +398,7 @@ Public Class ExportAcc
           .AddWithValue("@ID_NO", DT.Rows(r).Item("ID_NO").ToString)
           ' RATE is the same constant on every row; the Rate column selected above does not reach
           ' the file.
-          .AddWithValue("@RATE", CDbl(1507.5))
+          .AddWithValue("@RATE", 1507.5)
           .AddWithValue("@IN_TVA", DT.Rows(r).Item("IN_TVA").ToString)
           .AddWithValue("@TRN_TYPE", DT.Rows(r).Item("TRN_TYPE").ToString)
           .AddWithValue("@BANQUE_NO", DT.Rows(r).Item("BANQUE_NO").ToString)

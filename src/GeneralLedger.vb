@@ -1071,7 +1071,7 @@ Public Class GeneralLedger
         End With
 
         pReport.DataSourceConnections(0).SetConnection(pServerName, pDatabaseName, True)
-        FillReportData(pReport, DTDetails, pDTConfig.Rows(0)("LaserPrinter"), 0, 0, True, True, False, DV.Sort.ToString)
+        FillReportData(pReport, DTDetails, pDTConfig.Rows(0)("LaserPrinter"), 0, 0, True, True, False, DV.Sort)
 
     End Sub
 
@@ -1157,7 +1157,7 @@ Public Class GeneralLedger
 
         Dim sSearchBy As String = ""
         Try
-            sSearchBy = CStr(cboSearch.Text)
+            sSearchBy = cboSearch.Text
         Catch ex As Exception
             Exit Sub
         End Try
