@@ -1469,7 +1469,7 @@ Public Class BankInOut
             .intSelectTypeNo = 0
             .intSelectNo = 0
             ' Remarks are keyed by type 16 together with this transaction's number and year.
-            .intInvTypeNo = 16
+            .intInvTypeNo = pConstBankInOut
             .intInvNo = txtInvNo.Text
             .intInvYear = txtInvYear.Text
         End With

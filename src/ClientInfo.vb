@@ -232,9 +232,8 @@ Public Class ClientInfo
                                                "               LEFT OUTER JOIN (" & AlvetraClass.SQLQuerySelectAllType() & ") d ON a.SelectTypeNo = d.SelectTypeNo AND a.SelectNo = d.SelectNo" & _
                                 " WHERE a.SelectTypeNo = @SelectTypeNo AND a.SelectNo = @SelectNo ORDER BY a.Date DESC "
                 With .Parameters
-                    ' The type number 5 must match the one grdRemarks_DoubleClick passes to
-                    ' Remarks.
-                    .AddWithValue("@SelectTypeNo", 5)
+                    ' The type must match the one grdRemarks_DoubleClick passes to Remarks.
+                    .AddWithValue("@SelectTypeNo", pConstClient)
                     .AddWithValue("@SelectNo", intClientNo)
                 End With
             End With
@@ -405,7 +404,7 @@ Public Class ClientInfo
     Private Sub grdRemarks_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdRemarks.DoubleClick
         If Me.grdRemarks.RowCount > 0 Then
             With Alvetra.Remarks
-                .intSelectTypeNo = 5
+                .intSelectTypeNo = pConstClient
                 .intSelectNo = CInt(Clients.txtClientNo.Text)
                 .intInvTypeNo = 0
                 .intInvNo = 0

@@ -470,7 +470,7 @@ Public Class Clients
 
     Private Sub btnRemarks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemarks.Click
         With Remarks
-            .intSelectTypeNo = 5
+            .intSelectTypeNo = pConstClient
             .intSelectNo = txtClientNo.Text
             .intInvTypeNo = 0
             .intInvNo = 0

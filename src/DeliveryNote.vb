@@ -1239,7 +1239,7 @@ Public Class DeliveryNote
 
     Private Sub btnRemarks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemarks.Click
         With Remarks
-            .intSelectTypeNo = 5
+            .intSelectTypeNo = pConstClient
             .intSelectNo = txtClientNo.Text
         End With
         MsgBox("Under Development!")

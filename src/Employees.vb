@@ -495,7 +495,7 @@ Public Class Employees
 
     Private Sub btnRemarks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemarks.Click
         With Remarks
-            .intSelectTypeNo = 3
+            .intSelectTypeNo = pConstEmployee
             .intSelectNo = txtNo.Text
             .intInvTypeNo = 0
             .intInvNo = 0

@@ -669,7 +669,7 @@ Public Class Followup
             ' InvYear. Only when it is 0 does SelectTypeNo choose the record by SelectNo.
             If .CurrentRow.Cells("InvTypeNo").Value = 0 Then
 
-                If .CurrentRow.Cells("SelectTypeNo").Value = 7 Then
+                If .CurrentRow.Cells("SelectTypeNo").Value = pConstSupplier Then
 
                     With Suppliers
                         .MdiParent = MainMenu
@@ -679,7 +679,7 @@ Public Class Followup
                     End With
 
                 ' This type also opens Suppliers, but sets pFormName to "Organizations" first.
-                ElseIf .CurrentRow.Cells("SelectTypeNo").Value = 6 Then
+                ElseIf .CurrentRow.Cells("SelectTypeNo").Value = pConstOrganization Then
                     With Suppliers
                         pFormName = "Organizations"
                         .MdiParent = MainMenu
@@ -688,7 +688,7 @@ Public Class Followup
                         .Select()
                     End With
 
-                ElseIf .CurrentRow.Cells("SelectTypeNo").Value = 3 Then
+                ElseIf .CurrentRow.Cells("SelectTypeNo").Value = pConstEmployee Then
                     With Employees
                         .MdiParent = MainMenu
                         .Show()
@@ -696,7 +696,7 @@ Public Class Followup
                         .Select()
                     End With
 
-                ElseIf .CurrentRow.Cells("SelectTypeNo").Value = 5 Then
+                ElseIf .CurrentRow.Cells("SelectTypeNo").Value = pConstClient Then
                     With Clients
                         .MdiParent = MainMenu
                         .Show()
@@ -704,16 +704,16 @@ Public Class Followup
                         .Select()
                     End With
 
-                ElseIf .CurrentRow.Cells("SelectTypeNo").Value = 29 Then
+                ElseIf .CurrentRow.Cells("SelectTypeNo").Value = pConstRFQ Then
                     With RequestQuotes
                         .MdiParent = MainMenu
                         .Show()
                         .FillDetails(grdRemarks.CurrentRow.Cells("SelectNo").Value)
                         .Select()
                     End With
-                ElseIf .CurrentRow.Cells("SelectTypeNo").Value = 1 Then
+                ElseIf .CurrentRow.Cells("SelectTypeNo").Value = pConstOther Then
                     With Remarks
-                        .intSelectTypeNo = 1
+                        .intSelectTypeNo = pConstOther
                         .intSelectNo = 0
                         .intInvTypeNo = 0
                         .intInvNo = 0
@@ -727,7 +727,7 @@ Public Class Followup
 
             Else
 
-                If .CurrentRow.Cells("InvTypeNo").Value = 10 Then
+                If .CurrentRow.Cells("InvTypeNo").Value = pConstSale Then
 
                     ' Closing the open credit-note Sale disposes it, so Sale below gives a new
                     ' instance for the sale.
@@ -741,7 +741,7 @@ Public Class Followup
                         .Select()
                     End With
 
-                ElseIf .CurrentRow.Cells("InvTypeNo").Value = 18 Then
+                ElseIf .CurrentRow.Cells("InvTypeNo").Value = pConstReceipt Then
                     With Receipts
                         .MdiParent = MainMenu
                         .Show()
@@ -749,7 +749,7 @@ Public Class Followup
                         .Select()
                     End With
 
-                ElseIf .CurrentRow.Cells("InvTypeNo").Value = 8 Then
+                ElseIf .CurrentRow.Cells("InvTypeNo").Value = pConstPurchase Then
                     With Purchase
                         .MdiParent = MainMenu
                         .Show()
@@ -757,7 +757,7 @@ Public Class Followup
                         .Select()
                     End With
 
-                ElseIf .CurrentRow.Cells("InvTypeNo").Value = 9 Then
+                ElseIf .CurrentRow.Cells("InvTypeNo").Value = pConstReturn Then
                     With Returns
                         .MdiParent = MainMenu
                         .Show()
@@ -765,7 +765,7 @@ Public Class Followup
                         .Select()
                     End With
 
-                ElseIf .CurrentRow.Cells("InvTypeNo").Value = 19 Then
+                ElseIf .CurrentRow.Cells("InvTypeNo").Value = pConstPayment Then
                     With Payments
                         .MdiParent = MainMenu
                         .Show()
@@ -773,7 +773,7 @@ Public Class Followup
                         .Select()
                     End With
 
-                ElseIf .CurrentRow.Cells("InvTypeNo").Value = 20 Then
+                ElseIf .CurrentRow.Cells("InvTypeNo").Value = pConstExpense Then
                     With Expenses
                         .MdiParent = MainMenu
                         .Show()
@@ -781,7 +781,7 @@ Public Class Followup
                         .Select()
                     End With
 
-                ElseIf .CurrentRow.Cells("InvTypeNo").Value = 11 Then
+                ElseIf .CurrentRow.Cells("InvTypeNo").Value = pConstWarehouseTransfer Then
                     With WTransfer
                         .MdiParent = MainMenu
                         .Show()
@@ -789,21 +789,21 @@ Public Class Followup
                         .Select()
                     End With
 
-                ElseIf .CurrentRow.Cells("InvTypeNo").Value = 21 Then
+                ElseIf .CurrentRow.Cells("InvTypeNo").Value = pConstInventory Then
                     With Inventory
                         .MdiParent = MainMenu
                         .Show()
                         .FindInventory(grdRemarks.CurrentRow.Cells("InvNo").Value, grdRemarks.CurrentRow.Cells("InvYear").Value)
                         .Select()
                     End With
-                ElseIf .CurrentRow.Cells("InvTypeNo").Value = 27 Then
+                ElseIf .CurrentRow.Cells("InvTypeNo").Value = pConstProduction Then
                     With Productions
                         .MdiParent = MainMenu
                         .Show()
                         .FindProduction(grdRemarks.CurrentRow.Cells("InvNo").Value, grdRemarks.CurrentRow.Cells("InvYear").Value)
                         .Select()
                     End With
-                ElseIf .CurrentRow.Cells("InvTypeNo").Value = 28 Then
+                ElseIf .CurrentRow.Cells("InvTypeNo").Value = pConstDelivery Then
                     With Delivery
                         .MdiParent = MainMenu
                         .Show()
@@ -811,14 +811,14 @@ Public Class Followup
                         .Select()
                     End With
 
-                ElseIf .CurrentRow.Cells("InvTypeNo").Value = 24 Then
+                ElseIf .CurrentRow.Cells("InvTypeNo").Value = pConstProforma Then
                     With Proforma
                         .MdiParent = MainMenu
                         .Show()
                         .FindSaleProforma(grdRemarks.CurrentRow.Cells("InvNo").Value, grdRemarks.CurrentRow.Cells("InvYear").Value)
                         .Select()
                     End With
-                ElseIf .CurrentRow.Cells("InvTypeNo").Value = 16 Then
+                ElseIf .CurrentRow.Cells("InvTypeNo").Value = pConstBankInOut Then
                     With BankInOut
                         .MdiParent = MainMenu
                         .Show()
@@ -832,8 +832,8 @@ Public Class Followup
                         .FindService(grdRemarks.CurrentRow.Cells("InvNo").Value)
                         .Select()
                     End With
-                ' Type 15 opens nothing, the same as any code not listed here.
-                ElseIf .CurrentRow.Cells("InvTypeNo").Value = 15 Then
+                ' A journal opens nothing, the same as any code not listed here.
+                ElseIf .CurrentRow.Cells("InvTypeNo").Value = pConstJournal Then
                     GoTo GoNext
                 End If
 
