@@ -104,9 +104,9 @@ Public Class AdSearch
     Private Sub grd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grd.KeyPress
         txtSearch.Focus()
         txtSearch.SelectionStart = txtSearch.TextLength
-        ' Chr(8) is Backspace. It is sent as a key to the search box, because appending it would
-        ' add a control character to the text.
-        If e.KeyChar = Chr(8) Then
+        ' Backspace is sent as a key to the search box, because appending it would add a control
+        ' character to the text.
+        If e.KeyChar = ControlChars.Back Then
             SendKeys.Send("{BACKSPACE}")
         Else
             txtSearch.Text = txtSearch.Text & e.KeyChar

@@ -60,11 +60,11 @@ Public Class CallerID
             btnConnect.Text = "&Connect"
             Exit Sub
         End Try
-        Dim intEnd As Integer = strBuffer.IndexOfAny(New Char() {ChrW(13), ChrW(10)})
+        Dim intEnd As Integer = strBuffer.IndexOfAny(New Char() {ControlChars.Cr, ControlChars.Lf})
         Do While intEnd >= 0
             AddCall(strBuffer.Substring(0, intEnd))
             strBuffer = strBuffer.Substring(intEnd + 1)
-            intEnd = strBuffer.IndexOfAny(New Char() {ChrW(13), ChrW(10)})
+            intEnd = strBuffer.IndexOfAny(New Char() {ControlChars.Cr, ControlChars.Lf})
         Loop
     End Sub
 

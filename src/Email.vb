@@ -114,7 +114,7 @@ Public Class Email
         Dim SO As New List(Of String)
         ' Fewer than five characters in To counts as no recipients.
         If txtTo.TextLength < 5 Then MsgBox("No Emails found to be send", MsgBoxStyle.Information, "Attention") : Exit Sub
-        Dim res As DialogResult = MessageBox.Show("Please make sure your Antivirus is disabled before sending the email." + Chr(13) + Chr(10) + "Click ok to continue Sending or cancel to abort.", "Attention", MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
+        Dim res As DialogResult = MessageBox.Show("Please make sure your Antivirus is disabled before sending the email." + vbCrLf + "Click ok to continue Sending or cancel to abort.", "Attention", MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
         If res = DialogResult.OK Then
 
             Dim rtf2html As New RTFtoHTML()
@@ -128,7 +128,7 @@ Public Class Email
                 If reason <> "" Then
                     ' Only a failure that gives a reason reaches the administrator, with the
                     ' subject and that reason.
-                    SendEmail(SmtpEmailAdmin, "", "Invalid Email Address", txtSubject.Text + " " + Chr(13) + Chr(10) + Chr(13) + Chr(10) + reason, SO, Success, reason, False)
+                    SendEmail(SmtpEmailAdmin, "", "Invalid Email Address", txtSubject.Text + " " + vbCrLf + vbCrLf + reason, SO, Success, reason, False)
                 End If
                 Me.Close()
             End If

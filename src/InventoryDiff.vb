@@ -599,9 +599,9 @@ Public Class InventoryDiff
   Private Sub grdDetails_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grdDetails.KeyPress
     txtSearch.Focus()
     txtSearch.SelectionStart = txtSearch.TextLength
-    ' Backspace is sent as a key to the now-focused search box. Appending Chr(8) would put a
+    ' Backspace is sent as a key to the now-focused search box. Appending it would put a
     ' control character into the text.
-    If e.KeyChar = Chr(8) Then
+    If e.KeyChar = ControlChars.Back Then
       System.Windows.Forms.SendKeys.Send("{BACKSPACE}")
     Else
       txtSearch.Text = txtSearch.Text & e.KeyChar
