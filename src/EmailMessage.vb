@@ -1,5 +1,5 @@
 ''' <summary>
-''' A mail message, as the POP3 reading routines of Module1.3 hold one; System.Net.Mail's
+''' A mail message, as the POP3 reading routines of Module1 hold one; System.Net.Mail's
 ''' MailMessage carries everything it needs.
 ''' </summary>
 Public Class EmailMessage
