@@ -114,7 +114,7 @@ Public Class AllChecks
 
         Dim decAccRate As Decimal = CDec(BankInOut.lblAccRate.Text)
         For Each dr As DataRow In DT.Select("[Select] = True")
-            Dim decRate As Decimal = CDec(SelectLastRate(dr("CurrNo")))
+            Dim decRate As Decimal = SelectLastRate(dr("CurrNo"))
             ' The cheque is converted into the account currency as amount * (cheque rate /
             ' account rate), as Cheque does for a new cheque.
             BankInOut.AddNewRowToGrdDetails(strOperation, "Check", CDec((CDec(dr("Amount")) * (decRate / decAccRate)).ToString("n2")), _

@@ -205,7 +205,7 @@ Public Class BankInOut
             ' because the change handler does nothing until loading has finished.
             cboAmountCurr.SelectedValue = DT.Rows(0).Item("CurrNo")
             If cboAmountCurr.Items.Count <> 0 Then
-                txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
+                txtAmountRate.Text = SelectLastRate(cboAmountCurr.SelectedValue).ToString("#,##0.00####")
             End If
         Else
             ' When no currency row is found, the account is treated as currency 1 with rate 1.
@@ -525,7 +525,7 @@ Public Class BankInOut
         FillBank()
         FillCboCurrency(cboAmountCurr, False)
         If cboAmountCurr.Items.Count <> 0 Then
-            txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
+            txtAmountRate.Text = SelectLastRate(cboAmountCurr.SelectedValue).ToString("#,##0.00####")
         End If
 
         FillTrsTitle()
@@ -850,7 +850,7 @@ Public Class BankInOut
     Private Sub cboAmountCurr_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboAmountCurr.SelectedValueChanged
         If FormFinishLoading = True Then
             If cboAmountCurr.Items.Count <> 0 Then
-                txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
+                txtAmountRate.Text = SelectLastRate(cboAmountCurr.SelectedValue).ToString("#,##0.00####")
             End If
         End If
     End Sub

@@ -164,7 +164,7 @@ Public Class Cheque
 
         Try
             ' If the rate lookup fails, the rate defaults to 1.00.
-            txtCheckAmRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
+            txtCheckAmRate.Text = SelectLastRate(cboAmountCurr.SelectedValue).ToString("#,##0.00####")
         Catch ex As Exception
             txtCheckAmRate.Text = "1.00"
         End Try
@@ -496,7 +496,7 @@ Public Class Cheque
     Private Sub cboAmountCurr_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAmountCurr.SelectedValueChanged
         If FormFinishLoading = False Then Exit Sub
         Try
-            txtCheckAmRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
+            txtCheckAmRate.Text = SelectLastRate(cboAmountCurr.SelectedValue).ToString("#,##0.00####")
             txtSumOf.Text = NToEnglish(Convert.ToDecimal(txtCheckAmount.Text), cboAmountCurr.SelectedValue)
         Catch ex As Exception
             txtCheckAmRate.Text = "1.00"

@@ -449,7 +449,7 @@ Public Class CustomReport
             ' keep the dates and currency it set.
             cboCurr.SelectedValue = pDTConfig.Rows(0)("DefaultCurr")
         End If
-        txtRate.Text = CDec(SelectLastRate(cboCurr.SelectedValue)).ToString("n2")
+        txtRate.Text = SelectLastRate(cboCurr.SelectedValue).ToString("n2")
         ckDivisionByMonth.Visible = False
         FillCboCurrency(cboCurrency, False)
         ckDivisionByMonth.Visible = True
@@ -549,7 +549,7 @@ Public Class CustomReport
 
     Private Sub cboCurr_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCurr.SelectedValueChanged
         If FormFinishLoad Then
-            txtRate.Text = CDec(SelectLastRate(cboCurr.SelectedValue)).ToString("n2")
+            txtRate.Text = SelectLastRate(cboCurr.SelectedValue).ToString("n2")
         End If
     End Sub
 
