@@ -218,7 +218,7 @@ Public Class Settlment
         If pFormName = "Sale" Then
             ' The invoice is converted with the sale's own rate, not LowRate; for example, 200 at
             ' 1,500 gives 300,000.00.
-            txtTotInvoiceLL.Text = CDec(CDbl(Sale.txtTotalTTC.Text * CDbl(Sale.txtRate.Text))).ToString("n2")
+            txtTotInvoiceLL.Text = CDec(Sale.txtTotalTTC.Text * CDbl(Sale.txtRate.Text)).ToString("n2")
             txtTotDisc.Text = pDiscount.ToString("n2")
             RealTot = CDec(Sale.txtRealTot.Text) * CDec(Sale.txtRate.Text)
             ' The percentage base is the sale's real total in L.L. A receipt has no such base and
@@ -226,7 +226,7 @@ Public Class Settlment
             txtPercent.Text = CDec(CDbl(Sale.txtDisc.Text) * 100 / (CDec(Sale.txtRealTot.Text) * CDec(Sale.txtRate.Text))).ToString("n4")
         ElseIf pFormName = "Receipt" Then
             lblTotSale.Text = "Total Receipt"
-            txtTotInvoiceLL.Text = CDec(CDbl(Receipts.txtTotalNet.Text * CDbl(Receipts.txtRate.Text))).ToString("n2")
+            txtTotInvoiceLL.Text = CDec(Receipts.txtTotalNet.Text * CDbl(Receipts.txtRate.Text)).ToString("n2")
             RealTot = CDec(txtTotInvoiceLL.Text)
         End If
         txtTotInvoiceUS.Text = CDec(((txtTotInvoiceLL.Text)) / DT1.Rows(0)("LowRate")).ToString("n2")
@@ -443,7 +443,7 @@ Public Class Settlment
                 ' The L.L. return line adds the computed change still owed to the L.L. notes
                 ' returned.
                 TotReturnDisc = CDec(txtRetLL.Text) + CDec(txtTotRet.Text)
-                .Rows.Add("Return", Format(CDec(TotReturnDisc), "#,##0.00") & " L.L.", "3", TotReturnDisc, "1")
+                .Rows.Add("Return", Format(TotReturnDisc, "#,##0.00") & " L.L.", "3", TotReturnDisc, "1")
             End If
             If txtRetUS.Text <> 0 Then
                 .Rows.Add("Return", txtRetUS.Text & " U.S.$", "3", txtRetUS.Text, "2")
@@ -459,7 +459,7 @@ Public Class Settlment
                 .Rows.Add("Return", txtTotRet.Text & " L.L.", "3", txtTotRet.Text, "1")
             ElseIf txtRetLL.Text = 0 And txtRetUS.Text <> 0 Then
                 TotReturnDisc = CDec(txtTotRet.Text) + CDec(txtRetLL.Text)
-                .Rows.Add("Return", Format(CDec(TotReturnDisc), "#,##0.00") & " L.L.", "3", TotReturnDisc, "1")
+                .Rows.Add("Return", Format(TotReturnDisc, "#,##0.00") & " L.L.", "3", TotReturnDisc, "1")
             End If
 
             ' For example, an invoice of 100,000 with pDiscount 0 and a shown discount of 5,000
