@@ -769,17 +769,17 @@ Public Class ListofCollect
         ' year.
         If Not ckBxReqDate.Checked Then   'Date
             DateFromTo.Text = "Statement of Date: " & _
-                               CDate(DateTimePicker0.Value).Day & "/" & _
-                               CDate(DateTimePicker0.Value).Month & "/" & _
-                               CDate(DateTimePicker0.Value).Year
+                               DateTimePicker0.Value.Day & "/" & _
+                               DateTimePicker0.Value.Month & "/" & _
+                               DateTimePicker0.Value.Year
         Else
             DateFromTo.Text = "Statement from " & _
                                DateTimePicker1.Value.Day & "/" & _
                                DateTimePicker1.Value.Month & "/" & _
                                DateTimePicker1.Value.Year & " to " & _
-                               CDate(DateTimePicker2.Value).Day & "/" & _
-                               CDate(DateTimePicker2.Value).Month & "/" & _
-                               CDate(DateTimePicker2.Value).Year
+                               DateTimePicker2.Value.Day & "/" & _
+                               DateTimePicker2.Value.Month & "/" & _
+                               DateTimePicker2.Value.Year
         End If
         Dim txtTotDisc As TextObject = pReport.ReportDefinition.ReportObjects("txtTotDisc")
         txtTotDisc.Text = Me.txtTotDisc.Text
@@ -797,7 +797,7 @@ Public Class ListofCollect
         pReport.DataSourceConnections.Item(0).SetConnection(pServerName, pDatabaseName, True)
         pReport.Subreports.Item("CrListCollPaySettl.rpt").SetDataSource(DTSett)
         ' DV.Sort carries any column sort applied in the grid into the report order.
-        FillReportData(pReport, DTDetails, CStr(pDTConfig.Rows(0).Item("LaserPrinter")), Nothing, 0, True, True, False, DV.Sort.ToString)
+        FillReportData(pReport, DTDetails, CStr(pDTConfig.Rows(0).Item("LaserPrinter")), Nothing, 0, True, True, False, DV.Sort)
     End Sub
 
     ''' <summary>
