@@ -419,12 +419,12 @@ Public Class StockList
     End Sub
     ''' <summary>
     ''' Typing on the grid goes into txtSearch, so type-to-search works from the list. Backspace is
-    ''' sent as a key because appending Chr(8) would insert it as text.
+    ''' sent as a key because appending its character would insert it as text.
     ''' </summary>
     Private Sub grdStockList_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grdStockList.KeyPress
         txtSearch.Focus()
         txtSearch.SelectionStart = txtSearch.TextLength
-        If e.KeyChar = Chr(8) Then
+        If e.KeyChar = ChrW(Keys.Back) Then
             System.Windows.Forms.SendKeys.Send("{BACKSPACE}")
         Else
             txtSearch.Text = txtSearch.Text & e.KeyChar
