@@ -36,14 +36,14 @@ Public Class StockList
 #End Region
 
     Private Sub FillStockList(Optional ByVal blnSearch As Boolean = False)
-        Dim OracleS As String = ""
+        Dim InactiveJoinS As String = ""
         Dim WarehouseS As String = ""
         Dim InactiveS As String = ""
         ' Each option is one character of pCurrentConfig at a fixed position, and CDbl requires it
         ' to be numeric. Flag 62 hides products listed in ProdInactive (left join plus IS NULL)
         ' unless pFormName asks for all.
         If CDbl(pCurrentConfig.Substring(62, 1)) = 1 AndAlso pFormName <> "ShowAllInActiveActive" Then
-            OracleS = " LEFT OUTER JOIN ProdInactive f ON a.ProdNumber = f.ProdNumber "
+            InactiveJoinS = " LEFT OUTER JOIN ProdInactive f ON a.ProdNumber = f.ProdNumber "
             InactiveS &= " AND f.ProdNumber IS NULL "
         End If
         ' WarehouseS and the @WareNo parameter are added under the same test, so both must change
@@ -121,7 +121,7 @@ Public Class StockList
                                 "           LEFT OUTER JOIN VItems b ON a.ProdNumber = b.IteNo " & _
                                 "	       LEFT OUTER JOIN VBillTemp c ON a.ProdNumber = c.ProdNumber " & _
                                 "	       LEFT OUTER JOIN WeightVol d ON a.WtVolNo = d.VolNo " & _
-                                "	       LEFT OUTER JOIN Currencys e ON a.SaleCurr = e.CurrNo " & OracleS & _
+                                "	       LEFT OUTER JOIN Currencys e ON a.SaleCurr = e.CurrNo " & InactiveJoinS & _
                                 "    WHERE a.ProdNumber IS NOT NULL AND a.ProdName LIKE @ProdName " & InactiveS & ")" & _
                                 "  ,v1 AS (SELECT * " & _
                                 "        FROM (SELECT * FROM (SELECT ROW_NUMBER() OVER (ORDER BY Description) AS RowId, * FROM vSearch) AS a) AS a)" & _
@@ -148,7 +148,7 @@ Public Class StockList
                                     "     LEFT OUTER JOIN VItems b ON a.ProdNumber = b.IteNo " & _
                                     "	  LEFT OUTER JOIN VBillTemp c ON a.ProdNumber = c.ProdNumber " & _
                                     "	  LEFT OUTER JOIN WeightVol d ON a.WtVolNo = d.VolNo " & _
-                                    "	  LEFT OUTER JOIN Currencys e ON a.SaleCurr = e.CurrNo " & OracleS & "WHERE a.ProdNumber IS NOT NULL " & InactiveS & "ORDER BY Description"
+                                    "	  LEFT OUTER JOIN Currencys e ON a.SaleCurr = e.CurrNo " & InactiveJoinS & "WHERE a.ProdNumber IS NOT NULL " & InactiveS & "ORDER BY Description"
                 End If
                 If pWareNo <> 0 Then
                     .Parameters.AddWithValue("@WareNo", pWareNo)
