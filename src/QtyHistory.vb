@@ -532,8 +532,7 @@ Public Class QtyHistory
     End Sub
 
     Private Sub btnFixAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFixAll.Click
-        Dim intResult As Integer = MessageBox.Show("Are you sure you want to fix all the quantities difference?", "Attention", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-        If intResult = Windows.Forms.DialogResult.Yes Then
+        If MessageBox.Show("Are you sure you want to fix all the quantities difference?", "Attention", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Dim i As Integer
             ' Every listed product is rebuilt in turn, whatever the grid's sort order, until one
             ' fails. The list is then re-queried, so products that now match drop out.
