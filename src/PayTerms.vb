@@ -90,7 +90,7 @@ Public Class PayTerms
                 .HeaderText = "Percent%"
                 .Width = 50
                 w -= 50
-                .DefaultCellStyle.NullValue = CInt(0)
+                .DefaultCellStyle.NullValue = 0
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 .DefaultCellStyle.Format = "n"
             End With
@@ -98,7 +98,7 @@ Public Class PayTerms
             With .Columns("Date")
                 .Width = 80
                 w -= 80
-                .DefaultCellStyle.NullValue = CInt(0)
+                .DefaultCellStyle.NullValue = 0
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 .DefaultCellStyle.Format = "MM/dd/yyyy"
             End With
@@ -106,7 +106,7 @@ Public Class PayTerms
             With .Columns("Days")
                 .Width = 50
                 w -= 50
-                .DefaultCellStyle.NullValue = CInt(0)
+                .DefaultCellStyle.NullValue = 0
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 .DefaultCellStyle.Format = "n0"
             End With
@@ -114,7 +114,7 @@ Public Class PayTerms
             With .Columns("Amount")
                 .Width = 90
                 w -= 90
-                .DefaultCellStyle.NullValue = CInt(0)
+                .DefaultCellStyle.NullValue = 0
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 .DefaultCellStyle.Format = "n"
             End With
