@@ -7,12 +7,12 @@ Public Class Task
     ''' in FillTitle, and these values are copied into a new task by btnNew_Click.
     ''' </summary>
     Public pintProjNo As Integer = 0
-    Public pintProjName As String = ""
+    Public pstrProjName As String = ""
     Public pintInvNo As Integer = 0
     Public pintInvYear As Integer = 0
     Public pintFromEmpNo As Integer = 0
     Public pintToEmpNo As Integer = 0
-    Public pintToEmpName As String = ""
+    Public pstrToEmpName As String = ""
     Dim DVTitle As DataView
     Private DTTitle As New DataTable
     Private DTDetails As New DataTable
@@ -472,11 +472,11 @@ Public Class Task
             ' These are applied after edit mode is entered, so the caller's project, estimate and
             ' employee replace the blanks set above.
             txtProjNo.Text = pintProjNo
-            txtProjName.Text = pintProjName
+            txtProjName.Text = pstrProjName
             txtInvNo.Text = pintInvNo
             txtInvYear.Text = pintInvYear
             txtToEmpNo.Text = pintToEmpNo
-            txtToEmpName.Text = pintToEmpName
+            txtToEmpName.Text = pstrToEmpName
             ' Now that edit mode is on, the currency set by this call fires the handler that
             ' refreshes txtRate. With pintToEmpNo left at 0, the lookup runs for EmpNo 0.
             GetEmpCostPerHour(txtToEmpNo.Text)
