@@ -26,13 +26,13 @@ Module ModuleShared
     End Sub
 
     Public Sub pLoadCountry()
-        Dim adapTax As SqlClient.SqlDataAdapter
+        Dim adapCountry As SqlClient.SqlDataAdapter
         ' ORDER BY sorts the whole UNION, so the blank row with CountNo 0 is sorted among the
         ' names rather than forced first.
-        adapTax = New SqlClient.SqlDataAdapter("SELECT 0 CountNo, ' ' AS CountName UNION ALL SELECT CountNo, CountName FROM Countries ORDER BY CountName", objConn)
+        adapCountry = New SqlClient.SqlDataAdapter("SELECT 0 CountNo, ' ' AS CountName UNION ALL SELECT CountNo, CountName FROM Countries ORDER BY CountName", objConn)
         pDTCountry = New DataTable
         Try
-            adapTax.Fill(pDTCountry)
+            adapCountry.Fill(pDTCountry)
         Catch ex As SqlClient.SqlException
             MsgBox(ex.Message)
         End Try
