@@ -669,7 +669,7 @@ Public Class ListofCollect
         ' for it.
         FillCboCurrency(cboCurr, False)
         cboCurr.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")
-        txtRate.Text = CDec(SelectLastRate(CInt(cboCurr.SelectedValue))).ToString("#,##0.00####")
+        txtRate.Text = SelectLastRate(CInt(cboCurr.SelectedValue)).ToString("#,##0.00####")
         ' When character 0 of pCurrentConfig is 0, the currency controls are hidden; when
         ' character 33 is 0, the client/organization choice is hidden. pCurrentConfig must be at
         ' least 34 characters long.
@@ -697,7 +697,7 @@ Public Class ListofCollect
     ''' </summary>
     Private Sub cboCurr_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCurr.SelectedValueChanged
         If FormFinishLoad Then
-            txtRate.Text = CDec(SelectLastRate(CInt(cboCurr.SelectedValue))).ToString("#,##0.00####")
+            txtRate.Text = SelectLastRate(CInt(cboCurr.SelectedValue)).ToString("#,##0.00####")
             FillSettl()
         End If
     End Sub

@@ -499,7 +499,7 @@ Public Class PBalance
     Private Sub cboCurrency_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboCurrency.SelectedIndexChanged
         If FormFinishLoad = False Then Exit Sub
         'Current currency rate selection
-        txtRate.Text = CDec(SelectLastRate(CInt(cboCurrency.SelectedValue))).ToString("#,##0.00####")
+        txtRate.Text = SelectLastRate(CInt(cboCurrency.SelectedValue)).ToString("#,##0.00####")
 
 
     End Sub

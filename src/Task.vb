@@ -455,7 +455,7 @@ Public Class Task
             cboInvCurrency.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")
             ' The currency change handler does nothing until edit mode is on, so the rate is
             ' fetched here directly.
-            txtRate.Text = CDec(SelectLastRate(cboInvCurrency.SelectedValue)).ToString("n2")
+            txtRate.Text = SelectLastRate(cboInvCurrency.SelectedValue).ToString("n2")
             txtDateTimeStart.Value = CDate(Now.Date & " 08:00:00")
             txtDateTimeEnd.Value = CDate(Now.Date & " 08:00:00")
             ' 480 minutes is 08:00, matching the picker values set just above.
@@ -737,7 +737,7 @@ Public Class Task
     ''' </summary>
     Private Sub cboInvCurrency_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboInvCurrency.SelectedValueChanged
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
-            txtRate.Text = CDec(SelectLastRate(cboInvCurrency.SelectedValue)).ToString("n2")
+            txtRate.Text = SelectLastRate(cboInvCurrency.SelectedValue).ToString("n2")
         End If
     End Sub
 
