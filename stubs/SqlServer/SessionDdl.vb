@@ -270,7 +270,7 @@ Partial Class Session
             End Using
             Return
         End If
-        If Not File.Exists(bak) Then Throw New SqlError(3201, "Cannot open backup device '" & bak & "'. Operating system error 2(The system cannot find the bak specified.).")
+        If Not File.Exists(bak) Then Throw New SqlError(3201, "Cannot open backup device '" & bak & "'. Operating system error 2(The system cannot find the file specified.).")
         Dim origin As String
         Try
             Using c As New SqliteConnection("Data Source=" & bak & ";Version=3;Read Only=True")
