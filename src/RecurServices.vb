@@ -664,7 +664,7 @@ Public Class RecurServices
         With Remarks
             .intSelectTypeNo = 5 'Suppliers
             .intSelectNo = txtClientNo.Text
-            .intInvTypeNo = 30 ' Recursive Services
+            .intInvTypeNo = pConstRecurService
             .intInvNo = txtNo.Text
             .intInvYear = 0
         End With

@@ -972,7 +972,7 @@ Public Class SalesMen
         ' Fields are set on each call because Dispose after ShowDialog makes the next use a new
         ' form.
         With Remarks
-            .intSelectTypeNo = 4
+            .intSelectTypeNo = pConstSalesman
             .intSelectNo = txtNo.Text
             .intInvTypeNo = 0
             .intInvNo = 0
