@@ -205,7 +205,7 @@ Public Class BankInOut
             ' because the change handler does nothing until loading has finished.
             cboAmountCurr.SelectedValue = DT.Rows(0).Item("CurrNo")
             If cboAmountCurr.Items.Count <> 0 Then
-                txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
+                txtAmountRate.Text = SelectLastRate(cboAmountCurr.SelectedValue).ToString("#,##0.00####")
             End If
         Else
             ' When no currency row is found, the account is treated as currency 1 with rate 1.
@@ -525,7 +525,7 @@ Public Class BankInOut
         FillBank()
         FillCboCurrency(cboAmountCurr, False)
         If cboAmountCurr.Items.Count <> 0 Then
-            txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
+            txtAmountRate.Text = SelectLastRate(cboAmountCurr.SelectedValue).ToString("#,##0.00####")
         End If
 
         FillTrsTitle()
@@ -609,7 +609,7 @@ Public Class BankInOut
             ' TrsAmount = Amount × AmountRate ÷ account rate, rounded to 2 decimals. For example,
             ' 100.00 at rate 1,500.00 gives 150,000.00 into an account at rate 1.00, and 100.00
             ' into an account at rate 1,500.00.
-            AddNewRowToGrdDetails("Deposit", "Cash", CDec(CDec(CDec(txtAmount.Text) * CDec(txtAmountRate.Text)) / CDec(lblAccRate.Text)).ToString("n2"), _
+            AddNewRowToGrdDetails("Deposit", "Cash", (CDec(txtAmount.Text) * CDec(txtAmountRate.Text) / CDec(lblAccRate.Text)).ToString("n2"), _
                                   lblAccCurrSymb.Text, lblAccRate.Text, lblAccCurrNo.Text, _
                                   txtAmount.Text, cboAmountCurr.Text, txtAmountRate.Text, cboAmountCurr.SelectedValue, _
                                   pFromCash, PartNo, PartName, txtDescription.Text, 0, "In", 0, "", 0, "", txtDateSent.Value.Date, txtDateValue.Value.Date)
@@ -624,7 +624,7 @@ Public Class BankInOut
             Else
                 PartNo = 1
             End If
-            AddNewRowToGrdDetails("Withdrawal", "Cash", CDec(CDec(CDec(txtAmount.Text) * CDec(txtAmountRate.Text)) / CDec(lblAccRate.Text)).ToString("n2"), _
+            AddNewRowToGrdDetails("Withdrawal", "Cash", (CDec(txtAmount.Text) * CDec(txtAmountRate.Text) / CDec(lblAccRate.Text)).ToString("n2"), _
                                   lblAccCurrSymb.Text, lblAccRate.Text, lblAccCurrNo.Text, _
                                   txtAmount.Text, cboAmountCurr.Text, txtAmountRate.Text, cboAmountCurr.SelectedValue, _
                                   0, PartNo, PartName, txtDescription.Text, 0, "Out", 0, "", 0, "", txtDateSent.Value.Date, txtDateValue.Value.Date)
@@ -850,7 +850,7 @@ Public Class BankInOut
     Private Sub cboAmountCurr_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboAmountCurr.SelectedValueChanged
         If FormFinishLoading = True Then
             If cboAmountCurr.Items.Count <> 0 Then
-                txtAmountRate.Text = CDec(SelectLastRate(cboAmountCurr.SelectedValue)).ToString("#,##0.00####")
+                txtAmountRate.Text = SelectLastRate(cboAmountCurr.SelectedValue).ToString("#,##0.00####")
             End If
         End If
     End Sub
@@ -1255,12 +1255,12 @@ Public Class BankInOut
             PartNo = 0 : PartName = "Bank Interest"
 
             If RBtnDeposit.Checked = True Then
-                AddNewRowToGrdDetails("Deposit", "Interest", CDec(CDec(CDec(txtAmount.Text) * CDec(txtAmountRate.Text)) / CDec(lblAccRate.Text)).ToString("n2"), _
+                AddNewRowToGrdDetails("Deposit", "Interest", (CDec(txtAmount.Text) * CDec(txtAmountRate.Text) / CDec(lblAccRate.Text)).ToString("n2"), _
                                       lblAccCurrSymb.Text, lblAccRate.Text, lblAccCurrNo.Text, _
                                       txtAmount.Text, cboAmountCurr.Text, txtAmountRate.Text, cboAmountCurr.SelectedValue, _
                                       0, PartNo, PartName, txtDescription.Text, 0, "In", 0, "", 1, "", txtDateSent.Value.Date, txtDateValue.Value.Date)
             ElseIf RBtnWithdrawal.Checked = True Then
-                AddNewRowToGrdDetails("Withdrawal", "Interest", CDec(CDec(CDec(txtAmount.Text) * CDec(txtAmountRate.Text)) / CDec(lblAccRate.Text)).ToString("n2"), _
+                AddNewRowToGrdDetails("Withdrawal", "Interest", (CDec(txtAmount.Text) * CDec(txtAmountRate.Text) / CDec(lblAccRate.Text)).ToString("n2"), _
                                       lblAccCurrSymb.Text, lblAccRate.Text, lblAccCurrNo.Text, _
                                       txtAmount.Text, cboAmountCurr.Text, txtAmountRate.Text, cboAmountCurr.SelectedValue, _
                                       0, PartNo, PartName, txtDescription.Text, 0, "Out", 0, "", 1, "", txtDateSent.Value.Date, txtDateValue.Value.Date)
@@ -1469,7 +1469,7 @@ Public Class BankInOut
             .intSelectTypeNo = 0
             .intSelectNo = 0
             ' Remarks are keyed by type 16 together with this transaction's number and year.
-            .intInvTypeNo = 16
+            .intInvTypeNo = pConstBankInOut
             .intInvNo = txtInvNo.Text
             .intInvYear = txtInvYear.Text
         End With

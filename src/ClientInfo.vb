@@ -17,7 +17,7 @@ Public Class ClientInfo
     ''' statement runs on its own, so a failed insert is reported and the loop still goes on to the
     ''' next row.
     ''' </summary>
-    Private Sub SaveGrdgrdDiseases()
+    Private Sub SaveGrdDiseases()
         Dim Com As New SqlCommand
         Com.Connection = objConn
         ' Close before Open so the connection opens whatever state it was left in.
@@ -232,9 +232,8 @@ Public Class ClientInfo
                                                "               LEFT OUTER JOIN (" & AlvetraClass.SQLQuerySelectAllType() & ") d ON a.SelectTypeNo = d.SelectTypeNo AND a.SelectNo = d.SelectNo" & _
                                 " WHERE a.SelectTypeNo = @SelectTypeNo AND a.SelectNo = @SelectNo ORDER BY a.Date DESC "
                 With .Parameters
-                    ' The type number 5 must match the one grdRemarks_DoubleClick passes to
-                    ' Remarks.
-                    .AddWithValue("@SelectTypeNo", 5)
+                    ' The type must match the one grdRemarks_DoubleClick passes to Remarks.
+                    .AddWithValue("@SelectTypeNo", pConstClient)
                     .AddWithValue("@SelectNo", intClientNo)
                 End With
             End With
@@ -382,7 +381,7 @@ Public Class ClientInfo
 
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        SaveGrdgrdDiseases()
+        SaveGrdDiseases()
         ' The history text only goes back to the Clients form. This form itself writes only the
         ' disease links.
         Clients.txtHistory.Text = Me.txtHistory.Text
@@ -405,7 +404,7 @@ Public Class ClientInfo
     Private Sub grdRemarks_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdRemarks.DoubleClick
         If Me.grdRemarks.RowCount > 0 Then
             With Alvetra.Remarks
-                .intSelectTypeNo = 5
+                .intSelectTypeNo = pConstClient
                 .intSelectNo = CInt(Clients.txtClientNo.Text)
                 .intInvTypeNo = 0
                 .intInvNo = 0

@@ -428,10 +428,10 @@ Public Class CustomReport
         End With
         setMyCursor(Me, False)
     End Sub
-    Private Sub AccStatement_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub CustomReport_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
     End Sub
 
-    Private Sub AccStatement_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CustomReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The status item added here is removed only in btnClose_Click. The form has no control
         ' box, so that button is the way out.
         MainMenu.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {MainMenu.MStatementofAccount})
@@ -449,7 +449,7 @@ Public Class CustomReport
             ' keep the dates and currency it set.
             cboCurr.SelectedValue = pDTConfig.Rows(0)("DefaultCurr")
         End If
-        txtRate.Text = CDec(SelectLastRate(cboCurr.SelectedValue)).ToString("n2")
+        txtRate.Text = SelectLastRate(cboCurr.SelectedValue).ToString("n2")
         ckDivisionByMonth.Visible = False
         FillCboCurrency(cboCurrency, False)
         ckDivisionByMonth.Visible = True
@@ -549,7 +549,7 @@ Public Class CustomReport
 
     Private Sub cboCurr_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCurr.SelectedValueChanged
         If FormFinishLoad Then
-            txtRate.Text = CDec(SelectLastRate(cboCurr.SelectedValue)).ToString("n2")
+            txtRate.Text = SelectLastRate(cboCurr.SelectedValue).ToString("n2")
         End If
     End Sub
 
@@ -659,7 +659,7 @@ Public Class CustomReport
         Dim pTotBalance As TextObject = pReport.ReportDefinition.ReportObjects("TotBalance")
         pTotBalance.Text = lblTotalBalance.Text
 
-        FillReportData(pReport, DTAcc, pDTConfig.Rows(0)("LaserPrinter"), 0, "0", True, True, False, DVAcc.Sort.ToString)
+        FillReportData(pReport, DTAcc, pDTConfig.Rows(0)("LaserPrinter"), 0, "0", True, True, False, DVAcc.Sort)
         If grd.Columns.Contains("Logo") Then grd.Columns("Logo").Visible = False
     End Sub
 

@@ -548,7 +548,7 @@ Public Class InventoryDiff
 
   End Sub
 
-  Private Sub RBtnInventory_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RBtnUnprocessed.CheckedChanged
+  Private Sub RBtnUnprocessed_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RBtnUnprocessed.CheckedChanged
     ' Unprocessed queries ignore the difference filter.
     If RBtnUnprocessed.Checked = True Then
       cboDiffQty.Enabled = False
@@ -599,9 +599,9 @@ Public Class InventoryDiff
   Private Sub grdDetails_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grdDetails.KeyPress
     txtSearch.Focus()
     txtSearch.SelectionStart = txtSearch.TextLength
-    ' Backspace is sent as a key to the now-focused search box. Appending Chr(8) would put a
+    ' Backspace is sent as a key to the now-focused search box. Appending it would put a
     ' control character into the text.
-    If e.KeyChar = Chr(8) Then
+    If e.KeyChar = ControlChars.Back Then
       System.Windows.Forms.SendKeys.Send("{BACKSPACE}")
     Else
       txtSearch.Text = txtSearch.Text & e.KeyChar
@@ -631,12 +631,12 @@ Public Class InventoryDiff
       ' title ends the transfer, otherwise the next still runs. The result is a title, its detail lines with Quantity 0, and InvItems rows
       ' with IteQty 0 and IteQtyOld set to the system quantity, so every such product counts as
       ' fully missing.
-      Dim intIteration As Integer = FillInvAutoNbr("InvTitle", "InvNo", "InvYear", Now.Year, objConn, "")
+      Dim intInvNo As Integer = FillInvAutoNbr("InvTitle", "InvNo", "InvYear", Now.Year, objConn, "")
       Dim objCmd As New SqlCommand
       With objCmd
         .Connection = objConn
         With .Parameters
-          .AddWithValue("@InvNo", intIteration)
+          .AddWithValue("@InvNo", intInvNo)
           .AddWithValue("@InvYear", Now.Year)
           .AddWithValue("@InventoryNo", cboInventory.SelectedValue)
           .AddWithValue("@InvWareNo", cboWarehouse.SelectedValue)

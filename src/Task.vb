@@ -7,12 +7,12 @@ Public Class Task
     ''' in FillTitle, and these values are copied into a new task by btnNew_Click.
     ''' </summary>
     Public pintProjNo As Integer = 0
-    Public pintProjName As String = ""
+    Public pstrProjName As String = ""
     Public pintInvNo As Integer = 0
     Public pintInvYear As Integer = 0
     Public pintFromEmpNo As Integer = 0
     Public pintToEmpNo As Integer = 0
-    Public pintToEmpName As String = ""
+    Public pstrToEmpName As String = ""
     Dim DVTitle As DataView
     Private DTTitle As New DataTable
     Private DTDetails As New DataTable
@@ -455,7 +455,7 @@ Public Class Task
             cboInvCurrency.SelectedValue = pDTConfig.Rows(0).Item("DefaultCurr")
             ' The currency change handler does nothing until edit mode is on, so the rate is
             ' fetched here directly.
-            txtRate.Text = CDec(SelectLastRate(cboInvCurrency.SelectedValue)).ToString("n2")
+            txtRate.Text = SelectLastRate(cboInvCurrency.SelectedValue).ToString("n2")
             txtDateTimeStart.Value = CDate(Now.Date & " 08:00:00")
             txtDateTimeEnd.Value = CDate(Now.Date & " 08:00:00")
             ' 480 minutes is 08:00, matching the picker values set just above.
@@ -472,11 +472,11 @@ Public Class Task
             ' These are applied after edit mode is entered, so the caller's project, estimate and
             ' employee replace the blanks set above.
             txtProjNo.Text = pintProjNo
-            txtProjName.Text = pintProjName
+            txtProjName.Text = pstrProjName
             txtInvNo.Text = pintInvNo
             txtInvYear.Text = pintInvYear
             txtToEmpNo.Text = pintToEmpNo
-            txtToEmpName.Text = pintToEmpName
+            txtToEmpName.Text = pstrToEmpName
             ' Now that edit mode is on, the currency set by this call fires the handler that
             ' refreshes txtRate. With pintToEmpNo left at 0, the lookup runs for EmpNo 0.
             GetEmpCostPerHour(txtToEmpNo.Text)
@@ -737,7 +737,7 @@ Public Class Task
     ''' </summary>
     Private Sub cboInvCurrency_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboInvCurrency.SelectedValueChanged
         If btnNew.Text = "&Save" Or btnModify.Text = "&Save" Then
-            txtRate.Text = CDec(SelectLastRate(cboInvCurrency.SelectedValue)).ToString("n2")
+            txtRate.Text = SelectLastRate(cboInvCurrency.SelectedValue).ToString("n2")
         End If
     End Sub
 

@@ -51,8 +51,7 @@ Partial Class Session
                     Do
                         Dim nm = tr.QName().Last()
                         If run Then
-                            Dim exists = Scalar("SELECT count(*) FROM __objects WHERE name = @p0", nm)
-                            If CLng(exists) = 0 AndAlso Not ifExists Then Throw New SqlError(3701, "Cannot drop the " & what.ToLowerInvariant() & " '" & nm & "', because it does not exist or you do not have permission.")
+                            If CLng(Scalar("SELECT count(*) FROM __objects WHERE name = @p0", nm)) = 0 AndAlso Not ifExists Then Throw New SqlError(3701, "Cannot drop the " & what.ToLowerInvariant() & " '" & nm & "', because it does not exist or you do not have permission.")
                             DropObject(nm)
                         End If
                     Loop While tr.Acc(",")
@@ -271,7 +270,7 @@ Partial Class Session
             End Using
             Return
         End If
-        If Not File.Exists(bak) Then Throw New SqlError(3201, "Cannot open backup device '" & bak & "'. Operating system error 2(The system cannot find the bak specified.).")
+        If Not File.Exists(bak) Then Throw New SqlError(3201, "Cannot open backup device '" & bak & "'. Operating system error 2(The system cannot find the file specified.).")
         Dim origin As String
         Try
             Using c As New SqliteConnection("Data Source=" & bak & ";Version=3;Read Only=True")
