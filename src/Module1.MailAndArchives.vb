@@ -93,7 +93,8 @@ Partial Module Module1
                     Dim drwUID As DataRow = dtUIDs.NewRow
                     drwUID.Item(0) = intMsgNo
                     drwUID.Item(1) = strMsgUniqueID
-                    If IsMsgUIDAtOrBelow(strLastMsgUID, strMsgUniqueID) Then
+                    Dim blnAlreadySynced As Boolean = IsMsgUIDAtOrBelow(strLastMsgUID, strMsgUniqueID)
+                    If blnAlreadySynced Then
                         strGetLastMsgUID = strMsgUniqueID
                     Else
                         dtUIDs.Rows.Add(drwUID)
@@ -103,7 +104,7 @@ Partial Module Module1
                     ' once intMaxMessagesCount UIDs are collected. Numeric UIDs are compared as
                     ' numbers. The stopping message is kept in dtUIDs only when it is newer than
                     ' the last synced one.
-                    If IsMsgUIDAtOrBelow(strLastMsgUID, strMsgUniqueID) Or i = intMaxMessagesCount Then
+                    If blnAlreadySynced Or i = intMaxMessagesCount Then
                         strMinID = intMsgNo
                         Exit For
                     End If
