@@ -16,6 +16,7 @@ Partial Public Class Movements
         DTCom = New DataTable()
         DTRet = New DataTable()
         DTDes = New DataTable()
+        DTPro = New DataTable()
 
         ' RAZ
         DTBill.Clear()
@@ -374,7 +375,7 @@ Partial Public Class Movements
 
                 Try
                     .Fill(DT)
-                    .Fill(DTRet)
+                    .Fill(DTPro)
 
                 Catch eS As SqlException
                     MsgBox(eS.Message)

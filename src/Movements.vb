@@ -33,10 +33,10 @@ Partial Public Class Movements
     Dim strJoin As String = ""
 
     ''' <summary>
-    ''' A single As clause here types all four names as DataTable. Each stays Nothing until
+    ''' A single As clause here types all five names as DataTable. Each stays Nothing until
     ''' assigned.
     ''' </summary>
-    Dim DTBill, DTCom, DTRet, DTDes As DataTable
+    Dim DTBill, DTCom, DTRet, DTDes, DTPro As DataTable
 
     ''' <summary>
     ''' Starts False before InitializeComponent runs, so any check of it made while the controls are

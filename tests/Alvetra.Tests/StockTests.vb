@@ -1231,6 +1231,40 @@ Public Class StockTests
         End Try
     End Sub
 
+#Region "Movements grouped graph"
+    ''' <summary>
+    ''' Stock movements grouped by month with Returns and Proformas ticked, then Graph: the returns
+    ''' graph holds the returns alone (the proformas' rows went into the returns' table and were
+    ''' graphed as returns).
+    ''' </summary>
+    <Fact>
+    Public Sub MovementsGroupedReturnsGraphLeavesTheProformasOut()
+        Dim clear = "DELETE FROM RetTitle WHERE RetNo = 8381 AND RetYear = @p0; DELETE FROM ProformaTitle WHERE ProformaNo = 8381 AND ProformaYear = @p0; "
+        Execute(clear &
+                "INSERT INTO RetTitle (RetNo, RetYear, RetDate, RetCurrency, RetLowRate, RetTotal, RetTotalTtc, RetTotalVat) VALUES (8381, @p0, GETDATE(), 1, 1, 30, 30, 0); " &
+                "INSERT INTO ProformaTitle (ProformaNo, ProformaYear, ProformaDate, ProformaCurrency, ProformaLowRate, ProformaTotalTtc, ProformaTotalVat) VALUES (8381, @p0, GETDATE(), 1, 1, 70, 0)", Now.Year)
+        Dim f As New Movements
+        Try
+            f.Show()
+            f.RbtnSummary.Checked = True
+            f.ckBxGroup.Checked = True
+            f.RbtnMonth.Checked = True
+            f.ckBxAllMove.Checked = False
+            f.ckBxReturns.Checked = True
+            f.ckBxProforma.Checked = True
+            f.btnGraph.PerformClick()
+            Dim shown = Forms.Rep1.CrystalReportViewer1.Controls.OfType(Of TextBox)().Single().Text
+            Assert.Contains(vbCrLf & "Return ", shown)
+            Assert.DoesNotContain("Proforma", shown)
+        Finally
+            Forms.Rep1.Close()
+            f.btnClose.PerformClick()
+            f.Dispose()
+            Execute(clear, Now.Year)
+        End Try
+    End Sub
+#End Region
+
 #Region "Warehouse Transfer lines"
     ''' <summary>
     ''' Warehouse Transfer > New: the only line entered, then taken away with its Delete button, and
