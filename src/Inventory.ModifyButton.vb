@@ -225,10 +225,8 @@ Partial Public Class Inventory
                         .ExecuteNonQuery()
                     Catch ex As SqlException
                         MessageBox.Show("Error R14.1 " & ex.Message)
-                        ' A failure here leaves the working rows and the Save/Cancel state in
-                        ' place, so the save can be tried again. Most other steps only show a
-                        ' message and carry on.
-                        AlvetraClass.objConn.Close() : Exit Sub
+                        ' The save carries on, as after most other steps: the old lines are already
+                        ' taken off the stock and replaced, so the new ones must still be added.
                     End Try
 
                     If CDbl(AlvetraClass.pCurrentConfig.Substring(46, 1)) = 1 Then
@@ -286,7 +284,6 @@ Partial Public Class Inventory
                         .ExecuteNonQuery()
                     Catch ex As SqlException
                         MessageBox.Show("Error R111 " & ex.Message)
-                        AlvetraClass.objConn.Close() : Exit Sub
                     End Try
                 End If
 
