@@ -64,8 +64,7 @@ Partial Public Class Inventory
                 .CommandTimeout = 500
                 ' One open connection and one shared parameter set serve every statement below,
                 ' and there is no transaction. A failing step shows its error and the next steps
-                ' still run. C1/1, R14.1 and R111 instead close and leave the routine, and earlier
-                ' writes stay in place.
+                ' still run. C1/1, the first write, instead closes and leaves the routine.
                 With .Parameters
                     .AddWithValue("@InvNo", txtInvNo.Text)
                     .AddWithValue("@InvYear", txtInvYear.Text)
@@ -136,7 +135,6 @@ Partial Public Class Inventory
                     Try : .ExecuteNonQuery()
                     Catch ex As SqlException
                         MessageBox.Show("Error R14.1 " & ex.Message)
-                        objConn.Close() : Exit Sub
                     End Try
                     'Update average Sale.
                     If pCurrentConfig.Substring(46, 1) = 1 Then
@@ -197,7 +195,6 @@ Partial Public Class Inventory
                     Try : .ExecuteNonQuery()
                     Catch ex As SqlException
                         MessageBox.Show("Error R111 " & ex.Message)
-                        objConn.Close() : Exit Sub
                     End Try
 
                 End If
