@@ -289,8 +289,10 @@ Public Class POP3
 
         Try
 
+            SendData("DELE " & intMailItem)
             If WaitFor("+OK") = False Then
                 strErrorMessage = "Unexpected Response Marking email for deletion" & vbCrLf & strDataIn
+                Return False
             End If
 
         Catch eX As Exception
