@@ -266,7 +266,7 @@ Public Class POP3
             If WaitFor("+OK") = False Then
                 strErrorMessage = "Unexpected Response from mail server getting email body" & vbCrLf & strDataIn
                 GetMailTopLinesMessage = "No Email was Retrived"
-
+                Exit Function
             End If
 
             ' Get the Message
