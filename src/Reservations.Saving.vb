@@ -144,6 +144,8 @@ Partial Public Class Reservations
         Dim SeatsCount As Integer
         Dim objCommand As SqlCommand
         Dim strSql As String = ""
+        ' The lines of the seats counted in SeatsCount, the only ones the invoice takes.
+        Dim strSaleSql As String = ""
         SeatsCount = 0
         Dim SeatStatus As Integer
         Dim objServerCommand As SqlCommand
@@ -160,18 +162,18 @@ Partial Public Class Reservations
                     ElseIf SeatStatus = 4 Then
                         SeatStatus = 1
                         SeatsCount += 1
-                        strSql &= "INSERT INTO @ReservedTemp VALUES('" & Replace(MapControl.Text, "'", "''") & "'," & SeatStatus & "," & pParaCatNo & "," & pEventId & "," & pRWareNo & "," & pSectorNo & "); "
+                        strSaleSql &= "INSERT INTO @ReservedTemp VALUES('" & Replace(MapControl.Text, "'", "''") & "'," & SeatStatus & "," & pParaCatNo & "," & pEventId & "," & pRWareNo & "," & pSectorNo & "); "
                     End If
                 ElseIf strType = "Confirm" Then
                     If SeatStatus = 4 Then
                         SeatStatus = 1
                         SeatsCount += 1
-                        strSql &= "INSERT INTO @ReservedTemp VALUES('" & Replace(MapControl.Text, "'", "''") & "'," & SeatStatus & "," & pParaCatNo & "," & pEventId & "," & pRWareNo & "," & pSectorNo & "); "
+                        strSaleSql &= "INSERT INTO @ReservedTemp VALUES('" & Replace(MapControl.Text, "'", "''") & "'," & SeatStatus & "," & pParaCatNo & "," & pEventId & "," & pRWareNo & "," & pSectorNo & "); "
                     End If
                 ElseIf strType = "Cancel" Then
                     If SeatStatus = 5 Then
                         SeatStatus = 0
-                        strSql &= "INSERT INTO @ReservedTemp VALUES('" & Replace(MapControl.Text, "'", "''") & "'," & SeatStatus & "," & pParaCatNo & "," & pEventId & "," & pRWareNo & "," & pSectorNo & "); "
+                        strSaleSql &= "INSERT INTO @ReservedTemp VALUES('" & Replace(MapControl.Text, "'", "''") & "'," & SeatStatus & "," & pParaCatNo & "," & pEventId & "," & pRWareNo & "," & pSectorNo & "); "
                         SeatsCount += 1
                     ElseIf SeatStatus = 6 Then
                         SeatStatus = 0
@@ -180,6 +182,7 @@ Partial Public Class Reservations
                 End If
             End If
         Next
+        strSql &= strSaleSql
 
         ' The central server is written before the local database. If the central write fails, the
         ' method exits, so neither the local Reserved table nor the sale invoice changes.
@@ -242,11 +245,11 @@ Partial Public Class Reservations
                 With objSaleCommand
                     .Connection = objConn
                     .CommandTimeout = 300
-                    ' A table variable lives for one batch only, so the same INSERT lines from
-                    ' strSql are replayed here. Earlier BillDetailsTemp rows for this station are
-                    ' deleted first. Inner joins mean a seat gets a line only if TicketInfo,
-                    ' Stock, Items and Brands all match.
-                    .CommandText = "DECLARE @ReservedTemp TABLE (Seat varchar(max), Status int, CategNo int, EventId int, WareNo int, SectorNo int) " & strSql & " DELETE FROM BillDetailsTemp WHERE StationId = @StationId; INSERT INTO BillDetailsTemp (BillNo, BillYear, BillType, ProdNumber, Quantity, ExpDate, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col, Treatment, PriceId, IsReturn) SELECT @BillNo AS BillNo, @BillYear AS BillYear, 'Sale' AS BillType, b.ProdNumber, " & Quantity & " AS Quantity, IteExpDate AS ExpDate,        0 AS Discount, c.AvgCost AS Cost, c.Sale AS Sale, c.Vat, IteWare AS WareNo, ROW_NUMBER() OVER (ORDER BY a.Seat) AS Id,        @StationId AS StationId, IteSiz AS Siz, IteCol AS Col, e.BrandName+ '-' +f.FormName + '-' + a.Seat + ' ' + TextInfo AS Treatment, d.PriceId, 0 AS IsReturn FROM @ReservedTemp a INNER JOIN TicketInfo b ON a.EventId = b.EventId AND a.CategNo = b.CategNo AND a.SectorNo = b.SectorNo                      INNER JOIN Stock c ON b.ProdNumber = c.ProdNumber                      INNER JOIN Items d ON b.ProdNumber = d.IteNo                      INNER JOIN Brands e ON a.CategNo = e.BrandNo                      LEFT OUTER JOIN Form f ON a.SectorNo = f.FormNo WHERE a.Status = " & StatusFilter & " AND a.EventId = @EventId AND a.CategNo = @CategNo AND a.SectorNo = @SectorNo "
+                    ' A table variable lives for one batch only, so the INSERT lines of the
+                    ' counted seats (strSaleSql) are replayed here. Earlier BillDetailsTemp rows
+                    ' for this station are deleted first. Inner joins mean a seat gets a line only
+                    ' if TicketInfo, Stock, Items and Brands all match.
+                    .CommandText = "DECLARE @ReservedTemp TABLE (Seat varchar(max), Status int, CategNo int, EventId int, WareNo int, SectorNo int) " & strSaleSql & " DELETE FROM BillDetailsTemp WHERE StationId = @StationId; INSERT INTO BillDetailsTemp (BillNo, BillYear, BillType, ProdNumber, Quantity, ExpDate, Discount, Cost, Sale, Vat, WareNo, Id, StationId, Siz, Col, Treatment, PriceId, IsReturn) SELECT @BillNo AS BillNo, @BillYear AS BillYear, 'Sale' AS BillType, b.ProdNumber, " & Quantity & " AS Quantity, IteExpDate AS ExpDate,        0 AS Discount, c.AvgCost AS Cost, c.Sale AS Sale, c.Vat, IteWare AS WareNo, ROW_NUMBER() OVER (ORDER BY a.Seat) AS Id,        @StationId AS StationId, IteSiz AS Siz, IteCol AS Col, e.BrandName+ '-' +f.FormName + '-' + a.Seat + ' ' + TextInfo AS Treatment, d.PriceId, 0 AS IsReturn FROM @ReservedTemp a INNER JOIN TicketInfo b ON a.EventId = b.EventId AND a.CategNo = b.CategNo AND a.SectorNo = b.SectorNo                      INNER JOIN Stock c ON b.ProdNumber = c.ProdNumber                      INNER JOIN Items d ON b.ProdNumber = d.IteNo                      INNER JOIN Brands e ON a.CategNo = e.BrandNo                      LEFT OUTER JOIN Form f ON a.SectorNo = f.FormNo WHERE a.Status = " & StatusFilter & " AND a.EventId = @EventId AND a.CategNo = @CategNo AND a.SectorNo = @SectorNo "
                     With .Parameters
                         .AddWithValue("@BillNo", My.Forms.Sale.txtInvNo.Text)
                         .AddWithValue("@BillYear", My.Forms.Sale.txtInvYear.Text)

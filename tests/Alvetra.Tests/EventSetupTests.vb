@@ -339,6 +339,37 @@ Public Class EventSetupTests
         Assert.Empty(Seen)
     End Sub
 
+#Region "Seats cancelled with their invoice"
+
+    ''' <summary>
+    ''' A confirmed (sold) seat and a reserved one cancelled together, the seats invoiced
+    ''' (configuration 54): the sale takes back the sold seat alone (the reserved one got -1 too).
+    ''' </summary>
+    <Fact>
+    Public Sub CancelledSeatsGiveBackOnlyTheSoldTicket()
+        Ticket(9603, "Balcony Seat")
+        Dim id = NewEvent(9, True, 2, "A", 3)
+        Exec("INSERT INTO TicketInfo (EventId, CategNo, SectorNo, ProdNumber, TextInfo) VALUES (@p0, 2, 0, 9603, N'Gala'); " &
+             "INSERT INTO Reserved (Seat, Status, CategNo, EventId, WareNo, SectorNo) VALUES ('A1', 1, 2, @p0, 1, 0), ('A2', 2, 2, @p0, 1, 0)", id)
+        Dim c = New String("0"c, 200).ToCharArray()
+        c(54) = "1"c
+        Fx.ConfigureStation(New String(c))
+        Module1.pServerConn.ConnectionString = Fx.ConnectionString()
+        Alvetra.My.MyProject.Forms.MainMenu.Show()
+        Dim r = Open(New Reservations)
+        r.cboEvents.SelectedValue = id
+        r.btnView.PerformClick()
+        Seats(r)("A1").PerformClick() ' confirmed: to cancel
+        Seats(r)("A2").PerformClick() : Seats(r)("A2").PerformClick() ' reserved: to confirm, to cancel
+        r.btnCancel.PerformClick()
+        Shown.Add(Alvetra.My.MyProject.Forms.Sale)
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Reserved WHERE EventId = @p0 AND Status <> 0", id)))
+        Assert.Equal({-1D}, Table("SELECT Quantity FROM BillDetailsTemp WHERE StationId = @p0", Module1.PcName & "Sale").Rows.Cast(Of DataRow)().Select(Function(dr) CDec(dr(0))))
+        Assert.Empty(Seen)
+    End Sub
+
+#End Region
+
     ''' <summary>
     ''' Two rows of seats typed with real keys, each category chosen in the drop-down list (Mono's
     ''' combo cell hands the name chosen to the number column, which refused it; the grid's own new
