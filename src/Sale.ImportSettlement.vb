@@ -179,7 +179,8 @@ Partial Public Class Sale
                 pFillCustemerDisplay("Paid", CDec(txtSettLL.Text).ToString("n2"))
             ElseIf CType(sender, TextBox) Is txtRetLL Then
                 btnCash.Focus()
-                pFillCustemerDisplay("Return", CDec(txtRetLL.Text).ToString("n2"))
+                ' A hidden cash button takes no focus: the box is then not yet reformatted by its Leave.
+                pFillCustemerDisplay("Return", CDec(IIf(IsNumeric(txtRetLL.Text), txtRetLL.Text, 0)).ToString("n2"))
 
             ElseIf CType(sender, TextBox) Is txtSettUS Then
                 txtRetUS.Focus()

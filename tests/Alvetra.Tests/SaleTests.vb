@@ -323,6 +323,31 @@ Public Class SaleTests
         Assert.Empty(Seen)
     End Sub
 
+#Region " Change box left with a key "
+
+    ''' <summary>
+    ''' The change box cleared and left with Return at a till without the cash button, before its
+    ''' Leave sets it to 0.00: the cursor stays and nothing is thrown (the key's handler read the
+    ''' empty box as a number; with the cash button there, its focus runs the Leave first).
+    ''' </summary>
+    <Fact>
+    Public Sub ChangeBoxClearedAndLeftWithReturnWithoutCashButton()
+        Product(102, "Vitamin C", 3000D, 2000D)
+        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(22, 1).Insert(22, "0")
+        Dim s = Open(New Sale)
+        s.btnNew.PerformClick()
+        TypeCode(s.grdDetails, 102)
+        If Not s.PanelSett.Visible Then s.btnSettlement.PerformClick()
+        OutsideRun.ClickOn(s.txtRetLL)
+        OutsideRun.Typing()
+        s.txtRetLL.Text = ""
+        OutsideRun.Typing("{Return}")
+        Assert.True(s.txtRetLL.Focused)
+        Assert.Empty(Seen)
+    End Sub
+
+#End Region
+
     <Fact>
     Public Sub ReceiptPaysACreditInvoice()
         Product(103, "Insulin pen", 2000D, 1500D)
