@@ -52,7 +52,7 @@ Partial Public Class SyncAll
 
     Dim SynchTestConn As New SqlClient.SqlConnection
     Dim sSynchInternetConnention As New SqlClient.SqlConnection
-    Dim sSynchLocalConnention As New SqlClient.SqlConnection
+    Dim sSynchLocalConnention As New SqlClient.SqlConnection(objConnConnString)
     Dim DaImpTables As New SqlClient.SqlDataAdapter
     Dim DaExpTables As New SqlClient.SqlDataAdapter
     Dim DAColumns As New SqlClient.SqlDataAdapter
