@@ -262,13 +262,14 @@ Partial Public Class SyncAll
         If SynchAndRenumbering Then
             If sOtherTable = "BillDetails" Then
                 ' Detail lines that were removed at the source were subtracted from stock when
-                ' they were inserted, so their quantities are added back here. This must run
-                ' before the DELETE below, because it selects the same rows with the same join and
-                ' filter. COALESCE makes NULL expiry dates match each other.
+                ' RenumberingInvoices gave them their number, so their quantities are added back
+                ' here; lines still at BillNo 0 were not subtracted yet. This must run before the
+                ' DELETE below, which removes these rows with the same join and filter. COALESCE
+                ' makes NULL expiry dates match each other.
                 Dim CommItemUpdate = New SqlClient.SqlCommand("WITH VSumQty1 AS ( " & _
                                      "     SELECT a.* " & _
                                      "     FROM BillDetails a LEFT OUTER JOIN SynchTsTemp b ON CONVERT(BIGINT, a.TsForeign) = b.TsPrimary " & _
-                                     "     WHERE b.TsPrimary Is NULL " & sExtraWhere & "), " & _
+                                     "     WHERE b.TsPrimary Is NULL AND a.BillNo <> 0 " & sExtraWhere & "), " & _
                                      "      VSumQty2 AS ( " & _
                                      "     SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, PriceId " & _
                                      "     FROM VSumQty1 " & _
@@ -427,13 +428,14 @@ Partial Public Class SyncAll
                                     "ON a.TInvNo = b.TInvNo AND a.TInvYear = b.TInvYear WHERE a.BillNo = 0 "
                     RunComm = True
                 Case "BillDetails"
-                    ' Every BillDetails row still at BillNo = 0 has its quantity subtracted from
-                    ' stock each time this runs. The subtraction must come before the BillNo
-                    ' update below, which moves the rows off 0.
+                    ' The BillDetails rows at BillNo = 0 whose title is already numbered have their
+                    ' quantity subtracted from stock, once: the BillNo update below moves them off
+                    ' 0, so it must come after. A row whose title is missing or still at 0 keeps 0
+                    ' and is subtracted on the pass that numbers it.
                     .CommandText = "WITH VSumQty1 AS ( " & _
                                  "     SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, PriceId " & _
-                                 "     FROM BillDetails " & _
-                                 "     WHERE BillNo = 0 " & _
+                                 "     FROM BillDetails a " & _
+                                 "     WHERE BillNo = 0 AND EXISTS (SELECT * FROM BillTitle b WHERE a.TInvNo = b.TInvNo AND a.TInvYear = b.TInvYear AND a.TWareNo = b.TWareNo AND b.BillNo <> 0) " & _
                                  "     GROUP BY ProdNumber, ExpDate, WareNo, Siz, Col, PriceId) " & _
                                  " UPDATE Items SET IteQty = a.IteQty - b.SumQuantity " & _
                                  "FROM Items a INNER JOIN VSumQty1 b " & _

@@ -236,4 +236,31 @@ Public Class DatabaseTests
         End Try
     End Sub
 
+#Region "SyncAll renumbering"
+
+    ' A synchronised sale line waits at BillNo 0 until its title is there and numbered; each pass
+    ' of SyncAll's renumbering takes its quantity from stock once, when it gets its number.
+    <Fact>
+    Public Sub SyncAllTakesALineFromStockOnceWhenItGetsItsNumber()
+        Try
+            Run("INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, PriceId) VALUES (9611, 10, NULL, 1, 1, 1, 0); " &
+                "INSERT INTO BillDetails (BillNo, BillYear, Id, BillType, ProdNumber, Quantity, WareNo, Siz, Col, PriceId, TInvNo, TInvYear, TWareNo) " &
+                "VALUES (0, 2001, 1, 'Sale', 9611, 2, 1, 1, 1, 0, 9611, 2001, 5)")
+            Using f As New SyncAll
+                Dim renumber = Sub() GetType(SyncAll).GetMethod("RenumberingInvoices", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {"BillDetails"})
+                renumber()
+                Run("INSERT INTO BillTitle (BillNo, BillYear, BillDate, TInvNo, TInvYear, TWareNo) VALUES (9611, 2001, '2001-03-01', 9611, 2001, 5)")
+                renumber()
+                renumber()
+            End Using
+            Assert.Equal(9611, CInt(Scalar("SELECT BillNo FROM BillDetails WHERE TInvNo = 9611 AND TInvYear = 2001")))
+            Assert.Equal(8D, CDec(Scalar("SELECT IteQty FROM Items WHERE IteNo = 9611")))
+        Finally
+            Run("DELETE FROM Items WHERE IteNo = 9611; DELETE FROM BillDetails WHERE TInvNo = 9611 AND TInvYear = 2001; " &
+                "DELETE FROM BillTitle WHERE BillNo = 9611 AND BillYear = 2001")
+        End Try
+    End Sub
+
+#End Region
+
 End Class
