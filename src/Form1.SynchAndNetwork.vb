@@ -123,12 +123,13 @@ Partial Public Class Form1
         If SynchAndRenumbering Then
             If sOtherTable = "BillDetails" Then
                 ' This must run before the delete below. It adds back the stock of local
-                ' BillDetails rows whose keys the branch no longer has. Once those rows are
+                ' BillDetails rows whose keys the branch no longer has, those already numbered
+                ' (rows still at BillNo 0 were not taken from stock yet). Once those rows are
                 ' deleted, their quantities can no longer be summed.
                 cmd = New SqlClient.SqlCommand("WITH VSumQty1 AS ( " & _
                                                 "     SELECT a.* " & _
                                                 "     FROM BillDetails a LEFT OUTER JOIN SynchTsTemp b ON CONVERT(BIGINT, a.TsForeign) = b.TsPrimary " & _
-                                                "     WHERE b.TsPrimary Is NULL " & sWhere & "), " & _
+                                                "     WHERE b.TsPrimary Is NULL AND a.BillNo <> 0 " & sWhere & "), " & _
                                                 "      " & _
                                                 "VSumQty2 AS ( " & _
                                                 "     SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, PriceId " & _
@@ -317,11 +318,12 @@ Partial Public Class Form1
                 Case "BillDetails"
                     ' The stock subtraction must come before BillNo is assigned, because both
                     ' steps select the new detail rows by BillNo = 0. If the order were swapped,
-                    ' no quantities would be subtracted.
+                    ' no quantities would be subtracted. Only rows whose title is already
+                    ' numbered are subtracted, once: the others keep 0 and wait for that pass.
                     .CommandText = "WITH VSumQty1 AS ( " & _
                     "     SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, PriceId " & _
-                    "     FROM BillDetails " & _
-                    "     WHERE BillNo = 0 " & _
+                    "     FROM BillDetails a " & _
+                    "     WHERE BillNo = 0 AND EXISTS (SELECT * FROM BillTitle b WHERE a.TInvNo = b.TInvNo AND a.TInvYear = b.TInvYear AND a.TWareNo = b.TWareNo AND b.BillNo <> 0) " & _
                     "     GROUP BY ProdNumber, ExpDate, WareNo, Siz, Col, PriceId) " & _
                     " UPDATE Items SET IteQty = a.IteQty - b.SumQuantity " & _
                     "FROM Items a INNER JOIN VSumQty1 b " & _

@@ -239,15 +239,25 @@ Public Class DatabaseTests
 #Region "SyncAll renumbering"
 
     ' A synchronised sale line waits at BillNo 0 until its title is there and numbered; each pass
-    ' of SyncAll's renumbering takes its quantity from stock once, when it gets its number.
-    <Fact>
-    Public Sub SyncAllTakesALineFromStockOnceWhenItGetsItsNumber()
+    ' of the renumbering (SyncAll's, and Form1's twin on objConn) takes its quantity from stock
+    ' once, when it gets its number.
+    <Theory>
+    <InlineData(GetType(SyncAll))>
+    <InlineData(GetType(Form1))>
+    Public Sub SyncTakesALineFromStockOnceWhenItGetsItsNumber(form As Type)
         Try
             Run("INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, PriceId) VALUES (9611, 10, NULL, 1, 1, 1, 0); " &
                 "INSERT INTO BillDetails (BillNo, BillYear, Id, BillType, ProdNumber, Quantity, WareNo, Siz, Col, PriceId, TInvNo, TInvYear, TWareNo) " &
                 "VALUES (0, 2001, 1, 'Sale', 9611, 2, 1, 1, 1, 0, 9611, 2001, 5)")
-            Using f As New SyncAll
-                Dim renumber = Sub() GetType(SyncAll).GetMethod("RenumberingInvoices", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {"BillDetails"})
+            Using f = CType(Activator.CreateInstance(form), Form)
+                Dim renumber = Sub()
+                                   Module1.objConn.Open()
+                                   Try
+                                       form.GetMethod("RenumberingInvoices", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {"BillDetails"})
+                                   Finally
+                                       Module1.objConn.Close()
+                                   End Try
+                               End Sub
                 renumber()
                 Run("INSERT INTO BillTitle (BillNo, BillYear, BillDate, TInvNo, TInvYear, TWareNo) VALUES (9611, 2001, '2001-03-01', 9611, 2001, 5)")
                 renumber()
