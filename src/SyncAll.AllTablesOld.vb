@@ -285,10 +285,21 @@ Partial Public Class SyncAll
 
                                 ' Takes up to RecordsCount local rows whose TsForeign no longer
                                 ' appears among the server's TsPrimary values, and deletes them.
+                                ' Without a warehouse filter the table also holds the copies of the
+                                ' other warehouses and rows made here (no TsForeign): rows made here
+                                ' are kept, and a copy is gone only when no warehouse has it.
+                                Dim LocalCopiesCondition As String = TInvNoTInvYearTWareNo_Condition
+                                Dim OtherWarehouses As String = ""
+                                If TInvNoTInvYearTWareNo_Condition = "" Then
+                                    LocalCopiesCondition = " WHERE TsForeign IS NOT NULL "
+                                    For OtherRowIndex As Integer = 0 To DTWare.Rows.Count - 1
+                                        If OtherRowIndex <> WareRowIndex Then OtherWarehouses &= " EXCEPT SELECT CONVERT(bigint, TsPrimary) FROM " & DTWare.Rows(OtherRowIndex).Item("ServerName") & "." & DTWare.Rows(OtherRowIndex).Item("DatabaseName") & ".dbo." & TableNames & " "
+                                    Next
+                                End If
                                 .CommandText = "DECLARE @TsTempTable TABLE (TempTsPrimary bigint);  " & _
                                     "INSERT TOP (" & RecordsCount & ") INTO @TsTempTable (TempTsPrimary) " & _
-                                    "SELECT CONVERT(bigint, COALESCE(TsForeign, 0)) FROM " & TableNames & " " & TInvNoTInvYearTWareNo_Condition & _
-                                    " EXCEPT SELECT CONVERT(bigint, TsPrimary) FROM " & pSvrDbo & "." & TableNames & " " & TInvNoTInvYearTWareNo_Condition & " ; " & _
+                                    "SELECT CONVERT(bigint, COALESCE(TsForeign, 0)) FROM " & TableNames & " " & LocalCopiesCondition & _
+                                    " EXCEPT SELECT CONVERT(bigint, TsPrimary) FROM " & pSvrDbo & "." & TableNames & " " & TInvNoTInvYearTWareNo_Condition & OtherWarehouses & " ; " & _
                                     " DELETE FROM " & TableNames & " FROM  " & TableNames & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, COALESCE(a.TsForeign, 0)) = b.TempTsPrimary " & TInvNoTInvYearTWareNo_Condition & " "
                             End If
 
