@@ -271,10 +271,20 @@ Partial Public Class SyncAll
                                     "WHERE a.IteNo IS NULL; SET NOCOUNT OFF; "
                                 Else
                                     ' Rows whose TsForeign no longer matches any remote TsPrimary
-                                    ' are deleted. Local rows with a NULL TsForeign are compared
-                                    ' as 0.
+                                    ' are deleted. Without a warehouse filter the table also holds
+                                    ' the copies of the other warehouses and rows made here (NULL
+                                    ' TsForeign): rows made here are kept, and a copy is gone only
+                                    ' when no warehouse has it.
+                                    Dim LocalWhere As String = WhereStatement
+                                    Dim OtherWarehouses As String = ""
+                                    If WhereStatement = "" Then
+                                        LocalWhere = " WHERE TsForeign IS NOT NULL "
+                                        For OtherCounter As Integer = 0 To DTWare.Rows.Count - 1
+                                            If OtherCounter <> WareCounter Then OtherWarehouses &= " EXCEPT SELECT CONVERT(bigint, TsPrimary) FROM " & DTWare.Rows(OtherCounter)("ServerName") & "." & DTWare.Rows(OtherCounter)("DatabaseName") & ".dbo." & TName & " "
+                                        Next
+                                    End If
                                     .CommandText = "DECLARE @TsTempTable TABLE (TempTsPrimary bigint); " & _
-                                    " INSERT TOP (" & UPDNo & ") INTO @TsTempTable (TempTsPrimary) SELECT CONVERT(bigint, COALESCE(TsForeign, 0)) FROM " & TName & " " & WhereStatement & " EXCEPT SELECT CONVERT(bigint, TsPrimary) FROM " & pSvrDbo & "." & TName & " " & WhereStatement & " ; " & _
+                                    " INSERT TOP (" & UPDNo & ") INTO @TsTempTable (TempTsPrimary) SELECT CONVERT(bigint, COALESCE(TsForeign, 0)) FROM " & TName & " " & LocalWhere & " EXCEPT SELECT CONVERT(bigint, TsPrimary) FROM " & pSvrDbo & "." & TName & " " & WhereStatement & OtherWarehouses & " ; " & _
                                     " DELETE FROM " & TName & " FROM  " & TName & " a INNER JOIN @TsTempTable b ON CONVERT(bigint, COALESCE(a.TsForeign, 0)) = b.TempTsPrimary " & WhereStatement & " "
                                 End If
 
