@@ -133,7 +133,7 @@ Partial Public Class SyncAll
 
         ' These filters limit the key list, the delete and the fetch to this warehouse's rows.
         ' When SynchAndRenumbering is off the filter is empty, so the delete removes every local
-        ' row whose TsForeign is not in this source.
+        ' copy whose TsForeign is not in this source.
         If SynchAndRenumbering Then
             ' The filter is chosen on the lowercased name, but the BillDetails check and
             ' RenumberingInvoices compare the exact casing.
@@ -269,7 +269,7 @@ Partial Public Class SyncAll
                 Dim CommItemUpdate = New SqlClient.SqlCommand("WITH VSumQty1 AS ( " & _
                                      "     SELECT a.* " & _
                                      "     FROM BillDetails a LEFT OUTER JOIN SynchTsTemp b ON CONVERT(BIGINT, a.TsForeign) = b.TsPrimary " & _
-                                     "     WHERE b.TsPrimary Is NULL AND a.BillNo <> 0 " & sExtraWhere & "), " & _
+                                     "     WHERE b.TsPrimary Is NULL AND a.TsForeign IS NOT NULL AND a.BillNo <> 0 " & sExtraWhere & "), " & _
                                      "      VSumQty2 AS ( " & _
                                      "     SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, PriceId " & _
                                      "     FROM VSumQty1 " & _
@@ -294,12 +294,11 @@ Partial Public Class SyncAll
             End If
         End If
 
-        ' Local rows with a NULL TsForeign also find no match and are deleted, as long as they
-        ' pass the filter.
+        ' Local rows with a NULL TsForeign were made here, not copied, and are kept.
         Dim CommLocalDeletAllMissingRows = New SqlClient.SqlCommand("DELETE FROM " & sOtherTable & " " & _
                                                                         "FROM " & sOtherTable & " a LEFT OUTER JOIN SynchTsTemp b " & _
                                                                         "     ON CONVERT(BIGINT, a.TsForeign) = b.TsPrimary " & _
-                                                                        " WHERE b.TsPrimary Is NULL " & sExtraWhere & " ", sSynchLocalConnention)
+                                                                        " WHERE b.TsPrimary Is NULL AND a.TsForeign IS NOT NULL " & sExtraWhere & " ", sSynchLocalConnention)
         AddWareParameters(CommLocalDeletAllMissingRows, sOtherWareNo, ConfigWareNo)
 
         Try
