@@ -129,7 +129,7 @@ Partial Public Class Form1
                 cmd = New SqlClient.SqlCommand("WITH VSumQty1 AS ( " & _
                                                 "     SELECT a.* " & _
                                                 "     FROM BillDetails a LEFT OUTER JOIN SynchTsTemp b ON CONVERT(BIGINT, a.TsForeign) = b.TsPrimary " & _
-                                                "     WHERE b.TsPrimary Is NULL AND a.BillNo <> 0 " & sWhere & "), " & _
+                                                "     WHERE b.TsPrimary Is NULL AND a.TsForeign IS NOT NULL AND a.BillNo <> 0 " & sWhere & "), " & _
                                                 "      " & _
                                                 "VSumQty2 AS ( " & _
                                                 "     SELECT ProdNumber, SUM(Quantity) AS SumQuantity, ExpDate, WareNo, Siz, Col, PriceId " & _
@@ -155,10 +155,11 @@ Partial Public Class Form1
         End If
 
         'delete all records from the specified table which are excess based temporary table
+        ' (copies only: rows made here have no TsForeign and are kept)
         cmd = New SqlClient.SqlCommand("DELETE FROM " & sOtherTable & _
                                         " FROM " & sOtherTable & " a LEFT OUTER JOIN SynchTsTemp b " & _
                                         "     ON CONVERT(BIGINT, a.TsForeign) = b.TsPrimary " & _
-                                        " WHERE b.TsPrimary Is NULL " & sWhere & " ", AlvetraClass.objConn)
+                                        " WHERE b.TsPrimary Is NULL AND a.TsForeign IS NOT NULL " & sWhere & " ", AlvetraClass.objConn)
         AddSynchParameters(cmd, sWhere, sOtherWareNo, oWareNo2)
         Try
             cmd.ExecuteNonQuery()
