@@ -4,7 +4,7 @@ Partial Public Class SyncAll
 
     Private Sub SyncHQByWareNo()
         Try
-            DTWare.Clear()
+            FillWarehousesAndTables()
         Catch ex As Exception
             txtErrors.Text &= " Error on Warehouse : " & Now.ToLongTimeString & " " & ex.Message & vbCrLf
         End Try

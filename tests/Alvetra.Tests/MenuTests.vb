@@ -492,6 +492,80 @@ Public Class MenuTests
         End Using
     End Sub
 
+#Region "SyncAll: stations and head office"
+
+    ''' <summary>
+    ''' Station9910: a database of this server with the program's tables, views and first rows (made
+    ''' once, as New Company makes a company), kept behind warehouse 9910.
+    ''' </summary>
+    Private Sub Station()
+        If Run("SELECT name FROM sys.databases WHERE name = 'Station9910'").Rows.Count <> 0 Then Exit Sub
+        Run("CREATE DATABASE Station9910")
+        Dim asm = GetType(SyncAll).Assembly
+        For Each script In asm.GetManifestResourceNames().Where(Function(n) n.StartsWith("Alvetra.Database.")).OrderBy(Function(n) n, StringComparer.Ordinal)
+            Using sr As New IO.StreamReader(asm.GetManifestResourceStream(script))
+                For Each batch In Text.RegularExpressions.Regex.Split(sr.ReadToEnd(), "^\s*GO\s*$", Text.RegularExpressions.RegexOptions.Multiline Or Text.RegularExpressions.RegexOptions.IgnoreCase).Where(Function(b) b.Trim() <> "")
+                    OnStation(batch)
+                Next
+            End Using
+        Next
+    End Sub
+
+    Private Sub OnStation(sql As String)
+        Using conn As New SqlConnection(Fx.ConnectionString("Station9910"))
+            conn.Open()
+            Call New SqlCommand(sql, conn).ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Runs the SyncAll routine named with warehouse 9910 connected (its server this one, as
+    ''' sys.servers names it; its database Station9910) and SynchConfig holding only the table given,
+    ''' imported and exported. objConn2, with which the routines try the server and which nothing in
+    ''' the program connects, is the test server. Gives the form's error log;
+    ''' the station prefix the routines leave in pSvrDbo is taken away again.
+    ''' </summary>
+    Private Function Sync(routine As String, Optional table As String = Nothing) As String
+        Dim config = Run("SELECT TableName, ImportData, ExportData FROM SynchConfig")
+        Dim conn2 = Module1.objConn2.ConnectionString, svrDbo = Module1.pSvrDbo
+        Run("DELETE FROM SynchConfig; INSERT INTO Warehouse (WareNo, WareName, Connected, ServerName, DatabaseName) VALUES (9910, 'Station 9910', 1, @p0, 'Station9910')",
+            Run("SELECT name FROM sys.servers WHERE server_id = 0").Rows(0)(0))
+        If table IsNot Nothing Then Run("INSERT INTO SynchConfig (TableName, ImportData, ExportData) VALUES (@p0, 1, 1)", table)
+        Module1.objConn2.ConnectionString = Fx.ConnectionString()
+        Try
+            Using f As New SyncAll
+                OutsideRun.Answering(Sub() f.Show())
+                Assert.Empty(OutsideRun.Answering(Sub() GetType(SyncAll).GetMethod(routine, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)))
+                Return f.txtErrors.Text
+            End Using
+        Finally
+            Module1.objConn2.ConnectionString = conn2
+            Module1.pSvrDbo = svrDbo
+            Run("DELETE FROM Warehouse WHERE WareNo = 9910; DELETE FROM SynchConfig")
+            For Each r As DataRow In config.Rows
+                Run("INSERT INTO SynchConfig (TableName, ImportData, ExportData) VALUES (@p0, @p1, @p2)", r.ItemArray)
+            Next
+        End Try
+    End Function
+
+    ''' <summary>Head office brings from each connected warehouse's server the rows of that warehouse in the tables its settings import.</summary>
+    <Fact>
+    Public Sub SyncHQByWareNoBringsEachWarehousesRows()
+        Station()
+        Run("CREATE TABLE SyncWare9912 (Id int, WareNo int, Ts rowversion, TsPos bigint)")
+        OnStation("CREATE TABLE SyncWare9912 (Id int, WareNo int, Ts rowversion, TsPos bigint); " &
+                  "INSERT INTO SyncWare9912 (Id, WareNo) VALUES (1, 9910); INSERT INTO SyncWare9912 (Id, WareNo) VALUES (2, 9910); INSERT INTO SyncWare9912 (Id, WareNo) VALUES (3, 5)")
+        Try
+            Assert.Equal("", Sync("SyncHQByWareNo", "SyncWare9912"))
+            Assert.Equal({1, 2}, Run("SELECT Id FROM SyncWare9912 ORDER BY Id").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray())
+        Finally
+            Run("DROP TABLE SyncWare9912")
+            OnStation("DROP TABLE SyncWare9912")
+        End Try
+    End Sub
+
+#End Region
+
     ''' <summary>
     ''' External Ip Address writes what the service of the program's setting answers (here the
     ''' HTTP server of stubs/Servers, from a file).
