@@ -6,7 +6,7 @@ Partial Public Class SyncAll
         Dim ServName As String, WareName As String
 
         Try
-            DTWare.Clear()
+            FillWarehousesAndTables()
         Catch ex As Exception
             txtErrors.Text = txtErrors.Text & " Error on Warehouse : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
         End Try

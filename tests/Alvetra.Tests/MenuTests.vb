@@ -564,6 +564,24 @@ Public Class MenuTests
         End Try
     End Sub
 
+    ''' <summary>Head office brings each connected station's new sale under its own next number of that year.</summary>
+    <Fact>
+    Public Sub SyncHQWithSaleBringsTheStationsSales()
+        Station()
+        OnStation("INSERT INTO BillTitle (BillNo, BillYear, BillDate, ClientNo, BillRef, BillTotal) VALUES (5, 1988, '1988-03-01', 1, 'POS9913', 10); " &
+                  "INSERT INTO BillDetails (BillNo, BillYear, Id, BillType, ProdNumber, Quantity, Sale, WareNo, StationId) VALUES (5, 1988, 1, 'Sale', 9913, 2, 5, 1, 'POS1'); " &
+                  "INSERT INTO BillSettl (BillNo, BillYear, [Type], Amount, CurrNo, Rate) VALUES (5, 1988, 1, 10, 1, 1)")
+        Try
+            Assert.Equal("", Sync("SyncHQWithSale"))
+            Assert.Equal("POS9913", Run("SELECT BillRef FROM BillTitle WHERE BillNo = 1 AND BillYear = 1988").Rows(0)(0))
+            Assert.Equal(2D, CDec(Run("SELECT Quantity FROM BillDetails WHERE BillNo = 1 AND BillYear = 1988 AND ProdNumber = 9913").Rows(0)(0)))
+        Finally
+            Dim sql = "DELETE FROM BillTitle WHERE BillYear = 1988; DELETE FROM BillDetails WHERE BillYear = 1988; DELETE FROM BillSettl WHERE BillYear = 1988"
+            OnStation(sql)
+            Run(sql & "; DELETE FROM ImportSalesTemp WHERE BillYear = 1988")
+        End Try
+    End Sub
+
 #End Region
 
     ''' <summary>
