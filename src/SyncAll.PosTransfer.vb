@@ -13,7 +13,7 @@ Partial Public Class SyncAll
         Dim StrStartTime As String
 
         Try
-            DTWare.Clear()
+            FillWarehousesAndTables()
         Catch ex As Exception
             txtErrors.Text &= " Error on Warehouse : " & Now.ToLongTimeString & " " & ex.Message & vbCrLf
         End Try

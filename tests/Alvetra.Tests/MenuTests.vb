@@ -582,6 +582,23 @@ Public Class MenuTests
         End Try
     End Sub
 
+    ''' <summary>A station brings the transfers another connected server sent to its warehouse, under its own next number of that year.</summary>
+    <Fact>
+    Public Sub SynchHQPosTransferBringsTheTransfersSentHere()
+        Station()
+        OnStation("INSERT INTO TrsTitle (TrsNo, TrsYear, TrsDate, WareNo1, WareNo2, Sent, TrsRef) VALUES (5, 1988, '1988-03-01', 9910, 1, 1, 'POS9914'); " &
+                  "INSERT INTO TrsDetails (TrsNo, TrsYear, Id, TrsType, ProdNumber, Quantity, WareNo) VALUES (5, 1988, 1, 'Out', 9914, 3, 1)")
+        Try
+            Assert.Equal("", Sync("SynchHQPosTransfer"))
+            Assert.Equal("POS9914", Run("SELECT TrsRef FROM TrsTitle WHERE TrsNo = 1 AND TrsYear = 1988").Rows(0)(0))
+            Assert.Equal(3D, CDec(Run("SELECT Quantity FROM TrsDetails WHERE TrsNo = 1 AND TrsYear = 1988 AND ProdNumber = 9914").Rows(0)(0)))
+        Finally
+            Dim sql = "DELETE FROM TrsTitle WHERE TrsYear = 1988; DELETE FROM TrsDetails WHERE TrsYear = 1988"
+            OnStation(sql)
+            Run(sql & "; DELETE FROM ImportTrsTemp WHERE TrsYear = 1988")
+        End Try
+    End Sub
+
 #End Region
 
     ''' <summary>
