@@ -28,6 +28,7 @@ Partial Public Class SyncAll
             Dim DtServer As New DataTable
             Dim SvrName As String = CType(DTWare.Rows(i1).Item("ServerName"), String)
             Dim SvrDbName As String = CType(DTWare.Rows(i1).Item("DatabaseName"), String)
+            pSvrDbo = SvrName & "." & SvrDbName & ".dbo"
             With DAServer
                 .SelectCommand = New SqlCommand
                 With .SelectCommand
