@@ -93,12 +93,12 @@ Partial Public Class SyncAll
                         With .SelectCommand
 
                             .Connection = objConn
-                            ' TsPrimary and TsForeign are left out of the copied column list.
-                            ' TSPos is appended separately in the insert.
+                            ' TS and TSPos are left out of the copied column list. TSPos is
+                            ' appended separately in the insert, filled from the head office TS.
                             .CommandText = "SELECT Sys.Columns.Name AS ColName FROM sys.tables INNER JOIN" & _
                                             " sys.columns ON sys.tables.object_id = sys.columns.object_id" & _
                                            " WHERE Sys.Tables.Name = @TbName" & _
-                                           " AND Sys.Columns.Name <> 'TsPrimary' AND Sys.columns.Name <> 'TsForeign'"
+                                           " AND Sys.Columns.Name <> 'TS' AND Sys.columns.Name <> 'TSPos'"
                             .Parameters.AddWithValue("@TbName", TbName)
                         End With
                         Application.DoEvents()
