@@ -12,12 +12,13 @@ Partial Public Class SyncAll
     ''' </summary>
     Private Sub SyncPos()
         Try
-            DTWare.Clear()
+            FillWarehousesAndTables()
         Catch ex As Exception
             TxtErrors.Text = txtErrors.Text & " Error on Warehouse : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
         End Try
         Try
             DtExpTables.Clear()
+            DaExpTables.Fill(DtExpTables)
         Catch ex As Exception
             txtErrors.Text = txtErrors.Text & " Error In Tables Settings " & Now.ToLongTimeString & vbNewLine
         End Try

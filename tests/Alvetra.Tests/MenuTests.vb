@@ -548,6 +548,26 @@ Public Class MenuTests
         End Try
     End Function
 
+    ''' <summary>A station's run brings the rows of the tables its settings export from the server of each connected warehouse.</summary>
+    <Fact>
+    Public Sub SyncPosBringsTheExportedTablesRows()
+        Station()
+        Run("CREATE TABLE SyncPos9911 (Id int, Ts rowversion, TsPos bigint)")
+        OnStation("CREATE TABLE SyncPos9911 (Id int, Ts rowversion, TsPos bigint); INSERT INTO SyncPos9911 (Id) VALUES (1); INSERT INTO SyncPos9911 (Id) VALUES (2)")
+        Try
+            Dim rows = Function() Run("SELECT Id, CONVERT(bigint, Ts) FROM SyncPos9911 ORDER BY Id").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)).ToArray()
+            Assert.Equal("", Sync("SyncPos", "SyncPos9911"))
+            Dim brought = rows()
+            Assert.Equal({"1", "2"}, brought.Select(Function(r) r.Split(":"c)(0)))
+            ' A second run keeps the rows the first one brought.
+            Assert.Equal("", Sync("SyncPos", "SyncPos9911"))
+            Assert.Equal(brought, rows())
+        Finally
+            Run("DROP TABLE SyncPos9911")
+            OnStation("DROP TABLE SyncPos9911")
+        End Try
+    End Sub
+
     ''' <summary>Head office brings from each connected warehouse's server the rows of that warehouse in the tables its settings import.</summary>
     <Fact>
     Public Sub SyncHQByWareNoBringsEachWarehousesRows()
