@@ -56,7 +56,7 @@ Partial Public Class SyncAll
                     objConn2.Close()
                     objConn2.Open()
                     objConn2.Close()
-                Catch ex As SqlException
+                Catch ex As Exception
                     Application.DoEvents()
                     txtErrors.Text = txtErrors.Text & "No Connection With " & SvrName & " on " & Now.ToLongTimeString & vbNewLine
                     objConn2.Close()

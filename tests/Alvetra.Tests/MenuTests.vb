@@ -522,16 +522,16 @@ Public Class MenuTests
     ''' Runs the SyncAll routine named with warehouse 9910 connected (its server this one, as
     ''' sys.servers names it; its database Station9910) and SynchConfig holding only the table given,
     ''' imported and exported. objConn2, with which the routines try the server and which nothing in
-    ''' the program connects, is the test server. Gives the form's error log;
+    ''' the program connects, is the test server unless reach is False. Gives the form's error log;
     ''' the station prefix the routines leave in pSvrDbo is taken away again.
     ''' </summary>
-    Private Function Sync(routine As String, Optional table As String = Nothing) As String
+    Private Function Sync(routine As String, Optional table As String = Nothing, Optional reach As Boolean = True) As String
         Dim config = Run("SELECT TableName, ImportData, ExportData FROM SynchConfig")
         Dim conn2 = Module1.objConn2.ConnectionString, svrDbo = Module1.pSvrDbo
         Run("DELETE FROM SynchConfig; INSERT INTO Warehouse (WareNo, WareName, Connected, ServerName, DatabaseName) VALUES (9910, 'Station 9910', 1, @p0, 'Station9910')",
             Run("SELECT name FROM sys.servers WHERE server_id = 0").Rows(0)(0))
         If table IsNot Nothing Then Run("INSERT INTO SynchConfig (TableName, ImportData, ExportData) VALUES (@p0, 1, 1)", table)
-        Module1.objConn2.ConnectionString = Fx.ConnectionString()
+        If reach Then Module1.objConn2.ConnectionString = Fx.ConnectionString()
         Try
             Using f As New SyncAll
                 OutsideRun.Answering(Sub() f.Show())
@@ -566,6 +566,13 @@ Public Class MenuTests
             Run("DROP TABLE SyncPos9911")
             OnStation("DROP TABLE SyncPos9911")
         End Try
+    End Sub
+
+    ''' <summary>A server that cannot be opened (objConn2 as the program leaves it) is logged and skipped.</summary>
+    <Fact>
+    Public Sub SyncPosLogsAServerItCannotOpen()
+        Station()
+        Assert.StartsWith("No Connection With ", Sync("SyncPos", reach:=False))
     End Sub
 
     ''' <summary>Head office brings from each connected warehouse's server the rows of that warehouse in the tables its settings import.</summary>
