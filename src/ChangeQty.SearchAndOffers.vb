@@ -346,7 +346,7 @@ Partial Public Class ChangeQty
                 strSQLUpdate &= "DELETE FROM OfferDiscountStock WHERE OfferDiscountNo = @OfferDiscountNo AND ProdNumber IN (SELECT ProdNumber FROM @tbStock); " & _
                              " INSERT INTO OfferDiscountStock (OfferDiscountNo, ProdNumber, Sale, SaleCurr, VAT, Discount, OldSale, OldSaleCurr, OldVAT, OldDiscount) " & vbNewLine & _
                              "                             SELECT @OfferDiscountNo AS OfferDiscountNo, a.ProdNumber, b.Sale, b.SaleCurr, b.VAT, b.Discount," & vbNewLine & _
-                             "                                    a.Sale AS OldSale, a.SaleCurr AS OldSaleCurr, b.VAT AS OldVAT, a.CDiscount AS OldDiscount" & vbNewLine & _
+                             "                                    a.Sale AS OldSale, a.SaleCurr AS OldSaleCurr, a.Vat AS OldVAT, a.CDiscount AS OldDiscount" & vbNewLine & _
                              "                             FROM Stock a INNER JOIN @tbStock b ON a.ProdNumber = b.ProdNumber "
                 ' The whole script goes as one batch, and @OfferDiscountNo is its only parameter.
                 Dim myCmd As New SqlCommand

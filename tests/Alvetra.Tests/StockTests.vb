@@ -1381,6 +1381,35 @@ Public Class StockTests
         Assert.Equal({"8.00|5.00", "15.00|5.00"}, Table("SELECT Sale, CDiscount FROM Stock WHERE ProdNumber IN (8371, 8372) ORDER BY ProdNumber").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
     End Sub
 
+#Region "Items added to an offer"
+    ''' <summary>
+    ''' Change Quantities/Prices, Offers: an item listed, Modify, its line ticked with another VAT
+    ''' and added to the offer: the offer keeps the item's own VAT as its old VAT, beside the new
+    ''' one (it kept the new VAT as the old one too).
+    ''' </summary>
+    <Fact>
+    Public Sub ItemAddedToAnOfferWithAnotherVatKeepsItsOldVat()
+        Execute("DELETE FROM Stock WHERE ProdNumber = 8381; DELETE FROM OfferDiscount WHERE OfferDiscountNo = 8381; DELETE FROM OfferDiscountStock WHERE OfferDiscountNo = 8381; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, Sale, SaleCurr, Vat, CDiscount, ProdBarcode) VALUES (8381, 'Offer Lotion Vat', 10, 1, 11, 0, ''); " &
+                "INSERT INTO OfferDiscount (OfferDiscountNo, OfferDiscountName) VALUES (8381, 'Lotion Week')")
+        ModuleConfigure.pInterface = ModuleConfigure.FillInterfaceConfigure()
+        Dim chg = Forms.ChangeQty
+        chg.Show()
+        chg.rbtnOffers.Checked = True
+        chg.cboOffersToAdd.SelectedValue = 8381
+        chg.txtSearch.Text = "Offer Lotion Vat"
+        chg.btnViewDetails.PerformClick()
+        chg.btnModify.PerformClick()
+        Dim row = chg.grdListStock.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("Code").Value) = 8381)
+        row.Cells("Select").Value = True
+        row.Cells("VAT").Value = 5D
+        Dim msgs = Answering(Sub() chg.btnAddToOffer.PerformClick())
+        chg.Close()
+        Assert.True(1 = msgs.Count, String.Join(" | ", msgs))
+        Assert.Equal({"5.00|11.00"}, Table("SELECT VAT, OldVAT FROM OfferDiscountStock WHERE OfferDiscountNo = 8381 AND ProdNumber = 8381").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
+    End Sub
+#End Region
+
 #Region "Inventory dated last year"
     ''' <summary>
     ''' A count dated last year, saved after one of this year, takes this year's next number (it
