@@ -368,6 +368,31 @@ Public Class EventSetupTests
         Assert.Empty(Seen)
     End Sub
 
+    ''' <summary>
+    ''' A sold seat of a category without sectors cancelled, the seats invoiced: the sale line names
+    ''' it as category-sector-seat with the sector empty (the whole name was lost).
+    ''' </summary>
+    <Fact>
+    Public Sub CancelledSeatWithoutSectorKeepsItsNameOnTheSaleLine()
+        Ticket(9603, "Balcony Seat")
+        Dim id = NewEvent(10, True, 2, "A", 2)
+        Exec("INSERT INTO TicketInfo (EventId, CategNo, SectorNo, ProdNumber, TextInfo) VALUES (@p0, 2, 0, 9603, N'Gala'); " &
+             "INSERT INTO Reserved (Seat, Status, CategNo, EventId, WareNo, SectorNo) VALUES ('A1', 1, 2, @p0, 1, 0)", id)
+        Dim c = New String("0"c, 200).ToCharArray()
+        c(54) = "1"c
+        Fx.ConfigureStation(New String(c))
+        Module1.pServerConn.ConnectionString = Fx.ConnectionString()
+        Alvetra.My.MyProject.Forms.MainMenu.Show()
+        Dim r = Open(New Reservations)
+        r.cboEvents.SelectedValue = id
+        r.btnView.PerformClick()
+        Seats(r)("A1").PerformClick()
+        r.btnCancel.PerformClick()
+        Shown.Add(Alvetra.My.MyProject.Forms.Sale)
+        Assert.Equal({"Balcony--A1 Gala"}, Table("SELECT Treatment FROM BillDetailsTemp WHERE StationId = @p0", Module1.PcName & "Sale").Rows.Cast(Of DataRow)().Select(Function(dr) dr(0).ToString()))
+        Assert.Empty(Seen)
+    End Sub
+
 #End Region
 
     ''' <summary>
