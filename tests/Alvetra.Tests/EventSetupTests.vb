@@ -393,6 +393,37 @@ Public Class EventSetupTests
         Assert.Empty(Seen)
     End Sub
 
+    ''' <summary>
+    ''' A seat of a category without sectors confirmed and its invoice saved (configuration 54):
+    ''' Unsold Seats marks only the seat confirmed without one (the sale line of the first was not
+    ''' found, so it was marked as unsold too).
+    ''' </summary>
+    <Fact>
+    Public Sub InvoicedSeatWithoutSectorIsNotShownUnsold()
+        Ticket(9603, "Balcony Seat")
+        Dim id = NewEvent(11, True, 2, "A", 2)
+        Exec("INSERT INTO TicketInfo (EventId, CategNo, SectorNo, ProdNumber, TextInfo) VALUES (@p0, 2, 0, 9603, N''); " &
+             "INSERT INTO Reserved (Seat, Status, CategNo, EventId, WareNo, SectorNo) VALUES ('A2', 1, 2, @p0, 1, 0)", id)
+        Dim c = New String("0"c, 200).ToCharArray()
+        c(54) = "1"c
+        Fx.ConfigureStation(New String(c))
+        Module1.pServerConn.ConnectionString = Fx.ConnectionString()
+        Alvetra.My.MyProject.Forms.MainMenu.Show()
+        Dim r = Open(New Reservations)
+        r.cboEvents.SelectedValue = id
+        r.btnView.PerformClick()
+        Seats(r)("A1").PerformClick() : Seats(r)("A1").PerformClick() ' free: to reserve, to confirm
+        r.btnConfirm.PerformClick()
+        Dim s = Alvetra.My.MyProject.Forms.Sale
+        Shown.Add(s)
+        s.btnNew.PerformClick()
+        Assert.Equal("&New", s.btnNew.Text)
+        r.Show()
+        r.btnUnsoldSeats.PerformClick()
+        Assert.Equal({False, True}, {Seats(r)("A1").BackColor = Color.Cyan, Seats(r)("A2").BackColor = Color.Cyan})
+        Assert.Empty(Seen)
+    End Sub
+
 #End Region
 
     ''' <summary>
