@@ -28,9 +28,10 @@ Partial Public Class Reservations
             With .SelectCommand
                 ' Treatment is read as Category-Section-...-Seat, with Seat taken after the last
                 ' dash. For "A-B-12": Category "A", Section "B", Seat "12"; for "A--12" (a category
-                ' without sectors) the empty Section finds no sector and is taken as 0. VDetails
-                ' stamps every bill row with @EventId, so that parameter is always referenced even
-                ' when the event filter is off.
+                ' without sectors) the empty Section finds no sector and is taken as 0. The seat
+                ' may be followed by a space and the ticket's text ("12 Gala"). VDetails stamps
+                ' every bill row with @EventId, so that parameter is always referenced even when
+                ' the event filter is off.
                 .Connection = objConn : .CommandText = "WITH VTreat AS ( " & _
                     "     SELECT BillNo, BillYear, " & _
                     "            SUBSTRING(Treatment, 0, Charindex('-',Treatment)) AS Category, " & _
@@ -40,7 +41,7 @@ Partial Public Class Reservations
                     "VDetails AS ( " & _
                     "     SELECT BillNo, BillYear, @EventId AS EventId, BrandNo AS CategNo, COALESCE(FormNo, 0) AS SectorNo, Seat " & _
                     "     FROM VTreat LEFT OUTER JOIN Brands ON Category = BrandName " & vbTab & "              LEFT OUTER JOIN Form ON Section = FormName) " & _
-                    "                                                             SELECT a.Seat FROM Reserved a " & SqlJoin & " JOIN VDetails b ON a.EventId = b.EventId AND a.Seat = b.Seat AND a.CategNo = b.CategNo AND a.SectorNo = b.SectorNo WHERE " & NotSold & " " & SqlWhereEventId & " " & SqlWhereCategNo & " " & SqlWhereSectorNo
+                    "                                                             SELECT a.Seat FROM Reserved a " & SqlJoin & " JOIN VDetails b ON a.EventId = b.EventId AND (a.Seat = b.Seat OR b.Seat LIKE a.Seat + ' %') AND a.CategNo = b.CategNo AND a.SectorNo = b.SectorNo WHERE " & NotSold & " " & SqlWhereEventId & " " & SqlWhereCategNo & " " & SqlWhereSectorNo
                 ' All three parameters are always added; the ones whose filter was left out are
                 ' simply not referenced.
                 .Parameters.AddWithValue("@EventId", pParaEventId)

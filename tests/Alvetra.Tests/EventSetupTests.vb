@@ -424,6 +424,36 @@ Public Class EventSetupTests
         Assert.Empty(Seen)
     End Sub
 
+    ''' <summary>
+    ''' The same with a text on the event's ticket, which the sale line carries after the seat: only
+    ''' the seat confirmed without an invoice is marked (the seat read with its text was not found).
+    ''' </summary>
+    <Fact>
+    Public Sub InvoicedSeatWithTicketTextIsNotShownUnsold()
+        Ticket(9603, "Balcony Seat")
+        Dim id = NewEvent(12, True, 2, "B", 2)
+        Exec("INSERT INTO TicketInfo (EventId, CategNo, SectorNo, ProdNumber, TextInfo) VALUES (@p0, 2, 0, 9603, N'Gala'); " &
+             "INSERT INTO Reserved (Seat, Status, CategNo, EventId, WareNo, SectorNo) VALUES ('B2', 1, 2, @p0, 1, 0)", id)
+        Dim c = New String("0"c, 200).ToCharArray()
+        c(54) = "1"c
+        Fx.ConfigureStation(New String(c))
+        Module1.pServerConn.ConnectionString = Fx.ConnectionString()
+        Alvetra.My.MyProject.Forms.MainMenu.Show()
+        Dim r = Open(New Reservations)
+        r.cboEvents.SelectedValue = id
+        r.btnView.PerformClick()
+        Seats(r)("B1").PerformClick() : Seats(r)("B1").PerformClick()
+        r.btnConfirm.PerformClick()
+        Dim s = Alvetra.My.MyProject.Forms.Sale
+        Shown.Add(s)
+        s.btnNew.PerformClick()
+        Assert.Equal("&New", s.btnNew.Text)
+        r.Show()
+        r.btnUnsoldSeats.PerformClick()
+        Assert.Equal({False, True}, {Seats(r)("B1").BackColor = Color.Cyan, Seats(r)("B2").BackColor = Color.Cyan})
+        Assert.Empty(Seen)
+    End Sub
+
 #End Region
 
     ''' <summary>
