@@ -343,7 +343,8 @@ Public Class EventSetupTests
 
     ''' <summary>
     ''' A confirmed (sold) seat and a reserved one cancelled together, the seats invoiced
-    ''' (configuration 54): the sale takes back the sold seat alone (the reserved one got -1 too).
+    ''' (configuration 54): the sale takes back the sold seat alone (the reserved one got -1 too), its
+    ''' line named category-sector-seat with the sector empty (the whole name was lost).
     ''' </summary>
     <Fact>
     Public Sub CancelledSeatsGiveBackOnlyTheSoldTicket()
@@ -364,69 +365,14 @@ Public Class EventSetupTests
         r.btnCancel.PerformClick()
         Shown.Add(Alvetra.My.MyProject.Forms.Sale)
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Reserved WHERE EventId = @p0 AND Status <> 0", id)))
-        Assert.Equal({-1D}, Table("SELECT Quantity FROM BillDetailsTemp WHERE StationId = @p0", Module1.PcName & "Sale").Rows.Cast(Of DataRow)().Select(Function(dr) CDec(dr(0))))
+        Assert.Equal({"-1.00 Balcony--A1 Gala"}, Table("SELECT Quantity, Treatment FROM BillDetailsTemp WHERE StationId = @p0", Module1.PcName & "Sale").Rows.Cast(Of DataRow)().Select(Function(dr) CDec(dr(0)) & " " & dr(1).ToString()))
         Assert.Empty(Seen)
     End Sub
 
     ''' <summary>
-    ''' A sold seat of a category without sectors cancelled, the seats invoiced: the sale line names
-    ''' it as category-sector-seat with the sector empty (the whole name was lost).
-    ''' </summary>
-    <Fact>
-    Public Sub CancelledSeatWithoutSectorKeepsItsNameOnTheSaleLine()
-        Ticket(9603, "Balcony Seat")
-        Dim id = NewEvent(10, True, 2, "A", 2)
-        Exec("INSERT INTO TicketInfo (EventId, CategNo, SectorNo, ProdNumber, TextInfo) VALUES (@p0, 2, 0, 9603, N'Gala'); " &
-             "INSERT INTO Reserved (Seat, Status, CategNo, EventId, WareNo, SectorNo) VALUES ('A1', 1, 2, @p0, 1, 0)", id)
-        Dim c = New String("0"c, 200).ToCharArray()
-        c(54) = "1"c
-        Fx.ConfigureStation(New String(c))
-        Module1.pServerConn.ConnectionString = Fx.ConnectionString()
-        Alvetra.My.MyProject.Forms.MainMenu.Show()
-        Dim r = Open(New Reservations)
-        r.cboEvents.SelectedValue = id
-        r.btnView.PerformClick()
-        Seats(r)("A1").PerformClick()
-        r.btnCancel.PerformClick()
-        Shown.Add(Alvetra.My.MyProject.Forms.Sale)
-        Assert.Equal({"Balcony--A1 Gala"}, Table("SELECT Treatment FROM BillDetailsTemp WHERE StationId = @p0", Module1.PcName & "Sale").Rows.Cast(Of DataRow)().Select(Function(dr) dr(0).ToString()))
-        Assert.Empty(Seen)
-    End Sub
-
-    ''' <summary>
-    ''' A seat of a category without sectors confirmed and its invoice saved (configuration 54):
-    ''' Unsold Seats marks only the seat confirmed without one (the sale line of the first was not
-    ''' found, so it was marked as unsold too).
-    ''' </summary>
-    <Fact>
-    Public Sub InvoicedSeatWithoutSectorIsNotShownUnsold()
-        Ticket(9603, "Balcony Seat")
-        Dim id = NewEvent(11, True, 2, "A", 2)
-        Exec("INSERT INTO TicketInfo (EventId, CategNo, SectorNo, ProdNumber, TextInfo) VALUES (@p0, 2, 0, 9603, N''); " &
-             "INSERT INTO Reserved (Seat, Status, CategNo, EventId, WareNo, SectorNo) VALUES ('A2', 1, 2, @p0, 1, 0)", id)
-        Dim c = New String("0"c, 200).ToCharArray()
-        c(54) = "1"c
-        Fx.ConfigureStation(New String(c))
-        Module1.pServerConn.ConnectionString = Fx.ConnectionString()
-        Alvetra.My.MyProject.Forms.MainMenu.Show()
-        Dim r = Open(New Reservations)
-        r.cboEvents.SelectedValue = id
-        r.btnView.PerformClick()
-        Seats(r)("A1").PerformClick() : Seats(r)("A1").PerformClick() ' free: to reserve, to confirm
-        r.btnConfirm.PerformClick()
-        Dim s = Alvetra.My.MyProject.Forms.Sale
-        Shown.Add(s)
-        s.btnNew.PerformClick()
-        Assert.Equal("&New", s.btnNew.Text)
-        r.Show()
-        r.btnUnsoldSeats.PerformClick()
-        Assert.Equal({False, True}, {Seats(r)("A1").BackColor = Color.Cyan, Seats(r)("A2").BackColor = Color.Cyan})
-        Assert.Empty(Seen)
-    End Sub
-
-    ''' <summary>
-    ''' The same with a text on the event's ticket, which the sale line carries after the seat: only
-    ''' the seat confirmed without an invoice is marked (the seat read with its text was not found).
+    ''' A seat of a category without sectors confirmed and its invoice saved (configuration 54), with a
+    ''' text on the event's ticket, which the sale line carries after the seat: Unsold Seats marks only
+    ''' the seat confirmed without one (the empty sector found none and the seat was read with its text).
     ''' </summary>
     <Fact>
     Public Sub InvoicedSeatWithTicketTextIsNotShownUnsold()
