@@ -266,7 +266,7 @@ Public Class POP3
             If WaitFor("+OK") = False Then
                 strErrorMessage = "Unexpected Response from mail server getting email body" & vbCrLf & strDataIn
                 GetMailTopLinesMessage = "No Email was Retrived"
-
+                Exit Function
             End If
 
             ' Get the Message
@@ -289,8 +289,10 @@ Public Class POP3
 
         Try
 
+            SendData("DELE " & intMailItem)
             If WaitFor("+OK") = False Then
                 strErrorMessage = "Unexpected Response Marking email for deletion" & vbCrLf & strDataIn
+                Return False
             End If
 
         Catch eX As Exception

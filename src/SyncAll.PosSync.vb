@@ -12,12 +12,13 @@ Partial Public Class SyncAll
     ''' </summary>
     Private Sub SyncPos()
         Try
-            DTWare.Clear()
+            FillWarehousesAndTables()
         Catch ex As Exception
             TxtErrors.Text = txtErrors.Text & " Error on Warehouse : " & Now.ToLongTimeString & " " & ex.Message & vbNewLine
         End Try
         Try
             DtExpTables.Clear()
+            DaExpTables.Fill(DtExpTables)
         Catch ex As Exception
             txtErrors.Text = txtErrors.Text & " Error In Tables Settings " & Now.ToLongTimeString & vbNewLine
         End Try
@@ -28,6 +29,7 @@ Partial Public Class SyncAll
             Dim DtServer As New DataTable
             Dim SvrName As String = CType(DTWare.Rows(i1).Item("ServerName"), String)
             Dim SvrDbName As String = CType(DTWare.Rows(i1).Item("DatabaseName"), String)
+            pSvrDbo = SvrName & "." & SvrDbName & ".dbo"
             With DAServer
                 .SelectCommand = New SqlCommand
                 With .SelectCommand
@@ -54,7 +56,7 @@ Partial Public Class SyncAll
                     objConn2.Close()
                     objConn2.Open()
                     objConn2.Close()
-                Catch ex As SqlException
+                Catch ex As Exception
                     Application.DoEvents()
                     txtErrors.Text = txtErrors.Text & "No Connection With " & SvrName & " on " & Now.ToLongTimeString & vbNewLine
                     objConn2.Close()
@@ -92,12 +94,12 @@ Partial Public Class SyncAll
                         With .SelectCommand
 
                             .Connection = objConn
-                            ' TsPrimary and TsForeign are left out of the copied column list.
-                            ' TSPos is appended separately in the insert.
+                            ' TS and TSPos are left out of the copied column list. TSPos is
+                            ' appended separately in the insert, filled from the head office TS.
                             .CommandText = "SELECT Sys.Columns.Name AS ColName FROM sys.tables INNER JOIN" & _
                                             " sys.columns ON sys.tables.object_id = sys.columns.object_id" & _
                                            " WHERE Sys.Tables.Name = @TbName" & _
-                                           " AND Sys.Columns.Name <> 'TsPrimary' AND Sys.columns.Name <> 'TsForeign'"
+                                           " AND Sys.Columns.Name <> 'TS' AND Sys.columns.Name <> 'TSPos'"
                             .Parameters.AddWithValue("@TbName", TbName)
                         End With
                         Application.DoEvents()

@@ -492,6 +492,142 @@ Public Class MenuTests
         End Using
     End Sub
 
+#Region "SyncAll: stations and head office"
+
+    ''' <summary>
+    ''' Station9910: a database of this server with the program's tables, views and first rows (made
+    ''' once, as New Company makes a company), kept behind warehouse 9910.
+    ''' </summary>
+    Private Sub Station()
+        If Run("SELECT name FROM sys.databases WHERE name = 'Station9910'").Rows.Count <> 0 Then Exit Sub
+        Run("CREATE DATABASE Station9910")
+        Dim asm = GetType(SyncAll).Assembly
+        For Each script In asm.GetManifestResourceNames().Where(Function(n) n.StartsWith("Alvetra.Database.")).OrderBy(Function(n) n, StringComparer.Ordinal)
+            Using sr As New IO.StreamReader(asm.GetManifestResourceStream(script))
+                For Each batch In Text.RegularExpressions.Regex.Split(sr.ReadToEnd(), "^\s*GO\s*$", Text.RegularExpressions.RegexOptions.Multiline Or Text.RegularExpressions.RegexOptions.IgnoreCase).Where(Function(b) b.Trim() <> "")
+                    OnStation(batch)
+                Next
+            End Using
+        Next
+    End Sub
+
+    Private Sub OnStation(sql As String)
+        Using conn As New SqlConnection(Fx.ConnectionString("Station9910"))
+            conn.Open()
+            Call New SqlCommand(sql, conn).ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Runs the SyncAll routine named with warehouse 9910 connected (its server this one, as
+    ''' sys.servers names it; its database Station9910) and SynchConfig holding only the table given,
+    ''' imported and exported. objConn2, with which the routines try the server and which nothing in
+    ''' the program connects, is the test server unless reach is False. Gives the form's error log;
+    ''' the station prefix the routines leave in pSvrDbo is taken away again.
+    ''' </summary>
+    Private Function Sync(routine As String, Optional table As String = Nothing, Optional reach As Boolean = True) As String
+        Dim config = Run("SELECT TableName, ImportData, ExportData FROM SynchConfig")
+        Dim conn2 = Module1.objConn2.ConnectionString, svrDbo = Module1.pSvrDbo
+        Run("DELETE FROM SynchConfig; INSERT INTO Warehouse (WareNo, WareName, Connected, ServerName, DatabaseName) VALUES (9910, 'Station 9910', 1, @p0, 'Station9910')",
+            Run("SELECT name FROM sys.servers WHERE server_id = 0").Rows(0)(0))
+        If table IsNot Nothing Then Run("INSERT INTO SynchConfig (TableName, ImportData, ExportData) VALUES (@p0, 1, 1)", table)
+        If reach Then Module1.objConn2.ConnectionString = Fx.ConnectionString()
+        Try
+            Using f As New SyncAll
+                OutsideRun.Answering(Sub() f.Show())
+                Assert.Empty(OutsideRun.Answering(Sub() GetType(SyncAll).GetMethod(routine, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)))
+                Return f.txtErrors.Text
+            End Using
+        Finally
+            Module1.objConn2.ConnectionString = conn2
+            Module1.pSvrDbo = svrDbo
+            Run("DELETE FROM Warehouse WHERE WareNo = 9910; DELETE FROM SynchConfig")
+            For Each r As DataRow In config.Rows
+                Run("INSERT INTO SynchConfig (TableName, ImportData, ExportData) VALUES (@p0, @p1, @p2)", r.ItemArray)
+            Next
+        End Try
+    End Function
+
+    ''' <summary>A station's run brings the rows of the tables its settings export from the server of each connected warehouse.</summary>
+    <Fact>
+    Public Sub SyncPosBringsTheExportedTablesRows()
+        Station()
+        Run("CREATE TABLE SyncPos9911 (Id int, Ts rowversion, TsPos bigint)")
+        OnStation("CREATE TABLE SyncPos9911 (Id int, Ts rowversion, TsPos bigint); INSERT INTO SyncPos9911 (Id) VALUES (1); INSERT INTO SyncPos9911 (Id) VALUES (2)")
+        Try
+            Dim rows = Function() Run("SELECT Id, CONVERT(bigint, Ts) FROM SyncPos9911 ORDER BY Id").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)).ToArray()
+            Assert.Equal("", Sync("SyncPos", "SyncPos9911"))
+            Dim brought = rows()
+            Assert.Equal({"1", "2"}, brought.Select(Function(r) r.Split(":"c)(0)))
+            ' A second run keeps the rows the first one brought.
+            Assert.Equal("", Sync("SyncPos", "SyncPos9911"))
+            Assert.Equal(brought, rows())
+        Finally
+            Run("DROP TABLE SyncPos9911")
+            OnStation("DROP TABLE SyncPos9911")
+        End Try
+    End Sub
+
+    ''' <summary>A server that cannot be opened (objConn2 as the program leaves it) is logged and skipped.</summary>
+    <Fact>
+    Public Sub SyncPosLogsAServerItCannotOpen()
+        Station()
+        Assert.StartsWith("No Connection With ", Sync("SyncPos", reach:=False))
+    End Sub
+
+    ''' <summary>Head office brings from each connected warehouse's server the rows of that warehouse in the tables its settings import.</summary>
+    <Fact>
+    Public Sub SyncHQByWareNoBringsEachWarehousesRows()
+        Station()
+        Run("CREATE TABLE SyncWare9912 (Id int, WareNo int, Ts rowversion, TsPos bigint)")
+        OnStation("CREATE TABLE SyncWare9912 (Id int, WareNo int, Ts rowversion, TsPos bigint); " &
+                  "INSERT INTO SyncWare9912 (Id, WareNo) VALUES (1, 9910); INSERT INTO SyncWare9912 (Id, WareNo) VALUES (2, 9910); INSERT INTO SyncWare9912 (Id, WareNo) VALUES (3, 5)")
+        Try
+            Assert.Equal("", Sync("SyncHQByWareNo", "SyncWare9912"))
+            Assert.Equal({1, 2}, Run("SELECT Id FROM SyncWare9912 ORDER BY Id").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray())
+        Finally
+            Run("DROP TABLE SyncWare9912")
+            OnStation("DROP TABLE SyncWare9912")
+        End Try
+    End Sub
+
+    ''' <summary>Head office brings each connected station's new sale under its own next number of that year.</summary>
+    <Fact>
+    Public Sub SyncHQWithSaleBringsTheStationsSales()
+        Station()
+        OnStation("INSERT INTO BillTitle (BillNo, BillYear, BillDate, ClientNo, BillRef, BillTotal) VALUES (5, 1988, '1988-03-01', 1, 'POS9913', 10); " &
+                  "INSERT INTO BillDetails (BillNo, BillYear, Id, BillType, ProdNumber, Quantity, Sale, WareNo, StationId) VALUES (5, 1988, 1, 'Sale', 9913, 2, 5, 1, 'POS1'); " &
+                  "INSERT INTO BillSettl (BillNo, BillYear, [Type], Amount, CurrNo, Rate) VALUES (5, 1988, 1, 10, 1, 1)")
+        Try
+            Assert.Equal("", Sync("SyncHQWithSale"))
+            Assert.Equal("POS9913", Run("SELECT BillRef FROM BillTitle WHERE BillNo = 1 AND BillYear = 1988").Rows(0)(0))
+            Assert.Equal(2D, CDec(Run("SELECT Quantity FROM BillDetails WHERE BillNo = 1 AND BillYear = 1988 AND ProdNumber = 9913").Rows(0)(0)))
+        Finally
+            Dim sql = "DELETE FROM BillTitle WHERE BillYear = 1988; DELETE FROM BillDetails WHERE BillYear = 1988; DELETE FROM BillSettl WHERE BillYear = 1988"
+            OnStation(sql)
+            Run(sql & "; DELETE FROM ImportSalesTemp WHERE BillYear = 1988")
+        End Try
+    End Sub
+
+    ''' <summary>A station brings the transfers another connected server sent to its warehouse, under its own next number of that year.</summary>
+    <Fact>
+    Public Sub SynchHQPosTransferBringsTheTransfersSentHere()
+        Station()
+        OnStation("INSERT INTO TrsTitle (TrsNo, TrsYear, TrsDate, WareNo1, WareNo2, Sent, TrsRef) VALUES (5, 1988, '1988-03-01', 9910, 1, 1, 'POS9914'); " &
+                  "INSERT INTO TrsDetails (TrsNo, TrsYear, Id, TrsType, ProdNumber, Quantity, WareNo) VALUES (5, 1988, 1, 'Out', 9914, 3, 1)")
+        Try
+            Assert.Equal("", Sync("SynchHQPosTransfer"))
+            Assert.Equal("POS9914", Run("SELECT TrsRef FROM TrsTitle WHERE TrsNo = 1 AND TrsYear = 1988").Rows(0)(0))
+            Assert.Equal(3D, CDec(Run("SELECT Quantity FROM TrsDetails WHERE TrsNo = 1 AND TrsYear = 1988 AND ProdNumber = 9914").Rows(0)(0)))
+        Finally
+            Dim sql = "DELETE FROM TrsTitle WHERE TrsYear = 1988; DELETE FROM TrsDetails WHERE TrsYear = 1988"
+            OnStation(sql)
+            Run(sql & "; DELETE FROM ImportTrsTemp WHERE TrsYear = 1988")
+        End Try
+    End Sub
+
+#End Region
+
     ''' <summary>
     ''' External Ip Address writes what the service of the program's setting answers (here the
     ''' HTTP server of stubs/Servers, from a file).

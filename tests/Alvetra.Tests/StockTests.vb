@@ -1231,6 +1231,40 @@ Public Class StockTests
         End Try
     End Sub
 
+#Region "Movements grouped graph"
+    ''' <summary>
+    ''' Stock movements grouped by month with Returns and Proformas ticked, then Graph: the returns
+    ''' graph holds the returns alone (the proformas' rows went into the returns' table and were
+    ''' graphed as returns).
+    ''' </summary>
+    <Fact>
+    Public Sub MovementsGroupedReturnsGraphLeavesTheProformasOut()
+        Dim clear = "DELETE FROM RetTitle WHERE RetNo = 8381 AND RetYear = @p0; DELETE FROM ProformaTitle WHERE ProformaNo = 8381 AND ProformaYear = @p0; "
+        Execute(clear &
+                "INSERT INTO RetTitle (RetNo, RetYear, RetDate, RetCurrency, RetLowRate, RetTotal, RetTotalTtc, RetTotalVat) VALUES (8381, @p0, GETDATE(), 1, 1, 30, 30, 0); " &
+                "INSERT INTO ProformaTitle (ProformaNo, ProformaYear, ProformaDate, ProformaCurrency, ProformaLowRate, ProformaTotalTtc, ProformaTotalVat) VALUES (8381, @p0, GETDATE(), 1, 1, 70, 0)", Now.Year)
+        Dim f As New Movements
+        Try
+            f.Show()
+            f.RbtnSummary.Checked = True
+            f.ckBxGroup.Checked = True
+            f.RbtnMonth.Checked = True
+            f.ckBxAllMove.Checked = False
+            f.ckBxReturns.Checked = True
+            f.ckBxProforma.Checked = True
+            f.btnGraph.PerformClick()
+            Dim shown = Forms.Rep1.CrystalReportViewer1.Controls.OfType(Of TextBox)().Single().Text
+            Assert.Contains(vbCrLf & "Return ", shown)
+            Assert.DoesNotContain("Proforma", shown)
+        Finally
+            Forms.Rep1.Close()
+            f.btnClose.PerformClick()
+            f.Dispose()
+            Execute(clear, Now.Year)
+        End Try
+    End Sub
+#End Region
+
 #Region "Warehouse Transfer lines"
     ''' <summary>
     ''' Warehouse Transfer > New: the only line entered, then taken away with its Delete button, and
@@ -1346,6 +1380,35 @@ Public Class StockTests
         Assert.Equal({"Row 2 has an invalid Code, Sale, Disc% or VAT value." & vbCrLf & "No prices were changed."}, msgs.Skip(1).ToArray())
         Assert.Equal({"8.00|5.00", "15.00|5.00"}, Table("SELECT Sale, CDiscount FROM Stock WHERE ProdNumber IN (8371, 8372) ORDER BY ProdNumber").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
     End Sub
+
+#Region "Items added to an offer"
+    ''' <summary>
+    ''' Change Quantities/Prices, Offers: an item listed, Modify, its line ticked with another VAT
+    ''' and added to the offer: the offer keeps the item's own VAT as its old VAT, beside the new
+    ''' one (it kept the new VAT as the old one too).
+    ''' </summary>
+    <Fact>
+    Public Sub ItemAddedToAnOfferWithAnotherVatKeepsItsOldVat()
+        Execute("DELETE FROM Stock WHERE ProdNumber = 8381; DELETE FROM OfferDiscount WHERE OfferDiscountNo = 8381; DELETE FROM OfferDiscountStock WHERE OfferDiscountNo = 8381; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, Sale, SaleCurr, Vat, CDiscount, ProdBarcode) VALUES (8381, 'Offer Lotion Vat', 10, 1, 11, 0, ''); " &
+                "INSERT INTO OfferDiscount (OfferDiscountNo, OfferDiscountName) VALUES (8381, 'Lotion Week')")
+        ModuleConfigure.pInterface = ModuleConfigure.FillInterfaceConfigure()
+        Dim chg = Forms.ChangeQty
+        chg.Show()
+        chg.rbtnOffers.Checked = True
+        chg.cboOffersToAdd.SelectedValue = 8381
+        chg.txtSearch.Text = "Offer Lotion Vat"
+        chg.btnViewDetails.PerformClick()
+        chg.btnModify.PerformClick()
+        Dim row = chg.grdListStock.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("Code").Value) = 8381)
+        row.Cells("Select").Value = True
+        row.Cells("VAT").Value = 5D
+        Dim msgs = Answering(Sub() chg.btnAddToOffer.PerformClick())
+        chg.Close()
+        Assert.True(1 = msgs.Count, String.Join(" | ", msgs))
+        Assert.Equal({"5.00|11.00"}, Table("SELECT VAT, OldVAT FROM OfferDiscountStock WHERE OfferDiscountNo = 8381 AND ProdNumber = 8381").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
+    End Sub
+#End Region
 
 #Region "Inventory dated last year"
     ''' <summary>
