@@ -292,9 +292,7 @@ Partial Public Class SyncAll
                                 Dim OtherWarehouses As String = ""
                                 If TInvNoTInvYearTWareNo_Condition = "" Then
                                     LocalCopiesCondition = " WHERE TsForeign IS NOT NULL "
-                                    For OtherRowIndex As Integer = 0 To DTWare.Rows.Count - 1
-                                        If OtherRowIndex <> WareRowIndex Then OtherWarehouses &= " EXCEPT SELECT CONVERT(bigint, TsPrimary) FROM " & DTWare.Rows(OtherRowIndex).Item("ServerName") & "." & DTWare.Rows(OtherRowIndex).Item("DatabaseName") & ".dbo." & TableNames & " "
-                                    Next
+                                    OtherWarehouses = ExceptOtherWarehouses(WareRowIndex, TableNames)
                                 End If
                                 .CommandText = "DECLARE @TsTempTable TABLE (TempTsPrimary bigint);  " & _
                                     "INSERT TOP (" & RecordsCount & ") INTO @TsTempTable (TempTsPrimary) " & _

@@ -32,6 +32,19 @@ Partial Public Class SyncAll
         End Try
     End Sub
 
+    ''' <summary>
+    ''' " EXCEPT SELECT CONVERT(bigint, TsPrimary) FROM server.database.dbo.table" for each row of
+    ''' DTWare but the one at SkipIndex: with no warehouse filter the local table also holds the
+    ''' copies of those warehouses, and a copy is gone only when none of them has it.
+    ''' </summary>
+    Private Function ExceptOtherWarehouses(ByVal SkipIndex As Integer, ByVal TableName As String) As String
+        Dim strExcept As String = ""
+        For OtherIndex As Integer = 0 To DTWare.Rows.Count - 1
+            If OtherIndex <> SkipIndex Then strExcept &= " EXCEPT SELECT CONVERT(bigint, TsPrimary) FROM " & DTWare.Rows(OtherIndex).Item("ServerName") & "." & DTWare.Rows(OtherIndex).Item("DatabaseName") & ".dbo." & TableName & " "
+        Next
+        Return strExcept
+    End Function
+
     Private Sub ShowNicBalloon(ByVal strText As String)
         Nic.BalloonTipTitle = lblTitle.Text
         Nic.BalloonTipText = strText

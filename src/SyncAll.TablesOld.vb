@@ -279,9 +279,7 @@ Partial Public Class SyncAll
                                     Dim OtherWarehouses As String = ""
                                     If WhereStatement = "" Then
                                         LocalWhere = " WHERE TsForeign IS NOT NULL "
-                                        For OtherCounter As Integer = 0 To DTWare.Rows.Count - 1
-                                            If OtherCounter <> WareCounter Then OtherWarehouses &= " EXCEPT SELECT CONVERT(bigint, TsPrimary) FROM " & DTWare.Rows(OtherCounter)("ServerName") & "." & DTWare.Rows(OtherCounter)("DatabaseName") & ".dbo." & TName & " "
-                                        Next
+                                        OtherWarehouses = ExceptOtherWarehouses(WareCounter, TName)
                                     End If
                                     .CommandText = "DECLARE @TsTempTable TABLE (TempTsPrimary bigint); " & _
                                     " INSERT TOP (" & UPDNo & ") INTO @TsTempTable (TempTsPrimary) SELECT CONVERT(bigint, COALESCE(TsForeign, 0)) FROM " & TName & " " & LocalWhere & " EXCEPT SELECT CONVERT(bigint, TsPrimary) FROM " & pSvrDbo & "." & TName & " " & WhereStatement & OtherWarehouses & " ; " & _
