@@ -605,7 +605,8 @@ Partial Public Class Form1
                     fnCheckPortNo = ex.Message
                 End Try
             Else
-                fnCheckPortNo = "Reply from: " & pIpAddress & " No Port found"
+                ' Without a port the ping alone tells whether the host answers.
+                fnCheckPortNo = IIf(result, "Reply from: ", "No reply from: ") & pIpAddress & " No Port found"
             End If
 
         Catch ee As Exception

@@ -643,6 +643,23 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
+    ''' Test IP/Host Name/Port without a port pings the host: this machine replies, an address of
+    ''' the documentation range that nothing answers does not.
+    ''' </summary>
+    <Fact>
+    Public Sub TestHostWithoutPortTellsWhetherThePingIsAnswered()
+        Using f As New Form1
+            f.Show()
+            f.txtPortNo.Text = ""
+            For Each host In {"127.0.0.1", "198.51.100.7"}
+                f.txtIpHostName.Text = host
+                f.btnTestIPHostNamePort.PerformClick()
+            Next
+            Assert.Equal("Reply from: 127.0.0.1 No Port found" & vbCrLf & "No reply from: 198.51.100.7 No Port found" & vbCrLf, f.txtSQL.Text)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Ticking ODBC Excel gives a starter query, and the red Execute button runs the T-SQL box on
     ''' that source (the "Excel Files" data source of stubs/Servers) instead of this database.
     ''' </summary>
