@@ -53,6 +53,8 @@ Public Class SynchData
                 .CommandText = "SELECT name FROM sys.tables WHERE name NOT IN ('SynchTsTemp','ApplicationFile', 'DbUpdate', 'SynchConfig') ORDER BY 1 "
             End With
 
+            ' Fill adds to the rows already there, so an earlier run's list is cleared first.
+            dtTables.Clear()
             Try
                 .Fill(dtTables)
             Catch ex As SqlException

@@ -629,6 +629,23 @@ Public Class MenuTests
 #End Region
 
     ''' <summary>
+    ''' Each run of Send\Receive Data reads the list of tables to sync: a second run in the same
+    ''' session lists each table once, as the first did.
+    ''' </summary>
+    <Fact>
+    Public Sub SecondSynchronisationListsEachTableOnce()
+        Using f As New SynchData
+            f.objConnLocal.ConnectionString = Fx.ConnectionString(SqlServerFixture.DatabaseName)
+            For i As Integer = 1 To 2
+                GetType(SynchData).GetMethod("FillDtTables", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)
+            Next
+            Dim names = CType(GetType(SynchData).GetField("dtTables", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("name"))).ToList()
+            Assert.Contains("Stock", names)
+            Assert.Equal(names.Distinct(), names)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' External Ip Address writes what the service of the program's setting answers (here the
     ''' HTTP server of stubs/Servers, from a file).
     ''' </summary>
