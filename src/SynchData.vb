@@ -230,8 +230,10 @@ Public Class SynchData
 
         Dim Dt As New DataTable
         ' The other side's keys are read first; every later step for this table joins against them
-        ' once they are in the local SynchTsTemp.
+        ' once they are in the local SynchTsTemp. Without them every row would look gone or new, so
+        ' a failed read leaves the table as it is.
         Dt = FillDtTsPrimary(objConnOnline, strTableName)
+        If Dt Is Nothing Then Exit Sub
 
         bResult = EmptyTableTsSynch(objConnLocal)
 
@@ -457,6 +459,7 @@ Public Class SynchData
                 .Fill(Dt)
             Catch ex As SqlException
                 _AddToLog(ListViewDone, "Error: FillDtTsPrimary - " & strOnlineServerName & " " & Now.ToLongTimeString & " " & ex.Message, False, True, True)
+                Return Nothing
             End Try
 
         End With
