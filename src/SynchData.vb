@@ -248,9 +248,10 @@ Public Class SynchData
                 SynchCopy.WriteToServer(Dt)
             Catch ex As Exception
                 _AddToLog(ListViewDone, "Error: " & Now.ToLongTimeString & " " & strTableName & " " & ex.Message, False, True, True)
+                ' SynchTsTemp was emptied and lacks the keys, so the table is left as it is.
+                objConnLocal.Close()
+                Exit Sub
             End Try
-            ' Closed outside the Try so a failed copy still releases the connection before the
-            ' next Fill.
             objConnLocal.Close()
         End If
 
