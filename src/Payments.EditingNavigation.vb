@@ -124,6 +124,8 @@ complete:
 
             Catch sqlExc As SqlException
                 MessageBox.Show(sqlExc.Message & "Error 1")
+                objConn.Close()
+                Exit Sub
             End Try
             objConn.Close()
             ' ===================================================
