@@ -274,6 +274,8 @@ complete:
                 .ExecuteNonQuery()
             Catch sqlExc As SqlException
                 MessageBox.Show(sqlExc.Message)
+                objConn.Close()
+                Exit Sub
             End Try
             objConn.Close()
 
@@ -292,6 +294,8 @@ complete:
                 .ExecuteNonQuery()
             Catch sqlExc As SqlException
                 MessageBox.Show(sqlExc.Message)
+                objConn.Close()
+                Exit Sub
             End Try
             objConn.Close()
 
