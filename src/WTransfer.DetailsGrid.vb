@@ -123,7 +123,7 @@ Partial Public Class WTransfer
                 .Cells("Id").Value = mAutoId
                 .Cells("Type").Value = pRetrieveOldValues(grdDetails, "Transfer", "BillType")
                 .Cells("Qty").Value = pRetrieveOldValues(grdDetails, "Transfer", "Quantity")
-                .Cells("Net Total").Value = .Cells("Sale").Value * .Cells("Qty").Value
+                .Cells("Net Total").Value = .Cells("Cost").Value * .Cells("Qty").Value
                 If .Cells("Qty").Value < 0 Then .DefaultCellStyle.ForeColor = Color.Red
                 ' The source warehouse is locked once a line exists. It is unlocked only when the
                 ' grid is emptied again.
@@ -140,7 +140,7 @@ Partial Public Class WTransfer
                                 .Rows(mRowIndex).Cells("Qty").Value -= 1
                             End If
                             .Rows(mRowIndex).Cells("Net Total").Value = _
-                                .Rows(mRowIndex).Cells("Sale").Value * .Rows(mRowIndex).Cells("Qty").Value
+                                .Rows(mRowIndex).Cells("Cost").Value * .Rows(mRowIndex).Cells("Qty").Value
                             Exit For
                         End If
                     Next

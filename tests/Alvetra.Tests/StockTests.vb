@@ -1326,6 +1326,37 @@ Public Class StockTests
         Assert.True(2 = ids.Length, String.Join(" | ", msgs))
         Assert.NotEqual(ids(0), ids(1))
     End Sub
+
+    ''' <summary>
+    ''' Warehouse Transfer > New, an item of cost 4 and price 7 typed twice with real keys, with the
+    ''' switch that adds a repeated item to its line (49) on: the line's Net Total is cost times
+    ''' quantity, 4 and then 8, as the Total, the saved transfer and an edited line count it (the new
+    ''' and the merged line showed price times quantity, 7 and 14).
+    ''' </summary>
+    <Fact>
+    Public Sub TransferLineTotalIsItsCostTimesQuantity()
+        Execute("DELETE FROM Warehouse WHERE WareNo = 3; INSERT INTO Warehouse (WareNo, WareName) VALUES (3, 'Branch Test')")
+        Execute("DELETE FROM Stock WHERE ProdNumber = 617; DELETE FROM Items WHERE IteNo = 617; " &
+                "INSERT INTO Stock (ProdNumber, ProdName, ProdType, LastCost, LastCostCurr, AvgCost, Sale, SaleCurr, Vat, Discount, CDiscount, ProdBarcode) VALUES (617, 'Eye Drops', 1, 4, 1, 4, 7, 1, 0, 0, 0, ''); " &
+                "INSERT INTO Items (IteNo, IteQty, IteExpdate, IteWare, IteSiz, IteCol, Price, PriceId, PriceNew) VALUES (617, 8, NULL, 1, 1, 1, 7, 0, 7)")
+        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(49, 1).Insert(49, "1")
+        Dim trs = Forms.WTransfer
+        trs.Show()
+        Dim totals As New List(Of Decimal)
+        Dim msgs = Answering(Sub()
+                                 OutsideRun.ClickOn(trs.btnNew)
+                                 Do : Application.DoEvents() : Loop Until trs.btnNew.Text = "&Save"
+                                 trs.cboWare2.SelectedIndex = trs.cboWare2.Items.Cast(Of Object).ToList().FindIndex(Function(o) trs.cboWare2.GetItemText(o) = "Branch Test")
+                                 For Each pass In {1, 2}
+                                     OutsideRun.Typing("617", "{Return}")
+                                     totals.Add(CDec(trs.grdDetails.Rows(0).Cells("Net Total").Value))
+                                 Next
+                                 totals.Add(CDec(trs.txtTotal.Text))
+                                 trs.btnClose.PerformClick()
+                             End Sub)
+        trs.Close()
+        Assert.True({4D, 8D, 8D}.SequenceEqual(totals), String.Join(", ", totals) & " | " & String.Join(" | ", msgs))
+    End Sub
 #End Region
     ''' <summary>
     ''' Check Price, scanned with real keys: a barcode whose Barcode row has no product number, then
