@@ -6,7 +6,8 @@ Partial Public Class Sale
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Rebuilds the posted journal for one invoice or return, identified by its number and year.
+    ''' Rebuilds the posted journal for one invoice or return, identified by its number and year
+    ''' and blnIsCreditNote.
     ''' Setting pDeleteJnv removes the journal without rebuilding it.
     ''' </summary>
     Public Sub SaveInvAsJournal_Old(ByVal strInvNo As Integer, ByVal strInvYear As Integer, Optional ByVal pDeleteJnv As Boolean = False)
@@ -26,9 +27,10 @@ Partial Public Class Sale
             With .SelectCommand
                 .Connection = objConn
                 .CommandText = "SELECT * FROM BillTitle " & _
-                               "WHERE BillYear = @BillYear AND BillNo = @BillNo "
+                               "WHERE BillYear = @BillYear AND BillNo = @BillNo AND IsReturn = @IsReturn "
                 .Parameters.AddWithValue("@BillNo", strInvNo)
                 .Parameters.AddWithValue("@BillYear", strInvYear)
+                .Parameters.AddWithValue("@IsReturn", blnIsCreditNote)
             End With
             Try
                 .Fill(dt)
@@ -40,8 +42,9 @@ Partial Public Class Sale
         ' This is also reached when Fill failed, since the message is shown and dt stays empty.
         If dt.Rows.Count = 0 Then Exit Sub
 
-        ' The header is looked up by number and year alone. IsReturn is taken from its first row
-        ' and then narrows every query in the batch.
+        ' The header is looked up by number, year and blnIsCreditNote, as SaveInvAsJournal does: a
+        ' sale and a return may share a number and year. IsReturn then narrows every query in the
+        ' batch.
         IsReturn = dt.Rows(0)("IsReturn")
         ' Client 1 always gets journal type 2 and AccConfig rows 9 and 10. Any other client uses
         ' rows 12 and 13, with type 4 when BillTotal + BillTotalVat is negative and type 3

@@ -1010,6 +1010,35 @@ Public Class SaleTests
     End Sub
 
     ''' <summary>
+    ''' The older journal of a bill (SaveInvAsJournal_Old, switch 91) run for return 9341 and for
+    ''' sale 9341 of one year: each posts its own document, chosen by blnIsCreditNote as
+    ''' SaveInvAsJournal chooses it (the header was read by number and year alone, so both runs
+    ''' posted whichever came first and the other was never posted).
+    ''' </summary>
+    <Fact>
+    Public Sub OldJournalPostsTheSaleAndTheReturnOfOneNumber()
+        Module1.pCurrentConfig = Module1.pCurrentConfig.Remove(91, 1).Insert(91, "1")
+        Dim clear = "DELETE FROM BillTitle WHERE BillNo = 9341 AND BillYear = 2094; DELETE FROM JnvTitle WHERE JnvRef IN (202949341, 204949341); DELETE FROM JnvDetails WHERE JnvRef IN (202949341, 204949341)"
+        Exec(clear)
+        Exec("INSERT INTO BillTitle (BillNo, BillYear, IsReturn, BillCurrency, BillDate, BillLowRate, BillRealTotal, BillTotal, BillTotalVat, BillTotalWithVat, ClientNo) VALUES " &
+             "(9341, 2094, 0, 1, '2094-03-01', 1, 50, 50, 0, 0, 1), (9341, 2094, 1, 1, '2094-03-02', 1, -20, -20, 0, 0, 1)")
+        Dim s As New Sale
+        Dim posted As String()
+        Try
+            For Each isReturn In {True, False}
+                s.blnIsCreditNote = isReturn
+                s.SaveInvAsJournal_Old(9341, 2094)
+            Next
+            posted = Table("SELECT JnvRef, JnvDate FROM JnvTitle WHERE JnvRef IN (202949341, 204949341) ORDER BY JnvRef").Rows.Cast(Of DataRow)() _
+                .Select(Function(r) CStr(r(0)) & " " & CDate(r(1)).ToString("yyyy-MM-dd")).ToArray()
+        Finally
+            s.Dispose()
+            Exec(clear)
+        End Try
+        Assert.True({"202949341 2094-03-01", "204949341 2094-03-02"}.SequenceEqual(posted), String.Join(", ", posted) & " | " & String.Join(" | ", Seen))
+    End Sub
+
+    ''' <summary>
     ''' The sales list of a day with one bill of two lines rung up at two tills and 10% off the whole
     ''' bill: the bill is listed and its cash counted once (each till made a row of its own), the
     ''' list divided by supplier takes the bill's discount off as the one divided by type does, and
