@@ -340,7 +340,9 @@ Partial Public Class BarcodeCustom
 
                     .AddWithValue("@FieldName", DT.Rows(i)("FieldName"))
                     .AddWithValue("@IsHiden", DT.Rows(i)("IsHiden"))
-                    .AddWithValue("@PrintName", cboPrinterName.SelectedItem)
+                    ' With no printer installed none is chosen: Nothing goes out as a parameter with
+                    ' no value, which SQL Server refuses, so the row keeps no printer (NULL) instead.
+                    .AddWithValue("@PrintName", If(cboPrinterName.SelectedItem, DBNull.Value))
                     .AddWithValue("@Thermal", ckThermal.CheckState)
                     .AddWithValue("@FontName", DT.Rows(i)("FontName"))
                     .AddWithValue("@FontSize", DT.Rows(i)("FontSize"))
