@@ -999,7 +999,10 @@ Public Class Backup
             SoftwareConfig.DownloadFileFromServer(True, "http://www." & bkPath & "/" & fileBackupName, fileBackupName, bkLocalPath)
         Catch ex As Exception
             MsgBox("Erro while downloading." & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Attention")
+            Exit Sub
         End Try
+        ' A failed download leaves no file (DownloadForm has shown why): nothing is restored then.
+        If Not File.Exists((bkLocalPath & "\" & fileBackupName).Replace("\", "/")) Then Exit Sub
 
         RestoreFullDatabase(bkLocalPath & "\" & fileBackupName.Replace(".zip", ""))
     End Sub

@@ -3,7 +3,8 @@ Imports System.Net
 
 ''' <summary>
 ''' Downloads strAddress to the file strDestination while showing the progress, and closes when
-''' the download ends. DownloadFiles sets both fields before ShowDialog.
+''' the download ends; a download that failed or was cancelled leaves no file. DownloadFiles sets
+''' both fields before ShowDialog.
 ''' </summary>
 Public Class DownloadForm
     Public strAddress As String = ""
@@ -31,6 +32,7 @@ Public Class DownloadForm
         If e.Error IsNot Nothing And Not e.Cancelled Then
             MsgBox("Error while downloading." & vbCrLf & e.Error.Message, MsgBoxStyle.Critical, "Attention")
         End If
+        If e.Error IsNot Nothing Or e.Cancelled Then IO.File.Delete(strDestination.Replace("\", "/"))
         Me.Close()
     End Sub
 

@@ -320,6 +320,40 @@ Public Class OutsideDatabaseTests
         Assert.Equal({3701}, Table("SELECT SupNo FROM Suppliers WHERE SupNo > 3700").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
     End Sub
 
+    ''' <summary>
+    ''' Restore (Online) whose download fails restores nothing: the failure is the last message and a
+    ''' supplier added since the online backup stays. The copy on the server was put there without
+    ''' compressing it (its expanding fails), or the web address of an update server given by its IP
+    ''' address (www.127.0.0.1) cannot be reached.
+    ''' </summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub RestoreOnlineWhoseDownloadFailsRestoresNothing(byIp As Boolean)
+        Dim served = Path.Combine(ServersDir, "www", "Software_Updates", "Alvetra", "backup", Module1.pDatabaseName.ToLower())
+        If Directory.Exists(served) Then Directory.Delete(served, True)
+        Dim menu = ShownMainMenu()
+        menu.BackupToolStripMenuItem.PerformClick()
+        Alvetra.My.MyProject.Forms.Backup.rbtnOnline.Checked = True
+        Assert.Equal("Backup Operation Complete", Answering(Sub() Alvetra.My.MyProject.Forms.Backup.btnBackup.PerformClick(), DialogResult.Yes).Last())
+        Dim zip = Directory.GetFiles(served).Single()
+        If Not byIp Then File.Copy(Path.Combine("/LorrofenBackup/Online", Path.GetFileNameWithoutExtension(zip)), zip, True)
+        Execute("INSERT INTO Suppliers (SupNo, SupName) VALUES (3703, 'Added since')")
+
+        menu.BackupToolStripMenuItem.PerformClick()
+        Alvetra.My.MyProject.Forms.Backup.rbtnOnline.Checked = True
+        If byIp Then Module1.pFtpDefaultAddress = "127.0.0.1"
+        Try
+            Assert.StartsWith(If(byIp, "Error while downloading.", "Erro while downloading."), Answering(Sub() Alvetra.My.MyProject.Forms.Backup.btnRestore.PerformClick(), DialogResult.Yes).Last())
+            Application.DoEvents()
+            Assert.Equal(1, Table("SELECT SupNo FROM Suppliers WHERE SupNo = 3703").Rows.Count)
+        Finally
+            Module1.pFtpDefaultAddress = Module1.pServerDomainName
+            If Alvetra.My.MyProject.Forms.Backup.Visible Then Alvetra.My.MyProject.Forms.Backup.Close()
+            Execute("DELETE FROM Suppliers WHERE SupNo = 3703")
+        End Try
+    End Sub
+
 End Class
 
 Public Class OutsideTests
