@@ -276,7 +276,7 @@ Public Class Backup
                         .Connection = objConn
                         .CommandText = "DROP DATABASE [" & strDBName.Replace("]", "]]") & "];" & _
                             "DELETE FROM Archive WHERE ArchId = @ArchId"
-                        .Parameters.AddWithValue("@ArchId", cboArchivedYears.Text)
+                        .Parameters.AddWithValue("@ArchId", cboArchivedYears.SelectedValue)
                         objConn.Open()
                         Try
                             If MessageBox.Show("Do You Want To Restore This Year " & strDBName & " To Your Current Data?", _
@@ -300,7 +300,7 @@ Public Class Backup
                         .Connection = objConn
                         .CommandText = "DROP DATABASE [" & strDBName.Replace("]", "]]") & "];" & _
                             "DELETE FROM Archive WHERE ArchId = @ArchId"
-                        .Parameters.AddWithValue("@ArchId", cboArchivedYears.Text)
+                        .Parameters.AddWithValue("@ArchId", cboArchivedYears.SelectedValue)
                         objConn.Open()
                         Try
                             If MessageBox.Show("Do You Want To Restore This Year " & strDBName & " To Your Current Data?", _
