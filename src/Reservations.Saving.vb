@@ -204,7 +204,8 @@ Partial Public Class Reservations
             End With
         End If
 
-        ' A failure here only shows a message, and the invoice step below still runs.
+        ' A failure here shows its message and ends the save before the invoice step; what the
+        ' central server took above stays there.
         objCommand = New SqlCommand
         With objCommand
             .Connection = objConn
@@ -215,6 +216,8 @@ Partial Public Class Reservations
                 .ExecuteNonQuery()
             Catch ex As SqlException
                 MsgBox(ex.Message)
+                objConn.Close()
+                Exit Sub
             End Try
             objConn.Close()
         End With
