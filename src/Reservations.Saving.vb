@@ -94,8 +94,9 @@ Partial Public Class Reservations
                 SeatStatus = CInt(MapControl.Tag)
                 If strType = "Location" Then
                     ' Positions are stored unzoomed: at zoom 50 the factor is 50/100 + 1 = 1.5, so
-                    ' a button at X = 300 is saved as 200.
-                    strSql &= "INSERT INTO @SeatLocationTemp VALUES('" & Replace(MapControl.Text, "'", "''") & "'," & MapControl.Location.X / (cboZoomInOut.SelectedValue / 100 + 1) & "," & MapControl.Location.Y / (cboZoomInOut.SelectedValue / 100 + 1) & "," & pParaCatNo & ", " & pEventId & ", " & pRWareNo & ", " & pSectorNo & "); "
+                    ' a button at X = 300 is saved as 200. InvariantCulture writes a fraction with
+                    ' a dot, which a comma would split into two values.
+                    strSql &= "INSERT INTO @SeatLocationTemp VALUES('" & Replace(MapControl.Text, "'", "''") & "'," & CDbl(MapControl.Location.X / (cboZoomInOut.SelectedValue / 100 + 1)).ToString(Globalization.CultureInfo.InvariantCulture) & "," & CDbl(MapControl.Location.Y / (cboZoomInOut.SelectedValue / 100 + 1)).ToString(Globalization.CultureInfo.InvariantCulture) & "," & pParaCatNo & ", " & pEventId & ", " & pRWareNo & ", " & pSectorNo & "); "
                 ElseIf strType = "Hide" Then
                     ' In hide mode only status 9 (becomes 7) and status 8 (becomes 0) are written.
                     ' Seats with any other Tag are left untouched.

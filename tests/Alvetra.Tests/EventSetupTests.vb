@@ -339,6 +339,31 @@ Public Class EventSetupTests
         Assert.Empty(Seen)
     End Sub
 
+    ''' <summary>
+    ''' The seats saved in place at zoom 125% under a locale that writes a decimal comma: a place the
+    ''' zoom puts between two pixels (Y 150 drawn at 188, which is 150.4 unzoomed) is saved as the others.
+    ''' </summary>
+    <Fact>
+    Public Sub SeatPlacesSavedAtAZoomUnderADecimalComma()
+        Dim id = NewEvent(13, True, 2, "D", 2)
+        Module1.pServerConn.ConnectionString = Fx.ConnectionString()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Try
+            Dim r = Open(New Reservations)
+            r.cboEvents.SelectedValue = id
+            r.btnView.PerformClick()
+            r.cboZoomInOut.SelectedValue = 25
+            r.btnModify.PerformClick()
+            r.btnModify.PerformClick()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Empty(Seen)
+        Dim places = Table("SELECT Seat, LocatX, LocatY FROM SeatLocation WHERE EventId = @p0 AND Seat LIKE 'D%' ORDER BY Seat", id).Rows.Cast(Of DataRow)()
+        Assert.Equal({"D1 40 150", "D2 80 150"}, places.Select(Function(dr) dr(0) & " " & CInt(dr(1)) & " " & CInt(dr(2))))
+    End Sub
+
 #Region "Seats cancelled with their invoice"
 
     ''' <summary>
