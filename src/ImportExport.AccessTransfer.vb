@@ -363,10 +363,9 @@ Partial Public Class ImportExport
                      "IN '' " & SQlConn & "  " & _
                      "WHERE BillDate >= @Date1 AND BillDate <= @Date2 ;"
             ' OleDb parameters are matched by position, not by name, so @Date1 must be added
-            ' before @Date2. The range runs from one second after midnight on the first chosen day
-            ' to 23:59:59 on the second. Picking 1 and 3 March covers 1 March 00:00:01 through 3
-            ' March 23:59:59.
-            OleDbCom.Parameters.AddWithValue("@Date1", DateTimePicker1.Value.Date & " 12:00:01 Am")
+            ' before @Date2. The range runs from midnight on the first chosen day to 23:59:59 on
+            ' the second. Picking 1 and 3 March covers 1 March 00:00:00 through 3 March 23:59:59.
+            OleDbCom.Parameters.AddWithValue("@Date1", DateTimePicker1.Value.Date & " 12:00:00 Am")
             OleDbCom.Parameters.AddWithValue("@Date2", DateTimePicker2.Value.Date & " 11:59:59 Pm")
             AccessConnExport.Open()
             processBar()
@@ -411,7 +410,7 @@ Partial Public Class ImportExport
                      "WHERE ComDate >= @Date1 AND ComDate <= @Date2 ;"
             ' The order rule for positional parameters applies here too: @Date1 first, then
             ' @Date2.
-            OleDbCom.Parameters.AddWithValue("@Date1", DateTimePicker1.Value.Date & " 12:00:01 Am")
+            OleDbCom.Parameters.AddWithValue("@Date1", DateTimePicker1.Value.Date & " 12:00:00 Am")
             OleDbCom.Parameters.AddWithValue("@Date2", DateTimePicker2.Value.Date & " 11:59:59 Pm")
             AccessConnExport.Open()
             processBar()
