@@ -241,6 +241,11 @@ Public Class POP3
             Dim result As String = inStream.ReadLine
             Dim i As Integer = 0
             Do While result <> "."
+                If result Is Nothing Then
+                    strErrorMessage = "The mail server closed the connection before the end of the email"
+                    GetMailMessage = "No Email was Retrived"
+                    Exit Function
+                End If
                 i = i + 1
                 strComplete = strComplete + result + vbCrLf
                 result = inStream.ReadLine
@@ -273,6 +278,11 @@ Public Class POP3
             Dim result As String = inStream.ReadLine
             Dim i As Integer = 0
             Do While result <> "."
+                If result Is Nothing Then
+                    strErrorMessage = "The mail server closed the connection before the end of the email"
+                    GetMailTopLinesMessage = "No Email was Retrived"
+                    Exit Function
+                End If
                 i = i + 1
                 strComplete = strComplete + result + vbCrLf
                 result = inStream.ReadLine

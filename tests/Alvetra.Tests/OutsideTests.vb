@@ -442,4 +442,67 @@ Public Class OutsideTests
         Assert.Contains("<b>Open on Sunday</b>", mail)
     End Sub
 
+    ''' <summary>
+    ''' The mail server's side of a POP3 connection, played by the test as nothing serves POP3 here:
+    ''' each command written gets the next reply after what is still unread, read a packet at a time.
+    ''' </summary>
+    Private Class MailServerSide
+        Inherits Stream
+        Private ReadOnly Replies As Queue(Of String)
+        Private Pending As New MemoryStream
+
+        Public Sub New(ParamArray replies() As String)
+            Me.Replies = New Queue(Of String)(replies)
+        End Sub
+
+        Public Overrides Function Read(buffer() As Byte, offset As Integer, count As Integer) As Integer
+            Return Pending.Read(buffer, offset, Math.Min(count, 1024))
+        End Function
+
+        Public Overrides Sub Write(buffer() As Byte, offset As Integer, count As Integer)
+            If Replies.Count = 0 Then Return
+            Dim rest = New Byte(CInt(Pending.Length - Pending.Position) - 1) {}
+            Pending.Read(rest, 0, rest.Length)
+            Pending = New MemoryStream(rest.Concat(Text.Encoding.ASCII.GetBytes(Replies.Dequeue())).ToArray())
+        End Sub
+
+        Public Overrides ReadOnly Property CanRead As Boolean = True
+        Public Overrides ReadOnly Property CanWrite As Boolean = True
+        Public Overrides ReadOnly Property CanSeek As Boolean = False
+        Public Overrides ReadOnly Property Length As Long = 0
+        Public Overrides Property Position As Long
+        Public Overrides Sub Flush()
+        End Sub
+        Public Overrides Function Seek(offset As Long, origin As SeekOrigin) As Long
+            Throw New NotSupportedException()
+        End Function
+        Public Overrides Sub SetLength(value As Long)
+        End Sub
+    End Class
+
+    ''' <summary>A POP3 reader connected, past the greeting, to the server side given by its replies to the commands.</summary>
+    Private Shared Function Pop3Connected(ParamArray replies() As String) As POP3
+        Dim p As New POP3, server As New MailServerSide(replies)
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        GetType(POP3).GetField("POP3Stream", flags).SetValue(p, server)
+        GetType(POP3).GetField("inStream", flags).SetValue(p, New StreamReader(server))
+        Return p
+    End Function
+
+    ''' <summary>
+    ''' A message whose connection the server closes before its closing dot: the read of its first
+    ''' lines, and of the whole of it, ends with an error instead of reading on without end.
+    ''' </summary>
+    <Fact>
+    Public Sub Pop3MessageCutOffEndsWithAnError()
+        For Each whole In {False, True}
+            Dim p = Pop3Connected("+OK" & vbCrLf & "Subject: Meeting" & vbCrLf)
+            Dim err As String = ""
+            Dim read = Threading.Tasks.Task.Run(Function() If(whole, p.GetMailMessage(1, err), p.GetMailTopLinesMessage(1, 2, err)))
+            Assert.True(read.Wait(10000), "still reading")
+            Assert.Equal("No Email was Retrived", read.Result)
+            Assert.NotEqual("", err)
+        Next
+    End Sub
+
 End Class
