@@ -625,18 +625,21 @@ Public Class POP3
 
             Dim result As String = inStream.ReadLine
             Dim i As Integer = 0
+            ' Past the stop string or an attachment the lines are still read up to the closing
+            ' dot, but no longer kept, so the next command reads its own reply.
+            Dim blnStopped As Boolean = False
             Do While result <> "."
                 i = i + 1
-                strComplete = strComplete + result & vbCrLf
+                If Not blnStopped Then strComplete = strComplete + result & vbCrLf
                 result = inStream.ReadLine
                 If Not strStopString = "" Then
                     If result.ToLower.StartsWith(strStopString.ToLower) Then
-                        result = "."
+                        blnStopped = True
                     End If
                 End If
 
                 If result.ToLower.StartsWith("content-type: application") Or result.ToLower.StartsWith("content-type: image") Then
-                    result = "."
+                    blnStopped = True
                 End If
 
             Loop

@@ -505,4 +505,18 @@ Public Class OutsideTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' A message read as text up to its attachment is still read to its closing dot, so the next
+    ''' command, the delete, gets its own reply.
+    ''' </summary>
+    <Fact>
+    Public Sub Pop3MessageReadToItsAttachmentLeavesTheNextReplyWhole()
+        Dim attachment = String.Join(vbCrLf, Enumerable.Repeat(New String("A"c, 76), 300))
+        Dim p = Pop3Connected("+OK" & vbCrLf & "Subject: Invoice" & vbCrLf & vbCrLf & "See the file." & vbCrLf & "Content-Type: application/pdf" & vbCrLf & attachment & vbCrLf & "." & vbCrLf,
+                              "+OK message 1 deleted" & vbCrLf)
+        Assert.Equal("Subject: Invoice" & vbCrLf & vbCrLf & "See the file." & vbCrLf, p.GetMailMessageToString(1))
+        Dim err As String = ""
+        Assert.True(p.MarkForDelete(1, err), err)
+    End Sub
+
 End Class
