@@ -19,8 +19,8 @@ Partial Public Class Payments
             btnModify.Enabled = False
             EnableButtons()
 
-            ' The year is taken from the current date here. Changing txtPayDate later does not
-            ' update txtPayYear.
+            ' The year is taken from the current date here. A later pay date sets txtPayYear and the
+            ' number again (txtPayDate_ValueChanged).
             txtPayDate.Value = Now
             txtPayYear.Text = Now.Year
 
@@ -86,7 +86,7 @@ Partial Public Class Payments
 complete:
         grdDetailsUnpaid.EndEdit()
         ' The number is fetched again just before the insert, so the number shown since New may
-        ' change. It is counted within the pay date's year, while PayYear comes from txtPayYear.
+        ' change. It is counted within the pay date's year, which txtPayYear also holds.
         txtPayNo.Text = FillInvAutoNbr("PayTitle", "PayNo", "PayYear", txtPayDate.Value.Year, objConn, "")
 
         Dim sqlComm As New SqlCommand
