@@ -119,8 +119,8 @@ Partial Public Class SyncAll
     ''' Mirrors one source table into the local table of the same name. Local rows point to their
     ''' source row through TsForeign, which holds the source TsPrimary, and both sides are compared
     ''' as BIGINT. The steps are: load the source keys into SynchTsTemp, find the keys that have no
-    ''' local row, delete local rows whose key is gone from the source, then copy the new rows
-    ''' across in batches.
+    ''' local row, delete local rows whose key is gone from the source (from every warehouse when no
+    ''' warehouse filter applies), then copy the new rows across in batches.
     ''' </summary>
     Private Sub SynchData(ByVal sOtherWareNo As String, ByVal sOtherTable As String)
 
@@ -132,8 +132,8 @@ Partial Public Class SyncAll
         Dim ConfigWareNo As Object = Nothing
 
         ' These filters limit the key list, the delete and the fetch to this warehouse's rows.
-        ' When SynchAndRenumbering is off the filter is empty, so the delete removes every local
-        ' copy whose TsForeign is not in this source.
+        ' When SynchAndRenumbering is off, or for any other table, the filter is empty, so the
+        ' other warehouses' keys join the key list before the delete.
         If SynchAndRenumbering Then
             ' The filter is chosen on the lowercased name, but the BillDetails check and
             ' RenumberingInvoices compare the exact casing.
@@ -255,6 +255,34 @@ Partial Public Class SyncAll
             Exit Sub
         End If
 
+        ' Without a warehouse filter the local table also holds the other warehouses' copies, so
+        ' their keys, read with this connection's login, join this one's in SynchTsTemp now that
+        ' the rows to insert are known: the delete below then removes a copy only when no
+        ' warehouse has it. If a warehouse cannot be read, no copy is deleted this time.
+        Dim bAllKeysRead As Boolean = True
+        If sExtraWhere = "" Then
+            Dim csbOther As New SqlConnectionStringBuilder(sSynchInternetConnention.ConnectionString & IIf(pConnWithPassword, "; Password=YOUR_PASSWORD;", ""))
+            Dim SQLbcOther As SqlBulkCopy = New SqlBulkCopy(Condstr)
+            SQLbcOther.DestinationTableName = "SynchTsTemp"
+            SQLbcOther.BulkCopyTimeout = 300
+            For iWare As Integer = 0 To DTWare.Rows.Count - 1
+                If DTWare.Rows(iWare).Item("WareNo").ToString <> sOtherWareNo Then
+                    Dim DtOtherKeys As New DataTable
+                    Try
+                        csbOther.DataSource = pGetDataSource(DTWare.Rows(iWare).Item("ServerName"))
+                        csbOther.InitialCatalog = DTWare.Rows(iWare).Item("DatabaseName")
+                        Dim daOtherKeys As New SqlDataAdapter("SELECT CONVERT(BIGINT, TsPrimary) AS TsPrimary FROM " & sOtherTable & " WHERE TsPrimary IS NOT NULL", csbOther.ConnectionString)
+                        daOtherKeys.Fill(DtOtherKeys)
+                        SQLbcOther.WriteToServer(DtOtherKeys)
+                    Catch ex As Exception
+                        _AddToLog(ListViewDone, "Error: " & Now.ToLongTimeString & " " & sOtherTable & " " & ex.Message, False, True, True)
+                        bAllKeysRead = False
+                    End Try
+                End If
+            Next
+            SQLbcOther.Close()
+        End If
+
         sSynchLocalConnention.Open()
 
         Dim FilterdQty As Double = 0
@@ -301,14 +329,16 @@ Partial Public Class SyncAll
                                                                         " WHERE b.TsPrimary Is NULL AND a.TsForeign IS NOT NULL " & sExtraWhere & " ", sSynchLocalConnention)
         AddWareParameters(CommLocalDeletAllMissingRows, sOtherWareNo, ConfigWareNo)
 
-        Try
-            DeletedQty = CommLocalDeletAllMissingRows.ExecuteNonQuery()
-            _AddToLog(ListViewDone, sOtherTable & " " & DeletedQty & " Rows Deleted " & Now.ToLongTimeString, False, True, False)
-        Catch ex As SqlException
-            _AddToLog(ListViewDone, "Error: " & Now.ToLongTimeString & " " & sOtherTable & " " & ex.Message, False, True, True)
-            sSynchLocalConnention.Close()
-            Exit Sub
-        End Try
+        If bAllKeysRead Then
+            Try
+                DeletedQty = CommLocalDeletAllMissingRows.ExecuteNonQuery()
+                _AddToLog(ListViewDone, sOtherTable & " " & DeletedQty & " Rows Deleted " & Now.ToLongTimeString, False, True, False)
+            Catch ex As SqlException
+                _AddToLog(ListViewDone, "Error: " & Now.ToLongTimeString & " " & sOtherTable & " " & ex.Message, False, True, True)
+                sSynchLocalConnention.Close()
+                Exit Sub
+            End Try
+        End If
 
         DeletedRec += DeletedQty
 

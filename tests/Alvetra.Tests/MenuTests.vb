@@ -626,6 +626,91 @@ Public Class MenuTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Runs act with the program on a SQL Server replacement of its own, where the logins the
+    ''' synchronisations use (the program's, SyncAll's sync_user and Form1's DbUser) have the password
+    ''' the code gives them, head office is database Hq9620, and warehouses 9621 and 9622 (connected)
+    ''' are the linked servers and databases Ware9621 and Ware9622 of that same server. Each database
+    ''' has Sync9620 (Id, timestamp TsPrimary, TsForeign) and SynchConfig imports the tables given.
+    ''' </summary>
+    Private Sub OnOwnServer(act As Action, ParamArray tables() As String)
+        Dim root = New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not IO.Directory.Exists(IO.Path.Combine(root.FullName, "stubs", "SqlServer")) : root = root.Parent : End While
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start() : OwnPort = CType(l.LocalEndpoint, Net.IPEndPoint).Port : l.Stop()
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "alvetra-own-" & Guid.NewGuid().ToString("N"))
+        Using srv = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(root.FullName, "stubs", "SqlServer", "bin", "Debug", "net48", "SqlServer.exe") & """ --port " & OwnPort &
+                                  " --data """ & dir & """ --login alvetra_test=YOUR_PASSWORD --login sync_user=YOUR_PASSWORD --login DbUser=YOUR_PASSWORD --linked Ware9621 --linked Ware9622 --parent " &
+                                  Process.GetCurrentProcess().Id) With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Application.StartupPath})
+            Try
+                Assert.StartsWith("listening", srv.StandardOutput.ReadLine())
+                For Each db In {"Hq9620", "Ware9621", "Ware9622"}
+                    OnOwn("master", "CREATE DATABASE " & db)
+                    OnOwn(db, "CREATE TABLE Sync9620 (Id int, TsPrimary timestamp NOT NULL, TsForeign varbinary(max) NULL)")
+                Next
+                OnOwn("Hq9620", "CREATE TABLE Warehouse (WareNo int NOT NULL, WareName nvarchar(250) NULL, Connected bit NULL, DatabaseName nvarchar(250) NULL, ServerName nvarchar(250) NULL); " &
+                      "CREATE TABLE SynchConfig (TableName nvarchar(128) NOT NULL, ImportData bit NULL, ExportData bit NULL); CREATE TABLE SynchTsTemp (TsPrimary bigint NOT NULL); " &
+                      "INSERT INTO Warehouse VALUES (9621, 'Ware 9621', 1, 'Ware9621', 'Ware9621'); INSERT INTO Warehouse VALUES (9622, 'Ware 9622', 1, 'Ware9622', 'Ware9622'); " &
+                      String.Concat(tables.Select(Function(t) "INSERT INTO SynchConfig VALUES ('" & t & "', 1, 0); ")))
+                Module1.ChangeConnection("127.0.0.1," & OwnPort, "Hq9620", "alvetra_test", "YOUR_PASSWORD")
+                act()
+            Finally
+                Module1.ChangeConnection("127.0.0.1," & Fx.Port, SqlServerFixture.DatabaseName, Fx.Login, Fx.Password)
+                SqlConnection.ClearAllPools()
+                srv.Kill()
+                srv.WaitForExit(5000)
+                IO.Directory.Delete(dir, True)
+            End Try
+        End Using
+    End Sub
+
+    Private OwnPort As Integer
+
+    Private Function OnOwn(db As String, sql As String) As DataTable
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter(sql, "Data Source=127.0.0.1," & OwnPort & ";Initial Catalog='" & db & "';User ID=alvetra_test; Password=YOUR_PASSWORD;")
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    ''' <summary>
+    ''' Head office's Start (SyncAll) or Synch Data (Form1) once: the log's lines, or the messages.
+    ''' </summary>
+    Private Shared Function SyncDataRun(form As Type) As String
+        Using f = CType(Activator.CreateInstance(form), Form)
+            If form Is GetType(SyncAll) Then
+                OutsideRun.Answering(Sub() f.Show())
+                CType(f, SyncAll).btnClose.Tag = 1
+                Assert.Empty(OutsideRun.Answering(Sub() form.GetMethod("SynchronizeData", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)))
+                Return String.Join(vbLf, CType(f, SyncAll).ListViewDone.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+            End If
+            Return String.Join(vbLf, OutsideRun.Answering(Sub() form.GetMethod("btnSynchData_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {Nothing, EventArgs.Empty})))
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' A table no warehouse filter limits, brought from two warehouses, keeps the copies of both
+    ''' (the second warehouse's pass deleted the first one's) and the row made here; a row gone at
+    ''' its warehouse goes on the next run.
+    ''' </summary>
+    <Theory>
+    <InlineData(GetType(SyncAll))>
+    Public Sub SyncDataKeepsTheOtherWarehousesCopies(form As Type)
+        OnOwnServer(Sub()
+                        OnOwn("Ware9621", "INSERT INTO Sync9620 (Id) VALUES (1); INSERT INTO Sync9620 (Id) VALUES (2)")
+                        ' Past Ware9621's timestamps, as another database's would be.
+                        OnOwn("Ware9622", "INSERT INTO Sync9620 (Id) VALUES (3); INSERT INTO Sync9620 (Id) VALUES (4); UPDATE Sync9620 SET Id = Id")
+                        OnOwn("Hq9620", "INSERT INTO Sync9620 (Id) VALUES (5)")
+                        Dim ids = Function() OnOwn("Hq9620", "SELECT Id FROM Sync9620 ORDER BY Id").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray()
+                        Assert.DoesNotContain("Error", SyncDataRun(form))
+                        Assert.Equal({1, 2, 3, 4, 5}, ids())
+                        OnOwn("Ware9621", "DELETE FROM Sync9620 WHERE Id = 1")
+                        Assert.DoesNotContain("Error", SyncDataRun(form))
+                        Assert.Equal({2, 3, 4, 5}, ids())
+                    End Sub, "Sync9620")
+    End Sub
+
 #End Region
 
     ''' <summary>
