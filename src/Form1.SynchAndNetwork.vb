@@ -34,7 +34,8 @@ Partial Public Class Form1
         Dim sWhere As String = ""
         Dim oWareNo2 As Object = Nothing
 
-        ' Without renumbering, no filter is applied and the whole table is compared.
+        ' Without renumbering, no filter is applied and the whole table is compared, with the keys
+        ' of every warehouse.
         If SynchAndRenumbering Then
             Select Case sOtherTable
                 Case "BillTitle", "BillDetails", "BillSettl"
@@ -119,6 +120,33 @@ Partial Public Class Form1
             Exit Sub
         End Try
 
+        ' Without a filter the local table also holds the other warehouses' copies, so their keys
+        ' join this one's in SynchTsTemp now that the rows to insert are known: the delete below
+        ' then removes a copy only when no warehouse has it. If a warehouse cannot be read, no
+        ' copy is deleted this time. pGetDataSource opens and closes objConn itself.
+        Dim bAllKeysRead As Boolean = True
+        If sWhere = "" Then
+            AlvetraClass.objConn.Close()
+            bulkCopy = New SqlBulkCopy(ConnStr)
+            bulkCopy.DestinationTableName = "SynchTsTemp"
+            bulkCopy.BulkCopyTimeout = 300
+            For Each drWare As DataRow In DTWare.Rows
+                If drWare("WareNo").ToString <> sOtherWareNo Then
+                    dtTable1 = New DataTable
+                    Try
+                        SqlAdapter1 = New SqlDataAdapter("SELECT CONVERT(BIGINT, TsPrimary) AS TsPrimary FROM " & sOtherTable & " WHERE TsPrimary IS NOT NULL", New SqlConnection("Data Source= " & AlvetraClass.pGetDataSource(drWare("ServerName")) & ";Initial Catalog='" & drWare("DatabaseName") & "'" & IIf(AlvetraClass.pConnWithPassword, ";User ID=DbUser; Password=YOUR_PASSWORD;", ";Integrated Security=True;")))
+                        SqlAdapter1.Fill(dtTable1)
+                        bulkCopy.WriteToServer(dtTable1)
+                    Catch ex As Exception
+                        MsgBox("Error: 01 " & sOtherTable & vbCrLf & ex.Message)
+                        bAllKeysRead = False
+                    End Try
+                End If
+            Next
+            bulkCopy.Close()
+            AlvetraClass.objConn.Open()
+        End If
+
         'update count if bill details is selected
         If SynchAndRenumbering Then
             If sOtherTable = "BillDetails" Then
@@ -161,13 +189,15 @@ Partial Public Class Form1
                                         "     ON CONVERT(BIGINT, a.TsForeign) = b.TsPrimary " & _
                                         " WHERE b.TsPrimary Is NULL AND a.TsForeign IS NOT NULL " & sWhere & " ", AlvetraClass.objConn)
         AddSynchParameters(cmd, sWhere, sOtherWareNo, oWareNo2)
-        Try
-            cmd.ExecuteNonQuery()
-        Catch f As SqlClient.SqlException
-            MsgBox("Error: 06 " & sOtherTable & vbCrLf & f.Message)
-            AlvetraClass.objConn.Close()
-            Exit Sub
-        End Try
+        If bAllKeysRead Then
+            Try
+                cmd.ExecuteNonQuery()
+            Catch f As SqlClient.SqlException
+                MsgBox("Error: 06 " & sOtherTable & vbCrLf & f.Message)
+                AlvetraClass.objConn.Close()
+                Exit Sub
+            End Try
+        End If
 
         STotalRowCount = dtTable2.Rows.Count
         irecordsToCopy = STotalRowCount

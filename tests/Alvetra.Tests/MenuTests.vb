@@ -696,6 +696,7 @@ Public Class MenuTests
     ''' </summary>
     <Theory>
     <InlineData(GetType(SyncAll))>
+    <InlineData(GetType(Form1))>
     Public Sub SyncDataKeepsTheOtherWarehousesCopies(form As Type)
         OnOwnServer(Sub()
                         OnOwn("Ware9621", "INSERT INTO Sync9620 (Id) VALUES (1); INSERT INTO Sync9620 (Id) VALUES (2)")
