@@ -188,6 +188,7 @@ Partial Public Class SyncAll
         Catch ex As SqlException
             _AddToLog(ListViewDone, "Error: " & Now.ToLongTimeString & " " & sOtherTable & " " & ex.Message, False, True, True)
             sSynchLocalConnention.Close()
+            sSynchInternetConnention.Close()
             Exit Sub
         End Try
 
@@ -219,6 +220,7 @@ Partial Public Class SyncAll
         Catch ex As Exception
             _AddToLog(ListViewDone, "Error: " & Now.ToLongTimeString & " " & sOtherTable & " " & ex.Message, False, True, True)
             sSynchLocalConnention.Close()
+            sSynchInternetConnention.Close()
             Exit Sub
         Finally
             DtOtherTab.Dispose()
@@ -246,6 +248,7 @@ Partial Public Class SyncAll
         Catch ex As SqlException
             _AddToLog(ListViewDone, "Error: " & Now.ToLongTimeString & " " & sOtherTable & " " & ex.Message, False, True, True)
             sSynchLocalConnention.Close()
+            sSynchInternetConnention.Close()
             Exit Sub
         End Try
 
@@ -317,6 +320,7 @@ Partial Public Class SyncAll
                 Catch ex As SqlException
                     _AddToLog(ListViewDone, "Error: " & Now.ToLongTimeString & " Items " & ex.Message, False, True, True)
                     sSynchLocalConnention.Close()
+                    sSynchInternetConnention.Close()
                     Exit Sub
                 End Try
             End If
@@ -336,6 +340,7 @@ Partial Public Class SyncAll
             Catch ex As SqlException
                 _AddToLog(ListViewDone, "Error: " & Now.ToLongTimeString & " " & sOtherTable & " " & ex.Message, False, True, True)
                 sSynchLocalConnention.Close()
+                sSynchInternetConnention.Close()
                 Exit Sub
             End Try
         End If

@@ -712,6 +712,22 @@ Public Class MenuTests
                     End Sub, "Sync9620")
     End Sub
 
+    ''' <summary>
+    ''' Start goes on to the next warehouse after every table of one failed here (the table has no
+    ''' TsForeign at head office yet): that warehouse's connection was left open, and giving it the
+    ''' next warehouse's ended the run.
+    ''' </summary>
+    <Fact>
+    Public Sub SyncDataGoesOnAfterATableFailsHere()
+        OnOwnServer(Sub()
+                        For Each db In {"Ware9621", "Ware9622"}
+                            OnOwn(db, "CREATE TABLE Tail9620 (Id int, TsPrimary timestamp NOT NULL, TsForeign varbinary(max) NULL); INSERT INTO Tail9620 (Id) VALUES (1)")
+                        Next
+                        OnOwn("Hq9620", "CREATE TABLE Tail9620 (Id int, TsPrimary timestamp NOT NULL)")
+                        Assert.Contains("Connecting to: Ware9622 Succeeded", SyncDataRun(GetType(SyncAll)))
+                    End Sub, "Tail9620")
+    End Sub
+
 #End Region
 
     ''' <summary>
