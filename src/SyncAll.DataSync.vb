@@ -224,6 +224,7 @@ Partial Public Class SyncAll
             Exit Sub
         Finally
             DtOtherTab.Dispose()
+            SQLbc.Close()
         End Try
 
         sSynchLocalConnention.Close()
@@ -424,6 +425,7 @@ Partial Public Class SyncAll
                 Exit Do
             Finally
                 DtOtherTab2.Dispose()
+                SQLbc2.Close()
             End Try
 
         Loop

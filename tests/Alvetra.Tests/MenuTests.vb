@@ -728,6 +728,22 @@ Public Class MenuTests
                     End Sub, "Tail9620")
     End Sub
 
+    ''' <summary>
+    ''' Once the pools are cleared no connection of a run is left open: each bulk copy into the key
+    ''' list or the table kept its own until garbage collection.
+    ''' </summary>
+    <Theory>
+    <InlineData(GetType(SyncAll))>
+    Public Sub SyncDataLeavesNoConnectionOpen(form As Type)
+        OnOwnServer(Sub()
+                        OnOwn("Ware9621", "INSERT INTO Sync9620 (Id) VALUES (1)")
+                        SyncDataRun(form)
+                        SqlConnection.ClearAllPools()
+                        Assert.Equal(0, Net.NetworkInformation.IPGlobalProperties.GetIPGlobalProperties().GetActiveTcpConnections().
+                                     Count(Function(c) c.RemoteEndPoint.Port = OwnPort AndAlso c.State = Net.NetworkInformation.TcpState.Established))
+                    End Sub, "Sync9620")
+    End Sub
+
 #End Region
 
     ''' <summary>
