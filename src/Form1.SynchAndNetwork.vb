@@ -104,6 +104,7 @@ Partial Public Class Form1
             Exit Sub
         Finally
             dtTable1.Dispose()
+            bulkCopy.Close()
         End Try
 
         dtTable2 = New DataTable
@@ -263,6 +264,7 @@ Partial Public Class Form1
                 Exit While
             Finally
                 dtTable.Dispose()
+                bulkCopy.Close()
             End Try
 
         End While

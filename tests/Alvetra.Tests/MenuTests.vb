@@ -734,6 +734,7 @@ Public Class MenuTests
     ''' </summary>
     <Theory>
     <InlineData(GetType(SyncAll))>
+    <InlineData(GetType(Form1))>
     Public Sub SyncDataLeavesNoConnectionOpen(form As Type)
         OnOwnServer(Sub()
                         OnOwn("Ware9621", "INSERT INTO Sync9620 (Id) VALUES (1)")
