@@ -62,6 +62,7 @@ Partial Public Class Form1
         Catch ex As SqlClient.SqlException
             MsgBox("Error: 01 " & sOtherTable & vbCrLf & ex.Message)
             objSynchTsConn.Close()
+            AlvetraClass.objConn.Close()
             Exit Sub
         End Try
 

@@ -655,6 +655,7 @@ Public Class MenuTests
                 Module1.ChangeConnection("127.0.0.1," & OwnPort, "Hq9620", "alvetra_test", "YOUR_PASSWORD")
                 act()
             Finally
+                Module1.objConn.Close()
                 Module1.ChangeConnection("127.0.0.1," & Fx.Port, SqlServerFixture.DatabaseName, Fx.Login, Fx.Password)
                 SqlConnection.ClearAllPools()
                 srv.Kill()
@@ -726,6 +727,19 @@ Public Class MenuTests
                         OnOwn("Hq9620", "CREATE TABLE Tail9620 (Id int, TsPrimary timestamp NOT NULL)")
                         Assert.Contains("Connecting to: Ware9622 Succeeded", SyncDataRun(GetType(SyncAll)))
                     End Sub, "Tail9620")
+    End Sub
+
+    ''' <summary>
+    ''' Synch Data leaves the program's connection closed when the last warehouse's table cannot be
+    ''' read: that failure closed only the warehouse's connection, and the program's next Open threw.
+    ''' </summary>
+    <Fact>
+    Public Sub SynchDataClosesTheConnectionWhenAWarehouseCannotBeRead()
+        OnOwnServer(Sub()
+                        OnOwn("Ware9622", "DROP TABLE Sync9620")
+                        Assert.Contains("Error: 01 Sync9620", SyncDataRun(GetType(Form1)))
+                        Assert.Equal(ConnectionState.Closed, Module1.objConn.State)
+                    End Sub, "Sync9620")
     End Sub
 
     ''' <summary>
