@@ -15,6 +15,7 @@ Partial Public Class SyncAll
         If ListViewDone.Visible = False Then Me.Height = 150
         SynchTestConn.Close()
         sSynchLocalConnention.Close()
+        sSynchInternetConnention.Close()
 
         btnStartSynch.Enabled = True
         btnSettings.Enabled = True

@@ -730,6 +730,31 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
+    ''' Start runs again after a run stopped as its first warehouse connected: that connection was
+    ''' left open, and each later run ended on giving it its first warehouse.
+    ''' </summary>
+    <Fact>
+    Public Sub SyncDataRunsAgainAfterAStopWhileConnecting()
+        OnOwnServer(Sub()
+                        OnOwn("Ware9621", "INSERT INTO Sync9620 (Id) VALUES (1)")
+                        Using f As New SyncAll
+                            OutsideRun.Answering(Sub() f.Show())
+                            Dim start = Sub()
+                                            f.btnClose.Tag = 1
+                                            GetType(SyncAll).GetMethod("SynchronizeData", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)
+                                            GetType(SyncAll).GetMethod("BackgroundWorker1_RunWorkerCompleted", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                                                Invoke(f, {f.BackgroundWorker1, New ComponentModel.RunWorkerCompletedEventArgs(Nothing, Nothing, False)})
+                                        End Sub
+                            ' Stop, clicked while the first warehouse connects, is handled once it has answered.
+                            f.BeginInvoke(Sub() f.btnClose.PerformClick())
+                            start()
+                            start()
+                        End Using
+                        Assert.Equal(1, OnOwn("Hq9620", "SELECT COUNT(*) FROM Sync9620").Rows(0)(0))
+                    End Sub, "Sync9620")
+    End Sub
+
+    ''' <summary>
     ''' Synch Data leaves the program's connection closed when the last warehouse's table cannot be
     ''' read: that failure closed only the warehouse's connection, and the program's next Open threw.
     ''' </summary>
