@@ -53,6 +53,8 @@ Public Class SynchData
                 .CommandText = "SELECT name FROM sys.tables WHERE name NOT IN ('SynchTsTemp','ApplicationFile', 'DbUpdate', 'SynchConfig') ORDER BY 1 "
             End With
 
+            ' Fill adds to the rows already there, so an earlier run's list is cleared first.
+            dtTables.Clear()
             Try
                 .Fill(dtTables)
             Catch ex As SqlException
@@ -228,8 +230,10 @@ Public Class SynchData
 
         Dim Dt As New DataTable
         ' The other side's keys are read first; every later step for this table joins against them
-        ' once they are in the local SynchTsTemp.
+        ' once they are in the local SynchTsTemp. Without them every row would look gone or new, so
+        ' a failed read leaves the table as it is.
         Dt = FillDtTsPrimary(objConnOnline, strTableName)
+        If Dt Is Nothing Then Exit Sub
 
         bResult = EmptyTableTsSynch(objConnLocal)
 
@@ -244,9 +248,10 @@ Public Class SynchData
                 SynchCopy.WriteToServer(Dt)
             Catch ex As Exception
                 _AddToLog(ListViewDone, "Error: " & Now.ToLongTimeString & " " & strTableName & " " & ex.Message, False, True, True)
+                ' SynchTsTemp was emptied and lacks the keys, so the table is left as it is.
+                objConnLocal.Close()
+                Exit Sub
             End Try
-            ' Closed outside the Try so a failed copy still releases the connection before the
-            ' next Fill.
             objConnLocal.Close()
         End If
 
@@ -455,6 +460,7 @@ Public Class SynchData
                 .Fill(Dt)
             Catch ex As SqlException
                 _AddToLog(ListViewDone, "Error: FillDtTsPrimary - " & strOnlineServerName & " " & Now.ToLongTimeString & " " & ex.Message, False, True, True)
+                Return Nothing
             End Try
 
         End With

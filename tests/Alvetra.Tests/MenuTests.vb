@@ -626,7 +626,182 @@ Public Class MenuTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Runs act with the program on a SQL Server replacement of its own, where the logins the
+    ''' synchronisations use (the program's, SyncAll's sync_user and Form1's DbUser) have the password
+    ''' the code gives them, head office is database Hq9620, and warehouses 9621 and 9622 (connected)
+    ''' are the linked servers and databases Ware9621 and Ware9622 of that same server. Each database
+    ''' has Sync9620 (Id, timestamp TsPrimary, TsForeign) and SynchConfig imports the tables given.
+    ''' </summary>
+    Private Sub OnOwnServer(act As Action, ParamArray tables() As String)
+        Dim root = New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not IO.Directory.Exists(IO.Path.Combine(root.FullName, "stubs", "SqlServer")) : root = root.Parent : End While
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start() : OwnPort = CType(l.LocalEndpoint, Net.IPEndPoint).Port : l.Stop()
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "alvetra-own-" & Guid.NewGuid().ToString("N"))
+        Using srv = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(root.FullName, "stubs", "SqlServer", "bin", "Debug", "net48", "SqlServer.exe") & """ --port " & OwnPort &
+                                  " --data """ & dir & """ --login alvetra_test=YOUR_PASSWORD --login sync_user=YOUR_PASSWORD --login DbUser=YOUR_PASSWORD --linked Ware9621 --linked Ware9622 --parent " &
+                                  Process.GetCurrentProcess().Id) With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Application.StartupPath})
+            Try
+                Assert.StartsWith("listening", srv.StandardOutput.ReadLine())
+                For Each db In {"Hq9620", "Ware9621", "Ware9622"}
+                    OnOwn("master", "CREATE DATABASE " & db)
+                    OnOwn(db, "CREATE TABLE Sync9620 (Id int, TsPrimary timestamp NOT NULL, TsForeign varbinary(max) NULL)")
+                Next
+                OnOwn("Hq9620", "CREATE TABLE Warehouse (WareNo int NOT NULL, WareName nvarchar(250) NULL, Connected bit NULL, DatabaseName nvarchar(250) NULL, ServerName nvarchar(250) NULL); " &
+                      "CREATE TABLE SynchConfig (TableName nvarchar(128) NOT NULL, ImportData bit NULL, ExportData bit NULL); CREATE TABLE SynchTsTemp (TsPrimary bigint NOT NULL); " &
+                      "INSERT INTO Warehouse VALUES (9621, 'Ware 9621', 1, 'Ware9621', 'Ware9621'); INSERT INTO Warehouse VALUES (9622, 'Ware 9622', 1, 'Ware9622', 'Ware9622'); " &
+                      String.Concat(tables.Select(Function(t) "INSERT INTO SynchConfig VALUES ('" & t & "', 1, 0); ")))
+                Module1.ChangeConnection("127.0.0.1," & OwnPort, "Hq9620", "alvetra_test", "YOUR_PASSWORD")
+                act()
+            Finally
+                Module1.objConn.Close()
+                Module1.ChangeConnection("127.0.0.1," & Fx.Port, SqlServerFixture.DatabaseName, Fx.Login, Fx.Password)
+                SqlConnection.ClearAllPools()
+                srv.Kill()
+                srv.WaitForExit(5000)
+                IO.Directory.Delete(dir, True)
+            End Try
+        End Using
+    End Sub
+
+    Private OwnPort As Integer
+
+    Private Function OnOwn(db As String, sql As String) As DataTable
+        Dim dt As New DataTable
+        Using da As New SqlDataAdapter(sql, "Data Source=127.0.0.1," & OwnPort & ";Initial Catalog='" & db & "';User ID=alvetra_test; Password=YOUR_PASSWORD;")
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    ''' <summary>
+    ''' Head office's Start (SyncAll) or Synch Data (Form1) once: the log's lines, or the messages.
+    ''' </summary>
+    Private Shared Function SyncDataRun(form As Type) As String
+        Using f = CType(Activator.CreateInstance(form), Form)
+            If form Is GetType(SyncAll) Then
+                OutsideRun.Answering(Sub() f.Show())
+                CType(f, SyncAll).btnClose.Tag = 1
+                Assert.Empty(OutsideRun.Answering(Sub() form.GetMethod("SynchronizeData", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)))
+                Return String.Join(vbLf, CType(f, SyncAll).ListViewDone.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+            End If
+            Return String.Join(vbLf, OutsideRun.Answering(Sub() form.GetMethod("btnSynchData_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {Nothing, EventArgs.Empty})))
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' A table no warehouse filter limits, brought from two warehouses, keeps the copies of both
+    ''' (the second warehouse's pass deleted the first one's) and the row made here; a row gone at
+    ''' its warehouse goes on the next run.
+    ''' </summary>
+    <Theory>
+    <InlineData(GetType(SyncAll))>
+    <InlineData(GetType(Form1))>
+    Public Sub SyncDataKeepsTheOtherWarehousesCopies(form As Type)
+        OnOwnServer(Sub()
+                        OnOwn("Ware9621", "INSERT INTO Sync9620 (Id) VALUES (1); INSERT INTO Sync9620 (Id) VALUES (2)")
+                        ' Past Ware9621's timestamps, as another database's would be.
+                        OnOwn("Ware9622", "INSERT INTO Sync9620 (Id) VALUES (3); INSERT INTO Sync9620 (Id) VALUES (4); UPDATE Sync9620 SET Id = Id")
+                        OnOwn("Hq9620", "INSERT INTO Sync9620 (Id) VALUES (5)")
+                        Dim ids = Function() OnOwn("Hq9620", "SELECT Id FROM Sync9620 ORDER BY Id").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray()
+                        Assert.DoesNotContain("Error", SyncDataRun(form))
+                        Assert.Equal({1, 2, 3, 4, 5}, ids())
+                        OnOwn("Ware9621", "DELETE FROM Sync9620 WHERE Id = 1")
+                        Assert.DoesNotContain("Error", SyncDataRun(form))
+                        Assert.Equal({2, 3, 4, 5}, ids())
+                    End Sub, "Sync9620")
+    End Sub
+
+    ''' <summary>
+    ''' Start goes on to the next warehouse after every table of one failed here (the table has no
+    ''' TsForeign at head office yet): that warehouse's connection was left open, and giving it the
+    ''' next warehouse's ended the run.
+    ''' </summary>
+    <Fact>
+    Public Sub SyncDataGoesOnAfterATableFailsHere()
+        OnOwnServer(Sub()
+                        For Each db In {"Ware9621", "Ware9622"}
+                            OnOwn(db, "CREATE TABLE Tail9620 (Id int, TsPrimary timestamp NOT NULL, TsForeign varbinary(max) NULL); INSERT INTO Tail9620 (Id) VALUES (1)")
+                        Next
+                        OnOwn("Hq9620", "CREATE TABLE Tail9620 (Id int, TsPrimary timestamp NOT NULL)")
+                        Assert.Contains("Connecting to: Ware9622 Succeeded", SyncDataRun(GetType(SyncAll)))
+                    End Sub, "Tail9620")
+    End Sub
+
+    ''' <summary>
+    ''' Start runs again after a run stopped as its first warehouse connected: that connection was
+    ''' left open, and each later run ended on giving it its first warehouse.
+    ''' </summary>
+    <Fact>
+    Public Sub SyncDataRunsAgainAfterAStopWhileConnecting()
+        OnOwnServer(Sub()
+                        OnOwn("Ware9621", "INSERT INTO Sync9620 (Id) VALUES (1)")
+                        Using f As New SyncAll
+                            OutsideRun.Answering(Sub() f.Show())
+                            Dim start = Sub()
+                                            f.btnClose.Tag = 1
+                                            GetType(SyncAll).GetMethod("SynchronizeData", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)
+                                            GetType(SyncAll).GetMethod("BackgroundWorker1_RunWorkerCompleted", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                                                Invoke(f, {f.BackgroundWorker1, New ComponentModel.RunWorkerCompletedEventArgs(Nothing, Nothing, False)})
+                                        End Sub
+                            ' Stop, clicked while the first warehouse connects, is handled once it has answered.
+                            f.BeginInvoke(Sub() f.btnClose.PerformClick())
+                            start()
+                            start()
+                        End Using
+                        Assert.Equal(1, OnOwn("Hq9620", "SELECT COUNT(*) FROM Sync9620").Rows(0)(0))
+                    End Sub, "Sync9620")
+    End Sub
+
+    ''' <summary>
+    ''' Synch Data leaves the program's connection closed when the last warehouse's table cannot be
+    ''' read: that failure closed only the warehouse's connection, and the program's next Open threw.
+    ''' </summary>
+    <Fact>
+    Public Sub SynchDataClosesTheConnectionWhenAWarehouseCannotBeRead()
+        OnOwnServer(Sub()
+                        OnOwn("Ware9622", "DROP TABLE Sync9620")
+                        Assert.Contains("Error: 01 Sync9620", SyncDataRun(GetType(Form1)))
+                        Assert.Equal(ConnectionState.Closed, Module1.objConn.State)
+                    End Sub, "Sync9620")
+    End Sub
+
+    ''' <summary>
+    ''' Once the pools are cleared no connection of a run is left open: each bulk copy into the key
+    ''' list or the table kept its own until garbage collection.
+    ''' </summary>
+    <Theory>
+    <InlineData(GetType(SyncAll))>
+    <InlineData(GetType(Form1))>
+    Public Sub SyncDataLeavesNoConnectionOpen(form As Type)
+        OnOwnServer(Sub()
+                        OnOwn("Ware9621", "INSERT INTO Sync9620 (Id) VALUES (1)")
+                        SyncDataRun(form)
+                        SqlConnection.ClearAllPools()
+                        Assert.Equal(0, Net.NetworkInformation.IPGlobalProperties.GetIPGlobalProperties().GetActiveTcpConnections().
+                                     Count(Function(c) c.RemoteEndPoint.Port = OwnPort AndAlso c.State = Net.NetworkInformation.TcpState.Established))
+                    End Sub, "Sync9620")
+    End Sub
+
 #End Region
+
+    ''' <summary>
+    ''' Each run of Send\Receive Data reads the list of tables to sync: a second run in the same
+    ''' session lists each table once, as the first did.
+    ''' </summary>
+    <Fact>
+    Public Sub SecondSynchronisationListsEachTableOnce()
+        Using f As New SynchData
+            f.objConnLocal.ConnectionString = Fx.ConnectionString(SqlServerFixture.DatabaseName)
+            For i As Integer = 1 To 2
+                GetType(SynchData).GetMethod("FillDtTables", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)
+            Next
+            Dim names = CType(GetType(SynchData).GetField("dtTables", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("name"))).ToList()
+            Assert.Contains("Stock", names)
+            Assert.Equal(names.Distinct(), names)
+        End Using
+    End Sub
 
     ''' <summary>
     ''' External Ip Address writes what the service of the program's setting answers (here the
@@ -639,6 +814,23 @@ Public Class MenuTests
             f.Show()
             f.btnGetExternalIpAddress.PerformClick()
             Assert.Equal("External IP Address: 127.0.0.1" & vbCrLf, f.txtSQL.Text)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Test IP/Host Name/Port without a port pings the host: this machine replies, an address of
+    ''' the documentation range that nothing answers does not.
+    ''' </summary>
+    <Fact>
+    Public Sub TestHostWithoutPortTellsWhetherThePingIsAnswered()
+        Using f As New Form1
+            f.Show()
+            f.txtPortNo.Text = ""
+            For Each host In {"127.0.0.1", "198.51.100.7"}
+                f.txtIpHostName.Text = host
+                f.btnTestIPHostNamePort.PerformClick()
+            Next
+            Assert.Equal("Reply from: 127.0.0.1 No Port found" & vbCrLf & "No reply from: 198.51.100.7 No Port found" & vbCrLf, f.txtSQL.Text)
         End Using
     End Sub
 

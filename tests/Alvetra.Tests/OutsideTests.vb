@@ -320,6 +320,40 @@ Public Class OutsideDatabaseTests
         Assert.Equal({3701}, Table("SELECT SupNo FROM Suppliers WHERE SupNo > 3700").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
     End Sub
 
+    ''' <summary>
+    ''' Restore (Online) whose download fails restores nothing: the failure is the last message and a
+    ''' supplier added since the online backup stays. The copy on the server was put there without
+    ''' compressing it (its expanding fails), or the web address of an update server given by its IP
+    ''' address (www.127.0.0.1) cannot be reached.
+    ''' </summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub RestoreOnlineWhoseDownloadFailsRestoresNothing(byIp As Boolean)
+        Dim served = Path.Combine(ServersDir, "www", "Software_Updates", "Alvetra", "backup", Module1.pDatabaseName.ToLower())
+        If Directory.Exists(served) Then Directory.Delete(served, True)
+        Dim menu = ShownMainMenu()
+        menu.BackupToolStripMenuItem.PerformClick()
+        Alvetra.My.MyProject.Forms.Backup.rbtnOnline.Checked = True
+        Assert.Equal("Backup Operation Complete", Answering(Sub() Alvetra.My.MyProject.Forms.Backup.btnBackup.PerformClick(), DialogResult.Yes).Last())
+        Dim zip = Directory.GetFiles(served).Single()
+        If Not byIp Then File.Copy(Path.Combine("/LorrofenBackup/Online", Path.GetFileNameWithoutExtension(zip)), zip, True)
+        Execute("INSERT INTO Suppliers (SupNo, SupName) VALUES (3703, 'Added since')")
+
+        menu.BackupToolStripMenuItem.PerformClick()
+        Alvetra.My.MyProject.Forms.Backup.rbtnOnline.Checked = True
+        If byIp Then Module1.pFtpDefaultAddress = "127.0.0.1"
+        Try
+            Assert.StartsWith(If(byIp, "Error while downloading.", "Erro while downloading."), Answering(Sub() Alvetra.My.MyProject.Forms.Backup.btnRestore.PerformClick(), DialogResult.Yes).Last())
+            Application.DoEvents()
+            Assert.Equal(1, Table("SELECT SupNo FROM Suppliers WHERE SupNo = 3703").Rows.Count)
+        Finally
+            Module1.pFtpDefaultAddress = Module1.pServerDomainName
+            If Alvetra.My.MyProject.Forms.Backup.Visible Then Alvetra.My.MyProject.Forms.Backup.Close()
+            Execute("DELETE FROM Suppliers WHERE SupNo = 3703")
+        End Try
+    End Sub
+
 End Class
 
 Public Class OutsideTests
@@ -406,6 +440,83 @@ Public Class OutsideTests
         Assert.True(sent, err)
         Dim mail = Directory.GetFiles(Path.Combine(ServersDir, "mail", "new")).Select(AddressOf File.ReadAllText).Single(Function(m) m.Contains(subject))
         Assert.Contains("<b>Open on Sunday</b>", mail)
+    End Sub
+
+    ''' <summary>
+    ''' The mail server's side of a POP3 connection, played by the test as nothing serves POP3 here:
+    ''' each command written gets the next reply after what is still unread, read a packet at a time.
+    ''' </summary>
+    Private Class MailServerSide
+        Inherits Stream
+        Private ReadOnly Replies As Queue(Of String)
+        Private Pending As New MemoryStream
+
+        Public Sub New(ParamArray replies() As String)
+            Me.Replies = New Queue(Of String)(replies)
+        End Sub
+
+        Public Overrides Function Read(buffer() As Byte, offset As Integer, count As Integer) As Integer
+            Return Pending.Read(buffer, offset, Math.Min(count, 1024))
+        End Function
+
+        Public Overrides Sub Write(buffer() As Byte, offset As Integer, count As Integer)
+            If Replies.Count = 0 Then Return
+            Dim rest = New Byte(CInt(Pending.Length - Pending.Position) - 1) {}
+            Pending.Read(rest, 0, rest.Length)
+            Pending = New MemoryStream(rest.Concat(Text.Encoding.ASCII.GetBytes(Replies.Dequeue())).ToArray())
+        End Sub
+
+        Public Overrides ReadOnly Property CanRead As Boolean = True
+        Public Overrides ReadOnly Property CanWrite As Boolean = True
+        Public Overrides ReadOnly Property CanSeek As Boolean = False
+        Public Overrides ReadOnly Property Length As Long = 0
+        Public Overrides Property Position As Long
+        Public Overrides Sub Flush()
+        End Sub
+        Public Overrides Function Seek(offset As Long, origin As SeekOrigin) As Long
+            Throw New NotSupportedException()
+        End Function
+        Public Overrides Sub SetLength(value As Long)
+        End Sub
+    End Class
+
+    ''' <summary>A POP3 reader connected, past the greeting, to the server side given by its replies to the commands.</summary>
+    Private Shared Function Pop3Connected(ParamArray replies() As String) As POP3
+        Dim p As New POP3, server As New MailServerSide(replies)
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        GetType(POP3).GetField("POP3Stream", flags).SetValue(p, server)
+        GetType(POP3).GetField("inStream", flags).SetValue(p, New StreamReader(server))
+        Return p
+    End Function
+
+    ''' <summary>
+    ''' A message whose connection the server closes before its closing dot: the read of its first
+    ''' lines, and of the whole of it, ends with an error instead of reading on without end.
+    ''' </summary>
+    <Fact>
+    Public Sub Pop3MessageCutOffEndsWithAnError()
+        For Each whole In {False, True}
+            Dim p = Pop3Connected("+OK" & vbCrLf & "Subject: Meeting" & vbCrLf)
+            Dim err As String = ""
+            Dim read = Threading.Tasks.Task.Run(Function() If(whole, p.GetMailMessage(1, err), p.GetMailTopLinesMessage(1, 2, err)))
+            Assert.True(read.Wait(10000), "still reading")
+            Assert.Equal("No Email was Retrived", read.Result)
+            Assert.NotEqual("", err)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A message read as text up to its attachment is still read to its closing dot, so the next
+    ''' command, the delete, gets its own reply.
+    ''' </summary>
+    <Fact>
+    Public Sub Pop3MessageReadToItsAttachmentLeavesTheNextReplyWhole()
+        Dim attachment = String.Join(vbCrLf, Enumerable.Repeat(New String("A"c, 76), 300))
+        Dim p = Pop3Connected("+OK" & vbCrLf & "Subject: Invoice" & vbCrLf & vbCrLf & "See the file." & vbCrLf & "Content-Type: application/pdf" & vbCrLf & attachment & vbCrLf & "." & vbCrLf,
+                              "+OK message 1 deleted" & vbCrLf)
+        Assert.Equal("Subject: Invoice" & vbCrLf & vbCrLf & "See the file." & vbCrLf, p.GetMailMessageToString(1))
+        Dim err As String = ""
+        Assert.True(p.MarkForDelete(1, err), err)
     End Sub
 
 End Class
