@@ -273,7 +273,7 @@ Public Class LookupTests
     Public Sub TcpServerShowsWhatIsSent()
         Using f As New TcpServer
             Open(f)
-            Dim port = FreePort()
+            Dim port = SqlServerFixture.FreePort()
             f.nupPort.Value = port
             Click(f.btnStart)
             Using c As New TcpClient("127.0.0.1", port)
@@ -328,12 +328,4 @@ Public Class LookupTests
 
     Private Shared Sub Unhandled(sender As Object, e As Threading.ThreadExceptionEventArgs)
     End Sub
-
-    Private Shared Function FreePort() As Integer
-        Dim l As New TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        Dim p = CType(l.LocalEndpoint, IPEndPoint).Port
-        l.Stop()
-        Return p
-    End Function
 End Class

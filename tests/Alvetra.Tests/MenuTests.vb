@@ -634,12 +634,10 @@ Public Class MenuTests
     ''' has Sync9620 (Id, timestamp TsPrimary, TsForeign) and SynchConfig imports the tables given.
     ''' </summary>
     Private Sub OnOwnServer(act As Action, ParamArray tables() As String)
-        Dim root = New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        While Not IO.Directory.Exists(IO.Path.Combine(root.FullName, "stubs", "SqlServer")) : root = root.Parent : End While
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start() : OwnPort = CType(l.LocalEndpoint, Net.IPEndPoint).Port : l.Stop()
+        Dim root = SqlServerFixture.RepoRoot()
+        OwnPort = SqlServerFixture.FreePort()
         Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "alvetra-own-" & Guid.NewGuid().ToString("N"))
-        Using srv = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(root.FullName, "stubs", "SqlServer", "bin", "Debug", "net48", "SqlServer.exe") & """ --port " & OwnPort &
+        Using srv = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(root, "stubs", "SqlServer", "bin", "Debug", "net48", "SqlServer.exe") & """ --port " & OwnPort &
                                   " --data """ & dir & """ --login alvetra_test=YOUR_PASSWORD --login sync_user=YOUR_PASSWORD --login DbUser=YOUR_PASSWORD --linked Ware9621 --linked Ware9622 --parent " &
                                   Process.GetCurrentProcess().Id) With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Application.StartupPath})
             Try

@@ -95,7 +95,7 @@ Public Class SqlServerFixture
         Return """" & s & """"
     End Function
 
-    Private Shared Function FreePort() As Integer
+    Friend Shared Function FreePort() As Integer
         Dim l As New TcpListener(IPAddress.Loopback, 0)
         l.Start()
         Dim p = CType(l.LocalEndpoint, IPEndPoint).Port
@@ -103,7 +103,7 @@ Public Class SqlServerFixture
         Return p
     End Function
 
-    Private Shared Function RepoRoot() As String
+    Friend Shared Function RepoRoot() As String
         Dim d = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
         While d IsNot Nothing AndAlso Not Directory.Exists(Path.Combine(d.FullName, "stubs", "SqlServer"))
             d = d.Parent

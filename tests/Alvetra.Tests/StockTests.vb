@@ -133,13 +133,10 @@ Public Class StockTests
     ''' for the jobs that replace whole tables.
     ''' </summary>
     Private Sub CreateDatabase(name As String)
-        Dim d = New IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        While Not IO.Directory.Exists(IO.Path.Combine(d.FullName, "stubs", "SqlServer"))
-            d = d.Parent
-        End While
-        Dim exe = {"Debug", "Release"}.Select(Function(c) IO.Path.Combine(d.FullName, "stubs", "SqlServer", "bin", c, "net48", "SqlServer.exe")) _
+        Dim root = SqlServerFixture.RepoRoot()
+        Dim exe = {"Debug", "Release"}.Select(Function(c) IO.Path.Combine(root, "stubs", "SqlServer", "bin", c, "net48", "SqlServer.exe")) _
             .Where(AddressOf IO.File.Exists).OrderByDescending(Function(f) IO.File.GetLastWriteTimeUtc(f)).First()
-        Dim dbDir = IO.Path.Combine(d.FullName, "src", "Database")
+        Dim dbDir = IO.Path.Combine(root, "src", "Database")
         Dim scripts = IO.Directory.GetFiles(dbDir, "*.sql", IO.SearchOption.AllDirectories).OrderBy(Function(f) f, StringComparer.Ordinal)
         Dim runner As New ProcessStartInfo("mono", """" & exe & """ --script " & String.Join(" ", scripts.Select(Function(f) """" & f & """")) &
             " --server 127.0.0.1," & Fixture.Port & " --user " & Fixture.Login & " --password " & Fixture.Password & " --database " & name & " --create") With {
