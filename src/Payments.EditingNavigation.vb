@@ -379,6 +379,9 @@ complete:
                     .ExecuteNonQuery()
                 Catch sqlExc As SqlException
                     MessageBox.Show(sqlExc.Message)
+                    objConn.Close()
+                    SaveInvAsJournal(txtPayNo.Text, txtPayYear.Text, False)
+                    Exit Sub
                 End Try
                 objConn.Close()
             End With
