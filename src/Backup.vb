@@ -956,7 +956,7 @@ Public Class Backup
         With dtbDownFiles
             If .Columns.Count = 0 Then
                 .Columns.Add("Name", Type.GetType("System.String"))
-                .Columns.Add("Date", Type.GetType("System.String"))
+                .Columns.Add("Date", Type.GetType("System.DateTime"))
             End If
         End With
 
@@ -972,7 +972,7 @@ Public Class Backup
                 If pDatabaseName.ToLower = strData.Substring(0, pDatabaseName.Length).ToLower AndAlso Path.GetFileName(strData) = strData Then
                     drNew = dtbDownFiles.NewRow
                     drNew.Item(0) = strData
-                    drNew.Item(1) = strDate
+                    drNew.Item(1) = DateTime.ParseExact(strDate, "MM-dd-yy  hh:mmtt", Globalization.CultureInfo.InvariantCulture)
                     dtbDownFiles.Rows.Add(drNew)
                 End If
             Catch ex As Exception

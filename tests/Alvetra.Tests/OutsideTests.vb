@@ -299,7 +299,8 @@ Public Class OutsideDatabaseTests
     ''' <summary>
     ''' Backup (Online) sends this database's copy to the update server; Restore (Online) downloads
     ''' it into C:\LorrofenBackup\Download, expands it and restores it: a supplier added in between
-    ''' is gone and the database is online again.
+    ''' is gone and the database is online again. An older copy beside it (no backup, from 31 December
+    ''' of last year, 11:59 PM, whose listed date sorts above today's as text) is not the one taken.
     ''' </summary>
     <Fact>
     Public Sub RestoreOnlineBringsBackTheOnlineBackup()
@@ -310,6 +311,9 @@ Public Class OutsideDatabaseTests
         menu.BackupToolStripMenuItem.PerformClick()
         Alvetra.My.MyProject.Forms.Backup.rbtnOnline.Checked = True
         Assert.Equal("Backup Operation Complete", Answering(Sub() Alvetra.My.MyProject.Forms.Backup.btnBackup.PerformClick(), DialogResult.Yes).Last())
+        Dim older = Path.Combine(served, Module1.pDatabaseName & "Old.bak.zip")
+        File.WriteAllText(older, "not a backup")
+        File.SetLastWriteTime(older, New Date(Date.Today.Year - 1, 12, 31, 23, 59, 0))
         Execute("INSERT INTO Suppliers (SupNo, SupName) VALUES (3702, 'Dropped')")
 
         menu.BackupToolStripMenuItem.PerformClick()
