@@ -266,7 +266,7 @@ Public Class Backup
     'For Archiving
     Private Sub DropDataBase()
         'Delete year
-        Dim strDBName As String = "Data" & cboArchivedYears.Text
+        Dim strDBName As String = cboArchivedYears.Text
         If MessageBox.Show("Are You Sure You Want To Delete This Year " & strDBName & "?", _
             "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             If My.Computer.Registry.GetValue(strWindowsRegistryKey, "ConnectionKey", "Default Value") = "SQL1" Then
@@ -634,7 +634,7 @@ Public Class Backup
     Private Sub ReturnData()
 
         'Insert Into Current Database into year
-        Dim strDBName As String = "Data" & cboArchivedYears.Text
+        Dim strDBName As String = cboArchivedYears.Text
 
         Dim cmdRet As New SqlCommand()
         With cmdRet
@@ -650,7 +650,7 @@ Public Class Backup
                            "INSERT INTO PayTitle    SELECT PayTitle2.*    FROM " & strDBName & ".Dbo.PayTitle    AS PayTitle2    WHERE PayTitle2.PayYear     = @Year; " & _
                            "INSERT INTO PayDetails  SELECT PayDetails2.*  FROM " & strDBName & ".Dbo.PayDetails  AS PayDetails2  WHERE PayDetails2.PayYear   = @Year; "
 
-            .Parameters.AddWithValue("@Year", cboArchivedYears.Text)
+            .Parameters.AddWithValue("@Year", cboArchivedYears.Text.Substring(cboArchivedYears.Text.Length - 4))
 
             Try
                 .ExecuteNonQuery()
