@@ -382,8 +382,16 @@ Public Class POP3
 
                         Dim iStart As Integer = myLine.IndexOf("<") + 1
                         Dim iEnd As Integer = myLine.IndexOf(">")
-                        myLine = myLine.Substring(iStart, iEnd - iStart)
+                        If iEnd > 0 Then
+                            myLine = myLine.Substring(iStart, iEnd - iStart)
+                        Else
+                            myLine = myLine.Substring(myLine.IndexOf(":") + 1).Trim
+                        End If
                         strAttendee = strAttendee & myLine & ","
+                        ' The header goes on on lines folded under it (begun by a space or tab) and on a Cc header.
+                        If c + i > strArray.Length - 1 OrElse Not (strArray(c + i).StartsWith(" ") Or strArray(c + i).StartsWith(vbTab) Or strArray(c + i).StartsWith("Cc:")) Then
+                            Exit Do
+                        End If
                         myLine = strArray(c + i)
                         i = i + 1
                     Loop
