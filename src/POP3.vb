@@ -370,7 +370,11 @@ Public Class POP3
                     Dim iStart As Integer = xline.IndexOf("<") + 1
                     Dim iEnd As Integer = xline.IndexOf(">")
 
-                    xline = xline.Substring(iStart, iEnd - iStart)
+                    If iEnd > 0 Then
+                        xline = xline.Substring(iStart, iEnd - iStart)
+                    Else
+                        xline = xline.Substring(5).Trim
+                    End If
                     calEvent.organizerEmail = xline
 
                 ElseIf xline.StartsWith("To:") Then

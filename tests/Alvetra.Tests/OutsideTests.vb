@@ -523,4 +523,24 @@ Public Class OutsideTests
         Assert.True(p.MarkForDelete(1, err), err)
     End Sub
 
+    ''' <summary>
+    ''' A calendar mail, as the message read returns it, whose sender and recipients are bare
+    ''' addresses, with the subject before the recipients, or a recipient on a folded line and a
+    ''' copy: every field is read and no error comes back.
+    ''' </summary>
+    <Fact>
+    Public Sub Pop3CalendarMailWithBareAddressesIsReadWhole()
+        For Each toHeader In {"To: c@d.e", "To: Ann <c@d.e>," & vbCrLf & vbTab & "f@g.h" & vbCrLf & "Cc: <k@l.m>"}
+            Dim msg = String.Join(vbCrLf, "From: a@b.c", "Subject: Meeting", toHeader, "Content-Type: text/calendar", "",
+                                  "BEGIN:VEVENT", "DTSTART:20240105T100000", "DTEND:20240105T110000", "LOCATION:Room 1", "END:VEVENT") & vbCrLf
+            Dim err As String = ""
+            Dim cal = POP3.ParseCalendarRecord(msg, err)
+            Assert.Equal("", err)
+            Assert.Equal("a@b.c", cal.organizerEmail)
+            Assert.Equal(If(toHeader.Contains("f@g.h"), "c@d.e,f@g.h,k@l.m", "c@d.e"), cal.attendee)
+            Assert.StartsWith("Room 1", cal.location)
+            Assert.Equal(#1/5/2024 10:00:00 AM#, cal.StartDatetime)
+        Next
+    End Sub
+
 End Class
