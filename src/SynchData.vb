@@ -860,6 +860,7 @@ Public Class SynchData
         btnClose.Enabled = True
         btnStopSynch.Enabled = False
         btnStopSynch.Tag = 0
+        If e.Error IsNot Nothing Then _AddToLog(ListViewDone, "Error: " & Now.ToLongTimeString & " " & e.Error.Message, False, True, True)
         ' The schedule restarts from the end of this run. For example, 1h 30m 15s means the next
         ' run starts 3600 + 1800 + 15 = 5415 seconds later.
         DateTimeExec = Now
