@@ -299,7 +299,8 @@ Public Class OutsideDatabaseTests
     ''' <summary>
     ''' Backup (Online) sends this database's copy to the update server; Restore (Online) downloads
     ''' it into C:\LorrofenBackup\Download, expands it and restores it: a supplier added in between
-    ''' is gone and the database is online again.
+    ''' is gone and the database is online again. An older copy beside it (no backup, from 31 December
+    ''' of last year, 11:59 PM, whose listed date sorts above today's as text) is not the one taken.
     ''' </summary>
     <Fact>
     Public Sub RestoreOnlineBringsBackTheOnlineBackup()
@@ -310,6 +311,9 @@ Public Class OutsideDatabaseTests
         menu.BackupToolStripMenuItem.PerformClick()
         Alvetra.My.MyProject.Forms.Backup.rbtnOnline.Checked = True
         Assert.Equal("Backup Operation Complete", Answering(Sub() Alvetra.My.MyProject.Forms.Backup.btnBackup.PerformClick(), DialogResult.Yes).Last())
+        Dim older = Path.Combine(served, Module1.pDatabaseName & "Old.bak.zip")
+        File.WriteAllText(older, "not a backup")
+        File.SetLastWriteTime(older, New Date(Date.Today.Year - 1, 12, 31, 23, 59, 0))
         Execute("INSERT INTO Suppliers (SupNo, SupName) VALUES (3702, 'Dropped')")
 
         menu.BackupToolStripMenuItem.PerformClick()
@@ -517,6 +521,26 @@ Public Class OutsideTests
         Assert.Equal("Subject: Invoice" & vbCrLf & vbCrLf & "See the file." & vbCrLf, p.GetMailMessageToString(1))
         Dim err As String = ""
         Assert.True(p.MarkForDelete(1, err), err)
+    End Sub
+
+    ''' <summary>
+    ''' A calendar mail, as the message read returns it, whose sender and recipients are bare
+    ''' addresses, with the subject before the recipients, or a recipient on a folded line and a
+    ''' copy: every field is read and no error comes back.
+    ''' </summary>
+    <Fact>
+    Public Sub Pop3CalendarMailWithBareAddressesIsReadWhole()
+        For Each toHeader In {"To: c@d.e", "To: Ann <c@d.e>," & vbCrLf & vbTab & "f@g.h" & vbCrLf & "Cc: <k@l.m>"}
+            Dim msg = String.Join(vbCrLf, "From: a@b.c", "Subject: Meeting", toHeader, "Content-Type: text/calendar", "",
+                                  "BEGIN:VEVENT", "DTSTART:20240105T100000", "DTEND:20240105T110000", "LOCATION:Room 1", "END:VEVENT") & vbCrLf
+            Dim err As String = ""
+            Dim cal = POP3.ParseCalendarRecord(msg, err)
+            Assert.Equal("", err)
+            Assert.Equal("a@b.c", cal.organizerEmail)
+            Assert.Equal(If(toHeader.Contains("f@g.h"), "c@d.e,f@g.h,k@l.m", "c@d.e"), cal.attendee)
+            Assert.StartsWith("Room 1", cal.location)
+            Assert.Equal(#1/5/2024 10:00:00 AM#, cal.StartDatetime)
+        Next
     End Sub
 
 End Class
