@@ -393,7 +393,7 @@ Public Class POP3
                         End If
                         strAttendee = strAttendee & myLine & ","
                         ' The header goes on on lines folded under it (begun by a space or tab) and on a Cc header.
-                        If c + i > strArray.Length - 1 OrElse Not (strArray(c + i).StartsWith(" ") Or strArray(c + i).StartsWith(vbTab) Or strArray(c + i).StartsWith("Cc:")) Then
+                        If c + i > strArray.Length - 1 OrElse Not (strArray(c + i).StartsWith(" ") Or strArray(c + i).StartsWith(vbTab) Or strArray(c + i).ToLower.StartsWith("cc:")) Then
                             Exit Do
                         End If
                         myLine = strArray(c + i)

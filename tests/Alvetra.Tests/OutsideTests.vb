@@ -530,7 +530,7 @@ Public Class OutsideTests
     ''' </summary>
     <Fact>
     Public Sub Pop3CalendarMailWithBareAddressesIsReadWhole()
-        For Each toHeader In {"To: c@d.e", "To: Ann <c@d.e>," & vbCrLf & vbTab & "f@g.h" & vbCrLf & "Cc: <k@l.m>"}
+        For Each toHeader In {"To: c@d.e", "To: Ann <c@d.e>," & vbCrLf & vbTab & "f@g.h" & vbCrLf & "CC: <k@l.m>"}
             Dim msg = String.Join(vbCrLf, "From: a@b.c", "Subject: Meeting", toHeader, "Content-Type: text/calendar", "",
                                   "BEGIN:VEVENT", "DTSTART:20240105T100000", "DTEND:20240105T110000", "LOCATION:Room 1", "END:VEVENT") & vbCrLf
             Dim err As String = ""
